@@ -1,0 +1,595 @@
+Partial Public Class MireZa
+
+    ''' <summary>
+    ''' Maps a longitude, given as a Decimal in degrees, to seismic region and area codes for one
+    ''' latitude band. When glr is False it returns the short codes, and GeoAreaCode equals
+    ''' SubAreaCode. When glr is True the same bands give the detailed codes. SeismicRegion is the
+    ''' same in both modes for any given longitude.
+    ''' </summary>
+    Private Function N330To335(ByVal Lon As Decimal, _
+                           ByVal glr As Boolean) As RSRV
+        ' A new RSRV is made on every call. A longitude that matches no Case below is returned
+        ' with the fields as the constructor left them.
+        Dim Reserve As New RSRV
+        ' Both Select blocks below use the same bounds in the same order. A band changed in one
+        ' must be changed the same way in the other, or the two modes will give different regions
+        ' for the same longitude.
+        If glr = False Then
+            ' Lon is a Decimal, so each literal bound is compared exactly, with no binary
+            ' rounding. Each band starts at a whole degree and ends 0.00001 below the start of the
+            ' next band, so no two bands overlap. Select Case takes only the first Case that
+            ' matches, but because nothing overlaps, reordering these Cases would not change the
+            ' result.
+            Select Case Lon
+                ' A Lon below -180 matches no Case. This band and the open-ended band from 148
+                ' upward return the same codes. Both ends of the range therefore map to region 39,
+                ' area 611.
+                Case -180.0000000000 To -127.00001
+                    'Cascade Head--ERR
+                    Reserve.SeismicRegion = 39
+                    Reserve.GeoAreaCode = 611
+                    Reserve.SubAreaCode = 611
+                Case -127.0000000000 To -120.00001
+                    'Alaska--ERR
+                    Reserve.SeismicRegion = 3
+                    Reserve.GeoAreaCode = 38
+                    Reserve.SubAreaCode = 38
+                Case -120.000000000 To -115.00001
+                    'Wyoming Reserve--ERR
+                    Reserve.SeismicRegion = 3
+                    Reserve.GeoAreaCode = 43
+                    Reserve.SubAreaCode = 43
+                Case -115.000000000 To -114.00001
+                    'Arizona Strip--ERR
+                    Reserve.SeismicRegion = 3
+                    Reserve.GeoAreaCode = 44
+                    Reserve.SubAreaCode = 44
+                Case -114.0000000000 To -112.00001
+                    'Montana Reserve--ERR
+                    Reserve.SeismicRegion = 3
+                    Reserve.GeoAreaCode = 42
+                    Reserve.SubAreaCode = 42
+                Case -112.0000000000 To -109.00001
+                    'Yakima Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 495
+                    Reserve.SubAreaCode = 495
+                Case -109.00000000 To -103.00001
+                    'Spokane Reserve -- ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 496
+                    Reserve.SubAreaCode = 496
+                Case -103.0000000000 To -100.00001
+                    'Central Idaho Range Reserve -- ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 498
+                    Reserve.SubAreaCode = 498
+                Case -100.000000000 To -95.00001
+                    'Lake Pend Oreille Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 500
+                    Reserve.SubAreaCode = 500
+                Case -95.000000000 To -94.00001
+                    'Mt Adams --ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 501
+                    Reserve.SubAreaCode = 501
+                Case -94.0000000000 To -91.00001
+                    'Puget Lowland Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 502
+                    Reserve.SubAreaCode = 502
+                Case -91.000000000 To -88.00001
+                    'Northeastern Olympic Peninsula Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 505
+                    Reserve.SubAreaCode = 505
+                Case -88.0000000000 To -85.00001
+                    'Central Olympic Peninsula Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 507
+                    Reserve.SubAreaCode = 507
+                Case -85.000000000 To -82.00001
+                    'Northwestern Olympic Peninsula Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 509
+                    Reserve.SubAreaCode = 509
+                Case -82.00000000000 To -78.00001
+                    'Mt Rainier--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 511
+                    Reserve.SubAreaCode = 511
+                Case -78.000000000 To -69.00001
+                    'Mt. St Helens unmapped--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 513
+                    Reserve.SubAreaCode = 513
+                ' This band has the same codes as the band from -30 to -22.00001, with area 403
+                ' between them. Bands need not be next to each other to share codes, so a code
+                ' cannot be turned back into one longitude range.
+                Case -69.000000000 To -42.00001
+                    'LOOKOUT MOUNTAIN REGION--ERR
+                    Reserve.SeismicRegion = 32
+                    Reserve.GeoAreaCode = 402
+                    Reserve.SubAreaCode = 402
+                Case -42.0000000000 To -30.00001
+                    'COASTAL SIERRA (S. OREGON & N. CALIF.) -- ERR 
+                    Reserve.SeismicRegion = 32
+                    Reserve.GeoAreaCode = 403
+                    Reserve.SubAreaCode = 403
+                ' This repeats the codes of the band that starts at -69.
+                Case -30.0000000000 To -22.00001
+                    'LOOKOUT MOUNTAIN REGION--ERR
+                    Reserve.SeismicRegion = 32
+                    Reserve.GeoAreaCode = 402
+                    Reserve.SubAreaCode = 402
+                Case -22.0000000000 To -10.00001
+                    'BLUE MOUNTAINS (N.E.OREGON)--ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 393
+                    Reserve.SubAreaCode = 393
+                Case -10.00000000000 To -9.00001
+                    'CENTRAL & SO. SIERRA (SO.CALIF.)-- ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 384
+                    Reserve.SubAreaCode = 384
+                Case -9.00000000000 To -2.00001
+                    'WESTERN SIERRA, CENTRAL CALIF-- ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 395
+                    Reserve.SubAreaCode = 395
+                ' This band crosses zero. Below zero the upper bounds end in .00001 under a whole
+                ' degree, and from here on they end in .99999.
+                Case -2.0000000000 To 7.99999
+                    'CASCADES (N.CALIF,,CENTRAL OREGON)--ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 396
+                    Reserve.SubAreaCode = 396
+                Case 8.0000000000 To 11.99999
+                    ' N(E.OR AND WASH) --ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 397
+                    Reserve.SubAreaCode = 397
+                Case 12.0000000 To 24.99999
+                    'NORTHERN ROCKY MTNS (N.W.MONT , N. IDAHO)--ERR 
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 400
+                    Reserve.SubAreaCode = 400
+                Case 25.0000000000 To 34.99999
+                    'UINTA (N.E.UTAH,W.COL)--ERR
+                    Reserve.SeismicRegion = 30
+                    Reserve.GeoAreaCode = 371
+                    Reserve.SubAreaCode = 371
+                Case 35.0000000 To 38.99999
+                    'COLORADO (W.CENT. COLO)--ERR
+                    Reserve.SeismicRegion = 30
+                    Reserve.GeoAreaCode = 374
+                    Reserve.SubAreaCode = 374
+                Case 39.0000000 To 44.99999
+                    'MONUMENT VALLEY (S.E.UTAH,SW.COL) --ERR
+                    Reserve.SeismicRegion = 30
+                    Reserve.GeoAreaCode = 375
+                    Reserve.SubAreaCode = 375
+                Case 45.0000000 To 46.99999
+                    'COCONINO NF --ERR
+                    Reserve.SeismicRegion = 29
+                    Reserve.GeoAreaCode = 346
+                    Reserve.SubAreaCode = 346
+                Case 47.0000000 To 49.99999
+                    'CENTRAL ARIZ --ERR
+                    Reserve.SeismicRegion = 29
+                    Reserve.GeoAreaCode = 347
+                    Reserve.SubAreaCode = 347
+                Case 50.0000000 To 60.99999
+                    'NEW MEXICO --ERR
+                    Reserve.SeismicRegion = 29
+                    Reserve.GeoAreaCode = 348
+                    Reserve.SubAreaCode = 348
+                Case 61.0000000 To 64.99999
+                    'HUACHUCA & SANTA RITA MTNS--ERR
+                    Reserve.SeismicRegion = 29
+                    Reserve.GeoAreaCode = 349
+                    Reserve.SubAreaCode = 349
+                Case 65.00000000000 To 69.99999
+                    'GRAND CANYON--ERR
+                    Reserve.SeismicRegion = 47
+                    Reserve.GeoAreaCode = 709
+                    Reserve.SubAreaCode = 709
+                Case 70.00000000000 To 73.99999
+                    'MOJAVE--ERR
+                    Reserve.SeismicRegion = 47
+                    Reserve.GeoAreaCode = 710
+                    Reserve.SubAreaCode = 710
+                Case 74.00000000000 To 74.99999
+                    'CHUCKAWALLA--ERR
+                    Reserve.SeismicRegion = 47
+                    Reserve.GeoAreaCode = 711
+                    Reserve.SubAreaCode = 711
+                ' Columbia Plateau, area 302, appears here and again at 77, with Great Basin, area
+                ' 303, in between. Both are in seismic region 26.
+                Case 75.00000000000 To 75.99999
+                    'COLUMBIA PLATEAU--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 302
+                    Reserve.SubAreaCode = 302
+                Case 76.000000000 To 76.99999
+                    'GREAT BASIN--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 303
+                    Reserve.SubAreaCode = 303
+                Case 77.000000000 To 77.99999
+                    'COLUMBIA PLATEAU--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 302
+                    Reserve.SubAreaCode = 302
+                Case 78.00000000 To 79.99999
+                    'SNAKE RIVER PLAIN --ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 304
+                    Reserve.SubAreaCode = 304
+                Case 80.00000000 To 89.99999
+                    '?--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 306
+                    Reserve.SubAreaCode = 306
+                ' Region 27 appears in this band and again at 103. Between them, the one-degree
+                ' band at 102 returns region 26.
+                Case 90.0000000000 To 101.99999
+                    'USUAL RANGE--ERR
+                    Reserve.SeismicRegion = 27
+                    Reserve.GeoAreaCode = 325
+                    Reserve.SubAreaCode = 325
+                ' Great Basin appears here with area 307, not the 303 used at 76. The same label
+                ' does not always carry the same area code.
+                Case 102.0000000000 To 102.99999
+                    'GREAT BASIN--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 307
+                    Reserve.SubAreaCode = 307
+                Case 103.0000000000 To 105.99999
+                    '? --ERR
+                    Reserve.SeismicRegion = 27
+                    Reserve.GeoAreaCode = 322
+                    Reserve.SubAreaCode = 322
+                Case 106.0000000000 To 120.99999
+                    'LLANOS . ATLANTIC PLAIN--ERR
+                    Reserve.SeismicRegion = 41
+                    Reserve.GeoAreaCode = 664
+                    Reserve.SubAreaCode = 664
+                Case 121.0000000000 To 124.99999
+                    '? --ERR
+                    Reserve.SeismicRegion = 41
+                    Reserve.GeoAreaCode = 665
+                    Reserve.SubAreaCode = 665
+                Case 125.0000000000 To 128.99999
+                    'GULF COASTAL PLAIN --ERR
+                    Reserve.SeismicRegion = 20
+                    Reserve.GeoAreaCode = 231
+                    Reserve.SubAreaCode = 231
+                Case 129.0000000000 To 131.99999
+                    'SOUTHEASTERN COASTAL PLAIN--ERR
+                    Reserve.SeismicRegion = 20
+                    Reserve.GeoAreaCode = 235
+                    Reserve.SubAreaCode = 235
+                Case 132.0000000000 To 134.99999
+                    '? --ERR
+                    Reserve.SeismicRegion = 20
+                    Reserve.GeoAreaCode = 236
+                    Reserve.SubAreaCode = 236
+                Case 135.0000000000 To 136.99999
+                    ' ATLANTIC NORTHEASTERN SLOPE --ERR
+                    Reserve.SeismicRegion = 20
+                    Reserve.GeoAreaCode = 233
+                    Reserve.SubAreaCode = 233
+                Case 137.0000000000 To 137.99999
+                    'COLONIAL NORTHERN--ERR
+                    Reserve.SeismicRegion = 19
+                    Reserve.GeoAreaCode = 230
+                    Reserve.SubAreaCode = 230
+                Case 138.0000000000 To 140.99999
+                    'INTERNAL EASTERN --ERR
+                    Reserve.SeismicRegion = 18
+                    Reserve.GeoAreaCode = 211
+                    Reserve.SubAreaCode = 211
+                Case 141.0000000000 To 147.99999
+                    'OZARK--ERR
+                    Reserve.SeismicRegion = 19
+                    Reserve.GeoAreaCode = 229
+                    Reserve.SubAreaCode = 229
+                ' This band has no upper bound, so any longitude from 148 up, including values
+                ' past 180, gets a result. It returns the same codes as the first band.
+                Case Is >= 148.0000000000
+                    'Cascade Head--ERR
+                    Reserve.SeismicRegion = 39
+                    Reserve.GeoAreaCode = 611
+                    Reserve.SubAreaCode = 611
+            End Select
+
+        Else
+            ' Detailed codes. The bounds and SeismicRegion values are the same as in the
+            ' short-code block. GeoAreaCode is the short code times ten, and SubAreaCode is
+            ' GeoAreaCode times ten plus one. For example, short code 38 gives 380 and 3801, and
+            ' 611 gives 6110 and 61101.
+            Select Case Lon
+                ' This band and the one from 148 upward both return 6110 and 61101, as the
+                ' short-code block returns 611 for both ends.
+                Case -180.0000000000 To -127.00001
+                    'Cascade Head--ERR
+                    Reserve.SeismicRegion = 39
+                    Reserve.GeoAreaCode = 6110
+                    Reserve.SubAreaCode = 61101
+                Case -127.0000000000 To -120.00001
+                    'Alaska--ERR
+                    Reserve.SeismicRegion = 3
+                    Reserve.GeoAreaCode = 380
+                    Reserve.SubAreaCode = 3801
+                Case -120.000000000 To -115.00001
+                    'Wyoming Reserve--ERR
+                    Reserve.SeismicRegion = 3
+                    Reserve.GeoAreaCode = 430
+                    Reserve.SubAreaCode = 4301
+                Case -115.000000000 To -114.00001
+                    'Arizona Strip--ERR
+                    Reserve.SeismicRegion = 3
+                    Reserve.GeoAreaCode = 440
+                    Reserve.SubAreaCode = 4401
+                Case -114.0000000000 To -112.00001
+                    'Montana Reserve--ERR
+                    Reserve.SeismicRegion = 3
+                    Reserve.GeoAreaCode = 420
+                    Reserve.SubAreaCode = 4201
+                Case -112.0000000000 To -109.00001
+                    'Yakima Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 4950
+                    Reserve.SubAreaCode = 49501
+                Case -109.00000000 To -103.00001
+                    'Spokane Reserve -- ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 4960
+                    Reserve.SubAreaCode = 49601
+                Case -103.0000000000 To -100.00001
+                    'Central Idaho Range Reserve -- ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 4980
+                    Reserve.SubAreaCode = 49801
+                Case -100.000000000 To -95.00001
+                    'Lake Pend Oreille Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 5000
+                    Reserve.SubAreaCode = 50001
+                Case -95.000000000 To -94.00001
+                    'Mt Adams --ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 5010
+                    Reserve.SubAreaCode = 50101
+                Case -94.0000000000 To -91.00001
+                    'Puget Lowland Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 5020
+                    Reserve.SubAreaCode = 50201
+                Case -91.000000000 To -88.00001
+                    'Northeastern Olympic Peninsula Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 5050
+                    Reserve.SubAreaCode = 50501
+                Case -88.0000000000 To -85.00001
+                    'Central Olympic Peninsula Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 5070
+                    Reserve.SubAreaCode = 50701
+                Case -85.000000000 To -82.00001
+                    'Northwestern Olympic Peninsula Reserve--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 5090
+                    Reserve.SubAreaCode = 50901
+                Case -82.00000000000 To -78.00001
+                    'Mt Rainier--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 5110
+                    Reserve.SubAreaCode = 51101
+                Case -78.000000000 To -69.00001
+                    'Mt. St Helens unmapped--ERR
+                    Reserve.SeismicRegion = 34
+                    Reserve.GeoAreaCode = 5130
+                    Reserve.SubAreaCode = 51301
+                ' This band has the same detailed codes as the band from -30 to -22.00001,
+                ' matching the repeat of 402 in the short-code block.
+                Case -69.000000000 To -42.00001
+                    'LOOKOUT MOUNTAIN REGION--ERR
+                    Reserve.SeismicRegion = 32
+                    Reserve.GeoAreaCode = 4020
+                    Reserve.SubAreaCode = 40201
+                Case -42.0000000000 To -30.00001
+                    'COASTAL SIERRA (S. OREGON & N. CALIF.) -- ERR 
+                    Reserve.SeismicRegion = 32
+                    Reserve.GeoAreaCode = 4030
+                    Reserve.SubAreaCode = 40301
+                Case -30.0000000000 To -22.00001
+                    'LOOKOUT MOUNTAIN REGION--ERR
+                    Reserve.SeismicRegion = 32
+                    Reserve.GeoAreaCode = 4020
+                    Reserve.SubAreaCode = 40201
+                Case -22.0000000000 To -10.00001
+                    'BLUE MOUNTAINS (N.E.OREGON)--ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 3930
+                    Reserve.SubAreaCode = 39301
+                Case -10.00000000000 To -9.00001
+                    'CENTRAL & SO. SIERRA (SO.CALIF.)-- ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 3840
+                    Reserve.SubAreaCode = 38401
+                Case -9.00000000000 To -2.00001
+                    'WESTERN SIERRA, CENTRAL CALIF-- ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 3950
+                    Reserve.SubAreaCode = 39501
+                Case -2.0000000000 To 7.99999
+                    'CASCADES (N.CALIF,,CENTRAL OREGON)--ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 3960
+                    Reserve.SubAreaCode = 39601
+                Case 8.0000000000 To 11.99999
+                    ' N(E.OR AND WASH) --ERR
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 3970
+                    Reserve.SubAreaCode = 39701
+                Case 12.0000000 To 24.99999
+                    'NORTHERN ROCKY MTNS (N.W.MONT , N. IDAHO)--ERR 
+                    Reserve.SeismicRegion = 31
+                    Reserve.GeoAreaCode = 4000
+                    Reserve.SubAreaCode = 40001
+                Case 25.0000000000 To 34.99999
+                    'UINTA (N.E.UTAH,W.COL)--ERR
+                    Reserve.SeismicRegion = 30
+                    Reserve.GeoAreaCode = 3710
+                    Reserve.SubAreaCode = 37101
+                Case 35.0000000 To 38.99999
+                    'COLORADO (W.CENT. COLO)--ERR
+                    Reserve.SeismicRegion = 30
+                    Reserve.GeoAreaCode = 3740
+                    Reserve.SubAreaCode = 37401
+                Case 39.0000000 To 44.99999
+                    'MONUMENT VALLEY (S.E.UTAH,SW.COL) --ERR
+                    Reserve.SeismicRegion = 30
+                    Reserve.GeoAreaCode = 3750
+                    Reserve.SubAreaCode = 37501
+                Case 45.0000000 To 46.99999
+                    'COCONINO NF --ERR
+                    Reserve.SeismicRegion = 29
+                    Reserve.GeoAreaCode = 3460
+                    Reserve.SubAreaCode = 34601
+                Case 47.0000000 To 49.99999
+                    'CENTRAL ARIZ --ERR
+                    Reserve.SeismicRegion = 29
+                    Reserve.GeoAreaCode = 3470
+                    Reserve.SubAreaCode = 34701
+                Case 50.0000000 To 60.99999
+                    'NEW MEXICO --ERR
+                    Reserve.SeismicRegion = 29
+                    Reserve.GeoAreaCode = 3480
+                    Reserve.SubAreaCode = 34801
+                Case 61.0000000 To 64.99999
+                    'HUACHUCA & SANTA RITA MTNS--ERR
+                    Reserve.SeismicRegion = 29
+                    Reserve.GeoAreaCode = 3490
+                    Reserve.SubAreaCode = 34901
+                Case 65.00000000000 To 69.99999
+                    'GRAND CANYON--ERR
+                    Reserve.SeismicRegion = 47
+                    Reserve.GeoAreaCode = 7090
+                    Reserve.SubAreaCode = 70901
+                Case 70.00000000000 To 73.99999
+                    'MOJAVE--ERR
+                    Reserve.SeismicRegion = 47
+                    Reserve.GeoAreaCode = 7100
+                    Reserve.SubAreaCode = 71001
+                Case 74.00000000000 To 74.99999
+                    'CHUCKAWALLA--ERR
+                    Reserve.SeismicRegion = 47
+                    Reserve.GeoAreaCode = 7110
+                    Reserve.SubAreaCode = 71101
+                ' Columbia Plateau gives 3020 and 30201 here and again at 77, matching the
+                ' repeated 302 in the short-code block.
+                Case 75.00000000000 To 75.99999
+                    'COLUMBIA PLATEAU--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 3020
+                    Reserve.SubAreaCode = 30201
+                Case 76.000000000 To 76.99999
+                    'GREAT BASIN--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 3030
+                    Reserve.SubAreaCode = 30301
+                Case 77.000000000 To 77.99999
+                    'COLUMBIA PLATEAU--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 3020
+                    Reserve.SubAreaCode = 30201
+                Case 78.00000000 To 79.99999
+                    'SNAKE RIVER PLAIN --ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 3040
+                    Reserve.SubAreaCode = 30401
+                Case 80.00000000 To 89.99999
+                    '?--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 3060
+                    Reserve.SubAreaCode = 30601
+                Case 90.0000000000 To 101.99999
+                    'USUAL RANGE--ERR
+                    Reserve.SeismicRegion = 27
+                    Reserve.GeoAreaCode = 3250
+                    Reserve.SubAreaCode = 32501
+                Case 102.0000000000 To 102.99999
+                    'GREAT BASIN--ERR
+                    Reserve.SeismicRegion = 26
+                    Reserve.GeoAreaCode = 3070
+                    Reserve.SubAreaCode = 30701
+                Case 103.0000000000 To 105.99999
+                    '? --ERR
+                    Reserve.SeismicRegion = 27
+                    Reserve.GeoAreaCode = 3220
+                    Reserve.SubAreaCode = 32201
+                Case 106.0000000000 To 120.99999
+                    'LLANOS . ATLANTIC PLAIN--ERR
+                    Reserve.SeismicRegion = 41
+                    Reserve.GeoAreaCode = 6640
+                    Reserve.SubAreaCode = 66401
+                Case 121.0000000000 To 124.99999
+                    '? --ERR
+                    Reserve.SeismicRegion = 41
+                    Reserve.GeoAreaCode = 6650
+                    Reserve.SubAreaCode = 66501
+                Case 125.0000000000 To 128.99999
+                    'GULF COASTAL PLAIN --ERR
+                    Reserve.SeismicRegion = 20
+                    Reserve.GeoAreaCode = 2310
+                    Reserve.SubAreaCode = 23101
+                Case 129.0000000000 To 131.99999
+                    'SOUTHEASTERN COASTAL PLAIN--ERR
+                    Reserve.SeismicRegion = 20
+                    Reserve.GeoAreaCode = 2350
+                    Reserve.SubAreaCode = 23501
+                Case 132.0000000000 To 134.99999
+                    '? --ERR
+                    Reserve.SeismicRegion = 20
+                    Reserve.GeoAreaCode = 2360
+                    Reserve.SubAreaCode = 23601
+                Case 135.0000000000 To 136.99999
+                    ' ATLANTIC NORTHEASTERN SLOPE --ERR
+                    Reserve.SeismicRegion = 20
+                    Reserve.GeoAreaCode = 2330
+                    Reserve.SubAreaCode = 23301
+                Case 137.0000000000 To 137.99999
+                    'COLONIAL NORTHERN--ERR
+                    Reserve.SeismicRegion = 19
+                    Reserve.GeoAreaCode = 2300
+                    Reserve.SubAreaCode = 23001
+                Case 138.0000000000 To 140.99999
+                    'INTERNAL EASTERN --ERR
+                    Reserve.SeismicRegion = 18
+                    Reserve.GeoAreaCode = 2110
+                    Reserve.SubAreaCode = 21101
+                Case 141.0000000000 To 147.99999
+                    'OZARK--ERR
+                    Reserve.SeismicRegion = 19
+                    Reserve.GeoAreaCode = 2290
+                    Reserve.SubAreaCode = 22901
+                ' This band has no upper bound and returns the same detailed codes as the first
+                ' band.
+                Case Is >= 148.0000000000
+                    'Cascade Head--ERR
+                    Reserve.SeismicRegion = 39
+                    Reserve.GeoAreaCode = 6110
+                    Reserve.SubAreaCode = 61101
+            End Select
+
+        End If
+        ' The same instance is returned whether or not a Case matched. Any field not set above
+        ' keeps its initial value.
+        Return Reserve
+    End Function
+
+End Class

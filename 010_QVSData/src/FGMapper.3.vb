@@ -1,0 +1,4 @@
+Partial Class FGMapper
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,45 @@
+Imports QVSConfiguration
+
+Public Class FImportType
+    Public ReadOnly Property SelectedType() As String
+        Get
+            Dim T As New CfgLists.TT
+            T = cboType.SelectedItem
+            ' Returns the job constant (second entry), not the provider name shown in the list.
+            Return T.SecondEntry
+        End Get
+    End Property
+
+    Private m_strDownloadedFile As String = ""
+
+    Private Sub FImportType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim lstJobs As New List(Of String)
+
+        lstJobs = MGeneral.Config().GetDataJobsList(True, False)
+
+        For Each strJob As String In lstJobs
+            cboType.Items.Add(New CfgLists.TT(MGeneral.Config().ProviderNameFromJobConst(strJob), strJob))
+        Next
+
+        ' Throws when no jobs are configured, since index 0 must exist.
+        cboType.SelectedIndex = 0
+
+    End Sub
+
+    Private Sub ImportClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImport.Click
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+        ' The form is hidden, not closed, so the caller can still read SelectedType.
+        Me.Hide()
+    End Sub
+
+    Private Sub CloseButtonClicked() Handles BrirenixControlBox1.CloseForm
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Hide()
+    End Sub
+
+End Class

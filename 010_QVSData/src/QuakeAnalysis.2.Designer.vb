@@ -1,0 +1,56 @@
+Partial Class QuakeAnalysis
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents Label15 As System.Windows.Forms.Label
+    Private WithEvents chkGlobal As System.Windows.Forms.CheckBox
+    Private WithEvents chkGroupedMagnitude As System.Windows.Forms.CheckBox
+    Private WithEvents chkMagEquiv As System.Windows.Forms.CheckBox
+    Private WithEvents Label9 As System.Windows.Forms.Label
+    Private WithEvents cboPeriod As System.Windows.Forms.ComboBox
+    Private WithEvents chkCalcEnergy As System.Windows.Forms.CheckBox
+    Private WithEvents Label4 As System.Windows.Forms.Label
+    Private WithEvents cboScaleFactor As System.Windows.Forms.ComboBox
+    Private WithEvents Label5 As System.Windows.Forms.Label
+    Private WithEvents Label6 As System.Windows.Forms.Label
+    Private WithEvents nudMaxMag As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label7 As System.Windows.Forms.Label
+    Private WithEvents nudMinMag As System.Windows.Forms.NumericUpDown
+    Private WithEvents cboElement As System.Windows.Forms.ComboBox
+    Private WithEvents cboDataSource As System.Windows.Forms.ComboBox
+    Private WithEvents Label22 As System.Windows.Forms.Label
+    Private WithEvents Label17 As System.Windows.Forms.Label
+    Private WithEvents Label16 As System.Windows.Forms.Label
+    Private WithEvents Label29 As System.Windows.Forms.Label
+    Private WithEvents nudSplitQtr As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label30 As System.Windows.Forms.Label
+    Private WithEvents nudEndQtr As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label31 As System.Windows.Forms.Label
+    Private WithEvents nudStartQtr As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label23 As System.Windows.Forms.Label
+    Private WithEvents nudSplitDay As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label27 As System.Windows.Forms.Label
+    Private WithEvents nudEndDay As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label28 As System.Windows.Forms.Label
+    Private WithEvents nudStartDay As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label24 As System.Windows.Forms.Label
+    Private WithEvents nudSplitYear As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label8 As System.Windows.Forms.Label
+    Private WithEvents nudEndYear As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label10 As System.Windows.Forms.Label
+    Private WithEvents nudStartYear As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label25 As System.Windows.Forms.Label
+    Private WithEvents nudSplitMonth As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label11 As System.Windows.Forms.Label
+    Private WithEvents nudEndMonth As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label12 As System.Windows.Forms.Label
+    Private WithEvents nudStartMonth As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label26 As System.Windows.Forms.Label
+    Private WithEvents nudSplitWeek As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label13 As System.Windows.Forms.Label
+    Private WithEvents nudEndWeek As System.Windows.Forms.NumericUpDown
+    Private WithEvents Label14 As System.Windows.Forms.Label
+    Private WithEvents nudStartWeek As System.Windows.Forms.NumericUpDown
+    Private WithEvents cmdFindInList As System.Windows.Forms.Button
+    Private WithEvents cmdTickNone As System.Windows.Forms.Button
+    Private WithEvents cmdTickAll As System.Windows.Forms.Button
+End Class
