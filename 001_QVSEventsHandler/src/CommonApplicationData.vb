@@ -56,6 +56,7 @@ Public Class CommonApplicationData
         'Comp Folder 
         If Not Directory.Exists(CompanyFolderPath) Then
             dinfo = Directory.CreateDirectory(CompanyFolderPath)
+            Try
             dsecurity = dinfo.GetAccessControl()
             ' This rule has no inheritance flags, so it covers only the company folder itself.
             accRule = New FileSystemAccessRule(userSid,
@@ -63,11 +64,15 @@ Public Class CommonApplicationData
                                               AccessControlType.Allow)
             dsecurity.ModifyAccessRule(AccessControlModification.Add, accRule, modified)
             dinfo.SetAccessControl(dsecurity)
+            Catch ex As PlatformNotSupportedException
+                ' Hosts without Windows folder ACLs (Mono) keep the folder's own permissions.
+            End Try
         End If
 
         'QVSData folder
         If Not Directory.Exists(ApplicationFolderPath) Then
             dinfo = Directory.CreateDirectory(ApplicationFolderPath)
+            Try
             dsecurity = dinfo.GetAccessControl()
             ' InheritOnly means the rule does not apply to this folder itself. It applies only to
             ' files and subfolders created inside it, such as Logs, so every local user can modify
@@ -79,6 +84,9 @@ Public Class CommonApplicationData
                                                AccessControlType.Allow)
             dsecurity.ModifyAccessRule(AccessControlModification.Add, accRule, modified)
             dinfo.SetAccessControl(dsecurity)
+            Catch ex As PlatformNotSupportedException
+                ' Hosts without Windows folder ACLs (Mono) keep the folder's own permissions.
+            End Try
         End If
 
     End Sub

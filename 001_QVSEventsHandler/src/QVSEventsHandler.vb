@@ -268,7 +268,7 @@ Public Class QVSEventsHandler
         Dim intStringPosition As Integer = 0
         Dim strNewName As String = ""
 
-        intStringPosition = InStrRev(PathAndFileName, "\")
+        intStringPosition = InStrRev(PathAndFileName, IO.Path.DirectorySeparatorChar)
         If intStringPosition > 0 Then
             If ExtractPath Then
                 strNewName = PathAndFileName.Substring(0, intStringPosition - 1)
