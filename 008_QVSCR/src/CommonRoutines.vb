@@ -30,7 +30,7 @@ Public Class CommonRoutines
     ''' Chooses how open failures are reported: program mode raises MsgBoxMessage, service mode
     ''' writes a log entry.
     ''' </summary>
-    Private m_OperationalMode As QVSConfiguration.EnumSets.QVSOperationalMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeProgram        ' Program mode
+    Private m_OperationalMode As QVSConfiguration.EnumSets.QVSOperationalMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg        ' Program mode
 
     ' The various booleans representing exception and state conditions
     Private m_bOpSuccess As Boolean = True                  ' Variable - Check for records flag -
@@ -316,7 +316,7 @@ Public Class CommonRoutines
 
         ' The fetched text must end where a quoted event ID value begins. The next line supplies
         ' the value, its closing quote and the network filter.
-        strQueryText = SQLText(QVSConfiguration.EnumSets.SQLTextID.EventID_ND, JobID)
+        strQueryText = SQLText(QVSConfiguration.EnumSets.SQLTextID.stQuakeExists, JobID)
         ' Doubling single quotes keeps the values inside their SQL string literals.
         strQueryText += "" & Replace(EventID, "'", "''") & "' AND NetworkSource = '" & Replace(NetworkSource, "'", "''") & "'"
         dtFound = SelectRowsIntoDataTable(strQueryText, boolIsThere)
@@ -363,7 +363,7 @@ Public Class CommonRoutines
 
         ' Expecting only one event and requires a date time string result for diagnostic purposes
         ' therefore, get all data
-        strQueryText = SQLText(QVSConfiguration.EnumSets.SQLTextID.EventFuzzyDate, JobID)
+        strQueryText = SQLText(QVSConfiguration.EnumSets.SQLTextID.stQuakeExistsFuzzy, JobID)
         ' "Z" is written as a literal and no time zone conversion takes place, so DateToFind must
         ' already be in the stored zone.
         strQueryText += "WHERE (DateTimeAsString >= '" & Format(tmBefore, "yyyy-MM-ddTHH:mm:ss.fffZ") & "' AND " & _
@@ -398,7 +398,7 @@ Public Class CommonRoutines
         Dim dtFound As New DataTable()              ' A DataTable from the query
         Dim boolIsThere As Boolean = False          ' Does the event exist?
 
-        strQueryText = SQLText(QVSConfiguration.EnumSets.SQLTextID.EventID_ND, JobID)
+        strQueryText = SQLText(QVSConfiguration.EnumSets.SQLTextID.stQuakeExists, JobID)
         strQueryText += "" & Replace(EventID, "'", "''") & "' AND NetworkSource = '" & Replace(NetworkSource, "'", "''")
         ' This closes the NetworkSource literal left open above and opens the date literal.
         strQueryText += "' AND DateTimeAsString < '" & Replace(FirstImportDate, "'", "''") & "'"
@@ -486,7 +486,7 @@ Public Class CommonRoutines
         listParams.Add(New QVSConfiguration.CfgLists.TT("AutoID", AutoID.ToString))
 
         ' The fetch takes its parameters from the list set on qvsConfig inside SQLText.
-        strQueryText = SQLText(QVSConfiguration.EnumSets.SQLTextID.FixEventID, JobID, listParams)
+        strQueryText = SQLText(QVSConfiguration.EnumSets.SQLTextID.stUpdateQuakeID, JobID, listParams)
 
         ' Make the transaction
         boolRes = (ExecuteNonQueryFromText(strQueryText) <> 0)
@@ -1103,7 +1103,7 @@ Public Class CommonRoutines
                         ' We've converted successfully
                         bConvSucc = True
                         ' One time set.
-                        qvsConfig.SetParameterByName("datbaseConverted", "1", QVSConfiguration.EnumSets.ParamDataTypes.csString)
+                        qvsConfig.SetParameterByName("datbaseConverted", "1", QVSConfiguration.EnumSets.ParamDataTypes.usrString)
 
                     End If
 
@@ -1150,7 +1150,7 @@ Public Class CommonRoutines
 
                         ' Show a result
                         If m_bDiags = True AndAlso _
-                           m_OperationalMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeService Then
+                           m_OperationalMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
 
                             RaiseEvent LogEntry("QVSDataService - Diags: (" & Now.ToString & _
                                             ") Compact data connection established.", _
@@ -1169,7 +1169,7 @@ Public Class CommonRoutines
 
                         ' LogEntry has already been raised above. This adds a dialog in program
                         ' mode, or a second log entry in service mode.
-                        If m_OperationalMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeProgram Then
+                        If m_OperationalMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
 
                             ' Otherwise show it as a dialog box
                             RaiseEvent MsgBoxMessage("Failed to create an SQL connection", MsgBoxStyle.Critical)
@@ -1287,7 +1287,7 @@ Public Class CommonRoutines
         ' CreateConnection.
         m_OperationalMode = Mode
 
-        If m_OperationalMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeService Then
+        If m_OperationalMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
             strModeOfOp = "Service"
         Else
             strModeOfOp = "Program"

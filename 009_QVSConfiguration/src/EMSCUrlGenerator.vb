@@ -20,18 +20,6 @@ Public Class EMSCUrlGenerator
     Private m_bCountCheckFailed As Boolean = False
     Private m_intNumOfDays As Integer = 7
 
-    ''' <summary>
-    ''' URLDownloadToFile from urlmon writes the response straight into the target file. VBByRefStr
-    ''' passes the VB strings by reference.
-    ''' </summary>
-    <DllImport("urlmon", EntryPoint:="URLDownloadToFile", CharSet:=CharSet.Auto, SetLastError:=True)>
-    Private Shared Function URLDownloadToFile(pCaller As IntPtr, <MarshalAs(UnmanagedType.VBByRefStr)> ByRef szURL As String, <MarshalAs(UnmanagedType.VBByRefStr)> ByRef szFileName As String, dwReserved As Integer, lpfnCB As IntPtr) As Integer
-    End Function
-
-    <DllImport("Wininet.dll", EntryPoint:="DeleteUrlCacheEntryA", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)>
-    Private Shared Function DeleteUrlCacheEntry(<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpszUrlName As String) As Long
-    End Function
-
     Public Sub New()
 
         Return

@@ -106,17 +106,6 @@ Public Class EventEngine
 
 #End Region
 
-  ''' <summary>
-  ''' Win32 download into a local file. No caller object or progress callback is passed.
-  ''' </summary>
-  <DllImport("urlmon", CharSet:=CharSet.Auto, SetLastError:=True)>
-  Private Shared Function URLDownloadToFile(pCaller As IntPtr,
-                                            ByVal szURL As String,
-                                            ByVal szFileName As String,
-                                            ByVal dwReserved As Integer,
-                                            ByVal lpfnCB As IntPtr) As Integer
-  End Function
-
 #End Region
 
 #Region "Public Methods"

@@ -4,11 +4,36 @@
 ''' </summary>
 Public Class ClassErrorData
 
+    Private nErrorCode As Integer
     Private nErrorSection As Integer
     Private sMessage As String
     Private sRoutine As String
     Private sSource As String
+    Private sStackTrace As String
     Private bHasError As Boolean
+
+    Public Sub New(ByVal ErrorCode As Integer, ByVal ErrorSection As Integer, ByVal Message As String, ByVal Routine As String, ByVal Source As String, ByVal StackTrace As String)
+        nErrorCode = ErrorCode
+        nErrorSection = ErrorSection
+        sMessage = Message
+        sRoutine = Routine
+        sSource = Source
+        sStackTrace = StackTrace
+    End Sub
+
+    Public Sub New(ByVal ErrorCode As Integer, ByVal ErrorSection As Integer, ByVal Message As String, ByVal Routine As String, ByVal Source As String)
+        Me.New(ErrorCode, ErrorSection, Message, Routine, Source, "")
+    End Sub
+
+    Public Sub New(ByVal Code As Integer, ByVal Message As String, ByVal Routine As String)
+        Me.New(Code, 0, Message, Routine, "", "")
+    End Sub
+
+    Public ReadOnly Property ErrorCode() As Integer
+        Get
+            Return nErrorCode
+        End Get
+    End Property
 
     Public ReadOnly Property ErrorSection() As Integer
         Get
@@ -31,6 +56,12 @@ Public Class ClassErrorData
     Public ReadOnly Property Source() As String
         Get
             Return sSource
+        End Get
+    End Property
+
+    Public ReadOnly Property StackTrace() As String
+        Get
+            Return sStackTrace
         End Get
     End Property
 
