@@ -12,7 +12,7 @@ Friend Class FESRNames
 
 #Region "Public methods"
 
-    Friend ReadOnly Property AreaName(ByVal SRNumber As Integer) As String
+    Default Friend ReadOnly Property AreaName(ByVal SRNumber As Integer) As String
         Get
             ' SRNumber is one-based, so region n is read from index n-1. Zero or a negative number
             ' gives "*error*". A number above the list size (over 50) is not caught and throws

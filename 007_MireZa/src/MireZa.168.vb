@@ -9,11 +9,11 @@ Partial Public Class MireZa
     ''' returned. SeismicRegion is the same either way. Both Select blocks use identical band edges,
     ''' so a change to one band must be made in both.
     ''' </summary>
-    Private Function N315To320(ByVal Lon As Decimal, ByVal glr As Boolean) As MireZa.RSRV
+    Private Function N315To320(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
         ' A field stays as New left it when Lon matches no Case, for example when Lon is below
         ' -180.
-        Dim result As New MireZa.RSRV
+        Dim result As New RSRV
 
         ' In the short form, GeoAreaCode and SubAreaCode always carry the same number.
         If (Not glr) Then

@@ -11,8 +11,8 @@ Partial Public Class MireZa
     ''' use the same boundaries in the same order, so a boundary moved in one must be moved in the
     ''' other or the two code sets will disagree for the same longitude.
     ''' </summary>
-    Private Function S055To050(ByVal Lon As Decimal, ByVal glr As Boolean) As CFEGL2.RSRV
-        Dim answer As New CFEGL2.RSRV
+    Private Function S055To050(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+        Dim answer As New RSRV
         If Not glr Then
             ' Each Case is a closed range that starts on a whole degree and ends 0.00001 below the
             ' next boundary. A value exactly on a boundary therefore belongs to the interval to
