@@ -1,0 +1,158 @@
+' Stands in for System.Data.SqlServerCe.SqlCeCommand (SQL Server Compact 4.0): runs its text on
+' SQLite after SqlCeSql has adapted the SQL CE dialect.
+Imports System.Data.Common
+Imports Mono.Data.Sqlite
+
+Public Class SqlCeCommand
+    Inherits DbCommand
+
+    Private ReadOnly m_inner As New SqliteCommand()
+    Private ReadOnly m_parameters As SqlCeParameterCollection
+    Private m_conn As SqlCeConnection
+    Private m_tx As SqlCeTransaction
+    Private m_text As String = ""
+    Private m_type As CommandType = CommandType.Text
+
+    Public Sub New()
+        m_parameters = New SqlCeParameterCollection(m_inner.Parameters)
+    End Sub
+
+    Public Sub New(ByVal commandText As String, ByVal connection As SqlCeConnection)
+        Me.New()
+        m_text = commandText
+        m_conn = connection
+    End Sub
+
+    Public Overrides Property CommandText As String
+        Get
+            Return m_text
+        End Get
+        Set(ByVal value As String)
+            m_text = value
+        End Set
+    End Property
+
+    Public Overrides Property CommandType As CommandType
+        Get
+            Return m_type
+        End Get
+        Set(ByVal value As CommandType)
+            m_type = value
+        End Set
+    End Property
+
+    Public Shadows Property Connection As SqlCeConnection
+        Get
+            Return m_conn
+        End Get
+        Set(ByVal value As SqlCeConnection)
+            m_conn = value
+        End Set
+    End Property
+
+    Public Shadows Property Transaction As SqlCeTransaction
+        Get
+            Return m_tx
+        End Get
+        Set(ByVal value As SqlCeTransaction)
+            m_tx = value
+        End Set
+    End Property
+
+    Public Shadows ReadOnly Property Parameters As SqlCeParameterCollection
+        Get
+            Return m_parameters
+        End Get
+    End Property
+
+    Protected Overrides Property DbConnection As DbConnection
+        Get
+            Return m_conn
+        End Get
+        Set(ByVal value As DbConnection)
+            m_conn = DirectCast(value, SqlCeConnection)
+        End Set
+    End Property
+
+    Protected Overrides Property DbTransaction As DbTransaction
+        Get
+            Return m_tx
+        End Get
+        Set(ByVal value As DbTransaction)
+            m_tx = DirectCast(value, SqlCeTransaction)
+        End Set
+    End Property
+
+    Protected Overrides ReadOnly Property DbParameterCollection As DbParameterCollection
+        Get
+            Return m_parameters
+        End Get
+    End Property
+
+    Public Overrides Property CommandTimeout As Integer
+        Get
+            Return m_inner.CommandTimeout
+        End Get
+        Set(ByVal value As Integer)
+            m_inner.CommandTimeout = value
+        End Set
+    End Property
+
+    Public Overrides Property DesignTimeVisible As Boolean
+    Public Overrides Property UpdatedRowSource As UpdateRowSource
+
+    Public Overrides Sub Cancel()
+        m_inner.Cancel()
+    End Sub
+
+    Public Overrides Sub Prepare()
+    End Sub
+
+    Protected Overrides Function CreateDbParameter() As DbParameter
+        Return m_inner.CreateParameter()
+    End Function
+
+    ' Sets the SQLite command up with the adapted text; tells whether the text changes rows.
+    Private Function Ready() As Boolean
+        If m_conn Is Nothing Then Throw New InvalidOperationException("ExecuteNonQuery: Connection property has not been initialized.")
+        If m_conn.State <> ConnectionState.Open Then Throw New InvalidOperationException("ExecuteNonQuery requires an open and available Connection. The connection's current state is closed.")
+        m_inner.Connection = m_conn.Inner
+        Dim changesRows As Boolean
+        m_inner.CommandText = SqlCeSql.Translate(m_text, m_conn.Inner, changesRows)
+        Return changesRows
+    End Function
+
+    ' SQL CE answers -1 for statements that change no rows by nature (CREATE, ALTER, DROP …).
+    Public Overrides Function ExecuteNonQuery() As Integer
+        Try
+            Dim changesRows As Boolean = Ready()
+            Dim n As Integer = m_inner.ExecuteNonQuery()
+            Return If(changesRows, n, -1)
+        Catch ex As SqliteException
+            Throw New SqlCeException(ex.Message, ex)
+        End Try
+    End Function
+
+    Public Overrides Function ExecuteScalar() As Object
+        Try
+            Ready()
+            Return m_inner.ExecuteScalar()
+        Catch ex As SqliteException
+            Throw New SqlCeException(ex.Message, ex)
+        End Try
+    End Function
+
+    Protected Overrides Function ExecuteDbDataReader(ByVal behavior As CommandBehavior) As DbDataReader
+        Try
+            Ready()
+            Return m_inner.ExecuteReader(behavior)
+        Catch ex As SqliteException
+            Throw New SqlCeException(ex.Message, ex)
+        End Try
+    End Function
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then m_inner.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+End Class
