@@ -1,0 +1,112 @@
+Imports System.IO
+Imports System.Data.SqlServerCe
+Imports QVSConfiguration
+
+''' <summary>
+''' The jobs of 009 QVSConfiguration (parameters, data jobs, SQL texts) and 008 QVSCR
+''' (CommonRoutines on QDCData.sdf), run on ConfigDB.sdf and QDCData.sdf made where the program
+''' keeps them (under Mono: /usr/share/Fabrikam Labs/QVSData Logs).
+''' </summary>
+<Collection("QVS databases")>
+Public Class ConfigTests
+    Implements IClassFixture(Of ConfigTests.Databases)
+
+    ''' <summary>
+    ''' Makes both databases afresh with the tables and seed rows 010's MConfigCreate (ParameterValues,
+    ''' DataJobs) and FCompactCreate (tbl_USGSDataQVS from MGeneral.CreateQVSTable) define.
+    ''' </summary>
+    Public Class Databases
+        Public ReadOnly Folder As String = New QVSEventsHandler.CommonApplicationData().ApplicationFolderPath
+
+        Public Sub New()
+            Dim jobs As String = "INSERT INTO DataJobs(DataClass,AddDays,BaseURL,DatedDownload,DateFormat,IncomingFileName,IncomingName,IncomingExtension,PartFormat1,PartFormat2,PartFormat3,Initialised,MasterJob,OutputFolder,PhysicalFile,SecondaryURL,Seek0,Seek1,Seek2,Seek3,Seek4,Seek5,Seek6,Seek7,Seek8,Seek9,SeekTerminator,StoreUnzipAs,Suspended,ZippedFile,ZipType,IgnoreInClassList,JobTicks) VALUES ("
+            Make("ConfigDB.sdf",
+                 "CREATE TABLE [ParameterValues] ([ParameterID] int NOT NULL,[ParameterDataType] smallint NOT NULL CONSTRAINT DF_ParameterValues_ParameterDataType  DEFAULT ((1)),[ParameterName] nvarchar(100) NOT NULL CONSTRAINT DF_ParameterValues_ParameterName  DEFAULT (''),[ParameterValue] nvarchar(300) NOT NULL CONSTRAINT DF_ParameterValues_ParameterValue  DEFAULT (''),[LowerLimit] nvarchar(100) NOT NULL CONSTRAINT DF_ParameterValues_LowerLimit  DEFAULT (''),[UpperLimit] nvarchar(100) NOT NULL CONSTRAINT DF_ParameterValues_UpperLimit  DEFAULT (''),[UsesLimits] bit NOT NULL CONSTRAINT DF_ParameterValues_UsesLimits  DEFAULT ((1)),[Description] nvarchar(1000) NOT NULL CONSTRAINT DF_ParameterValues_Description  DEFAULT (''),CONSTRAINT PK_ParameterValues PRIMARY KEY ([ParameterID]))",
+                 "CREATE TABLE [DataJobs] ([DataClass] nvarchar(100) NOT NULL,[AddDays] int NOT NULL CONSTRAINT DF_DataJobs_adddays  DEFAULT ((0)),[BaseURL] nvarchar(300) NOT NULL,[DatedDownload] bit NOT NULL CONSTRAINT DF_DataJobs_dateddownload  DEFAULT ((0)),[DateFormat] nvarchar(20) NOT NULL CONSTRAINT DF_DataJobs_dateformat  DEFAULT (('yyyy-MM-dd')),[IncomingFileName] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_incomingfilename  DEFAULT (('')),[IncomingName] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_incomingname  DEFAULT (('')),[IncomingExtension] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_incomingextension  DEFAULT (('')),[PartFormat1] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_partformat1  DEFAULT (('')),[PartFormat2] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_partformat2  DEFAULT (('')),[PartFormat3] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_partformat3  DEFAULT (('')),[Initialised] bit NOT NULL CONSTRAINT DF_DataJobs_initialised  DEFAULT ((0)),[MasterJob] bit NOT NULL CONSTRAINT DF_DataJobs_masterjob  DEFAULT ((0)),[OutputFolder] nvarchar(300) NOT NULL CONSTRAINT DF_DataJobs_outputfolder  DEFAULT (('')),[PhysicalFile] bit NOT NULL CONSTRAINT DF_DataJobs_physicalfile  DEFAULT ((0)),[SecondaryURL] nvarchar(300) NOT NULL CONSTRAINT DF_DataJobs_secondaryurl  DEFAULT (('')),[Seek0] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek0  DEFAULT (('')),[Seek1] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek1  DEFAULT (('')),[Seek2] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek2  DEFAULT (('')),[Seek3] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek3  DEFAULT (('')),[Seek4] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek4  DEFAULT (('')),[Seek5] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek5  DEFAULT (('')),[Seek6] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek6  DEFAULT (('')),[Seek7] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek7  DEFAULT (('')),[Seek8] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek8  DEFAULT (('')),[Seek9] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek9  DEFAULT (('')),[SeekTerminator] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seekterminator  DEFAULT (('')),[StoreUnzipAs] nvarchar(300) NOT NULL CONSTRAINT DF_DataJobs_storeunzipas  DEFAULT (('')),[Suspended] bit NOT NULL CONSTRAINT DF_DataJobs_suspended  DEFAULT ((1)),[ZippedFile] bit NOT NULL CONSTRAINT DF_DataJobs_zippedfile  DEFAULT ((0)),[ZipType] int NOT NULL CONSTRAINT DF_DataJobs_ziptype  DEFAULT ((0)),[IgnoreInClassList] bit NOT NULL CONSTRAINT DF_DataJobs_ignoreinclasslist  DEFAULT ((0)),[JobTicks] int NOT NULL CONSTRAINT DF_DataJobs_jobticks  DEFAULT ((0)), CONSTRAINT PK_DataJobs PRIMARY KEY ([DataClass]))",
+                 "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (630,1,'ProviderDaysUSGS','30','1','30',1,'The number of days from when a USGS event was posted after which the provider details will not be available.')",
+                 jobs & "'US07M1',0,'http://earthquake.usgs.gov/earthquakes/feed/v1.0/summary/1.0_week.geojson',0,'yyyy-MM-dd','usgs10W.json','','','','','',1,1,'" & Folder & "\QVS Data Folder\Import',0,'','','','','','','','','','','','','',0,0,0,0,0)",
+                 jobs & "'US07M2',0,'http://earthquake.usgs.gov/earthquakes/feed/v1.0/summary/2.5_week.geojson',0,'yyyy-MM-dd','usgs25W.json','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',0,'','','','','','','','','','','','','',1,0,0,0,0)",
+                 jobs & "'EMSC',0,'http://www.emsc-csem.org/Earthquake/index.php?filter=yes&start_date=|1|&end_date=|2|&min_intens=0&max_intens=8&export=kml',1,'yyyy-MM-dd','export_EMSC.kml','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',1,'','<Placemark>','![CDATA[ ','','','','','','','','','</Folder>','',0,0,0,0,0)")
+            Dim t As String = "tbl_USGSDataQVS"
+            Make("QDCData.sdf",
+                 "CREATE TABLE " & t & "(QuakeID nvarchar(50) NOT NULL,NetworkSource nvarchar(20) NOT NULL CONSTRAINT DF_" & t & "_NetworkSource  DEFAULT ('usgs'),FileSource nvarchar(20) NOT NULL CONSTRAINT DF_" & t & "_FileSource  DEFAULT ('usgs'),Version nvarchar(10) NOT NULL CONSTRAINT DF_" & t & "_Version  DEFAULT ('0'),DateTimeAsString nvarchar(24) NOT NULL,Latitude numeric(10, 5) NOT NULL CONSTRAINT DF_" & t & "_Latitude  DEFAULT ((0)),Longitude numeric(10, 5) NOT NULL CONSTRAINT DF_" & t & "_Longitude  DEFAULT ((0)),Magnitude numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_Magnitude  DEFAULT ((0)),MagMw numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_MagMw  DEFAULT ((0)),MagType nvarchar(20) NOT NULL CONSTRAINT DF_" & t & "_MagType  DEFAULT ('M'),Energy numeric(20, 1) NOT NULL CONSTRAINT DF_" & t & "_Energy  DEFAULT ((0)),EnergyMw numeric(20, 1) NOT NULL CONSTRAINT DF_" & t & "_EnergyMw  DEFAULT ((0)),NumReportingStations smallint NOT NULL CONSTRAINT DF_" & t & "_NumReportingStations  DEFAULT ((0)),Depth numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_Depth  DEFAULT ((0)),Location nvarchar(200) NOT NULL CONSTRAINT DF_" & t & "_Location  DEFAULT (''),SeismicRegion int NOT NULL CONSTRAINT DF_" & t & "_seismicregion  DEFAULT ((0)),SeismicArea int NOT NULL CONSTRAINT DF_" & t & "_seismicarea  DEFAULT ((0)),SeismicSubArea int NOT NULL CONSTRAINT DF_" & t & "_seismicsubarea  DEFAULT ((0)),SeismicLocality nvarchar(100) NOT NULL CONSTRAINT DF_" & t & "_seismiclocality  DEFAULT (''),FeltFlag bit NOT NULL CONSTRAINT DF_" & t & "_FeltFlag  DEFAULT ((0)),Status nchar(1) NOT NULL CONSTRAINT DF_" & t & "_Status  DEFAULT ('U'),uniqueID nvarchar(50) NOT NULL CONSTRAINT DF_" & t & "_uniqueid  DEFAULT (''),Revised bit NOT NULL CONSTRAINT DF_" & t & "_Revised  DEFAULT ((0)),AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_" & t & " PRIMARY KEY(AutoID))")
+            If File.Exists(Path.Combine(Folder, "admin-notes.txt")) Then File.Delete(Path.Combine(Folder, "admin-notes.txt"))
+        End Sub
+
+        Private Sub Make(FileName As String, ParamArray Statements() As String)
+            Dim sdf As String = Path.Combine(Folder, FileName)
+            If File.Exists(sdf) Then File.Delete(sdf)
+            Dim connect As String = "Data Source=" & sdf & ";Encrypt Database=False;Max Database Size=4091;Persist Security Info=False;Max Buffer Size=1024;Password='';"
+            Call New SqlCeEngine(connect).CreateDatabase()
+            Using cn As New SqlCeConnection(connect)
+                cn.Open()
+                For Each sql As String In Statements
+                    Using cmd As New SqlCeCommand(sql, cn)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+        End Sub
+    End Class
+
+    Private ReadOnly db As Databases
+
+    Public Sub New(Fixture As Databases)
+        db = Fixture
+    End Sub
+
+    <Fact>
+    Public Sub ParametersAreReadAndWrittenByIdAndByName()
+        Dim cfg As New QVSConfig
+        Assert.Equal(30, cfg.GetParameterForID(EnumSets.PValues.genProviderDaysUSGS))
+        Assert.True(cfg.SetParameterForID(EnumSets.PValues.genProviderDaysUSGS, "12"))
+        Assert.Equal(12, cfg.GetParameterForName("ProviderDaysUSGS"))
+        Assert.True(cfg.SetParameterByName("ProviderDaysUSGS", "14"))
+        Assert.Equal(14, New QVSConfig().GetParameterForID(EnumSets.PValues.genProviderDaysUSGS))
+    End Sub
+
+    <Fact>
+    Public Sub AMissingParameterGivesItsDefaultAndIsNotedOnce()
+        Dim cfg As New QVSConfig
+        Assert.Equal(7, cfg.GetParameterForID(EnumSets.PValues.genProviderDaysEMSC, 7))
+        Assert.True(cfg.MissingParameterRecord)
+        cfg.GetParameterForID(EnumSets.PValues.genProviderDaysEMSC, 7)
+        Dim notes As String() = File.ReadAllLines(Path.Combine(db.Folder, "admin-notes.txt"))
+        Assert.Equal({"Missing Parameter: genProviderDaysEMSC|Default value: 7"}, notes)
+    End Sub
+
+    <Fact>
+    Public Sub DataJobsAreListedWithTheirFields()
+        Dim cfg As New QVSConfig
+        Assert.Equal({"US07M1", "EMSC"}, cfg.GetDataJobsList())
+        Assert.Equal({"US07M1", "EMSC", "US07M2"}, cfg.GetDataJobsList(True))
+        Assert.Equal("export_EMSC.kml", cfg.DataJobsParameter("EMSC", EnumSets.DataJobParams.djpIncomingFileName))
+        Assert.Equal("1", cfg.DataJobsParameter("US07M2", EnumSets.DataJobParams.djpSuspended))
+        Assert.Equal("0", cfg.DataJobsParameter("US07M1", EnumSets.DataJobParams.djpSuspended))
+    End Sub
+
+    <Fact>
+    Public Sub SqlTextsNameTheJobsTable()
+        Dim cfg As New QVSConfig
+        Assert.Equal("SELECT QuakeID,NetworkSource,DateTimeAsString,Magnitude, AutoID FROM tbl_USGSDataQVS WHERE QuakeID = '",
+                     cfg.FetchSQLT(EnumSets.SQLTextID.stQuakeExists, "US07M1"))
+        Assert.Equal("tbl_EMSCDataQVS", cfg.FetchSQLT(EnumSets.SQLTextID.stTableNameOnly, "EMSC"))
+    End Sub
+
+    <Fact>
+    Public Sub CommonRoutinesRunsABatchInOneTransactionAndSelectsRows()
+        Dim cr As New QVSCR.CommonRoutines(EnumSets.QVSOperationalMode.modeQVSServ)
+        Dim ins As String = "INSERT INTO tbl_USGSDataQVS (QuakeID,DateTimeAsString,Magnitude) VALUES "
+        Dim ok As Boolean = False
+        Assert.Equal(2, cr.ExecuteNonQueryFromList(New List(Of String) From {ins & "('us1','2024-01-02 03:04:05',5.1)", ins & "('us2','2024-01-03 03:04:05',6.2)"}, ok))
+        Assert.True(ok)
+        cr.ExecuteNonQueryFromList(New List(Of String) From {ins & "('us3','2024-01-04 03:04:05',4.0)", "INSERT INTO tbl_NoSuchTable VALUES (1)"}, ok)
+        Assert.False(ok)
+        Dim hasData As Boolean = False
+        Dim dt As DataTable = cr.SelectRowsIntoDataTable("SELECT QuakeID, Magnitude FROM tbl_USGSDataQVS ORDER BY QuakeID", hasData)
+        Assert.True(hasData)
+        Assert.Equal({"us1", "us2"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString))
+        Assert.Equal(6.2D, CDec(dt.Rows(1)("Magnitude")))
+        cr.CloseDBConnection()
+    End Sub
+End Class
