@@ -66,6 +66,15 @@ Public Class ConfigTests
     End Sub
 
     <Fact>
+    Public Sub AValueOutsideTheParametersLimitsIsRefused()
+        Dim cfg As New QVSConfig
+        Dim before As Object = cfg.GetParameterForID(EnumSets.PValues.genProviderDaysUSGS)
+        Assert.False(cfg.SetParameterForID(EnumSets.PValues.genProviderDaysUSGS, "31"))
+        Assert.Equal(11, cfg.ConfigErrors()(0).ErrorCode)
+        Assert.Equal(before, New QVSConfig().GetParameterForID(EnumSets.PValues.genProviderDaysUSGS))
+    End Sub
+
+    <Fact>
     Public Sub AMissingParameterGivesItsDefaultAndIsNotedOnce()
         Dim cfg As New QVSConfig
         Assert.Equal(7, cfg.GetParameterForID(EnumSets.PValues.genProviderDaysEMSC, 7))
