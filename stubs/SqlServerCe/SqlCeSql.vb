@@ -142,6 +142,7 @@ Friend Module SqlCeSql
         ' type name as text.
         s = ReplaceCode(s, "\bCONVERT\s*\(\s*(\[?\w+\]?(?:\s*\(\s*(?:\d+|max)\s*\))?)\s*,",
                         Function(m) "CONVERT('" & m.Groups(1).Value & "',")
+        s = CastDecimal(s)
         ' SELECT TOP(n) / TOP n … becomes SELECT … LIMIT n.
         Dim top As Match = Regex.Match(s, "^(\s*SELECT\s+(?:DISTINCT\s+)?)TOP\s*(?:\(\s*(\d+)\s*\)|(\d+))\s*", RX)
         If top.Success Then
@@ -153,6 +154,29 @@ Friend Module SqlCeSql
         If alter.Success Then s = alter.Groups(1).Value & ColumnDef(alter.Groups(2).Value)
         Dim ins As Match = Regex.Match(s, "^(\s*INSERT\s+(?:INTO\s+)?(" & NameRx & ")\s*)(?=SELECT\b|VALUES\b)", RX)
         If ins.Success Then s = ins.Groups(1).Value & InsertColumns(Bare(ins.Groups(2).Value), cn) & s.Substring(ins.Length)
+        Return s
+    End Function
+
+    ' CAST(x AS decimal(p,s)) rounds to s places in SQL CE; SQLite's NUMERIC does not.
+    Private Function CastDecimal(ByVal s As String) As String
+        Dim found As MatchCollection = Regex.Matches(s, "\bCAST\s*\(", RX)
+        For k As Integer = found.Count - 1 To 0 Step -1
+            Dim q As Boolean() = Quoted(s)
+            Dim start As Integer = found(k).Index
+            If q(start) Then Continue For
+            Dim depth As Integer = 0
+            Dim i As Integer = start + found(k).Length - 1
+            Do
+                If Not q(i) Then
+                    If s(i) = "("c Then depth += 1
+                    If s(i) = ")"c Then depth -= 1
+                End If
+                i += 1
+            Loop While depth > 0 AndAlso i < s.Length
+            Dim inner As String = s.Substring(start + found(k).Length, i - 1 - start - found(k).Length)
+            Dim m As Match = Regex.Match(inner, "^(.*)\s+AS\s+(?:decimal|numeric)\s*\(\s*\d+\s*,\s*(\d+)\s*\)\s*$", RX)
+            If m.Success Then s = s.Substring(0, start) & "ROUND(CAST(" & m.Groups(1).Value & " AS REAL), " & m.Groups(2).Value & ")" & s.Substring(i)
+        Next
         Return s
     End Function
 
