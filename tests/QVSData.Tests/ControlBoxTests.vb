@@ -13,9 +13,11 @@ Public Class ControlBoxTests
             AddHandler box.MaximiseForm, Sub() raised.Add("max")
             frm.Controls.Add(box)
             frm.Show()
-            CType(box.Controls.Find("cmdMinimise", True)(0), Button).PerformClick()
-            CType(box.Controls.Find("cmdMaximise", True)(0), Button).PerformClick()
-            CType(box.Controls.Find("cmdClose", True)(0), Button).PerformClick()
+            For Each name As String In {"cmdMinimise", "cmdMaximise", "cmdClose"}
+                ' The button's own click path, as a mouse click runs it, whatever the focus.
+                Dim onClick = GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                onClick.Invoke(box.Controls.Find(name, True)(0), {EventArgs.Empty})
+            Next
         End Using
         Assert.Equal({"min", "max", "close"}, raised.ToArray())
     End Sub
