@@ -1,0 +1,142 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Data.SqlServerCe
+Imports QVSData
+
+''' <summary>
+''' Job 32, the Earthquake Data Assembler: QuakeAnalysisClass, the engine of the QuakeAnalysis form,
+''' reading provider tables of QDCData.sdf made by the config tests' helper and 010's CreateQVSTable.
+''' </summary>
+<Collection("QVS databases")>
+Public Class QuakeAnalysisTests
+    Implements IClassFixture(Of QuakeAnalysisTests.QuakeData)
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+
+    ''' <summary>
+    ''' The config tests' databases, a tbl_EMSCDataQVS from 010's CreateQVSTable, and six quakes of
+    ''' early 2020 in seismic regions 1 and 2.
+    ''' </summary>
+    Public Class QuakeData
+        Public Sub New()
+            Dim db As New ConfigTests.Databases
+            Dim general As Type = GetType(QuakeAnalysisClass).Assembly.GetType("QVSData.MGeneral")
+            general.GetMethod("InitialiseCommonModule", Flags).Invoke(Nothing, Nothing)
+            Dim emsc As String = CStr(general.GetMethod("CreateQVSTable", Flags).Invoke(Nothing, {"tbl_EMSCDataQVS", "emsc", "emsc"}))
+            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(db.Folder, "QDCData.sdf") & ";Password='';")
+                cn.Open()
+                Call New SqlCeCommand(emsc, cn).ExecuteNonQuery()
+                AddQuake(cn, "tbl_USGSDataQVS", "2020-01-05T10:00:00.000Z", 4.5D, 1)
+                AddQuake(cn, "tbl_USGSDataQVS", "2020-01-20T10:00:00.000Z", 5.2D, 2)
+                AddQuake(cn, "tbl_USGSDataQVS", "2020-02-10T10:00:00.000Z", 5.0D, 1)
+                AddQuake(cn, "tbl_USGSDataQVS", "2020-03-10T10:00:00.000Z", 6.0D, 2)
+                AddQuake(cn, "tbl_EMSCDataQVS", "2020-01-12T10:00:00.000Z", 7.0D, 2)
+                AddQuake(cn, "tbl_EMSCDataQVS", "2020-03-11T10:00:00.000Z", 5.5D, 2)
+            End Using
+        End Sub
+
+        Private Sub AddQuake(cn As SqlCeConnection, Table As String, Stamp As String, Magnitude As Decimal, Region As Integer)
+            Using cmd As New SqlCeCommand("INSERT INTO " & Table & " (QuakeID,DateTimeAsString,Magnitude,MagType,SeismicRegion) VALUES (@id,@when,@mag,'Mw',@sr)", cn)
+                cmd.Parameters.AddWithValue("@id", Table & Stamp)
+                cmd.Parameters.AddWithValue("@when", Stamp)
+                cmd.Parameters.AddWithValue("@mag", Magnitude)
+                cmd.Parameters.AddWithValue("@sr", Region)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Sub
+    End Class
+
+    Private Function MJ(Magnitude As Decimal) As String
+        Return (New QVSCR.CommonRoutines(QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg).MagnitudeToEnergyKJ(Magnitude) / 1000D).ToString("0.####")
+    End Function
+
+    ''' <summary>
+    ''' The inputs QuakeAnalysis.SelectionCompleted passes for a grouped run by month with banding,
+    ''' energy in megajoules and one table (the form itself can't be made under Mono, whose Chart
+    ''' throws NotImplementedException in BeginInit).
+    ''' </summary>
+    <Fact>
+    Public Sub TheAssemblerCountsQuakesAndTheirEnergyPerMonthAndBand()
+        Dim qa As New QuakeAnalysisClass
+        qa.ClearAll()
+        qa.SeismicAreaType = 0
+        qa.SelectedPeriod = 3
+        qa.GlobalCalc = True
+        qa.MinMagnitude = 4D
+        qa.MaxMagnitude = 10D
+        qa.NoMagnitudeBanding = False
+        qa.ConvertEnergyValues = False
+        qa.ScaleFactor = 1
+        qa.PeriodMagnitudeEquivalent = False
+        qa.CalculateEnergy = True
+        qa.FirstSelectedTable = "tbl_USGSDataQVS"
+        qa.SecondSelectedTable = ""
+        qa.PeriodStartYear = 2020 : qa.PeriodSplitYear = 2020 : qa.PeriodEndYear = 2020
+        qa.PeriodStartMonth = 1 : qa.PeriodSplitMonth = 12 : qa.PeriodEndMonth = 2
+
+        Dim rows As List(Of String()) = qa.PerformDataAnalysis()
+
+        Assert.True(qa.Success)
+        Dim header As String() = qa.HeaderArray(0)
+        Dim cells = Function(r As String(), cols As String()) cols.Select(Function(c) r(Array.IndexOf(header, c))).ToArray
+        Assert.Equal({"Total", "1", "2", "0"}, cells(qa.HeaderArray(1), {"Period", "Count-M4", "Count-M5", "Count-M6"}))
+        Assert.Equal(2, rows.Count)
+        Assert.Equal({"2020-01", "1", "1", MJ(4.5D), MJ(5.2D)}, cells(rows(0), {"Period", "Count-M4", "Count-M5", "Energy-M4", "Energy-M5"}))
+        Assert.Equal({"2020-02", "0", "1", "0", MJ(5.0D)}, cells(rows(1), {"Period", "Count-M4", "Count-M5", "Energy-M4", "Energy-M5"}))
+        Assert.Equal(header, qa.RowsTable.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+        Assert.Equal(1, qa.RowsTable.Rows(0)("Count-M5"))
+    End Sub
+
+    <Fact>
+    Public Sub ARegionSelectionKeepsOnlyItsEvents()
+        Dim qa As New QuakeAnalysisClass
+        qa.SelectedPeriod = 0
+        qa.SelectedSeismicCodes = New List(Of Integer) From {2}
+        qa.MinMagnitude = 4
+        qa.FirstSelectedTable = "tbl_USGSDataQVS"
+        qa.ListStartDate = "2020-01-01T00:00:00.000Z"
+        qa.ListSplitDate = "2020-12-31T00:00:00.000Z"
+        qa.ListEndDate = "2020-12-31T00:00:00.000Z"
+
+        Dim rows As List(Of String()) = qa.PerformDataAnalysis()
+
+        Assert.True(qa.Success)
+        Assert.Equal({"2020-01-20T10:00:00.000Z", "2020-03-10T10:00:00.000Z"}, rows.Skip(1).Select(Function(r) r(0)))
+        Assert.Equal({"2", "2"}, rows.Skip(1).Select(Function(r) r(Array.IndexOf(rows(0), "SRgn"))))
+        Assert.Equal(2, qa.RowsTable.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TheFirstTableGivesTheEventsUpToTheSplitDayAndTheSecondThoseAfter()
+        Dim qa As New QuakeAnalysisClass
+        qa.SelectedPeriod = 0
+        qa.GlobalCalc = True
+        qa.FirstSelectedTable = "tbl_USGSDataQVS"
+        qa.SecondSelectedTable = "tbl_EMSCDataQVS"
+        qa.ListStartDate = "2020-01-01T00:00:00.000Z"
+        qa.ListSplitDate = "2020-02-10T00:00:00.000Z"
+        qa.ListEndDate = "2020-03-11T00:00:00.000Z"
+
+        Dim rows As List(Of String()) = qa.PerformDataAnalysis()
+
+        Assert.Equal({"2020-01-05T10:00:00.000Z", "2020-01-20T10:00:00.000Z", "2020-02-10T10:00:00.000Z", "2020-03-11T10:00:00.000Z"},
+                     rows.Skip(1).Select(Function(r) r(0)))
+        Assert.Equal({"tbl_USGSDataQVS", "tbl_USGSDataQVS", "tbl_USGSDataQVS", "tbl_EMSCDataQVS"},
+                     rows.Skip(1).Select(Function(r) r(Array.IndexOf(rows(0), "Source"))))
+    End Sub
+
+    <Fact>
+    Public Sub AMissingTableFailsTheRunWithItsName()
+        Dim qa As New QuakeAnalysisClass
+        qa.SelectedPeriod = 5
+        qa.GlobalCalc = True
+        qa.FirstSelectedTable = "tbl_TAIWDataQVS"
+        qa.PeriodStartYear = 2020
+        qa.PeriodEndYear = 2020
+
+        Assert.Empty(qa.PerformDataAnalysis())
+        Assert.False(qa.Success)
+        Assert.StartsWith("The table tbl_TAIWDataQVS could not be read", qa.OutputMessage)
+    End Sub
+
+End Class
