@@ -26,7 +26,7 @@ Public Class QuakeAnalysisTests
             Using cn As New SqlCeConnection("Data Source=" & Path.Combine(db.Folder, "QDCData.sdf") & ";Password='';")
                 cn.Open()
                 Call New SqlCeCommand(emsc, cn).ExecuteNonQuery()
-                AddQuake(cn, "tbl_USGSDataQVS", "2020-01-05T10:00:00.000Z", 4.5D, 1)
+                AddQuake(cn, "tbl_USGSDataQVS", "2020-01-05T10:00:00.000Z", 4.7D, 1)
                 AddQuake(cn, "tbl_USGSDataQVS", "2020-01-20T10:00:00.000Z", 5.2D, 2)
                 AddQuake(cn, "tbl_USGSDataQVS", "2020-02-10T10:00:00.000Z", 5.0D, 1)
                 AddQuake(cn, "tbl_USGSDataQVS", "2020-03-10T10:00:00.000Z", 6.0D, 2)
@@ -81,7 +81,7 @@ Public Class QuakeAnalysisTests
         Dim cells = Function(r As String(), cols As String()) cols.Select(Function(c) r(Array.IndexOf(header, c))).ToArray
         Assert.Equal({"Total", "1", "2", "0"}, cells(qa.HeaderArray(1), {"Period", "Count-M4", "Count-M5", "Count-M6"}))
         Assert.Equal(2, rows.Count)
-        Assert.Equal({"2020-01", "1", "1", MJ(4.5D), MJ(5.2D)}, cells(rows(0), {"Period", "Count-M4", "Count-M5", "Energy-M4", "Energy-M5"}))
+        Assert.Equal({"2020-01", "1", "1", MJ(4.7D), MJ(5.2D)}, cells(rows(0), {"Period", "Count-M4", "Count-M5", "Energy-M4", "Energy-M5"}))
         Assert.Equal({"2020-02", "0", "1", "0", MJ(5.0D)}, cells(rows(1), {"Period", "Count-M4", "Count-M5", "Energy-M4", "Energy-M5"}))
         Assert.Equal(header, qa.RowsTable.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
         Assert.Equal(1, qa.RowsTable.Rows(0)("Count-M5"))
@@ -123,6 +123,30 @@ Public Class QuakeAnalysisTests
                      rows.Skip(1).Select(Function(r) r(0)))
         Assert.Equal({"tbl_USGSDataQVS", "tbl_USGSDataQVS", "tbl_USGSDataQVS", "tbl_EMSCDataQVS"},
                      rows.Skip(1).Select(Function(r) r(Array.IndexOf(rows(0), "Source"))))
+    End Sub
+
+    <Fact>
+    Public Sub TheStressLoadGrowsByTheAverageEnergyAndFallsByEachPeriodsRelease()
+        Dim cr As New QVSCR.CommonRoutines(QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg)
+        Dim qa As New QuakeAnalysisClass
+        qa.SelectedPeriod = 3
+        qa.GlobalCalc = True
+        qa.CalculateStress = True
+        qa.StressLoadingMultiplier = 1.5D
+        qa.StressAveragePeriod = 0
+        qa.ScaleFactor = 0
+        qa.FirstSelectedTable = "tbl_USGSDataQVS"
+        qa.PeriodStartYear = 2020 : qa.PeriodEndYear = 2020
+        qa.PeriodStartMonth = 1 : qa.PeriodEndMonth = 3
+
+        qa.PerformDataAnalysis()
+
+        Dim jan As Decimal = cr.MagnitudeToEnergyKJ(4.7D) + cr.MagnitudeToEnergyKJ(5.2D)
+        Dim average As Decimal = (jan + cr.MagnitudeToEnergyKJ(5.0D) + cr.MagnitudeToEnergyKJ(6.0D)) / 3
+        Dim stress As Decimal() = qa.RowsTable.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Stress"))).ToArray
+        Assert.Equal(3, stress.Length)
+        Assert.Equal(average * 1.5D + average - jan, stress(0))
+        Assert.Equal(average * 1.5D, Math.Round(stress(2), 6))
     End Sub
 
     <Fact>
