@@ -112,10 +112,24 @@ Public Class ConfigTests
         cr.ExecuteNonQueryFromList(New List(Of String) From {ins & "('us3','2024-01-04 03:04:05',4.0)", "INSERT INTO tbl_NoSuchTable VALUES (1)"}, ok)
         Assert.False(ok)
         Dim hasData As Boolean = False
-        Dim dt As DataTable = cr.SelectRowsIntoDataTable("SELECT QuakeID, Magnitude FROM tbl_USGSDataQVS ORDER BY QuakeID", hasData)
+        Dim dt As DataTable = cr.SelectRowsIntoDataTable("SELECT QuakeID, Magnitude FROM tbl_USGSDataQVS WHERE QuakeID LIKE 'us%' ORDER BY QuakeID", hasData)
         Assert.True(hasData)
         Assert.Equal({"us1", "us2"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString))
         Assert.Equal(6.2D, CDec(dt.Rows(1)("Magnitude")))
+        cr.CloseDBConnection()
+    End Sub
+
+    <Fact>
+    Public Sub CommonRoutinesFindsAQuakeAndFixesItsID()
+        Dim cr As New QVSCR.CommonRoutines(EnumSets.QVSOperationalMode.modeQVSServ)
+        Dim ok As Boolean = False
+        cr.ExecuteNonQueryFromText("INSERT INTO tbl_USGSDataQVS (QuakeID,DateTimeAsString,Magnitude) VALUES ('ci9','2023-05-06 07:08:09',3.3)", ok)
+        Assert.True(ok)
+        Dim autoID As Integer = 0
+        Assert.Equal("2023-05-06 07:08:09", cr.QuakeExists("US07M1", "ci9", "usgs", "2023-12-31", autoID))
+        Assert.True(cr.FixQuakeID("US07M1", "ak9", "ci9", autoID))
+        Assert.Equal("", cr.QuakeExists("US07M1", "ci9", "usgs", "2023-12-31", autoID))
+        Assert.Equal("2023-05-06 07:08:09", cr.QuakeExists("US07M1", "ak9", "usgs", "2023-12-31", autoID))
         cr.CloseDBConnection()
     End Sub
 End Class
