@@ -249,13 +249,12 @@ Namespace Charting
             Using gridPen As New Pen(Color.LightGray), axisPen As New Pen(Color.Black), text As New SolidBrush(Color.Black),
                   right As New StringFormat With {.Alignment = StringAlignment.Far, .LineAlignment = StringAlignment.Center},
                   left As New StringFormat With {.LineAlignment = StringAlignment.Center}
-                ' Y axes: grid lines, ticks and values.
+                ' Y axes: grid lines, ticks and values every step from the low end.
                 For Each pair In {Tuple.Create(area.AxisY, y1, True), Tuple.Create(area.AxisY2, y2, False)}
                     If Not pair.Item3 AndAlso secondary.Count = 0 Then Continue For
                     Dim ax As Axis = pair.Item1, y As Double() = pair.Item2
-                    Dim first As Double = Math.Ceiling(y(0) / y(2) - 0.000001)
-                    For k As Double = first To Math.Floor(y(1) / y(2) + 0.000001)
-                        Dim v As Double = k * y(2)
+                    For k As Integer = 0 To CInt(Math.Floor((y(1) - y(0)) / y(2) + 0.000001))
+                        Dim v As Double = y(0) + k * y(2)
                         Dim py As Single = CSng(plot.Bottom - (v - y(0)) / (y(1) - y(0)) * plot.Height)
                         If ax.MajorGrid.Enabled Then g.DrawLine(gridPen, plot.X, py, plot.Right, py)
                         Dim edge As Integer = If(pair.Item3, plot.X, plot.Right)
