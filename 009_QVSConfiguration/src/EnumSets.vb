@@ -942,6 +942,15 @@ End Enum
         pppIconPublicSide = 30501
         pppKMLPrivateSide = 30505
         pppKMLPublicSide = 30506
+        FEGLNEWChars = 11300 '// 011 import option; no seeded parameter, so the caller's default applies
+        EncodeNothingEvents = 11310 '// 011 import option; no seeded parameter, so the caller's default applies
+        TAIWDataImportFEGLDisplayOption = 11320 '// 011 import option; no seeded parameter, so the caller's default applies
+        TAIWDataImportFFLFlagsAllTsunamiEvents = 11330 '// 011 import option; no seeded parameter, so the caller's default applies
+        WorldWideEventMode = 11340 '// 011 import option; no seeded parameter, so the caller's default applies
+        LargeQuakeMode = 11350 '// 011 import option; no seeded parameter, so the caller's default applies
+        DoDownloadFiles = 11360 '// 011 import option; no seeded parameter, so the caller's default applies
+        ItemCodesLegacyFormat = 11370 '// 011 import option; no seeded parameter, so the caller's default applies
+        DoITCVS_Stores = 11380 '// 011 import option; no seeded parameter, so the caller's default applies
     End Enum
 
     Public Enum puPositions As Integer

@@ -66,7 +66,7 @@ Public Class AUSTDataImport
         Dim flStartLocation As FEGLPlaceStyles = CType(0, FEGLPlaceStyles)
 
         ' These settings are read once per import and apply to every event in the file.
-        flStartLocation = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.FEGLStartDefault, CType(0, FEGLPlaceStyles)))
+        flStartLocation = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocStyleAUST, CType(0, FEGLPlaceStyles)))
         blnNewPlaceCharStyle = CBool(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.FEGLNEWChars, False))
         blnCoverMagRange = CBool(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.EncodeNothingEvents, False))
 
@@ -434,7 +434,7 @@ Public Class AUSTDataImport
                     strErrorMsg = "GeoScience (Aust) Events processed: " & NQuakes.Quakes.Count
 
                     ' The message is set only in ui mode.
-                    If OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.ui Then
+                    If OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                         m_strProcessMessage = strErrorMsg
                     End If
 

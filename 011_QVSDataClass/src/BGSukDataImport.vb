@@ -68,7 +68,7 @@ Public Class BGSUKDataImport
         Dim strLatLon() As String
 
         ' These settings are read once per import and apply to every item.
-        BGSStyle = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.FEGLStartBGSUKstyle, CType(0, MireZa.FEGLPlaceStyles)))
+        BGSStyle = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, CType(0, MireZa.FEGLPlaceStyles)))
         blnCoverMagRange = CBool(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.EncodeNothingEvents, False))
 
 
@@ -369,7 +369,7 @@ Public Class BGSUKDataImport
                     Loop
                     xmlData.Close()
 
-                    If OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.ui Then
+                    If OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                         m_strProcessMessage = "BGS-UK Events processed: " & NQuakes.Quakes.Count
                     End If
 

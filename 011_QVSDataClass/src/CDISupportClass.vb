@@ -2,8 +2,6 @@ Friend Class CDISupportClass
     Dim m_strErrorMessage As String = ""
     Dim m_strErrorDetails As String = ""
 
-    Private Declare Auto Function URLDownloadToFile Lib "urlmon" (ByVal pCaller As IntPtr, ByVal szURL As String, ByVal szFileName As String, ByVal dwReserved As Integer, ByVal lpfnCB As IntPtr) As Integer
-    Private Declare Function DeleteUrlCacheEntry Lib "Wininet.dll" Alias "DeleteUrlCacheEntryA" (ByVal lpszUrlName As String) As Long
 
     Friend Function DownloadDataFile(ByVal FileURL As String, ByVal FileTarget As String) As Boolean
         Dim blnResult As Boolean = True

@@ -130,8 +130,8 @@ Public Class DataImportController
                     Select Case singleJob
                         Case "AUST"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("AUST", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("AUST", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     ' Example: ServiceLapseTime 5 (the default) and Lapse 10 give
                                     ' 15, so the job runs on ticks 0, 15, 30 and so on. A Lapse of
@@ -159,8 +159,8 @@ Public Class DataImportController
 
                         Case "BGSUK"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("BGSUK", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("BGSUK", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If m_bVerbose Then listDownloadLines.Add("UK job ticks = " & intLapseMinutes.ToString)
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
@@ -185,8 +185,8 @@ Public Class DataImportController
 
                         Case "NRCAN"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("NRCAN", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("NRCAN", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -206,8 +206,8 @@ Public Class DataImportController
 
                         Case "EMSC"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("EMSC", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("EMSC", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -227,8 +227,8 @@ Public Class DataImportController
 
                         Case "GFZP"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("GFZP", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("GFZP", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -248,8 +248,8 @@ Public Class DataImportController
 
                         Case "GRNOA"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("GRNOA", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("GRNOA", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -269,8 +269,8 @@ Public Class DataImportController
 
                         Case "ICE"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("ICE", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("ICE", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -290,8 +290,8 @@ Public Class DataImportController
 
                         Case "IRAN"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("IRAN", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("IRAN", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -311,8 +311,8 @@ Public Class DataImportController
 
                         Case "JMA"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("JMA", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("JMA", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -332,8 +332,8 @@ Public Class DataImportController
 
                         Case "TAIW"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("TAIW", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("TAIW", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -353,8 +353,8 @@ Public Class DataImportController
 
                         Case "NEWZ"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("NEWZ", QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter("NEWZ", QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -376,8 +376,8 @@ Public Class DataImportController
                         ' Lapse parameter and is passed on to LaunchUSGS.
                         Case "US30M2", "US30M4", "US07M1", "US07M2", "US07M4"
                             bTickToGo = True
-                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
-                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter(singleJob, QVSConfiguration.EnumSets.DataJobParams.Lapse)))
+                            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
+                                intLapseMinutes = CInt(Val(MDIGeneral.qvsConfig().DataJobsParameter(singleJob, QVSConfiguration.EnumSets.DataJobParams.djpJobTicks)))
                                 If intLapseMinutes > 0 Then
                                     intServiceTicks = m_intServiceLapseTime + intLapseMinutes
                                     If serviceTicks Mod intServiceTicks <> 0 Then
@@ -399,14 +399,14 @@ Public Class DataImportController
                 Next
                 If m_bVerbose Then
                     For Each downloadLine In listDownloadLines
-                        classEventLog.WriteLogEntry(downloadLine, QVSEventsHandler.QVSLogEntryType.Information, 100, "E4B43E3B46D0E6A2AFF4")
+                        classEventLog.WriteLogEntry(downloadLine, QVSEventsHandler.QVSLogEntryType.qetInformation, 100, "E4B43E3B46D0E6A2AFF4")
                     Next
-                    classEventLog.WriteLogEntry("Data jobs completed", QVSEventsHandler.QVSLogEntryType.Information, 100, "E4B43E3B46D0E6A2AFF4")
+                    classEventLog.WriteLogEntry("Data jobs completed", QVSEventsHandler.QVSLogEntryType.qetInformation, 100, "E4B43E3B46D0E6A2AFF4")
                 End If
 
                 ' The notice file is overwritten, not appended, on every service call that has
                 ' jobs configured, even when no job was due. Its counts are then zero.
-                If m_bCreateNotificationFile AndAlso MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice AndAlso m_listDataJobs.Count > 0 Then
+                If m_bCreateNotificationFile AndAlso MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ AndAlso m_listDataJobs.Count > 0 Then
                     Dim writeNoticeFile As New StreamWriter(MDIGeneral.qvsConfig().ApplicationDataFolder & "\icounts.txt", False)
                     writeNoticeFile.WriteLine("Import Counts @" & Now.ToString("yyyy-MM-ddTHH:mm:ss"))
                     writeNoticeFile.WriteLine("UTC Date/Time: " & Now.ToUniversalTime.ToString("yyyy-MM-ddTHH:mm:ssZ"))
@@ -426,7 +426,7 @@ Public Class DataImportController
                         writeNoticeFile.WriteLine(newDataAlert)
                     Next
                     writeNoticeFile.WriteLine("<==>")
-                    If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
+                    If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
                         writeNoticeFile.WriteLine("Source: QVSDataService")
                     Else
                         writeNoticeFile.WriteLine("Source: QVS Program")
@@ -436,15 +436,15 @@ Public Class DataImportController
             Else
                 RaiseEvent MessageBoxMsg("The Data Controller has not been initialised. Speak to the programmer!!")
             End If
-            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                 RaiseEvent ProcessingMessage("Ready")
             End If
             If m_bVerbose Then
-                classEventLog.WriteLogEntry("Data jobs completed OK", QVSEventsHandler.QVSLogEntryType.Information, 100, "E4B43E3B46D0E6A2AFF4")
+                classEventLog.WriteLogEntry("Data jobs completed OK", QVSEventsHandler.QVSLogEntryType.qetInformation, 100, "E4B43E3B46D0E6A2AFF4")
             End If
         Catch ex As Exception
-            classEventLog.WriteLogEntry("One or more data jobs may have failed.", QVSEventsHandler.QVSLogEntryType.Warning, 112, "E4B43E3B46D0E6A2AFF4")
-            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then RaiseEvent ProcessingMessage("Data import controller error.")
+            classEventLog.WriteLogEntry("One or more data jobs may have failed.", QVSEventsHandler.QVSLogEntryType.qetWarning, 112, "E4B43E3B46D0E6A2AFF4")
+            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then RaiseEvent ProcessingMessage("Data import controller error.")
         End Try
     End Sub
 
@@ -553,13 +553,13 @@ Public Class DataImportController
                 Case "TAIW"
                     Call LaunchTAIWAN(True)
             End Select
-            classEventLog.WriteLogEntry("Data job " & JOB & " completed OK", QVSEventsHandler.QVSLogEntryType.Information, 100, "D97AC696F5895AAC41A0")
-            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+            classEventLog.WriteLogEntry("Data job " & JOB & " completed OK", QVSEventsHandler.QVSLogEntryType.qetInformation, 100, "D97AC696F5895AAC41A0")
+            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                 RaiseEvent ProcessingMessage("Ready")
             End If
         Catch ex As Exception
-            classEventLog.WriteLogEntry("One or more data jobs may have failed.", QVSEventsHandler.QVSLogEntryType.Warning, 112, "D97AC696F5895AAC41A0")
-            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then RaiseEvent ProcessingMessage("Data import controller error.")
+            classEventLog.WriteLogEntry("One or more data jobs may have failed.", QVSEventsHandler.QVSLogEntryType.qetWarning, 112, "D97AC696F5895AAC41A0")
+            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then RaiseEvent ProcessingMessage("Data import controller error.")
         End Try
 
     End Sub
@@ -791,7 +791,7 @@ Public Class DataImportController
             MDIGeneral.LogEntryPassThru("CommonRoutines Component initialised with " & m_listDataJobs.Count & " jobs.", EventLogEntryType.Information, 3009, "176F3230288C61869EFE")
             m_bInitialised = True
 
-            m_bVerbose = CBool(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.verboseDiagnostics, False))
+            m_bVerbose = CBool(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.diagsService, False))
             MDIGeneral.LogEntryPassThru("Verbose diagnostics is " & IIf(m_bVerbose, "ON", "OFF"), EventLogEntryType.Information, 3009, "176F3230288C61869EFE")
         End If
     End Sub
@@ -858,9 +858,9 @@ Public Class DataImportController
         m_strJobFileSource = JobFileSource
 
         'Single file processing (ie. not downloaded)CSV
-        If CBool(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.autodownload)) AndAlso Not CBool(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.Suppressed)) Then
+        If CBool(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpInitialised)) AndAlso Not CBool(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpSuspended)) Then
             bOKtoStart = True
-        ElseIf CBool(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.autodownload)) AndAlso m_bSingleFileImport Then
+        ElseIf CBool(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpInitialised)) AndAlso m_bSingleFileImport Then
             bOKtoStart = True
         End If
         If bOKtoStart Then
@@ -873,7 +873,7 @@ Public Class DataImportController
                     Next
                     strMessage = "Starting " & MDIGeneral.CurrentJobClass & " processing"
                 End If
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual AndAlso Not m_bOutputToCSV Then MDIGeneral.DLLProcessMessage(strMessage)
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg AndAlso Not m_bOutputToCSV Then MDIGeneral.DLLProcessMessage(strMessage)
                 If Not m_bOutputToCSV Then
                     MDIGeneral.WriteDiagnostic(strMessage, "75CFAED8E3C108A73DD4")
                     NQuakes.FileParseSuccess = False
@@ -910,6 +910,12 @@ Public Class DataImportController
                             importNOAJob.ImportNOAXMLFile(qLocal)
                         End If
                     Case "ICE", "IRAN"
+                        Dim importICEJob As New ICEDataImport
+                        If Not m_bOutputToCSV Then
+                            importICEJob.ImportICEDataFile(NQuakes)
+                        Else
+                            importICEJob.ImportICEDataFile(qLocal)
+                        End If
                     Case "JMA"
                         Dim importJMAJob As New JMADataImport
                         If Not m_bOutputToCSV Then
@@ -1015,13 +1021,13 @@ Public Class DataImportController
                     ' is set. 1 moves it to the archive under its own name, replacing an older
                     ' copy. 2 moves it with a timestamp. Other values leave the file in place.
                     ' Nothing happens at all unless serviceArchiveFolder is non-blank.
-                    intServiceFileRemovalDays = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.serviceFileRemoval)))
-                    serviceStoreFileName = MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.serviceArchiveFolder).ToString
+                    intServiceFileRemovalDays = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genRenameMoveAction)))
+                    serviceStoreFileName = MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesArchiveLocation).ToString
                     If serviceStoreFileName.Trim > "" Then
-                        If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsservice Then
+                        If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ Then
                             Select Case intServiceFileRemovalDays
                                 Case 0
-                                    If CBool(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.deleteServiceDownloadFile)) Then My.Computer.FileSystem.DeleteFile(NQuakes.StoreFileName)
+                                    If CBool(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genDeleteAfterImport)) Then My.Computer.FileSystem.DeleteFile(NQuakes.StoreFileName)
                                 Case 1, 2
                                     ' In service mode, options 1 and 2 always archive to "QVS
                                     ' Service Archive" under the temp folder. The configured
@@ -1057,7 +1063,7 @@ Public Class DataImportController
                                 ' the folder doesn't exist, the file stays where it is.
                                 Select Case intServiceFileRemovalDays
                                     Case 0 ' Delete the processed data files
-                                        If CBool(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.deleteServiceDownloadFile)) Then My.Computer.FileSystem.DeleteFile(NQuakes.StoreFileName)
+                                        If CBool(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genDeleteAfterImport)) Then My.Computer.FileSystem.DeleteFile(NQuakes.StoreFileName)
                                     Case 1
                                         lastMessage = NameFromPathAndFilename(NQuakes.StoreFileName, False)
                                         My.Computer.FileSystem.MoveFile(NQuakes.StoreFileName, serviceStoreFileName & "\" & lastMessage, True)
@@ -1343,62 +1349,62 @@ Public Class DataImportController
         ' becomes 0, which narrows that window to nothing rather than falling back to the default.
         Select Case CInt(cPT.GetParameter(MDIGeneral.CurrentJobClass & "APrimes"))
             Case 1
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setALatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setALongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setADepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setATimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatitudeInner)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeInner)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagnitudeInner)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInner)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInner)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatitudeOuter)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeOuter)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagnitudeOuter)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuter)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuter)))
             Case 2
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBLatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBLongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBDepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBTimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp2)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp2)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp2)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp2)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp2)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp2)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp2)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp2)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp2)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp2)))
             Case 3
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCLatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCLongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCDepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCTimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp3)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp3)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp3)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp3)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp3)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp3)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp3)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp3)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp3)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp3)))
             Case 4
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDLatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDLongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDDepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDTimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp4)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp4)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp4)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp4)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp4)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp4)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp4)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp4)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp4)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp4)))
             Case 5
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setELatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setELongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEDepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setETimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp5)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp5)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp5)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp5)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp5)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp5)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp5)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp5)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp5)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp5)))
         End Select
-        m_bProcessLocationOnlyMismatch = Not CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.processLocationOnly))) = 0
+        m_bProcessLocationOnlyMismatch = Not CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varProcessLocMismatch))) = 0
 
         ' Stored events are loaded only when parsing produced records. A load that reports
         ' failure, or a critical read error, stops all writing for this job, but the diagnostics
@@ -1407,11 +1413,11 @@ Public Class DataImportController
             m_bSubRoutineCriticalError = False
             bDataRetrieved = LoadEarthquakeSet()
             If Not bDataRetrieved OrElse m_bSubRoutineCriticalError Then bSuccess = False
-            MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"), "0329C5B0E77178468ACF")
-            RaiseEvent ProcessingMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"))
+            MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"), "0329C5B0E77178468ACF")
+            RaiseEvent ProcessingMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"))
         End If
 
-        If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+        If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
             RaiseEvent Yield()
         End If
 
@@ -1419,15 +1425,15 @@ Public Class DataImportController
 
             m_listEQID.Sort()
             Try
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                     MDIGeneral.DLLProcessMessage("Comencing the " & MDIGeneral.CurrentJobClass & " data processing")
                 End If
                 If serviceQuakeDataSet.Quakes.Count > 0 Then
-                    MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "0329C5B0E77178468ACF")
-                    If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
-                        MDIGeneral.DLLProcessMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords))
+                    MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "0329C5B0E77178468ACF")
+                    If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
+                        MDIGeneral.DLLProcessMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords))
                     Else
-                        MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "0329C5B0E77178468ACF")
+                        MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "0329C5B0E77178468ACF")
                     End If
                     MDIGeneral.eCounts.IncomingRecords = serviceQuakeDataSet.IncomingRecords
                     eventEnum = serviceQuakeDataSet.Quakes.GetEnumerator
@@ -1528,10 +1534,10 @@ Public Class DataImportController
                 MDIGeneral.IncrementErrorCount()
 
             End Try
-            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then RaiseEvent Yield()
+            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then RaiseEvent Yield()
 
             Try
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                     MDIGeneral.DLLProcessMessage(MDIGeneral.CurrentJobClass & " - Checking for deletions")
                 End If
                 ' The deletion scan runs only when the incoming file had events. An empty file
@@ -1602,7 +1608,7 @@ Public Class DataImportController
 
                             End If
 
-                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stQuakeDeletionINSERT, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID))
+                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stDeleteDataInQuakeDataAutoID, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID))
 
                         End If
                     End While
@@ -1619,7 +1625,7 @@ Public Class DataImportController
             ' deletion check or record building drops every statement queued for this file.
             If MDIGeneral.ReadErrorCount = 0 Then
 
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                     MDIGeneral.DLLProcessMessage("Writing processed data.")
                 End If
 
@@ -1818,62 +1824,62 @@ Public Class DataImportController
 
         Select Case CInt(cPT.GetParameter(MDIGeneral.CurrentJobClass & "APrimes"))
             Case 1
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setALatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setALongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setADepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setATimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setAMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatitudeInner)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeInner)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagnitudeInner)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInner)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInner)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatitudeOuter)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeOuter)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagnitudeOuter)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuter)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuter)))
             Case 2
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBLatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBLongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBDepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBTimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setBMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp2)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp2)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp2)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp2)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp2)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp2)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp2)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp2)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp2)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp2)))
             Case 3
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCLatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCLongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCDepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCTimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setCMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp3)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp3)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp3)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp3)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp3)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp3)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp3)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp3)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp3)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp3)))
             Case 4
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDLatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDLongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDDepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDTimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setDMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp4)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp4)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp4)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp4)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp4)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp4)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp4)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp4)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp4)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp4)))
             Case 5
-                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setELatitudeVariance)))
-                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setELongitudeVariance)))
-                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMagnitudeVariance)))
-                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEDepthVariance)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setETimeVariance)))
-                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxLatitudeVariance)))
-                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxLongitudeVariance)))
-                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxMagnitudeVariance)))
-                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxDepthVariance)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.setEMaxTimeVariance)))
+                m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp5)))
+                m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp5)))
+                m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp5)))
+                m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp5)))
+                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp5)))
+                m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp5)))
+                m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp5)))
+                m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp5)))
+                m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp5)))
+                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp5)))
         End Select
-        m_bProcessLocationOnlyMismatch = Not CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.processLocationOnly))) = 0
+        m_bProcessLocationOnlyMismatch = Not CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varProcessLocMismatch))) = 0
 
         If serviceQuakeDataSet.ProcessedIncoming Then
             m_bSubRoutineCriticalError = False
@@ -1881,8 +1887,8 @@ Public Class DataImportController
             ' Unlike BeginWriteLines, a load that finds no stored events does not stop processing.
             ' Only a critical read error does.
             If m_bSubRoutineCriticalError Then bSuccess = False
-            MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"), "E33CF550CB68FE371C8C")
-            RaiseEvent ProcessingMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"))
+            MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"), "E33CF550CB68FE371C8C")
+            RaiseEvent ProcessingMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"))
 
             ' Discards are loaded from the file's earliest date onward. A failure is logged and
             ' processing continues.
@@ -1893,7 +1899,7 @@ Public Class DataImportController
 
         End If
 
-        If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+        If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
             RaiseEvent Yield()
         End If
 
@@ -1903,15 +1909,15 @@ Public Class DataImportController
         If bSuccess Then
 
             Try
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                     MDIGeneral.DLLProcessMessage("Comencing the " & MDIGeneral.CurrentJobClass & " data processing")
                 End If
                 If serviceQuakeDataSet.Quakes.Count > 0 Then
-                    MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "E33CF550CB68FE371C8C")
-                    If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
-                        MDIGeneral.DLLProcessMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords))
+                    MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "E33CF550CB68FE371C8C")
+                    If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
+                        MDIGeneral.DLLProcessMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords))
                     Else
-                        MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.DatatableSource)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "E33CF550CB68FE371C8C")
+                        MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "E33CF550CB68FE371C8C")
                     End If
                     MDIGeneral.eCounts.IncomingRecords = serviceQuakeDataSet.IncomingRecords
                     eventEnum = serviceQuakeDataSet.Quakes.GetEnumerator
@@ -2035,10 +2041,10 @@ Public Class DataImportController
                 MDIGeneral.IncrementErrorCount()
 
             End Try
-            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then RaiseEvent Yield()
+            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then RaiseEvent Yield()
 
             Try
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                     MDIGeneral.DLLProcessMessage(MDIGeneral.CurrentJobClass & " - Checking for deletions")
                 End If
                 If serviceQuakeDataSet.Quakes.Count > 0 Then
@@ -2056,8 +2062,8 @@ Public Class DataImportController
                             ' A deleted event is copied to the former-values table and then
                             ' removed, both keyed by AutoID. Each SQLText fragment is completed
                             ' with the AutoID and a closing parenthesis.
-                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stFormerValueINSERT, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID) & ")")
-                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stQuakeDeletionINSERT, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID) & ")")
+                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stRevisionInsert, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID) & ")")
+                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stDeleteDataInQuakeDataAutoID, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID) & ")")
 
                         End If
                     End While
@@ -2072,7 +2078,7 @@ Public Class DataImportController
 
             If MDIGeneral.ReadErrorCount = 0 Then
 
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                     MDIGeneral.DLLProcessMessage("Writing processed data.")
                 End If
 
@@ -2374,16 +2380,16 @@ Public Class DataImportController
                 MDIGeneral.WriteDiagnostic("Records for comparison loaded: " & CStr(dt.Rows.Count), "DE221D311C3577D9A467")
 
                 If bFirstRun Then
-                    MDIGeneral.qvsConfig.SetParameterByName(MDIGeneral.CurrentJobClass & "FirstRun", "0", QVSConfiguration.EnumSets.ParamDataTypes.ptNumeric)
+                    MDIGeneral.qvsConfig.SetParameterByName(MDIGeneral.CurrentJobClass & "FirstRun", "0", QVSConfiguration.EnumSets.ParamDataTypes.usrInteger)
                 End If
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                     MDIGeneral.DLLProcessMessage("Records for comparison loaded: " & CStr(dt.Rows.Count))
                 End If
             ElseIf Not bRetrieved AndAlso Not bFirstRun Then
                 MDIGeneral.WriteDiagnostic("[30]Advice only - No data found for existing quakes for " & MDIGeneral.CurrentJobClass, "DE221D311C3577D9A467")
                 ' In manual mode this dialog is modal and blocks processing until the user
                 ' answers. The service never shows it.
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                     Dim dlg As New DASMsgDialog.DialogBox
                     dlg.CheckboxVisible = False
                     dlg.Caption = "Missing events check"
@@ -2402,7 +2408,7 @@ Public Class DataImportController
             bSuccess = False
 
         End Try
-        If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.qvsmanual Then RaiseEvent Yield()
+        If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then RaiseEvent Yield()
 
         Return bSuccess
     End Function
@@ -2452,7 +2458,7 @@ Public Class DataImportController
                 Case Else
             End Select
             If bIDsuccess Then
-                rtnSQL = CStr(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stQuakeINSERT, MDIGeneral.CurrentJobClass))
+                rtnSQL = CStr(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stNewRecordInsert, MDIGeneral.CurrentJobClass))
                 sql.Append(rtnSQL & " ('" & SqlValue(Quake.EventID) & "',")
                 sql.Append("'" & SqlValue(serviceNetworkSource) & "',")
                 sql.Append("'" & SqlValue(m_strJobFileSource) & "',")
@@ -3059,7 +3065,7 @@ Public Class DataImportController
             If Not bDataRetrieved Then
                 ' The extra intelligence we add here. Build the revision reporting SELECT string to bypass this quake from
                 ' revision reporting. 
-                If EQuake.Original.Magnitude >= CDec(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.revisionReportThreshold, 5)) Then
+                If EQuake.Original.Magnitude >= CDec(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.jobRevisionsLimiter, 5)) Then
                     insertString.Clear()
                     insertString.Append("SELECT QuakeID,NetworkSource,FileSource,Version,DateTimeAsString,Latitude,Longitude,")
                     insertString.Append("Magnitude,MagType,Energy,NumReportingStations,Depth,Location,SeismicRegion,SeismicArea,")
@@ -3310,7 +3316,7 @@ Public Class DataImportController
         Dim sglNumberOfDays As Double
         Dim sglStartDay As Double = 0.0
         sglNumberOfDays = 8.0
-        sglNumberOfDays = CDbl(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.numberOfDays, 8)))
+        sglNumberOfDays = CDbl(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesDefaultDataDownloadDays, 8)))
         ' The rolling window runs from UtcNow minus numberOfDays days up to UtcNow.
         sglStartDay = -sglNumberOfDays
 
@@ -3363,7 +3369,7 @@ Public Class DataImportController
         Dim bResetBackToPreviousMonth As Boolean = False
         Dim sglNumberOfDays As Double = 8.0
         Dim sglStartDay As Double = 0.0
-        sglNumberOfDays = CDbl(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.numberOfDays, 8)))
+        sglNumberOfDays = CDbl(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesDefaultDataDownloadDays, 8)))
         sglStartDay = -sglNumberOfDays
 
         If Not m_bDatedImport Then
@@ -3372,7 +3378,7 @@ Public Class DataImportController
             ' In the first seven days of a month, the rolling window can reach back into the
             ' previous month. That month's file is then fetched first, keyed by the month of the
             ' early date.
-            If Day(searchdate) < 8 Then
+            If DateAndTime.Day(searchdate) < 8 Then
                 earlyDate = searchdate.AddDays(sglStartDay)
                 strEarlyYearMonth = Format(Year(earlyDate), "0000") & Format(Month(earlyDate), "00")
                 m_strTWStart = Format(Year(searchdate), "0000") & Format(Month(searchdate), "00")

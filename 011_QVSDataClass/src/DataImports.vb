@@ -93,7 +93,7 @@ Public Class USGSDataImport
         Dim strPropertyKey As String
         Dim strEventStatus As String = ""
 
-        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.USGSJSONDataImportFEGLLookupOption, CType(0, FEGLPlaceStyles)), FEGLPlaceStyles)
+        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocStyleUSGS, CType(0, FEGLPlaceStyles)), FEGLPlaceStyles)
 
         blnLocationStyle = MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.TAIWDataImportFEGLDisplayOption, False)
 
@@ -319,7 +319,7 @@ Public Class USGSDataImport
                 Finally
                     ' Inside Finally, this still runs after a failure and then reports the
                     ' count after clearing, which is 0.
-                    If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.Execute Then
+                    If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                         m_strProcessMessage = "USGS Events processed: " & CStr(NQuakes.Quakes.Count)
                     End If
 
@@ -409,7 +409,7 @@ Public Class TAIWDataImport
         Dim strSeekLine As String = ""
         Dim strLineWithText As String = ""
 
-        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.TAIWDataImportFEGLLookupOption, CType(4, FEGLPlaceStyles)), FEGLPlaceStyles)
+        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, CType(4, FEGLPlaceStyles)), FEGLPlaceStyles)
 
         blnLocationStyle = MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.TAIWDataImportFEGLDisplayOption, False)
 
@@ -667,7 +667,7 @@ Public Class TAIWDataImport
                 NQuakes.Quakes().Clear()
 
             Finally
-                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.Execute Then
+                If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                     m_strProcessMessage = "Taiwan Events processed: " & CStr(NQuakes.Quakes.Count)
                 End If
 
@@ -740,7 +740,7 @@ Public Class NRCANDataImport
         Dim strLocationAddition As String
         Dim blnAllEvents As Boolean = False
 
-        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.TAIWDataImportFEGLLookupOption, CType(0, FEGLPlaceStyles)), FEGLPlaceStyles)
+        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, CType(0, FEGLPlaceStyles)), FEGLPlaceStyles)
 
         blnLocationStyle = MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.TAIWDataImportFEGLDisplayOption, False)
 
@@ -925,7 +925,7 @@ Public Class NRCANDataImport
 
             ' The process message is set only when the loop completes; after a failure it
             ' keeps its previous value.
-            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.Execute Then
+            If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                 m_strProcessMessage = "NRCAN Events processed: " & CStr(NQuakes.Quakes.Count)
             End If
 

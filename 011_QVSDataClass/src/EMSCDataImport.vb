@@ -107,7 +107,7 @@ Public Class EMSCDataImport
         Dim iSubArea As Integer = 0
         Dim bLarge As Boolean = False
 
-        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.FEGLPlaceDetailStyle, FEGLPlaceStyles.Standard), FEGLPlaceStyles)
+        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocStyleEMSC, FEGLPlaceStyles.Standard), FEGLPlaceStyles)
         bIsWorld = CType(qvsConfig().GetParameterForID(PValues.WorldWideEventMode, bIsWorld), Boolean)
         bLarge = CType(qvsConfig.GetParameterForID(PValues.LargeQuakeMode, False), Boolean)
 
@@ -324,7 +324,7 @@ Public Class EMSCDataImport
                 Finally
                     ' This runs on failure too, and the count reported is then 0 after the
                     ' clear.
-                    If OperationMode = EnumSets.QVSOperationalMode.Full Then
+                    If OperationMode = EnumSets.QVSOperationalMode.modeQVSProg Then
                         m_strProcessMessage = "EMSC Events processed: " & NQuakes.Quakes().Count()
                     End If
 

@@ -66,7 +66,7 @@ Public Class GRNOADataImport
         Dim bSuccess As Boolean = True
 
         ' The NOA default place style is Continental. bParamValues holds LargeQuakeMode.
-        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.FEGLPlaceDetailStyleNOA, FEGLPlaceStyles.Continental), FEGLPlaceStyles)
+        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.Continental), FEGLPlaceStyles)
         bIsWorld = CType(qvsConfig().GetParameterForID(PValues.WorldWideEventMode, False), Boolean)
         bParamValues = CType(qvsConfig().GetParameterForID(PValues.LargeQuakeMode, False), Boolean)
 
@@ -244,7 +244,7 @@ Public Class GRNOADataImport
 
                     ' This is set only after a successful read, so a failed import leaves the
                     ' previous message.
-                    If OperationMode = QVSOperationalMode.Full Then
+                    If OperationMode = QVSOperationalMode.modeQVSProg Then
                         m_strProcessMessage = "NOA Events processed: " & NQuakes.Quakes().Count()
                     End If
 

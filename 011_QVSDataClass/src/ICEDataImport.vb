@@ -41,7 +41,7 @@ Public Class ICEDataImport
 
         ' C_na is passed as the default for this parameter, and the C02 starting value is
         ' always replaced by the result.
-        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.PU_As_CodeMultiPrefPriority, FEGLPlaceStyles.C_na), FEGLPlaceStyles)
+        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.C_na), FEGLPlaceStyles)
 
         ' Every call ends with FileParseSuccess False and an empty Quakes list, whatever the
         ' input file holds.

@@ -103,7 +103,7 @@ Public Class JMADataImport
         blnWriteToAssignment = False
         blnLegacyItemCodes = False
 
-        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.PU_As_CodeMultiPrefPriority, FEGLPlaceStyles.C_na), FEGLPlaceStyles)
+        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.C_na), FEGLPlaceStyles)
         blnIsInternetData = QVSConfig.GetParameterForID(PValues.DoDownloadFiles, False)
         blnLegacyItemCodes = QVSConfig.GetParameterForID(PValues.ItemCodesLegacyFormat, False)
 
@@ -514,7 +514,7 @@ Public Class JMADataImport
                 Finally
                     'This code formats the list of events processed
                     'for display on the UI version of the program;
-                    If OperationMode = QVSOperationalMode.Manual Then
+                    If OperationMode = QVSOperationalMode.modeQVSProg Then
                         ' This runs in Finally, so manual mode always gets a count, which is 0
                         ' after a failure.
                         m_strProcessMessage = "JMA (Japan) Events processed: " & NQuakes.Quakes.Count

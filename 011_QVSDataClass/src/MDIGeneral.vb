@@ -49,10 +49,10 @@ Module MDIGeneral
     Private m_eCountsArray As New EventCounts
 
     Private m_config As New QVSConfiguration.QVSConfig
-    Private m_appData As New QVSConfiguration.CommonApplicationData
+    Private m_appData As New QVSEventsHandler.CommonApplicationData
 
     Private m_support As New CDISupportClass  'Common Downloading Interface
-    Private m_opMode As QVSOperationalMode = QVSOperationalMode.System  'Refers to late data handling - must be set
+    Private m_opMode As QVSOperationalMode = QVSOperationalMode.modeQVSServ  'Refers to late data handling - must be set
     Private WithEvents classCommon As QVSCR.CommonRoutines  'Common routines
 
     Private m_intOpWarningCount As Integer = 0  'Operation warning counter
@@ -257,36 +257,36 @@ Module MDIGeneral
         DDJVars.ClearVars()
 
         'Get import path
-        If (OperationMode = QVSOperationalMode.Application) Then
+        If (OperationMode = QVSOperationalMode.modeQVSProg) Then
             strImportPath = m_config.ApplicationImportFolder
         Else
             strImportPath = m_config.SystemImportFolder
         End If
-        strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.ArchiveFilename)
+        strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.djpIncomingFileName)
         If Not My.Computer.FileSystem.DirectoryExists(strImportPath) Then
             My.Computer.FileSystem.CreateDirectory(strImportPath)
         End If
         strStoreFile = strImportPath & "\" & strOrigFileName
         ' CBool accepts "True"/"False" or numeric text and throws on anything else. This call
         ' is outside the Try, so that exception reaches the caller.
-        bIsGZ = CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.IsZipfileFlag))
+        bIsGZ = CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.djpZippedFile))
         If bIsGZ Then
-            strImportFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.ImportFilename)
+            strImportFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.djpStoreUnzipAs)
         End If
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekSubLocality)) 'Line 1
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekLocality)) 'Line 2
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekFelt)) 'Line 3
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekStatus)) 'Line 4
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekUnique)) 'Line 5
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekRevision)) 'Line 6
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekAutoID)) 'Line 7
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekStartCat)) 'Line 8
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekMiddleCat)) 'Line 9
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekEndCat)) 'Line 10
-        strTerminator = m_config.DataJobsParameter(jobKEY, DataJobParams.TerminatorRecord)
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek0)) 'Line 1
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek1)) 'Line 2
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek2)) 'Line 3
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek3)) 'Line 4
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek4)) 'Line 5
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek5)) 'Line 6
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek6)) 'Line 7
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek7)) 'Line 8
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek8)) 'Line 9
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek9)) 'Line 10
+        strTerminator = m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeekTerminator)
         ' SeekAreas is read as a URL, not a search string. For NEWZ it is a second file to
         ' fetch; for other jobs it is handed on through DDJVars.SecondaryURL.
-        strSecondaryURL = m_config.DataJobsParameter(jobKEY, DataJobParams.SeekAreas) 'Line 11
+        strSecondaryURL = m_config.DataJobsParameter(jobKEY, DataJobParams.djpSecondaryURL) 'Line 11
         strSeekval = jobKEY
         ' The message list is cleared at the start of every download, so downloadMessages only
         ' ever holds the lines from the latest call.
@@ -416,16 +416,16 @@ Module MDIGeneral
         Dim bOK As Boolean = False
         Dim bIsGZ As Boolean = False
         DDJVars.ClearVars()
-        strSource = m_config.DataJobsParameter(jobKEY, DataJobParams.DataSourceURL)
-        If (OperationMode = QVSOperationalMode.Application) Then
+        strSource = m_config.DataJobsParameter(jobKEY, DataJobParams.djpBaseURL)
+        If (OperationMode = QVSOperationalMode.modeQVSProg) Then
             strImportPath = m_config.ApplicationImportFolder
         Else
             strImportPath = m_config.SystemImportFolder
         End If
-        strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.ArchiveFilename)
+        strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.djpIncomingFileName)
         ' For seismic-region jobs the archive file name is appended to the source folder URL
         ' with "/". Otherwise DataSourceURL is used as the full file URL.
-        If CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.IsASeismicRegion)) Then
+        If CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.djpPhysicalFile)) Then
             strSourceURL = strSource & "/" & strOrigFileName
         Else
             strSourceURL = strSource
@@ -435,22 +435,22 @@ Module MDIGeneral
             My.Computer.FileSystem.CreateDirectory(strImportPath)
         End If
         strStoreFile = strImportPath & "\" & strOrigFileName
-        bIsGZ = CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.IsZipfileFlag))
+        bIsGZ = CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.djpZippedFile))
         If bIsGZ Then
-            strImportFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.ImportFilename)
+            strImportFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.djpStoreUnzipAs)
         End If
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekSubLocality)) 'Line 1
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekLocality)) 'Line 2
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekFelt)) 'Line 3
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekStatus)) 'Line 4
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekUnique)) 'Line 5
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekRevision)) 'Line 6
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekAutoID)) 'Line 7
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekStartCat)) 'Line 8
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekMiddleCat)) 'Line 9
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekEndCat)) 'Line 10
-        strTerminator = m_config.DataJobsParameter(jobKEY, DataJobParams.TerminatorRecord)
-        strSecondaryURL = m_config.DataJobsParameter(jobKEY, DataJobParams.SeekAreas) 'Line 11
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek0)) 'Line 1
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek1)) 'Line 2
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek2)) 'Line 3
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek3)) 'Line 4
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek4)) 'Line 5
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek5)) 'Line 6
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek6)) 'Line 7
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek7)) 'Line 8
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek8)) 'Line 9
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek9)) 'Line 10
+        strTerminator = m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeekTerminator)
+        strSecondaryURL = m_config.DataJobsParameter(jobKEY, DataJobParams.djpSecondaryURL) 'Line 11
         strSeekval = jobKEY
         listMessages.Clear()
         If strSourceURL.Trim > Constants.vbNullString AndAlso strStoreFile.Trim > Constants.vbNullString Then
@@ -581,16 +581,16 @@ Module MDIGeneral
         listMessages.Clear()
         DDJVars.ClearVars()
         Try
-            strSource = m_config.DataJobsParameter(jobKEY, DataJobParams.DataSourceURL) 'Link for real event files
+            strSource = m_config.DataJobsParameter(jobKEY, DataJobParams.djpBaseURL) 'Link for real event files
             If m_opMode = 1 Then
                 strImportPath = m_config.ApplicationImportFolder
             Else
                 strImportPath = m_config.SystemImportFolder
             End If
-            strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.ArchiveFilename)
+            strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.djpIncomingFileName)
             strStoreFile = strImportPath & "\" & strOrigFileName
-            strDateFormat = m_config.DataJobsParameter(jobKEY, DataJobParams.DateFormat)
-            dblOffset = Val(m_config.DataJobsParameter(jobKEY, DataJobParams.OffSet))
+            strDateFormat = m_config.DataJobsParameter(jobKEY, DataJobParams.djpDateFormat)
+            dblOffset = Val(m_config.DataJobsParameter(jobKEY, DataJobParams.djpAddDays))
             ' For NEWZ the commencing date is appended to the source and no markers or offset
             ' are used. The finishing date is ignored on this path.
             If jobKEY = "NEWZ" Then 'Special case for New Zealand
@@ -619,18 +619,18 @@ Module MDIGeneral
                 DateString.Append(strContinuation)
             End If
             strSourceURL = DateString.ToString 'Link for specific day's events
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekSubLocality))
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekLocality))
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekFelt))
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekStatus))
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekUnique))
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekRevision))
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekAutoID))
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekStartCat))
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekMiddleCat))
-            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekEndCat))
-            strTerminator = m_config.DataJobsParameter(jobKEY, DataJobParams.TerminatorRecord)
-            strSecondaryURL = m_config.DataJobsParameter(jobKEY, DataJobParams.SeekAreas) 'Line 11
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek0))
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek1))
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek2))
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek3))
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek4))
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek5))
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek6))
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek7))
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek8))
+            jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek9))
+            strTerminator = m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeekTerminator)
+            strSecondaryURL = m_config.DataJobsParameter(jobKEY, DataJobParams.djpSecondaryURL) 'Line 11
             strSeekval = jobKEY
 
             If strSourceURL.Trim > "" AndAlso strStoreFile.Trim > "" Then
@@ -730,13 +730,13 @@ Escape:
                 'Special case for Taiwan, with URL reset here!
                 sbURL.Append("http://scweb.cwb.gov.tw/Page.aspx?ItemId=26&loc=en&Date=|YRMTH|&gis=n")
                 sbURL.Replace("|YRMTH|", StartYearMonth)
-                strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.ArchiveFilename)
+                strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.djpIncomingFileName)
                 strSourceURL = sbURL.ToString
             Case Else
                 ' In this branch strSeekval holds the job's DataSourceURL, not the job key.
-                strSeekval = m_config.DataJobsParameter(jobKEY, DataJobParams.DataSourceURL)
-                strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.ArchiveFilename)
-                If CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.IsASeismicRegion)) Then
+                strSeekval = m_config.DataJobsParameter(jobKEY, DataJobParams.djpBaseURL)
+                strOrigFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.djpIncomingFileName)
+                If CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.djpPhysicalFile)) Then
                     strSourceURL = strSeekval & "/" & strOrigFileName
                 Else
                     strSourceURL = strSeekval
@@ -753,22 +753,22 @@ Escape:
             My.Computer.FileSystem.CreateDirectory(strImportPath)
         End If
         strStoreFile = strImportPath & "\" & strOrigFileName
-        bIsGZ = CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.IsZipfileFlag))
+        bIsGZ = CBool(m_config.DataJobsParameter(jobKEY, DataJobParams.djpZippedFile))
         If bIsGZ Then
-            strImportFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.ImportFilename)
+            strImportFileName = m_config.DataJobsParameter(jobKEY, DataJobParams.djpStoreUnzipAs)
         End If
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekSubLocality)) 'Line 1
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekLocality)) 'Line 2
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekFelt)) 'Line 3
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekStatus)) 'Line 4
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekUnique)) 'Line 5
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekRevision)) 'Line 6 is revision
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekAutoID)) 'Line 7 is automatic flag
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekStartCat)) 'Line 8
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekMiddleCat)) 'Line 9
-        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.SeekEndCat)) 'Line 10
-        strTerminator = m_config.DataJobsParameter(jobKEY, DataJobParams.TerminatorRecord)
-        strSecondaryURL = m_config.DataJobsParameter(jobKEY, DataJobParams.SeekAreas) 'Line 11
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek0)) 'Line 1
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek1)) 'Line 2
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek2)) 'Line 3
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek3)) 'Line 4
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek4)) 'Line 5
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek5)) 'Line 6 is revision
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek6)) 'Line 7 is automatic flag
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek7)) 'Line 8
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek8)) 'Line 9
+        jobLines.Add(m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeek9)) 'Line 10
+        strTerminator = m_config.DataJobsParameter(jobKEY, DataJobParams.djpSeekTerminator)
+        strSecondaryURL = m_config.DataJobsParameter(jobKEY, DataJobParams.djpSecondaryURL) 'Line 11
         strSeekLine = jobKEY
         listMessages.Clear()
         If strSourceURL.Trim > Constants.vbNullString AndAlso strStoreFile.Trim > Constants.vbNullString Then
@@ -986,7 +986,7 @@ Escape:
         ' that reports it.
         Try
             ' "S" marks System mode and "P" marks every other mode.
-            If OperationMode = QVSOperationalMode.System Then
+            If OperationMode = QVSOperationalMode.modeQVSServ Then
                 strOPmoded = "S"
             Else
                 strOPmoded = "P"
@@ -1082,7 +1082,7 @@ Escape:
             Fout.Close()
             ' A warning text is returned only in Application mode when errors or warnings were
             ' counted. In every other case the result is "".
-            If OperationMode = QVSOperationalMode.Application Then
+            If OperationMode = QVSOperationalMode.modeQVSProg Then
                 If ReadErrorCount > 0 Or ReadWarningCount > 0 Then
                     strWarning = "Warning: Errors/Warnings were encountered. See details in file: " & My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\QVSOutput_" & m_strJobClass & ".txt"
                 End If

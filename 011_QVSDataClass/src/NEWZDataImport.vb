@@ -54,7 +54,7 @@ Public Class NEWZDataImport
         Dim DataList As List(Of Object) = New List(Of Object)
         Dim blnProcessStores As Boolean = False
 
-        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.OPL_As_CodeMultiPrefPriority, FEGLPlaceStyles.C_na), FEGLPlaceStyles)
+        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocStyleNZ, FEGLPlaceStyles.C_na), FEGLPlaceStyles)
         blnProcessStores = QVSConfig.GetParameterForID(PValues.DoITCVS_Stores, False)
         blnLegacyItemCodes = QVSConfig.GetParameterForID(PValues.ItemCodesLegacyFormat, False)
 
@@ -190,7 +190,7 @@ Public Class NEWZDataImport
             End If
 
             strMessage = "GeoNet (NZ) Events processed: " & NQuakes.Quakes.Count
-            If OperationMode = QVSOperationalMode.Manual Then
+            If OperationMode = QVSOperationalMode.modeQVSProg Then
                 m_strProcessMessage = strMessage
             End If
 

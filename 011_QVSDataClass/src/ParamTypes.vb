@@ -120,4 +120,36 @@ Public Class ParamTypes
         End Get
     End Property
 
+    ''' <summary>
+    ''' The match-window set (1 to 5) of a data job, asked for as the job class followed by
+    ''' "APrimes". It is the provider's variance group parameter; a job whose provider has none
+    ''' gives 0, so the caller keeps its default windows.
+    ''' </summary>
+    Public Function GetParameter(ByVal ParameterName As String) As Integer
+        Dim eGroup As QVSConfiguration.EnumSets.PValues
+        Select Case ParameterName.Replace("APrimes", "")
+            Case "US30M2", "US30M4", "US07M1", "US07M2", "US07M4"
+                eGroup = QVSConfiguration.EnumSets.PValues.varUSGSVarGroup
+            Case "EMSC"
+                eGroup = QVSConfiguration.EnumSets.PValues.varEMSCVarGroup
+            Case "NEWZ"
+                eGroup = QVSConfiguration.EnumSets.PValues.varNZVarGroup
+            Case "ICE"
+                eGroup = QVSConfiguration.EnumSets.PValues.varICEVarGroup
+            Case "GRNOA"
+                eGroup = QVSConfiguration.EnumSets.PValues.varGRNOAVarGroup
+            Case "NRCAN"
+                eGroup = QVSConfiguration.EnumSets.PValues.varNRCANVarGroup
+            Case "JMA"
+                eGroup = QVSConfiguration.EnumSets.PValues.varJMAVarGroup
+            Case "BGSUK"
+                eGroup = QVSConfiguration.EnumSets.PValues.varBGSVarGroup
+            Case "GFZP"
+                eGroup = QVSConfiguration.EnumSets.PValues.varGFZVarGroup
+            Case Else
+                Return 0
+        End Select
+        Return CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(eGroup, 0)))
+    End Function
+
 End Class

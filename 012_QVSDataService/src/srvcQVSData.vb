@@ -18,7 +18,7 @@ Public Class srvcQVSData
         ' Start a thread that will perform the main task of the service.
         classEventLog.InitialiseEventLog("QVSDataService")
         ' The event log is set up first so this and every later entry has a source.
-        WriteLogEntry("The QVSDataService is starting", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1001)
+        WriteLogEntry("The QVSDataService is starting", QVSEventsHandler.QVSLogEntryType.qetInformation, 1001)
         Try
             ' We use a thread rather than a timer so that we do not 
             ' create new threads every 'tick' when it is unnecessary.
@@ -29,13 +29,13 @@ Public Class srvcQVSData
                 '   state independent of the main thread (see Pause/Continue)
                 workerThread = New Thread(AddressOf Me.ServiceWorkerMethod)
                 workerThread.Start()
-                WriteLogEntry("OnStart completed. Activated jobs are running.", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1002)
+                WriteLogEntry("OnStart completed. Activated jobs are running.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1002)
             Else
-                WriteLogEntry("OnStart completed. Activated jobs are NOT running.", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1003)
+                WriteLogEntry("OnStart completed. Activated jobs are NOT running.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1003)
                 'Nothing to do here.
             End If
         Catch ex As Exception
-            WriteLogEntry("An error occured starting the worker thread operation: " & ex.Message, QVSEventsHandler.QVSLogEntryType.ErrorEntry, 1999)
+            WriteLogEntry("An error occured starting the worker thread operation: " & ex.Message, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 1999)
             ' Runs the stop path so a worker that may have started is shut down after a start
             ' failure.
             OnStop()
@@ -45,7 +45,7 @@ Public Class srvcQVSData
 
     Protected Overrides Sub OnStop()
         ' Add code here to perform any tear-down necessary to stop your service.
-        WriteLogEntry("The QVSDataService is stopping", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1004)
+        WriteLogEntry("The QVSDataService is stopping", QVSEventsHandler.QVSLogEntryType.qetInformation, 1004)
         ' Asks the service control manager for four more seconds before it treats the stop as
         ' hung.
         RequestAdditionalTime(4000)
@@ -94,7 +94,7 @@ Public Class srvcQVSData
 
 
     Public Sub ServiceWorkerMethod()
-        Dim oDataFilesImporter As QVSDataClass.DataImportController = New QVSDataClass.DataImportController(QVSConfiguration.EnumSets.QVSOperationalMode.Standard)
+        Dim oDataFilesImporter As QVSDataClass.DataImportController = New QVSDataClass.DataImportController(QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSServ)
         Dim bExecutionException As Boolean = False
         Dim oConfig As New QVSConfiguration.QVSConfig
         Dim iMinutes As Integer = 0
@@ -112,15 +112,15 @@ Public Class srvcQVSData
         Try
             ' Read under the DebugMode key; when False the worker waits one full lapse before its
             ' first run.
-            iVerboseHolder = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.DebugMode, False)
-            WriteLogEntry("Checking verbose diagnostics flag.", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1028)
-            bVerboseDiagnostics = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.VerboseDiagnostics, False)
+            iVerboseHolder = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.zservImmediateDataLaunch, False)
+            WriteLogEntry("Checking verbose diagnostics flag.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1028)
+            bVerboseDiagnostics = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.diagsService, False)
             If bVerboseDiagnostics Then
-                WriteLogEntry("Verbose diagnostics is ON", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1101)
+                WriteLogEntry("Verbose diagnostics is ON", QVSEventsHandler.QVSLogEntryType.qetInformation, 1101)
             End If
 
 
-            iMinutes = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.DefaultDataServiceLapseInMinutes, 5)
+            iMinutes = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.zservDataLapseTime, 5)
             ' Minutes to milliseconds, e.g. 5 minutes gives 300000.
             iMilliseconds = iMinutes * 60 * 1000
             '2 hours max
@@ -131,8 +131,8 @@ Public Class srvcQVSData
             ' lapse.
             iInterlapse = (iMilliseconds \ 10)
             If bVerboseDiagnostics Then
-                WriteLogEntry("The lapse milliseconds value is: " & iMilliseconds.ToString, QVSEventsHandler.QVSLogEntryType.InformationEntry, 1101)
-                WriteLogEntry("The inter lapse milliseconds value is: " & iInterlapse.ToString, QVSEventsHandler.QVSLogEntryType.InformationEntry, 1101)
+                WriteLogEntry("The lapse milliseconds value is: " & iMilliseconds.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1101)
+                WriteLogEntry("The inter lapse milliseconds value is: " & iInterlapse.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1101)
             End If
 
         Catch ex As Exception
@@ -144,25 +144,25 @@ Public Class srvcQVSData
             ' Configuration is read only here, so changed values need a service restart.
             oConfig = Nothing
         End Try
-        WriteLogEntry("Initialising with a lapse time of " & iMinutes.ToString & " minutes", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1021)
+        WriteLogEntry("Initialising with a lapse time of " & iMinutes.ToString & " minutes", QVSEventsHandler.QVSLogEntryType.qetInformation, 1021)
         Try
             'Determine the work mode accordingly
-            WriteLogEntry("This is the standard data service. Setting the mode accordingly.", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1023)
+            WriteLogEntry("This is the standard data service. Setting the mode accordingly.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1023)
             'Start execution here       
-            WriteLogEntry("Starting the data import component.", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1022)
+            WriteLogEntry("Starting the data import component.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1022)
             oDataFilesImporter.InitialiseComponent()
             oDataFilesImporter.ServiceLapseTime = iMinutes
 
             If iVerboseHolder = False Then
-                WriteLogEntry("Sleeping for " & (iMilliseconds \ 1000 \ 60) & " minutes", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1024)
+                WriteLogEntry("Sleeping for " & (iMilliseconds \ 1000 \ 60) & " minutes", QVSEventsHandler.QVSLogEntryType.qetInformation, 1024)
                 Thread.Sleep(iMilliseconds)
-                WriteLogEntry("Waking", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1025)
+                WriteLogEntry("Waking", QVSEventsHandler.QVSLogEntryType.qetInformation, 1025)
             End If
 
 
             Do
                 'Sync
-                WriteLogEntry("Synchronising", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1026)
+                WriteLogEntry("Synchronising", QVSEventsHandler.QVSLogEntryType.qetInformation, 1026)
                 ' Minutes since UTC midnight, e.g. 14:35 gives 875, and 875 Mod 5 = 0 starts the
                 ' run. A lapse of zero makes Mod throw, which ends the worker through the outer
                 ' catch.
@@ -173,7 +173,7 @@ Public Class srvcQVSData
                     ' midnight is shorter (1435 then 0).
                     Thread.Sleep(10000)
                 Else
-                    WriteLogEntry("Running", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1027)
+                    WriteLogEntry("Running", QVSEventsHandler.QVSLogEntryType.qetInformation, 1027)
                     Exit Do
                 End If
             Loop
@@ -182,7 +182,7 @@ Public Class srvcQVSData
                     Try
                         iTicks = (Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)
                         If bVerboseDiagnostics Then
-                            WriteLogEntry("Current ticks: " & iTicks.ToString, QVSEventsHandler.QVSLogEntryType.InformationEntry, 1101)
+                            WriteLogEntry("Current ticks: " & iTicks.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1101)
                         End If
                         If iTicks Mod iMinutes = 0 Then
                             If bVerboseDiagnostics Then
@@ -190,7 +190,7 @@ Public Class srvcQVSData
                                 ' 14:35:07 gives 52507000. The largest value, 86399000, fits in an
                                 ' Integer.
                                 istartProcess = ((((Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)) * 60) + Second(Now.ToUniversalTime)) * 1000
-                                WriteLogEntry("Launch start: " & istartProcess.ToString, QVSEventsHandler.QVSLogEntryType.InformationEntry, 1102)
+                                WriteLogEntry("Launch start: " & istartProcess.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1102)
                             End If
 
                             ' The minute of day is passed so the importer can match its jobs to
@@ -199,7 +199,7 @@ Public Class srvcQVSData
 
                             If bVerboseDiagnostics Then
                                 iEndProcess = ((((Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)) * 60) + Second(Now.ToUniversalTime)) * 1000
-                                WriteLogEntry("Launch end: " & iEndProcess.ToString, QVSEventsHandler.QVSLogEntryType.InformationEntry, 1103)
+                                WriteLogEntry("Launch end: " & iEndProcess.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1103)
 
                                 If iEndProcess > istartProcess Then
                                     iCompApp = iEndProcess - istartProcess
@@ -209,12 +209,12 @@ Public Class srvcQVSData
                                     ' 86395000 and an end of 2000 gives 7000.
                                     iCompApp = (iEndProcess + 86400000) - istartProcess
                                 End If
-                                WriteLogEntry("Process time: " & iCompApp.ToString, QVSEventsHandler.QVSLogEntryType.InformationEntry, 1104)
+                                WriteLogEntry("Process time: " & iCompApp.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1104)
 
                                 If iCompApp < iMilliseconds Then
-                                    WriteLogEntry("The job selections took less than the maximum lapse interval.", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1105)
+                                    WriteLogEntry("The job selections took less than the maximum lapse interval.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1105)
                                 Else
-                                    WriteLogEntry("The job selections took longer than the lapse time. The lapse time should be increased.", QVSEventsHandler.QVSLogEntryType.InformationEntry, 1029)
+                                    WriteLogEntry("The job selections took longer than the lapse time. The lapse time should be increased.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1029)
                                 End If
                             End If
                         End If
@@ -223,16 +223,16 @@ Public Class srvcQVSData
                     Catch ex1 As Exception
                         ' Any exception sets the flag, so after this entry the loop and the worker
                         ' thread end.
-                        WriteLogEntry("Execution exception: " & ex1.Message, QVSEventsHandler.QVSLogEntryType.InformationEntry, 1098)
+                        WriteLogEntry("Execution exception: " & ex1.Message, QVSEventsHandler.QVSLogEntryType.qetInformation, 1098)
                         bExecutionException = True
                     End Try
                 Loop Until bExecutionException = True
             Catch ex2 As Exception
-                WriteLogEntry("Stop exception: " & ex2.Message, QVSEventsHandler.QVSLogEntryType.InformationEntry, 1099)
+                WriteLogEntry("Stop exception: " & ex2.Message, QVSEventsHandler.QVSLogEntryType.qetInformation, 1099)
             End Try
 
         Catch e As Exception
-            WriteLogEntry("An error occurred: " & e.Message, QVSEventsHandler.QVSLogEntryType.InformationEntry, 1999)
+            WriteLogEntry("An error occurred: " & e.Message, QVSEventsHandler.QVSLogEntryType.qetInformation, 1999)
         End Try
     End Sub
 

@@ -1,0 +1,6 @@
+''' <summary>
+''' The earthquake type that 010's FImportMsgProcess declares its two variables as; they are never
+''' used, so it has no members.
+''' </summary>
+Public Class CEquake
+End Class
