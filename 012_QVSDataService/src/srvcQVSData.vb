@@ -47,8 +47,11 @@ Public Class srvcQVSData
         ' Add code here to perform any tear-down necessary to stop your service.
         WriteLogEntry("The QVSDataService is stopping", QVSEventsHandler.QVSLogEntryType.qetInformation, 1004)
         ' Asks the service control manager for four more seconds before it treats the stop as
-        ' hung.
-        RequestAdditionalTime(4000)
+        ' hung. Mono's service host has no such request and throws NotImplementedException.
+        Try
+            RequestAdditionalTime(4000)
+        Catch ex As NotImplementedException
+        End Try
         If workerThread IsNot Nothing Then
             If workerThread.IsAlive Then
                 pause.Reset()
