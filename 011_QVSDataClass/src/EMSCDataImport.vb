@@ -107,7 +107,7 @@ Public Class EMSCDataImport
         Dim iSubArea As Integer = 0
         Dim bLarge As Boolean = False
 
-        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocStyleEMSC, FEGLPlaceStyles.Standard), FEGLPlaceStyles)
+        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocStyleEMSC, FEGLPlaceStyles.psAsIs), FEGLPlaceStyles)
         bIsWorld = CType(qvsConfig().GetParameterForID(PValues.WorldWideEventMode, bIsWorld), Boolean)
         bLarge = CType(qvsConfig.GetParameterForID(PValues.LargeQuakeMode, False), Boolean)
 

@@ -70,7 +70,7 @@ Public Class GRNOAArchiveImport
         Dim xReader As StreamReader = Nothing
         Dim strFileText As New StringBuilder("")
 
-        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.Standard), FEGLPlaceStyles)
+        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.psAsIs), FEGLPlaceStyles)
         bIsWorld = CType(qvsConfig().GetParameterForID(PValues.WorldWideEventMode, False), Boolean)
         bLarge = CType(qvsConfig.GetParameterForID(PValues.LargeQuakeMode, False), Boolean)
 

@@ -66,7 +66,7 @@ Public Class GRNOADataImport
         Dim bSuccess As Boolean = True
 
         ' The NOA default place style is Continental. bParamValues holds LargeQuakeMode.
-        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.Continental), FEGLPlaceStyles)
+        ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.psFEOnly), FEGLPlaceStyles)
         bIsWorld = CType(qvsConfig().GetParameterForID(PValues.WorldWideEventMode, False), Boolean)
         bParamValues = CType(qvsConfig().GetParameterForID(PValues.LargeQuakeMode, False), Boolean)
 

@@ -37,11 +37,11 @@ Public Class ICEDataImport
 
         Dim strSource As String = "ICE"
         Dim blnRtnFlag As Boolean = True
-        Dim PlaceStyle As FEGLPlaceStyles = FEGLPlaceStyles.C02
+        Dim PlaceStyle As FEGLPlaceStyles = FEGLPlaceStyles.psFEOnly
 
         ' C_na is passed as the default for this parameter, and the C02 starting value is
         ' always replaced by the result.
-        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.C_na), FEGLPlaceStyles)
+        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.psAsIs), FEGLPlaceStyles)
 
         ' Every call ends with FileParseSuccess False and an empty Quakes list, whatever the
         ' input file holds.

@@ -69,7 +69,7 @@ Public Class JMADataImport
         Dim strEventTime As String
         Dim strWorkFileName As String
         Dim strSource As String = "JMA"
-        Dim PlaceStyle As FEGLPlaceStyles = FEGLPlaceStyles.C02
+        Dim PlaceStyle As FEGLPlaceStyles = FEGLPlaceStyles.psFEOnly
 
         MatchedFault = New List(Of Object)
 
@@ -103,7 +103,7 @@ Public Class JMADataImport
         blnWriteToAssignment = False
         blnLegacyItemCodes = False
 
-        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.C_na), FEGLPlaceStyles)
+        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.psAsIs), FEGLPlaceStyles)
         blnIsInternetData = QVSConfig.GetParameterForID(PValues.DoDownloadFiles, False)
         blnLegacyItemCodes = QVSConfig.GetParameterForID(PValues.ItemCodesLegacyFormat, False)
 

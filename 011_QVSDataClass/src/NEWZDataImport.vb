@@ -50,11 +50,11 @@ Public Class NEWZDataImport
         Dim strMessage As String = ""
         Dim strEventTime As String = ""
         Dim strSource As String = "NEWZ"
-        Dim PlaceStyle As FEGLPlaceStyles = FEGLPlaceStyles.C_na
+        Dim PlaceStyle As FEGLPlaceStyles = FEGLPlaceStyles.psAsIs
         Dim DataList As List(Of Object) = New List(Of Object)
         Dim blnProcessStores As Boolean = False
 
-        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocStyleNZ, FEGLPlaceStyles.C_na), FEGLPlaceStyles)
+        PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocStyleNZ, FEGLPlaceStyles.psAsIs), FEGLPlaceStyles)
         blnProcessStores = QVSConfig.GetParameterForID(PValues.DoITCVS_Stores, False)
         blnLegacyItemCodes = QVSConfig.GetParameterForID(PValues.ItemCodesLegacyFormat, False)
 
