@@ -2061,9 +2061,9 @@ Public Class DataImportController
                             MDIGeneral.eCounts.Deletions = 1
                             ' A deleted event is copied to the former-values table and then
                             ' removed, both keyed by AutoID. Each SQLText fragment is completed
-                            ' with the AutoID and a closing parenthesis.
-                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stRevisionInsert, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID) & ")")
-                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stDeleteDataInQuakeDataAutoID, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID) & ")")
+                            ' with the AutoID.
+                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stRevisionInsert, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID))
+                            updateStatements.Add(MDIGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stDeleteDataInQuakeDataAutoID, MDIGeneral.CurrentJobClass) & CStr(singleEvent.Original.AutoID))
 
                         End If
                     End While

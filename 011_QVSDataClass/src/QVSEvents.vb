@@ -297,7 +297,7 @@ Public Class EQEvents
     ''' A String is looked up as a key even if it holds digits, so "3" is not position 3. A missing
     ''' key or a position out of range returns Nothing instead of throwing.
     ''' </summary>
-    Public ReadOnly Property Item(ByVal Index As Object) As EQEvent
+    Default Public ReadOnly Property Item(ByVal Index As Object) As EQEvent
         Get
             Dim strName As String = ""
             Dim intIndex As Integer = 0

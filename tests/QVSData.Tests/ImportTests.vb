@@ -1,0 +1,201 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Data.SqlServerCe
+Imports QVSConfiguration
+Imports QVSDataClass
+
+''' <summary>
+''' The jobs of 011 QVSDataClass (each provider's import, and a whole run of the data jobs) and,
+''' in ServiceTests.vb, of 012 QVSDataService. One class over both files, because 011 keeps one
+''' open connection to ConfigDB.sdf for the whole process: the databases are made once, by the
+''' config helper's ConfigTests.Databases plus the data tables and jobs these imports need.
+''' </summary>
+<Collection("QVS databases")>
+Partial Public Class ImportTests
+    Implements IClassFixture(Of ImportTests.ImportDatabases)
+
+    Public Class ImportDatabases
+        Public ReadOnly Folder As String
+        Public ReadOnly Feeds As String = Path.Combine(Path.GetTempPath(), "qvs-import-feeds")
+
+        Public Sub New()
+            Folder = New ConfigTests.Databases().Folder
+            Directory.CreateDirectory(Feeds)
+            Dim tables As New List(Of String) From {
+                "CREATE TABLE tbl_DiscardPairs(DateTimeAsString nvarchar(24) NOT NULL,PrimeEvent nvarchar(50) NOT NULL,MatchedEvent nvarchar(50) NOT NULL,AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_tbl_DiscardPairs PRIMARY KEY(DateTimeAsString,AutoID))",
+                "CREATE TABLE tbl_WaitReview(AutoID int IDENTITY(1,1) NOT NULL,ImportDate datetime NULL,Provider nvarchar(20) NOT NULL CONSTRAINT DF_tbl_WaitReview_provider  DEFAULT (''),ValuesString nvarchar(500) NOT NULL CONSTRAINT DF_tbl_WaitReview_valuesstring  DEFAULT (''),FailureReason nvarchar(100) NOT NULL CONSTRAINT DF_tbl_WaitReview_failurereason  DEFAULT (''), CONSTRAINT PK_tbl_WaitReview PRIMARY KEY (AutoID))"}
+            For Each t As String In {"tbl_JMADataQVS", "tbl_QDFormerValues", "tbl_QuakeDataDeleted"}
+                tables.Add(QVSTable(t))
+            Next
+            Exec("QDCData.sdf", tables.ToArray())
+            Dim jobs As String = "INSERT INTO DataJobs(DataClass,AddDays,BaseURL,DatedDownload,DateFormat,IncomingFileName,IncomingName,IncomingExtension,PartFormat1,PartFormat2,PartFormat3,Initialised,MasterJob,OutputFolder,PhysicalFile,SecondaryURL,Seek0,Seek1,Seek2,Seek3,Seek4,Seek5,Seek6,Seek7,Seek8,Seek9,SeekTerminator,StoreUnzipAs,Suspended,ZippedFile,ZipType,IgnoreInClassList,JobTicks) VALUES ("
+            Dim par As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
+            Exec("ConfigDB.sdf",
+                 "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'EMSC'",
+                 jobs & "'JMA',0,'http://www.jma.go.jp/en/quake/quake_local_index.html',0,'yyyy-MM-dd','jmaquakes.htm','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',0,'http://www.jma.go.jp/en/quake/','','','','','','','','','','','','',0,0,0,0,15)",
+                 par & "8900,3,'ImmediateDataLaunch','1','0','1',1,'')",
+                 par & "8910,1,'DataLapseTime','1','5','200',1,'')",
+                 par & "10050,2,'RevisionsLimiter','3.5','3','6',1,'')",
+                 par & "11930,3,'DiagsService','1','0','1',1,'')")
+        End Sub
+
+        ''' <summary>The table 010's MGeneral.CreateQVSTable makes for a provider.</summary>
+        Public Shared Function QVSTable(t As String) As String
+            Return "CREATE TABLE " & t & "(QuakeID nvarchar(50) NOT NULL,NetworkSource nvarchar(20) NOT NULL,FileSource nvarchar(20) NOT NULL,Version nvarchar(10) NOT NULL CONSTRAINT DF_" & t & "_Version  DEFAULT ('0'),DateTimeAsString nvarchar(24) NOT NULL,Latitude numeric(10, 5) NOT NULL CONSTRAINT DF_" & t & "_Latitude  DEFAULT ((0)),Longitude numeric(10, 5) NOT NULL CONSTRAINT DF_" & t & "_Longitude  DEFAULT ((0)),Magnitude numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_Magnitude  DEFAULT ((0)),MagMw numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_MagMw  DEFAULT ((0)),MagType nvarchar(20) NOT NULL CONSTRAINT DF_" & t & "_MagType  DEFAULT ('M'),Energy numeric(20, 1) NOT NULL CONSTRAINT DF_" & t & "_Energy  DEFAULT ((0)),EnergyMw numeric(20, 1) NOT NULL CONSTRAINT DF_" & t & "_EnergyMw  DEFAULT ((0)),NumReportingStations smallint NOT NULL CONSTRAINT DF_" & t & "_NumReportingStations  DEFAULT ((0)),Depth numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_Depth  DEFAULT ((0)),Location nvarchar(200) NOT NULL CONSTRAINT DF_" & t & "_Location  DEFAULT (''),SeismicRegion int NOT NULL CONSTRAINT DF_" & t & "_seismicregion  DEFAULT ((0)),SeismicArea int NOT NULL CONSTRAINT DF_" & t & "_seismicarea  DEFAULT ((0)),SeismicSubArea int NOT NULL CONSTRAINT DF_" & t & "_seismicsubarea  DEFAULT ((0)),SeismicLocality nvarchar(100) NOT NULL CONSTRAINT DF_" & t & "_seismiclocality  DEFAULT (''),FeltFlag bit NOT NULL CONSTRAINT DF_" & t & "_FeltFlag  DEFAULT ((0)),Status nchar(1) NOT NULL CONSTRAINT DF_" & t & "_Status  DEFAULT ('U'),uniqueID nvarchar(50) NOT NULL CONSTRAINT DF_" & t & "_uniqueid  DEFAULT (''),Revised bit NOT NULL CONSTRAINT DF_" & t & "_Revised  DEFAULT ((0)),AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_" & t & " PRIMARY KEY(AutoID))"
+        End Function
+
+        Public Sub Exec(FileName As String, ParamArray Statements() As String)
+            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(Folder, FileName) & ";Password='';")
+                cn.Open()
+                For Each sql As String In Statements
+                    Using cmd As New SqlCeCommand(sql, cn)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+        End Sub
+
+        Public Function Rows(Sql As String) As DataTable
+            Dim dt As New DataTable
+            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(Folder, "QDCData.sdf") & ";Password='';")
+                Using da As New SqlCeDataAdapter(Sql, cn)
+                    da.Fill(dt)
+                End Using
+            End Using
+            Return dt
+        End Function
+
+        ''' <summary>Writes a feed file and gives its file:// URL.</summary>
+        Public Function Feed(Name As String, Text As String) As String
+            File.WriteAllText(Path.Combine(Feeds, Name), Text)
+            Return New Uri(Path.Combine(Feeds, Name)).AbsoluteUri
+        End Function
+    End Class
+
+    Private ReadOnly db As ImportDatabases
+
+    Public Sub New(Fixture As ImportDatabases)
+        db = Fixture
+    End Sub
+
+    ''' <summary>A USGS GeoJSON feature, as the summary feeds give them.</summary>
+    Private Shared Function UsgsFeature(Code As String, Mag As Decimal, UnixMs As Long, Lon As Decimal, Lat As Decimal, Depth As Decimal, Place As String) As String
+        Return String.Format(Globalization.CultureInfo.InvariantCulture,
+            "{{""type"":""Feature"",""properties"":{{""mag"":{0},""place"":""{1}"",""time"":{2},""updated"":{2},""felt"":null,""status"":""reviewed"",""tsunami"":0,""net"":""us"",""code"":""{3}"",""nst"":12,""magType"":""mb"",""type"":""earthquake""}},""geometry"":{{""type"":""Point"",""coordinates"":[{4},{5},{6}]}},""id"":""us{3}""}}",
+            Mag, Place, UnixMs, Code, Lon, Lat, Depth)
+    End Function
+
+    Private Shared Function UsgsFeed(ParamArray Features() As String) As String
+        Return "{""type"":""FeatureCollection"",""features"":[" & String.Join(",", Features) & "]}"
+    End Function
+
+    ''' <summary>
+    ''' JMA's list page links each quake to a detail page on www.jma.go.jp, a name the code fixes.
+    ''' The pages are served here from loopback, as the web proxy of this process.
+    ''' </summary>
+    Private Class JmaPages
+        Implements IDisposable
+        Private ReadOnly listener As New TcpListener(IPAddress.Loopback, 0)
+        Private ReadOnly pages As Dictionary(Of String, String)
+        Private ReadOnly oldProxy As IWebProxy = WebRequest.DefaultWebProxy
+
+        Public Sub New(Pages As Dictionary(Of String, String))
+            Me.pages = Pages
+            listener.Start()
+            WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(listener.LocalEndpoint, IPEndPoint).Port.ToString())
+            Dim t As New Threading.Thread(AddressOf Serve) With {.IsBackground = True}
+            t.Start()
+        End Sub
+
+        Private Sub Serve()
+            Try
+                Do
+                    Using client As TcpClient = listener.AcceptTcpClient(), s As NetworkStream = client.GetStream()
+                        Dim reader As New StreamReader(s)
+                        Dim request As String = reader.ReadLine()
+                        Do While reader.ReadLine() <> ""
+                        Loop
+                        Dim name As String = request.Split(" "c)(1).Split("/"c).Last()
+                        Dim body As Byte() = Text.Encoding.UTF8.GetBytes(If(pages.ContainsKey(name), pages(name), ""))
+                        Dim head As Byte() = Text.Encoding.ASCII.GetBytes(If(pages.ContainsKey(name), "HTTP/1.0 200 OK", "HTTP/1.0 404 Not Found") & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                        s.Write(head, 0, head.Length)
+                        s.Write(body, 0, body.Length)
+                    End Using
+                Loop
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            WebRequest.DefaultWebProxy = oldProxy
+            listener.Stop()
+        End Sub
+    End Class
+
+    ''' <summary>The JMA list page rows and one detail page in the layout the importer reads.</summary>
+    Private Shared Function JmaList(ParamArray Pages() As String) As String
+        Dim sb As New Text.StringBuilder("<html><body>" & vbLf & "<div id=""info"">" & vbLf & "<table>" & vbLf)
+        For Each p As String In Pages
+            sb.Append("<tr><td nowrap><a href=./" & p & ">x</a></td><td>x</td><td>x</td><td>x</td><td>M4.5</td></tr>" & vbLf)
+        Next
+        Return sb.Append("</table>" & vbLf & "</div></body></html>" & vbLf).ToString()
+    End Function
+
+    Private Shared Function JmaDetail(Jst As String, Lat As String, Lon As String, Depth As String, Mag As String, Region As String) As String
+        Dim f As String = "<td><font face=""Verdana, Arial, Helvetica, sans-serif"">"
+        Return "<html><table>" & vbLf & "<tr>" & vbLf & f & "Region Name</font></td>" & vbLf & "</tr>" & vbLf & "<tr>" & vbLf &
+            f & Jst & "</font></td>" & vbLf & f & Lat & "</font></td>" & vbLf & f & Lon & "</font></td>" & vbLf &
+            f & Depth & "</font></td>" & vbLf & f & Mag & "</font></td>" & vbLf & f & Region & "</font></td>" & vbLf & "</tr>" & vbLf &
+            "<tr><td rowspan=""2"">Tokyo</td><td>Int=3,2</td></tr>" & vbLf & "</table></html>" & vbLf
+    End Function
+
+    Private Const StoredRow As String = "INSERT INTO {0} (QuakeID,NetworkSource,FileSource,Version,DateTimeAsString,Latitude,Longitude,Magnitude,MagMw,MagType,Energy,EnergyMw,NumReportingStations,Depth,Location,SeismicRegion,SeismicArea,SeismicSubArea,SeismicLocality,FeltFlag,Status,uniqueID,Revised) VALUES ('{1}','{2}','{3}','1','{4}',{5},{6},{7},{7},'mb',0,0,12,{8},'Stored place',0,0,0,'',0,'U','',0)"
+
+    <Fact>
+    Public Sub StartDownloadsWritesNewRowsARevisionAndAReview()
+        ' USGS: quake 1001 is stored at magnitude 4.0 and comes in at 4.6 (a revision, its former
+        ' values kept); 1002 and 1003 are new. JMA: the stored quake of the same ID lies 0.06 of
+        ' latitude away, outside the close window but inside the wider one, so it waits for
+        ' review; another stored JMA quake of that time is no longer in the feed and is removed.
+        Dim t0 As DateTime = DateTime.UtcNow.Date.AddHours(DateTime.UtcNow.Hour - 2)
+        Dim ms As Long = CLng((t0 - New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds)
+        Dim iso As Func(Of DateTime, String) = Function(d) d.ToString("yyyy-MM-ddTHH:mm:ss.000Z", Globalization.CultureInfo.InvariantCulture)
+        Dim jmaID As String = "JQ" & t0.ToString("yyyyMMddTHHmm") & "N01"
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS", "DELETE FROM tbl_JMADataQVS", "DELETE FROM tbl_WaitReview", "DELETE FROM tbl_QDFormerValues",
+                String.Format(StoredRow, "tbl_USGSDataQVS", "1001", "us", "usgs", iso(t0.AddMinutes(-4)), 35.2, 140.1, 4.0, 10),
+                String.Format(StoredRow, "tbl_JMADataQVS", jmaID, "jma", "jma", iso(t0), "35.56", "139.5", 4.5, 10),
+                String.Format(StoredRow, "tbl_JMADataQVS", "JQGONE", "jma", "jma", iso(t0), "30.1", "131.5", 3.5, 40))
+        Dim usgs As String = db.Feed("usgs.json", UsgsFeed(
+            UsgsFeature("1003", 5.1D, ms, -70.5D, -20.25D, 35, "Off the coast"),
+            UsgsFeature("1002", 3.2D, ms - 60000, 20.5D, 38.1D, 12, "Greece"),
+            UsgsFeature("1001", 4.6D, ms - 240000, 140.1D, 35.2D, 10, "Japan")))
+        Dim jma As String = db.Feed("jma.html", JmaList("20240105123400-01.html"))
+        db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET BaseURL = '" & usgs & "' WHERE DataClass = 'US07M1'",
+                "UPDATE DataJobs SET BaseURL = '" & jma & "', Suspended = 0 WHERE DataClass = 'JMA'")
+
+        Dim jst As String = t0.AddHours(9).ToString("HH:mm \J\S\T dd MMM yyyy", Globalization.CultureInfo.InvariantCulture)
+        Using New JmaPages(New Dictionary(Of String, String) From {{"20240105123400-01.html", JmaDetail(jst, "35.5N", "139.5E", "10 km", "4.5", "Tokyo Bay")}})
+            Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
+            controller.InitialiseComponent()
+            controller.StartDownloads(0)
+        End Using
+        db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'JMA'")
+
+        Dim rows As DataTable = db.Rows("SELECT QuakeID, Magnitude, Latitude, DateTimeAsString, Revised FROM tbl_USGSDataQVS ORDER BY QuakeID")
+        Assert.Equal({"1001", "1002", "1003"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()))
+        Assert.Equal(4.6D, CDec(rows.Rows(0)("Magnitude")))
+        Assert.True(CBool(rows.Rows(0)("Revised")))
+        Assert.Equal(-20.25D, CDec(rows.Rows(2)("Latitude")))
+        Assert.Equal(iso(t0), rows.Rows(2)("DateTimeAsString").ToString())
+        Dim former As DataTable = db.Rows("SELECT QuakeID, Magnitude FROM tbl_QDFormerValues ORDER BY QuakeID")
+        Assert.Equal({"1001", "JQGONE"}, former.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()))
+        Assert.Equal(4.0D, CDec(former.Rows(0)("Magnitude")))
+        Dim review As DataTable = db.Rows("SELECT Provider, FailureReason FROM tbl_WaitReview")
+        Assert.Equal(1, review.Rows.Count)
+        Assert.Equal("JMA", review.Rows(0)("Provider").ToString())
+        Assert.Equal("Within the parameters range but not a close match", review.Rows(0)("FailureReason").ToString())
+        Assert.Equal({jmaID}, db.Rows("SELECT QuakeID FROM tbl_JMADataQVS").Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()))
+    End Sub
+
+End Class
