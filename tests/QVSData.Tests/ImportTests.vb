@@ -33,7 +33,7 @@ Partial Public Class ImportTests
             Dim par As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
             Exec("ConfigDB.sdf",
                  "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'EMSC'",
-                 jobs & "'JMA',0,'http://www.jma.go.jp/en/quake/quake_local_index.html',0,'yyyy-MM-dd','jmaquakes.htm','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',0,'http://www.jma.go.jp/en/quake/','','','','','','','','','','','','',0,0,0,0,15)",
+                 jobs & "'JMA',0,'http://www.jma.go.jp/en/quake/quake_local_index.html',0,'yyyy-MM-dd','jmaquakes.htm','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',0,'http://www.jma.go.jp/en/quake/','','','','','','','','','','','','',1,0,0,0,15)",
                  par & "8900,3,'ImmediateDataLaunch','1','0','1',1,'')",
                  par & "8910,1,'DataLapseTime','1','5','200',1,'')",
                  par & "10050,2,'RevisionsLimiter','3.5','3','6',1,'')",
