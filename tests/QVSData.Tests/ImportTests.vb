@@ -198,4 +198,134 @@ Partial Public Class ImportTests
         Assert.Equal({jmaID}, db.Rows("SELECT QuakeID FROM tbl_JMADataQVS").Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()))
     End Sub
 
+    ''' <summary>A job holding a feed file made here, as the download leaves it for the parser.</summary>
+    Private Function Job(Name As String, Text As String, ParamArray Seeks() As String) As EQJob
+        Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSServ)
+        Dim j As New EQJob
+        File.WriteAllText(Path.Combine(db.Feeds, Name), Text)
+        j.StoreFileName = Path.Combine(db.Feeds, Name)
+        For Each s As String In Seeks
+            j.SeekString = s
+        Next
+        Return j
+    End Function
+
+    Private Shared Sub AssertQuake(Q As EQEvent, Time As String, Lat As Decimal, Lon As Decimal, Mag As Decimal, Depth As Decimal)
+        Assert.NotNull(Q)
+        Assert.Equal(Time, Q.Original.EventDateAsString)
+        Assert.Equal(Lat, Q.Original.Latitude)
+        Assert.Equal(Lon, Q.Original.Longitude)
+        Assert.Equal(Mag, Q.Original.Magnitude)
+        Assert.Equal(Depth, Q.Original.Depth)
+    End Sub
+
+    <Fact>
+    Public Sub AustralianPageIsRead()
+        Dim j As EQJob = Job("australiaonly.html", "<html><script>" & vbLf &
+            "    var resultsJson = '{success:true,total:1,records:[{""id"":""ga2024abcd"",""depth"":""10"",""distinctSta"":""12"",""eComments"":""Near Perth"",""felt"":""1"",""lat"":""-31.9"",""lon"":""115.8"",""magType"":""ML"",""ml"":""3.4"",""quakeDateTime"":""05.01.2024 11:34:00"",""review"":""FINL"",""source"":""GA"",""utcDate"":""05/01/2024"",""utcTime"":""03:34:00.12""}]}';" & vbLf & "</script></html>" & vbLf)
+        Dim import As New AUSTDataImport
+        import.ImportAustralianHTMLFile(j)
+        Assert.True(j.FileParseSuccess)
+        Assert.Equal(1, j.Quakes.Count)
+        Dim q As EQEvent = j.Quakes("AUSTGA2024ABCD")
+        AssertQuake(q, "2024-01-05T03:34:00.120Z", -31.9D, 115.8D, 3.4D, 10D)
+        Assert.Equal(12, q.Original.NumberOfStations)
+        Assert.True(q.Original.FeltFlag)
+        Assert.Equal("F", q.Original.Status)
+    End Sub
+
+    <Fact>
+    Public Sub BritishFeedIsRead()
+        Dim j As EQJob = Job("MhSeismology.xml", "<?xml version=""1.0""?><rss version=""2.0""><channel><title>BGS</title><item><title>UK Earthquake alert : M 1.5 :PERTH,PERTH AND KINROSS</title>" &
+            "<description>Origin date/time: Fri, 05 Jan 2024 03:34:00 ; Location: PERTH,PERTH AND KINROSS ; Lat/long: 56.412,-3.503 ; Depth: 7 km ; Magnitude:  1.5</description>" &
+            "<link>http://www.bgs.ac.uk/earthquakes/recent_events/20240105033400.html</link></item></channel></rss>")
+        Dim import As New BGSUKDataImport
+        import.ImportBGSXMLFile(j)
+        Assert.Equal(1, j.Quakes.Count)
+        AssertQuake(j.Quakes("GB20240105033400"), "2024-01-05T03:34:00.000Z", 56.412D, -3.503D, 1.5D, 7D)
+    End Sub
+
+    <Fact>
+    Public Sub CanadianFeedIsRead()
+        Dim j As EQJob = Job("canada.json", "[{""origin_time"":""Fri Jan 05 2024 03:34:00 GMT"",""a"":""1"",""b"":""2"",""eventid"":""20240105.0334001"",""lat"":""62.5"",""lon"":""-140.25"",""depth"":""5"",""c"":""3"",""d"":""4"",""magnitude"":""3.1"",""magnitude_type"":""ML"",""felt"":"""",""e"":""5"",""place"":""50 km W of Whitehorse, YT"",""f"":""6"",""network"":""nrcan""}]")
+        Dim import As New NRCANDataImport
+        import.ImportCanadianJSONFile(j)
+        Assert.True(j.FileParseSuccess)
+        Assert.Equal(1, j.Quakes.Count)
+        AssertQuake(j.Quakes("NRCAN20240105.0334001"), "2024-01-05T03:34:00.000Z", 62.5D, -140.25D, 3.1D, 5D)
+    End Sub
+
+    <Fact>
+    Public Sub EuropeanFeedIsRead()
+        Dim j As EQJob = Job("emsc.json", "{""type"":""FeatureCollection"",""metadata"":{""count"":1},""features"":[{""geometry"":{""type"":""Point"",""coordinates"":[22.5,38.25,-10.0]},""type"":""Feature"",""id"":""20240105_0000034"",""properties"":{""source_id"":""1584321"",""source_catalog"":""EMSC-RTS"",""lastupdate"":""2024-01-05T04:00:00.0Z"",""time"":""2024-01-05T03:34:00.5Z"",""flynn_region"":""GREECE"",""lat"":38.25,""lon"":22.5,""depth"":10.0,""evtype"":""ke"",""auth"":""NOA"",""mag"":4.2,""magtype"":""ml"",""unid"":""20240105_0000034""}}]}")
+        Dim import As New EMSCDataImport
+        import.ImportEMSCJSONDataFile(j)
+        Assert.Equal(1, j.Quakes.Count)
+        Dim q As EQEvent = j.Quakes("NOA1584321")
+        AssertQuake(q, "2024-01-05T03:34:00.500Z", 38.25D, 22.5D, 4.2D, 10D)
+        Assert.Equal("ML", q.Original.MagType)
+        Assert.True(q.Original.Revised)
+    End Sub
+
+    <Fact>
+    Public Sub PotsdamListIsRead()
+        Dim j As EQJob = Job("potsdam.html", "<html><body><div id=""eqlist""><table>" & vbLf &
+            "<tr ><th>Origin time</th><th>Mag</th><th>Lat</th><th>Lon</th><th>Depth</th><th>Status</th><th>Region</th></tr>" & vbLf &
+            "<tr ><td><a href=""event.php?id=gfz2024abcd"">2024-01-05&nbsp;03:34:00</a></td><td>5.2</td><td>12.34&deg;S</td><td>166.25&deg;E</td><td>35</td><td>A</td><td>Vanuatu Islands</td></tr>" & vbLf &
+            "<tr ><td><a href=""event.php?id=gfz2024abce"">2024-01-05&nbsp;02:10:30</a></td><td>M 4.6</td><td>36.5&deg;N</td><td>70.75&deg;W</td><td>10</td><td>M</td><td>North Atlantic Ocean</td></tr>" & vbLf &
+            "</table></div></body></html>", "<div id=""eqlist"">", "", "", "", "", "", "", "", "", "")
+        j.TerminatorString = "<tr >"
+        Dim import As New GFZPDataImport
+        import.ImportGFZPotsdamFile(j)
+        Assert.True(j.FileParseSuccess)
+        Assert.Equal(2, j.Quakes.Count)
+        AssertQuake(j.Quakes("GFZGFZ2024ABCD"), "2024-01-05T03:34:00.000Z", -12.34D, 166.25D, 5.2D, 35D)
+        AssertQuake(j.Quakes("GFZGFZ2024ABCE"), "2024-01-05T02:10:30.000Z", 36.5D, -70.75D, 4.6D, 10D)
+        Assert.Equal("M", j.Quakes("GFZGFZ2024ABCE").Original.Status)
+        Assert.Equal("2024-01-05T02:10:30.000Z", j.EarliestFileDate)
+    End Sub
+
+    <Fact>
+    Public Sub GreekFeedIsRead()
+        Dim j As EQJob = Job("revised_events_24h.xml", "<?xml version=""1.0""?><rss version=""2.0"" xmlns:geo=""http://www.w3.org/2003/01/geo/wgs84_pos#""><channel><title>NOA</title><item>" &
+            "<id>noa2024abc</id><title>ML 3.2, 10 km SW of Athens</title><pubDate>05/01/2024 03:34:00</pubDate><description>2024/01/05 03:34:00 ML 3.2</description>" &
+            "<geo:lat>37.9</geo:lat><geo:long>23.65</geo:long><eqdepth>12</eqdepth><mag>3.2 ML</mag></item></channel></rss>")
+        Dim import As New GRNOADataImport
+        import.ImportNOAXMLFile(j)
+        Assert.Equal(1, j.Quakes.Count)
+        Dim q As EQEvent = j.Quakes("BBNETNOA2024ABC")
+        AssertQuake(q, "2024-01-05T03:34:00.000Z", 37.9D, 23.65D, 3.2D, 12D)
+        Assert.Equal("10 km SW of Athens", q.Original.Location)
+    End Sub
+
+    <Fact>
+    Public Sub TaiwanPageIsRead()
+        Dim j As EQJob = Job("taiwan.html", "<html><table><tr><th>No.</th><th>Time</th><th>Longitude</th><th>Latitude</th><th>Magnitude</th><th>Depth</th><th>Location</th></tr>" & vbLf &
+            "<tr><td><a href='?ItemId=51&loc=en&fileString=2024010511340012&gis=n'>113001</a></td><td class=""c"">2024-01-05 11:34:00</td><td class=""c"">121.55</td><td class=""c"">24.1</td><td class=""c"">4.8</td><td class=""c"">15.2</td><td class=""c"">Hualien County, 20 km E</td></tr>" & vbLf &
+            "</table></html>", ">Location</th>")
+        Dim import As New TAIWDataImport
+        import.ImportTaiwanData(j)
+        Assert.True(j.FileParseSuccess)
+        Assert.Equal(1, j.Quakes.Count)
+        AssertQuake(j.Quakes("TAIWTW2024010511340012"), "2024-01-05T03:34:00.000Z", 24.1D, 121.55D, 4.8D, 15.2D)
+    End Sub
+
+    <Fact>
+    Public Sub NewZealandFeedIsRead()
+        Dim j As EQJob = Job("nzquakes.csv", "publicid,eventtype,origintime,modificationtime,longitude,latitude,magnitude,depth,magnitudetype,depthtype,evaluationmethod,evaluationstatus,evaluationmode,earthmodel,usedphasecount,usedstationcount" & vbLf &
+            "2024p012345,earthquake,2024-01-05T03:34:00.123Z,2024-01-07T03:34:00.000Z,174.75,-41.3,4.1,22.5,MLv,,LOCSAT,confirmed,manual,iasp91,40,25" & vbLf)
+        File.WriteAllText(Path.Combine(db.Feeds, "felt.json"), "{""type"":""FeatureCollection"",""features"":[{""type"":""Feature"",""properties"":{""publicID"":""2024p012345"",""intensity"":""weak""}}]}")
+        j.SecondStoreFileName = Path.Combine(db.Feeds, "felt.json")
+        Dim import As New NEWZDataImport
+        import.ImportGeoNetCSVFile(j)
+        Assert.True(j.FileParseSuccess)
+        Assert.Equal(1, j.Quakes.Count)
+        Dim q As EQEvent = j.Quakes("NEWZ2024P012345")
+        AssertQuake(q, "2024-01-05T03:34:00.123Z", -41.3D, 174.75D, 4.1D, 22.5D)
+        Assert.Equal("MLV", q.Original.MagType)
+        Assert.Equal("C", q.Original.Status)
+        Assert.Equal(25, q.Original.NumberOfStations)
+        Assert.True(q.Original.Revised)
+    End Sub
+
 End Class

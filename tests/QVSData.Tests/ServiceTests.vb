@@ -11,10 +11,10 @@ Partial Public Class ImportTests
     ''' <summary>Reaches the service's OnStart and OnStop, as the service host does.</summary>
     Private Class HostedService
         Inherits QVSDataService.srvcQVSData
-        Public Sub Start()
+        Public Sub StartService()
             OnStart(New String() {})
         End Sub
-        Public Sub [Stop]()
+        Public Sub StopService()
             OnStop()
         End Sub
     End Class
@@ -32,14 +32,14 @@ Partial Public Class ImportTests
         If File.Exists(log) Then File.Delete(log)
 
         Dim service As New HostedService()
-        service.Start()
+        service.StartService()
         Dim rows As DataTable = Nothing
         For i As Integer = 1 To 60
             Thread.Sleep(1000)
             rows = db.Rows("SELECT QuakeID FROM tbl_USGSDataQVS ORDER BY QuakeID")
             If rows.Rows.Count = 2 Then Exit For
         Next
-        service.Stop()
+        service.StopService()
 
         Assert.Equal({"2001", "2002"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()))
         Dim lines As String = File.ReadAllText(log)
