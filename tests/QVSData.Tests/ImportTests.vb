@@ -198,6 +198,40 @@ Partial Public Class ImportTests
         Assert.Equal({jmaID}, db.Rows("SELECT QuakeID FROM tbl_JMADataQVS").Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()))
     End Sub
 
+    <Fact>
+    Public Sub AJobsVarianceGroupSetsItsMatchWindows()
+        ' JMA's variance group 2 (parameter JMAVarGroup) widens the close window to 0.2 of
+        ' latitude, so the quake 0.06 away, which waits for review under the default windows, is
+        ' now the same quake, revised in place.
+        Dim t0 As DateTime = DateTime.UtcNow.Date.AddHours(DateTime.UtcNow.Hour - 3)
+        Dim jmaID As String = "JQ" & t0.ToString("yyyyMMddTHHmm") & "N01"
+        Dim par As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
+        Dim group As String() = {"10958,1,'JMAVarGroup','2'", "10300,2,'LatVarInnerGrp2','0.2'", "10310,2,'LatVarOuterGrp2','0.3'", "10320,2,'LonVarInnerGrp2','0.2'", "10330,2,'LonVarOuterGrp2','0.3'",
+            "10340,2,'MagVarInnerGrp2','0.2'", "10350,2,'MagVarOuterGrp2','0.3'", "10360,1,'DepthVarInnerGrp2','50'", "10370,1,'DepthVarOuterGrp2','150'", "10380,1,'TimeVarInnerGrp2','120'", "10390,1,'TimeVarOuterGrp2','300'"}
+        db.Exec("ConfigDB.sdf", group.Select(Function(g) par & g & ",'0','9',0,'')").Concat({
+                "UPDATE DataJobs SET BaseURL = '" & db.Feed("jma-group.html", JmaList("20240106000000-02.html")) & "', Suspended = 0 WHERE DataClass = 'JMA'",
+                "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'US07M1'"}).ToArray())
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_JMADataQVS", "DELETE FROM tbl_WaitReview",
+                String.Format(StoredRow, "tbl_JMADataQVS", jmaID, "jma", "jma", t0.ToString("yyyy-MM-ddTHH:mm:ss.000Z"), "35.56", "139.5", 4.5, 10))
+        Dim jst As String = t0.AddHours(9).ToString("HH:mm \J\S\T dd MMM yyyy", Globalization.CultureInfo.InvariantCulture)
+        Try
+            Using New JmaPages(New Dictionary(Of String, String) From {{"20240106000000-02.html", JmaDetail(jst, "35.5N", "139.5E", "10 km", "4.5", "Tokyo Bay")}})
+                Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
+                controller.InitialiseComponent()
+                controller.StartDownloads(0)
+            End Using
+        Finally
+            db.Exec("ConfigDB.sdf", "DELETE FROM ParameterValues WHERE ParameterID = 10958 OR ParameterID BETWEEN 10300 AND 10390",
+                    "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'JMA'", "UPDATE DataJobs SET Suspended = 0 WHERE DataClass = 'US07M1'")
+        End Try
+
+        Assert.Equal(0, db.Rows("SELECT * FROM tbl_WaitReview").Rows.Count)
+        Dim stored As DataTable = db.Rows("SELECT QuakeID, Latitude, Revised FROM tbl_JMADataQVS")
+        Assert.Equal(1, stored.Rows.Count)
+        Assert.Equal(35.5D, CDec(stored.Rows(0)("Latitude")))
+        Assert.True(CBool(stored.Rows(0)("Revised")))
+    End Sub
+
     ''' <summary>A job holding a feed file made here, as the download leaves it for the parser.</summary>
     Private Function Job(Name As String, Text As String, ParamArray Seeks() As String) As EQJob
         Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSServ)
