@@ -113,7 +113,7 @@ Public Class srvcQVSData
         Dim bVerboseDiagnostics As Boolean = False
 
         Try
-            ' Read under the DebugMode key; when False the worker waits one full lapse before its
+            ' The ImmediateDataLaunch parameter; when False the worker waits one full lapse before its
             ' first run.
             iVerboseHolder = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.zservImmediateDataLaunch, False)
             WriteLogEntry("Checking verbose diagnostics flag.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1028)
