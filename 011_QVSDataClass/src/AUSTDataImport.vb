@@ -433,7 +433,7 @@ Public Class AUSTDataImport
 
                     strErrorMsg = "GeoScience (Aust) Events processed: " & NQuakes.Quakes.Count
 
-                    ' The message is set only in ui mode.
+                    ' The message is set only in program mode.
                     If OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
                         m_strProcessMessage = strErrorMsg
                     End If

@@ -16,7 +16,7 @@ Public Class USGSDataImport
     Private m_strProcessMessage As String
 
     ''' <summary>
-    ''' Stays empty until an import finishes while OperationMode is Execute.
+    ''' Stays empty until an import finishes while OperationMode is the program's mode.
     ''' </summary>
     Public ReadOnly Property ProcessMessage() As String
         Get

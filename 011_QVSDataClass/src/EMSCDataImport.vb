@@ -8,7 +8,7 @@ Imports MireZa
 
 ''' <summary>
 ''' Imports EMSC GeoJSON event rows into an EQJob. ProcessMessage is filled only when
-''' OperationMode is Full.
+''' OperationMode is the program's mode.
 ''' </summary>
 Public Class EMSCDataImport
 
