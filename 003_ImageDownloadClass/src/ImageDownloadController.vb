@@ -91,7 +91,7 @@ Public Class ImageDownloadController
 
 
         Catch exCon As Exception
-            classEventLog.WriteLogEntry(exCon.Message & " src: " & exCon.Source, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 76)
+            classEventLog.WriteLogEntry(exCon.Message & " src: " & exCon.Source, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 76)
             bResult = False
         End Try
 
@@ -122,7 +122,7 @@ Public Class ImageDownloadController
                 End If
 
             Catch exImG As Exception
-                classEventLog.WriteLogEntry(exImG.Message & " src: " & exImG.Source, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 2001)
+                classEventLog.WriteLogEntry(exImG.Message & " src: " & exImG.Source, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 2001)
             End Try
 
         End If
@@ -295,7 +295,7 @@ Public Class ImageDownloadController
             End If
 
         Catch exGIF As Exception
-            classEventLog.WriteLogEntry(exGIF.Message & " src: " & exGIF.Source, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 2001)
+            classEventLog.WriteLogEntry(exGIF.Message & " src: " & exGIF.Source, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 2001)
             bResult = False
         End Try
 
@@ -391,9 +391,9 @@ Public Class ImageDownloadController
                 bResult = DownloadDataFile(rec.baseURL, scrapeFile)
 
                 If Not bResult Then
-                    classEventLog.WriteLogEntry("Scrape file download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 363)
+                    classEventLog.WriteLogEntry("Scrape file download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 363)
                 Else
-                    classEventLog.WriteLogEntry("Collected the scrape file download", QVSEventsHandler.QVSLogEntryType.Debug, 365)
+                    classEventLog.WriteLogEntry("Collected the scrape file download", QVSEventsHandler.QVSLogEntryType.qetMessageOnly, 365)
                 End If
 
                 'if the page was downloaded, then look for the scrape tag
@@ -442,7 +442,7 @@ Public Class ImageDownloadController
                     'grab the map image file
                     bResult = DownloadDataFile(mapPath, strOutputPath)
                     ' A failed map download is logged but does not stop the graph download.
-                    If Not bResult Then classEventLog.WriteLogEntry("Map Image download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 398)
+                    If Not bResult Then classEventLog.WriteLogEntry("Map Image download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 398)
 
                     'now do the same for the graph files
                     aryFileSplit = strElementLine2.Split("=")
@@ -457,12 +457,12 @@ Public Class ImageDownloadController
 
                     'grab the graph image file
                     bResult = DownloadDataFile(mapPath, strOutputPath)
-                    If Not bResult Then classEventLog.WriteLogEntry("Graph Image download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 412)
+                    If Not bResult Then classEventLog.WriteLogEntry("Graph Image download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 412)
                 End If
             End If
 
         Catch exSS As Exception
-            classEventLog.WriteLogEntry(exSS.Message & " src: " & exSS.Source, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 2001)
+            classEventLog.WriteLogEntry(exSS.Message & " src: " & exSS.Source, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 2001)
         End Try
 
     End Sub
@@ -498,8 +498,8 @@ Public Class ImageDownloadController
         bResult = DownloadDataFile(rec.collectionURL, rec.downloadTarget)
 
         If Not bResult Then
-            classEventLog.WriteLogEntry(rec.imgClass & " - Image download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 532)
-            classEventLog.WriteLogEntry("    URL: = " & rec.collectionURL & " Target:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 532)
+            classEventLog.WriteLogEntry(rec.imgClass & " - Image download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 532)
+            classEventLog.WriteLogEntry("    URL: = " & rec.collectionURL & " Target:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 532)
         Else
 
             'Otherwise content collected - announce success
@@ -516,7 +516,7 @@ Public Class ImageDownloadController
                         ' overwrites any existing file.
                         My.Computer.FileSystem.CopyFile(rec.downloadTarget, rec.copyFolder & "\" & NameFromPathAndFilename(rec.downloadTarget, False), True)
                     Catch exCP As Exception
-                        classEventLog.WriteLogEntry("Secondary copy of file failed: " & exCP.Message, QVSEventsHandler.QVSLogEntryType.ErrorInstance, 2011)
+                        classEventLog.WriteLogEntry("Secondary copy of file failed: " & exCP.Message, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 2011)
                     End Try
                 End If
             End If

@@ -10,10 +10,6 @@ Module MIDGeneral
     '*General routines page for WidImages
     '**************************************
 
-    'Some externals to allow file downloading
-    Private Declare Auto Function URLDownloadToFile Lib "urlmon" (ByVal pCaller As IntPtr, ByVal szURL As String, ByVal szFileName As String, ByVal dwReserved As Integer, ByVal lpfnCB As IntPtr) As Integer
-    Private Declare Function DeleteUrlCacheEntry Lib "Wininet.dll" Alias "DeleteUrlCacheEntryA" (ByVal lpszUrlName As String) As Long
-
     'Module variables
     Private m_strLastError As String = ""
 

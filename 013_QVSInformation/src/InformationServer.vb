@@ -6,13 +6,8 @@ Imports System.Runtime.InteropServices
 Public Class InformationServer
 
 #Region "Class Level Variables"
-    Private classCommon As New QVSCR.CommonRoutines(QVSConfiguration.EnumSets.QVSOperationalMode.Windows)
+    Private classCommon As New QVSCR.CommonRoutines(QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg)
     Private classEventLog As New QVSEventsHandler.QVSEventsHandler
-    Private Declare Auto Function URLDownloadToFile Lib "urlmon" (ByVal pCaller As IntPtr, ByVal szURL As String, _
-                                                         ByVal szFileName As String, ByVal dwReserved As Integer, _
-                                                         ByVal lpfnCB As IntPtr) As Integer
-    Private Declare Function DeleteUrlCacheEntry Lib "Wininet.dll" _
-                                        Alias "DeleteUrlCacheEntryA" (ByVal lpszUrlName As String) As Long
     Private WithEvents cMail As QVSConfiguration.CQVSSendMail
     Private Enum dateStampEnum
         dsFromMain = 0
@@ -53,7 +48,7 @@ Public Class InformationServer
     Private m_ndecHighestMagVaue As Decimal = 0D
     Private m_ndecLowestMagValue As Decimal = 100D
     Private m_ndecWorkingMagitude As Decimal = 0D
-    Private m_period As QVSConfiguration.EnumSets.MagProfileReportPeriods = QVSConfiguration.EnumSets.MagProfileReportPeriods.eWeekly
+    Private m_period As QVSConfiguration.EnumSets.MagProfileReportPeriods = QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek
     Private m_strFinishDateAsString As String = ""
     Private m_strProvider As String = "US07M1"
     Private m_strStartDateAsString As String = ""
@@ -73,7 +68,7 @@ Public Class InformationServer
         m_ndecHighestMagVaue = 0
         m_ndecLowestMagValue = 100
         m_ndecWorkingMagitude = 0
-        m_period = QVSConfiguration.EnumSets.MagProfileReportPeriods.eWeekly
+        m_period = QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek
         m_strFinishDateAsString = ""
         m_strProvider = "US07M1"
         m_strStartDateAsString = ""
@@ -207,7 +202,7 @@ Public Class InformationServer
         Dim magValueStart As Decimal = Me.m_ndecWorkingMagitude
         Dim magValueEnd As Decimal = magValueStart + 1
         Dim loopCount As Integer = 1
-        Dim errCode As QVSConfiguration.EnumSets.ErrorCode = QVSConfiguration.EnumSets.ErrorCode.e_NullString
+        Dim errCode As QVSConfiguration.EnumSets.ErrorCode = QVSConfiguration.EnumSets.ErrorCode.ecGeneralFailure
         Dim dateStart As Date = Nothing
         Dim dateFinish As Date = Nothing
         Dim PeriodStart As Date = Nothing
@@ -249,11 +244,11 @@ Public Class InformationServer
                 ' Weekly with 52 periods starts 364 days back. Each pass moves both ends on by
                 ' 7 days, so every slot covers the previous 52 weeks.
                 Select Case m_period
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eAnnually : PeriodStart = dateStart.AddYears(-1)
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eBiWeekly : PeriodStart = dateStart.AddDays(-28 * m_intNumOfPeriods)
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eMonthly : PeriodStart = dateStart.AddMonths(-1 * m_intNumOfPeriods)
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eWeekly : PeriodStart = dateStart.AddDays(-7 * m_intNumOfPeriods)
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eYearly : PeriodStart = dateStart.AddYears(-1 * m_intNumOfPeriods)
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpDay : PeriodStart = dateStart.AddYears(-1)
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpLunarMonth : PeriodStart = dateStart.AddDays(-28 * m_intNumOfPeriods)
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpMonth : PeriodStart = dateStart.AddMonths(-1 * m_intNumOfPeriods)
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek : PeriodStart = dateStart.AddDays(-7 * m_intNumOfPeriods)
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpYear : PeriodStart = dateStart.AddYears(-1 * m_intNumOfPeriods)
                 End Select
             End If
 
@@ -423,11 +418,11 @@ Public Class InformationServer
                 If CustomDuration = False Then
 
                     Select Case m_period
-                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eAnnually : PeriodStart = PeriodStart.AddDays(1)
-                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eBiWeekly : PeriodStart = PeriodStart.AddDays(28)
-                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eMonthly : PeriodStart = PeriodStart.AddMonths(1)
-                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eWeekly : PeriodStart = PeriodStart.AddDays(7)
-                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eYearly : PeriodStart = PeriodStart.AddYears(1)
+                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpDay : PeriodStart = PeriodStart.AddDays(1)
+                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpLunarMonth : PeriodStart = PeriodStart.AddDays(28)
+                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpMonth : PeriodStart = PeriodStart.AddMonths(1)
+                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek : PeriodStart = PeriodStart.AddDays(7)
+                        Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpYear : PeriodStart = PeriodStart.AddYears(1)
                     End Select
 
                 End If
@@ -488,14 +483,14 @@ Public Class InformationServer
 
             Select Case m_period
 
-                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eAnnually
+                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpDay
                     periodCounter = returnDate.DayOfYear
                     ' Annual mode makes one slot per day, 365 or 366 of them. Labels are the
                     ' year plus a three-digit day of year, except the first, which is the full
                     ' date.
                     numberOfPeriods = DateDiff(DateInterval.Day, DateValue(m_strStartDateAsString), DateValue(m_strFinishDateAsString), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
-                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eBiWeekly
+                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpLunarMonth
                     dayCounter = returnDate.DayOfYear
                     ' 28-day periods are numbered by ceiling(day of year / 28). Day 40 gives
                     ' period 2 and a first slot 56 days after 1 January. Days 365 and 366 give
@@ -510,7 +505,7 @@ Public Class InformationServer
                     ' slots.
                     numberOfPeriods = CInt(Math.Ceiling(DateDiff(DateInterval.Day, DateValue(m_strStartDateAsString), DateValue(m_strFinishDateAsString), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) / 28))
 
-                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eMonthly
+                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpMonth
                     periodCounter = Month(returnDate)
                     ' Moves to the first day of the month after the start date's month. A
                     ' start in March gives 1 April; a start in December gives 1 January of the
@@ -518,7 +513,7 @@ Public Class InformationServer
                     returnDate = DateSerial(Year(returnDate), 1, 1).AddMonths((periodCounter))
                     numberOfPeriods = DateDiff(DateInterval.Month, DateValue(m_strStartDateAsString), DateValue(m_strFinishDateAsString), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
-                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eWeekly
+                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek
                     ' The week number counts weeks from 1 January with Saturday as the first
                     ' day. Above 52, the slot start falls back to 1 January of that year.
                     periodCounter = DateDiff(DateInterval.WeekOfYear, DateSerial(Year(returnDate), 1, 1), returnDate, FirstDayOfWeek.Saturday, FirstWeekOfYear.Jan1)
@@ -527,7 +522,7 @@ Public Class InformationServer
                     ' Capped so a one-year range never yields more than 52 weekly slots.
                     If numberOfPeriods > 52 Then numberOfPeriods = 52
 
-                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eYearly
+                Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpYear
                     returnDate = DateSerial(Year(returnDate), 1, 1)
                     periodCounter = 1
                     ' DateDiff in years over a one-year range gives 1, so yearly mode yields
@@ -549,7 +544,7 @@ Public Class InformationServer
 
                 'what is the period?
                 Select Case m_period
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eAnnually
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpDay
 
                         dateString = Year(returnDate).ToString() & "-" & Format(periodCounter, "000")
                         If isFirstIteration Then
@@ -561,7 +556,7 @@ Public Class InformationServer
                         returnDate = returnDate.AddDays(1)
                         periodCounter = returnDate.DayOfYear
 
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eBiWeekly
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpLunarMonth
                         dateString = Year(returnDate).ToString() & "-" & Format(periodCounter, "00")
                         rtnList.Add(New QVSConfiguration.CfgLists.TT2Dec(dateString, returnDate.ToString("yyyy-MM-dd"), 0D, 0D))
 
@@ -570,21 +565,21 @@ Public Class InformationServer
                         periodCounter = CInt(Math.Ceiling(dayCounter / 28))
                         If periodCounter > 13 Then returnDate = DateSerial(Year(returnDate), 1, 1)
 
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eMonthly
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpMonth
                         dateString = Year(returnDate).ToString() & "-" & Format(periodCounter, "00")
                         rtnList.Add(New QVSConfiguration.CfgLists.TT2Dec(dateString, returnDate.ToString("yyyy-MM-dd"), 0D, 0D))
 
                         returnDate = returnDate.AddMonths(1)
                         periodCounter = returnDate.DayOfYear
 
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eWeekly
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek
                         dateString = Year(returnDate).ToString() & "-" & Format(periodCounter, "00")
                         rtnList.Add(New QVSConfiguration.CfgLists.TT2Dec(dateString, returnDate.ToString("yyyy-MM-dd"), 0D, 0D))
 
                         returnDate = returnDate.AddDays(7)
                         periodCounter = DateDiff(DateInterval.WeekOfYear, DateSerial(Year(returnDate), 1, 1), returnDate, FirstDayOfWeek.Saturday, FirstWeekOfYear.Jan1)
 
-                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.eYearly
+                    Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpYear
                         dateString = Format(Year(returnDate), "0000")
                         rtnList.Add(New QVSConfiguration.CfgLists.TT2Dec(dateString, returnDate.ToString("yyyy-MM-dd"), 0D, 0D))
 

@@ -8,25 +8,10 @@ Imports System.Runtime.InteropServices
 
 Module QVSIGeneralModule
 
-   ''' <summary>
-   ''' VBByRefStr marshals the VB strings by reference, as the urlmon signature expects.
-   ''' </summary>
-   <DllImport("urlmon", CharSet:=CharSet.Auto, SetLastError:=True)> _
-    Private Function URLDownloadToFile(ByVal pCaller As IntPtr, <MarshalAs(UnmanagedType.VBByRefStr)> _
-                                  ByRef szURL As String, _
-                                  <MarshalAs(UnmanagedType.VBByRefStr)> _
-                                  ByRef szFileName As String, _
-                                  ByVal dwReserved As Integer, _
-                                  ByVal lpfnCB As IntPtr) As Integer
-
-    End Function
-
-    Private Declare Function DeleteUrlCacheEntry Lib "Wininet.dll" Alias "DeleteUrlCacheEntryA" (ByVal lpszUrlName As String) As Long
-
     ''' <summary>
     ''' Module-level instances are shared by every caller in the process.
     ''' </summary>
-    Dim classCommon As New CommonRoutines(QVSOperationalMode.CDIData)       'Classes used by this module
+    Dim classCommon As New CommonRoutines(QVSOperationalMode.modeQVSProg)       'Classes used by this module
     Dim classEventLog As New QVSEventsHandler.QVSEventsHandler
     Dim m_qee As New EventEngine
     Dim cMap As New MapRoutines
@@ -136,7 +121,7 @@ Module QVSIGeneralModule
             ' Blank or whitespace-only values count as unset. Setting "" therefore makes the next
             ' read reload the configured or default base.
             If m_strEMSCEventWebBase.Trim = "" Then
-                m_strEMSCEventWebBase = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.UP_EMSCEventWebBase, "http://www.emsc-csem.org/Earthquake/earthquake.php?id=")
+                m_strEMSCEventWebBase = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.baseEMSC, "http://www.emsc-csem.org/Earthquake/earthquake.php?id=")
             End If
             Return m_strEMSCEventWebBase
         End Get
@@ -150,7 +135,7 @@ Module QVSIGeneralModule
             ' Blank or whitespace-only values count as unset, and the next read reloads from
             ' configuration.
             If m_strUSGSEventWebBase.Trim = "" Then
-                m_strUSGSEventWebBase = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.UP_USGSEventWebBase, "http://earthquake.usgs.gov/earthquakes/eventpage/")
+                m_strUSGSEventWebBase = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.baseUSGS, "http://earthquake.usgs.gov/earthquakes/eventpage/")
             End If
             Return m_strUSGSEventWebBase
         End Get
@@ -178,14 +163,14 @@ Module QVSIGeneralModule
             If m_strUSGSEventsFile.Trim = "" Then
                 If Not m_bInitialUSGSFile Then
                     If cdiJobsList.Contains("US1HM4") Then
-                        m_strUSGSEventsFile = Config.DataJobsParameter("US1HM4", EnumSets.DataJobParams.InputURL)
+                        m_strUSGSEventsFile = Config.DataJobsParameter("US1HM4", EnumSets.DataJobParams.djpBaseURL)
                         If m_strUSGSEventsFile = "" Then m_strUSGSEventsFile = dlURL1Hour
                     Else
                         m_strUSGSEventsFile = dlURL1Hour
                     End If
                 Else
                     If cdiJobsList.Contains("US1DM4") Then
-                        m_strUSGSEventsFile = Config.DataJobsParameter("US1DM4", EnumSets.DataJobParams.InputURL)
+                        m_strUSGSEventsFile = Config.DataJobsParameter("US1DM4", EnumSets.DataJobParams.djpBaseURL)
                         If m_strUSGSEventsFile = "" Then m_strUSGSEventsFile = dlURL1Day
                     Else
                         m_strUSGSEventsFile = dlURL1Day
@@ -239,7 +224,7 @@ Module QVSIGeneralModule
             If m_bOpModeCombined Then
                 bUseUSGSEvents = True
             Else
-                bUseUSGSEvents = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.DP_UseUSGSEvents, False)
+                bUseUSGSEvents = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.blogUSGSOpMode, False)
             End If
             Return bUseUSGSEvents
         End Get
@@ -255,7 +240,7 @@ Module QVSIGeneralModule
             If m_bOpModeCombined Then
                 bUseEMSCEvents = True
             Else
-                bUseEMSCEvents = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.DP_UseEMSCEvents, False)
+                bUseEMSCEvents = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.blogEMSCOpMode, False)
             End If
             Return bUseEMSCEvents
         End Get
@@ -275,20 +260,20 @@ Module QVSIGeneralModule
         Try
             ' Get a file handle to output file if it exists
             If My.Computer.FileSystem.FileExists(fileName) Then
-                If m_bVerbose Then WriteLogEntry("Download file exists - deleting", QVSLogEntryType.Information, 7001)
+                If m_bVerbose Then WriteLogEntry("Download file exists - deleting", QVSLogEntryType.qetInformation, 7001)
                 My.Computer.FileSystem.DeleteFile(fileName)
             End If
             ' Clearing the WinINet cache entry makes URLDownloadToFile fetch a fresh copy instead
             ' of a cached feed.
             DeleteUrlCacheEntry(WebName)
             ret = URLDownloadToFile(IntPtr.Zero, WebName, fileName, 0, IntPtr.Zero)
-            If m_bVerbose Then WriteLogEntry("File download return code: " & ret.ToString, QVSLogEntryType.Information, 7002)
+            If m_bVerbose Then WriteLogEntry("File download return code: " & ret.ToString, QVSLogEntryType.qetInformation, 7002)
             ' URLDownloadToFile returns 0 (S_OK) on success, and any other HRESULT counts as
             ' failure.
             If ret <> 0 Then
                 DownloadDataFile = False
             End If
-            If m_bVerbose Then WriteLogEntry("Return value = " & DownloadDataFile.ToString, QVSLogEntryType.Information, 7003)
+            If m_bVerbose Then WriteLogEntry("Return value = " & DownloadDataFile.ToString, QVSLogEntryType.qetInformation, 7003)
         Catch ex As Exception
         End Try
 
