@@ -30,11 +30,12 @@ Partial Public Class QVSConfig
             'If its a valid string, then do this....
             If ImageClass.Trim > "" Then
                 'SQL
-                sbdIndata.Append("SELECT BaseURL,StartHour,EndHour,SourceFile,LapseTime,AdvDelay,SrcTimeOffset,TargTimeOffset,")
+                sbdIndata.Append("SELECT BaseURL,StartHour,EndHour,SourceFile,LapseTime,AdvDelay,TimeOffset,TargTimeOffset,")
                 sbdIndata.Append("dayMode,dayOrInterval,Initialised,OutputFolder,CopyFolder,Prefix,Prefix2,Suffix,")
                 sbdIndata.Append("ScrapeImages,SecondaryURL,ScrapeSeek1,ScrapeSeek2,ScrapeSeek3,ScrapeSeek4,ScrapeType,")
                 sbdIndata.Append("Suspended,TempScrapeFile,URLContainsFile,URLScrapeNeeded,UseSrcDates,DatedFile,DatedFolder,")
                 sbdIndata.Append("UseTargetDates,DatedTargetFile,DatedTargetFolder,")
+                sbdIndata.Append("seismoImage,imageProvider,seisStation,seisNetwork,seisLocation,seisChannel,seisDaysBehind,seisImgHeight,seisImgWidth,")
                 sbdIndata.Append("ImageClass FROM ImageJobs " & _
                                  "WHERE ImageClass = '" & Replace(ImageClass, "'", "''") & "'")
 

@@ -233,6 +233,8 @@ Partial Module MConfigCreate
                 strBLD.Append("[SourceFile] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_sourcefile  DEFAULT (('')),")
                 ' 3,600,000 equals one hour only when counted in milliseconds (60 × 60 × 1000).
                 strBLD.Append("[LapseTime] int NOT NULL CONSTRAINT DF_ImageJobs_lapsetime  DEFAULT ((3600000)),")        ' 1 hour
+                strBLD.Append("[AdvDelay] int NOT NULL CONSTRAINT DF_ImageJobs_advdelay  DEFAULT ((0)),")
+                strBLD.Append("[TargTimeOffset] numeric(10,1) NOT NULL CONSTRAINT DF_ImageJobs_targtimeoffset  DEFAULT ((0)),")
                 strBLD.Append("[Initialised] bit NOT NULL CONSTRAINT DF_ImageJobs_initialised  DEFAULT ((0)),")
                 strBLD.Append("[OutputFolder] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_outputfolder  DEFAULT (('')),")
                 strBLD.Append("[CopyFolder] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_copyfolder  DEFAULT (('')),")
