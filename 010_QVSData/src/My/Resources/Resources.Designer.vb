@@ -2104,5 +2104,68 @@ Namespace My.Resources
             End Get
         End Property
 
+        '''<summary>
+        '''  Looks up a localized string similar to An error occurred while importing the data. The import has stopped.
+        '''</summary>
+        Friend ReadOnly Property MsgDataError() As String
+            Get
+                Return ResourceManager.GetString("MsgDataError", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The data import could not be started.
+        '''</summary>
+        Friend ReadOnly Property MsgDataFail() As String
+            Get
+                Return ResourceManager.GetString("MsgDataFail", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Could not change the data job for
+        '''</summary>
+        Friend ReadOnly Property MsgE1() As String
+            Get
+                Return ResourceManager.GetString("MsgE1", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to No data import jobs are switched on. Do you want to reset the USGS, EMSC, GeoNet and GeoScience jobs?
+        '''</summary>
+        Friend ReadOnly Property MsgJobsOff() As String
+            Get
+                Return ResourceManager.GetString("MsgJobsOff", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Imported quakes are waiting for review. Use Review Duplicates to resolve them.
+        '''</summary>
+        Friend ReadOnly Property MsgReviewPending() As String
+            Get
+                Return ResourceManager.GetString("MsgReviewPending", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to See the QVSEvents log for the details.
+        '''</summary>
+        Friend ReadOnly Property MsgSeeQVSEvents() As String
+            Get
+                Return ResourceManager.GetString("MsgSeeQVSEvents", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The QVSData service is running. Data cannot be imported from the menu while the service runs.
+        '''</summary>
+        Friend ReadOnly Property MsgService() As String
+            Get
+                Return ResourceManager.GetString("MsgService", resourceCulture)
+            End Get
+        End Property
+
     End Module
 End Namespace
