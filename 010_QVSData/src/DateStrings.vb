@@ -764,7 +764,7 @@ Public Class DateStrings
 
 			YearSegment = Year(NewDate)
 			MonthSegment = Month(NewDate)
-			DaySegment = Day(NewDate)
+			DaySegment = DateAndTime.Day(NewDate)
 
 			ReturnString = dsFormattedDateFromElements(YearSegment,
 													   MonthSegment,

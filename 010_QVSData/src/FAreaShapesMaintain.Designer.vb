@@ -22,7 +22,7 @@ Partial Class FAreaShapesMaintain
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.dcbTop = New GarreRix.DASControlBox()
+        Me.dcbTop = New GarreRix.BRIRENIXControlBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.lstShapes = New System.Windows.Forms.ListBox()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
@@ -500,7 +500,7 @@ Partial Class FAreaShapesMaintain
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents dcbTop As GarreRix.DASControlBox
+    Friend WithEvents dcbTop As GarreRix.BRIRENIXControlBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents lstShapes As System.Windows.Forms.ListBox
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip

@@ -112,7 +112,7 @@ Public Class FDeDuplicate
         Else
             ' A failed select with no recorded errors adds nothing more to the list.
             If cCommon.OperationalErrors.Count > 0 Then
-                For Each error_loopVariable As QVSCommonRoutines.CommonRoutines.ErrorData In cCommon.OperationalErrors
+                For Each error_loopVariable As QVSCR.CommonRoutines.ErrorData In cCommon.OperationalErrors
                     lstInfo.Items.Add(error_loopVariable.sMessage)
                 Next
 

@@ -29,7 +29,7 @@ Partial Class FFEGLLookup
         Me.txtLongitude = New System.Windows.Forms.TextBox()
         Me.chkUseGL = New System.Windows.Forms.CheckBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.dcbTop = New GarreRix.DASControlBox()
+        Me.dcbTop = New GarreRix.BRIRENIXControlBox()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.lblGSA = New System.Windows.Forms.Label()
         Me.lblGA = New System.Windows.Forms.Label()
@@ -303,7 +303,7 @@ Partial Class FFEGLLookup
     Friend WithEvents txtLongitude As System.Windows.Forms.TextBox
     Friend WithEvents chkUseGL As System.Windows.Forms.CheckBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents dcbTop As GarreRix.DASControlBox
+    Friend WithEvents dcbTop As GarreRix.BRIRENIXControlBox
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents lblGSA As System.Windows.Forms.Label
     Friend WithEvents lblGA As System.Windows.Forms.Label

@@ -28,7 +28,7 @@ Partial Class FGreeceUpdate
         Me.cboMonth = New System.Windows.Forms.ComboBox()
         Me.cboYear = New System.Windows.Forms.ComboBox()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.dcbTop = New GarreRix.DASControlBox()
+        Me.dcbTop = New GarreRix.BRIRENIXControlBox()
         Me.pnlLimit = New System.Windows.Forms.Panel()
         Me.picInfo = New System.Windows.Forms.PictureBox()
         Me.Label7 = New System.Windows.Forms.Label()
@@ -282,7 +282,7 @@ Partial Class FGreeceUpdate
     Friend WithEvents cboMonth As System.Windows.Forms.ComboBox
     Friend WithEvents cboYear As System.Windows.Forms.ComboBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents dcbTop As GarreRix.DASControlBox
+    Friend WithEvents dcbTop As GarreRix.BRIRENIXControlBox
     Friend WithEvents pnlLimit As System.Windows.Forms.Panel
     Friend WithEvents chkLimit As System.Windows.Forms.CheckBox
     Friend WithEvents Label7 As System.Windows.Forms.Label

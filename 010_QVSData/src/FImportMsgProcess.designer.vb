@@ -97,7 +97,7 @@ Partial Class FImportMsgProcess
         Me.lblMarker = New System.Windows.Forms.Label()
         Me.lblImportDate = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.DasControlBox1 = New GarreRix.DASControlBox()
+        Me.DasControlBox1 = New GarreRix.BRIRENIXControlBox()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.cmdHelp = New System.Windows.Forms.Button()
         Me.Label16 = New System.Windows.Forms.Label()
@@ -937,7 +937,7 @@ Partial Class FImportMsgProcess
 
     End Sub
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents DasControlBox1 As GarreRix.DASControlBox
+    Friend WithEvents DasControlBox1 As GarreRix.BRIRENIXControlBox
 
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel

@@ -2,19 +2,6 @@ Imports System.Runtime.InteropServices
 
 Public Class FPlaceNames
 
-    ''' <summary>
-    ''' Win32 download routine; the URL and file name are passed as VB by-reference strings, as the
-    ''' declaration requires.
-    ''' </summary>
-    <DllImport("urlmon", CharSet:=CharSet.Auto, SetLastError:=True)> _
-        Private Shared Function URLDownloadToFile( _
-            ByVal pCaller As IntPtr, _
-            <MarshalAs(UnmanagedType.VBByRefStr)> ByRef szURL As String, _
-            <MarshalAs(UnmanagedType.VBByRefStr)> ByRef szFileName As String, _
-            ByVal dwReserved As Int32, _
-            ByVal lpfnCB As IntPtr _
-            ) As Int32
-    End Function
 
 #Region "Closing"
 

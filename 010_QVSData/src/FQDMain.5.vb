@@ -289,7 +289,7 @@ Partial Public Class FQDMain
                 mnuReviewDuplicates.Enabled = True
             End If
         Else
-            LaunchHelpPage(, "http://qvsdata.example/import-earthquake-data/")
+            LaunchHelpPage("", "http://qvsdata.example/import-earthquake-data/")
         End If
 
     End Sub
@@ -304,7 +304,6 @@ Partial Public Class FQDMain
     End Sub
 
     ' The code below runs the 30 day datacheck in a seperate thread, and allows users to continue loading other data.
-    Private Delegate Function ThirtyDayChecker() As Boolean
 
     Private Sub Launch30DayCheck(ByVal sender As Object, ByVal e As System.EventArgs) _
                                        Handles mnuThirtyDayCheckLaunch.Click

@@ -22,7 +22,7 @@ Partial Class FWDCImport
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.dcbTop = New GarreRix.DASControlBox()
+        Me.dcbTop = New GarreRix.BRIRENIXControlBox()
         Me.tsFWDC = New System.Windows.Forms.ToolStrip()
         Me.tsbtnGet = New System.Windows.Forms.ToolStripButton()
         Me.tsbtnStore = New System.Windows.Forms.ToolStripButton()
@@ -197,7 +197,7 @@ Partial Class FWDCImport
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents dcbTop As GarreRix.DASControlBox
+    Friend WithEvents dcbTop As GarreRix.BRIRENIXControlBox
     Friend WithEvents tsFWDC As System.Windows.Forms.ToolStrip
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents optPotsdam As System.Windows.Forms.RadioButton

@@ -251,7 +251,7 @@ Partial Public Class FWebicorderViewer
 
             If txtStation.Text.Trim = "" Or txtNetwork.Text.Trim = "" Then
                 If System.Windows.Forms.MessageBox.Show(uos("?uinC.gpbwna h culli eo nl niasarfyiia iteuo elfe smsxbkotNdaniaSeTento ea e imethna lwsxbkaB.ott  o tlcfsh s tdli btu eo rwe n ott h"), _
-                                                        QVSConfiguration.MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No Then
+                                                        MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 Else
                     strAddress = strComponent & "/" & txtNetwork.Text.Trim.ToUpper & "/" & txtStation.Text.Trim.ToUpper

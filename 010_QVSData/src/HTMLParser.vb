@@ -367,16 +367,6 @@ Public Class HTMLTableReader
         Return bOK
     End Function
 
-    <DllImport("urlmon", EntryPoint:="URLDownloadToFile", CharSet:=CharSet.Auto, SetLastError:=True)> _
-    Private Shared Function URLDownloadToFile(pCaller As IntPtr, _
-        <MarshalAs(UnmanagedType.VBByRefStr)> ByRef szURL As String, _
-        <MarshalAs(UnmanagedType.VBByRefStr)> ByRef szFileName As String, _
-        dwReserved As Integer, lpfnCB As IntPtr) As Integer
-    End Function
-    <DllImport("Wininet.dll", EntryPoint:="DeleteUrlCacheEntryA", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> _
-    Private Shared Function DeleteUrlCacheEntry( _
-        <MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpszUrlName As String) As Long
-    End Function
 End Class
 
 #Region "WEB TABLES"

@@ -329,7 +329,7 @@ Partial Class IEBUrlBuilder
         '
         Me.dtpStart.Enabled = False
         Me.dtpStart.Location = New System.Drawing.Point(239, 46)
-        Me.dtpStart.MaxDate = New Date(2025, 1, 1, 0, 0, 0, 0)
+        Me.dtpStart.MaxDate = System.Windows.Forms.DateTimePicker.MaximumDateTime
         Me.dtpStart.MinDate = New Date(1970, 1, 1, 0, 0, 0, 0)
         Me.dtpStart.Name = "dtpStart"
         Me.dtpStart.Size = New System.Drawing.Size(164, 24)
@@ -360,7 +360,7 @@ Partial Class IEBUrlBuilder
         '
         Me.dtpEnd.Enabled = False
         Me.dtpEnd.Location = New System.Drawing.Point(426, 46)
-        Me.dtpEnd.MaxDate = New Date(2025, 1, 1, 0, 0, 0, 0)
+        Me.dtpEnd.MaxDate = System.Windows.Forms.DateTimePicker.MaximumDateTime
         Me.dtpEnd.MinDate = New Date(1970, 1, 1, 0, 0, 0, 0)
         Me.dtpEnd.Name = "dtpEnd"
         Me.dtpEnd.Size = New System.Drawing.Size(164, 24)

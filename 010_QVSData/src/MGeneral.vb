@@ -27,12 +27,6 @@ Module MGeneral
     ' Defines version of database structure needed by this software
     Private Const DB_UPGRADE_NO As Integer = 0
 
-    ' File download and cache routines
-    Private Declare Auto Function URLDownloadToFile Lib "urlmon" (ByVal pCaller As IntPtr, ByVal szURL As String, ByVal szFileName As String, ByVal dwReserved As Integer, ByVal lpfnCB As IntPtr) As Integer
-    ''' <summary>
-    ''' The ANSI form is used, so the URL is passed as 8-bit text.
-    ''' </summary>
-    Private Declare Ansi Function DeleteUrlCacheEntry Lib "Wininet.dll" Alias "DeleteUrlCacheEntryA" (ByVal lpszUrlName As String) As Long
 
     Private m_imgCurrent As Image = Nothing
     ''' <summary>

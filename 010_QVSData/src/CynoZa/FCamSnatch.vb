@@ -277,7 +277,7 @@ Public Class FCamSnatch
     End Sub
 
     Private Sub cmdSetStoreFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetStoreFolder.Click
-        Dim strTemp As String = CStr(Config.GetParameterForID(DORVENORConfiguration.EnumSets.PValues.CAMOutFolder))
+        Dim strTemp As String = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.CAMOutFolder))
 
         With FolderBrowserDialog1
             .ShowNewFolderButton = True
@@ -291,7 +291,7 @@ Public Class FCamSnatch
 
         If strTemp.Trim > "" Then
             m_strOutputFolder = strTemp
-            Config.SetParameterForID(DORVENORConfiguration.EnumSets.PValues.CAMOutFolder, strTemp)
+            Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.CAMOutFolder, strTemp)
             lblOutFolder.BackColor = Color.LightGreen
             If m_strCurrentRegistryProfile > "" Then
                 MessageBox.Show("To save this change to store click 'Save settings'", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -396,7 +396,7 @@ Public Class FCamSnatch
                 Config.SaveCamSnap(strArray, True)
                 Me.Text = "Web Image Snagger - " & strRegistryProfile
             Catch ex As Exception
-                DORVENOREventsLog.WriteLogEntry(ex.StackTrace, DORVENOREventsHandler.DORVENORLogEntryType.Error, 112, "A3CBE55E6DE65D332288")
+                QVSEventsLog.WriteLogEntry(ex.StackTrace, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "A3CBE55E6DE65D332288")
                 MessageBox.Show("An error occurred: " & ex.Message, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
         Else
@@ -507,7 +507,7 @@ Public Class FCamSnatch
                     MessageBox.Show("No settings were found to load for selection. You need to add one.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             Catch ex As Exception
-                DORVENOREventsLog.WriteLogEntry(ex.StackTrace, DORVENOREventsHandler.DORVENORLogEntryType.Error, 112, "933289D575BDE85B3839")
+                QVSEventsLog.WriteLogEntry(ex.StackTrace, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "933289D575BDE85B3839")
             End Try
         Else
             Beep()

@@ -2,15 +2,15 @@ Imports QVSData
 #Region " Imports List "
 
 Imports System.IO
-Imports DORVENORInformationClass
-Imports DORVENORMapping
-Imports DORVENORCommonRoutines
+Imports QVSInformation
+Imports QVSMapping
+Imports QVSCR
 Imports System.Text
 Imports System.Math
 Imports ZedGraph
-Imports DASMessageDialog
-Imports DORVENORConfiguration
-Imports DORVENOREventsHandlerClass
+Imports DASMsgDialog
+Imports QVSConfiguration
+Imports QVSEventsHandler
 Imports ICSharpCode.SharpZipLib
 Imports System.Runtime.InteropServices
 
@@ -1454,7 +1454,7 @@ Public Class FLoadSeismo
 
         Try
             ' A missing or unconvertible setting falls back to manual wave creation.
-            boolDefault = CType(MGeneral.Config.GetParameterForID(DORVENORConfiguration.EnumSets.PValues.SAC_Automake_WaveFiles), Boolean)
+            boolDefault = CType(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.SAC_Automake_WaveFiles), Boolean)
         Catch ex As Exception
             boolDefault = False
         End Try
@@ -1468,7 +1468,7 @@ Public Class FLoadSeismo
         End If
 
         Try
-            autoWave = CType(MGeneral.Config.GetParameterForID(DORVENORConfiguration.EnumSets.PValues.CreateSACGraph), Boolean)
+            autoWave = CType(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.CreateSACGraph), Boolean)
         Catch ex As Exception
             autoWave = True
         End Try
@@ -1487,7 +1487,7 @@ Public Class FLoadSeismo
             tbarVolume.Value = MGeneral.AmplitudeSetting
             nudSampleRate.Value = MGeneral.SampleRate
             'This is the remembered value
-            nudEchoOffset.Value = CType(MGeneral.Config.GetParameterForID(DORVENORConfiguration.EnumSets.PValues.SeismoEchoOffset), Decimal)
+            nudEchoOffset.Value = CType(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.SeismoEchoOffset), Decimal)
         Catch ex As Exception
             'Do nothing here 
         End Try
