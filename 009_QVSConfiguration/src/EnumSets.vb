@@ -103,6 +103,7 @@ Public Class EnumSets
         Public Enum QVSOperationalMode As Integer
             modeQVSProg = 1
             modeQVSServ = 2
+            DBBulkImport = 3
         End Enum
 
         ''' <summary>
@@ -942,6 +943,9 @@ End Enum
         pppIconPublicSide = 30501
         pppKMLPrivateSide = 30505
         pppKMLPublicSide = 30506
+        FEG_ConvertToUpper = 14010
+        FormerVersionParameter = 14020
+        ModifyMedianUsgsLevel1 = 14030
     End Enum
 
     Public Enum puPositions As Integer
@@ -954,6 +958,7 @@ End Enum
     pupMiddleTop
     pupTopLeft
     pupTopRight
+    CenterScreen
 End Enum
 
     Public Enum AnalysisGroups As Integer

@@ -84,7 +84,7 @@ Public Class CFlyTo
                     strHeight = "20000"
                 Else
                     Try
-                        strHeight = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP300_EventOverhangHeight).ToString
+                        strHeight = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geTargetHeight).ToString
                     Catch ex As Exception
                         strHeight = "1000000"
                     End Try
@@ -101,7 +101,7 @@ Public Class CFlyTo
                 Try
                     ' Val returns 0 for text it cannot parse rather than throwing, so the 4000
                     ' fallback only applies when the configuration lookup itself fails.
-                    lngHeight = Val(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP310_EventLaunchHeight))
+                    lngHeight = Val(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geTargetHeightTilted))
                 Catch ex As Exception
                     lngHeight = 4000
                 End Try
@@ -292,7 +292,7 @@ Public Class CFlyTo
         Dim sbKmlCode As New StringBuilder("")
         Dim bAllOK As Boolean = False
         'create the xml
-        lngInterval = Val(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP920_KMZDurationAnalyze))
+        lngInterval = Val(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.userDotMode))
         InitialiseStuff()
         If GroupVersion = False Then
             ' Group files take their name from GroupFileName, so it must be set before a group
@@ -857,33 +857,33 @@ Public Class CFlyTo
     ''' setting throws here. That happens before any folder or file is touched.
     ''' </summary>
     Private Sub InitialiseStuff()
-        m_ndecM1NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30051_KMZOverM1Scale).ToString
-        m_ndecM1HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30061_KMZOverM1HScale).ToString
-        m_ndecM2NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30052_KMZOverM2Scale).ToString
-        m_ndecM2HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30062_KMZOverM2HScale).ToString
-        m_ndecM3NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30053_KMZOverM3Scale).ToString
-        m_ndecM3HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30063_KMZOverM3HScale).ToString
-        m_ndecM4NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30054_KMZOverM4Scale).ToString
-        m_ndecM4HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30064_KMZOverM4HScale).ToString
-        m_ndecM5NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30055_KMZOverM5Scale).ToString
-        m_ndecM5HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30065_KMZOverM5HScale).ToString
-        m_ndecM6NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30056_KMZOverM6Scale).ToString
-        m_ndecM6HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30066_KMZOverM6HScale).ToString
-        m_ndecM7NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30057_KMZOverM7Scale).ToString
-        m_ndecM7HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30067_KMZOverM7HScale).ToString
-        m_ndecM8NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30058_KMZOverM8Scale).ToString
-        m_ndecM8HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30068_KMZOverM8HScale).ToString
-        m_ndecM9NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30059_KMZOverM9Scale).ToString
-        m_ndecM9HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30069_KMZOverM9HScale).ToString
-        m_strM1HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30011_KMZM1Pic).ToString
-        m_strM2HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30012_KMZM2Pic).ToString
-        m_strM3HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30013_KMZM3Pic).ToString
-        m_strM4HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30014_KMZM4Pic).ToString
-        m_strM5HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30015_KMZM5Pic).ToString
-        m_strM6HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30016_KMZM6Pic).ToString
-        m_strM7HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30017_KMZM7Pic).ToString
-        m_strM8HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30018_KMZM8Pic).ToString
-        m_strM9HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.VP30019_KMZM9Pic).ToString
+        m_ndecM1NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM1ScaleNormal).ToString
+        m_ndecM1HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM1ScaleHighlt).ToString
+        m_ndecM2NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM2ScaleNormal).ToString
+        m_ndecM2HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM2ScaleHighlt).ToString
+        m_ndecM3NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM3ScaleNormal).ToString
+        m_ndecM3HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM3ScaleHighlt).ToString
+        m_ndecM4NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM4ScaleNormal).ToString
+        m_ndecM4HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM4ScaleHighlt).ToString
+        m_ndecM5NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM5ScaleNormal).ToString
+        m_ndecM5HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM5ScaleHighlt).ToString
+        m_ndecM6NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM6ScaleNormal).ToString
+        m_ndecM6HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM6ScaleHighlt).ToString
+        m_ndecM7NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM7ScaleNormal).ToString
+        m_ndecM7HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM7ScaleHighlt).ToString
+        m_ndecM8NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM8ScaleNormal).ToString
+        m_ndecM8HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM8ScaleHighlt).ToString
+        m_ndecM9NScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM9ScaleNormal).ToString
+        m_ndecM9HScale = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM9ScaleHighlt).ToString
+        m_strM1HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM1NotFelt).ToString
+        m_strM2HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM2NotFelt).ToString
+        m_strM3HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM3NotFelt).ToString
+        m_strM4HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM4NotFelt).ToString
+        m_strM5HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM5NotFelt).ToString
+        m_strM6HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM6NotFelt).ToString
+        m_strM7HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM7NotFelt).ToString
+        m_strM8HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM8NotFelt).ToString
+        m_strM9HRef = Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.geM9NotFelt).ToString
     End Sub
 #End Region
 End Class

@@ -114,7 +114,7 @@ Public Class CThirtyDayCheck
             strDataJobsList = MGeneral.Config.GetDataJobsList(False)
             ' A blank or whitespace-only job parameter keeps the default feed URL.
             If strDataJobsList.Contains("US30M4") Then
-                strResult = MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.Param1Life)
+                strResult = MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.djpBaseURL)
                 If strResult.Trim > "" Then
                     UrlBase = strResult
                 End If
@@ -200,7 +200,7 @@ Public Class CThirtyDayCheck
 
                                 ' The first assignment is appended directly after this header, so
                                 ' the header has to end where the SET list starts.
-                                USGSUrl.Append(SQLText(SQLTextID.USGSUpdatesHeader, "US30M4"))
+                                USGSUrl.Append(SQLText(SQLTextID.stEditQuakeDetails, "US30M4"))
 
                                 ' Every comparison runs CDec or CInt on the stored column, so a
                                 ' NULL in Magnitude, Latitude, Longitude, Depth or
@@ -255,7 +255,7 @@ Public Class CThirtyDayCheck
                                     ' Add entry into seq log
                                     If eachQuake.Original.Magnitude >= dblModifyMedianMagnitudeLevel Then
                                         USGSUrl.Clear()
-                                        USGSUrl.Append(SQLText(SQLTextID.SeqLogFromUSGSUpdate, "US30M4"))
+                                        USGSUrl.Append(SQLText(SQLTextID.stRevisionInsert, "US30M4"))
                                         USGSUrl.Append(drData.Item("AutoID").ToString)
                                         sqlStatements.Add(USGSUrl.ToString)
                                         ' We need to keep a track for those earthquakes whose classifications change between small and large.
@@ -301,7 +301,7 @@ Public Class CThirtyDayCheck
                                 ' Values are positional and must match the column list in the
                                 ' insert header. The statement holds 23 values inside the
                                 ' parentheses, ending with the constant 0.
-                                USGSUrl.Append(SQLText(SQLTextID.USGSInsertsHeader, "US30M4"))
+                                USGSUrl.Append(SQLText(SQLTextID.stNewRecordInsert, "US30M4"))
                                 USGSUrl.Append(" (")
                                 USGSUrl.Append("'" & SqlSafe(eachQuake.EventID) & "',")
                                 USGSUrl.Append("'" & SqlSafe(eachQuake.NetworkCode) & "',")
@@ -593,7 +593,7 @@ Public Class CThirtyDayCheck
 
                                 ' EMSC quakes share tbl_USGSDataQVS and the "US30M4" SQL text, so
                                 ' they are looked up, updated and inserted exactly like USGS rows.
-                                USGSUrl.Append(SQLText(SQLTextID.USGSUpdatesHeader, "US30M4"))
+                                USGSUrl.Append(SQLText(SQLTextID.stEditQuakeDetails, "US30M4"))
 
                                 If eachQuake.Original.Magnitude <> CDec(drData.Item("Magnitude")) Then
                                     USGSUrl.Append("Magnitude = " & eachQuake.Original.Magnitude.ToString & ",")
@@ -637,7 +637,7 @@ Public Class CThirtyDayCheck
                                     ' Add entry into seq log
                                     If eachQuake.Original.Magnitude >= dblModifyMedianMagnitudeLevel Then
                                         USGSUrl.Clear()
-                                        USGSUrl.Append(SQLText(SQLTextID.SeqLogFromUSGSUpdate, "US30M4"))
+                                        USGSUrl.Append(SQLText(SQLTextID.stRevisionInsert, "US30M4"))
                                         USGSUrl.Append(drData.Item("AutoID").ToString)
                                         sqlStatements.Add(USGSUrl.ToString)
                                         ' We need to keep a track for those earthquakes whose classifications change between small and large.
@@ -668,7 +668,7 @@ Public Class CThirtyDayCheck
                                 End If
 
                                 USGSUrl.Clear()
-                                USGSUrl.Append(SQLText(SQLTextID.USGSInsertsHeader, "US30M4"))
+                                USGSUrl.Append(SQLText(SQLTextID.stNewRecordInsert, "US30M4"))
                                 USGSUrl.Append(" (")
                                 USGSUrl.Append("'" & SqlSafe(eachQuake.EventID) & "',")
                                 USGSUrl.Append("'" & SqlSafe(eachQuake.NetworkCode) & "',")

@@ -148,9 +148,9 @@ Public Class FANSSImport
             End If
         Catch ex As Exception
             MessageBox.Show("An error has occurred.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            QVSEventsLog.WriteLogEntry("Error: " & ex.Message, QVSEventsHandler.QVSLogEntryType.Error, 96, "ANSSImport:ProcessTheFile")
-            QVSEventsLog.WriteLogEntry("Source: " & ex.Source, QVSEventsHandler.QVSLogEntryType.Informational)
-            QVSEventsLog.WriteLogEntry(ex.StackTrace, QVSEventsHandler.QVSLogEntryType.Informational)
+            QVSEventsLog.WriteLogEntry("Error: " & ex.Message, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 96, "ANSSImport:ProcessTheFile")
+            QVSEventsLog.WriteLogEntry("Source: " & ex.Source, QVSEventsHandler.QVSLogEntryType.qetInformation)
+            QVSEventsLog.WriteLogEntry(ex.StackTrace, QVSEventsHandler.QVSLogEntryType.qetInformation)
         Finally
             Me.Cursor = Cursors.Default
             cmdGetFile.Enabled = True
@@ -748,17 +748,17 @@ Public Class FANSSImport
         MGeneral.ResetGlobalCounter(MGCounterIDs.QuakesAdded)
         MGeneral.ResetGlobalCounter(MGCounterIDs.QuakesUpdated)
         Try
-            strAppend = Config.FetchSQLT(EnumSets.SQLTextID.sqtcmdBuildListForExec, "ANSS")
+            strAppend = Config.FetchSQLT(EnumSets.SQLTextID.stInsertANSSCSV, "ANSS")
             ' When no date is stored, the default is today's date, so the stored counter is then
             ' used.
-            dbObjectValue = CDbl(Config.GetParameterForID(EnumSets.PValues.LastANSSDateServedOffset, Date.Today.ToOADate))
+            dbObjectValue = CDbl(Config.GetParameterForID(EnumSets.PValues.numsLastANSSImportDate, Date.Today.ToOADate))
             ' The counter restarts at 0 on a new day. A later import on the same day carries on
             ' from the stored counter.
             If dbObjectValue <> Date.Today.ToOADate Then
                 dbObjectValue = Date.Today.ToOADate
                 intNewANSSID = 0
             Else
-                intNewANSSID = CInt(Config.GetParameterForID(EnumSets.PValues.LastANSSIDUsed))
+                intNewANSSID = CInt(Config.GetParameterForID(EnumSets.PValues.numsLastANSSIDForDate))
             End If
             oOutputFile = New IO.StreamReader(ANSSCsvFile)
             ' Lines up to and including the first one starting with "Date" count as header. The
@@ -811,8 +811,8 @@ Public Class FANSSImport
             Else
                 ' The date and last counter are saved only after a non-zero result, so the next
                 ' import on the same day continues the numbering.
-                Config.SetParameterForID(EnumSets.PValues.LastANSSDateServedOffset, CStr(dbObjectValue))
-                Config.SetParameterForID(EnumSets.PValues.LastANSSIDUsed, CStr(intNewANSSID))
+                Config.SetParameterForID(EnumSets.PValues.numsLastANSSImportDate, CStr(dbObjectValue))
+                Config.SetParameterForID(EnumSets.PValues.numsLastANSSIDForDate, CStr(intNewANSSID))
                 MGeneral.GList1.Add("Run completed successfully. " & intResult.ToString & " records were processed.")
 
                 '-- move the file to processed...
@@ -885,7 +885,7 @@ Public Class FANSSImport
         '------------------------------------------------------------------------------
         If classFEGL Is Nothing Then classFEGL = New MireZa.MireZa
 
-        eStyle = CType(Config.GetParameterForID(EnumSets.PValues.FEG_LookupStyle, MireZa.FEGLPlaceStyles.FEGL_Default), MireZa.FEGLPlaceStyles)
+        eStyle = CType(Config.GetParameterForID(EnumSets.PValues.genLocationStyle, MireZa.FEGLPlaceStyles.psAsIs), MireZa.FEGLPlaceStyles)
         fConvert = CBool(Config.GetParameterForID(EnumSets.PValues.FEG_ConvertToUpper, False))
 
         '------------------------------------------------------------------------------

@@ -1140,7 +1140,7 @@ Public Class FCPlot
         BackColor = temp1
 
         'Get the diagnostic info
-        If Config.GetParameterForID(EnumSets.PValues.OutputPlotMessages) Then m_bOutputDiagnosticMessages = True
+        If Config.GetParameterForID(EnumSets.PValues.diagsPlotInfo) Then m_bOutputDiagnosticMessages = True
 
         'Load the basic defaults for the.
         DataJobConsts = Config.GetDataJobsList()
@@ -1213,7 +1213,7 @@ Public Class FCPlot
 
                 'Start the process.
                 Me.cboLocation.DataSource = Nothing 'Clear out the data source because we are going to refill from the database.
-                strSQL = SQLText(EnumSets.SQLTextID.LIST_LOCATIONS_OLD, tablename)
+                strSQL = SQLText(EnumSets.SQLTextID.stLocationsOnlyList, tablename)
                 cCommon.SendingRoutine = "Load Locations"
                 dt = cCommon.SelectRowsIntoDataTable(strSQL, comingOK)
                 'This logic has to be set within the application and must not be set anywhere else as the underlying data

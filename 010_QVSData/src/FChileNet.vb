@@ -27,7 +27,7 @@ Public Class FChileNet
         dtpEndDate.Value = dteDateNowUTC
 
         ' If the job is not initialised, the file can simply be saved to disk to be imported from CSV at a later date
-        If Not CBool(Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.q_Initialised)) Then
+        If Not CBool(Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.djpInitialised)) Then
             ' An uninitialised job cannot import, so the CSV-only option is forced and the
             ' database options are locked.
             optSaveToCSVOnly.Checked = True
@@ -87,7 +87,7 @@ Public Class FChileNet
 
             Me.Cursor = Cursors.WaitCursor
             If optSaveToDB.Checked Or optSaveToDBCSV.Checked Then
-                cDI = New DataImportController(EnumSets.QVSOperationalMode.WORKSTATION)
+                cDI = New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
 
                 Try
                     If QVSDataServiceRunning() Then
@@ -105,7 +105,7 @@ Public Class FChileNet
 
                 Catch ex As Exception
                     MessageBox.Show("An error occured initialising the Chile import operation.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    QVSEventsLog.WriteLogEntry(ex.Message, QVSLogEntryType.LOGERROR, nErrNumber, "356B9BE9879B5DE5C748")
+                    QVSEventsLog.WriteLogEntry(ex.Message, QVSLogEntryType.qetGeneralError, nErrNumber, "356B9BE9879B5DE5C748")
                 End Try
 
                 cDI = Nothing
@@ -404,12 +404,12 @@ Public Class FChileNet
         Dim intPosPointer As Integer = 0
 
         ' get the parameter string
-        strParam = Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.q_FileDate)
+        strParam = Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.djpIncomingFileName)
         ' and the file place to store
         strFilenameToStore = StoreLocation
 
         ' Get the format for the year
-        strFinalDate = Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.q_YearPart)
+        strFinalDate = Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.djpPartFormat1)
         ' Each date part has a format default used when the job parameter is blank.
         If strFinalDate.Trim = "" Then strFinalDate = "yyyy"
 
@@ -423,13 +423,13 @@ Public Class FChileNet
         strTemplate = strParam.Substring(intPosPointer + 2)
 
 
-        strFinalDate = Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.q_MonthPart)
+        strFinalDate = Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.djpPartFormat2)
         If strFinalDate.Trim = "" Then strFinalDate = "MM"
         intPosPointer = InStr(strTemplate, "|2|")
         Store.Append(strTemplate.Substring(0, intPosPointer - 1) & FrameDate.ToString(strFinalDate))
         strTemplate = strTemplate.Substring(intPosPointer + 2)
 
-        strFinalDate = Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.q_DayPart)
+        strFinalDate = Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.djpPartFormat3)
         If strFinalDate.Trim = "" Then strFinalDate = "yyyyMMdd"
         intPosPointer = InStr(strTemplate, "|3|")
         Store.Append(strTemplate.Substring(0, intPosPointer - 1) & FrameDate.ToString(strFinalDate))

@@ -231,7 +231,7 @@ Public Class FCompactCreate
                 End If
             Catch ex As Exception
                 ' Only the stack trace is logged; the user sees just "Mission failed!".
-                QVSEventsLog.WriteLogEntry(ex.StackTrace, QVSLogEntryType.Problem, 112, "BDD8383BE69BADD47B7F")
+                QVSEventsLog.WriteLogEntry(ex.StackTrace, QVSLogEntryType.qetGeneralError, 112, "BDD8383BE69BADD47B7F")
                 bOK = False
             End Try
         End If

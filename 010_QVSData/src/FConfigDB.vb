@@ -383,14 +383,14 @@ Public Class FConfigDB
             Case 300
                 ' The slider works in thousands, so 250 on the slider is stored as "250000". The
                 ' text box is not used for 300 and 310.
-                If classConfig.SetParameterForID(CType(PValues.NMO_LocView_TargetHeight, PValues), CStr(tbarSlider.Value * 1000)) = False Then
+                If classConfig.SetParameterForID(CType(PValues.geTargetHeight, PValues), CStr(tbarSlider.Value * 1000)) = False Then
                     MessageBox.Show(classConfig.ConfigErrors(0).Message(), MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, paramID, "E3D664CDFF43DD429B47")
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, paramID, "E3D664CDFF43DD429B47")
                 End If
             Case 310
-                If classConfig.SetParameterForID(CType(PValues.NMO_LocView_TargetHeightTilted, PValues), CStr(tbarSlider.Value * 1000)) = False Then
+                If classConfig.SetParameterForID(CType(PValues.geTargetHeightTilted, PValues), CStr(tbarSlider.Value * 1000)) = False Then
                     MessageBox.Show(classConfig.ConfigErrors(0).Message(), MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, paramID, "E3D664CDFF43DD429B47")
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, paramID, "E3D664CDFF43DD429B47")
                 End If
             Case 635 To 640
                 ' The combo writes text like "3 - As is ...", and only the part before the first
@@ -399,7 +399,7 @@ Public Class FConfigDB
                 tmpArr = txtParamValue.Text.Split("-"c)
                 If classConfig.SetParameterForID(CType(paramID, PValues), tmpArr(0).Trim()) = False Then
                     MessageBox.Show(classConfig.ConfigErrors(0).Message(), MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, paramID, "E3D664CDFF43DD429B47")
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, paramID, "E3D664CDFF43DD429B47")
                 End If
 
             Case Else
@@ -407,7 +407,7 @@ Public Class FConfigDB
                 ' and file handlers all feed their choice into it.
                 If classConfig.SetParameterForID(CType(paramID, PValues), CStr(txtParamValue.Text)) = False Then
                     MessageBox.Show(classConfig.ConfigErrors(0).Message(), MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, paramID, "E3D664CDFF43DD429B47")
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, paramID, "E3D664CDFF43DD429B47")
                 End If
         End Select
     End Sub
@@ -545,7 +545,7 @@ Public Class FConfigDB
                     ' node would leave strRetVal empty, but the button is enabled only for nodes
                     ' 904-909.
                     Select Case Val(ActiveNode.Tag.ToString())
-                        Case QVSConfiguration.EnumSets.PValues.GM_IntensiityColour4
+                        Case QVSConfiguration.EnumSets.PValues.userMag4
                             lblMagColour4.BackColor = CType(.Color, Color)
                             ' Stored as decimal "R,G,B", so orange gives "255,128,0". This is the
                             ' format LoadDisplayValues splits on commas.
@@ -554,35 +554,35 @@ Public Class FConfigDB
                                         CStr(lblMagColour4.BackColor.G.ToString) & _
                                         "," & _
                                         CStr(lblMagColour4.BackColor.B.ToString())
-                        Case QVSConfiguration.EnumSets.PValues.GM_IntensiityColour5
+                        Case QVSConfiguration.EnumSets.PValues.userMag5
                             lblMagColour5.BackColor = CType(.Color, Color)
                             strRetVal = CStr(lblMagColour5.BackColor.R.ToString()) & _
                                         "," & _
                                         CStr(lblMagColour5.BackColor.G.ToString()) & _
                                         "," & _
                                         CStr(lblMagColour5.BackColor.B.ToString())
-                        Case QVSConfiguration.EnumSets.PValues.GM_IntensiityColour6
+                        Case QVSConfiguration.EnumSets.PValues.userMag6
                             lblMagColour6.BackColor = CType(.Color, Color)
                             strRetVal = CStr(lblMagColour6.BackColor.R.ToString()) & _
                                         "," & _
                                         CStr(lblMagColour6.BackColor.G.ToString()) & _
                                         "," & _
                                         CStr(lblMagColour6.BackColor.B.ToString())
-                        Case QVSConfiguration.EnumSets.PValues.GM_IntensiityColour7
+                        Case QVSConfiguration.EnumSets.PValues.userMag7
                             lblMagColour7.BackColor = CType(.Color, Color)
                             strRetVal = CStr(lblMagColour7.BackColor.R.ToString()) & _
                                         "," & _
                                         CStr(lblMagColour7.BackColor.G.ToString()) & _
                                         "," & _
                                         CStr(lblMagColour7.BackColor.B.ToString())
-                        Case QVSConfiguration.EnumSets.PValues.GM_IntensiityColour8
+                        Case QVSConfiguration.EnumSets.PValues.userMag8
                             lblMagColour8.BackColor = CType(.Color, Color)
                             strRetVal = CStr(lblMagColour8.BackColor.R.ToString()) & _
                                         "," & _
                                         CStr(lblMagColour8.BackColor.G.ToString()) & _
                                         "," & _
                                         CStr(lblMagColour8.BackColor.B.ToString())
-                        Case QVSConfiguration.EnumSets.PValues.GM_IntensiityColour9
+                        Case QVSConfiguration.EnumSets.PValues.userMag9
                             lblMagColour9.BackColor = CType(.Color, Color)
                             strRetVal = CStr(lblMagColour9.BackColor.R.ToString()) & _
                                         "," & _
@@ -596,7 +596,7 @@ Public Class FConfigDB
             End With
         Catch ex As Exception
             ' Errors are only logged, under ID 112. The user sees nothing.
-            MGeneral.QVSEventsLog.WriteLogEntry(ex.Message(), QVSLogEntryType.ConfigurationError, 112, "55A5D958962EC3A6E237")
+            MGeneral.QVSEventsLog.WriteLogEntry(ex.Message(), QVSLogEntryType.qetOperationalError, 112, "55A5D958962EC3A6E237")
         End Try
 
     End Sub
@@ -628,7 +628,7 @@ Public Class FConfigDB
 
         ' ******* load the generic details
         If ForceDefaults = False Then
-            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour4))
+            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.userMag4))
             achartoks = CType(",", Char())
             RGBColour = sColour.Split(achartoks)
             ' Only the number of comma-separated parts is checked. A wrong count writes the
@@ -638,10 +638,10 @@ Public Class FConfigDB
                 ' This default matches the designer colour of lblMagColour4, and each later band's
                 ' default matches its own label the same way.
                 sColour = "255,255,128"
-                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour4, sColour) = False Then
+                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag4, sColour) = False Then
                     ' Log IDs 904-909 mark a malformed stored colour that was replaced. IDs
                     ' 914-919 mark a forced reset.
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 904, "4A7F73E32942FCE7D347")
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 904, "4A7F73E32942FCE7D347")
                 End If
                 rInt = 255 : gInt = 255 : bInt = 128
             Else
@@ -651,11 +651,11 @@ Public Class FConfigDB
             sColour = "255,255,128"
             ' Keeps the text box in step when the reset band is the selected node. Otherwise a
             ' later Save Change would write the old colour back.
-            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.GM_IntensiityColour4 Then
+            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.userMag4 Then
                 txtParamValue.Text = sColour
             End If
-            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour4, sColour) = False Then
-                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 914, "4A7F73E32942FCE7D347")
+            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag4, sColour) = False Then
+                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 914, "4A7F73E32942FCE7D347")
             End If
             rInt = 255 : gInt = 255 : bInt = 128
         End If
@@ -664,13 +664,13 @@ Public Class FConfigDB
 
         ' ******* load the generic details
         If ForceDefaults = False Then
-            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour5))
+            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.userMag5))
             achartoks = CType(",", Char())
             RGBColour = sColour.Split(achartoks)
             If RGBColour.Length() <> 3 Then
                 sColour = "242,181,38"
-                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour5, sColour) = False Then
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 905, "4A7F73E32942FCE7D347")
+                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag5, sColour) = False Then
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 905, "4A7F73E32942FCE7D347")
                 End If
                 rInt = 242 : gInt = 181 : bInt = 38
             Else
@@ -678,11 +678,11 @@ Public Class FConfigDB
             End If
         Else
             sColour = "242,181,38"
-            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.GM_IntensiityColour5 Then
+            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.userMag5 Then
                 txtParamValue.Text = sColour
             End If
-            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour5, sColour) = False Then
-                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 915, "4A7F73E32942FCE7D347")
+            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag5, sColour) = False Then
+                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 915, "4A7F73E32942FCE7D347")
             End If
             rInt = 242 : gInt = 181 : bInt = 38
         End If
@@ -691,13 +691,13 @@ Public Class FConfigDB
 
         ' ******* load the generic details
         If ForceDefaults = False Then
-            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour6))
+            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.userMag6))
             achartoks = CType(",", Char())
             RGBColour = sColour.Split(achartoks)
             If RGBColour.Length() <> 3 Then
                 sColour = "255,128,0"
-                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour6, sColour) = False Then
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 906, "4A7F73E32942FCE7D347")
+                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag6, sColour) = False Then
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 906, "4A7F73E32942FCE7D347")
                 End If
                 rInt = 255 : gInt = 128 : bInt = 0
             Else
@@ -705,11 +705,11 @@ Public Class FConfigDB
             End If
         Else
             sColour = "255,128,0"
-            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.GM_IntensiityColour6 Then
+            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.userMag6 Then
                 txtParamValue.Text = sColour
             End If
-            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour6, sColour) = False Then
-                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 916, "4A7F73E32942FCE7D347")
+            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag6, sColour) = False Then
+                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 916, "4A7F73E32942FCE7D347")
             End If
             rInt = 255 : gInt = 128 : bInt = 0
         End If
@@ -718,13 +718,13 @@ Public Class FConfigDB
 
         ' ******* load the generic details
         If ForceDefaults = False Then
-            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour7))
+            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.userMag7))
             achartoks = CType(",", Char())
             RGBColour = sColour.Split(achartoks)
             If RGBColour.Length() <> 3 Then
                 sColour = "255,0,0"
-                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour7, sColour) = False Then
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 907, "4A7F73E32942FCE7D347")
+                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag7, sColour) = False Then
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 907, "4A7F73E32942FCE7D347")
                 End If
                 rInt = 255 : gInt = 0 : bInt = 0
             Else
@@ -732,11 +732,11 @@ Public Class FConfigDB
             End If
         Else
             sColour = "255,0,0"
-            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.GM_IntensiityColour7 Then
+            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.userMag7 Then
                 txtParamValue.Text = sColour
             End If
-            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour7, sColour) = False Then
-                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 917, "4A7F73E32942FCE7D347")
+            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag7, sColour) = False Then
+                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 917, "4A7F73E32942FCE7D347")
             End If
             rInt = 255 : gInt = 0 : bInt = 0
         End If
@@ -745,13 +745,13 @@ Public Class FConfigDB
 
         ' ******* load the generic details
         If ForceDefaults = False Then
-            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour8))
+            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.userMag8))
             achartoks = CType(",", Char())
             RGBColour = sColour.Split(achartoks)
             If RGBColour.Length() <> 3 Then
                 sColour = "191,128,255"
-                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour8, sColour) = False Then
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 908, "4A7F73E32942FCE7D347")
+                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag8, sColour) = False Then
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 908, "4A7F73E32942FCE7D347")
                 End If
                 rInt = 191 : gInt = 128 : bInt = 255
             Else
@@ -759,11 +759,11 @@ Public Class FConfigDB
             End If
         Else
             sColour = "191,128,255"
-            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.GM_IntensiityColour8 Then
+            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.userMag8 Then
                 txtParamValue.Text = sColour
             End If
-            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour8, sColour) = False Then
-                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 918, "4A7F73E32942FCE7D347")
+            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag8, sColour) = False Then
+                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 918, "4A7F73E32942FCE7D347")
             End If
             rInt = 191 : gInt = 128 : bInt = 255
         End If
@@ -772,13 +772,13 @@ Public Class FConfigDB
 
         ' ******* load the generic details
         If ForceDefaults = False Then
-            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour9))
+            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.userMag9))
             achartoks = CType(",", Char())
             RGBColour = sColour.Split(achartoks)
             If RGBColour.Length() <> 3 Then
                 sColour = "128,0,255"
-                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour9, sColour) = False Then
-                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 909, "4A7F73E32942FCE7D347")
+                If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag9, sColour) = False Then
+                    MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 909, "4A7F73E32942FCE7D347")
                 End If
                 rInt = 128 : gInt = 0 : bInt = 255
             Else
@@ -786,11 +786,11 @@ Public Class FConfigDB
             End If
         Else
             sColour = "128,0,255"
-            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.GM_IntensiityColour9 Then
+            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.userMag9 Then
                 txtParamValue.Text = sColour
             End If
-            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_IntensiityColour9, sColour) = False Then
-                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 919, "4A7F73E32942FCE7D347")
+            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userMag9, sColour) = False Then
+                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 919, "4A7F73E32942FCE7D347")
             End If
             rInt = 128 : gInt = 0 : bInt = 255
         End If
@@ -799,15 +799,15 @@ Public Class FConfigDB
 
         ' ******* load the generic details
         If ForceDefaults = False Then
-            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.GM_QuakeListButtonStyle))
+            sColour = CStr(classConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.userDotMode))
         Else
             ' With ForceDefaults the button style is reset to "0", the orbs option, and the radio
             ' button follows.
-            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.GM_QuakeListButtonStyle, "0") = False Then
-                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.ConfigurationError, 920, "4A7F73E32942FCE7D347")
+            If classConfig.SetParameterForID(QVSConfiguration.EnumSets.PValues.userDotMode, "0") = False Then
+                MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, 920, "4A7F73E32942FCE7D347")
             End If
             Me.optUseOrbs.Checked = True
-            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.GM_QuakeListButtonStyle Then
+            If Val(ActiveNode.Tag.ToString()) = QVSConfiguration.EnumSets.PValues.userDotMode Then
                 txtParamValue.Text = "0"
             End If
         End If

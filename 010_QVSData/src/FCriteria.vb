@@ -266,7 +266,7 @@ Partial Public Class FCriteria
             MagValue = "1"
         End If
         ' The in-memory default changes only after the configuration save succeeds.
-        If MGeneral.Config.SetParameterForID(EnumSets.PValues.X0000610_ff_Default_Filter_Mag, MagValue) Then
+        If MGeneral.Config.SetParameterForID(EnumSets.PValues.genDefaultDisplayMag, MagValue) Then
             m_ndecDefaultMagValue = CDec(Val(MagValue))
         Else
             MessageBox.Show("Failed to set the default magnitude." & vbCrLf & vbCrLf & "Error: " & _
@@ -426,13 +426,13 @@ Partial Public Class FCriteria
         Dim PhraseList As New List(Of String)
 
         ' Val turns a missing or non-numeric setting into 0.
-        m_ndecDefaultMagValue = CDec(Val(MGeneral.Config.GetParameterForID(EnumSets.PValues.X0000610_ff_Default_Filter_Mag)))
+        m_ndecDefaultMagValue = CDec(Val(MGeneral.Config.GetParameterForID(EnumSets.PValues.genDefaultDisplayMag)))
         'Get the filters and create the list
         PhraseList = MGeneral.Config.GetFiltersList()
 
         Try
             ' CBool throws on text that is not a boolean, so the setting falls back to False.
-            m_bSaveMultiFilters = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.X0000695_Save_Whole_Multiway_Filters))
+            m_bSaveMultiFilters = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.genSaveMultiFilters))
         Catch EX As Exception
             m_bSaveMultiFilters = False
         End Try
@@ -449,7 +449,7 @@ Partial Public Class FCriteria
         LoadShapeNames()
         ' Decides which list LoadRegionNames shows for the FE/GL button, and whether the sub-area
         ' button is visible.
-        m_bGabbitasLoring = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.X0000645_Gabbitas_Loring_Selected, False))
+        m_bGabbitasLoring = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.genSeismicRegionGL, False))
         If m_bGabbitasLoring Then
             optFE757.Text = "GL"
 

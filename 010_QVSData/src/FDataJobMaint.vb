@@ -214,17 +214,17 @@ Public Class FDataJobMaint
                 Case "NEWZ"
                     'Check to see if any other New Zealand jobs are active(enabled)
                     'as a job has been enabled
-                    If Not CBool(MGeneral.Config.DataJobsParameter("NEWZ", DataJobParams.Diabled)) Then
+                    If Not CBool(MGeneral.Config.DataJobsParameter("NEWZ", DataJobParams.djpSuspended)) Then
                         ActiveUS30PointM2 = True
                     End If
 
                 ' Each USGS job may be enabled only when the other four are all disabled in the
                 ' saved configuration. Any one of them still active falls through to the warning.
                 Case "US30M2"
-                    If MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.Diabled) Then
-                        If MGeneral.Config.DataJobsParameter("US07M1", DataJobParams.Diabled) Then
-                            If MGeneral.Config.DataJobsParameter("US07M2", DataJobParams.Diabled) Then
-                                If MGeneral.Config.DataJobsParameter("US07M4", DataJobParams.Diabled) Then
+                    If MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.djpSuspended) Then
+                        If MGeneral.Config.DataJobsParameter("US07M1", DataJobParams.djpSuspended) Then
+                            If MGeneral.Config.DataJobsParameter("US07M2", DataJobParams.djpSuspended) Then
+                                If MGeneral.Config.DataJobsParameter("US07M4", DataJobParams.djpSuspended) Then
                                     GoTo goodtoenable
                                 End If
                             End If
@@ -234,10 +234,10 @@ Public Class FDataJobMaint
                     ActiveUS30PointM4 = True
 
                 Case "US30M4"
-                    If MGeneral.Config.DataJobsParameter("US30M2", DataJobParams.Diabled) Then
-                        If MGeneral.Config.DataJobsParameter("US07M1", DataJobParams.Diabled) Then
-                            If MGeneral.Config.DataJobsParameter("US07M2", DataJobParams.Diabled) Then
-                                If MGeneral.Config.DataJobsParameter("US07M4", DataJobParams.Diabled) Then
+                    If MGeneral.Config.DataJobsParameter("US30M2", DataJobParams.djpSuspended) Then
+                        If MGeneral.Config.DataJobsParameter("US07M1", DataJobParams.djpSuspended) Then
+                            If MGeneral.Config.DataJobsParameter("US07M2", DataJobParams.djpSuspended) Then
+                                If MGeneral.Config.DataJobsParameter("US07M4", DataJobParams.djpSuspended) Then
                                     GoTo goodtoenable
                                 End If
                             End If
@@ -246,10 +246,10 @@ Public Class FDataJobMaint
                     ActiveUS30PointM4 = True
 
                 Case "US07M1"
-                    If MGeneral.Config.DataJobsParameter("US30M2", DataJobParams.Diabled) Then
-                        If MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.Diabled) Then
-                            If MGeneral.Config.DataJobsParameter("US07M2", DataJobParams.Diabled) Then
-                                If MGeneral.Config.DataJobsParameter("US07M4", DataJobParams.Diabled) Then
+                    If MGeneral.Config.DataJobsParameter("US30M2", DataJobParams.djpSuspended) Then
+                        If MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.djpSuspended) Then
+                            If MGeneral.Config.DataJobsParameter("US07M2", DataJobParams.djpSuspended) Then
+                                If MGeneral.Config.DataJobsParameter("US07M4", DataJobParams.djpSuspended) Then
                                     GoTo goodtoenable
                                 End If
                             End If
@@ -258,10 +258,10 @@ Public Class FDataJobMaint
                     ActiveUS30PointM4 = True
 
                 Case "US07M2"
-                    If MGeneral.Config.DataJobsParameter("US30M2", DataJobParams.Diabled) Then
-                        If MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.Diabled) Then
-                            If MGeneral.Config.DataJobsParameter("US07M1", DataJobParams.Diabled) Then
-                                If MGeneral.Config.DataJobsParameter("US07M4", DataJobParams.Diabled) Then
+                    If MGeneral.Config.DataJobsParameter("US30M2", DataJobParams.djpSuspended) Then
+                        If MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.djpSuspended) Then
+                            If MGeneral.Config.DataJobsParameter("US07M1", DataJobParams.djpSuspended) Then
+                                If MGeneral.Config.DataJobsParameter("US07M4", DataJobParams.djpSuspended) Then
                                     GoTo goodtoenable
                                 End If
                             End If
@@ -270,10 +270,10 @@ Public Class FDataJobMaint
                     ActiveUS30PointM4 = True
 
                 Case "US07M4"
-                    If MGeneral.Config.DataJobsParameter("US30M2", DataJobParams.Diabled) Then
-                        If MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.Diabled) Then
-                            If MGeneral.Config.DataJobsParameter("US07M1", DataJobParams.Diabled) Then
-                                If MGeneral.Config.DataJobsParameter("US07M2", DataJobParams.Diabled) Then
+                    If MGeneral.Config.DataJobsParameter("US30M2", DataJobParams.djpSuspended) Then
+                        If MGeneral.Config.DataJobsParameter("US30M4", DataJobParams.djpSuspended) Then
+                            If MGeneral.Config.DataJobsParameter("US07M1", DataJobParams.djpSuspended) Then
+                                If MGeneral.Config.DataJobsParameter("US07M2", DataJobParams.djpSuspended) Then
                                     GoTo goodtoenable
                                 End If
                             End If
@@ -332,7 +332,7 @@ goodtoenable:
         Dim JobData As String = ""
         Dim LineData() As String
 
-        JobData = MGeneral.Config.DataJobsParameter(lstJobs.SelectedItem.ToString, DataJobParams.All)
+        JobData = MGeneral.Config.DataJobsParameter(lstJobs.SelectedItem.ToString, DataJobParams.djpAllItems)
 
         ' A record with no tab splits to a single element, and that is the only "not found" signal
         ' checked.

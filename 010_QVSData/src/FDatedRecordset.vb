@@ -276,7 +276,7 @@ Public Class FDatedRecordset
         lblResult.ForeColor = Color.White
         lblResult.Text = ""
         Application.DoEvents()
-        cImport = New DataImportController(EnumSets.QVSOperationalMode.Taiwan)
+        cImport = New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
         ' Taiwan output goes to the Import folder under the application data folder, not the
         ' download folder. It is named Taiwan_yyyyMM.csv from the month chosen in dtpLast.
         cImport.InitiateATaiwanImport(CInt(dtpLast.Value.Year), CInt(dtpLast.Value.Month), MGeneral.Config.ApplicationDataFolder & "\QVS Data Folder\Import\Taiwan_" & dtpLast.Value.ToString("yyyyMM") & ".csv")
@@ -325,7 +325,7 @@ Public Class FDatedRecordset
                 strSaveAs = .SelectedPath & "\QuakeML" & FormatDateValue(dtpFirst.Value, True) & "-" & FormatDateValue(dtpLast.Value, True) & ".XML"
                 ' The folder chosen is saved as the download folder for later runs. bOK is
                 ' overwritten by the download result below.
-                bOK = MGeneral.Config.SetParameterForID(EnumSets.PValues.DownloadFolder, .SelectedPath)
+                bOK = MGeneral.Config.SetParameterForID(EnumSets.PValues.filesDumpLocation, .SelectedPath)
             Else
                 ' On cancel bOK stays False, so the ABANDONED message shows in red.
                 bProceed = False

@@ -115,7 +115,7 @@ Public Class FDisplayPro
         EQData.CENTEnabled = Providers.chkCent.Enabled
 
         ' Read once per form load. The region query above uses it to choose the third level.
-        m_bJalnetecRalrinor = CBool(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.JalnetecRalrinorEnabled, False))
+        m_bJalnetecRalrinor = CBool(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.genSeismicRegionGL, False))
 
     End Sub
 

@@ -1543,7 +1543,7 @@ Public Class FDynamicMenuMaint
                                 If Not LoadSubMenus(drRoot, drItem, drItem.Item("KeyName").ToString, drItem.Item("KeyName").ToString, _
                                         classDM(drRoot.Item("TableName")).NextLevel, 2) Then
                                     QVSEventsLog().WriteLogEntry("A menu node failed. Key=" & drItem.Item("KeyName").ToString, _
-                                        QVSEventsHandler.QVSLogEntryType.Error, 112, "D645A9668DC9DB3BDE45")
+                                        QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "D645A9668DC9DB3BDE45")
                                 End If
                             End If
                             .Loading = False
@@ -1695,7 +1695,7 @@ Public Class FDynamicMenuMaint
                             'Now look for sub-nodes
                             If Not LoadSubMenus(tableData, drItem, TopLevelNode, strNodeName, DMClass(strLvl).NextLevel, intLvl + 1) Then
                                 QVSEventsLog().WriteLogEntry("A recursive sub menu node failed. Key=" & drItem.Item("KeyName").ToString, _
-                                        QVSEventsHandler.QVSLogEntryType.Error, 112, "C27CE6929382C683B3A8")
+                                        QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "C27CE6929382C683B3A8")
                             End If
                         End If
                         .Loading = False
@@ -1916,7 +1916,7 @@ Public Class FDynamicMenuMaint
         ' show this notice.
         If m_bRemovedOrAdded Then
             ' When parameter 400 is true the notice is skipped. Ticking the box stores "1" for it.
-            If Not CBool(Config.GetParameterForID(EnumSets.PValues.Param_400_DisplayMenuChangeMessage)) Then
+            If Not CBool(Config.GetParameterForID(EnumSets.PValues.noaskDMMAdded)) Then
                 dlgMenu = New DASMsgDialog.DialogBox
                 With dlgMenu
                     .MessageFontSize = 16
@@ -1934,7 +1934,7 @@ Public Class FDynamicMenuMaint
                     .Caption = MGeneral.AppTitle
                     If .ShowMessageBox = DialogResult.OK Then
                         If .BoxIsChecked Then
-                            boolOK = Config.SetParameterForID(EnumSets.PValues.Param_400_DisplayMenuChangeMessage, "1")
+                            boolOK = Config.SetParameterForID(EnumSets.PValues.noaskDMMAdded, "1")
                         End If
                     End If
                 End With

@@ -50,7 +50,7 @@ Public Class FEditPhrases
     ''' </summary>
     Private Sub txtFirst_GotFocus(sender As Object, e As System.EventArgs) Handles txtFirst.GotFocus
         Try
-            m_bSaveMultiFilters = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.OPT_SAVE_MULTIFACED_FILTERS)
+            m_bSaveMultiFilters = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.genSaveMultiFilters)
         Catch ex As Exception
             ' A failed config read leaves multi-part filter saving off.
             m_bSaveMultiFilters = False
@@ -189,7 +189,7 @@ Public Class FEditPhrases
             m_bSaveMultiFilters = False
         End If
         ' The setting is stored as "1" or "0".
-        MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.OPT_SAVE_MULTIFACED_FILTERS, IIf(m_bSaveMultiFilters, "1", "0"))
+        MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.genSaveMultiFilters, IIf(m_bSaveMultiFilters, "1", "0"))
         ' Hide does not raise FormClosing, so the joined phrases stay readable through Phrases.
         Me.Hide()
     End Sub

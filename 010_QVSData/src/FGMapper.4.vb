@@ -63,11 +63,11 @@ Partial Public Class FGMapper
             txtWidthPixels.Text = .FrameWidth.ToString
             txtHeightPixels.Text = .FrameHeight.ToString
             Select Case .MapOutputStyle
-                Case (MMOutStyle.Iframe)
+                Case (MMOutStyle.mmoIFrame)
                     optIFrame.Checked = True
-                Case (MMOutStyle.WordPress)
+                Case (MMOutStyle.mmoWordpress)
                     optWordpress.Checked = True
-                Case (MMOutStyle.GoogleEarth)
+                Case (MMOutStyle.mmoGEarth)
                     optGEOutput.Checked = True
             End Select
             lblOutputFolder.Text = .OutputFolder

@@ -275,10 +275,10 @@ Partial Public Class FGMapper
         If MapCols.Count > 0 AndAlso m_bFileRead Then
 
             'Ensure that private and public map folders are set up (see BAG 615,652 and 781)
-            If MMData.MapOutputStyle <> EnumSets.MMOutStyle.SimpleText Then
+            If MMData.MapOutputStyle <> EnumSets.MMOutStyle.mmoGEarth Then
                 ' This reads the style from the previous build, because the radio buttons are
                 ' copied into MMData.MapOutputStyle only further down.
-                strMapStylePath = Config.GetParameterForID(EnumSets.PValues.MMPrivateStyleFolder, "").ToString.Trim
+                strMapStylePath = Config.GetParameterForID(EnumSets.PValues.pppKMLPrivateSide, "").ToString.Trim
                 If strMapStylePath = "" Then
                     strScrap = "There are a pair of values for the Private and Public side of the Dropbox, or other, folder you may be using for your Google Maps output files. (Note this is not necessarily the same as the icon public/private pair, and is a separate setting.)"
                     strScrap += ControlChars.CrLf & ControlChars.CrLf & _
@@ -295,9 +295,9 @@ Partial Public Class FGMapper
                     If strMapStylePath.Trim.EndsWith("\") Then
                         ' Trailing separators are removed before saving, so later code can join
                         ' paths with its own separator.
-                        ConfigSet = Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.MMPrivateStyleFolder, strMapStylePath.Substring(0, strMapStylePath.Length - 1), "", True)
+                        ConfigSet = Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.pppKMLPrivateSide, strMapStylePath.Substring(0, strMapStylePath.Length - 1), "", True)
                     Else
-                        ConfigSet = Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.MMPrivateStyleFolder, strMapStylePath, "", True)
+                        ConfigSet = Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.pppKMLPrivateSide, strMapStylePath, "", True)
                     End If
                     If ConfigSet Then
                         ' The public side is asked for only once the private side has been saved.
@@ -310,9 +310,9 @@ Partial Public Class FGMapper
                         End If
                         'Strip and trailing / although there should be no need for this for a webaddress.
                         If strMapStylePath.Trim.EndsWith("/") Then
-                            ConfigSet = Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.MMPublicStyleFolder, strMapStylePath.Substring(0, strMapStylePath.Length - 1), "", True)
+                            ConfigSet = Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.pppKMLPublicSide, strMapStylePath.Substring(0, strMapStylePath.Length - 1), "", True)
                         Else
-                            ConfigSet = Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.MMPublicStyleFolder, strMapStylePath, "", True)
+                            ConfigSet = Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.pppKMLPublicSide, strMapStylePath, "", True)
                         End If
                         If ConfigSet Then
                             'Do nothing, the work is complete
@@ -334,11 +334,11 @@ Partial Public Class FGMapper
             MMData.FrameHeight = Val(txtHeightPixels.Text.Trim)
 
             If optIFrame.Checked Then
-                MMData.MapOutputStyle = EnumSets.MMOutStyle.Iframe
+                MMData.MapOutputStyle = EnumSets.MMOutStyle.mmoIFrame
             ElseIf optWordpress.Checked Then
-                MMData.MapOutputStyle = EnumSets.MMOutStyle.Wordpress
+                MMData.MapOutputStyle = EnumSets.MMOutStyle.mmoWordpress
             Else
-                MMData.MapOutputStyle = EnumSets.MMOutStyle.SimpleText
+                MMData.MapOutputStyle = EnumSets.MMOutStyle.mmoGEarth
             End If
 
             MMData.OutputFolder = lblOutputFolder.Text
@@ -546,7 +546,7 @@ Partial Public Class FGMapper
                     End If
                     'Only Now can we output Map Params for y types
 
-                    If MMData.MapOutputStyle <> EnumSets.MMOutStyle.SimpleText Then
+                    If MMData.MapOutputStyle <> EnumSets.MMOutStyle.mmoGEarth Then
                         'Set centre lat and lon and span
                         'Check if locked for those not using Latitude Longitude set-up
                         If Val(cmdLatLonLock.Tag.ToString) = 0 Then
@@ -665,15 +665,15 @@ Partial Public Class FGMapper
         Dim fmmd As New FShowMMData()
         fmmd.FromDisplay = m_bFromDisplay
         If optCSV.Checked Then
-            fmmd.FileFormat = EnumSets.MMFileFormats.CSV
+            fmmd.FileFormat = EnumSets.MMFileFormats.mmfCSV
         ElseIf optTab.Checked Then
-            fmmd.FileFormat = EnumSets.MMFileFormats.TAB
+            fmmd.FileFormat = EnumSets.MMFileFormats.mmfTAB
         ElseIf optFixed.Checked Then
-            fmmd.FileFormat = EnumSets.MMFileFormats.FIXED
+            fmmd.FileFormat = EnumSets.MMFileFormats.mmfFIXED
         ElseIf optKMZIN.Checked Then
-            fmmd.FileFormat = EnumSets.MMFileFormats.KML
+            fmmd.FileFormat = EnumSets.MMFileFormats.mmfKML
         ElseIf optProgram.Checked Then
-            fmmd.FileFormat = EnumSets.MMFileFormats.QVS
+            fmmd.FileFormat = EnumSets.MMFileFormats.mmfPROG
             If cboProviders.SelectedIndex > -1 Then fmmd.ProviderCode = cboProviders.SelectedItem.ToString
             fmmd.StartDate = dtpStart.Value.ToShortDateString
             fmmd.EndDate = dtpEnd.Value.ToShortDateString

@@ -215,7 +215,7 @@ Partial Public Class FGMapper
             .AddExtension = True
 
             If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                MGeneral.Config().SetParameterByName("lastmapmakerfolder", MGeneral.NameFromPathAndFilename(.FileName, True), QVSConfiguration.EnumSets.ParamDataTypes.StringData)
+                MGeneral.Config().SetParameterByName("lastmapmakerfolder", MGeneral.NameFromPathAndFilename(.FileName, True), QVSConfiguration.EnumSets.ParamDataTypes.usrString)
                 lblImportFile.Text = .FileName
             Else
                 ' Cancelling clears the file name and the grid and marks nothing as read, as the

@@ -129,7 +129,7 @@ Public Class FIRISInput
         bIsSeed = optSEED.Checked
 
         If Not bIsSeed Then
-            strTemp = CStr(Config.GetParameterForID(EnumSets.PValues.DataLogger))
+            strTemp = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISWebiPrefix))
         Else
             'Create the Seedfile spec
             cCommon.SendingRoutine = "E4A4856C4BEF7F97FFAF"
@@ -147,9 +147,9 @@ Public Class FIRISInput
             End If
             'Collection type will be returned as BUD if empty
             If strDefault = "BUD" Then
-                strTemp = CStr(Config.GetParameterForID(EnumSets.PValues.BUDSeed))
+                strTemp = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISBUDSeedPrefix))
             Else
-                strTemp = CStr(Config.GetParameterForID(EnumSets.PValues.PSNSeed))
+                strTemp = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISUSRASeedPrefix))
             End If
         End If
         If Not bIsSeed Then

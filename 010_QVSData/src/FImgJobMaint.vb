@@ -546,12 +546,12 @@ Public Class FImgJobMaint
 
             strJobName = lstJobs.SelectedItem.ToString()
             If chkSuspended.Checked Then
-                If Config.SetImageJobParameter(strJobName, QVSConfiguration.EnumSets.ImageJobParams.Suspended, _
+                If Config.SetImageJobParameter(strJobName, QVSConfiguration.EnumSets.ImageJobParams.ijpSuspended, _
                                 "1") = False Then
                     MessageBox.Show("Failed to change.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             Else
-                If Config.SetImageJobParameter(strJobName, QVSConfiguration.EnumSets.ImageJobParams.Suspended, _
+                If Config.SetImageJobParameter(strJobName, QVSConfiguration.EnumSets.ImageJobParams.ijpSuspended, _
                                 "0") = False Then
                     MessageBox.Show("Failed to change.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If

@@ -487,7 +487,7 @@ Public Class FImportMsgProcess
         Dim NewVersion As Integer = 0
         With RevisionRecord
             Try
-                AValue = MGeneral.Config.FetchSQLT(QVSConfiguration.EnumSets.SQLTextID.UpdateVerNo, .Provider.ToUpper)
+                AValue = MGeneral.Config.FetchSQLT(QVSConfiguration.EnumSets.SQLTextID.stRevisionInsert, .Provider.ToUpper)
                 AValue &= .EQuake.AutoID.ToString
                 .INSERT_COMMAND = AValue
                 ' Build the update statement.
@@ -565,7 +565,7 @@ Public Class FImportMsgProcess
         Dim InsertSQL As New Text.StringBuilder("")
         With RevisionRecord
             Try
-                AValue = MGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.NewEvents, .Provider) & " ("
+                AValue = MGeneral.SQLText(QVSConfiguration.EnumSets.SQLTextID.stNewRecordInsert, .Provider) & " ("
                 InsertSQL = New Text.StringBuilder(AValue & "'" & QuoteSql(.NQuake.EventID) & "',")
                 InsertSQL.Append("'" & QuoteSql(.NQuake.NetworkSource) & "',")
                 ' FileSource2 has already been through CFSS. Running it again gives the same

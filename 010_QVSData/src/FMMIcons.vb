@@ -337,7 +337,7 @@ Public Class FMMIcons
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' m_strLocalFolder is what AddIconToPool copies into.
                 m_strLocalFolder = .SelectedPath
-                If Config.SetParameterForID(EnumSets.PValues.IconLocalAddress, CStr(m_strLocalFolder)) Then
+                If Config.SetParameterForID(EnumSets.PValues.pppIconPrivateSide, CStr(m_strLocalFolder)) Then
                     MessageBox.Show("Icon Local address was updated", AppTitle, MessageBoxButtons.OK)
                 Else
                     MessageBox.Show("Icon Local address update failed", AppTitle, MessageBoxButtons.OK)
@@ -352,7 +352,7 @@ Public Class FMMIcons
         ' InputBox returns an empty string on Cancel, so Cancel leaves the setting alone.
         strFolder = InputBox("Paste (or type) the dropbox or web folder here. Do not include trailing / or filenames.", "Icon Web location", m_strWebFolder)
         If strFolder.Trim > "" Then
-            If Config.SetParameterForID(EnumSets.PValues.IconWebAddress, CStr(strFolder)) Then
+            If Config.SetParameterForID(EnumSets.PValues.pppIconPublicSide, CStr(strFolder)) Then
                 MessageBox.Show("Icon Web address was updated", AppTitle, MessageBoxButtons.OK)
                 ' The in-memory folder changes only after the store accepts it.
                 m_strWebFolder = strFolder
@@ -429,8 +429,8 @@ Public Class FMMIcons
         Dim ltblIcons As New List(Of String)
 
         'set the local and web folders
-        m_strLocalFolder = CStr(Config.GetParameterForID(EnumSets.PValues.IconLocalAddress, ""))
-        m_strWebFolder = CStr(Config.GetParameterForID(EnumSets.PValues.IconWebAddress, ""))
+        m_strLocalFolder = CStr(Config.GetParameterForID(EnumSets.PValues.pppIconPrivateSide, ""))
+        m_strWebFolder = CStr(Config.GetParameterForID(EnumSets.PValues.pppIconPublicSide, ""))
 
         ' The bundled icons and legend are written only when the folder is first created. An
         ' existing folder is left as it is.

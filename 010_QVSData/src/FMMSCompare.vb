@@ -18,12 +18,12 @@ Public Class FMMSCompare
     End Sub
 
     Private Sub FMMSCompare_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.pvDecs_FMMSCompare, Convert.ToInt32(nudDecimal.Value).ToString)
+        MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.numsLastCalcDP, Convert.ToInt32(nudDecimal.Value).ToString)
     End Sub
 
     Private Sub FMMSCompare_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         MGeneral.CreateColourValue(Me.BackColor, Me.ForeColor)
         ' Val gives 0 for a missing or non-numeric saved value.
-        nudDecimal.Value = Val(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.pvDecs_FMMSCompare))
+        nudDecimal.Value = Val(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.numsLastCalcDP))
     End Sub
 End Class

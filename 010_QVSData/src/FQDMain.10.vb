@@ -41,7 +41,7 @@ Partial Public Class FQDMain
     Dim strContents As String = ""
     Dim strFName As String = ""
 
-    Dim strURLRoot As String = CStr(Config.GetParameterForID(EnumSets.PValues.StationURLRoot, ""))
+    Dim strURLRoot As String = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISMdaBase, ""))
     If strURLRoot.Trim <> "" Then
       ' Guarantees exactly one slash between the root and the network, giving
       ' "root/network/station".
@@ -280,7 +280,7 @@ Partial Public Class FQDMain
     ok = False
     ' The warning is shown only while UseDatImpWarning is False. Ticking the box stores "1", so it
     ' is not shown again.
-    If Not CBool(Config.GetParameterForID(EnumSets.PValues.UseDatImpWarning, False)) Then
+    If Not CBool(Config.GetParameterForID(EnumSets.PValues.noaskSingleFileImport, False)) Then
       dlg = New DASMsgDialog.DialogBox
       With dlg
         .ButtonFontSize = 14
@@ -301,7 +301,7 @@ Partial Public Class FQDMain
           Exit Sub
         Else
           If dlg.BoxIsChecked Then
-            ok = Config.SetParameterForID(EnumSets.PValues.UseDatImpWarning, "1")
+            ok = Config.SetParameterForID(EnumSets.PValues.noaskSingleFileImport, "1")
           End If
         End If
       End With
@@ -311,7 +311,7 @@ Partial Public Class FQDMain
       Dim myImportStream As QVSDataClass.DataImportController = Nothing
 
       Try
-        myImportStream = New QVSDataClass.DataImportController(QVSConfiguration.EnumSets.QVSOperationalMode.QVSData)
+        myImportStream = New QVSDataClass.DataImportController(QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg)
         myImportStream.InitialiseComponent()
         ' The import runs only if the controller initialised. Otherwise the method ends silently.
         If myImportStream.WasInitialised Then
@@ -586,7 +586,7 @@ Partial Public Class FQDMain
   End Sub
 
   Private Sub FQDMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-    QVSEventsLog.WriteLogEntry(uos(" oar dsl agrnse(:eocmroP") & e.CloseReason.ToString & ")", QVSEventsHandler.QVSLogEntryType.Information)
+    QVSEventsLog.WriteLogEntry(uos(" oar dsl agrnse(:eocmroP") & e.CloseReason.ToString & ")", QVSEventsHandler.QVSLogEntryType.qetInformation)
   End Sub
 
   Private Sub FormResizingRefresh(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
@@ -617,7 +617,7 @@ Partial Public Class FQDMain
     ' The event log is set up before the first log entry is written.
     InitialiseEventsHandler()
     strMsg = "QVSData Pro Compact"
-    QVSEventsLog.WriteLogEntry(strMsg & "(Program load) Version: " & My.Application.Info.Version.ToString, QVSEventsHandler.QVSLogEntryType.ApplicationStart)
+    QVSEventsLog.WriteLogEntry(strMsg & "(Program load) Version: " & My.Application.Info.Version.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation)
 
     Try
       InitialiseCommonModule()
@@ -627,7 +627,7 @@ Partial Public Class FQDMain
       m_bCommonFailure = True
       strMsg = "Unable to initialise the Common Module. The program cannot continue without this. Please contact Northwind Labs for advice."
       MessageBox.Show(strMsg, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
-      QVSEventsLog.WriteLogEntry(strMsg, QVSEventsHandler.QVSLogEntryType.Critical, 3314, "Form Load")
+      QVSEventsLog.WriteLogEntry(strMsg, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 3314, "Form Load")
     End Try
     If Not (m_bCommonFailure) Then
       m_bConfigFound = My.Computer.FileSystem.FileExists(Config.ApplicationDataFolder & "\ConfigDB.sdf")
@@ -636,14 +636,14 @@ Partial Public Class FQDMain
     Me.Text = Me.Text & " Pro"
     If m_bConfigFound Then
       '	Check for a background image.
-      Dim useBackgroundImage As Boolean = CBool(Config.GetParameterForID(EnumSets.PValues.UseBackgroundImage))
+      Dim useBackgroundImage As Boolean = CBool(Config.GetParameterForID(EnumSets.PValues.mainBackgroundOn))
       If useBackgroundImage Then
-        Dim backgroundImageFile As String = CStr(Config.GetParameterForID(EnumSets.PValues.BackgroundImageFileName))
+        Dim backgroundImageFile As String = CStr(Config.GetParameterForID(EnumSets.PValues.mainBackgroundImage))
         If backgroundImageFile > "" Then
           Try
             If My.Computer.FileSystem.FileExists(backgroundImageFile) Then
               ' The stored layout number is cast directly to ImageLayout.
-              Me.BackgroundImageLayout = CType(CInt(Config.GetParameterForID(EnumSets.PValues.BackgroundLayoutStyle)), ImageLayout)
+              Me.BackgroundImageLayout = CType(CInt(Config.GetParameterForID(EnumSets.PValues.mainImageLayout)), ImageLayout)
               Dim backImage As New Bitmap(backgroundImageFile)
               Me.BackgroundImage = backImage
             Else

@@ -82,16 +82,16 @@ Partial Public Class FQDMain
 
                     Dim lngLast As Long = Config.GetParameterForName("pro30dayCheck", CInt(Today.ToOADate))
                     If Config.MissingParameterRecord Then
-                        Config.SetParameterByName("pro30dayCheck", CStr(CInt(Today.AddDays(-1).ToOADate)), EnumSets.ParamDataTypes.dtInt)
+                        Config.SetParameterByName("pro30dayCheck", CStr(CInt(Today.AddDays(-1).ToOADate)), EnumSets.ParamDataTypes.usrInteger)
                     End If
                     If lngLast < CInt(Today.ToOADate) Then
                         Dim d30dayChecker As New ThirtyDayChecker(AddressOf ThirtyDayCheckLauncher)
                         d30dayChecker.BeginInvoke(New AsyncCallback(AddressOf Check30Callback), Nothing)
-                        Config.SetParameterByName("pro30dayCheck", CStr(CInt(Today.ToOADate)), EnumSets.ParamDataTypes.dtInt)
+                        Config.SetParameterByName("pro30dayCheck", CStr(CInt(Today.ToOADate)), EnumSets.ParamDataTypes.usrInteger)
                     End If
 
 
-                    If CBool(Config.GetParameterForID(EnumSets.PValues.pShowOldUnported, False)) Then
+                    If CBool(Config.GetParameterForID(EnumSets.PValues.niedVisible, False)) Then
                         Me.sepNIED.Visible = True
                         Me.mnuParseNIED.Visible = True
                         AddHandler Me.mnuParseNIED.Click, AddressOf NIEDConvert
@@ -155,12 +155,12 @@ Partial Public Class FQDMain
                 ' Common error
                 Me.Close()
             End If
-            LocalHelpON = CBool(Config.GetParameterForID(EnumSets.PValues.IniUseLocalHelp, True))
+            LocalHelpON = CBool(Config.GetParameterForID(EnumSets.PValues.helpLocal, True))
             If LocalHelpON Then
-                Dim sLocalHelp As String = CStr(Config.GetParameterForID(EnumSets.PValues.IniLocalHelpLocation, ""))
+                Dim sLocalHelp As String = CStr(Config.GetParameterForID(EnumSets.PValues.helpLocationLocal, ""))
                 If sLocalHelp = "" Then
                     LocalHelpRoot = My.Application.Info.DirectoryPath & "\Help"
-                    Config.SetParameterForID(EnumSets.PValues.IniLocalHelpLocation, "$AppDir\Help")
+                    Config.SetParameterForID(EnumSets.PValues.helpLocationLocal, "$AppDir\Help")
                 Else
                     If sLocalHelp.StartsWith("$AppDir\") Then
                         LocalHelpRoot = My.Application.Info.DirectoryPath & "\Help"
@@ -244,12 +244,12 @@ Partial Public Class FQDMain
 
                                 m_strUpgradeFile = ""
                                 QVSEventsLog.WriteLogEntry(uos(" ose enirvwN") & ucCheckUp.NewVersion & _
-                                                           uos(""), QVSEventsHandler.QVSLogEntryType.Notice, _
+                                                           uos(""), QVSEventsHandler.QVSLogEntryType.qetInformation, _
                                                           3466, "AF29A288C57037D5")
                             Case Else
                                 m_strUpgradeFile = ""
                                 QVSEventsLog.WriteLogEntry(uos(" ose enirvwN") & ucCheckUp.NewVersion & _
-                                                           uos(""), QVSEventsHandler.QVSLogEntryType.Notice, _
+                                                           uos(""), QVSEventsHandler.QVSLogEntryType.qetInformation, _
                                                            3471, "9617EFBB65595F79")
                         End Select
                     End If
@@ -287,7 +287,7 @@ Partial Public Class FQDMain
             AddHandler Me.mnuChileDatedFile.Click, AddressOf DatedFileCollection
             AddHandler mnuImportTaiwan.Click, AddressOf DatedFileCollection
 
-            If Not CBool(Config.GetParameterForID(EnumSets.PValues.CollectATSData, False)) Then
+            If Not CBool(Config.GetParameterForID(EnumSets.PValues.atsImageTool, False)) Then
                 Me.mnuATSLinked.Visible = False
             End If
         Catch ex As Exception

@@ -332,7 +332,7 @@ Partial Class FQDMain
     ''' system default.
     ''' </summary>
     Private Sub LaunchWebSite(ByVal SiteAddress As String)
-        Dim UseAlternate As Boolean = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.Browser_Multi))
+        Dim UseAlternate As Boolean = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.genBrowserSelect))
         Dim GotAlternate As Boolean = False
         Dim drBrowser As DataRow
         Dim PrefBrowser As String = ""
@@ -342,12 +342,12 @@ Partial Class FQDMain
         Dim BrowserSelection As CfgLists.TT = New CfgLists.TT
 
         If UseAlternate = True Then
-            PrefBrowser = MGeneral.Config.GetParameterForID(EnumSets.PValues.Browser_Pref)
+            PrefBrowser = MGeneral.Config.GetParameterForID(EnumSets.PValues.brwsrSession)
             If PrefBrowser.Trim = "" Then
                 'go find out what is in the browsers list
                 BrowserList.Add(New CfgLists.TT("<Default>", "<Default>"))
                 ' The range is inclusive of both Browser_Start and Browser_Last.
-                For k As Integer = EnumSets.PValues.Browser_Start To EnumSets.PValues.Browser_Last
+                For k As Integer = EnumSets.PValues.brwsr01 To EnumSets.PValues.brwsr10
                     drBrowser = MGeneral.Config.GetParameterRecordForID(k)
                     'so if the parameter exists, put it in
                     If drBrowser("ParameterValue").ToString.Trim > "" Then

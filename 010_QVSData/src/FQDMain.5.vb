@@ -202,7 +202,7 @@ Partial Public Class FQDMain
             Dim dimportCnt As Integer = 10
             'This can'tbe a background thread as it's displaying data collection forms.
 
-            Dim DataController As New QVSDataClass.DataImportController(EnumSets.QVSOperationalMode.MenuOperated)
+            Dim DataController As New QVSDataClass.DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
             Dim jobsList As New List(Of String)
 
 
@@ -223,19 +223,19 @@ Partial Public Class FQDMain
                     If MessageBox.Show(My.Resources.MsgJobsOff, AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = _
                              DialogResult.Yes Then
 
-                        If Not Config.SetDataJobParameter("US07M1", EnumSets.DataJobParams.DataJobActive, "0") Then
+                        If Not Config.SetDataJobParameter("US07M1", EnumSets.DataJobParams.djpSuspended, "0") Then
                             MessageBox.Show(My.Resources.MsgE1 & " USGS.", AppTitle, _
                                                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
-                        If Not Config.SetDataJobParameter("EMSC", EnumSets.DataJobParams.DataJobActive, "0") Then
+                        If Not Config.SetDataJobParameter("EMSC", EnumSets.DataJobParams.djpSuspended, "0") Then
                             MessageBox.Show(My.Resources.MsgE1 & " EMSC.", AppTitle, _
                                                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
-                        If Not Config.SetDataJobParameter("NEWZ", EnumSets.DataJobParams.DataJobActive, "0") Then
+                        If Not Config.SetDataJobParameter("NEWZ", EnumSets.DataJobParams.djpSuspended, "0") Then
                             MessageBox.Show(My.Resources.MsgE1 & " GeoNet.", AppTitle, _
                                                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
-                        If Not Config.SetDataJobParameter("AUST", EnumSets.DataJobParams.DataJobActive, "0") Then
+                        If Not Config.SetDataJobParameter("AUST", EnumSets.DataJobParams.djpSuspended, "0") Then
                             MessageBox.Show(My.Resources.MsgE1 & " GeoScience", AppTitle, _
                                                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
@@ -257,7 +257,7 @@ Partial Public Class FQDMain
                 If DataController.WasInitialised Then
                     ' A stored value that cannot convert to Boolean throws here, and the outer
                     ' Catch reports it as a data error.
-                    DataController.StopProcessingOnError = CType(Config.GetParameterForID(PValues.StopProcessingOnError), Boolean)
+                    DataController.StopProcessingOnError = CType(Config.GetParameterForID(PValues.jobStopOnError), Boolean)
                     ' As this is a manual (MenuOperated) (not a service) system for importing data,
                     ' there is no need to check for duplicates with events already downloaded. THey were checked on the last download when
                     ' imported by the service.
@@ -393,7 +393,7 @@ Partial Public Class FQDMain
         ' The NEWZ time offset setting is applied before any output, but only when both
         ' MGeneral.OneFound and MGeneral.OnlyThis("NEWZ") hold.
         If MGeneral.OneFound AndAlso MGeneral.OnlyThis("NEWZ") Then
-            UseTimeOffset(CType(MGeneral.Config.GetParameterForID(EnumSets.PValues.UseTimeOffset, False), Boolean), "NEWZ")
+            UseTimeOffset(CType(MGeneral.Config.GetParameterForID(EnumSets.PValues.timeNZTimeZoneInUse, False), Boolean), "NEWZ")
 
         End If
 

@@ -386,7 +386,7 @@ Partial Public Class FQDMain
                         CBPath = .SelectedPath
                         'Now save it for future use
 
-                        If Not Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.P10045_CompactBackupLocation, CBPath) Then
+                        If Not Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.serverBackupLocn, CBPath) Then
                             MessageBox.Show("Failed to set the backup folder. This is not a critical error but if it persists please advise Bluefin Studio. The backup will now continue.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
 

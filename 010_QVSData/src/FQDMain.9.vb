@@ -105,7 +105,7 @@ Partial Public Class FQDMain
 
             ' The parameter name is the source ID followed by "FirstRun", for example
             ' "NEWZFirstRun". Setting it to "1" makes that source repeat its first-run steps.
-            Config.SetParameterByName(sID & "FirstRun", "1", EnumSets.ParamDataTypes.Flag)
+            Config.SetParameterByName(sID & "FirstRun", "1", EnumSets.ParamDataTypes.usrBoolean)
 
         Catch ex As Exception
             MessageBox.Show("Oops! Something did not work out there. The error message is: " & ex.Message, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -224,7 +224,7 @@ Partial Public Class FQDMain
         Dim sStation2 As String = ""
         Dim sNetwork As String = ""
         Dim sOKToAdd As Boolean = True
-        Dim sURL As String = Config.GetParameterForID(EnumSets.PValues.IRISURL, "")
+        Dim sURL As String = Config.GetParameterForID(EnumSets.PValues.plotIRISMDAReatime, "")
         Dim sDS As String = ""
         Dim dbi As SqlCeConnection
         Dim sOneLine As String

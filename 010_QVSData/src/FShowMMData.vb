@@ -66,20 +66,20 @@ Public Class FShowMMData
         If Not m_bFromDisplay Then
             ' Only DB2 input reports the provider and the date range. All three strings are
             ' appended as given and show as empty if their properties were never set.
-            If m_fileformat = MMFileFormats.DB2 Then
+            If m_fileformat = MMFileFormats.mmfPROG Then
                 sBuild.Append("The data provider for this job is: " & m_strProvider & ". ")
                 sBuild.Append("The data has been selected between the dates " & m_strStart & " and " & m_strEnd & " inclusive.")
             Else
                 sBuild.Append("The original input file for this job was a ")
                 ' There is no Case Else, so any other format adds nothing after "a ".
                 Select Case m_fileformat
-                    Case MMFileFormats.CSV
+                    Case MMFileFormats.mmfCSV
                         sBuild.Append("Comma Separated Variable (CSV) file")
-                    Case MMFileFormats.FixedWidth
+                    Case MMFileFormats.mmfFIXED
                         sBuild.Append("Fixed Column format file")
-                    Case MMFileFormats.JASON
+                    Case MMFileFormats.mmfKML
                         sBuild.Append(" KML or KMZ file")
-                    Case MMFileFormats.TAB_Delim
+                    Case MMFileFormats.mmfTAB
                         sBuild.Append("TAB delimited file")
                 End Select
             End If
@@ -135,10 +135,10 @@ Public Class FShowMMData
         ' Only iFrame, WordPress and GE add text here. Any other style leaves "set to " with
         ' nothing after it and skips the centre and span details.
         Select Case MMData.MapOutputStyle
-            Case MMOutStyle.iFrame, MMOutStyle.WordPress
-                If MMData.MapOutputStyle = MMOutStyle.iFrame Then
+            Case MMOutStyle.mmoIFrame, MMOutStyle.mmoWordpress
+                If MMData.MapOutputStyle = MMOutStyle.mmoIFrame Then
                     sBuild.Append("iFrame")
-                ElseIf MMData.MapOutputStyle = MMOutStyle.WordPress Then
+                ElseIf MMData.MapOutputStyle = MMOutStyle.mmoWordpress Then
                     sBuild.Append("Wordpress")
                 End If
                 sBuild.Append(", and the size of the frame is " & CStr(MMData.FrameWidth) & " pixels wide x " & CStr(MMData.FrameHeight) & " pixels high.")
@@ -148,7 +148,7 @@ Public Class FShowMMData
                 sBuild.Append("The map will be centred on latitude " & MMData.CentreLatitude.ToString & ", longitude " & MMData.CentreLongitude.ToString & " and the span is " & MMData.SpanLatitude.ToString & " degrees of latitude and " & CStr(MMData.SpanLongitude) & " degrees of longitude.")
                 sBuild.Append(" The map display mode is " & MMData.GMapsMode.Trim)
 
-            Case MMOutStyle.GE
+            Case MMOutStyle.mmoGEarth
                 sBuild.Append("Google Earth")
                 sBuild.Append(vbCrLf)
                 ' In Google Earth mode SpanLatitude is reported as the altitude in km rather than
@@ -176,11 +176,11 @@ Public Class FShowMMData
         '--- Check if we're doing the private side of the public/private code pair. ------
         'Because this producess the code for the map, we need to warn the user if this is not on the private side...
         'IF WE CAN'T FIND THE PRIVATE SIDE FOLDER NAME CODE IN THE OUTPUT FOLDER, THRERE'S A PROBLEM.
-        If MMData.MapOutputStyle <> MMOutStyle.GE Then
+        If MMData.MapOutputStyle <> MMOutStyle.mmoGEarth Then
             ' Contains is a case-sensitive match anywhere in the path, so the code also matches
             ' when it is part of a longer folder name. Google Earth output skips this check and
             ' never gets the warning.
-            strCode = MGeneral.Config.GetParameterForID(PValues.PrivateSideFolderCode, "").ToString.Trim
+            strCode = MGeneral.Config.GetParameterForID(PValues.pppKMLPrivateSide, "").ToString.Trim
             If Not MMData.OutputFolder.Contains(strCode) Then
                 sBuild.Append("***************************************************************************************************************************" & vbCrLf)
                 sBuild.Append("IMPORTANT: Because the folder is not the private side folder of the Public/Private pair the CODE for the map will NOT be produced.")
@@ -209,7 +209,7 @@ Public Class FShowMMData
         ' The explanatory note is only added when the output is not Google Earth.
         If MMData.UseHighlighting = False Then
             sBuild.Append("OFF.")
-            If MMData.MapOutputStyle <> MMOutStyle.GE Then
+            If MMData.MapOutputStyle <> MMOutStyle.mmoGEarth Then
                 sBuild.Append("(This is probably because the output is not going to Google Earth.)")
             End If
         Else

@@ -44,11 +44,11 @@ Public Class FSlideViewer
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        m_intTimerInterval = Val(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_VIEWER_TIMER_INTERVAL)) * 1000
+        m_intTimerInterval = Val(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.slideTimerInterval)) * 1000
         ' These flags are saved as "1" or "0" by tsbtnOptions_Click and convert to Boolean here.
-        m_bResize = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_VIEWER_READJUST_IMAGE_SIZE)
-        m_bResetToZero = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_VIEWER_RESET_TO_ZERO)
-        m_bLoopShows = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_VIEWER_LOOP_IMAGES)
+        m_bResize = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.slideResizeToPic)
+        m_bResetToZero = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.slideResetToZero)
+        m_bLoopShows = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.slideLoopShows)
     End Sub
 
     Private Sub ExitViewer(sender As Object, e As EventArgs) Handles tsbtnExitViewer.Click
@@ -71,9 +71,9 @@ Public Class FSlideViewer
         Dim strImageFolder As String = ""
 
         If m_bWebPlotMode Then
-            strImageFolder = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_LAST_WEBICORDER_IMAGE_DIR)
+            strImageFolder = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesLastViewerFolder)
         Else
-            strImageFolder = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_LAST_QVS_IMAGE_DIR)
+            strImageFolder = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesLastViewerFolderJobs)
         End If
 
         Try
@@ -155,7 +155,7 @@ Public Class FSlideViewer
                 If MessageBox.Show(strMsg, FORM_TITLE, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     m_intTimerInterval = 1000
                     ' Saved in seconds: 1000 / 1000 = 1.
-                    MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_VIEWER_TIMER_INTERVAL, m_intTimerInterval / 1000)
+                    MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.slideTimerInterval, m_intTimerInterval / 1000)
                     tmrSlide.Interval = m_intTimerInterval
                     ShowTimerInterval()
                 End If
@@ -179,9 +179,9 @@ Public Class FSlideViewer
             ' file's folder is remembered.
             strPath = listImages(0).Substring(0, intTimerCount - 1)
             If m_bWebPlotMode Then
-                MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_LAST_WEBICORDER_IMAGE_DIR, strPath)
+                MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.filesLastViewerFolder, strPath)
             Else
-                MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_LAST_QVS_IMAGE_DIR, strPath)
+                MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.filesLastViewerFolderJobs, strPath)
             End If
             ' Shown 1-based, for example "Displaying Image 1 of 12".
             Me.sslblStatus.Text = "Displaying Image " & m_intCurrentImage + 1 & " of " & listImages.Count
@@ -331,14 +331,14 @@ Public Class FSlideViewer
 
         If frm.UserCancelled = False Then
             m_bLoopShows = frm.chkLoop.Checked
-            MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_VIEWER_LOOP_IMAGES, IIf(m_bLoopShows, "1", "0"))
+            MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.slideLoopShows, IIf(m_bLoopShows, "1", "0"))
             m_bResetToZero = frm.chkResetToZero.Checked
-            MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_VIEWER_RESET_TO_ZERO, IIf(m_bResetToZero, "1", "0"))
+            MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.slideResetToZero, IIf(m_bResetToZero, "1", "0"))
             m_bResize = frm.chkResize.Checked
-            MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_VIEWER_READJUST_IMAGE_SIZE, IIf(m_bResize, "1", "0"))
+            MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.slideResizeToPic, IIf(m_bResize, "1", "0"))
 
             m_intTimerInterval = frm.TimerValue
-            MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.GPV_VIEWER_TIMER_INTERVAL, m_intTimerInterval / 1000)
+            MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.slideTimerInterval, m_intTimerInterval / 1000)
             tmrSlide.Interval = m_intTimerInterval
             ShowTimerInterval()
         End If

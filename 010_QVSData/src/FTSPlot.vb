@@ -157,10 +157,10 @@ Public Class FTSPlot
 
         ' -10000 marks an output option that does not exist in the configuration. Any stored code
         ' from 0 to 2 passes and saving goes ahead.
-        intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotOutputOption, -10000))
+        intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotDisplayOpt, -10000))
         If intTestInt > -1 Then
             If Not m_bNoSaveSettings Then
-                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotDemeaninFilter, CStr(IIf(Me.chkDemean.Checked, "1", "0")))
+                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotDemean, CStr(IIf(Me.chkDemean.Checked, "1", "0")))
 
                 ' Stored codes must match LoadDefaults: 0 none, 1 low pass, 2 high pass, 3 band
                 ' pass. Low and high pass both take their value from txtLowValue but are stored
@@ -169,18 +169,18 @@ Public Class FTSPlot
                     intTestInt = 0
                 ElseIf Me.optLowPass.Checked Then
                     intTestInt = 1
-                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotLowPassValue, Me.txtLowValue.Text)
+                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotLowFilt, Me.txtLowValue.Text)
                 ElseIf Me.optHighPass.Checked Then
                     intTestInt = 2
-                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotHighPassValue, Me.txtLowValue.Text)
+                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotHighFilt, Me.txtLowValue.Text)
                 Else
                     intTestInt = 3
                     ' Stored as "low,high", the form that LoadDefaults, FilterOptionChanged and
                     ' cmdBPReload split on the comma.
-                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotBandPassValues, Me.txtLowValue.Text.Trim & "," & Me.txtHighValue.Text.Trim)
+                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotBandPass, Me.txtLowValue.Text.Trim & "," & Me.txtHighValue.Text.Trim)
                 End If
 
-                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotFilterOption, intTestInt.ToString)
+                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotFilter, intTestInt.ToString)
 
                 ' Codes are 0 display, 1 save, 2 save and display, read back by LoadDefaults.
                 If Me.optDisplay.Checked Then
@@ -191,7 +191,7 @@ Public Class FTSPlot
                     intTestInt = 2
                 End If
 
-                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotOutputOption, intTestInt.ToString)
+                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotDisplayOpt, intTestInt.ToString)
 
                 ' Codes 0 to 4 match the Select Case in LoadDefaults. Scale and divscale share one
                 ' stored value, so whichever of the two was used last is kept.
@@ -199,30 +199,30 @@ Public Class FTSPlot
                     intTestInt = 0
                 ElseIf Me.optScale.Checked Then
                     intTestInt = 1
-                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotScaleValue, Me.txtScale.Text)
+                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotScaleValue, Me.txtScale.Text)
                 ElseIf Me.optDivscale.Checked Then
                     intTestInt = 2
-                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotScaleValue, Me.txtDivScale.Text)
+                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotScaleValue, Me.txtDivScale.Text)
                 ElseIf Me.optAutoScale.Checked Then
                     intTestInt = 3
                 Else
                     intTestInt = 4
                 End If
 
-                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotScalingOption, intTestInt.ToString)
+                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotScale, intTestInt.ToString)
 
                 ' Sizes are stored only as a pair. If either box is empty both revert to 700 and
                 ' 1000, the same size cmdPlot puts in the file name. Val reads the leading number,
                 ' so "800px" is stored as 800.
                 If Me.txtHeight.Text.Trim > "" AndAlso Me.txtWidth.Text.Trim > "" Then
-                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotPictureHeight, CInt(Val(Me.txtHeight.Text.Trim)).ToString)
-                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotPictureWidth, CInt(Val(Me.txtWidth.Text.Trim)).ToString)
+                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotHeight, CInt(Val(Me.txtHeight.Text.Trim)).ToString)
+                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotWidth, CInt(Val(Me.txtWidth.Text.Trim)).ToString)
                 Else
-                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotPictureHeight, "700")
-                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotPictureWidth, "1000")
+                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotHeight, "700")
+                    Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotWidth, "1000")
                 End If
 
-                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotAntiAliasImage, CStr(IIf(Me.chkAA.Checked, "1", "0")))
+                Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotAntiAlias, CStr(IIf(Me.chkAA.Checked, "1", "0")))
             End If
         Else
             'Show error message
@@ -270,11 +270,11 @@ Public Class FTSPlot
         Dim strParts As String() = Nothing
         Dim intTestInt As Integer = 0
 
-        intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotOutputOption, -10000))
+        intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotDisplayOpt, -10000))
         ' This is the same missing-configuration marker as in FormClosing. The second read falls
         ' back to 0, which selects display.
         If intTestInt > -1 Then
-            intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotOutputOption, 0))
+            intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotDisplayOpt, 0))
             If intTestInt > 0 Then
                 If intTestInt = 1 Then
                     Me.optSave.Checked = True
@@ -286,22 +286,22 @@ Public Class FTSPlot
             End If
 
             ' FormClosing stores "1" or "0", and CBool accepts both numeric strings.
-            Me.chkDemean.Checked = CBool(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotDemeaninFilter, False))
+            Me.chkDemean.Checked = CBool(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotDemean, False))
 
-            intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotFilterOption, 0))
+            intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotFilter, 0))
             ' Code 0 sets no radio button, so on a reload the current filter choice stays. On
             ' first load the designer leaves No filter checked.
             If intTestInt > 0 Then
                 Select Case intTestInt
                     Case 1
                         Me.optLowPass.Checked = True
-                        Me.txtLowValue.Text = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotLowPassValue, "2"))
+                        Me.txtLowValue.Text = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotLowFilt, "2"))
                     Case 2
                         Me.optHighPass.Checked = True
-                        Me.txtLowValue.Text = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotHighPassValue, "2"))
+                        Me.txtLowValue.Text = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotHighFilt, "2"))
                     Case 3
                         Me.optBandPass.Checked = True
-                        strParts = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotBandPassValues, "0.1,1")).Split(CChar(","))
+                        strParts = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotBandPass, "0.1,1")).Split(CChar(","))
                         ' A stored value without a comma falls back to 0.1 and 1, so index 1 below
                         ' always exists.
                         If strParts.Length = 1 Then strParts = New String() {"0.1", "1"}
@@ -312,16 +312,16 @@ Public Class FTSPlot
                 End Select
             End If
 
-            intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotScalingOption, 0))
+            intTestInt = CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotScale, 0))
             Select Case intTestInt
                 Case 0
                     Me.optNoScale.Checked = True
                 Case 1
                     Me.optScale.Checked = True
-                    Me.txtScale.Text = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotScaleValue, "2"))
+                    Me.txtScale.Text = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotScaleValue, "2"))
                 Case 2
                     Me.optDivscale.Checked = True
-                    Me.txtDivScale.Text = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotScaleValue, "2"))
+                    Me.txtDivScale.Text = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotScaleValue, "2"))
                 Case 3
                     Me.optAutoScale.Checked = True
                 Case 4
@@ -330,12 +330,12 @@ Public Class FTSPlot
 
             ' The boxes are filled only when both sizes differ from 700 and 1000; otherwise they
             ' are left as they are and no size is sent with the plot.
-            If CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotPictureHeight, 700)) <> 700 AndAlso CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotPictureWidth, 1000)) <> 1000 Then
-                Me.txtHeight.Text = CStr(CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotPictureHeight, 700)))
-                Me.txtWidth.Text = CStr(CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotPictureWidth, 1000)))
+            If CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotHeight, 700)) <> 700 AndAlso CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotWidth, 1000)) <> 1000 Then
+                Me.txtHeight.Text = CStr(CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotHeight, 700)))
+                Me.txtWidth.Text = CStr(CInt(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotWidth, 1000)))
             End If
 
-            Me.chkAA.Checked = CBool(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotAntiAliasImage, False))
+            Me.chkAA.Checked = CBool(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotAntiAlias, False))
 
         Else
             'Show error message
@@ -364,7 +364,7 @@ Public Class FTSPlot
             Else
                 ' Choosing band pass replaces both boxes with the saved pair, discarding whatever
                 ' was typed in the lower box.
-                strParts = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotBandPassValues, "0.1,1")).Split(CChar(","))
+                strParts = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotBandPass, "0.1,1")).Split(CChar(","))
                 If strParts.Length = 1 Then strParts = New String() {"0.1", "1"}
                 Me.txtLowValue.Text = strParts(0)
                 Me.txtHighValue.Text = strParts(1)
@@ -1014,7 +1014,7 @@ Public Class FTSPlot
     Private Sub cmdBPReload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBPReload.Click
         Dim strParts() As String = Nothing
 
-        strParts = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.FTSPlotBandPassValues, "0.1,1")).Split(CChar(","))
+        strParts = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.tsplotBandPass, "0.1,1")).Split(CChar(","))
         Me.txtLowValue.Text = strParts(0)
         Me.txtHighValue.Text = strParts(1)
 

@@ -174,7 +174,7 @@ Public Class FTauP
             ' Row(0) is the "network.station" text, which FindStringExact matches on the next
             ' load.
             Dim item As DataRowView = Me.cboNetStation.SelectedItem
-            MGeneral.Config().SetParameterByName("LastTauPStation", item.Row(0).ToString, ParamDataTypes.String)
+            MGeneral.Config().SetParameterByName("LastTauPStation", item.Row(0).ToString, ParamDataTypes.usrString)
         End If
 
     End Sub

@@ -139,39 +139,39 @@ Public Class FWebSounds
         Dim SaveValue As Integer = 0
 
         ' -10000 is passed in, and any result below zero skips the save and shows the error below.
-        SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSoutputTo, -10000))
+        SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioOutputOpt, -10000))
 
         If SaveValue > -1 Then
             If m_bNoSaveSettings Then
             Else
 
                 '' Simple
-                MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBSdemean, CStr(IIf(Me.chkDemean.Checked, "1", "0")))
+                MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioDemean, CStr(IIf(Me.chkDemean.Checked, "1", "0")))
 
                 If Me.optNoFilter.Checked Then
                     SaveValue = 0
                 Else
                     If Me.optLowPass.Checked Then
                         SaveValue = 1
-                        MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBSlowpass, Me.txtLowValue.Text)
+                        MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioLowFilt, Me.txtLowValue.Text)
 
                     ElseIf Me.optHighPass.Checked Then
                         SaveValue = 2
                         ' High pass reads the same txtLowValue box as low pass, but it is stored
                         ' under its own key.
-                        MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBShighpass, Me.txtLowValue.Text)
+                        MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioHighFilt, Me.txtLowValue.Text)
 
                     Else ' Band pass
                         SaveValue = 3
                         ' Band pass is stored as "low,high", for example "0.1,1". The readers
                         ' split it on the comma.
-                        MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBSBandpass, Me.txtLowValue.Text.Trim & "," & Me.txtHighValue.Text.Trim)
+                        MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioBandPass, Me.txtLowValue.Text.Trim & "," & Me.txtHighValue.Text.Trim)
 
                     End If
 
                 End If
 
-                MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBSfilterTo, SaveValue.ToString)
+                MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioFilter, SaveValue.ToString)
 
                 If Me.optPlay.Checked Then
                     SaveValue = 0
@@ -181,7 +181,7 @@ Public Class FWebSounds
                     SaveValue = 2
                 End If
 
-                MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBSoutputTo, SaveValue.ToString)
+                MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioOutputOpt, SaveValue.ToString)
 
                 If Me.optNoScale.Checked Then
                     SaveValue = 0
@@ -190,11 +190,11 @@ Public Class FWebSounds
                     SaveValue = 1
                     ' Scale and divscale share the WEBSscale key, so saving one overwrites the
                     ' value of the other.
-                    MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBSscale, Me.txtScale.Text)
+                    MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioScaleValue, Me.txtScale.Text)
 
                 ElseIf Me.optDivscale.Checked Then
                     SaveValue = 2
-                    MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBSscale, Me.txtDivScale.Text)
+                    MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioScaleValue, Me.txtDivScale.Text)
 
                 ElseIf Me.optAutoScale.Checked Then
                     SaveValue = 3
@@ -202,10 +202,10 @@ Public Class FWebSounds
                     SaveValue = 4
                 End If
 
-                MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBSscaleTo, SaveValue.ToString)
+                MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioScale, SaveValue.ToString)
 
                 ' Val reads the leading number, so "16000" saves 16000 and blank text saves 0.
-                MGeneral.Config.SetParameterForID(EnumSets.PValues.WEBShz, CInt(Val(Me.txtHZValue.Text.Trim)).ToString)
+                MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioHzrate, CInt(Val(Me.txtHZValue.Text.Trim)).ToString)
 
             End If
         Else
@@ -253,12 +253,12 @@ Public Class FWebSounds
         Dim SaveValue As Integer = 0
 
 
-        SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSoutputTo, -10000))
+        SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioOutputOpt, -10000))
 
         If SaveValue > -1 Then
 
             ' Read again with 0 as the fallback, now that the settings are known to exist.
-            SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSoutputTo, 0))
+            SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioOutputOpt, 0))
 
             If SaveValue > 0 Then
                 If SaveValue = 1 Then
@@ -271,23 +271,23 @@ Public Class FWebSounds
             End If
 
             ' Simple
-            Me.chkDemean.Checked = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSdemean, False))
+            Me.chkDemean.Checked = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioDemean, False))
 
-            SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSfilterTo, 0))
+            SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioFilter, 0))
             If SaveValue > 0 Then
                 Select Case SaveValue
                     Case 1
                         Me.optLowPass.Checked = True
-                        Me.txtLowValue.Text = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSlowpass, "2"))
+                        Me.txtLowValue.Text = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioLowFilt, "2"))
 
                     Case 2
                         Me.optHighPass.Checked = True
-                        Me.txtLowValue.Text = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBShighpass, "2"))
+                        Me.txtLowValue.Text = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioHighFilt, "2"))
 
                     Case 3
                         Me.optBandPass.Checked = True
 
-                        sPValue = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSBandpass, "0.1,1")).Split(CChar(","))
+                        sPValue = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioBandPass, "0.1,1")).Split(CChar(","))
 
                         ' A stored value with no comma splits into one element, so the default
                         ' pair is used to keep index 1 valid.
@@ -308,7 +308,7 @@ Public Class FWebSounds
 
             End If
 
-            SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSscaleTo, 0))
+            SaveValue = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioScale, 0))
 
             ' A code that matches no case leaves the current scale selection unchanged.
             If SaveValue = 3 Then
@@ -323,11 +323,11 @@ Public Class FWebSounds
 
                     Case 1
                         Me.optScale.Checked = True
-                        Me.txtScale.Text = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSscale, "2"))
+                        Me.txtScale.Text = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioScaleValue, "2"))
 
                     Case 2
                         Me.optDivscale.Checked = True
-                        Me.txtDivScale.Text = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSscale, "2"))
+                        Me.txtDivScale.Text = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioScaleValue, "2"))
 
                     Case 4
                         Me.optCorrect.Checked = True
@@ -337,7 +337,7 @@ Public Class FWebSounds
             End If
 
             ' The 16000 fallback matches the value cmdFetch_Click sends when the box is blank.
-            Me.txtHZValue.Text = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBShz, 16000)).ToString
+            Me.txtHZValue.Text = CInt(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioHzrate, 16000)).ToString
 
         Else
             MessageBox.Show("Cannot create the defaults as the configuration details do not exist.", MGeneral.AppTitle, _
@@ -359,7 +359,7 @@ Public Class FWebSounds
             FCheck = CType(sender, RadioButton)
             If FCheck.Name = Me.optBandPass.Name Then
 
-                sPValue = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSBandpass, "0.1,1")).Split(CChar(","))
+                sPValue = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioBandPass, "0.1,1")).Split(CChar(","))
 
                 If sPValue.Length = 1 Then
                     sPValue = New String() {"0.1", "1"}
@@ -483,7 +483,7 @@ Public Class FWebSounds
     Private Sub cmdBPReload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBPReload.Click
 
         Dim sPValue() As String
-        sPValue = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.WEBSBandpass, "0.1,1")).Split(CChar(","))
+        sPValue = CStr(MGeneral.Config.GetParameterForID(EnumSets.PValues.tsaudioBandPass, "0.1,1")).Split(CChar(","))
         Me.txtLowValue.Text = sPValue(0)
         Me.txtHighValue.Text = sPValue(1)
 

@@ -131,7 +131,7 @@ Partial Public Class FWebicorderViewer
                     AppTitle, _
                     MessageBoxButtons.OK, MessageBoxIcon.Error)
             QVSEventsLog.WriteLogEntry(ex.Message, _
-                QVSEventsHandler.QVSLogEntryType.System, 112, "F8FEC35BFD99BCBBB976")
+                QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "F8FEC35BFD99BCBBB976")
 
         End Try
 

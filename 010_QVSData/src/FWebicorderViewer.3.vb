@@ -174,7 +174,7 @@ Partial Public Class FWebicorderViewer
         Dim strComponent As String = ""
         Try
 
-            strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.ID_QVS_IRIS_MUSTANG_WEBICORDER_PATH_AND_FILE, _
+            strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISMdaBase, _
                                                          uos("/d/d.iis/:thamuesr.d/pt")))
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 Process.Start(strComponent)
@@ -246,7 +246,7 @@ Partial Public Class FWebicorderViewer
 
         Try
 
-            strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.ID_QVS_IRIS_STATION_MONITOR_PATH, _
+            strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISStationMonitorsBase, _
                                                          uos("")))
 
             If txtStation.Text.Trim = "" Or txtNetwork.Text.Trim = "" Then

@@ -524,7 +524,7 @@ Partial Public Class FWebicorderViewer
                     m_strCurrentWebFile = strDownloadURL
                     strFullSpecifier = strTempStoreDir & "\" & m_strCurrentPlot & ".png"
 
-                    strIRISSite = CStr(Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.IRISMonitorSite, ""))
+                    strIRISSite = CStr(Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotIRISStationMonitorsBase, ""))
                     Me.LinkLabel1.Text = "Go to the IRIS Station Monitor web page"
                     sb.Length = 0
                     sb.Append(strIRISSite)
@@ -618,7 +618,7 @@ Partial Public Class FWebicorderViewer
         Catch ex As Exception
             MessageBox.Show("An error occurred getting the plot. Sorry." & vbCrLf & vbCrLf & ex.Message, _
                 AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.LogError, 112, "AFCFDA73CD4E2637EA76")
+            QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "AFCFDA73CD4E2637EA76")
         Finally
             ' The wait cursor is restored even when an exception was caught.
             Cursor = Cursors.Default

@@ -25,9 +25,9 @@ Partial Public Class FWebicorderViewer
         intYear = dtpDate.Value.Year
 
         If SeedPlot = False Then
-            strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiPlotURL))
+            strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotIRISWebiPrefix))
         Else
-            strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiSeedURL))
+            strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotIRISBUDSeedPrefix))
         End If
 
         If SeedPlot Then
@@ -82,7 +82,7 @@ Partial Public Class FWebicorderViewer
 
         strParts = PlotCode.Split("."c)
 
-        strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiNZDrumURL))
+        strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotNZDDrumPrefix))
         ' PlotCode needs at least three dot-separated parts. Part 0 is lower-cased and part 2
         ' forms the folder, with part 1 unused.
         strFile = strBase & strParts(0).ToLower & "/" & strParts(2) & "/drum.png"
@@ -155,7 +155,7 @@ Partial Public Class FWebicorderViewer
                 drStation = MGeneral.Config().ReturnRTStationData(strNetwork, strStation)
             End If
         Catch ex As Exception
-            MGeneral.QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.Error, 112, "BB8DD42447B52CD48F33")
+            MGeneral.QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "BB8DD42447B52CD48F33")
             sbWork.Length = 0
         End Try
 
@@ -443,7 +443,7 @@ Partial Public Class FWebicorderViewer
 
             lblCredit.Text = MGeneral.uds("ri*Bmfe n uae * Ifg")
 
-            tabList01.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiList1Name, "List 1").ToString
+            tabList01.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotTabName01, "List 1").ToString
             dtList = MGeneral.Config().GetPlotList(1)
             ' Each list is filled only when its query reports success. A failed list stays empty
             ' without stopping the others.
@@ -451,13 +451,13 @@ Partial Public Class FWebicorderViewer
                 FillPlotList(lstFavs01, dtList)
             End If
 
-            tabList02.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiList2Name, "List 2").ToString
+            tabList02.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotTabName02, "List 2").ToString
             dtList = MGeneral.Config().GetPlotList(2)
             If MGeneral.Config().ActionSucceeded Then
                 FillPlotList(lstFavs02, dtList)
             End If
 
-            tabList03.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiList3Name, "List 3").ToString
+            tabList03.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotTabName03, "List 3").ToString
             dtList = MGeneral.Config().GetPlotList(3)
             If MGeneral.Config().ActionSucceeded Then
                 FillPlotList(lstFavs03, dtList)
@@ -495,7 +495,7 @@ Partial Public Class FWebicorderViewer
             LoadBBNet()
         Catch ex As Exception
             MessageBox.Show("An error occurred loading the form. The favourites lists may not be available." & vbCrLf & vbCrLf & ex.Message, MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            MGeneral.QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.Error, 112, "3CCB3832A8492E6EAFE3")
+            MGeneral.QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "3CCB3832A8492E6EAFE3")
         End Try
 
         ' Assigning the same value does not raise ValueChanged, so the label and m_intJulianDay

@@ -334,7 +334,7 @@ Partial Public Class IEBUrlBuilder
                 Case 0      'Default
                     System.Diagnostics.Process.Start(URLLink)
                 Case 1      'Chrome
-                    sBrowserPath = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.ieVioBrowserChrome, "")
+                    sBrowserPath = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.brwsr01, "")
                     ' A string compares greater than "" whenever it is non-empty, so this tests
                     ' for a configured path.
                     If sBrowserPath > "" Then
@@ -344,7 +344,7 @@ Partial Public Class IEBUrlBuilder
                     End If
 
                 Case 2      'Firefox
-                    sBrowserPath = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.ieVioBrowserFirefox, "")
+                    sBrowserPath = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.brwsr02, "")
                     If sBrowserPath > "" Then
                         System.Diagnostics.Process.Start(sBrowserPath, URLLink)
                     Else
@@ -352,7 +352,7 @@ Partial Public Class IEBUrlBuilder
                     End If
 
                 Case 3      'Internet Explorer
-                    sBrowserPath = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.ieVioBrowserIExplorer, "")
+                    sBrowserPath = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.brwsr03, "")
                     If sBrowserPath > "" Then
                         System.Diagnostics.Process.Start(sBrowserPath, URLLink)
                     Else
@@ -360,7 +360,7 @@ Partial Public Class IEBUrlBuilder
                     End If
 
                 Case 4      'Opera
-                    sBrowserPath = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.ieVioBrowserOpera, "")
+                    sBrowserPath = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.brwsr04, "")
                     If sBrowserPath > "" Then
                         System.Diagnostics.Process.Start(sBrowserPath, URLLink)
                     Else

@@ -78,16 +78,16 @@ Partial Public Class IEBUrlBuilder
                     Select Case Me.cboBrowser.SelectedItem.ToString
 
                         Case "Chrome"
-                            code = MGeneral.Config.SetParameterForID(PValues.pIn_API_Browser3000, dlgFile.FileName, "Chrome")
+                            code = MGeneral.Config.SetParameterForID(PValues.brwsr01, dlgFile.FileName, "Chrome")
 
                         Case "Firefox"
-                            code = MGeneral.Config.SetParameterForID(PValues.pIn_API_Browser3001, dlgFile.FileName, "FireFox")
+                            code = MGeneral.Config.SetParameterForID(PValues.brwsr02, dlgFile.FileName, "FireFox")
 
                         Case "Internet Explorer"
-                            code = MGeneral.Config.SetParameterForID(PValues.pIn_API_Browser3002, dlgFile.FileName, "Internet Explorer")
+                            code = MGeneral.Config.SetParameterForID(PValues.brwsr03, dlgFile.FileName, "Internet Explorer")
 
                         Case "Opera"
-                            code = MGeneral.Config.SetParameterForID(PValues.pIn_API_Browser3003, dlgFile.FileName, "Opera")
+                            code = MGeneral.Config.SetParameterForID(PValues.brwsr04, dlgFile.FileName, "Opera")
                     End Select
 
                     My.Settings.Save()

@@ -338,7 +338,7 @@ Module MGeneral
                 Case "NEWZ"
                     ' The offset is in whole hours and defaults to 12 when the setting is missing.
                     ' It is added to UTC times in GetCSVRow.
-                    m_intTimeOffset = CInt(Config.GetParameterForID(PValues.p2321_Cnfgnwzdatatimediff, 12))
+                    m_intTimeOffset = CInt(Config.GetParameterForID(PValues.timeNZSTTimeOffSetFromUTC, 12))
                     m_strTimeZoneProvider = Provider
                 Case Else
                     m_intTimeOffset = 0
@@ -359,7 +359,7 @@ Module MGeneral
                 Case "NEWZ"
                     ' The DST setting only chooses the label NZST or NZDT. The hours added come
                     ' from m_intTimeOffset, so the label and the offset can disagree.
-                    If CBool(Config.GetParameterForID(PValues.p2325_Cnfgnwzdststatus, False)) = False Then
+                    If CBool(Config.GetParameterForID(PValues.timeUseNZDT, False)) = False Then
                         sbDST.Append("Date/Time NZST")
                         sbDST.Append(SeparatorChar)
                         sbDST.Append(CurrentTimeZone)
@@ -575,11 +575,11 @@ Module MGeneral
         Try
             Select Case Provider
                 Case "usgs"
-                    intDays = Val(Config.GetParameterForID(PValues.p630_FeedUSGSdays, 30))
+                    intDays = Val(Config.GetParameterForID(PValues.genProviderDaysUSGS, 30))
                 Case "emsc"
-                    intDays = Val(Config.GetParameterForID(PValues.p631_FeedEMSCdays, 100))
+                    intDays = Val(Config.GetParameterForID(PValues.genProviderDaysEMSC, 100))
                 Case "gfzp"
-                    intDays = Val(Config.GetParameterForID(PValues.p633_FeedGFZdays, 1000))
+                    intDays = Val(Config.GetParameterForID(PValues.genProviderDaysGFZP, 1000))
                 Case "newz"
                     intDays = 0
                 Case Else
@@ -701,7 +701,7 @@ Module MGeneral
     Friend Sub InitialiseCommonModule()
 
         ' Initialise common module
-        classCommon = New QVSCR.CommonRoutines(QVSOperationalMode.oStandAlone)
+        classCommon = New QVSCR.CommonRoutines(QVSOperationalMode.modeQVSProg)
 
     End Sub
 
@@ -892,7 +892,7 @@ Module MGeneral
             Dim bResult As Boolean = False
             ' The setter stores the new path in config but does not create the folder.
             m_strANSSFolder = value
-            bResult = Config.SetParameterForID(PValues.p110_CnfgDataFolderANSS, m_strANSSFolder)
+            bResult = Config.SetParameterForID(PValues.filesANSSFilesLocation, m_strANSSFolder)
         End Set
     End Property
 
@@ -910,7 +910,7 @@ Module MGeneral
             ' Set up local variables
             Dim bResult As Boolean = False
             m_strArchiveFolder = value
-            bResult = Config.SetParameterForID(PValues.p120_CnfgDataFolderArchives, m_strArchiveFolder)
+            bResult = Config.SetParameterForID(PValues.filesArchiveLocation, m_strArchiveFolder)
         End Set
     End Property
 
@@ -948,7 +948,7 @@ Module MGeneral
             ' Set up local variables
             Dim bResult As Boolean = False
             m_strCSVOutputFolder = value
-            bResult = Config.SetParameterForID(PValues.p115_CnfgDataFolderCSV, m_strCSVOutputFolder)
+            bResult = Config.SetParameterForID(PValues.filesCSVFilesLocation, m_strCSVOutputFolder)
         End Set
     End Property
 
@@ -979,7 +979,7 @@ Module MGeneral
             ' Set up local variables
             Dim bResult As Boolean = False
             m_strPlotsFolder = value
-            bResult = Config.SetParameterForID(PValues.p181_LastPlotsFolder, m_strPlotsFolder)
+            bResult = Config.SetParameterForID(PValues.filesLastPlotStore, m_strPlotsFolder)
         End Set
     End Property
 
@@ -994,7 +994,7 @@ Module MGeneral
             ' Set up local variables
             Dim bResult As Boolean = False
             m_strSeismoFolder = value
-            bResult = Config.SetParameterForID(PValues.p184_LastSeismoFolder, m_strSeismoFolder)
+            bResult = Config.SetParameterForID(PValues.filesLastSeismoFolder, m_strSeismoFolder)
         End Set
     End Property
 
@@ -1010,7 +1010,7 @@ Module MGeneral
             ' Set up local variables
             Dim bResult As Boolean = False
             m_strWaveFolder = value
-            bResult = Config.SetParameterForID(PValues.p185_LastWaveFolder, m_strWaveFolder)
+            bResult = Config.SetParameterForID(PValues.filesLastWaveFolder, m_strWaveFolder)
         End Set
     End Property
 
@@ -1029,15 +1029,15 @@ Module MGeneral
         ' "A", "AN", "C", "CB" and "I" are the only folder types handled.
         Select Case FolderType
             Case "A"
-                strData = Config.GetParameterForID(PValues.p120_CnfgDataFolderArchives, "")
+                strData = Config.GetParameterForID(PValues.filesArchiveLocation, "")
             Case "AN"
-                strData = Config.GetParameterForID(PValues.p110_CnfgDataFolderANSS, "")
+                strData = Config.GetParameterForID(PValues.filesANSSFilesLocation, "")
             Case "C"
-                strData = Config.GetParameterForID(PValues.p115_CnfgDataFolderCSV, "")
+                strData = Config.GetParameterForID(PValues.filesCSVFilesLocation, "")
             Case "CB"
-                strData = Config.GetParameterForID(PValues.p10045_CnfgCFileBk, "")
+                strData = Config.GetParameterForID(PValues.serverBackupLocn, "")
             Case "I"
-                strData = Config.GetParameterForID(PValues.p125_CnfgDataFolderImport, "")
+                strData = Config.GetParameterForID(PValues.filesDumpLocation, "")
         End Select
 
         ' When config has no path, a default under "QVS Data Folder" is built and written back to
@@ -1052,19 +1052,19 @@ Module MGeneral
             Select Case FolderType
                 Case "A"
                     strData = strFolder & "\Archives"
-                    bResult = Config.SetParameterForID(PValues.p120_CnfgDataFolderArchives, strData)
+                    bResult = Config.SetParameterForID(PValues.filesArchiveLocation, strData)
                 Case "AN"
                     strData = strFolder & "\Data Files\ANSS"
-                    bResult = Config.SetParameterForID(PValues.p110_CnfgDataFolderANSS, strData)
+                    bResult = Config.SetParameterForID(PValues.filesANSSFilesLocation, strData)
                 Case "C"
                     strData = strFolder & "\Data Files\CSV"
-                    bResult = Config.SetParameterForID(PValues.p115_CnfgDataFolderCSV, strData)
+                    bResult = Config.SetParameterForID(PValues.filesCSVFilesLocation, strData)
                 Case "CB"
                     strData = strFolder & "\Data Files\CompactBackups"
-                    bResult = Config.SetParameterForID(PValues.p10045_CnfgCFileBk, strData)
+                    bResult = Config.SetParameterForID(PValues.serverBackupLocn, strData)
                 Case "I"
                     strData = strFolder & "\Import"
-                    bResult = Config.SetParameterForID(PValues.p125_CnfgDataFolderImport, strData)
+                    bResult = Config.SetParameterForID(PValues.filesDumpLocation, strData)
             End Select
 
         End If
@@ -1098,22 +1098,22 @@ Module MGeneral
         ' Folder". The new folder is stored as both default and last.
         Select Case FolderType
             Case "P"
-                strData = Config.GetParameterForID(PValues.p181_LastPlotsFolder, "")
+                strData = Config.GetParameterForID(PValues.filesLastPlotStore, "")
             Case "S"
-                strData = Config.GetParameterForID(PValues.p184_LastSeismoFolder, "")
+                strData = Config.GetParameterForID(PValues.filesLastSeismoFolder, "")
             Case "W"
-                strData = Config.GetParameterForID(PValues.p185_LastWaveFolder, "")
+                strData = Config.GetParameterForID(PValues.filesLastWaveFolder, "")
         End Select
 
         If strData.Trim = "" Then
             ' Get default folder
             Select Case FolderType
                 Case "P"
-                    strData = Config.GetParameterForID(PValues.p140_DefaultPlotsFolder, "")
+                    strData = Config.GetParameterForID(PValues.filesDefaultPlotFolder, "")
                 Case "S"
-                    strData = Config.GetParameterForID(PValues.p130_DefaultSeismoFolder, "")
+                    strData = Config.GetParameterForID(PValues.filesDefaultSeismoFolder, "")
                 Case "W"
-                    strData = Config.GetParameterForID(PValues.p135_DefaultWaveFolder, "")
+                    strData = Config.GetParameterForID(PValues.filesDefaultWaveFolder, "")
             End Select
         End If
 
@@ -1130,16 +1130,16 @@ Module MGeneral
             Select Case FolderType
                 Case "P"
                     strData = strFolder & "\Plots_Images"
-                    bResult = Config.SetParameterForID(PValues.p140_DefaultPlotsFolder, strData)
-                    bLResult = Config.SetParameterForID(PValues.p181_LastPlotsFolder, strData)
+                    bResult = Config.SetParameterForID(PValues.filesDefaultPlotFolder, strData)
+                    bLResult = Config.SetParameterForID(PValues.filesLastPlotStore, strData)
                 Case "S"
                     strData = strFolder & "\SAC Seismo Files"
-                    bResult = Config.SetParameterForID(PValues.p130_DefaultSeismoFolder, strData)
-                    bLResult = Config.SetParameterForID(PValues.p184_LastSeismoFolder, strData)
+                    bResult = Config.SetParameterForID(PValues.filesDefaultSeismoFolder, strData)
+                    bLResult = Config.SetParameterForID(PValues.filesLastSeismoFolder, strData)
                 Case "W"
                     strData = strFolder & "\Audio Wave Files"
-                    bResult = Config.SetParameterForID(PValues.p135_DefaultWaveFolder, strData)
-                    bLResult = Config.SetParameterForID(PValues.p185_LastWaveFolder, strData)
+                    bResult = Config.SetParameterForID(PValues.filesDefaultWaveFolder, strData)
+                    bLResult = Config.SetParameterForID(PValues.filesLastWaveFolder, strData)
             End Select
 
         End If
@@ -1684,7 +1684,7 @@ Module MGeneral
             If m_intLastAmplitude = 0 Then
                 ' 0 means not loaded, so this runs on every read until a non-zero value is held. A
                 ' missing, zero or non-numeric setting gives 0 here.
-                m_intLastAmplitude = Val(classConfig.GetParameterForID(PValues.p40_LastVolAmplitude))
+                m_intLastAmplitude = Val(classConfig.GetParameterForID(PValues.audioLastAmplitude))
                 If m_intLastAmplitude = Nothing Then
                     m_intLastAmplitude = 0
                 End If
@@ -1693,7 +1693,7 @@ Module MGeneral
                     ' There is a zero value present in the config table so set value to 15
                     m_intLastAmplitude = 15
                     ' Saves the default of 15 to config, so the next start reads 15.
-                    classConfig.SetParameterForID(PValues.p40_LastVolAmplitude, m_intLastAmplitude.ToString)
+                    classConfig.SetParameterForID(PValues.audioLastAmplitude, m_intLastAmplitude.ToString)
                 End If
             End If
             ' Return amplitude value
@@ -1703,7 +1703,7 @@ Module MGeneral
             ' Set amplitude with value passed
             m_intLastAmplitude = value
             ' Setting 0 is saved as it is, but the next read replaces it with 15.
-            classConfig.SetParameterForID(PValues.p40_LastVolAmplitude, m_intLastAmplitude.ToString)
+            classConfig.SetParameterForID(PValues.audioLastAmplitude, m_intLastAmplitude.ToString)
         End Set
     End Property
 
@@ -1716,14 +1716,14 @@ Module MGeneral
             If m_intLastSampleRate = 0 Then
                 ' A sample rate of 0 is treated as unset, as for amplitude. The default 2000 is
                 ' written back to config.
-                m_intLastSampleRate = Val(classConfig.GetParameterForID(PValues.p45_LastVolSampleRate))
+                m_intLastSampleRate = Val(classConfig.GetParameterForID(PValues.audioLastSampleRate))
                 If m_intLastSampleRate = Nothing Then
                     m_intLastSampleRate = 0
                 End If
                 If m_intLastSampleRate = 0 Then
                     ' Value is zero in config table so set to 2000
                     m_intLastSampleRate = 2000
-                    classConfig.SetParameterForID(PValues.p45_LastVolSampleRate, m_intLastSampleRate.ToString)
+                    classConfig.SetParameterForID(PValues.audioLastSampleRate, m_intLastSampleRate.ToString)
                 End If
             End If
             ' Return sample rate value
@@ -1732,7 +1732,7 @@ Module MGeneral
         Set(ByVal value As Integer)
             ' Set sample rate with value passed
             m_intLastSampleRate = value
-            classConfig.SetParameterForID(PValues.p45_LastVolSampleRate, m_intLastSampleRate.ToString)
+            classConfig.SetParameterForID(PValues.audioLastSampleRate, m_intLastSampleRate.ToString)
         End Set
     End Property
 
@@ -1846,7 +1846,7 @@ Module MGeneral
     ' ############################################################################################################
     Friend Sub CreateColourValue(ByRef BackgroundColour As Color, ByRef TextColour As Color)
         ' Sets both the background and the text colour from the current skin.
-        CCV(BackgroundColour, TextColour, ColourCreateMode.cvcThree, 0, "")
+        CCV(BackgroundColour, TextColour, ColourCreateMode.ccmForm, 0, "")
     End Sub
 
     ''' <summary>
@@ -1854,7 +1854,7 @@ Module MGeneral
     ''' </summary>
     Friend Sub CreateColourValue(ByRef BackgroundColour As Color, ByVal Magnitude As Integer)
         Dim sC As Color
-        CCV(BackgroundColour, sC, ColourCreateMode.cvcByMagnitude, Magnitude, "")
+        CCV(BackgroundColour, sC, ColourCreateMode.ccmMagnitude, Magnitude, "")
 
     End Sub
 
@@ -1863,7 +1863,7 @@ Module MGeneral
     ''' </summary>
     Friend Sub CreateColourValue(ByRef SingleColour As Color)
         Dim dC As Color
-        CCV(SingleColour, dC, ColourCreateMode.cvcThree, 0, "")
+        CCV(SingleColour, dC, ColourCreateMode.ccmForm, 0, "")
     End Sub
 
     Friend Function CreateForeColourValue(ByVal ValueName As String) As Color
@@ -1871,7 +1871,7 @@ Module MGeneral
         Dim strTemp As String = ""
         Dim strSkin As String = ""
 
-        strSkin = Config.GetParameterForID(PValues.p850_CnfgCustomSkin)
+        strSkin = Config.GetParameterForID(PValues.userCurrentSkin)
 
         If strSkin = "" Then
             sC = Color.Black
@@ -1971,7 +1971,7 @@ Module MGeneral
     ''' </summary>
     Friend Sub CreateColourValue(ByRef BackgroundColour As Color, ByVal ProviderID As String)
         Dim sC As Color
-        CCV(BackgroundColour, sC, ColourCreateMode.cvcByProvider, 0, ProviderID)
+        CCV(BackgroundColour, sC, ColourCreateMode.ccmProviderID, 0, ProviderID)
 
     End Sub
 
@@ -1996,9 +1996,9 @@ Module MGeneral
         Dim strSkin As String = ""
 
         Select Case colourCreateMode
-            Case QVSConfiguration.EnumSets.ColourCreateMode.cvcThree
+            Case QVSConfiguration.EnumSets.ColourCreateMode.ccmForm
                 ' Load background and foreground colours
-                strSkin = classConfig.GetParameterForID(PValues.p850_CnfgCustomSkin)
+                strSkin = classConfig.GetParameterForID(PValues.userCurrentSkin)
                 If strSkin = "{default}" Then
                     ' The default skin string has commas in the background part and dots in the
                     ' text part. The text part therefore splits into one field, and AssembleColour
@@ -2008,21 +2008,21 @@ Module MGeneral
                     ' Now choose string
                     Select Case strSkin
                         Case "skin1"
-                            strColours = classConfig.GetParameterForID(PValues.p860_CnfgCustomSkin1)
+                            strColours = classConfig.GetParameterForID(PValues.userSkin1)
                         Case "skin2"
-                            strColours = classConfig.GetParameterForID(PValues.p865_CnfgCustomSkin2)
+                            strColours = classConfig.GetParameterForID(PValues.userSkin2)
                         Case "skin3"
-                            strColours = classConfig.GetParameterForID(PValues.p870_CnfgCustomSkin3)
+                            strColours = classConfig.GetParameterForID(PValues.userSkin3)
                         Case "skin4"
-                            strColours = classConfig.GetParameterForID(PValues.p875_CnfgCustomSkin4)
+                            strColours = classConfig.GetParameterForID(PValues.userSkin4)
                         Case "skin5"
-                            strColours = classConfig.GetParameterForID(PValues.p880_CnfgCustomSkin5)
+                            strColours = classConfig.GetParameterForID(PValues.userSkin5)
                         Case "skin6"
-                            strColours = classConfig.GetParameterForID(PValues.p885_CnfgCustomSkin6)
+                            strColours = classConfig.GetParameterForID(PValues.userSkin6)
                         Case "skin7"
-                            strColours = classConfig.GetParameterForID(PValues.p890_CnfgCustomSkin7)
+                            strColours = classConfig.GetParameterForID(PValues.userSkin7)
                         Case "skin8"
-                            strColours = classConfig.GetParameterForID(PValues.p895_CnfgCustomSkin8)
+                            strColours = classConfig.GetParameterForID(PValues.userSkin8)
                         Case Else
                             strColours = "215,232,254|0.0.0"
                     End Select
@@ -2039,28 +2039,28 @@ Module MGeneral
                 BackColour = AssembleColour(strValue(0), "215,232,254")
                 TextColour = AssembleColour(strValue(1), "0,0,0")
 
-            Case QVSConfiguration.EnumSets.ColourCreateMode.cvcByMagnitude
+            Case QVSConfiguration.EnumSets.ColourCreateMode.ccmMagnitude
                 ' Only whole magnitudes 4 to 9 have their own colour, each with a built-in default
                 ' when the setting is blank. Every other value, including 0 to 3 and 10 or more,
                 ' gives white.
                 Select Case MagValue
                     Case 4
-                        strColours = classConfig.GetParameterForID(PValues.p904_CnfgMagColor4)
+                        strColours = classConfig.GetParameterForID(PValues.userMag4)
                         If strColours.Trim = "" Then strColours = "255,255,128"
                     Case 5
-                        strColours = classConfig.GetParameterForID(PValues.p905_CnfgMagColor5)
+                        strColours = classConfig.GetParameterForID(PValues.userMag5)
                         If strColours.Trim = "" Then strColours = "242,181,38"
                     Case 6
-                        strColours = classConfig.GetParameterForID(PValues.p906_CnfgMagColor6)
+                        strColours = classConfig.GetParameterForID(PValues.userMag6)
                         If strColours.Trim = "" Then strColours = "255,128,0"
                     Case 7
-                        strColours = classConfig.GetParameterForID(PValues.p907_CnfgMagColor7)
+                        strColours = classConfig.GetParameterForID(PValues.userMag7)
                         If strColours.Trim = "" Then strColours = "255,0,0"
                     Case 8
-                        strColours = classConfig.GetParameterForID(PValues.p908_CnfgMagColor8)
+                        strColours = classConfig.GetParameterForID(PValues.userMag8)
                         If strColours.Trim = "" Then strColours = "191,128,255"
                     Case 9
-                        strColours = classConfig.GetParameterForID(PValues.p909_CnfgMagColor9)
+                        strColours = classConfig.GetParameterForID(PValues.userMag9)
                         If strColours.Trim = "" Then strColours = "128,0,255"
                     Case Else
                         strColours = "255,255,255"
@@ -2070,37 +2070,37 @@ Module MGeneral
 
             ' Provider IDs here are upper case, unlike the lower-case keys in ProviderDataDays and
             ' CreateBlogDisplayLine.
-            Case QVSConfiguration.EnumSets.ColourCreateMode.cvcByProvider
+            Case QVSConfiguration.EnumSets.ColourCreateMode.ccmProviderID
                 Select Case providerID
                     ' AUST has no setting and is always white.
                     Case "AUST"
                         strColours = "255,255,255"
                     Case "NRCAN"
-                        strColours = classConfig.GetParameterForID(PValues.p957_CnfgSourceColorNC)
+                        strColours = classConfig.GetParameterForID(PValues.userID_NRCAN)
                         If strColours.Trim = "" Then strColours = "255,255,255"
                     Case "EMSC"
-                        strColours = classConfig.GetParameterForID(PValues.p951_CnfgSourceColorEMSC)
+                        strColours = classConfig.GetParameterForID(PValues.userID_EMSC)
                         If strColours.Trim = "" Then strColours = "255,255,255"
                     Case "GRNOA"
-                        strColours = classConfig.GetParameterForID(PValues.p955_CnfgSourceColorGR)
+                        strColours = classConfig.GetParameterForID(PValues.userID_GRNOA)
                         If strColours.Trim = "" Then strColours = "255,255,255"
                     Case "GFZP"
-                        strColours = classConfig.GetParameterForID(PValues.p960_CnfgSourceColorGFZ)
+                        strColours = classConfig.GetParameterForID(PValues.userID_GFZ)
                         If strColours.Trim = "" Then strColours = "255,255,255"
                     Case "ICE"
-                        strColours = classConfig.GetParameterForID(PValues.p953_CnfgSourceColorICE)
+                        strColours = classConfig.GetParameterForID(PValues.userID_ICE)
                         If strColours.Trim = "" Then strColours = "255,255,255"
                     Case "IRAN"
-                        strColours = classConfig.GetParameterForID(PValues.p956_CnfgSourceColorIR)
+                        strColours = classConfig.GetParameterForID(PValues.userID_IRAN)
                         If strColours.Trim = "" Then strColours = "255,255,255"
                     Case "JMA"
-                        strColours = classConfig.GetParameterForID(PValues.p958_CnfgSourceColorJMA)
+                        strColours = classConfig.GetParameterForID(PValues.userID_JMA)
                         If strColours.Trim = "" Then strColours = "255,255,255"
                     Case "NEWZ"
-                        strColours = classConfig.GetParameterForID(PValues.p952_CnfgSourceColorGeonet)
+                        strColours = classConfig.GetParameterForID(PValues.userID_NEWZ)
                         If strColours.Trim = "" Then strColours = "255,255,255"
                     Case "USGS"
-                        strColours = classConfig.GetParameterForID(PValues.p950_CnfgSourceColorUSGS)
+                        strColours = classConfig.GetParameterForID(PValues.userID_USGS)
                         If strColours.Trim = "" Then strColours = "255,255,255"
                     Case Else
                         strColours = "255,255,255"
@@ -2174,7 +2174,7 @@ Module MGeneral
         Catch ex As Exception
             ' Catch a major error and log the event
             classEventLog.WriteLogEntry(ex.Message & " src: " & ex.Source,
-                                        QVSEventsHandler.QVSLogEntryType.qleError, 112, "EE828624CCF3C48B9974")
+                                        QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "EE828624CCF3C48B9974")
             bDownloadOK = False
 
         End Try
@@ -2302,17 +2302,17 @@ Module MGeneral
                         Select Case row.Cells(2).Value.ToString
                             Case "emsc"
                                 sbResult.Append("[url=")
-                                sbResult.Append(CStr((Config.GetParameterForID(PValues.p4505_CnfgEmscRootURL, ""))) & row.Cells(0).Value.ToString)
+                                sbResult.Append(CStr((Config.GetParameterForID(PValues.baseEMSC, ""))) & row.Cells(0).Value.ToString)
                                 sbResult.Append("]")
                             Case "usgs"
                                 sbResult.Append("[url=")
                                 ' The USGS link is the root URL followed by columns 1 and 0 joined
                                 ' with nothing between them.
-                                sbResult.Append(CStr((Config.GetParameterForID(PValues.p4500_CnfgUsgsRootURL, ""))) & row.Cells(1).Value.ToString & row.Cells(0).Value.ToString)
+                                sbResult.Append(CStr((Config.GetParameterForID(PValues.baseUSGS, ""))) & row.Cells(1).Value.ToString & row.Cells(0).Value.ToString)
                                 sbResult.Append("]")
                             Case "gfzp"
                                 sbResult.Append("[url=")
-                                sbResult.Append(CStr((Config.GetParameterForID(PValues.p4550_CnfgGfzRootURL, ""))) & row.Cells(0).Value.ToString)
+                                sbResult.Append(CStr((Config.GetParameterForID(PValues.baseGFZP, ""))) & row.Cells(0).Value.ToString)
                                 sbResult.Append("]")
                             Case Else
                                 sbResult.Append("[url=link]")
@@ -2327,15 +2327,15 @@ Module MGeneral
                         Select Case row.Cells(2).Value.ToString
                             Case "emsc"
                                 sbResult.Append("<a href=""")
-                                sbResult.Append(CStr((Config.GetParameterForID(PValues.p4505_CnfgEmscRootURL, ""))) & row.Cells(0).Value.ToString)
+                                sbResult.Append(CStr((Config.GetParameterForID(PValues.baseEMSC, ""))) & row.Cells(0).Value.ToString)
                                 sbResult.Append(""">")
                             Case "usgs"
                                 sbResult.Append("<a href=""")
-                                sbResult.Append(CStr((Config.GetParameterForID(PValues.p4500_CnfgUsgsRootURL, ""))) & row.Cells(1).Value.ToString & row.Cells(0).Value.ToString)
+                                sbResult.Append(CStr((Config.GetParameterForID(PValues.baseUSGS, ""))) & row.Cells(1).Value.ToString & row.Cells(0).Value.ToString)
                                 sbResult.Append(""">")
                             Case "gfzp"
                                 sbResult.Append("<a href=""")
-                                sbResult.Append(CStr((Config.GetParameterForID(PValues.p4550_CnfgGfzRootURL, ""))) & row.Cells(0).Value.ToString)
+                                sbResult.Append(CStr((Config.GetParameterForID(PValues.baseGFZP, ""))) & row.Cells(0).Value.ToString)
                                 sbResult.Append(""">")
                             Case Else
                                 sbResult.Append("<a href=""")
@@ -2392,8 +2392,8 @@ Module MGeneral
         Dim strTarget As String = ""
         Dim sbBuild As New System.Text.StringBuilder("")
         Dim bTimeFromOffset As Boolean = False
-        adjustTime = CBool(Config.GetParameterForID(PValues.p842_CnfgSpecificTimeConvert, False))
-        Dim strFormat As String = CStr(Config.GetParameterForID(PValues.p841_CnfgSpecificTimeFormat))
+        adjustTime = CBool(Config.GetParameterForID(PValues.userCSVTimeActive, False))
+        Dim strFormat As String = CStr(Config.GetParameterForID(PValues.userCSVTimeFormat))
         Dim decLat As Decimal = 0
         Dim decLon As Decimal = 0
         dtReturnValue = Nothing

@@ -18,7 +18,7 @@ Module MMapper
     Private listImportErrors As New List(Of String)
 
     Private m_bHasHeader As Boolean = False
-    Private m_outStyle As MMOutStyle = MMOutStyle.iFrame
+    Private m_outStyle As MMOutStyle = MMOutStyle.mmoIFrame
     Private m_bMapStyleSet As Boolean = False
 
     Private m_bKMZFile As Boolean = True
@@ -227,7 +227,7 @@ Module MMapper
         m_bAborted = False
         listImportErrors.Clear()
         m_bHasHeader = False
-        m_outStyle = MMOutStyle.iFrame
+        m_outStyle = MMOutStyle.mmoIFrame
         m_bMapStyleSet = False
         m_bKMZFile = True
         m_bIsGoogleEarth = False
@@ -281,7 +281,7 @@ Module MMapper
         strMessage = ""
 
         ' This is the same input-folder setting that FrameString swaps for the private folder.
-        Dim strTestFile As String = MGeneral.Config.GetParameterForID(PValues.GMMapMapperKMLInputFolder, "").ToString.Trim
+        Dim strTestFile As String = MGeneral.Config.GetParameterForID(PValues.pppKMLPrivateSide, "").ToString.Trim
 
         If bRetVal Then
 
@@ -292,7 +292,7 @@ Module MMapper
             ' setting lets every output folder through to FrameString.
             If MMData.OutputFolder.Contains(strTestFile) Then
 
-                If MMData.MapOutputStyle = MMOutStyle.WordPress Then
+                If MMData.MapOutputStyle = MMOutStyle.mmoWordpress Then
 
                     ' Ampersands are written as &amp; because the query sits inside a shortcode or
                     ' HTML attribute.
@@ -356,7 +356,7 @@ Module MMapper
 
                 End If
 
-                If MMData.MapOutputStyle = MMOutStyle.WordPress Then
+                If MMData.MapOutputStyle = MMOutStyle.mmoWordpress Then
                     ' For example, strKMLZFile "C:\out" and strOutputFolder "quakes" give
                     ' "C:\out\quakes_wpresscode.txt". An existing file of that name is
                     ' overwritten.
@@ -413,8 +413,8 @@ Module MMapper
         Dim sb As Text.StringBuilder
         Dim s1, s2 As String
 
-        s1 = MGeneral.Config.GetParameterForID(PValues.GMMapMapperKMLInputFolder, "").ToString.Trim
-        s2 = MGeneral.Config.GetParameterForID(PValues.GMMapMapperKMLPrivateFolder, "").ToString.Trim
+        s1 = MGeneral.Config.GetParameterForID(PValues.pppKMLPrivateSide, "").ToString.Trim
+        s2 = MGeneral.Config.GetParameterForID(PValues.pppKMLPublicSide, "").ToString.Trim
 
         sb = New Text.StringBuilder(m_strOutputKML_KMZFile)
         ' The input-folder setting must not be empty here, because StringBuilder.Replace throws

@@ -29,23 +29,23 @@ Public Class MagNotePopup
             rcWA = Screen.GetWorkingArea(rcWA)
 
             Select Case value
-                Case Is = QVSConfiguration.EnumSets.puPositions.BottomLeft
+                Case Is = QVSConfiguration.EnumSets.puPositions.pupBottomLeft
                     ptDisplayPos.Y = rcWA.Bottom - Me.Height
                     ptDisplayPos.X = rcWA.Left
-                Case Is = QVSConfiguration.EnumSets.puPositions.BottomRight
+                Case Is = QVSConfiguration.EnumSets.puPositions.pupBottomRight
                     ptDisplayPos.Y = rcWA.Bottom - Me.Height
                     ptDisplayPos.X = rcWA.Right - Me.Width
-                Case Is = QVSConfiguration.EnumSets.puPositions.BottomCentre
+                Case Is = QVSConfiguration.EnumSets.puPositions.pupMiddleBottom
                     ptDisplayPos.Y = rcWA.Bottom - Me.Height
                     ' Example: working area 1920 wide, popup 382 wide: 960 - 191 = 769.
                     ptDisplayPos.X = (rcWA.Right - rcWA.Left) \ 2 - Me.Width \ 2
-                Case Is = QVSConfiguration.EnumSets.puPositions.TopCentre
+                Case Is = QVSConfiguration.EnumSets.puPositions.pupMiddleTop
                     ptDisplayPos.Y = rcWA.Top
                     ptDisplayPos.X = (rcWA.Right - rcWA.Left) \ 2 - Me.Width \ 2
-                Case Is = QVSConfiguration.EnumSets.puPositions.TopLeft
+                Case Is = QVSConfiguration.EnumSets.puPositions.pupTopLeft
                     ptDisplayPos.Y = rcWA.Top
                     ptDisplayPos.X = rcWA.Left
-                Case Is = QVSConfiguration.EnumSets.puPositions.TopRight
+                Case Is = QVSConfiguration.EnumSets.puPositions.pupTopRight
                     ptDisplayPos.Y = rcWA.Top
                     ptDisplayPos.X = rcWA.Right - Me.Width
             End Select

@@ -70,12 +70,12 @@ Public Class MagnitudesReport
         ' Any state other than daily or weekly falls through to the monthly period, which is how
         ' opt12 is handled.
         If opt52D.Checked Then
-            qis.ReportPeriod = QVSConfiguration.EnumSets.MagProfileReportPeriods.DailyIn52Weeks
+            qis.ReportPeriod = QVSConfiguration.EnumSets.MagProfileReportPeriods.prpDay
         Else
             If opt52W.Checked Then
-                qis.ReportPeriod = QVSConfiguration.EnumSets.MagProfileReportPeriods.WeeklyIn52Weeks
+                qis.ReportPeriod = QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek
             Else
-                qis.ReportPeriod = QVSConfiguration.EnumSets.MagProfileReportPeriods.MonthlyIn52Weeks
+                qis.ReportPeriod = QVSConfiguration.EnumSets.MagProfileReportPeriods.prpMonth
             End If
         End If
 
@@ -538,13 +538,13 @@ Public Class MagnitudesReport
         Dim strBuild As New StringBuilder("")
 
         'Titles
-        bSuccess = MGeneral.Config.SetParameterByName("M5ReportChartTitle", Me.txtM5Title.Text, QVSConfiguration.EnumSets.ParamDataTypes.StringValue256Type)
+        bSuccess = MGeneral.Config.SetParameterByName("M5ReportChartTitle", Me.txtM5Title.Text, QVSConfiguration.EnumSets.ParamDataTypes.usrString)
         If bSuccess = False Then bAllSaved = False
-        bSuccess = MGeneral.Config.SetParameterByName("M6ReportChartTitle", Me.txtM6Title.Text, QVSConfiguration.EnumSets.ParamDataTypes.StringValue256Type)
+        bSuccess = MGeneral.Config.SetParameterByName("M6ReportChartTitle", Me.txtM6Title.Text, QVSConfiguration.EnumSets.ParamDataTypes.usrString)
         If bSuccess = False Then bAllSaved = False
-        bSuccess = MGeneral.Config.SetParameterByName("M7ReportChartTitle", Me.txtM7Title.Text, QVSConfiguration.EnumSets.ParamDataTypes.StringValue256Type)
+        bSuccess = MGeneral.Config.SetParameterByName("M7ReportChartTitle", Me.txtM7Title.Text, QVSConfiguration.EnumSets.ParamDataTypes.usrString)
         If bSuccess = False Then bAllSaved = False
-        bSuccess = MGeneral.Config.SetParameterByName("M8ReportChartTitle", Me.txtM8Title.Text, QVSConfiguration.EnumSets.ParamDataTypes.StringValue256Type)
+        bSuccess = MGeneral.Config.SetParameterByName("M8ReportChartTitle", Me.txtM8Title.Text, QVSConfiguration.EnumSets.ParamDataTypes.usrString)
         If bSuccess = False Then bAllSaved = False
 
         'Option chosen
@@ -561,11 +561,11 @@ Public Class MagnitudesReport
                 End If
             End If
         End If
-        bSuccess = MGeneral.Config.SetParameterByName("MagReportChartOption", intR.ToString, QVSConfiguration.EnumSets.ParamDataTypes.IntegerType)
+        bSuccess = MGeneral.Config.SetParameterByName("MagReportChartOption", intR.ToString, QVSConfiguration.EnumSets.ParamDataTypes.usrInteger)
         If bSuccess = False Then bAllSaved = False
 
         'Weekend day
-        bSuccess = MGeneral.Config.SetParameterByName("MagReportChartWeekEnds", Me.lstWeekEndDay.SelectedIndex.ToString, QVSConfiguration.EnumSets.ParamDataTypes.IntegerType)
+        bSuccess = MGeneral.Config.SetParameterByName("MagReportChartWeekEnds", Me.lstWeekEndDay.SelectedIndex.ToString, QVSConfiguration.EnumSets.ParamDataTypes.usrInteger)
         If bSuccess = False Then bAllSaved = False
 
         'Calculate selections
@@ -593,17 +593,17 @@ Public Class MagnitudesReport
         Else
             strBuild.Append("0")
         End If
-        bSuccess = MGeneral.Config.SetParameterByName("MagReportChartSelections", strBuild.ToString, QVSConfiguration.EnumSets.ParamDataTypes.StringValue256Type)
+        bSuccess = MGeneral.Config.SetParameterByName("MagReportChartSelections", strBuild.ToString, QVSConfiguration.EnumSets.ParamDataTypes.usrString)
 
         'Convert mb to Mw
-        bSuccess = MGeneral.Config.SetParameterByName("MagReportConvertMB", CStr(IIf(Me.chkConvertMagnitudes.Checked, "1", "0")), QVSConfiguration.EnumSets.ParamDataTypes.BooleanType)
+        bSuccess = MGeneral.Config.SetParameterByName("MagReportConvertMB", CStr(IIf(Me.chkConvertMagnitudes.Checked, "1", "0")), QVSConfiguration.EnumSets.ParamDataTypes.usrBoolean)
 
         If Me.cboProvider.SelectedIndex > -1 Then
-            bSuccess = MGeneral.Config.SetParameterByName("MagReportChartProvider", cboProvider.SelectedIndex.ToString, QVSConfiguration.EnumSets.ParamDataTypes.IntegerType)
+            bSuccess = MGeneral.Config.SetParameterByName("MagReportChartProvider", cboProvider.SelectedIndex.ToString, QVSConfiguration.EnumSets.ParamDataTypes.usrInteger)
             If bSuccess = False Then bAllSaved = False
         Else
             ' With no provider selected, index 0, the first combo item, is stored.
-            bSuccess = MGeneral.Config.SetParameterByName("MagReportChartProvider", "0", QVSConfiguration.EnumSets.ParamDataTypes.IntegerType)
+            bSuccess = MGeneral.Config.SetParameterByName("MagReportChartProvider", "0", QVSConfiguration.EnumSets.ParamDataTypes.usrInteger)
             If bSuccess = False Then bAllSaved = False
         End If
 

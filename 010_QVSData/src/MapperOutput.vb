@@ -182,7 +182,7 @@ Public Class MapperOutput
 
         ' Any output style other than GooglEarthKML falls through to the inline-style writer.
         Select Case MMapper.MMData.MapOutputStyle
-            Case EnumSets.MMOutStyle.GooglEarthKML
+            Case EnumSets.MMOutStyle.mmoGEarth
                 Call CreateGoogleEarthFile()
             Case Else
                 Call CreateGoogleMapsFile()
@@ -1373,7 +1373,7 @@ Public Class MapperOutput
 
         If MMapper.MMData.IconsFromFile = False Then
 
-            If MMapper.MMData.MapOutputStyle = EnumSets.MMOutStyle.GooglEarthKML Then
+            If MMapper.MMData.MapOutputStyle = EnumSets.MMOutStyle.mmoGEarth Then
                 'Determine the placemark style to use
 
                 If m_intFeltCol > -2 Then
@@ -2122,7 +2122,7 @@ Public Class MapperOutput
 
 
             ' This value replaces a leading "$WebDir" in the icon links below.
-            strWebDir = CStr(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.Debug_InWebDir, ""))
+            strWebDir = CStr(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.pppIconPublicSide, ""))
 
             If bFeltTextFound = False And bLineColored = False Then
                 strIconURL = iSets("M" & Magnitude.ToString).Marker(PLAIN_DATA).IconHREF

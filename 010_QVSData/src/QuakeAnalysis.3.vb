@@ -137,7 +137,7 @@ Partial Public Class QuakeAnalysis
 
         ' GL style adds a third entry. A stored element index of 2 is only valid while GL style is
         ' on, or the SelectedIndex assignment below throws.
-        m_bGLStyleCodes = MGeneral.Config.GetParameterForID(EnumSets.PValues.GeoLatreStyleCodeFEGL, False)
+        m_bGLStyleCodes = MGeneral.Config.GetParameterForID(EnumSets.PValues.genSeismicRegionGL, False)
 
         If m_bGLStyleCodes = False Then
             cboElement.Items.Add("FE Seismic Regions 50")
@@ -345,58 +345,58 @@ Partial Public Class QuakeAnalysis
         Dim TI As New CfgLists.TI
 
         TI = CType(cboPeriod.SelectedItem, CfgLists.TI)
-        bOK = MGeneral.Config.SetParameterByName("ffeperiodselect", TI.ItemData.ToString, EnumSets.ParamDataTypes.dtInteger)
+        bOK = MGeneral.Config.SetParameterByName("ffeperiodselect", TI.ItemData.ToString, EnumSets.ParamDataTypes.usrInteger)
         If bOK = False Then sMsg += "The period selection failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffeelementselect", cboElement.SelectedIndex.ToString, EnumSets.ParamDataTypes.dtInteger)
+        bOK = MGeneral.Config.SetParameterByName("ffeelementselect", cboElement.SelectedIndex.ToString, EnumSets.ParamDataTypes.usrInteger)
         If bOK = False Then sMsg += "The element selection failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffegrpdmag", IIf(chkGroupedMagnitude.Checked = True, "1", "0"), EnumSets.ParamDataTypes.dtBoolean)
+        bOK = MGeneral.Config.SetParameterByName("ffegrpdmag", IIf(chkGroupedMagnitude.Checked = True, "1", "0"), EnumSets.ParamDataTypes.usrBoolean)
         If bOK = False Then sMsg += "The grouped magnitude selection failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffescaleselect", cboScaleFactor.SelectedIndex.ToString, EnumSets.ParamDataTypes.dtInteger)
+        bOK = MGeneral.Config.SetParameterByName("ffescaleselect", cboScaleFactor.SelectedIndex.ToString, EnumSets.ParamDataTypes.usrInteger)
         If bOK = False Then sMsg += "The scale factor selection failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffecalcenergy", IIf(chkCalcEnergy.Checked = True, "1", "0"), EnumSets.ParamDataTypes.dtBoolean)
+        bOK = MGeneral.Config.SetParameterByName("ffecalcenergy", IIf(chkCalcEnergy.Checked = True, "1", "0"), EnumSets.ParamDataTypes.usrBoolean)
         If bOK = False Then sMsg += "The energy calc selection failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffestressload", IIf(chkStressLoading.Checked = True, "1", "0"), EnumSets.ParamDataTypes.dtBoolean)
+        bOK = MGeneral.Config.SetParameterByName("ffestressload", IIf(chkStressLoading.Checked = True, "1", "0"), EnumSets.ParamDataTypes.usrBoolean)
         If bOK = False Then sMsg += "The stress loading selection failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffeloadmult", nudLoadMultiplier.Value.ToString, EnumSets.ParamDataTypes.dtNumeric)
+        bOK = MGeneral.Config.SetParameterByName("ffeloadmult", nudLoadMultiplier.Value.ToString, EnumSets.ParamDataTypes.usrDecimal)
         If bOK = False Then sMsg += "The stress loading multiplier failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffestressperiod", cboAverageStressPeriod.SelectedIndex.ToString, EnumSets.ParamDataTypes.dtNumeric)
-        bOK = MGeneral.Config.SetParameterByName("ffeminmag", nudMinMag.Value.ToString, EnumSets.ParamDataTypes.dtNumeric)
+        bOK = MGeneral.Config.SetParameterByName("ffestressperiod", cboAverageStressPeriod.SelectedIndex.ToString, EnumSets.ParamDataTypes.usrDecimal)
+        bOK = MGeneral.Config.SetParameterByName("ffeminmag", nudMinMag.Value.ToString, EnumSets.ParamDataTypes.usrDecimal)
         If bOK = False Then sMsg += "The min magnitude value failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffemaxmag", nudMaxMag.Value.ToString, EnumSets.ParamDataTypes.dtNumeric)
+        bOK = MGeneral.Config.SetParameterByName("ffemaxmag", nudMaxMag.Value.ToString, EnumSets.ParamDataTypes.usrDecimal)
         If bOK = False Then sMsg += "The max magnitude value failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffemagequivselect", IIf(chkMagEquiv.Checked = True, "1", "0"), EnumSets.ParamDataTypes.dtBoolean)
+        bOK = MGeneral.Config.SetParameterByName("ffemagequivselect", IIf(chkMagEquiv.Checked = True, "1", "0"), EnumSets.ParamDataTypes.usrBoolean)
         If bOK = False Then sMsg += "The magnigude equivalent selection failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffestartyear", nudStartYear.Value.ToString, EnumSets.ParamDataTypes.dtNumeric)
+        bOK = MGeneral.Config.SetParameterByName("ffestartyear", nudStartYear.Value.ToString, EnumSets.ParamDataTypes.usrDecimal)
         If bOK = False Then sMsg += "The start year value failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffeendyear", nudEndYear.Value.ToString, EnumSets.ParamDataTypes.dtNumeric)
+        bOK = MGeneral.Config.SetParameterByName("ffeendyear", nudEndYear.Value.ToString, EnumSets.ParamDataTypes.usrDecimal)
         If bOK = False Then sMsg += "The end year value failed to store." & vbCrLf
 
         ' Dates are stored with Date.ToString in the current culture, so reading them back depends
         ' on that same format.
-        bOK = MGeneral.Config.SetParameterByName("ffelststartdate", dtpStartDate.Value.ToString, EnumSets.ParamDataTypes.dtDate)
+        bOK = MGeneral.Config.SetParameterByName("ffelststartdate", dtpStartDate.Value.ToString, EnumSets.ParamDataTypes.usrDateTime)
         If bOK = False Then sMsg += "The lists start date value failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffelstsplitdate", dtpSplitDate.Value.ToString, EnumSets.ParamDataTypes.dtDate)
+        bOK = MGeneral.Config.SetParameterByName("ffelstsplitdate", dtpSplitDate.Value.ToString, EnumSets.ParamDataTypes.usrDateTime)
         If bOK = False Then sMsg += "The lists split date value failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffelstenddate", dtpEndDate.Value.ToString, EnumSets.ParamDataTypes.dtDate)
+        bOK = MGeneral.Config.SetParameterByName("ffelstenddate", dtpEndDate.Value.ToString, EnumSets.ParamDataTypes.usrDateTime)
         If bOK = False Then sMsg += "The lists end date value failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffedatatable1", cboDataSource.SelectedIndex.ToString, EnumSets.ParamDataTypes.dtInteger)
+        bOK = MGeneral.Config.SetParameterByName("ffedatatable1", cboDataSource.SelectedIndex.ToString, EnumSets.ParamDataTypes.usrInteger)
         If bOK = False Then sMsg += "The first data table index value failed to store." & vbCrLf
 
-        bOK = MGeneral.Config.SetParameterByName("ffedatatable2", cboDataSource2.SelectedIndex.ToString, EnumSets.ParamDataTypes.dtInteger)
+        bOK = MGeneral.Config.SetParameterByName("ffedatatable2", cboDataSource2.SelectedIndex.ToString, EnumSets.ParamDataTypes.usrInteger)
         If bOK = False Then sMsg += "The second data table index value failed to store." & vbCrLf
 
         bOK = MGeneral.Config.SetParameterByName("ffegroupselected", IIf(chkGrpSelOnly.Checked = True, "1", "0"))

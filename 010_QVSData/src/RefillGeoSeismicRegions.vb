@@ -102,9 +102,9 @@ Public Class RefillGeoSeismicRegions
         End Select
 
         If (chkGLCodes.Checked) Then
-            fepstyle = MireZa.FEGLPlaceStyles.GablobbitasLoring
+            fepstyle = MireZa.FEGLPlaceStyles.psGLOnly
         Else
-            fepstyle = MireZa.FEGLPlaceStyles.RegionalCodes
+            fepstyle = MireZa.FEGLPlaceStyles.psFEOnly
         End If
 
         dt = MGeneral.cCommon().SelectRowsIntoDataTable(SQL.ToString, bErr)

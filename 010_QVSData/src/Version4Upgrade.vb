@@ -27,15 +27,15 @@ Public Class Version4Upgrade
                            "To allow the form to continue to be shown click No, otherwise click Yes. OK to set the flag?", _
                            AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
             bResponse = True
-            bValue = Config.SetParameterByName("DB4UpgradeComplete", "1", QVSConfiguration.EnumSets.ParamDataTypes.Boolean)
+            bValue = Config.SetParameterByName("DB4UpgradeComplete", "1", QVSConfiguration.EnumSets.ParamDataTypes.usrBoolean)
 
             If bValue Then
-                bValue = Config.SetParameterByName("DB4FormAvailable", "1", QVSConfiguration.EnumSets.ParamDataTypes.Boolean)
+                bValue = Config.SetParameterByName("DB4FormAvailable", "1", QVSConfiguration.EnumSets.ParamDataTypes.usrBoolean)
 
                 If Not bValue Then
                     ' Clears the complete flag again when the form-available flag could not be
                     ' set, so the two flags are not left half set.
-                    bValue = Config.SetParameterByName("DB4UpgradeComplete", "0", QVSConfiguration.EnumSets.ParamDataTypes.Boolean)
+                    bValue = Config.SetParameterByName("DB4UpgradeComplete", "0", QVSConfiguration.EnumSets.ParamDataTypes.usrBoolean)
                     MessageBox.Show("The database upgrade flags were NOT set. Please contact IxneNex.", AppTitle, MessageBoxButtons.OK)
                 Else
                     MessageBox.Show("The system flag setting the database as upgraded was successfully set but the menu for accessing this form will be retained.", AppTitle, MessageBoxButtons.OK)
@@ -44,7 +44,7 @@ Public Class Version4Upgrade
                 MessageBox.Show("The database upgrade flags were NOT set. Please contact IxneNex.", AppTitle, MessageBoxButtons.OK)
             End If
         Else
-            If Config.SetParameterByName("DB4UpgradeComplete", "1", QVSConfiguration.EnumSets.ParamDataTypes.Boolean) Then
+            If Config.SetParameterByName("DB4UpgradeComplete", "1", QVSConfiguration.EnumSets.ParamDataTypes.usrBoolean) Then
                 MessageBox.Show("The system flag setting the database as upgraded was successfully set. The menu for accessing this form will no longer show when you next start the Data Centre.", AppTitle, MessageBoxButtons.OK)
             Else
                 MessageBox.Show("The system flag setting the database as upgraded was NOT set. Please contact IxneNex.", AppTitle, MessageBoxButtons.OK)
@@ -92,7 +92,7 @@ Public Class Version4Upgrade
                 End With
             Else
                 ' Answering Yes only sets the complete flag; DB4FormAvailable is left unchanged.
-                If Config.SetParameterByName("DB4UpgradeComplete", "1", QVSConfiguration.EnumSets.ParamDataTypes.Boolean) Then
+                If Config.SetParameterByName("DB4UpgradeComplete", "1", QVSConfiguration.EnumSets.ParamDataTypes.usrBoolean) Then
                     MessageBox.Show("The system flag setting the database as upgraded was successfully set. The menu for accessing this form will no longer show when you next start the Data Centre.", AppTitle, MessageBoxButtons.OK)
                 Else
                     MessageBox.Show("The system flag setting the database as upgraded was NOT set. Please contact IxneNex.", AppTitle, MessageBoxButtons.OK)

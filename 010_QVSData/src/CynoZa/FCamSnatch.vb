@@ -277,7 +277,7 @@ Public Class FCamSnatch
     End Sub
 
     Private Sub cmdSetStoreFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetStoreFolder.Click
-        Dim strTemp As String = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.CAMOutFolder))
+        Dim strTemp As String = CStr(Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesLastCamSnapFolder))
 
         With FolderBrowserDialog1
             .ShowNewFolderButton = True
@@ -291,7 +291,7 @@ Public Class FCamSnatch
 
         If strTemp.Trim > "" Then
             m_strOutputFolder = strTemp
-            Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.CAMOutFolder, strTemp)
+            Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.filesLastCamSnapFolder, strTemp)
             lblOutFolder.BackColor = Color.LightGreen
             If m_strCurrentRegistryProfile > "" Then
                 MessageBox.Show("To save this change to store click 'Save settings'", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)

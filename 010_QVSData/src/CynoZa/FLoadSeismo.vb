@@ -152,7 +152,7 @@ Public Class FLoadSeismo
                 sResult = .SelectedFile
                 'The new user variable should have a higher preference than the configparameters.vb values
                 If .SaveFolderName Then
-                    success = Config.SetParameterForID(EnumSets.PValues.SAC_FolderName, NameFromPathAndFilename(sResult, True))
+                    success = Config.SetParameterForID(EnumSets.PValues.filesDefaultSeismoFolder, NameFromPathAndFilename(sResult, True))
                     If success Then SeismoFolderLocation = NameFromPathAndFilename(sResult, True)
                 End If
             End If
@@ -1119,7 +1119,7 @@ Public Class FLoadSeismo
         Dim infoFileName As String = ""
         Dim SampleRateAdjust As Integer = 0
 
-        WarnAndProceme = MGeneral.Config.GetParameterForID(EnumSets.PValues.Warn_InvertBuffer)
+        WarnAndProceme = MGeneral.Config.GetParameterForID(EnumSets.PValues.audioDeleteTempFiles)
         'Establish which file number we are reading and only update if batchfilenumber = 0. Otherwise we're in a loop!
         If BatchFileNumber = 0 Then
             If lblNeedsRefresh.Visible Then
@@ -1454,7 +1454,7 @@ Public Class FLoadSeismo
 
         Try
             ' A missing or unconvertible setting falls back to manual wave creation.
-            boolDefault = CType(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.SAC_Automake_WaveFiles), Boolean)
+            boolDefault = CType(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.audioAutoWave), Boolean)
         Catch ex As Exception
             boolDefault = False
         End Try
@@ -1468,7 +1468,7 @@ Public Class FLoadSeismo
         End If
 
         Try
-            autoWave = CType(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.CreateSACGraph), Boolean)
+            autoWave = CType(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.audioGraphing), Boolean)
         Catch ex As Exception
             autoWave = True
         End Try
@@ -1487,7 +1487,7 @@ Public Class FLoadSeismo
             tbarVolume.Value = MGeneral.AmplitudeSetting
             nudSampleRate.Value = MGeneral.SampleRate
             'This is the remembered value
-            nudEchoOffset.Value = CType(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.SeismoEchoOffset), Decimal)
+            nudEchoOffset.Value = CType(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.audioDefaultEchoOffset), Decimal)
         Catch ex As Exception
             'Do nothing here 
         End Try
@@ -1703,11 +1703,11 @@ Public Class FLoadSeismo
         If tsbtnGraph.Text.Contains("ON") Then
             tsbtnGraph.Text = "Graph OFF"
             m_bMakeGraph = False
-            success = MGeneral.Config.SetParameterForID(EnumSets.PValues.CreateSACGraph, "0")
+            success = MGeneral.Config.SetParameterForID(EnumSets.PValues.audioGraphing, "0")
         Else
             tsbtnGraph.Text = "Graph ON"
             m_bMakeGraph = True
-            success = MGeneral.Config.SetParameterForID(EnumSets.PValues.CreateSACGraph, "1")
+            success = MGeneral.Config.SetParameterForID(EnumSets.PValues.audioGraphing, "1")
         End If
 
     End Sub
@@ -1719,11 +1719,11 @@ Public Class FLoadSeismo
         If tsbtnWaveAuto.Text.Contains("Manual") Then
             tsbtnWaveAuto.Text = "Wave Auto"
             m_bAutoWave = True
-            success = MGeneral.Config.SetParameterForID(EnumSets.PValues.SAC_Automake_WaveFiles, "1")
+            success = MGeneral.Config.SetParameterForID(EnumSets.PValues.audioAutoWave, "1")
         Else
             tsbtnWaveAuto.Text = "Wave Manual"
             m_bAutoWave = False
-            success = MGeneral.Config.SetParameterForID(EnumSets.PValues.SAC_Automake_WaveFiles, "0")
+            success = MGeneral.Config.SetParameterForID(EnumSets.PValues.audioAutoWave, "0")
         End If
 
     End Sub

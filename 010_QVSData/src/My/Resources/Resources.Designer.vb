@@ -2132,7 +2132,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to No data import jobs are switched on. Do you want to reset the USGS, EMSC, GeoNet and GeoScience jobs?
+        '''  Looks up a localized string similar to No data import jobs are switched on. Do you want to switch on the USGS, EMSC, GeoNet and GeoScience jobs?
         '''</summary>
         Friend ReadOnly Property MsgJobsOff() As String
             Get
