@@ -2766,10 +2766,13 @@ Module MGeneral
             End Select
 
         Catch ex As Exception
-            ' A missing service is detected only from the message text. Any other exception leaves
-            ' the result True.
+            ' A missing service is detected only from the message text. Where ServiceController is
+            ' not implemented (Mono), ServiceStatusDC reads mono-service's lock file. Any other
+            ' exception leaves the result True.
             If ex.Message.Contains("QVSDataService was not found") Then
                 bResult = False
+            ElseIf TypeOf ex Is NotImplementedException Then
+                bResult = (ServiceStatusDC.GetServiceStatus("QVSDataService") = ServiceState.Running)
             End If
         Finally
             ' Release the service
