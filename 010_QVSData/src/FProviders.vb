@@ -1,0 +1,125 @@
+Imports QVSConfiguration
+
+''' <summary>
+''' The providers panel of a quake list: which providers' tables the list reads (ticking a box
+''' sets the module-wide MGeneral show flag of that provider), auto-refresh for the list and its
+''' suspension, and multi-select. A provider's box is enabled when the config database holds an
+''' initialised data job for it; the ANSS and Centennial catalogues are filled from files and are
+''' always enabled.
+''' </summary>
+Partial Public Class FProviders
+
+    Friend Event AutoRefreshChanged(ByVal State As Boolean)
+    Friend Event SuspendARThisForm(ByVal State As Boolean)
+    Friend Event RefreshData()
+    Friend Event MultiSelectChanged(ByVal State As Boolean)
+
+    Public Sub New()
+        InitializeComponent()
+        EnableProviders()
+        Try
+            chkAutoRefresh.Checked = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.genAutoRefreshDisplay, False))
+        Catch ex As Exception
+            chkAutoRefresh.Checked = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Enables each provider that has a data job, and ticks every enabled provider when no list
+    ''' has chosen any provider yet. Otherwise the boxes follow the module-wide flags, which the
+    ''' list pushes back through ShouldUpdateJobFlags.
+    ''' </summary>
+    Private Sub EnableProviders()
+        Dim jobs As List(Of String) = Nothing
+
+        Try
+            jobs = MGeneral.Config.GetDataJobsList(True)
+        Catch ex As Exception
+            jobs = Nothing
+        End Try
+        chkUSGS.Enabled = HasJob(jobs, "US30M2", "US30M4", "US07M1", "US07M2", "US07M4", "USGS")
+        chkEMSC.Enabled = HasJob(jobs, "EMSC")
+        chkGNTNZ.Enabled = HasJob(jobs, "NEWZ")
+        chkPotsdam.Enabled = HasJob(jobs, "GFZP")
+        chkAUST.Enabled = HasJob(jobs, "AUST")
+        chkJMA.Enabled = HasJob(jobs, "JMA")
+        chkNRCAN.Enabled = HasJob(jobs, "NRCAN")
+        chkUK.Enabled = HasJob(jobs, "BGSUK")
+        chkGRNOA.Enabled = HasJob(jobs, "GRNOA")
+        chkIRAN.Enabled = HasJob(jobs, "IRAN")
+        chkVEDUR.Enabled = HasJob(jobs, "ICE")
+        chkANSS.Enabled = True
+        chkCent.Enabled = True
+
+        If Not (MGeneral.OneFound OrElse MGeneral.ANSSShow OrElse MGeneral.CENTShow) Then
+            For Each chk As CheckBox In gboxProviders.Controls
+                chk.Checked = chk.Enabled
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Without a job list (no config database) every provider counts as available.
+    ''' </summary>
+    Private Function HasJob(ByVal Jobs As List(Of String), ByVal ParamArray JobClasses() As String) As Boolean
+        If Jobs Is Nothing Then Return True
+        For Each strClass As String In JobClasses
+            If Jobs.Contains(strClass) Then Return True
+        Next
+        Return False
+    End Function
+
+    Private Sub ProviderTicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+        chkUSGS.CheckedChanged, chkEMSC.CheckedChanged, chkGNTNZ.CheckedChanged, chkPotsdam.CheckedChanged,
+        chkAUST.CheckedChanged, chkJMA.CheckedChanged, chkNRCAN.CheckedChanged, chkUK.CheckedChanged,
+        chkGRNOA.CheckedChanged, chkIRAN.CheckedChanged, chkVEDUR.CheckedChanged, chkANSS.CheckedChanged,
+        chkCent.CheckedChanged
+
+        MGeneral.USGSShow = chkUSGS.Checked
+        MGeneral.EMSCShow = chkEMSC.Checked
+        MGeneral.GNTNZShow = chkGNTNZ.Checked
+        MGeneral.GFZPotsShow = chkPotsdam.Checked
+        MGeneral.AUSTShow = chkAUST.Checked
+        MGeneral.JMAShow = chkJMA.Checked
+        MGeneral.NRCANShow = chkNRCAN.Checked
+        MGeneral.BGSUKShow = chkUK.Checked
+        MGeneral.GRNOAShow = chkGRNOA.Checked
+        MGeneral.IRANShow = chkIRAN.Checked
+        MGeneral.VEDURShow = chkVEDUR.Checked
+        MGeneral.ANSSShow = chkANSS.Checked
+        MGeneral.CENTShow = chkCent.Checked
+    End Sub
+
+    Private Sub chkAutoRefresh_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAutoRefresh.CheckedChanged
+        RaiseEvent AutoRefreshChanged(chkAutoRefresh.Checked)
+    End Sub
+
+    Private Sub chkSuspendAR_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSuspendAR.CheckedChanged
+        RaiseEvent SuspendARThisForm(chkSuspendAR.Checked)
+    End Sub
+
+    Private Sub chkMultiSelect_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkMultiSelect.CheckedChanged
+        RaiseEvent MultiSelectChanged(chkMultiSelect.Checked)
+    End Sub
+
+    Private Sub cmdRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click
+        RaiseEvent RefreshData()
+    End Sub
+
+    ''' <summary>
+    ''' The list asks for its auto-refresh to stop (True) while an event is being edited, and to
+    ''' go on again (False) afterwards.
+    ''' </summary>
+    Friend Sub SuspendAutoRefresh(ByVal State As Boolean)
+        chkSuspendAR.Checked = State
+    End Sub
+
+    ''' <summary>
+    ''' Turns multi-select off and greys it out (True), or makes it available again (False).
+    ''' </summary>
+    Friend Sub DisableMultiSelect(ByVal State As Boolean)
+        If State Then chkMultiSelect.Checked = False
+        chkMultiSelect.Enabled = Not State
+    End Sub
+
+End Class
