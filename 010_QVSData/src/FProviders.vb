@@ -75,19 +75,24 @@ Partial Public Class FProviders
         chkGRNOA.CheckedChanged, chkIRAN.CheckedChanged, chkVEDUR.CheckedChanged, chkANSS.CheckedChanged,
         chkCent.CheckedChanged
 
-        MGeneral.USGSShow = chkUSGS.Checked
-        MGeneral.EMSCShow = chkEMSC.Checked
-        MGeneral.GNTNZShow = chkGNTNZ.Checked
-        MGeneral.GFZPotsShow = chkPotsdam.Checked
-        MGeneral.AUSTShow = chkAUST.Checked
-        MGeneral.JMAShow = chkJMA.Checked
-        MGeneral.NRCANShow = chkNRCAN.Checked
-        MGeneral.BGSUKShow = chkUK.Checked
-        MGeneral.GRNOAShow = chkGRNOA.Checked
-        MGeneral.IRANShow = chkIRAN.Checked
-        MGeneral.VEDURShow = chkVEDUR.Checked
-        MGeneral.ANSSShow = chkANSS.Checked
-        MGeneral.CENTShow = chkCent.Checked
+        ' Only the ticked box's own flag is written, so pushing the flags back into the boxes one
+        ' by one (ShouldUpdateJobFlags) does not overwrite the flags not pushed yet.
+        Dim chk As CheckBox = CType(sender, CheckBox)
+        Select Case chk.Name
+            Case chkUSGS.Name : MGeneral.USGSShow = chk.Checked
+            Case chkEMSC.Name : MGeneral.EMSCShow = chk.Checked
+            Case chkGNTNZ.Name : MGeneral.GNTNZShow = chk.Checked
+            Case chkPotsdam.Name : MGeneral.GFZPotsShow = chk.Checked
+            Case chkAUST.Name : MGeneral.AUSTShow = chk.Checked
+            Case chkJMA.Name : MGeneral.JMAShow = chk.Checked
+            Case chkNRCAN.Name : MGeneral.NRCANShow = chk.Checked
+            Case chkUK.Name : MGeneral.BGSUKShow = chk.Checked
+            Case chkGRNOA.Name : MGeneral.GRNOAShow = chk.Checked
+            Case chkIRAN.Name : MGeneral.IRANShow = chk.Checked
+            Case chkVEDUR.Name : MGeneral.VEDURShow = chk.Checked
+            Case chkANSS.Name : MGeneral.ANSSShow = chk.Checked
+            Case chkCent.Name : MGeneral.CENTShow = chk.Checked
+        End Select
     End Sub
 
     Private Sub chkAutoRefresh_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAutoRefresh.CheckedChanged
