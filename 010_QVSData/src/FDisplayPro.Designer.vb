@@ -156,7 +156,6 @@ Partial Class FDisplayPro
         dockPaneStripToolWindowGradient6.InactiveTabGradient = tabGradient25
         dockPaneStripSkin6.ToolWindowGradient = dockPaneStripToolWindowGradient6
         dockPanelSkin6.DockPaneStripSkin = dockPaneStripSkin6
-        Me.dockPanel.Skin = dockPanelSkin6
         Me.dockPanel.TabIndex = 1
         '
         'FDisplayPro

@@ -50,7 +50,7 @@ Partial Public Class FQDMain
 
             webs = Config.GetClimateWebMenuTags
 
-            For Each web In webs
+            For Each web As CfgLists.T3B2 In webs
                 'First assign parent menu
                 If web.FirstText.StartsWith("CW1") Then
                     ' Tags starting "CW1" belong under the climate web menu and are looked up by
@@ -257,7 +257,7 @@ Partial Public Class FQDMain
                 If DataController.WasInitialised Then
                     ' A stored value that cannot convert to Boolean throws here, and the outer
                     ' Catch reports it as a data error.
-                    DataController.StopProcessingOnError = CType(Config.GetParameterForID(PValues.jobStopOnError), Boolean)
+                    DataController.StopProcessingOnError = CType(Config.GetParameterForID(EnumSets.PValues.jobStopOnError), Boolean)
                     ' As this is a manual (MenuOperated) (not a service) system for importing data,
                     ' there is no need to check for duplicates with events already downloaded. THey were checked on the last download when
                     ' imported by the service.
