@@ -1,0 +1,70 @@
+Imports System.IO
+Imports System.Threading
+Imports System.Windows.Forms
+Imports System.Data.SqlServerCe
+
+''' <summary>
+''' The start of 010 on a machine without databases: the first start creates ConfigDB.sdf
+''' (MConfigCreate.CreateConfigDatabase), the next one QDCData.sdf (FCompactCreate, its Create
+''' button). The program's message boxes are answered as a user would: OK to go on, No to the
+''' Centennial download.
+''' </summary>
+<Collection("QVS databases")>
+Public Class StartTests
+
+    <Fact>
+    Public Sub ConfigThenDataDatabaseAreCreatedWithTheirTablesAndSeedRows()
+        Dim folder As String = New QVSEventsHandler.CommonApplicationData().ApplicationFolderPath
+        Dim cfgFile As String = Path.Combine(folder, "ConfigDB.sdf")
+        Dim qdcFile As String = Path.Combine(folder, "QDCData.sdf")
+        If File.Exists(cfgFile) Then File.Delete(cfgFile)
+        If File.Exists(qdcFile) Then File.Delete(qdcFile)
+
+        Dim finished As New ManualResetEventSlim(False)
+        Dim answerer As New Thread(Sub() AnswerMessageBoxes(finished))
+        answerer.IsBackground = True
+        answerer.Start()
+        Try
+            Global.QVSData.MConfigCreate.CreateConfigDatabase()
+            Using create As New Global.QVSData.FCompactCreate()
+                create.Show()
+                create.cmdCreateDB.PerformClick()
+            End Using
+        Finally
+            finished.Set()
+        End Try
+
+        Assert.Equal(27, Count(cfgFile, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.TABLES"))
+        Assert.Equal(1, Count(cfgFile, "SELECT COUNT(*) FROM ParameterValues WHERE ParameterID = 10190 AND ParameterName = 'StopOnErrorImporting'"))
+        Assert.Equal(1, Count(cfgFile, "SELECT COUNT(*) FROM DataJobs WHERE DataClass = 'US07M1'"))
+        Assert.True(Count(cfgFile, "SELECT COUNT(*) FROM WebMenuTags") > 0)
+        Assert.Equal(25, Count(qdcFile, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.TABLES"))
+        Assert.Equal(0, Count(qdcFile, "SELECT COUNT(*) FROM tbl_USGSDataQVS"))
+        Assert.Equal(0, Count(qdcFile, "SELECT COUNT(*) FROM tbl_WaitReview"))
+    End Sub
+
+    ' Clicks OK where a box has it, else No, on each message box the program shows.
+    Private Shared Sub AnswerMessageBoxes(finished As ManualResetEventSlim)
+        Dim answered As New HashSet(Of Form)
+        Do Until finished.IsSet
+            For Each box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If box.GetType().Name.Contains("MessageBox") AndAlso answered.Add(box) Then
+                    Dim buttons = box.Controls.OfType(Of Button)().ToList()
+                    Dim answer As Button = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK"),
+                                              buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "No"))
+                    If answer IsNot Nothing Then box.BeginInvoke(New MethodInvoker(AddressOf answer.PerformClick))
+                End If
+            Next
+            Thread.Sleep(200)
+        Loop
+    End Sub
+
+    Private Shared Function Count(sdf As String, sql As String) As Integer
+        Using cn As New SqlCeConnection("Data Source=" & sdf & ";")
+            cn.Open()
+            Using cmd As New SqlCeCommand(sql, cn)
+                Return Convert.ToInt32(cmd.ExecuteScalar())
+            End Using
+        End Using
+    End Function
+End Class
