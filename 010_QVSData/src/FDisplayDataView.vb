@@ -177,7 +177,7 @@ Partial Public Class FDisplayDataView
                     End Using
                 Catch ex As Exception
                     strErrors &= " [" & strTable & ": " & ex.Message & "]"
-                    MGeneral.QVSEventsLog.WriteLogEntry("List read of " & strTable & " failed: " & ex.Message, QVSEventsHandler.QVSLogEntryType.Error, 0, "FDisplayDataView:RefreshTheDisplay")
+                    MGeneral.QVSEventsLog.WriteLogEntry("List read of " & strTable & " failed: " & ex.Message, QVSEventsHandler.QVSLogEntryType.qetDatabaseError, 0, "FDisplayDataView:RefreshTheDisplay")
                 End Try
             Next
         End Using
