@@ -1,0 +1,56 @@
+Imports System.IO
+Imports QVSData
+
+''' <summary>
+''' 010's tools that stand apart from the databases: the date-format detector of DateStrings and
+''' the data service's status, which on this host is that of mono-service running
+''' QVSDataService.exe (its lock file, /tmp/QVSDataService.exe.lock by default).
+''' </summary>
+Public Class ToolsTests
+
+    <Fact>
+    Public Sub DateStringsTellsTheFormatOfADate()
+        Dim ds As New DateStrings
+        Assert.Equal(DSDateFormatEnum.dfSlashDateAsian, ds.dsGuessFormat("2024/03/05"))
+        Assert.Equal(DSDateFormatEnum.dfDashDateAsian, ds.dsGuessFormat("2024-03-05"))
+        Assert.Equal(DSDateFormatEnum.dfDbaseFormatShort, ds.dsGuessFormat("2024-03-05T10:11:12"))
+        Assert.Equal(DSDateFormatEnum.dfDbaseFormatFull, ds.dsGuessFormat("2024-03-05T10:11:12.123Z"))
+        Assert.Equal(DSDateFormatEnum.dfTextFormatFullAsian, ds.dsGuessFormat("2015 OCT 13"))
+        Assert.Equal(DSDateFormatEnum.dfGenealogyFull, ds.dsGuessFormat("05-Mar-24"))
+        Assert.Equal(DSDateFormatEnum.dfIndeterminateFormat, ds.dsGuessFormat("05/03/24"))
+        Assert.Equal(DSDateFormatEnum.dfUnknownFormat, ds.dsGuessFormat("March"))
+    End Sub
+
+    ''' <summary>
+    ''' Starts the data service under mono-service as the README does, and stops it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheServiceStatusFollowsTheDataServiceUnderMonoService()
+        Dim lockFile As String = "/tmp/QVSDataService.exe.lock"
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "QVSDataService.exe")
+        If File.Exists(lockFile) Then File.Delete(lockFile)
+
+        Assert.Equal(ServiceState.Stopped, ServiceStatusDC.GetServiceStatus("QVSDataService"))
+        Assert.False(MGeneral.QVSDataServiceRunning)
+
+        Dim svc As Process = Process.Start(New ProcessStartInfo("mono-service", "--no-daemon -l:" & lockFile & " -d:" & Path.GetDirectoryName(exe) & " " & exe) With {.UseShellExecute = False})
+        Try
+            Dim waited As Integer = 0
+            Do Until ServiceStatusDC.GetServiceStatus("QVSDataService") = ServiceState.Running OrElse waited > 15000
+                Threading.Thread.Sleep(250)
+                waited += 250
+            Loop
+            Assert.Equal(ServiceState.Running, ServiceStatusDC.GetServiceStatus("QVSDataService"))
+            Assert.True(MGeneral.QVSDataServiceRunning)
+        Finally
+            svc.Kill()
+            svc.WaitForExit()
+        End Try
+
+        ' Killed, the service leaves its lock file behind; its process is gone all the same.
+        Assert.Equal(ServiceState.Stopped, ServiceStatusDC.GetServiceStatus("QVSDataService"))
+        Assert.False(MGeneral.QVSDataServiceRunning)
+        If File.Exists(lockFile) Then File.Delete(lockFile)
+    End Sub
+
+End Class
