@@ -156,6 +156,7 @@ Partial Class FDisplayPro
         dockPaneStripToolWindowGradient6.InactiveTabGradient = tabGradient25
         dockPaneStripSkin6.ToolWindowGradient = dockPaneStripToolWindowGradient6
         dockPanelSkin6.DockPaneStripSkin = dockPaneStripSkin6
+        Me.dockPanel.Theme = New QVSDockPanelTheme
         Me.dockPanel.TabIndex = 1
         '
         'FDisplayPro

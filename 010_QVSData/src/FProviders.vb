@@ -26,8 +26,7 @@ Partial Public Class FProviders
 
     ''' <summary>
     ''' Enables each provider that has a data job, and ticks every enabled provider when no list
-    ''' has chosen any provider yet. Otherwise the boxes follow the module-wide flags, which the
-    ''' list pushes back through ShouldUpdateJobFlags.
+    ''' has chosen any provider yet. Otherwise the boxes start from the module-wide flags.
     ''' </summary>
     Private Sub EnableProviders()
         Dim jobs As List(Of String) = Nothing
@@ -55,6 +54,20 @@ Partial Public Class FProviders
             For Each chk As CheckBox In gboxProviders.Controls
                 chk.Checked = chk.Enabled
             Next
+        Else
+            chkUSGS.Checked = MGeneral.USGSShow
+            chkEMSC.Checked = MGeneral.EMSCShow
+            chkGNTNZ.Checked = MGeneral.GNTNZShow
+            chkPotsdam.Checked = MGeneral.GFZPotsShow
+            chkAUST.Checked = MGeneral.AUSTShow
+            chkJMA.Checked = MGeneral.JMAShow
+            chkNRCAN.Checked = MGeneral.NRCANShow
+            chkUK.Checked = MGeneral.BGSUKShow
+            chkGRNOA.Checked = MGeneral.GRNOAShow
+            chkIRAN.Checked = MGeneral.IRANShow
+            chkVEDUR.Checked = MGeneral.VEDURShow
+            chkANSS.Checked = MGeneral.ANSSShow
+            chkCent.Checked = MGeneral.CENTShow
         End If
     End Sub
 

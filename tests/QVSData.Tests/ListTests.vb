@@ -9,7 +9,8 @@ Imports QVSData
 ''' that read the data and config databases through MGeneral: a span list of two providers, its
 ''' provider and magnitude filters and its CSV lines, the ANSS import and the stations nearest a
 ''' point. The databases are ConfigTests' with the provider tables 010 makes
-''' (MGeneral.CreateQVSTable) and the real-time station tables of MConfigCreate.
+''' (MGeneral.CreateQVSTable) and the real-time station tables and ANSS import parameters of
+''' MConfigCreate.
 ''' </summary>
 <Collection("QVS databases")>
 Public Class ListTests
@@ -33,6 +34,8 @@ Public Class ListTests
             Run(Path.Combine(Folder, "ConfigDB.sdf"),
                 "CREATE TABLE tbl_realtimeStations(network nvarchar(50) NOT NULL,station nvarchar(50) NOT NULL,location nvarchar(150) NOT NULL CONSTRAINT DF_tbl_realtimeStations_location  DEFAULT (''),latitude numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_latitude  DEFAULT ((0)),longitude numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_longitude  DEFAULT ((0)),elevation numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_elevation  DEFAULT ((0)),parsed bit NOT NULL CONSTRAINT DF_tbl_realtimeStations_parsed  DEFAULT ((0)),amended bit NOT NULL CONSTRAINT DF_tbl_realtimeStations_amended  DEFAULT ((0)), CONSTRAINT PK_tbl_realtimeStations PRIMARY KEY(network,station))",
                 "CREATE TABLE tbl_realtimeChannels(networkStation nvarchar(50) NOT NULL,location nvarchar(5) NOT NULL CONSTRAINT DF_tbl_realtimeChannels_location  DEFAULT (''),channel nvarchar(5) NOT NULL CONSTRAINT DF_tbl_realtimeChannels_channel  DEFAULT (''),sampleRate numeric(8, 2) NOT NULL CONSTRAINT DF_tbl_realtimeChannels_sampleRate  DEFAULT ((0)), CONSTRAINT PK_tbl_realtimeChannels PRIMARY KEY (networkStation,location,channel))",
+                "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (200,11,'LastANSSIDForDate','0','','',0,'The last used ID number for the current date.')",
+                "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (210,11,'LastANSSImportDate','0','','',0,'The last/current import date in Office format')",
                 "INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude) VALUES ('C','GO04','Santiago',-33.4,-70.6)",
                 "INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude) VALUES ('IU','LVC','Limon Verde',-22.6,-68.9)",
                 "INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude) VALUES ('IU','ANMO','Albuquerque',34.9,-106.5)",
@@ -148,6 +151,7 @@ Public Class ListTests
         IO.File.WriteAllLines(file, Lines)
         Dim frm As New FANSSImport
         frm.Show()
+        frm.TabControl1.SelectedTab = frm.tabFile
         frm.lblCSVFile.Text = file
         frm.lstFileLines.Items.AddRange(Lines)
         Using closer As New Timer With {.Interval = 200}

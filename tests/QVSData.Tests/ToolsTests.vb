@@ -4,8 +4,10 @@ Imports QVSData
 ''' <summary>
 ''' 010's tools that stand apart from the databases: the date-format detector of DateStrings and
 ''' the data service's status, which on this host is that of mono-service running
-''' QVSDataService.exe (its lock file, /tmp/QVSDataService.exe.lock by default).
+''' QVSDataService.exe (its lock file, /tmp/QVSDataService.exe.lock by default). The service uses
+''' the databases, so these tests run in their collection.
 ''' </summary>
+<Collection("QVS databases")>
 Public Class ToolsTests
 
     <Fact>
