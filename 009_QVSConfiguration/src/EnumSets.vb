@@ -103,6 +103,7 @@ Public Class EnumSets
         Public Enum QVSOperationalMode As Integer
             modeQVSProg = 1
             modeQVSServ = 2
+            DBBulkImport = 3
         End Enum
 
         ''' <summary>
@@ -942,6 +943,18 @@ End Enum
         pppIconPublicSide = 30501
         pppKMLPrivateSide = 30505
         pppKMLPublicSide = 30506
+        FEG_ConvertToUpper = 14010
+        FormerVersionParameter = 14020
+        ModifyMedianUsgsLevel1 = 14030
+        FEGLNEWChars = 11300 '// 011 import option; no seeded parameter, so the caller's default applies
+        EncodeNothingEvents = 11310 '// 011 import option; no seeded parameter, so the caller's default applies
+        TAIWDataImportFEGLDisplayOption = 11320 '// 011 import option; no seeded parameter, so the caller's default applies
+        TAIWDataImportFFLFlagsAllTsunamiEvents = 11330 '// 011 import option; no seeded parameter, so the caller's default applies
+        WorldWideEventMode = 11340 '// 011 import option; no seeded parameter, so the caller's default applies
+        LargeQuakeMode = 11350 '// 011 import option; no seeded parameter, so the caller's default applies
+        DoDownloadFiles = 11360 '// 011 import option; no seeded parameter, so the caller's default applies
+        ItemCodesLegacyFormat = 11370 '// 011 import option; no seeded parameter, so the caller's default applies
+        DoITCVS_Stores = 11380 '// 011 import option; no seeded parameter, so the caller's default applies
     End Enum
 
     Public Enum puPositions As Integer
@@ -954,6 +967,7 @@ End Enum
     pupMiddleTop
     pupTopLeft
     pupTopRight
+    CenterScreen
 End Enum
 
     Public Enum AnalysisGroups As Integer

@@ -174,7 +174,7 @@ Partial Public Class FWebicorderViewer
         Dim strComponent As String = ""
         Try
 
-            strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.ID_QVS_IRIS_MUSTANG_WEBICORDER_PATH_AND_FILE, _
+            strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISMdaBase, _
                                                          uos("/d/d.iis/:thamuesr.d/pt")))
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 Process.Start(strComponent)
@@ -246,12 +246,12 @@ Partial Public Class FWebicorderViewer
 
         Try
 
-            strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.ID_QVS_IRIS_STATION_MONITOR_PATH, _
+            strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISStationMonitorsBase, _
                                                          uos("")))
 
             If txtStation.Text.Trim = "" Or txtNetwork.Text.Trim = "" Then
                 If System.Windows.Forms.MessageBox.Show(uos("?uinC.gpbwna h culli eo nl niasarfyiia iteuo elfe smsxbkotNdaniaSeTento ea e imethna lwsxbkaB.ott  o tlcfsh s tdli btu eo rwe n ott h"), _
-                                                        QVSConfiguration.MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No Then
+                                                        MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 Else
                     strAddress = strComponent & "/" & txtNetwork.Text.Trim.ToUpper & "/" & txtStation.Text.Trim.ToUpper
