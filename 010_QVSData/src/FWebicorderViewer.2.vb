@@ -22,14 +22,14 @@ Partial Public Class FWebicorderViewer
         Try
             'The structure is very similar to the populate plot list so protype this from there.
 
-            Select Case tabHoldingTabs.SelectedIndex
+            Select Case tabctrlMain.SelectedIndex
                 Case 0 'QVS tab
 
                     'First look at the state of the station, network, location, channel.
                     If txtStation.Text.Trim = "" Or txtNetwork.Text.Trim = "" Or txtChannel.Text.Trim = "" _
                     Then
                         'At least one has to have information so look at the logner lists.
-                        Select Case tabQVSListLocation.SelectedIndex
+                        Select Case tabctrlFavs.SelectedIndex
                             Case 0
                                 If lstFavs01.SelectedIndex > -1 Then
                                     strFav = lstFavs01.SelectedItem.ToString
@@ -141,12 +141,12 @@ Partial Public Class FWebicorderViewer
     Private Sub AddToFavourites(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim y As Integer
-        y = tabHoldingTabs.SelectedIndex
+        y = tabctrlMain.SelectedIndex
 
         Select Case y
             Case 0
                 'This is the basic a normal save to favourites.
-                Select Case tabQVSListLocation.SelectedIndex
+                Select Case tabctrlFavs.SelectedIndex
                     Case 0, 1, 2
                         SaveNormalFavourite(sender, e)
                         Exit Select
@@ -196,14 +196,14 @@ Partial Public Class FWebicorderViewer
 
                 Else
                     If MessageBox.Show(uos(".avste h pr eiuvfo sseiscgah hoie e sosm sctdsrgam ogtn ael a") & ":  '" & _
-                        tabQVSListLocation.TabPages(tabQVSListLocation.SelectedIndex).Text & "'. " & _
+                        tabctrlFavs.TabPages(tabctrlFavs.SelectedIndex).Text & "'. " & _
                         uos("s opsh o cuseTitl itrfero h") & ": " & strReturn, AppTitle, _
                         MessageBoxButtons.OKCancel, MessageBoxIcon.Information, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
 
                         'The structure is very similar to the populate plot list so protype this from there.
                         If CheckMinParameters() = True Then
-                            tabY = tabQVSListLocation.SelectedIndex + 1
-                            rowToChange = GetLastRow()
+                            tabY = tabctrlFavs.SelectedIndex + 1
+                            rowToChange = GetStationData()
                             If rowToChange Is Nothing = False Then
                                 strLastHeader = rowToChange.Item("location").ToString
                             Else
@@ -218,7 +218,7 @@ Partial Public Class FWebicorderViewer
                                 If MGeneral.Config.SaveAPlot(tabY, strImage, strLastHeader, True) Then
                                     'The item was written to the configuration so add it to the lower two lists.
                                     strReturn = strImage & " { " & strLastHeader & " }"
-                                    Select Case tabQVSListLocation.SelectedIndex
+                                    Select Case tabctrlFavs.SelectedIndex
                                         Case 0
                                             lstFavs01.Items.Add(New CfgLists.TT(strReturn, code1))
                                         Case 1

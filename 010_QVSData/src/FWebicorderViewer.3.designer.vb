@@ -83,4 +83,9 @@ Partial Class FWebicorderViewer
     Friend WithEvents cmdShowBGS As System.Windows.Forms.Button
     Friend WithEvents Label20 As System.Windows.Forms.Label
     Friend WithEvents dgvBGS As System.Windows.Forms.DataGridView
+    Friend WithEvents tsbtnSaveLastXDays As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnExitViewer As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnIRISMonitor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnImageToClipboard As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmnuStoredSlideShow As System.Windows.Forms.ToolStripMenuItem
 End Class

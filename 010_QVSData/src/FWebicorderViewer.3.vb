@@ -5,8 +5,8 @@ Imports QVSConfiguration
 Partial Public Class FWebicorderViewer
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents E565BDE1A21F20488C66 As System.Windows.Forms.TabControl
-    Private WithEvents AE804E8E047798AEEC As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tabctrlFavs As System.Windows.Forms.TabControl
+    Friend WithEvents tsbtnSavePlot As System.Windows.Forms.ToolStripButton
 
 #Region "Variables"
 
@@ -20,7 +20,7 @@ Partial Public Class FWebicorderViewer
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub StoredPlotSlides(ByVal sender As Object, ByVal e As EventArgs) Handles M9FF0FAC3355E8B385A.Click
+    Private Sub StoredPlotSlides(ByVal sender As Object, ByVal e As EventArgs) Handles tsmnuStoredSlideShow.Click
 
         Dim openFD As OpenFileDialog
         Dim objSlideV As New FSlideViewer
@@ -176,7 +176,8 @@ Partial Public Class FWebicorderViewer
 
             strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISMdaBase, _
                                                          uos("/d/d.iis/:thamuesr.d/pt")))
-            If e.Button = Windows.Forms.MouseButtons.Left Then
+            ' FWeb01's WebBrowser has no engine under Mono, so there the page opens in the system browser.
+            If e.Button = Windows.Forms.MouseButtons.Left OrElse Type.GetType("Mono.Runtime") IsNot Nothing Then
                 Process.Start(strComponent)
             Else
                 Dim prjWebBrowser As New FWeb01
@@ -239,7 +240,7 @@ Partial Public Class FWebicorderViewer
 
     End Sub
 
-    Private Sub IrisStationMonitorMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S3A6D29C6777F83F3.MouseDown
+    Private Sub IrisStationMonitorMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsbtnIRISMonitor.MouseDown
 
         Dim strComponent As String = ""
         Dim strAddress As String = ""
@@ -260,7 +261,8 @@ Partial Public Class FWebicorderViewer
                 strAddress = strComponent
             End If
 
-            If e.Button = Windows.Forms.MouseButtons.Left Then
+            ' FWeb01's WebBrowser has no engine under Mono, so there the page opens in the system browser.
+            If e.Button = Windows.Forms.MouseButtons.Left OrElse Type.GetType("Mono.Runtime") IsNot Nothing Then
                 Process.Start(strAddress)
             Else
                 Dim prjWebBrowser As New FWeb01
@@ -297,7 +299,7 @@ Partial Public Class FWebicorderViewer
 
     Private Sub cmsPmnuSavePlot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsPmnuSavePlot.Click
         'store for later viewing
-        AE804E8E047798AEEC.PerformClick()
+        tsbtnSavePlot.PerformClick()
     End Sub
 
 #End Region
@@ -318,7 +320,7 @@ Partial Public Class FWebicorderViewer
         strChannelID = ""
 
         'get the selected channel id and warn the user before dropping the plot
-        Select Case E565BDE1A21F20488C66.SelectedIndex
+        Select Case tabctrlFavs.SelectedIndex
 
             Case 0
                 If lstFavs01.SelectedIndex > -1 Then
@@ -351,7 +353,7 @@ Partial Public Class FWebicorderViewer
 
                     If Config.DeleteAPlot(strChannelID) = True Then
 
-                        Select Case E565BDE1A21F20488C66.SelectedIndex
+                        Select Case tabctrlFavs.SelectedIndex
 
                             Case 0
                                 lstFavs01.Items.RemoveAt(lstFavs01.SelectedIndex)
@@ -401,7 +403,7 @@ Partial Public Class FWebicorderViewer
         Dim strChannelID As String = ""
         Dim objMenuItem As ToolStripMenuItem = Nothing
 
-        Select Case E565BDE1A21F20488C66.SelectedIndex
+        Select Case tabctrlFavs.SelectedIndex
 
             Case 0
                 If lstFavs01.SelectedIndex > -1 Then
@@ -444,7 +446,7 @@ Partial Public Class FWebicorderViewer
 
                     Dim ttlist As New CfgLists.TT
 
-                    Select Case E565BDE1A21F20488C66.SelectedIndex
+                    Select Case tabctrlFavs.SelectedIndex
 
                         Case 0
                             ttlist = lstFavs01.SelectedItem
@@ -457,7 +459,7 @@ Partial Public Class FWebicorderViewer
 
                     End Select
 
-                    If E565BDE1A21F20488C66.SelectedIndex < 3 Then
+                    If tabctrlFavs.SelectedIndex < 3 Then
 
                         Dim strTemp() As String = ttlist.FirstEntry.Split("{")
                         Dim strNetwork() As String = strTemp(0).Split(("["))
@@ -535,7 +537,7 @@ Partial Public Class FWebicorderViewer
 
         Dim drStation As DataRow = Nothing
         Dim sbDetail As New StringBuilder("Station: ")
-        drStation = BB8DD42447B52CD48F33()
+        drStation = GetStationData()
 
         If Not drStation Is Nothing Then
             Try
@@ -573,7 +575,7 @@ Partial Public Class FWebicorderViewer
 
         drStation = Nothing
 
-        drStation = BB8DD42447B52CD48F33()
+        drStation = GetStationData()
 
         If Not drStation Is Nothing Then
 

@@ -3,7 +3,7 @@ Imports System.Text
 Partial Public Class FWebicorderViewer
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents F89ED8F7A2D4D55421A1 As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
 
     Private Sub SpecialFavsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstFavsSpecial.DoubleClick
         ' Get the selected entry
@@ -578,7 +578,7 @@ Partial Public Class FWebicorderViewer
             If DownloadDataFile(strDownloadURL, strFullSpecifier) Then
                 Me.picTrace.BackgroundImage = GetPlotPic(strFullSpecifier)
                 If Not CurrentImage() Is Nothing Then
-                    F89ED8F7A2D4D55421A1.Visible = True
+                    lblStatus.Visible = True
                     'Need to compute the Scale% chosen percent Of the original picture-size
                     intPicHeight = CInt((CurrentImage.Height * Me.nudP2ScalePercent.Value) / 100)
                     intPicWidth = CInt((CurrentImage.Width * Me.nudP2ScalePercent.Value) / 100)
@@ -627,7 +627,7 @@ Partial Public Class FWebicorderViewer
     End Sub
 
     Private Function IRISSiteFile(ByVal PlotCode As String) As String
-        Return MakeIRISFileURL(PlotCode, False)
+        Return WebicorderFile(PlotCode, False)
     End Function
 
 

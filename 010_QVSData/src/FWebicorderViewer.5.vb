@@ -113,7 +113,7 @@ Partial Public Class FWebicorderViewer
             ' Nothing is returned when both text boxes are blank and the visible favourites list
             ' has no selection.
             If txtStation.Text.Trim = "" And txtNetwork.Text.Trim = "" Then
-                Select Case tabFavourites.SelectedIndex
+                Select Case tabctrlFavs.SelectedIndex
                     Case 0
                         If lstFavs01.SelectedIndex < 0 Then
                             blnNoSelection = True
@@ -134,7 +134,7 @@ Partial Public Class FWebicorderViewer
                 ' even when nothing is selected there. Any resulting exception is logged and
                 ' Nothing is returned.
                 If txtStation.Text.Trim = "" Then
-                    Select Case tabFavourites.SelectedIndex
+                    Select Case tabctrlFavs.SelectedIndex
                         Case 0
                             ttItem = CType(lstFavs01.SelectedItem, QVSConfiguration.CfgLists.TT)
                         Case 1
@@ -297,7 +297,7 @@ Partial Public Class FWebicorderViewer
 
 #Region " ... Pic 2 and thumb stuff"
 
-    Private Sub tabSources_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabSources.SelectedIndexChanged
+    Private Sub tabSources_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabctrlMain.SelectedIndexChanged
         ZapImageBits()
     End Sub
 
@@ -311,7 +311,7 @@ Partial Public Class FWebicorderViewer
 
         MGeneral.NukeCurrentImage()
 
-        lblCredit.Visible = False
+        lblStatus.Visible = False
         LinkLabel1.Links.Clear()
         LinkLabel1.Text = ""
         ToolTip1.SetToolTip(lblP2Percent, "")
@@ -441,7 +441,7 @@ Partial Public Class FWebicorderViewer
         Try
             MGeneral.CreateColourValue(BackColor, Me.ForeColor)
 
-            lblCredit.Text = MGeneral.uds("ri*Bmfe n uae * Ifg")
+            lblStatus.Text = MGeneral.uds("ri*Bmfe n uae * Ifg")
 
             tabList01.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotTabName01, "List 1").ToString
             dtList = MGeneral.Config().GetPlotList(1)
@@ -480,14 +480,14 @@ Partial Public Class FWebicorderViewer
 
             AddHandler tsbtnAddToFavs.Click, AddressOf AddToFavourites
 
-            LoadPlotSettings()
+            LoadFavourites()
 
             cboMainType.SelectedIndex = 0
             cboPic2Type.SelectedIndex = 0
             cboThumbType.SelectedIndex = 0
 
-            tsbtnSnapshot.Image = My.Resources.camera32
-            tsbtnSaveImage.Image = My.Resources.save_16
+            tsbtnImageToClipboard.Image = My.Resources.camera32
+            tsbtnSavePlot.Image = My.Resources.save_16
 
             LoadCERI()
             LoadBGS()

@@ -221,8 +221,133 @@ Partial Public Class FWebicorderViewer
 
     '##################################################################################################################
 
-    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles tsbtnExitViewer.Click
         Close()
+    End Sub
+
+    ''' <summary>
+    ''' Station, network and channel are needed to form a plot code; the location may be blank.
+    ''' </summary>
+    Private Function CheckMinParameters() As Boolean
+        If txtStation.Text.Trim = "" Or txtNetwork.Text.Trim = "" Or txtChannel.Text.Trim = "" Then
+            MessageBox.Show("The Station, Network and Channel are required entries. Location can be blank.", AppTitle,
+                            MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Saves the plot on show into the main folder in the chosen type, plus the scaled second
+    ''' picture and the thumbnail when their settings ask for them.
+    ''' </summary>
+    Private Sub SavePlot(ByVal sender As Object, ByVal e As EventArgs) Handles tsbtnSavePlot.Click
+        Dim imgPlot As Image = MGeneral.CurrentImage
+        Dim sngThumb As Single = CSng(nudThumSize.Value / 100)
+
+        If imgPlot Is Nothing OrElse m_strCurrentPlot = "" Then
+            MessageBox.Show("There is no plot to save.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+
+        Try
+            SaveImage(imgPlot, 1, PlotFolder(cmdMainFolder), m_strCurrentPlot, cboMainType.SelectedIndex, chkMainMono.Checked)
+            If chkCreatePic2.Checked Then
+                SaveImage(imgPlot, CSng(nudP2ScalePercent.Value / 100), PlotFolder(cmdP2Folder), m_strCurrentPlot & "_" & nudP2ScalePercent.Value.ToString, cboPic2Type.SelectedIndex, chkScaledMono.Checked)
+            End If
+            If chkCreateThumb.Checked Then
+                If chkUseP2.Checked Then sngThumb = CSng(sngThumb * nudP2ScalePercent.Value / 100)
+                SaveImage(imgPlot, sngThumb, PlotFolder(If(chkUseMainFolder.Checked, cmdMainFolder, cmdThumbFolder)), m_strCurrentPlot & "_thumb", cboThumbType.SelectedIndex, chkThumbMono.Checked)
+            End If
+            m_bSaved = True
+        Catch ex As Exception
+            MessageBox.Show("The plot could not be saved. [" & ex.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A folder button's Tag holds its folder; blank or "*Default*" means the plots folder.
+    ''' </summary>
+    Private Function PlotFolder(ByVal FolderButton As Button) As String
+        If FolderButton.Tag Is Nothing OrElse FolderButton.Tag.ToString.Trim = "" OrElse FolderButton.Tag.ToString = "*Default*" Then
+            Return MGeneral.PlotsFolderLocation
+        End If
+        Return FolderButton.Tag.ToString.Trim
+    End Function
+
+    ''' <summary>
+    ''' Writes the image at Scale times its size as PNG, GIF or JPG (type 0, 1, 2), in greys when
+    ''' Mono is set.
+    ''' </summary>
+    Private Sub SaveImage(ByVal Picture As Image, ByVal Scale As Single, ByVal Folder As String, ByVal PlotName As String, ByVal OutType As Integer, ByVal Mono As Boolean)
+        Dim fmts() As Imaging.ImageFormat = {Imaging.ImageFormat.Png, Imaging.ImageFormat.Gif, Imaging.ImageFormat.Jpeg}
+        Dim extns() As String = {".png", ".gif", ".jpg"}
+        Dim attr As New Imaging.ImageAttributes
+        Dim intType As Integer = Math.Max(OutType, 0)
+
+        Using bmp As New Bitmap(Math.Max(CInt(Picture.Width * Scale), 1), Math.Max(CInt(Picture.Height * Scale), 1))
+            If Mono Then
+                attr.SetColorMatrix(New Imaging.ColorMatrix(New Single()() {New Single() {0.3F, 0.3F, 0.3F, 0, 0}, New Single() {0.59F, 0.59F, 0.59F, 0, 0},
+                    New Single() {0.11F, 0.11F, 0.11F, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {0, 0, 0, 0, 1}}))
+            End If
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.DrawImage(Picture, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, Picture.Width, Picture.Height, GraphicsUnit.Pixel, attr)
+            End Using
+            Directory.CreateDirectory(Folder)
+            bmp.Save(Path.Combine(Folder, PlotName & extns(intType)), fmts(intType))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Shows a plot saved earlier, chosen from the plots folder.
+    ''' </summary>
+    Private Sub ViewStoredPlot(ByVal sender As Object, ByVal e As EventArgs) Handles tsbtnViewStored.Click
+        Dim openFD As New OpenFileDialog
+
+        openFD.InitialDirectory = MGeneral.PlotsFolderLocation
+        openFD.Filter = "PNG files (*.png)|*.png|Graphics (jpg,png,bmp,gif)|*.jpg; *.jpeg; *.png; *.bmp; *.gif"
+        If openFD.ShowDialog() = DialogResult.OK Then
+            ZapImageBits()
+            picTrace.BackgroundImage = GetPlotPic(openFD.FileName)
+            m_intPicHeight = PlotPicHeight
+            m_intPicWidth = PlotPicWidth
+            picTrace.Size = New Size(CInt(m_intPicWidth * m_nsngZoomFactor), CInt(m_intPicHeight * m_nsngZoomFactor))
+            m_strCurrentPlot = Path.GetFileNameWithoutExtension(openFD.FileName)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The link of the plot on show, as it is or wrapped for a forum (BB code) or a web page.
+    ''' </summary>
+    Private Sub CopyLinkOnly(ByVal sender As Object, ByVal e As EventArgs) Handles tsmnuLinkOnly.Click
+        CopyPlotLink(m_strCurrentWebFile)
+    End Sub
+
+    Private Sub CopyBBStyle(ByVal sender As Object, ByVal e As EventArgs) Handles tsmnuBBStyle.Click
+        CopyPlotLink("[url=" & m_strCurrentWebFile & "]" & m_strCurrentPlot & "[/url]")
+    End Sub
+
+    Private Sub CopyWebStyle(ByVal sender As Object, ByVal e As EventArgs) Handles tsmnuWebStyle.Click
+        CopyPlotLink("<a href=""" & m_strCurrentWebFile & """>" & m_strCurrentPlot & "</a>")
+    End Sub
+
+    Private Sub CopyPlotLink(ByVal LinkText As String)
+        If m_strCurrentWebFile = "" Then
+            MessageBox.Show("No plot has been downloaded yet.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            Clipboard.SetText(LinkText)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens the plot on show at its web address in the system browser.
+    ''' </summary>
+    Private Sub WebLaunch(ByVal sender As Object, ByVal e As EventArgs) Handles tsmnuWebLaunch.Click
+        If m_strCurrentWebFile = "" Then
+            MessageBox.Show("No plot has been downloaded yet.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            Process.Start(m_strCurrentWebFile)
+        End If
     End Sub
 
 End Class
