@@ -10,7 +10,7 @@ Public Class PatchClass
     Private listMessages As New List(Of CfgLists.TI)
     Private CurrentPatchNumber As Integer = 0
 
-    Private m_intTopPatchNumber As Integer = 39
+    Private m_intTopPatchNumber As Integer = 41
     Public Function TopPatchNumber() As Integer
         Return m_intTopPatchNumber
     End Function
@@ -35,6 +35,7 @@ Public Class PatchClass
 
         Patch039()
         Patch040()
+        Patch041()
 
         Me.AddPatchMessage("++End Of Patches++", False)
 
@@ -854,6 +855,33 @@ Public Class PatchClass
             Me.AddPatchMessage(SQL, True)
         End Try
     End Sub
+
+    ''''''''''''''''''''''''''''''''''''''''''
+    ' Patch041
+    ' This patch creates the table UnattachedMenus, which Menu Maintenance keeps menu items in.
+    ''''''''''''''''''''''''''''''''''''''''''
+    Private Sub Patch041()
+        Dim SQL As String = ""
+        Dim errorOccurred As Integer = 0
+
+        ' Set the current patch number for reporting
+        CurrentPatchNumber = 41
+        ''''''''''''''''''''''''''''''''''''
+
+        Try
+            If Not Config.TableExistsInConfig("UnattachedMenus") Then
+                SQL = "CREATE TABLE UnattachedMenus(KeyName nvarchar(100) NOT NULL,MenuText nvarchar(100) NOT NULL,ToolTipText nvarchar(100) NOT NULL,HasIcon bit NOT NULL,IconName nvarchar(100) NOT NULL,IconSource nvarchar(250) NOT NULL,InfoField1 nvarchar(2000) NOT NULL,InfoField2 nvarchar(200) NOT NULL,Hyperlink nvarchar(300) NOT NULL)"
+                If Not Config.ExecuteTextQuery(SQL) Then errorOccurred += 1
+                Me.AddPatchCompleteMessage(errorOccurred)
+            Else
+                Me.AddPatchMessage("The UnattachedMenus table exists.", True)
+            End If
+        Catch ex As Exception
+            SQL = "A patch execution error has occurred. Please report this to IxneNex: [" & ex.Message & "]"
+            Me.AddPatchMessage(SQL, True)
+        End Try
+
+    End Sub 'Patch041
 
     Private Sub PatchTemplate()
         Dim lstPatch As New List(Of String)

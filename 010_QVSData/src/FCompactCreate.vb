@@ -242,11 +242,22 @@ Public Class FCompactCreate
 
     End Function
 
+    ' The duplicate pairs FDeDuplicate finds and FDeDupeResolver reads by position (Provider,
+    ' AID1, AID2), and the collection type FIRISInput reads for a network.
+    Private Const AIDProblemPairsTable As String = "CREATE TABLE tbl_AIDProblemPairs(" &
+        "Provider nvarchar(20) NOT NULL," &
+        "AID1 int NOT NULL," &
+        "AID2 int NOT NULL)"
+    Private Const PermNetTable As String = "CREATE TABLE tbl_PermNet(" &
+        "Network nvarchar(10) NOT NULL," &
+        "CollectType nvarchar(10) NULL," &
+        "CONSTRAINT PK_tbl_PermNet PRIMARY KEY(Network))"
+
     ''' <summary>
     ''' Runs every CREATE TABLE in order inside one transaction, which is committed only after the
     ''' last one succeeds. gCounter counts the statements as they start, so the error box shows the
-    ''' one that failed. There are 25 statements (2 + 22 + 1): a failure on tbl_ANSSDataQVS shows
-    ''' "Action block= 3", and a failure after the loop, during the fill, shows 25.
+    ''' one that failed. There are 27 statements (2 + 22 + 3): a failure on tbl_ANSSDataQVS shows
+    ''' "Action block= 3", and a failure after the loop, during the fill, shows 27.
     ''' </summary>
     Private Function CreateDatabaseTables(ByVal ConnectionString As String) As Boolean
         Dim bOK As Boolean = True
@@ -314,6 +325,8 @@ Public Class FCompactCreate
         sb.Append("FailureReason nvarchar(100) NOT NULL CONSTRAINT DF_tbl_WaitReview_failurereason  DEFAULT (''),")
         sb.Append(" CONSTRAINT PK_tbl_WaitReview PRIMARY KEY (AutoID))")
         strTables.Add(sb.ToString)
+        strTables.Add(AIDProblemPairsTable)
+        strTables.Add(PermNetTable)
 
         'Now create the tables
         Using cx As New SqlCeConnection(ConnectionString)
@@ -478,6 +491,12 @@ Public Class FCompactCreate
         End If
         If Not existingTables.Contains("tbl_WASHDataQVS") Then
             listOfQueries.Add(CreateQVSTable("tbl_WASHDataQVS", "wash", "uw"))
+        End If
+        If Not existingTables.Contains("tbl_AIDProblemPairs") Then
+            listOfQueries.Add(AIDProblemPairsTable)
+        End If
+        If Not existingTables.Contains("tbl_PermNet") Then
+            listOfQueries.Add(PermNetTable)
         End If
         ' An empty list means every checked table already exists.
         If listOfQueries.Count > 0 Then

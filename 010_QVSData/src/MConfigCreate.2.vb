@@ -339,6 +339,10 @@ Partial Module MConfigCreate
                 ' layout change made to one of the three tables is not carried to the others.
                 cMDList.Add("CREATE TABLE MySIAItems(MenuLevel int NOT NULL,KeyName nvarchar(100) NOT NULL,MenuText nvarchar(100) NOT NULL,ToolTipText nvarchar(100) NOT NULL CONSTRAINT DF_MySIAItems_ToolTipText  DEFAULT (''),HasIcon bit NOT NULL CONSTRAINT DF_MySIAItems_HasIcon  DEFAULT ((0)),IconName nvarchar(100) NOT NULL CONSTRAINT DF_MySIAItems_IconName  DEFAULT (''),IconSource nvarchar(250) NOT NULL CONSTRAINT DF_MySIAItems_IconSource  DEFAULT (''),Ordinal smallint NOT NULL CONSTRAINT DF_MySIAItems_Ordinal  DEFAULT ((1)),InfoField1 nvarchar(2000) NOT NULL CONSTRAINT DF_MySIAItems_InfoField1  DEFAULT (''),InfoField2 nvarchar(200) NOT NULL CONSTRAINT DF_MySIAItems_InfoField2  DEFAULT (''),Hyperlink nvarchar(300) NOT NULL,CONSTRAINT PK_MySIAItems PRIMARY KEY(MenuLevel,KeyName))")
 
+                ' Menu items that Menu Maintenance takes off a menu table, kept here until it adds
+                ' them back. KeyName is the item's own key, not the compound one.
+                cMDList.Add("CREATE TABLE UnattachedMenus(KeyName nvarchar(100) NOT NULL,MenuText nvarchar(100) NOT NULL,ToolTipText nvarchar(100) NOT NULL,HasIcon bit NOT NULL,IconName nvarchar(100) NOT NULL,IconSource nvarchar(250) NOT NULL,InfoField1 nvarchar(2000) NOT NULL,InfoField2 nvarchar(200) NOT NULL,Hyperlink nvarchar(300) NOT NULL)")
+
                 ' numeric(8,4) keeps four decimals and up to four whole digits, which is enough
                 ' for ±180. All bounds default to 0, so a shape inserted without them is a point
                 ' at 0,0 rather than a box.
