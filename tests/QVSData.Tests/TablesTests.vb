@@ -1,0 +1,165 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports System.Data.SqlServerCe
+Imports QVSConfiguration
+Imports QVSData
+
+''' <summary>
+''' The three tables jobs use that the databases gained late (issue 15): tbl_AIDProblemPairs and
+''' tbl_PermNet in QDCData.sdf, UnattachedMenus in ConfigDB.sdf: made by FCompactCreate in a new
+''' data database, added to an older one by its "Add additional tables that are missing", and added
+''' to an older ConfigDB.sdf (as ConfigTests.Databases makes it) by the config patches.
+''' </summary>
+<Collection("QVS databases")>
+Public Class TablesTests
+    Implements IClassFixture(Of ConfigTests.Databases)
+
+    Private ReadOnly db As ConfigTests.Databases
+
+    Public Sub New(Fixture As ConfigTests.Databases)
+        db = Fixture
+    End Sub
+
+    Private Shared Function Run(Target As Object, Name As String, ParamArray Args() As Object) As Object
+        Dim t As Type = If(TypeOf Target Is Type, CType(Target, Type), Target.GetType())
+        Dim m As MethodInfo = t.GetMethods(BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic) _
+            .First(Function(x) x.Name = Name AndAlso x.GetParameters().Length = Args.Length)
+        Return m.Invoke(If(TypeOf Target Is Type, Nothing, Target), Args)
+    End Function
+
+    Private Shared Function Field(Target As Object, Name As String) As Object
+        Return Target.GetType().GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Target)
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(Frm As Form, Name As String) As T
+        Return CType(Frm.Controls.Find(Name, True)(0), T)
+    End Function
+
+    Private Shared ReadOnly General As Type = GetType(FDeDuplicate).Assembly.GetType("QVSData.MGeneral")
+
+    ''' <summary>Runs Act while a timer presses the Reply button of each message box it shows.</summary>
+    Private Shared Function Answering(Reply As String, Act As Func(Of Object)) As Object
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.GetType().Name = "MessageBoxForm").ToList()
+                    Dim press As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply)
+                    If press Is Nothing Then box.Close() Else press.PerformClick()
+                Next
+            End Sub
+        answer.Start()
+        Try
+            Return Act()
+        Finally
+            answer.Dispose()
+        End Try
+    End Function
+
+    ''' <summary>The program's data class, started afresh on the QDCData.sdf there is now.</summary>
+    Private Shared Function DataClass() As QVSCR.CommonRoutines
+        Run(General, "InitialiseCommonModule")
+        Return CType(Run(General, "cCommon"), QVSCR.CommonRoutines)
+    End Function
+
+    <Fact>
+    Public Sub DuplicatePairsFoundByDeDuplicateAreReadByTheResolver()
+        ' A new QDCData.sdf, made by FCompactCreate without the Centennial fill.
+        Using f As New FCompactCreate
+            Assert.True(CBool(Answering("No", Function() Run(f, "CreateCompactDatabase"))))
+        End Using
+        Dim cr As QVSCR.CommonRoutines = DataClass()
+        Dim day As String = Format(Today.AddDays(-1), "yyyy-MM-ddT10:00:00.000Z")
+        Dim ins As String = "INSERT INTO tbl_USGSDataQVS (QuakeID,DateTimeAsString,Magnitude) VALUES "
+        Assert.Equal(2, cr.ExecuteNonQueryFromList(New List(Of String) From {ins & "('us9','" & day & "',5.1)", ins & "('us9','" & day & "',5.3)"}))
+
+        Using f As New FDeDuplicate
+            f.Show()
+            Dim providers As ComboBox = Ctl(Of ComboBox)(f, "cboProviders")
+            providers.SelectedIndex = providers.Items.Cast(Of CfgLists.TT)().ToList().FindIndex(Function(p) p.SecondEntry = "USGS")
+            Ctl(Of Button)(f, "cmdGO").PerformClick()
+            Assert.Contains("1 records were added to the problems table.", Ctl(Of ListBox)(f, "lstInfo").Items.Cast(Of String)())
+        End Using
+
+        Using f As New FDeDupeResolver
+            f.Show()
+            Assert.Equal("USGS", Ctl(Of Label)(f, "lblProvider").Text)
+            Dim first As DataTable = CType(Ctl(Of DataGridView)(f, "dgvAutoID1").DataSource, DataTable)
+            Dim second As DataTable = CType(Ctl(Of DataGridView)(f, "dgvAutoID2").DataSource, DataTable)
+            Assert.Equal(5.1D, CDec(first.Rows(0)("Magnitude")))
+            Assert.Equal(5.3D, CDec(second.Rows(0)("Magnitude")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnIrisPlotJobTakesTheCollectTypeOfItsNetwork()
+        ' A QDCData.sdf made before tbl_PermNet: FCompactCreate adds the missing tables.
+        Dim sdf As String = Path.Combine(db.Folder, "QDCData.sdf")
+        File.Delete(sdf)
+        Call New SqlCeEngine("Data Source=" & sdf).CreateDatabase()
+        Using f As New FCompactCreate
+            Run(f, "AppendDatabaseTables")
+        End Using
+        Dim cr As QVSCR.CommonRoutines = DataClass()
+        Assert.Equal(1, cr.ExecuteNonQueryFromText("INSERT INTO tbl_PermNet (Network,CollectType) VALUES ('IU','PSN')"))
+        Dim cfg As New QVSConfig
+        Dim sSQL As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
+        Assert.True(cfg.ExecuteTextQuery(sSQL & "4015,5,'IRISMBUDSeedPrefix','http://bud.example/','','',0,'The prefix web address for mini seed plots of BUD data.')"))
+        Assert.True(cfg.ExecuteTextQuery(sSQL & "4020,5,'IRISMUSRASeedPrefix','http://usra.example/','','',0,'The prefix web address for mini seed plots of USRA data.')"))
+
+        Using f As New FIRISInput
+            Ctl(Of RadioButton)(f, "optSEED").Checked = True
+            Ctl(Of TextBox)(f, "txtStation").Text = "ANMO"
+            Ctl(Of TextBox)(f, "txtLocation").Text = "00"
+            Ctl(Of TextBox)(f, "txtChannel").Text = "BHZ"
+            Ctl(Of TextBox)(f, "txtNetwork").Text = "IU"
+            Assert.StartsWith("http://usra.example/ANMO.IU.00.BHZ.", CStr(Run(f, "IRISFile")))
+            Ctl(Of TextBox)(f, "txtNetwork").Text = "II"
+            Assert.StartsWith("http://bud.example/ANMO.II.00.BHZ.", CStr(Run(f, "IRISFile")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AMenuItemTakenOffIsKeptInUnattachedMenusAndGivenBack()
+        Dim cfg As New QVSConfig
+        Assert.True(cfg.ExecuteTextQuery("CREATE TABLE MySIAItems(MenuLevel int NOT NULL,KeyName nvarchar(100) NOT NULL,MenuText nvarchar(100) NOT NULL,ToolTipText nvarchar(100) NOT NULL CONSTRAINT DF_MySIAItems_ToolTipText  DEFAULT (''),HasIcon bit NOT NULL CONSTRAINT DF_MySIAItems_HasIcon  DEFAULT ((0)),IconName nvarchar(100) NOT NULL CONSTRAINT DF_MySIAItems_IconName  DEFAULT (''),IconSource nvarchar(250) NOT NULL CONSTRAINT DF_MySIAItems_IconSource  DEFAULT (''),Ordinal smallint NOT NULL CONSTRAINT DF_MySIAItems_Ordinal  DEFAULT ((1)),InfoField1 nvarchar(2000) NOT NULL CONSTRAINT DF_MySIAItems_InfoField1  DEFAULT (''),InfoField2 nvarchar(200) NOT NULL CONSTRAINT DF_MySIAItems_InfoField2  DEFAULT (''),Hyperlink nvarchar(300) NOT NULL,CONSTRAINT PK_MySIAItems PRIMARY KEY(MenuLevel,KeyName))"))
+        Assert.True(cfg.ExecuteTextQuery("INSERT INTO MySIAItems (MenuLevel,KeyName,MenuText,Hyperlink) VALUES (1,'etna','Etna','http://etna.example/')"))
+        ' ConfigDB.sdf made before UnattachedMenus: the config patches bring it up to date.
+        Dim report As List(Of CfgLists.TI) = New PatchClass().RunConfigPatches()
+        Assert.Contains(report, Function(m) m.ItemData = 41 AndAlso m.FirstEntry = "All items in the patch were successfully installed.")
+
+        ' The commit of Menu Maintenance after the item was deleted from the menu.
+        Using f As New FDynamicMenuMaint
+            Dim menus As CDynamicMenus = CType(Field(f, "classDM"), CDynamicMenus)
+            menus.Add("MySIAItems")
+            menus("MySIAItems").NextLevel.Add("etna")
+            With menus("MySIAItems").NextLevel("etna")
+                .MenuText = "Etna"
+                .ToolTip = "Sicily"
+                .MenuURL = "http://etna.example/"
+                .WasDeleted = True
+            End With
+            Run(f, "EnumerateSubMenu", menus("MySIAItems"), "MySIAItems", "", "MySIAItems", 1)
+        End Using
+        Assert.False(cfg.MenuItemExists("MySIAItems", "etna", 1))
+        Dim kept As DataTable = cfg.ReturnUnattachedItems()
+        Assert.True(cfg.ActionSucceeded)
+        Assert.Equal({"etna", "Etna", "Sicily", "http://etna.example/"},
+                     {kept.Rows(0)("KeyName"), kept.Rows(0)("MenuText"), kept.Rows(0)("ToolTipText"), kept.Rows(0)("Hyperlink")})
+
+        ' Added back from there: the commit puts it on the menu again and clears its copy.
+        Using f As New FDynamicMenuMaint
+            Dim menus As CDynamicMenus = CType(Field(f, "classDM"), CDynamicMenus)
+            menus.Add("MySIAItems")
+            menus("MySIAItems").NextLevel.Add("etna")
+            With menus("MySIAItems").NextLevel("etna")
+                .MenuText = "Etna"
+                .MenuURL = "http://etna.example/"
+                .FromUnattached = True
+            End With
+            Run(f, "EnumerateSubMenu", menus("MySIAItems"), "MySIAItems", "", "MySIAItems", 1)
+        End Using
+        Assert.True(cfg.MenuItemExists("MySIAItems", "etna", 1))
+        Assert.Equal(0, cfg.ReturnUnattachedItems().Rows.Count)
+    End Sub
+End Class
