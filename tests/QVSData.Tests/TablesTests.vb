@@ -21,22 +21,10 @@ Public Class TablesTests
         db = Fixture
     End Sub
 
+    ''' <summary>Calls a private method of a form.</summary>
     Private Shared Function Run(Target As Object, Name As String, ParamArray Args() As Object) As Object
-        Dim t As Type = If(TypeOf Target Is Type, CType(Target, Type), Target.GetType())
-        Dim m As MethodInfo = t.GetMethods(BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic) _
-            .First(Function(x) x.Name = Name AndAlso x.GetParameters().Length = Args.Length)
-        Return m.Invoke(If(TypeOf Target Is Type, Nothing, Target), Args)
+        Return Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, Args)
     End Function
-
-    Private Shared Function Field(Target As Object, Name As String) As Object
-        Return Target.GetType().GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Target)
-    End Function
-
-    Private Shared Function Ctl(Of T As Control)(Frm As Form, Name As String) As T
-        Return CType(Frm.Controls.Find(Name, True)(0), T)
-    End Function
-
-    Private Shared ReadOnly General As Type = GetType(FDeDuplicate).Assembly.GetType("QVSData.MGeneral")
 
     ''' <summary>Runs Act while a timer presses the Reply button of each message box it shows.</summary>
     Private Shared Function Answering(Reply As String, Act As Func(Of Object)) As Object
@@ -56,38 +44,29 @@ Public Class TablesTests
         End Try
     End Function
 
-    ''' <summary>The program's data class, started afresh on the QDCData.sdf there is now.</summary>
-    Private Shared Function DataClass() As QVSCR.CommonRoutines
-        Run(General, "InitialiseCommonModule")
-        Return CType(Run(General, "cCommon"), QVSCR.CommonRoutines)
-    End Function
-
     <Fact>
     Public Sub DuplicatePairsFoundByDeDuplicateAreReadByTheResolver()
         ' A new QDCData.sdf, made by FCompactCreate without the Centennial fill.
         Using f As New FCompactCreate
             Assert.True(CBool(Answering("No", Function() Run(f, "CreateCompactDatabase"))))
         End Using
-        Dim cr As QVSCR.CommonRoutines = DataClass()
-        Dim day As String = Format(Today.AddDays(-1), "yyyy-MM-ddT10:00:00.000Z")
+        MGeneral.InitialiseCommonModule()
+        Dim day As String = Format(Today.AddDays(-1), "yyyy-MM-dd'T'10:00:00.000'Z'")
         Dim ins As String = "INSERT INTO tbl_USGSDataQVS (QuakeID,DateTimeAsString,Magnitude) VALUES "
-        Assert.Equal(2, cr.ExecuteNonQueryFromList(New List(Of String) From {ins & "('us9','" & day & "',5.1)", ins & "('us9','" & day & "',5.3)"}))
+        Assert.Equal(2, MGeneral.cCommon.ExecuteNonQueryFromList(New List(Of String) From {ins & "('us9','" & day & "',5.1)", ins & "('us9','" & day & "',5.3)"}))
 
         Using f As New FDeDuplicate
             f.Show()
-            Dim providers As ComboBox = Ctl(Of ComboBox)(f, "cboProviders")
-            providers.SelectedIndex = providers.Items.Cast(Of CfgLists.TT)().ToList().FindIndex(Function(p) p.SecondEntry = "USGS")
-            Ctl(Of Button)(f, "cmdGO").PerformClick()
-            Assert.Contains("1 records were added to the problems table.", Ctl(Of ListBox)(f, "lstInfo").Items.Cast(Of String)())
+            f.cboProviders.SelectedIndex = f.cboProviders.Items.Cast(Of CfgLists.TT)().ToList().FindIndex(Function(p) p.SecondEntry = "USGS")
+            f.cmdGO.PerformClick()
+            Assert.Contains("1 records were added to the problems table.", f.lstInfo.Items.Cast(Of String)())
         End Using
 
         Using f As New FDeDupeResolver
             f.Show()
-            Assert.Equal("USGS", Ctl(Of Label)(f, "lblProvider").Text)
-            Dim first As DataTable = CType(Ctl(Of DataGridView)(f, "dgvAutoID1").DataSource, DataTable)
-            Dim second As DataTable = CType(Ctl(Of DataGridView)(f, "dgvAutoID2").DataSource, DataTable)
-            Assert.Equal(5.1D, CDec(first.Rows(0)("Magnitude")))
-            Assert.Equal(5.3D, CDec(second.Rows(0)("Magnitude")))
+            Assert.Equal("USGS", f.lblProvider.Text)
+            Assert.Equal(5.1D, CDec(CType(f.dgvAutoID1.DataSource, DataTable).Rows(0)("Magnitude")))
+            Assert.Equal(5.3D, CDec(CType(f.dgvAutoID2.DataSource, DataTable).Rows(0)("Magnitude")))
         End Using
     End Sub
 
@@ -100,21 +79,21 @@ Public Class TablesTests
         Using f As New FCompactCreate
             Run(f, "AppendDatabaseTables")
         End Using
-        Dim cr As QVSCR.CommonRoutines = DataClass()
-        Assert.Equal(1, cr.ExecuteNonQueryFromText("INSERT INTO tbl_PermNet (Network,CollectType) VALUES ('IU','PSN')"))
+        MGeneral.InitialiseCommonModule()
+        Assert.Equal(1, MGeneral.cCommon.ExecuteNonQueryFromText("INSERT INTO tbl_PermNet (Network,CollectType) VALUES ('IU','PSN')"))
         Dim cfg As New QVSConfig
         Dim sSQL As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
         Assert.True(cfg.ExecuteTextQuery(sSQL & "4015,5,'IRISMBUDSeedPrefix','http://bud.example/','','',0,'The prefix web address for mini seed plots of BUD data.')"))
         Assert.True(cfg.ExecuteTextQuery(sSQL & "4020,5,'IRISMUSRASeedPrefix','http://usra.example/','','',0,'The prefix web address for mini seed plots of USRA data.')"))
 
         Using f As New FIRISInput
-            Ctl(Of RadioButton)(f, "optSEED").Checked = True
-            Ctl(Of TextBox)(f, "txtStation").Text = "ANMO"
-            Ctl(Of TextBox)(f, "txtLocation").Text = "00"
-            Ctl(Of TextBox)(f, "txtChannel").Text = "BHZ"
-            Ctl(Of TextBox)(f, "txtNetwork").Text = "IU"
+            f.optSEED.Checked = True
+            f.txtStation.Text = "ANMO"
+            f.txtLocation.Text = "00"
+            f.txtChannel.Text = "BHZ"
+            f.txtNetwork.Text = "IU"
             Assert.StartsWith("http://usra.example/ANMO.IU.00.BHZ.", CStr(Run(f, "IRISFile")))
-            Ctl(Of TextBox)(f, "txtNetwork").Text = "II"
+            f.txtNetwork.Text = "II"
             Assert.StartsWith("http://bud.example/ANMO.II.00.BHZ.", CStr(Run(f, "IRISFile")))
         End Using
     End Sub
@@ -130,7 +109,7 @@ Public Class TablesTests
 
         ' The commit of Menu Maintenance after the item was deleted from the menu.
         Using f As New FDynamicMenuMaint
-            Dim menus As CDynamicMenus = CType(Field(f, "classDM"), CDynamicMenus)
+            Dim menus As CDynamicMenus = CType(f.GetType().GetField("classDM", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), CDynamicMenus)
             menus.Add("MySIAItems")
             menus("MySIAItems").NextLevel.Add("etna")
             With menus("MySIAItems").NextLevel("etna")
@@ -149,7 +128,7 @@ Public Class TablesTests
 
         ' Added back from there: the commit puts it on the menu again and clears its copy.
         Using f As New FDynamicMenuMaint
-            Dim menus As CDynamicMenus = CType(Field(f, "classDM"), CDynamicMenus)
+            Dim menus As CDynamicMenus = CType(f.GetType().GetField("classDM", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), CDynamicMenus)
             menus.Add("MySIAItems")
             menus("MySIAItems").NextLevel.Add("etna")
             With menus("MySIAItems").NextLevel("etna")
