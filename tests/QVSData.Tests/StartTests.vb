@@ -34,13 +34,14 @@ Public Class StartTests
             finished.Set()
         End Try
 
-        Assert.Equal(27, Count(cfgFile, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.TABLES"))
         Assert.Equal(1, Count(cfgFile, "SELECT COUNT(*) FROM ParameterValues WHERE ParameterID = 10190 AND ParameterName = 'StopOnErrorImporting'"))
         Assert.Equal(1, Count(cfgFile, "SELECT COUNT(*) FROM DataJobs WHERE DataClass = 'US07M1'"))
-        Assert.True(Count(cfgFile, "SELECT COUNT(*) FROM WebMenuTags") > 0)
-        Assert.Equal(25, Count(qdcFile, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.TABLES"))
-        Assert.Equal(0, Count(qdcFile, "SELECT COUNT(*) FROM tbl_USGSDataQVS"))
-        Assert.Equal(0, Count(qdcFile, "SELECT COUNT(*) FROM tbl_WaitReview"))
+        For Each seeded As String In {"SystemMenus", "WebMenuTags", "AreaShapes", "PlotStore", "LissStore"}
+            Assert.True(Count(cfgFile, "SELECT COUNT(*) FROM " & seeded) > 0, seeded)
+        Next
+        For Each table As String In {"tbl_USGSDataQVS", "tbl_EMSCDataQVS", "tbl_WaitReview", "tbl_QDFormerValues", "tbl_QuakeDataDeleted", "tbl_DiscardPairs", "tbl_IDNumbers"}
+            Assert.Equal(0, Count(qdcFile, "SELECT COUNT(*) FROM " & table))
+        Next
     End Sub
 
     ' Clicks OK where a box has it, else No, on each message box the program shows.
