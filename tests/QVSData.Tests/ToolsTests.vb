@@ -1,6 +1,11 @@
 Imports System.IO
 Imports QVSData
 
+' Windows Forms under Mono is not thread-safe: two test classes showing forms at once (each xunit
+' collection runs on its own thread) can crash the test host natively (a SIGSEGV in Pango). The
+' test classes therefore run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' 010's tools that stand apart from the databases: the date-format detector of DateStrings and
 ''' the data service's status, which on this host is that of mono-service running
