@@ -40,6 +40,19 @@ Partial Public Class FDisplayDataView
     Private m_bAutoRefreshSuspended As Boolean = False
     Private m_bEditPending As Boolean = False
 
+    ''' <summary>
+    ''' Auto-refresh starts as the AutoRefreshDisplay setting (parameter 600) says, as the providers
+    ''' panel's box does; the panel's changes arrive through AutoRefreshMode.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        Try
+            tmrAutoRefresh.Enabled = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.genAutoRefreshDisplay, False))
+        Catch ex As Exception
+            tmrAutoRefresh.Enabled = False
+        End Try
+    End Sub
+
     Friend Property BGSUKEnabled As Boolean
     Friend Property NRCANEnabled As Boolean
     Friend Property EMSCEnabled As Boolean

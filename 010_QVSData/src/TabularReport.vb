@@ -3,8 +3,8 @@ Imports System.Drawing.Printing
 ''' <summary>
 ''' Prints the rows of a DataView as a table: the columns added with AddColumn (field, heading,
 ''' width and alignment from ColumnInformation), in the fonts and brush given, with the document
-''' name and date at the top of each page and the page number at the foot. Margins, heights and
-''' column widths are in inches.
+''' name at the top of each page and the page number at the foot. Margins, heights and column
+''' widths are in inches.
 ''' </summary>
 Public Class TabularReport
     Inherits PrintDocument
@@ -169,10 +169,11 @@ Public Class TabularReport
         g.DrawString("Page " & m_intPage.ToString, m_fntDetail, m_brDetail, New RectangleF(sngLeft, sngBottom - m_sngFooterHeight, sngRight - sngLeft, m_sngFooterHeight), sfCell)
         sngY = sngTop + m_sngHeaderHeight
 
-        ' Column headings.
+        ' Column headings. Heights are taken from the fonts at 100 dots an inch, which gives inches
+        ' whatever the Graphics' own unit handling.
         sngRowHeight = m_sngMinColHeaderRowHeight
         For Each col As ColumnInformation In m_listColumns
-            sngRowHeight = Math.Max(sngRowHeight, g.MeasureString(col.HeaderText, If(col.HeaderFont, m_fntColHeader), New SizeF(col.Width, 10)).Height)
+            sngRowHeight = Math.Max(sngRowHeight, If(col.HeaderFont, m_fntColHeader).GetHeight(100) / 100.0F)
         Next
         sngX = sngLeft
         For Each col As ColumnInformation In m_listColumns
@@ -185,7 +186,7 @@ Public Class TabularReport
         ' Detail rows, as many as fit above the footer (always at least one).
         If m_dvData IsNot Nothing Then
             Do While m_intNextRow < m_dvData.Count
-                sngRowHeight = m_fntDetail.GetHeight(g)
+                sngRowHeight = m_fntDetail.GetHeight(100) / 100.0F
                 If intRowsOnPage > 0 AndAlso sngY + sngRowHeight > sngBottom - m_sngFooterHeight Then Exit Do
                 sngX = sngLeft
                 For Each col As ColumnInformation In m_listColumns

@@ -25,6 +25,8 @@ Public Class ListTests
             Run(qdc, MGeneral.CreateQVSTable("tbl_EMSCDataQVS", "emsc", "emsc"),
                      MGeneral.CreateQVSTable("tbl_ANSSDataQVS", "anss", "anss"),
                      MGeneral.CreateQVSTable("tbl_CENTDataQVS", "ccat", "ccat"),
+                     MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"),
+                     Quake("tbl_QuakeDataDeleted", "usX", "us", "usgs", 2, 4.4D, 10.0D, 120.0D, "PHILIPPINE ISLANDS REGION"),
                      Quake("tbl_USGSDataQVS", "us1", "us", "usgs", 1, 5.2D, -36.1D, -72.9D, "NEAR COAST OF CENTRAL CHILE"),
                      Quake("tbl_USGSDataQVS", "us2", "ak", "usgs", 2, 3.1D, 61.2D, -150.1D, "SOUTHERN ALASKA"),
                      Quake("tbl_USGSDataQVS", "us3", "us", "usgs", 20, 6.0D, 38.3D, 142.4D, "NEAR EAST COAST OF HONSHU, JAPAN"),
@@ -78,8 +80,12 @@ Public Class ListTests
     ''' filters) with only the given providers ticked in its providers panel.
     ''' </summary>
     Private Function OpenList(Days As Short, ParamArray Ticked() As String) As FDisplayPro
+        Return OpenList("Q", Days, Ticked)
+    End Function
+
+    Private Function OpenList(Mode As String, Days As Short, ParamArray Ticked() As String) As FDisplayPro
         Dim frm As New FDisplayPro
-        frm.ViewingMode = "Q"
+        frm.ViewingMode = Mode
         frm.SpanNumber = Days
         frm.Show()
         For Each chk As CheckBox In Panel(Of FProviders)(frm).gboxProviders.Controls
@@ -119,6 +125,13 @@ Public Class ListTests
         frm.MinMagnitude = 4
         frm.RefreshTheData(True)
         Assert.Equal({"us1"}, IDs(frm))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheDeletedEventsListShowsTheDeletedEvents()
+        Dim frm As FDisplayPro = OpenList("D", 7, "chkUSGS", "chkEMSC")
+        Assert.Equal({"usX"}, IDs(frm))
         frm.Close()
     End Sub
 

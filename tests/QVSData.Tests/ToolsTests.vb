@@ -7,8 +7,8 @@ Imports QVSData
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' 010's tools that stand apart from the databases: the date-format detector of DateStrings and
-''' the data service's status, which on this host is that of mono-service running
+''' 010's tools that stand apart from the databases: the date-format detector of DateStrings, the
+''' list printout, and the data service's status, which on this host is that of mono-service running
 ''' QVSDataService.exe (its lock file, /tmp/QVSDataService.exe.lock by default). The service uses
 ''' the databases, so these tests run in their collection.
 ''' </summary>
@@ -59,5 +59,47 @@ Public Class ToolsTests
         Assert.False(MGeneral.QVSDataServiceRunning)
         If File.Exists(lockFile) Then File.Delete(lockFile)
     End Sub
+
+    ''' <summary>
+    ''' The list printout: rows run on from page to page, each printed once.
+    ''' </summary>
+    <Fact>
+    Public Sub ThePrintoutRunsTheRowsOverAsManyPagesAsTheyNeed()
+        Dim dt As New DataTable
+        dt.Columns.Add("Location", GetType(String))
+        For i As Integer = 1 To 150
+            dt.Rows.Add("Place " & i.ToString)
+        Next
+        Dim cells As Integer = 0
+        Dim col As New ColumnInformation("Location", "Location", 2.75, Drawing.StringAlignment.Near)
+        AddHandler col.FormatColumn, Sub(sender As Object, ByRef e As FormatColumnEventArgs) cells += 1
+        Dim rpt As New PagedReport With {.DataView = dt.DefaultView}
+        rpt.AddColumn(col)
+        Assert.InRange(rpt.PrintAllPages(), 2, 10)
+        Assert.Equal(150, cells)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the printout's pages on blank letter-size bitmaps as a print job would (this host has
+    ''' no printer to print to), and counts them.
+    ''' </summary>
+    Private Class PagedReport
+        Inherits TabularReport
+
+        Public Function PrintAllPages() As Integer
+            Dim pages As Integer = 0
+            Dim more As Boolean = True
+            OnBeginPrint(New Drawing.Printing.PrintEventArgs)
+            Do While more
+                Using bmp As New Drawing.Bitmap(850, 1100), g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp)
+                    Dim e As New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(100, 100, 650, 900), New Drawing.Rectangle(0, 0, 850, 1100), DefaultPageSettings)
+                    OnPrintPage(e)
+                    more = e.HasMorePages
+                End Using
+                pages += 1
+            Loop
+            Return pages
+        End Function
+    End Class
 
 End Class
