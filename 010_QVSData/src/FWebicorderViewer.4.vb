@@ -441,10 +441,7 @@ Partial Public Class FWebicorderViewer
                     strFullSpecifier = strTempStoreDir & "\" & strarr(1) & ".gif"
                     Me.LinkLabel1.Text = "BBNET - Plots for past dates"
                     strlinkPoint = "http://bbnet.gein.noa.gr/HL/real-time-plotting/old-dates"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strlinkPoint
-                    mylink.Start = 0
-                    mylink.Length = Me.LinkLabel1.Text.Length
+                    mylink = New LinkLabel.Link(0, Me.LinkLabel1.Text.Length, strlinkPoint)
                     Me.LinkLabel1.Links.Add(mylink)
                 Case "BGS"
                     strarr = PlotCode.Split("|"c)
@@ -453,18 +450,12 @@ Partial Public Class FWebicorderViewer
                     m_strCurrentPlot = strarr(1)
                     strFullSpecifier = strTempStoreDir & "\" & strarr(1)
                     Me.LinkLabel1.Text = "Go to the BGS helicorder web site. Go to the BGS Station Book page."
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = "http://www.earthquakes.bgs.ac.uk/helicorder/heli.html"
                     ' Start and Length index into the label text: "BGS helicorder" begins at 10
                     ' and runs 14 characters, and "BGS Station Book" begins at 45 and runs 16.
                     ' Changing the text means recounting both.
-                    mylink.Start = 10
-                    mylink.Length = 14
+                    mylink = New LinkLabel.Link(10, 14, "http://www.earthquakes.bgs.ac.uk/helicorder/heli.html")
                     Me.LinkLabel1.Links.Add(mylink)
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = "http://www.earthquakes.bgs.ac.uk/monitoring/broadband_stationbook.html"
-                    mylink.Start = 45
-                    mylink.Length = 16
+                    mylink = New LinkLabel.Link(45, 16, "http://www.earthquakes.bgs.ac.uk/monitoring/broadband_stationbook.html")
                     Me.LinkLabel1.Links.Add(mylink)
                 Case "CERI"
                     strDownloadURL = PlotCode
@@ -473,10 +464,7 @@ Partial Public Class FWebicorderViewer
                     strFullSpecifier = strTempStoreDir & "\" & m_strCurrentPlot
                     Me.LinkLabel1.Text = "CERI Main Helicorder Page"
                     strPageFile = "http://www.ceri.memphis.edu/seismic/heli/index.html"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strPageFile
-                    mylink.Start = 0
-                    mylink.Length = strPageFile.Length
+                    mylink = New LinkLabel.Link(0, strPageFile.Length, strPageFile)
                     Me.LinkLabel1.Links.Add(mylink)
                 Case "ESPANA"
                     strarr = PlotCode.Split("|"c)
@@ -486,18 +474,12 @@ Partial Public Class FWebicorderViewer
                     strFullSpecifier = strTempStoreDir & "\" & strarr(1)
                     Me.LinkLabel1.Text = "The Canaries seismographs site in Spanish or English"
                     strPageFile = "http://www.02.ign.es/ign/layoutIn/volcaSenalesAyerHoy.do"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strPageFile
                     ' "Spanish" begins at 34 and "English" at 45 in the label text, each 7
                     ' characters long. These offsets must follow any edit of the text.
-                    mylink.Start = 34
-                    mylink.Length = 7
+                    mylink = New LinkLabel.Link(34, 7, strPageFile)
                     Me.LinkLabel1.Links.Add(mylink)
                     strPageFile = "http://www.02.ign.es/ign/layoutIn/volcaSenalesAyerHoy.do?locale=en"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strPageFile
-                    mylink.Start = 45
-                    mylink.Length = 7
+                    mylink = New LinkLabel.Link(45, 7, strPageFile)
                     Me.LinkLabel1.Links.Add(mylink)
                 Case "FREE"
                     strDownloadURL = PlotCode
@@ -531,12 +513,9 @@ Partial Public Class FWebicorderViewer
                     sb.Append("/" & strarr(1))
                     sb.Append("/" & strarr(0))
 
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = sb.ToString
                     ' Characters 10 to 29 are "IRIS Station Monitor". The link target is the
                     ' configured monitor site followed by "/network/station".
-                    mylink.Start = 10
-                    mylink.Length = 20
+                    mylink = New LinkLabel.Link(10, 20, sb.ToString)
                     Me.LinkLabel1.Links.Add(mylink)
 
                 Case "LISS"
@@ -567,10 +546,7 @@ Partial Public Class FWebicorderViewer
 
                     Me.LinkLabel1.Text = "Click to view this drum " & PlotCode & " on the GeoNet web site"
                     strPageFile = "http://www.geonet.org.nz/quakes/drums"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strPageFile
-                    mylink.Start = 0
-                    mylink.Length = strPageFile.Length
+                    mylink = New LinkLabel.Link(0, strPageFile.Length, strPageFile)
                     Me.LinkLabel1.Links.Add(mylink)
 
             End Select
