@@ -103,6 +103,7 @@ Public Class EnumSets
         Public Enum QVSOperationalMode As Integer
             modeQVSProg = 1
             modeQVSServ = 2
+            DBBulkImport = 3
         End Enum
 
         ''' <summary>
@@ -942,6 +943,9 @@ End Enum
         pppIconPublicSide = 30501
         pppKMLPrivateSide = 30505
         pppKMLPublicSide = 30506
+        FEG_ConvertToUpper = 14010
+        FormerVersionParameter = 14020
+        ModifyMedianUsgsLevel1 = 14030
         FEGLNEWChars = 11300 '// 011 import option; no seeded parameter, so the caller's default applies
         EncodeNothingEvents = 11310 '// 011 import option; no seeded parameter, so the caller's default applies
         TAIWDataImportFEGLDisplayOption = 11320 '// 011 import option; no seeded parameter, so the caller's default applies
@@ -963,6 +967,7 @@ End Enum
     pupMiddleTop
     pupTopLeft
     pupTopRight
+    CenterScreen
 End Enum
 
     Public Enum AnalysisGroups As Integer

@@ -3,7 +3,7 @@ Imports System.Text
 Partial Public Class FWebicorderViewer
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents F89ED8F7A2D4D55421A1 As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
 
     Private Sub SpecialFavsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstFavsSpecial.DoubleClick
         ' Get the selected entry
@@ -441,10 +441,7 @@ Partial Public Class FWebicorderViewer
                     strFullSpecifier = strTempStoreDir & "\" & strarr(1) & ".gif"
                     Me.LinkLabel1.Text = "BBNET - Plots for past dates"
                     strlinkPoint = "http://bbnet.gein.noa.gr/HL/real-time-plotting/old-dates"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strlinkPoint
-                    mylink.Start = 0
-                    mylink.Length = Me.LinkLabel1.Text.Length
+                    mylink = New LinkLabel.Link(0, Me.LinkLabel1.Text.Length, strlinkPoint)
                     Me.LinkLabel1.Links.Add(mylink)
                 Case "BGS"
                     strarr = PlotCode.Split("|"c)
@@ -453,18 +450,12 @@ Partial Public Class FWebicorderViewer
                     m_strCurrentPlot = strarr(1)
                     strFullSpecifier = strTempStoreDir & "\" & strarr(1)
                     Me.LinkLabel1.Text = "Go to the BGS helicorder web site. Go to the BGS Station Book page."
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = "http://www.earthquakes.bgs.ac.uk/helicorder/heli.html"
                     ' Start and Length index into the label text: "BGS helicorder" begins at 10
                     ' and runs 14 characters, and "BGS Station Book" begins at 45 and runs 16.
                     ' Changing the text means recounting both.
-                    mylink.Start = 10
-                    mylink.Length = 14
+                    mylink = New LinkLabel.Link(10, 14, "http://www.earthquakes.bgs.ac.uk/helicorder/heli.html")
                     Me.LinkLabel1.Links.Add(mylink)
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = "http://www.earthquakes.bgs.ac.uk/monitoring/broadband_stationbook.html"
-                    mylink.Start = 45
-                    mylink.Length = 16
+                    mylink = New LinkLabel.Link(45, 16, "http://www.earthquakes.bgs.ac.uk/monitoring/broadband_stationbook.html")
                     Me.LinkLabel1.Links.Add(mylink)
                 Case "CERI"
                     strDownloadURL = PlotCode
@@ -473,10 +464,7 @@ Partial Public Class FWebicorderViewer
                     strFullSpecifier = strTempStoreDir & "\" & m_strCurrentPlot
                     Me.LinkLabel1.Text = "CERI Main Helicorder Page"
                     strPageFile = "http://www.ceri.memphis.edu/seismic/heli/index.html"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strPageFile
-                    mylink.Start = 0
-                    mylink.Length = strPageFile.Length
+                    mylink = New LinkLabel.Link(0, strPageFile.Length, strPageFile)
                     Me.LinkLabel1.Links.Add(mylink)
                 Case "ESPANA"
                     strarr = PlotCode.Split("|"c)
@@ -486,18 +474,12 @@ Partial Public Class FWebicorderViewer
                     strFullSpecifier = strTempStoreDir & "\" & strarr(1)
                     Me.LinkLabel1.Text = "The Canaries seismographs site in Spanish or English"
                     strPageFile = "http://www.02.ign.es/ign/layoutIn/volcaSenalesAyerHoy.do"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strPageFile
                     ' "Spanish" begins at 34 and "English" at 45 in the label text, each 7
                     ' characters long. These offsets must follow any edit of the text.
-                    mylink.Start = 34
-                    mylink.Length = 7
+                    mylink = New LinkLabel.Link(34, 7, strPageFile)
                     Me.LinkLabel1.Links.Add(mylink)
                     strPageFile = "http://www.02.ign.es/ign/layoutIn/volcaSenalesAyerHoy.do?locale=en"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strPageFile
-                    mylink.Start = 45
-                    mylink.Length = 7
+                    mylink = New LinkLabel.Link(45, 7, strPageFile)
                     Me.LinkLabel1.Links.Add(mylink)
                 Case "FREE"
                     strDownloadURL = PlotCode
@@ -524,19 +506,16 @@ Partial Public Class FWebicorderViewer
                     m_strCurrentWebFile = strDownloadURL
                     strFullSpecifier = strTempStoreDir & "\" & m_strCurrentPlot & ".png"
 
-                    strIRISSite = CStr(Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.IRISMonitorSite, ""))
+                    strIRISSite = CStr(Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotIRISStationMonitorsBase, ""))
                     Me.LinkLabel1.Text = "Go to the IRIS Station Monitor web page"
                     sb.Length = 0
                     sb.Append(strIRISSite)
                     sb.Append("/" & strarr(1))
                     sb.Append("/" & strarr(0))
 
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = sb.ToString
                     ' Characters 10 to 29 are "IRIS Station Monitor". The link target is the
                     ' configured monitor site followed by "/network/station".
-                    mylink.Start = 10
-                    mylink.Length = 20
+                    mylink = New LinkLabel.Link(10, 20, sb.ToString)
                     Me.LinkLabel1.Links.Add(mylink)
 
                 Case "LISS"
@@ -567,10 +546,7 @@ Partial Public Class FWebicorderViewer
 
                     Me.LinkLabel1.Text = "Click to view this drum " & PlotCode & " on the GeoNet web site"
                     strPageFile = "http://www.geonet.org.nz/quakes/drums"
-                    mylink = New LinkLabel.Link
-                    mylink.LinkData = strPageFile
-                    mylink.Start = 0
-                    mylink.Length = strPageFile.Length
+                    mylink = New LinkLabel.Link(0, strPageFile.Length, strPageFile)
                     Me.LinkLabel1.Links.Add(mylink)
 
             End Select
@@ -578,7 +554,7 @@ Partial Public Class FWebicorderViewer
             If DownloadDataFile(strDownloadURL, strFullSpecifier) Then
                 Me.picTrace.BackgroundImage = GetPlotPic(strFullSpecifier)
                 If Not CurrentImage() Is Nothing Then
-                    F89ED8F7A2D4D55421A1.Visible = True
+                    lblStatus.Visible = True
                     'Need to compute the Scale% chosen percent Of the original picture-size
                     intPicHeight = CInt((CurrentImage.Height * Me.nudP2ScalePercent.Value) / 100)
                     intPicWidth = CInt((CurrentImage.Width * Me.nudP2ScalePercent.Value) / 100)
@@ -618,7 +594,7 @@ Partial Public Class FWebicorderViewer
         Catch ex As Exception
             MessageBox.Show("An error occurred getting the plot. Sorry." & vbCrLf & vbCrLf & ex.Message, _
                 AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.LogError, 112, "AFCFDA73CD4E2637EA76")
+            QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "AFCFDA73CD4E2637EA76")
         Finally
             ' The wait cursor is restored even when an exception was caught.
             Cursor = Cursors.Default
@@ -627,7 +603,7 @@ Partial Public Class FWebicorderViewer
     End Sub
 
     Private Function IRISSiteFile(ByVal PlotCode As String) As String
-        Return MakeIRISFileURL(PlotCode, False)
+        Return WebicorderFile(PlotCode, False)
     End Function
 
 

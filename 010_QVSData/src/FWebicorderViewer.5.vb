@@ -25,9 +25,9 @@ Partial Public Class FWebicorderViewer
         intYear = dtpDate.Value.Year
 
         If SeedPlot = False Then
-            strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiPlotURL))
+            strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotIRISWebiPrefix))
         Else
-            strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiSeedURL))
+            strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotIRISBUDSeedPrefix))
         End If
 
         If SeedPlot Then
@@ -82,7 +82,7 @@ Partial Public Class FWebicorderViewer
 
         strParts = PlotCode.Split("."c)
 
-        strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiNZDrumURL))
+        strBase = CStr(MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotNZDDrumPrefix))
         ' PlotCode needs at least three dot-separated parts. Part 0 is lower-cased and part 2
         ' forms the folder, with part 1 unused.
         strFile = strBase & strParts(0).ToLower & "/" & strParts(2) & "/drum.png"
@@ -113,7 +113,7 @@ Partial Public Class FWebicorderViewer
             ' Nothing is returned when both text boxes are blank and the visible favourites list
             ' has no selection.
             If txtStation.Text.Trim = "" And txtNetwork.Text.Trim = "" Then
-                Select Case tabFavourites.SelectedIndex
+                Select Case tabctrlFavs.SelectedIndex
                     Case 0
                         If lstFavs01.SelectedIndex < 0 Then
                             blnNoSelection = True
@@ -134,7 +134,7 @@ Partial Public Class FWebicorderViewer
                 ' even when nothing is selected there. Any resulting exception is logged and
                 ' Nothing is returned.
                 If txtStation.Text.Trim = "" Then
-                    Select Case tabFavourites.SelectedIndex
+                    Select Case tabctrlFavs.SelectedIndex
                         Case 0
                             ttItem = CType(lstFavs01.SelectedItem, QVSConfiguration.CfgLists.TT)
                         Case 1
@@ -155,7 +155,7 @@ Partial Public Class FWebicorderViewer
                 drStation = MGeneral.Config().ReturnRTStationData(strNetwork, strStation)
             End If
         Catch ex As Exception
-            MGeneral.QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.Error, 112, "BB8DD42447B52CD48F33")
+            MGeneral.QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "BB8DD42447B52CD48F33")
             sbWork.Length = 0
         End Try
 
@@ -297,7 +297,7 @@ Partial Public Class FWebicorderViewer
 
 #Region " ... Pic 2 and thumb stuff"
 
-    Private Sub tabSources_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabSources.SelectedIndexChanged
+    Private Sub tabSources_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabctrlMain.SelectedIndexChanged
         ZapImageBits()
     End Sub
 
@@ -311,7 +311,7 @@ Partial Public Class FWebicorderViewer
 
         MGeneral.NukeCurrentImage()
 
-        lblCredit.Visible = False
+        lblStatus.Visible = False
         LinkLabel1.Links.Clear()
         LinkLabel1.Text = ""
         ToolTip1.SetToolTip(lblP2Percent, "")
@@ -441,9 +441,9 @@ Partial Public Class FWebicorderViewer
         Try
             MGeneral.CreateColourValue(BackColor, Me.ForeColor)
 
-            lblCredit.Text = MGeneral.uds("ri*Bmfe n uae * Ifg")
+            lblStatus.Text = MGeneral.uds("ri*Bmfe n uae * Ifg")
 
-            tabList01.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiList1Name, "List 1").ToString
+            tabList01.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotTabName01, "List 1").ToString
             dtList = MGeneral.Config().GetPlotList(1)
             ' Each list is filled only when its query reports success. A failed list stays empty
             ' without stopping the others.
@@ -451,13 +451,13 @@ Partial Public Class FWebicorderViewer
                 FillPlotList(lstFavs01, dtList)
             End If
 
-            tabList02.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiList2Name, "List 2").ToString
+            tabList02.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotTabName02, "List 2").ToString
             dtList = MGeneral.Config().GetPlotList(2)
             If MGeneral.Config().ActionSucceeded Then
                 FillPlotList(lstFavs02, dtList)
             End If
 
-            tabList03.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.WebiList3Name, "List 3").ToString
+            tabList03.Text = MGeneral.Config().GetParameterForID(QVSConfiguration.EnumSets.PValues.plotTabName03, "List 3").ToString
             dtList = MGeneral.Config().GetPlotList(3)
             If MGeneral.Config().ActionSucceeded Then
                 FillPlotList(lstFavs03, dtList)
@@ -480,14 +480,14 @@ Partial Public Class FWebicorderViewer
 
             AddHandler tsbtnAddToFavs.Click, AddressOf AddToFavourites
 
-            LoadPlotSettings()
+            LoadFavourites()
 
             cboMainType.SelectedIndex = 0
             cboPic2Type.SelectedIndex = 0
             cboThumbType.SelectedIndex = 0
 
-            tsbtnSnapshot.Image = My.Resources.camera32
-            tsbtnSaveImage.Image = My.Resources.save_16
+            tsbtnImageToClipboard.Image = My.Resources.camera32
+            tsbtnSavePlot.Image = My.Resources.save_16
 
             LoadCERI()
             LoadBGS()
@@ -495,7 +495,7 @@ Partial Public Class FWebicorderViewer
             LoadBBNet()
         Catch ex As Exception
             MessageBox.Show("An error occurred loading the form. The favourites lists may not be available." & vbCrLf & vbCrLf & ex.Message, MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            MGeneral.QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.Error, 112, "3CCB3832A8492E6EAFE3")
+            MGeneral.QVSEventsLog().WriteLogEntry(ex.Message, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 112, "3CCB3832A8492E6EAFE3")
         End Try
 
         ' Assigning the same value does not raise ValueChanged, so the label and m_intJulianDay
