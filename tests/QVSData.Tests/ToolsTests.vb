@@ -35,7 +35,8 @@ Public Class ToolsTests
     Public Sub TheServiceStatusFollowsTheDataServiceUnderMonoService()
         Dim lockFile As String = "/tmp/QVSDataService.exe.lock"
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "QVSDataService.exe")
-        If File.Exists(lockFile) Then File.Delete(lockFile)
+        ' A lock file whose service is gone (a killed run) would keep mono-service from starting.
+        If File.Exists(lockFile) AndAlso ServiceStatusDC.GetServiceStatus("QVSDataService") <> ServiceState.Running Then File.Delete(lockFile)
 
         Assert.Equal(ServiceState.Stopped, ServiceStatusDC.GetServiceStatus("QVSDataService"))
         Assert.False(MGeneral.QVSDataServiceRunning)
