@@ -129,6 +129,20 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub LocationPhrasesAndALatLonBoxGivenBackwardsNarrowTheList()
+        Dim frm As FDisplayPro = OpenList(7, "chkUSGS", "chkEMSC")
+        Dim crit As FCriteria = Panel(Of FCriteria)(frm)
+        crit.txtFilter.Text = "chile|greece"
+        frm.RefreshTheData(True)
+        Assert.Equal({"us1", "em1"}, IDs(frm))
+        crit.txtLatMin.Text = "70" : crit.txtLatMax.Text = "50" : crit.txtLonMin.Text = "-140" : crit.txtLonMax.Text = "-160"
+        frm.RefreshTheData(True)
+        Assert.Equal({"us2"}, IDs(frm))
+        Assert.Equal({"50", "70", "-160", "-140"}, {crit.txtLatMin.Text, crit.txtLatMax.Text, crit.txtLonMin.Text, crit.txtLonMax.Text})
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub TheDeletedEventsListShowsTheDeletedEvents()
         Dim frm As FDisplayPro = OpenList("D", 7, "chkUSGS", "chkEMSC")
         Assert.Equal({"usX"}, IDs(frm))
