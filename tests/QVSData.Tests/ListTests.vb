@@ -44,6 +44,10 @@ Public Class ListTests
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('C.GO04','','BHZ',40)",
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','BHZ',40)",
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','LHZ',1)")
+            ' MGeneral's configuration object is made once a process and keeps its connection open;
+            ' after an earlier class's databases were replaced it would read the removed file, so
+            ' it is made afresh on these databases, as the program makes it at its start.
+            GetType(FDisplayPro).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
             MGeneral.InitialiseCommonModule()
         End Sub
 
