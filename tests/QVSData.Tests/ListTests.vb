@@ -44,6 +44,10 @@ Public Class ListTests
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('C.GO04','','BHZ',40)",
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','BHZ',40)",
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','LHZ',1)")
+            ' MGeneral's configuration object is made once a process and keeps its connection open;
+            ' after an earlier class's databases were replaced it would read the removed file, so
+            ' it is made afresh on these databases, as the program makes it at its start.
+            GetType(FDisplayPro).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
             MGeneral.InitialiseCommonModule()
         End Sub
 
@@ -125,6 +129,20 @@ Public Class ListTests
         frm.MinMagnitude = 4
         frm.RefreshTheData(True)
         Assert.Equal({"us1"}, IDs(frm))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LocationPhrasesAndALatLonBoxGivenBackwardsNarrowTheList()
+        Dim frm As FDisplayPro = OpenList(7, "chkUSGS", "chkEMSC")
+        Dim crit As FCriteria = Panel(Of FCriteria)(frm)
+        crit.txtFilter.Text = "chile|greece"
+        frm.RefreshTheData(True)
+        Assert.Equal({"us1", "em1"}, IDs(frm))
+        crit.txtLatMin.Text = "70" : crit.txtLatMax.Text = "50" : crit.txtLonMin.Text = "-140" : crit.txtLonMax.Text = "-160"
+        frm.RefreshTheData(True)
+        Assert.Equal({"us2"}, IDs(frm))
+        Assert.Equal({"50", "70", "-160", "-140"}, {crit.txtLatMin.Text, crit.txtLatMax.Text, crit.txtLonMin.Text, crit.txtLonMax.Text})
         frm.Close()
     End Sub
 
