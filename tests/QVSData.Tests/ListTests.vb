@@ -207,7 +207,7 @@ Public Class ListTests
         Return dt
     End Function
 
-    <Fact(Skip:="FANSSImport cannot be made until FANSSImport.resx holds ImageList1.ImageStream (its designer names image 0); the ANSS import runs as this test says once it can")>
+    <Fact>
     Public Sub AnAnssCatalogueCsvIsImportedAsTempEvents()
         ImportAnssFile({"DateTime,Latitude,Longitude,Depth,Magnitude,MagType,NbStations,Gap,Distance,RMS,Source,EventID",
                         "2010/02/27 06:34:11.53,-36.1220,-72.8980,22.90,8.80,Mw,454,17,,1.09,NEI,201002274012",
@@ -225,7 +225,7 @@ Public Class ListTests
         Assert.Equal(-36.122D, CDec(rows.Rows(0)("Latitude")))
     End Sub
 
-    <Fact(Skip:="FANSSImport cannot be made until FANSSImport.resx holds ImageList1.ImageStream (its designer names image 0); the ANSS import runs as this test says once it can")>
+    <Fact>
     Public Sub AnAnssFileOfAnUnreadLayoutImportsNothing()
         Dim before As Integer = AnssRows().Rows.Count
         ImportAnssFile({"Date       Time             Lat       Lon  Depth   Mag Magt  Nst Gap  Clo  RMS  SRC   Event ID",
