@@ -1,0 +1,146 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Data.SqlServerCe
+Imports System.Windows.Forms
+Imports QVSData
+
+''' <summary>
+''' Job 6, the webicorder viewer (010 FWebicorderViewer), driven through its own buttons and menus.
+''' The IRIS webicorder prefix (parameter 4010) points at a local folder through a file:// address.
+''' </summary>
+<Collection("QVS databases")>
+Public Class WebicorderTests
+    Implements IClassFixture(Of WebicorderTests.PlotSite)
+
+    ''' <summary>
+    ''' The databases of ConfigTests, plus parameter 4010 leading to a folder with one webicorder plot
+    ''' and the slide show's parameters as MConfigCreate seeds them.
+    ''' </summary>
+    Public Class PlotSite
+        Public ReadOnly Site As String = Path.Combine(Path.GetTempPath(), "webi-site")
+        Public ReadOnly Prefix As String
+
+        Public Sub New()
+            Directory.CreateDirectory(Site)
+            Prefix = New Uri(Site).AbsoluteUri & "/plot_f"
+            Using bmp As New Drawing.Bitmap(40, 30)
+                bmp.Save(Path.Combine(Site, "plot_fB206.PB..EHZ.2024.065_h800_w600.png"), Drawing.Imaging.ImageFormat.Png)
+            End Using
+            Dim db As New ConfigTests.Databases()
+            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(db.Folder, "ConfigDB.sdf"))
+                cn.Open()
+                For Each row As String In {"4010,5,'IRISWebiPrefix',@p,'','',0", "530,3,'LoopShows','0','0','1',1", "540,3,'ResetToZero','1','0','1',1",
+                                           "550,3,'ResizeToPic','1','0','1',1", "560,2,'TimerInterval','0.5','0.1','60',1"}
+                    Using cmd As New SqlCeCommand("INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (" & row & ",'')", cn)
+                        cmd.Parameters.AddWithValue("@p", Prefix)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            ' MGeneral's configuration object keeps its connection open: made afresh on these databases.
+            GetType(MGeneral).GetField("classConfig", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
+        End Sub
+    End Class
+
+    Private ReadOnly site As PlotSite
+
+    Public Sub New(Fixture As PlotSite)
+        site = Fixture
+    End Sub
+
+    Private Shared Function Field(Form As Object, Name As String) As Object
+        Return Form.GetType().GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
+    End Function
+
+    ''' <summary>
+    ''' Closes any message box the viewer puts up (the test thread's own timer ticks inside its
+    ''' modal loop) and keeps its text, so a failing path fails the test instead of waiting.
+    ''' </summary>
+    Private Class DialogCloser
+        Implements IDisposable
+        Public ReadOnly Texts As New List(Of String)
+        Private WithEvents tick As New Timer With {.Interval = 500, .Enabled = True}
+
+        Private Sub Close(sender As Object, e As EventArgs) Handles tick.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If f.Modal Then
+                    Dim msg As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Texts.Add(f.Text & ": " & If(msg Is Nothing, "", CStr(msg.GetValue(f))))
+                    f.Close()
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            tick.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Shows plot B206.PB..EHZ of 5 March 2024 (day 065) as the user asks for it: station, network
+    ''' and channel typed in, View Plot clicked.
+    ''' </summary>
+    Private Shared Function ViewPlot() As FWebicorderViewer
+        Dim viewer As New FWebicorderViewer
+        viewer.dtpDate.Value = New Date(2024, 3, 5)
+        viewer.txtStation.Text = "B206"
+        viewer.txtNetwork.Text = "PB"
+        viewer.txtChannel.Text = "EHZ"
+        CType(GetType(FWebicorderViewer).GetProperty("tsbtnViewPlot", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(viewer), ToolStripButton).PerformClick()
+        Return viewer
+    End Function
+
+    <Fact>
+    Public Sub APlotCodeGivesTheWebicorderFileOfItsStation()
+        Using closer As New DialogCloser, viewer As FWebicorderViewer = ViewPlot()
+            Assert.Empty(closer.Texts)
+            Assert.Equal(site.Prefix & "B206.PB..EHZ.2024.065_h800_w600.png", Field(viewer, "m_strCurrentWebFile"))
+            Assert.Equal("B206.PB..EHZ.2024.065_h800_w600", viewer.picTrace.Tag)
+            Assert.Equal(New Drawing.Size(40, 30), viewer.picTrace.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheLinkStylesGiveTheClipboardTextForThePlot()
+        Dim url As String = site.Prefix & "B206.PB..EHZ.2024.065_h800_w600.png"
+        Using closer As New DialogCloser, viewer As FWebicorderViewer = ViewPlot()
+            viewer.tsmnuLinkOnly.PerformClick()
+            Assert.Equal(url, Clipboard.GetText())
+            viewer.tsmnuBBStyle.PerformClick()
+            Assert.Equal("[url=" & url & "]B206.PB..EHZ.2024.065_h800_w600[/url]", Clipboard.GetText())
+            viewer.tsmnuWebStyle.PerformClick()
+            Assert.Equal("<a href=""" & url & """>B206.PB..EHZ.2024.065_h800_w600</a>", Clipboard.GetText())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Slide Show Of Stored: the two plots picked in the file dialog go to the slide viewer.
+    ''' </summary>
+    <Fact>
+    Public Sub StoredPlotsPickedAreListedForTheSlideShow()
+        Dim stored As String = Path.Combine(Path.GetTempPath(), "webi-stored")
+        Dim picked As New List(Of String) From {Path.Combine(stored, "b.png"), Path.Combine(stored, "a.png")}
+        Directory.CreateDirectory(stored)
+        For Each plot As String In picked
+            Using bmp As New Drawing.Bitmap(20, 10)
+                bmp.Save(plot, Drawing.Imaging.ImageFormat.Png)
+            End Using
+        Next
+        Dim pick As New Timer With {.Interval = 500}
+        AddHandler pick.Tick, Sub()
+                                  For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Text = "Open").ToList()
+                                      pick.Stop()
+                                      dialog.Controls.OfType(Of ComboBox).Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = """" & String.Join(""" """, picked) & """"
+                                      dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                  Next
+                              End Sub
+        pick.Start()
+        Using viewer As New FWebicorderViewer
+            viewer.tsmnuStoredSlideShow.PerformClick()
+        End Using
+        Dim slides As Form = QVSData.My.MyProject.Forms.FQDMain.MdiChildren.Single(Function(f) TypeOf f Is FSlideViewer)
+        Assert.Equal(picked.OrderBy(Function(f) f), CType(Field(slides, "listImages"), List(Of String)))
+        slides.Close()
+    End Sub
+
+End Class
