@@ -329,12 +329,12 @@ Partial Public Class FWebicorderViewer
 
             Case 1
                 If lstFavs02.SelectedIndex > -1 Then
-                    strFullName = lstFavs02.SelectedItem
+                    strFullName = lstFavs02.SelectedItem.ToString
                 End If
 
             Case 2
                 If lstFavs03.SelectedIndex > -1 Then
-                    strFullName = lstFavs03.SelectedItem
+                    strFullName = lstFavs03.SelectedItem.ToString
                 End If
 
         End Select

@@ -559,7 +559,7 @@ Partial Public Class FWebicorderViewer
                 strEntry = strPlot
             End If
 
-            PlotList.Items.Add(strEntry)
+            PlotList.Items.Add(New QVSConfiguration.CfgLists.TT(strEntry, "IRIS"))
         Next
     End Sub
 
