@@ -14,7 +14,7 @@ Public Class WebicorderTests
 
     ''' <summary>
     ''' The databases of ConfigTests, plus parameter 4010 leading to a folder with one webicorder plot
-    ''' and the slide show's parameters as MConfigCreate seeds them.
+    ''' the slide show's parameters as MConfigCreate seeds them, and one favourite in list 1.
     ''' </summary>
     Public Class PlotSite
         Public ReadOnly Site As String = Path.Combine(Path.GetTempPath(), "webi-site")
@@ -33,6 +33,12 @@ Public Class WebicorderTests
                                            "550,3,'ResizeToPic','1','0','1',1", "560,2,'TimerInterval','0.5','0.1','60',1"}
                     Using cmd As New SqlCeCommand("INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (" & row & ",'')", cn)
                         cmd.Parameters.AddWithValue("@p", Prefix)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+                For Each sql As String In {"CREATE TABLE PlotStore(PlotList int NOT NULL, PlotName nvarchar(50) NOT NULL, PlotDetails nvarchar(50) NOT NULL, CONSTRAINT PK_PlotStore PRIMARY KEY (PlotName))",
+                                           "INSERT INTO PlotStore (PlotList, PlotName, PlotDetails) VALUES (1,'B206.PB..EHZ','Yellowstone - Canyon')"}
+                    Using cmd As New SqlCeCommand(sql, cn)
                         cmd.ExecuteNonQuery()
                     End Using
                 Next
@@ -110,6 +116,24 @@ Public Class WebicorderTests
             Assert.Equal("[url=" & url & "]B206.PB..EHZ.2024.065_h800_w600[/url]", Clipboard.GetText())
             viewer.tsmnuWebStyle.PerformClick()
             Assert.Equal("<a href=""" & url & """>B206.PB..EHZ.2024.065_h800_w600</a>", Clipboard.GetText())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The form's load fills list 1 from PlotStore (the prompts for the CERI, BGS and BBNet station
+    ''' files are closed unanswered); the list's Display Plot menu shows today's plot of the favourite.
+    ''' </summary>
+    <Fact>
+    Public Sub AFavouriteOfTheListIsShownByTheListMenu()
+        Using closer As New DialogCloser, viewer As New FWebicorderViewer
+            viewer.Show()
+            Dim plot As String = "B206.PB..EHZ." & Date.UtcNow.Year & "." & Date.UtcNow.DayOfYear.ToString("000") & "_h" & viewer.nudHeight.Value & "_w" & viewer.nudWidth.Value
+            Using bmp As New Drawing.Bitmap(40, 30)
+                bmp.Save(Path.Combine(site.Site, "plot_f" & plot & ".png"), Drawing.Imaging.ImageFormat.Png)
+            End Using
+            viewer.lstFavs01.SelectedIndex = 0
+            viewer.cmsmnuDisplayListPlot.PerformClick()
+            Assert.Equal(plot, viewer.picTrace.Tag)
         End Using
     End Sub
 
