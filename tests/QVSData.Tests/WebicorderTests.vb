@@ -120,6 +120,29 @@ Public Class WebicorderTests
     End Sub
 
     ''' <summary>
+    ''' Save Plot writes the plot on show into the main folder and, asked for, its thumbnail there at
+    ''' the thumbnail percentage (25% of 40 x 30 is 10 x 8, rounded).
+    ''' </summary>
+    <Fact>
+    Public Sub SavePlotWritesThePlotAndItsThumbnailIntoTheMainFolder()
+        Dim saved As String = Path.Combine(Path.GetTempPath(), "webi-saved")
+        If Directory.Exists(saved) Then Directory.Delete(saved, True)
+        Using closer As New DialogCloser, viewer As FWebicorderViewer = ViewPlot()
+            viewer.cmdMainFolder.Tag = saved
+            viewer.chkCreateThumb.Checked = True
+            viewer.chkUseMainFolder.Checked = True
+            viewer.nudThumSize.Value = 25
+            viewer.tsbtnSavePlot.PerformClick()
+            Assert.Empty(closer.Texts)
+        End Using
+        Using plot As Drawing.Image = Drawing.Image.FromFile(Path.Combine(saved, "B206.PB..EHZ.2024.065_h800_w600.png")),
+              thumb As Drawing.Image = Drawing.Image.FromFile(Path.Combine(saved, "B206.PB..EHZ.2024.065_h800_w600_thumb.png"))
+            Assert.Equal(New Drawing.Size(40, 30), plot.Size)
+            Assert.Equal(New Drawing.Size(10, 8), thumb.Size)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The form's load fills list 1 from PlotStore (the prompts for the CERI, BGS and BBNet station
     ''' files are closed unanswered); the list's Display Plot menu shows today's plot of the favourite.
     ''' </summary>
