@@ -10,7 +10,7 @@ Public Class PatchClass
     Private listMessages As New List(Of CfgLists.TI)
     Private CurrentPatchNumber As Integer = 0
 
-    Private m_intTopPatchNumber As Integer = 41
+    Private m_intTopPatchNumber As Integer = 42
     Public Function TopPatchNumber() As Integer
         Return m_intTopPatchNumber
     End Function
@@ -36,6 +36,7 @@ Public Class PatchClass
         Patch039()
         Patch040()
         Patch041()
+        Patch042()
 
         Me.AddPatchMessage("++End Of Patches++", False)
 
@@ -882,6 +883,33 @@ Public Class PatchClass
         End Try
 
     End Sub 'Patch041
+
+    ''''''''''''''''''''''''''''''''''''''''''
+    ' Patch042
+    ' This patch creates the table SpecialPlots, which the webicorder viewer keeps its special favourites in.
+    ''''''''''''''''''''''''''''''''''''''''''
+    Private Sub Patch042()
+        Dim SQL As String = ""
+        Dim errorOccurred As Integer = 0
+
+        ' Set the current patch number for reporting
+        CurrentPatchNumber = 42
+        ''''''''''''''''''''''''''''''''''''
+
+        Try
+            If Not Config.TableExistsInConfig("SpecialPlots") Then
+                SQL = "CREATE TABLE SpecialPlots(plotCode nvarchar(50) NOT NULL,plotDetails nvarchar(100) NOT NULL,psvActive bit NOT NULL,psv01 smallint NOT NULL,psv02 smallint NOT NULL,psv03 smallint NOT NULL,psv04 smallint NOT NULL,psv05 smallint NOT NULL,psv06 smallint NOT NULL,mainMono bit NOT NULL,mainOutType smallint NOT NULL,mainHeight smallint NOT NULL,mainWidth smallint NOT NULL,mainFolder nvarchar(300) NOT NULL,pic2ScaledOutput bit NOT NULL,pic2ScaledValue smallint NOT NULL,pic2Mono bit NOT NULL,pic2OutType smallint NOT NULL,pic2Folder nvarchar(300) NOT NULL,useThumb bit NOT NULL,fromImage2 bit NOT NULL,folderasmain bit NOT NULL,thumbScaledValue smallint NOT NULL,thumbMono bit NOT NULL,thumbFolder nvarchar(300) NOT NULL,thumbOutType smallint NOT NULL,CONSTRAINT PK_SpecialPlots PRIMARY KEY(plotCode))"
+                If Not Config.ExecuteTextQuery(SQL) Then errorOccurred += 1
+                Me.AddPatchCompleteMessage(errorOccurred)
+            Else
+                Me.AddPatchMessage("The SpecialPlots table exists.", True)
+            End If
+        Catch ex As Exception
+            SQL = "A patch execution error has occurred. Please report this to IxneNex: [" & ex.Message & "]"
+            Me.AddPatchMessage(SQL, True)
+        End Try
+
+    End Sub 'Patch042
 
     Private Sub PatchTemplate()
         Dim lstPatch As New List(Of String)

@@ -6,10 +6,11 @@ Imports QVSConfiguration
 Imports QVSData
 
 ''' <summary>
-''' The three tables jobs use that the databases gained late (issue 15): tbl_AIDProblemPairs and
-''' tbl_PermNet in QDCData.sdf, UnattachedMenus in ConfigDB.sdf: made by FCompactCreate in a new
-''' data database, added to an older one by its "Add additional tables that are missing", and added
-''' to an older ConfigDB.sdf (as ConfigTests.Databases makes it) by the config patches.
+''' The tables jobs use that the databases gained late (issue 15): tbl_AIDProblemPairs and
+''' tbl_PermNet in QDCData.sdf, UnattachedMenus and SpecialPlots in ConfigDB.sdf: made by
+''' FCompactCreate in a new data database, added to an older one by its "Add additional tables that
+''' are missing", and added to an older ConfigDB.sdf (as ConfigTests.Databases makes it) by the
+''' config patches.
 ''' </summary>
 <Collection("QVS databases")>
 Public Class TablesTests
@@ -140,5 +141,59 @@ Public Class TablesTests
         End Using
         Assert.True(cfg.MenuItemExists("MySIAItems", "etna", 1))
         Assert.Equal(0, cfg.ReturnUnattachedItems().Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' The webicorder viewer's Add To Favourites on the Specials tab keeps the plot with its output
+    ''' settings (the prompt for its details answered), and a viewer opened afterwards lists it.
+    ''' </summary>
+    <Fact>
+    Public Sub ASpecialFavouriteIsKeptInSpecialPlotsAndListedAgain()
+        ' ConfigDB.sdf made before SpecialPlots (made afresh: the class's other test patches it
+        ' too): the config patches bring it up to date.
+        Dim older As New ConfigTests.Databases()
+        ' Answers the prompt for the plot's details and closes any other box.
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                    Dim details As TextBox = box.Controls.OfType(Of TextBox)().FirstOrDefault()
+                    If details Is Nothing Then
+                        box.Close()
+                    Else
+                        details.Text = "Canyon"
+                        box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                    End If
+                Next
+            End Sub
+        Try
+            Dim report As List(Of CfgLists.TI) = New PatchClass().RunConfigPatches()
+            Assert.Contains(report, Function(m) m.ItemData = 42 AndAlso m.FirstEntry = "All items in the patch were successfully installed.")
+            ' MGeneral's configuration object keeps its connection open: made afresh on these databases.
+            GetType(MGeneral).GetField("classConfig", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New QVSConfig)
+
+            answer.Start()
+            Using viewer As New FWebicorderViewer
+                viewer.Show()
+                viewer.txtStation.Text = "B206"
+                viewer.txtNetwork.Text = "PB"
+                viewer.txtChannel.Text = "EHZ"
+                viewer.picTrace.Tag = "B206.PB..EHZ.2024.065_h800_w600"
+                viewer.cmdMainFolder.Tag = "/plots"
+                viewer.nudThumSize.Value = 25
+                viewer.tabctrlFavs.SelectedIndex = 3
+                CType(GetType(FWebicorderViewer).GetProperty("tsbtnAddToFavs", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(viewer), ToolStripButton).PerformClick()
+            End Using
+            Using viewer As New FWebicorderViewer
+                viewer.Show()
+                Assert.Equal({"B206.PB..EHZ { Canyon }"}, viewer.lstFavsSpecial.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
+            End Using
+            Dim kept As SpecialPlotsClass = MGeneral.Config.GetSpecialPlotList().Single()
+            Assert.Equal({"/plots", "25"}, {kept.MainFolder, kept.ThumbScaledValue.ToString})
+        Finally
+            answer.Dispose()
+            ' The class's other tests find an older ConfigDB.sdf again.
+            older = New ConfigTests.Databases()
+        End Try
     End Sub
 End Class
