@@ -353,8 +353,8 @@ Partial Module MConfigCreate
                 ' 06/07/2015
                 cMDList.Add("CREATE TABLE PlotStore(PlotList int NOT NULL, PlotName nvarchar(50) NOT NULL, PlotDetails nvarchar(50) NOT NULL, CONSTRAINT PK_PlotStore PRIMARY KEY (PlotName))")
 
-                ' The webicorder viewer's special favourites: one row per plot code with its output
-                ' settings. A second save of a plot code fails on the key and updates the row.
+                ' The webicorder viewer's special favourites with their output settings, one row per
+                ' plot code (the update and the delete find the row by PlotCode).
                 cMDList.Add("CREATE TABLE SpecialPlots(plotCode nvarchar(50) NOT NULL,plotDetails nvarchar(100) NOT NULL,psvActive bit NOT NULL,psv01 smallint NOT NULL,psv02 smallint NOT NULL,psv03 smallint NOT NULL,psv04 smallint NOT NULL,psv05 smallint NOT NULL,psv06 smallint NOT NULL,mainMono bit NOT NULL,mainOutType smallint NOT NULL,mainHeight smallint NOT NULL,mainWidth smallint NOT NULL,mainFolder nvarchar(300) NOT NULL,pic2ScaledOutput bit NOT NULL,pic2ScaledValue smallint NOT NULL,pic2Mono bit NOT NULL,pic2OutType smallint NOT NULL,pic2Folder nvarchar(300) NOT NULL,useThumb bit NOT NULL,fromImage2 bit NOT NULL,folderasmain bit NOT NULL,thumbScaledValue smallint NOT NULL,thumbMono bit NOT NULL,thumbFolder nvarchar(300) NOT NULL,thumbOutType smallint NOT NULL,CONSTRAINT PK_SpecialPlots PRIMARY KEY(plotCode))")
 
                 ' These three tables have the same two-column form, keyed on DisplayName, so each
