@@ -204,7 +204,7 @@ Public Class srvcQVSData
                                 iEndProcess = ((((Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)) * 60) + Second(Now.ToUniversalTime)) * 1000
                                 WriteLogEntry("Launch end: " & iEndProcess.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1103)
 
-                                If iEndProcess > istartProcess Then
+                                If iEndProcess >= istartProcess Then
                                     iCompApp = iEndProcess - istartProcess
                                 Else
                                     ' A run that crosses UTC midnight ends with a smaller value,
