@@ -356,7 +356,7 @@ Partial Public Class FQDMain
                                 objMenu = CType(Me.mstrpMain.Items(sImageName), ToolStripMenuItem)
                             Else
                                 sImageName = CStr(drAttach.Item("MenuName"))
-                                objTopLevel = DirectCast(Me.MainMenuStrip.Items(drAttach.Item("RootMenuName").ToString), ToolStripMenuItem)
+                                objTopLevel = DirectCast(Me.MainMenuStrip.Items.Find(drAttach.Item("RootMenuName").ToString, False)(0), ToolStripMenuItem)
                                 objMenu = DirectCast(objTopLevel.DropDownItems(sImageName), ToolStripMenuItem)
                             End If
                             For Each rowX In dtTopLevel.Rows

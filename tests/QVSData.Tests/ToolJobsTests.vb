@@ -204,4 +204,15 @@ Public Class ToolJobsTests
         End Using
     End Sub
 
+    ''' <summary>Job 54: a link saved by the menu maintenance is in the My… menu at the next start.</summary>
+    <Fact>
+    Public Sub SavedMenuLinkAppearsInTheMyMenu()
+        Assert.True(MGeneral.Config.ExecuteTextQuery("INSERT INTO MyWebsItems (MenuLevel,KeyName,MenuText,Hyperlink) VALUES (1,'LocalPage','Local Page','file:///tmp/local.html')"))
+        Using main As New FQDMain
+            Run(main, "LoadMenus")
+            Dim link As ToolStripItem = main.mnuMyWebUrls.DropDownItems("mnu_LocalPage")
+            Assert.Equal("file:///tmp/local.html", link.Tag)
+        End Using
+    End Sub
+
 End Class
