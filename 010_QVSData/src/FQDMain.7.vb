@@ -623,7 +623,7 @@ Partial Public Class FQDMain
     Private Sub StopPlayingFile(sender As Object, e As EventArgs) Handles mnuStopPlaying.Click
         Try
             ' Errors while stopping are ignored; hiding the stop item is all that follows.
-            My.Computer.Audio.Stop()
+            StopSound()
             sepPlayStop.Visible = False
             mnuStopPlaying.Visible = False
             sepPlayStop.Visible = False

@@ -172,12 +172,9 @@ Public Class FSlideViewer
             cmdForward.Enabled = True
 
             'save the folder path
-            intTimerCount = InStrRev(listImages(0), "\")
-
-            ' InStrRev is 1-based, so position minus 1 gives the folder without its trailing
-            ' backslash. For "C:\plots\a.png" the position is 9, giving "C:\plots". Only the first
-            ' file's folder is remembered.
-            strPath = listImages(0).Substring(0, intTimerCount - 1)
+            ' The folder without its trailing separator: "C:\plots\a.png" gives "C:\plots". Only the
+            ' first file's folder is remembered.
+            strPath = MGeneral.NameFromPathAndFilename(listImages(0), True)
             If m_bWebPlotMode Then
                 MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.filesLastViewerFolder, strPath)
             Else

@@ -215,4 +215,31 @@ Public Class ToolJobsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Job 42: images picked in the image viewer are shown one after the other, and their folder is
+    ''' remembered for the next browse.
+    ''' </summary>
+    <Fact>
+    Public Sub ImageViewerShowsThePickedImagesAndKeepsTheirFolder()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "viewer-pics")
+        Directory.CreateDirectory(folder)
+        Dim pics As New List(Of String)
+        For Each name As String In {"a1.png", "a2.png"}
+            Using bmp As New Drawing.Bitmap(30, 20)
+                bmp.Save(Path.Combine(folder, name), Drawing.Imaging.ImageFormat.Png)
+            End Using
+            pics.Add(Path.Combine(folder, name))
+        Next
+        Using f As New FSlideViewer
+            f.WebPlotMode = False
+            f.Show()
+            CType(GetType(FSlideViewer).GetField("listImages", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), List(Of String)).AddRange(pics)
+            Answering("OK", Function() Run(f, "LoadDisplayImages"))
+            Assert.Equal("Displaying Image 1 of 2", f.sslblStatus.Text)
+            Assert.Equal(folder, MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesLastViewerFolderJobs))
+            Run(f, "tmrSlide_Tick", f, EventArgs.Empty)
+            Assert.Equal("Displaying Image 2 of 2", f.sslblStatus.Text)
+        End Using
+    End Sub
+
 End Class
