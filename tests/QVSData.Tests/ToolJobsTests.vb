@@ -58,6 +58,16 @@ Public Class ToolJobsTests
         End Try
     End Function
 
+    ''' <summary>Answers the open InputBox (a plain Form with a text box under Mono) with Text.</summary>
+    Private Shared Function InputBoxAnswer(Text As String) As Action
+        Return Sub()
+                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.GetType() Is GetType(Form) AndAlso b.Controls.OfType(Of TextBox)().Any()).ToList()
+                       box.Controls.OfType(Of TextBox)().Single().Text = Text
+                       box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                   Next
+               End Sub
+    End Function
+
     ''' <summary>Job 35: the ticked LISS stations are written to qvswebhelis.html in the data folder.</summary>
     <Fact>
     Public Sub HelicorderPageHoldsTheTickedStations()
@@ -240,6 +250,78 @@ Public Class ToolJobsTests
             Run(f, "tmrSlide_Tick", f, EventArgs.Empty)
             Assert.Equal("Displaying Image 2 of 2", f.sslblStatus.Text)
         End Using
+    End Sub
+
+    ''' <summary>Job 43: a dated series of images is collected from a file:// URL pattern into a folder.</summary>
+    <Fact>
+    Public Sub ImageSeriesIsCollectedDayByDay()
+        Dim site As String = Path.Combine(Path.GetTempPath(), "series-site")
+        Dim target As String = Path.Combine(Path.GetTempPath(), "series-target")
+        Directory.CreateDirectory(site)
+        If Directory.Exists(target) Then Directory.Delete(target, True)
+        Directory.CreateDirectory(target)
+        For Each day As String In {"20240301", "20240302", "20240303"}
+            File.WriteAllText(Path.Combine(site, "jet_" & day & ".gif"), day)
+        Next
+        Using f As New ISCollectionForm
+            f.Show()
+            f.txtURLMask.Text = New Uri(site).AbsoluteUri & "/jet_{date:yyyyMMdd}.gif"
+            f.txtTargetFileMask.Text = "js_{date:yyyyMMdd}.gif"
+            f.txtTargetFolder.Text = target
+            f.dtpStartDate.Value = New Date(2024, 3, 1)
+            f.dtpEndDate.Value = New Date(2024, 3, 3)
+            f.cmdStart.PerformClick()
+            Assert.Equal("Success!", f.lstMonitor.Items(0))
+        End Using
+        Assert.Equal("20240302", File.ReadAllText(Path.Combine(target, "js_20240302.gif")))
+        Assert.Equal(3, Directory.GetFiles(target).Length)
+    End Sub
+
+    ''' <summary>
+    ''' Job 62: a new image job made by hand, its lapse time from the calculator, saved, and its test
+    ''' download fetching the image from a file:// source into the job's folder.
+    ''' </summary>
+    <Fact>
+    Public Sub ImageJobIsMadeSavedAndTested()
+        Dim site As String = Path.Combine(Path.GetTempPath(), "imgjob-site")
+        Dim target As String = Path.Combine(Path.GetTempPath(), "imgjob-target")
+        Directory.CreateDirectory(site)
+        If Directory.Exists(target) Then Directory.Delete(target, True)
+        Directory.CreateDirectory(target)
+        Using bmp As New Drawing.Bitmap(20, 20)
+            bmp.Save(Path.Combine(site, "cam.png"), Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Using f As New FImgJobMaint
+            f.Show()
+            Run(f, "Timer1_Tick", f, EventArgs.Empty)
+            Answering("OK", Function()
+                                f.tsmnuManualImageJob.PerformClick()
+                                Return Nothing
+                            End Function, InputBoxAnswer("TestCam"))
+            f.txtBaseURL.Text = New Uri(site).AbsoluteUri & "/cam.png"
+            f.txtOutFolder.Text = target
+            f.txtPrefix1.Text = "cam_"
+            f.chkBaseIncludes.Checked = True
+            Answering("OK", Function()
+                                f.cmdCalc.PerformClick()
+                                Return Nothing
+                            End Function,
+                      Sub()
+                          For Each calc As Ftcalc In Application.OpenForms.OfType(Of Ftcalc)().ToList()
+                              calc.nudHrs.Value = 1
+                              calc.nudMinutes.Value = 30
+                              calc.cmdOK.PerformClick()
+                          Next
+                      End Sub)
+            Assert.Equal("5400", f.txtLapseTime.Text)
+            Answering("OK", Function()
+                                f.tsbtnSaveChanges.PerformClick()
+                                Return Nothing
+                            End Function)
+            Assert.Contains("TestCam", MGeneral.Config.GetImageJobsList(True, True))
+            f.cmdTestImage.PerformClick()
+        End Using
+        Assert.Single(Directory.GetFiles(target, "cam_*.png"))
     End Sub
 
 End Class
