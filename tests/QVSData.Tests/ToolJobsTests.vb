@@ -324,4 +324,69 @@ Public Class ToolJobsTests
         Assert.Single(Directory.GetFiles(target, "cam_*.png"))
     End Sub
 
+    ''' <summary>Job 53: a parameter picked in the settings tree is changed and saved.</summary>
+    <Fact>
+    Public Sub ProgramSettingIsChangedAndSaved()
+        Using f As New FConfigDB
+            f.Show()
+            Dim all As New List(Of TreeNode)
+            Dim walk As Action(Of TreeNodeCollection) = Sub(nodes)
+                                                            For Each n As TreeNode In nodes
+                                                                all.Add(n)
+                                                                walk(n.Nodes)
+                                                            Next
+                                                        End Sub
+            walk(f.TreeView1.Nodes)
+            f.TreeView1.SelectedNode = all.First(Function(n) CStr(n.Tag) = "845")
+            f.txtParamValue.Text = "3"
+            f.cmdSaveChange.PerformClick()
+        End Using
+        Assert.Equal("3", MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.userCalcDP).ToString)
+    End Sub
+
+    ''' <summary>Job 55: a new area shape is saved and listed the next time the form opens.</summary>
+    <Fact>
+    Public Sub AreaShapeIsAddedAndListed()
+        Using f As New FAreaShapesMaintain
+            f.Show()
+            f.tsbtnAdd.PerformClick()
+            f.txtShapeName.Text = "Test Box"
+            f.txtMinLat.Text = "-10"
+            f.txtMaxLat.Text = "10"
+            f.txtMinLon.Text = "20"
+            f.txtMaxLon.Text = "40"
+            Answering("OK", Function()
+                                f.cmdSaveShape.PerformClick()
+                                Return Nothing
+                            End Function)
+        End Using
+        Using f As New FAreaShapesMaintain
+            f.Show()
+            Dim box As QVSConfiguration.CfgLists.T4N = f.lstShapes.Items.Cast(Of QVSConfiguration.CfgLists.T4N)().Single(Function(t) t.Text = "TEST BOX")
+            Assert.Equal(40D, CDec(box.Value4))
+        End Using
+    End Sub
+
+    ''' <summary>Job 61: a data service job is unlocked, edited and saved; the form shows the saved value again.</summary>
+    <Fact>
+    Public Sub DataJobIsEditedAndSaved()
+        Using f As New FDataJobMaint
+            f.Show()
+            Run(f, "Timer1_Tick", f, EventArgs.Empty)
+            f.lstJobs.SelectedItem = "EMSC"
+            Answering("Yes", Function()
+                                 f.cmdUnlock.PerformClick()
+                                 Return Nothing
+                             End Function)
+            f.nudJobTicks.Value = 7
+            f.tsbtnSaveChanges.PerformClick()
+        End Using
+        Using f As New FDataJobMaint
+            f.Show()
+            Run(f, "Timer1_Tick", f, EventArgs.Empty)
+            f.lstJobs.SelectedItem = "EMSC"
+            Assert.Equal(7D, f.nudJobTicks.Value)
+        End Using
+    End Sub
+
 End Class
