@@ -344,6 +344,7 @@ Partial Public Class FGMapper
             MMData.OutputFolder = lblOutputFolder.Text
             MMapper.MMOutFileName = FileOrExtensionFromPath(txtOutFile.Text, False)
             MMapper.MMRetainKML = chkRetainKML.Checked
+            MMapper.MMOutputKMZ = optKMZ.Checked
             '0 Document parameters
             MMData.DocTitleText = txtDocTitle.Text
             MMData.DocumentOpen = chkDocOpen.Checked

@@ -46,7 +46,7 @@ Public Class ToolJobsTests
             Sub()
                 For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.GetType().Name = "MessageBoxForm").ToList()
                     Dim press As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply)
-                    If press Is Nothing Then box.Close() Else press.PerformClick()
+                    If press Is Nothing Then box.BeginInvoke(New MethodInvoker(AddressOf box.Close)) Else box.BeginInvoke(New MethodInvoker(AddressOf press.PerformClick))
                 Next
                 If Other IsNot Nothing Then Other()
             End Sub
@@ -387,6 +387,60 @@ Public Class ToolJobsTests
             f.lstJobs.SelectedItem = "EMSC"
             Assert.Equal(7D, f.nudJobTicks.Value)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Job 41: a small CSV file of quakes is read by the Map Maker, its columns mapped, and a KML
+    ''' document for Google Earth is written with a placemark per quake.
+    ''' </summary>
+    <Fact>
+    Public Sub MapMakerWritesAKmlFileFromACsvFile()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "mapmaker")
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Directory.CreateDirectory(folder)
+        Dim csv As String = Path.Combine(folder, "quakes.csv")
+        Dim kml As String = Path.Combine(folder, "quakes.kml")
+        File.WriteAllLines(csv, {"DateTime,Latitude,Longitude,Magnitude,MagType,Place",
+                                 "2024-03-01T10:11:12Z,-41.3,174.8,5.1,mb,Wellington",
+                                 "2024-03-02T01:02:03Z,35.7,139.7,6.2,Mw,Tokyo"})
+        Using f As New FGMapper
+            f.Show()
+            Application.DoEvents()
+            f.lblImportFile.Text = csv
+            f.optCSV.Checked = True
+            f.cmdReadData.PerformClick()
+            For Each map In {Tuple.Create(0, f.cmnuDateTime), Tuple.Create(1, f.cmnuLatitude), Tuple.Create(2, f.cmnuLongitude), Tuple.Create(3, f.cmnuM1Magnitude), Tuple.Create(4, f.cmnuM1Type), Tuple.Create(5, f.cmnuLocation)}
+                f.dgvInputRows.ClearSelection()
+                f.dgvInputRows.Rows(0).Cells(map.Item1).Selected = True
+                map.Item2.PerformClick()
+                Threading.Thread.Sleep(200)
+            Next
+            f.optGEOutput.Checked = True
+            f.optKML.Checked = True
+            f.lblOutputFolder.Text = folder
+            f.txtOutFile.Text = "quakes"
+            ' The map is made on another thread, which tells its result in a message box.
+            Answering("OK", Function()
+                                f.cmdCreateFile.PerformClick()
+                                Dim waited As Integer = 0
+                                Do Until (File.Exists(kml) AndAlso Not Application.OpenForms.Cast(Of Form)().Any(Function(b) b.GetType().Name = "MessageBoxForm")) OrElse waited > 20000
+                                    Application.DoEvents()
+                                    Threading.Thread.Sleep(100)
+                                    waited += 100
+                                Loop
+                                Return Nothing
+                            End Function,
+                      Sub()
+                          ' The first map asks for the private and public side of the folder that holds maps.
+                          InputBoxAnswer(folder)()
+                          For Each show As FShowMMData In Application.OpenForms.OfType(Of FShowMMData)().ToList()
+                              show.cmdContinue.PerformClick()
+                          Next
+                      End Sub)
+        End Using
+        Dim text As String = File.ReadAllText(kml)
+        Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(text, "<Placemark").Count)
+        Assert.Contains("174.8", text)
     End Sub
 
 End Class
