@@ -443,4 +443,30 @@ Public Class ToolJobsTests
         Assert.Contains("174.8", text)
     End Sub
 
+    ''' <summary>Job 49: "lat,lon,description" becomes a Google Maps link on the clipboard.</summary>
+    <Fact>
+    Public Sub GoogleMapsLinkIsCopiedForAPoint()
+        Using main As New FQDMain
+            Answering("OK", Function() Run(main, "GoogleMapsFreeCode", main.mnuGM4LatLon, EventArgs.Empty), InputBoxAnswer("-41.3,174.8,Wellington city"))
+        End Using
+        Assert.Equal("http://maps.google.com/maps?q=-41.3+174.8(Wellington+city+)&ll=-41.3,174.8&spn=2,2&f=d&t=h&hl=e", Clipboard.GetText())
+    End Sub
+
+    ''' <summary>Job 58: Run Config Patch runs the patches again and reports each one in the text viewer.</summary>
+    <Fact>
+    Public Sub ConfigPatchRunIsReported()
+        Dim report As String = ""
+        Using main As New FQDMain
+            Answering("OK", Function() Run(main, "RunConfigurationPatch", main.mnuRunConfigPatch, EventArgs.Empty),
+                      Sub()
+                          For Each viewer As FTextViewer In Application.OpenForms.OfType(Of FTextViewer)().ToList()
+                              report = viewer.txtView.Text
+                              viewer.cmdClose.PerformClick()
+                          Next
+                      End Sub)
+        End Using
+        Assert.Contains("Patch 042: The SpecialPlots table exists.", report)
+        Assert.Contains("++End Of Patches++", report)
+    End Sub
+
 End Class
