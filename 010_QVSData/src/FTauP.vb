@@ -106,7 +106,9 @@ Public Class FTauP
             Me.cmdDoIt.Visible = False
         End Try
         ' populate the combobox with network/station names which have latitude/longitude values.
-        dt = MGeneral.cCommon().SelectRowsIntoDataTable("SELECT network + '.' + station AS seismo, latitude, longitude FROM tbl_realtimeStations ORDER BY network + '.' + station", success)
+        ' The stations are kept in ConfigDB.sdf.
+        dt = MGeneral.Config().SelectRowsIntoDataTable("SELECT network + '.' + station AS seismo, latitude, longitude FROM tbl_realtimeStations ORDER BY network + '.' + station")
+        success = MGeneral.Config().ActionSucceeded
         If success Then
             Me.cboNetStation.DataSource = dt
             Me.cboNetStation.DisplayMember = "seismo"

@@ -469,4 +469,21 @@ Public Class ToolJobsTests
         Assert.Contains("++End Of Patches++", report)
     End Sub
 
+    ''' <summary>
+    ''' Job 48: the arrival-times form lists the real-time stations (kept in ConfigDB.sdf) to pick from;
+    ''' the TauP program itself is not here, which the form reports first.
+    ''' </summary>
+    <Fact>
+    Public Sub ArrivalTimesFormListsTheStations()
+        Assert.True(MGeneral.Config.ExecuteTextQuery("INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude,elevation) VALUES ('IU','ANMO','Albuquerque',34.9,-106.5,1800)"))
+        Using f As New FTauP
+            Answering("OK", Function()
+                                f.Show()
+                                Return Nothing
+                            End Function)
+            Assert.True(f.cboNetStation.Enabled)
+            Assert.Equal(34.9D, CDec(CType(f.cboNetStation.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()("latitude")))
+        End Using
+    End Sub
+
 End Class
