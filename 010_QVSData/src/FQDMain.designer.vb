@@ -1948,7 +1948,7 @@ Partial Class FQDMain
         Me.mnuNOAData.Image = My.Resources.Resources.documents_16
         Me.mnuNOAData.Name = "mnuNOAData"
         Me.mnuNOAData.Size = New System.Drawing.Size(255, 24)
-        Me.mnuNOAData.Tag = "BBNOA"
+        Me.mnuNOAData.Tag = "GRNOA"
         Me.mnuNOAData.Text = "&NOA (Greece) Data"
         Me.mnuNOAData.ToolTipText = "View NOA BBNet data - unformatted listing"
         '
