@@ -146,6 +146,7 @@ Public Class FDatedRecordset
         ' bOK holds only the final day's download result. Failures on earlier days are reported
         ' through the error file and message box.
         lblResult.Text = "Completed. Result = " & CStr(IIf(bOK, "OK", "FAILED"))
+        m_bSuccess = bOK
         If Not bOK Then
             lblResult.ForeColor = Color.Red
         End If
@@ -334,6 +335,7 @@ Public Class FDatedRecordset
         If bProceed Then
             bOK = MGeneral.DownloadDataFile(strFileToGet, strSaveAs)
             strMessage = "Completed download. Result = " & CStr(IIf(bOK, "OK", "FAILED"))
+            m_bSuccess = bOK
             'Check if user ticked CSV format, if so convert to CSV and rename and clean up
             If chkOutputCSV.Checked Then
                 ' Conversion is attempted even when the download failed. It returns False if the
@@ -536,6 +538,7 @@ Public Class FDatedRecordset
             lblResult.Text = "Completed. Result = " & CStr(IIf(bOK, "OK", "FAILED"))
         End If
         lblResult.Text = "Completed. Result = " & CStr(IIf(bOK, "OK", "FAILED"))
+        m_bSuccess = bOK
         If Not bOK Then
             lblResult.ForeColor = Color.Red
         End If

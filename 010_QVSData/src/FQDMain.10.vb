@@ -239,7 +239,7 @@ Partial Public Class FQDMain
     Return strX
   End Function
 
-  Private Sub RefillCentennialTable(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub RefillCentennialTable(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPROFillCentennial.Click
     Dim ok As Boolean = True
     Dim strQuestion As String = ""
     Dim strWarning As String = ""
