@@ -1,0 +1,189 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Data.SqlServerCe
+Imports System.Windows.Forms
+Imports QVSData
+
+''' <summary>
+''' The Data menu's jobs run through 010's own forms: the raw table viewer, the dated downloads,
+''' the NIED conversion, the de-duplication of a provider table and the 30-day USGS check. The
+''' databases are ConfigTests' with the provider and history tables 010 makes
+''' (MGeneral.CreateQVSTable).
+''' </summary>
+<Collection("QVS databases")>
+Public Class DataJobsTests
+    Implements IClassFixture(Of DataJobsTests.DataDatabases)
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+    Private Const Row As String = "INSERT INTO {0} (QuakeID,NetworkSource,FileSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,Depth,Location) VALUES ('{1}','{2}','{3}','{4}',{5},{6},{7},'mb',10,'Somewhere')"
+
+    Public Class DataDatabases
+        Inherits ConfigTests.Databases
+
+        Public Sub New()
+            MyBase.New()
+            Directory.CreateDirectory(Path.Combine(Folder, "QVS Data Folder", "Import"))
+            Directory.CreateDirectory(Path.Combine(Folder, "Logs"))
+            Run(Path.Combine(Folder, "QDCData.sdf"),
+                MGeneral.CreateQVSTable("tbl_GRNOADataQVS", "noa", "grnoa"),
+                MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"),
+                "CREATE TABLE tbl_AIDProblemPairs(Provider nvarchar(20) NOT NULL,AID1 int NOT NULL,AID2 int NOT NULL)",
+                String.Format(Row, "tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 38.1, 23.5, 4.1))
+            Run(Path.Combine(Folder, "ConfigDB.sdf"),
+                "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('US30M4','',1,0,'usgs45M.json','" & Folder & "\QVS Data Folder\Import')")
+            ' As in ListTests: MGeneral's configuration object is made afresh on these databases.
+            GetType(FQDMain).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Flags).SetValue(Nothing, New QVSConfiguration.QVSConfig)
+            MGeneral.InitialiseCommonModule()
+        End Sub
+
+        Public Sub Run(File As String, ParamArray Statements() As String)
+            Using cn As New SqlCeConnection("Data Source=" & File & ";Password='';")
+                cn.Open()
+                For Each sql As String In Statements
+                    Using cmd As New SqlCeCommand(sql, cn)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+        End Sub
+
+        Public Function Rows(Sql As String) As DataTable
+            Dim dt As New DataTable
+            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(Folder, "QDCData.sdf") & ";Password='';")
+                Using da As New SqlCeDataAdapter(Sql, cn)
+                    da.Fill(dt)
+                End Using
+            End Using
+            Return dt
+        End Function
+    End Class
+
+    Private ReadOnly db As DataDatabases
+
+    Public Sub New(Fixture As DataDatabases)
+        db = Fixture
+    End Sub
+
+    ''' <summary>Serves pages by the last part of the asked URL, as this process's web proxy.</summary>
+    Private Class Pages
+        Implements IDisposable
+        Private ReadOnly listener As New TcpListener(IPAddress.Loopback, 0)
+        Private ReadOnly files As Dictionary(Of String, String)
+        Private ReadOnly oldProxy As IWebProxy = WebRequest.DefaultWebProxy
+
+        Public Sub New(Files As Dictionary(Of String, String))
+            Me.files = Files
+            listener.Start()
+            WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(listener.LocalEndpoint, IPEndPoint).Port.ToString())
+            Dim t As New Threading.Thread(AddressOf Serve) With {.IsBackground = True}
+            t.Start()
+        End Sub
+
+        Private Sub Serve()
+            Try
+                Do
+                    Using client As TcpClient = listener.AcceptTcpClient(), s As NetworkStream = client.GetStream()
+                        Dim reader As New StreamReader(s)
+                        Dim name As String = reader.ReadLine().Split(" "c)(1).Split("?"c)(0).Split("/"c).Last()
+                        Do While reader.ReadLine() <> ""
+                        Loop
+                        Dim body As Byte() = Text.Encoding.UTF8.GetBytes(If(files.ContainsKey(name), files(name), ""))
+                        Dim head As Byte() = Text.Encoding.ASCII.GetBytes(If(files.ContainsKey(name), "HTTP/1.0 200 OK", "HTTP/1.0 404 Not Found") & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                        s.Write(head, 0, head.Length)
+                        s.Write(body, 0, body.Length)
+                    End Using
+                Loop
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            WebRequest.DefaultWebProxy = oldProxy
+            listener.Stop()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub TheNOAItemOfTheRawViewerShowsTheGreekTable()
+        Using main As New FQDMain
+            GetType(FQDMain).GetMethod("ReadMainData", Flags).Invoke(main, {main.mnuNOAData, EventArgs.Empty})
+            Dim grid As FRawDataGrid = main.MdiChildren.OfType(Of FRawDataGrid)().Single()
+            Dim shown As DataTable = CType(grid.DataGridView1.DataSource, DataTable)
+            Assert.Equal("gr1", shown.Rows.Cast(Of DataRow)().Single()("QuakeID").ToString())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AChileanDayBecomesACsvLineAndTheFormClosesOnCompletion()
+        Dim page As String = "<table><tr><th>Fecha Local</th></tr>" & vbLf &
+            "<tr><td><a href=/events/sensibles/2014/05/1399007772410.html>2014-05-01 23:49:32 </a></td><td>2014-05-02 03:49:32</td><td>-19.72</td><td>-70.00</td><td>82</td><td>2.9 Mw</td><td>RED-CSN/UCH</td></tr>" & vbLf &
+            "</tbody></table>" & vbLf
+        Dim csv As String = MGeneral.DownloadFolderLocation() & "\Chile_20140502-20140502.csv"
+        Using server As New Pages(New Dictionary(Of String, String) From {{"20140502.html", page}}), dated As New FDatedRecordset
+            dated.DataMode = 2
+            dated.Show()
+            dated.dtpFirst.Value = New Date(2014, 5, 2)
+            dated.dtpLast.Value = New Date(2014, 5, 2)
+            dated.chkOpenFolder.Checked = False
+            dated.chkCloseForm.Checked = True
+            dated.tsbtnGetData.PerformClick()
+            Assert.False(dated.Visible)
+        End Using
+        Assert.Equal("2014-05-01T23:49:32.000Z,2014-05-02T03:49:32.000Z,-19.72,-70.00,82,2.9,Mw,,No,RED-CSN/UCH", File.ReadAllLines(csv.Replace("\"c, "/"c))(1))
+    End Sub
+
+    <Fact>
+    Public Sub ANIEDFileBecomesTimeAndAccelerationWithItsMeanRemoved()
+        Dim knet As String = Path.Combine(Path.GetTempPath(), "qvs-nied-test.EW")
+        File.WriteAllText(knet, "Origin Time       2011/03/11 14:46:00" & vbLf & "Sampling Freq(Hz) 100Hz" & vbLf & "Scale Factor      3920(gal)/6182761" & vbLf & "Memo." & vbLf & "6182761 0 -6182761 0" & vbLf)
+        Using nied As New FNIEDConversion
+            nied.Show()
+            nied.txtInFile.Text = knet
+            nied.cmdConvert.PerformClick()
+        End Using
+        Dim lines As String() = File.ReadAllLines(Path.ChangeExtension(knet, "EW.csv"))
+        Assert.Equal({"Time(s),Acceleration(gal)", "0.000,3920.000000", "0.010,0.000000", "0.020,-3920.000000", "0.030,0.000000"}, lines.Skip(4).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub DeDuplicationDeletesTheLaterExactCopyAndRecordsANearCopy()
+        db.Run(Path.Combine(db.Folder, "QDCData.sdf"), "DELETE FROM tbl_USGSDataQVS", "DELETE FROM tbl_AIDProblemPairs")
+        Dim first As String = Date.Today.AddDays(-2).ToString("yyyy-MM-dd'T'10:00:00.000'Z'")
+        Dim other As String = Date.Today.AddDays(-1).ToString("yyyy-MM-dd'T'10:00:00.000'Z'")
+        db.Run(Path.Combine(db.Folder, "QDCData.sdf"),
+               String.Format(Row, "tbl_USGSDataQVS", "d1", "us", "usgs", first, 10, 20, 5.5),
+               String.Format(Row, "tbl_USGSDataQVS", "d1", "us", "usgs", first, 10, 20, 5.5),
+               String.Format(Row, "tbl_USGSDataQVS", "d2", "us", "usgs", other, 11, 21, 4.5),
+               String.Format(Row, "tbl_USGSDataQVS", "d2", "us", "usgs", other, 11, 21, 4.7))
+        Using dedup As New FDeDuplicate
+            dedup.Show()
+            dedup.cboProviders.SelectedIndex = dedup.cboProviders.Items.Count - 1
+            dedup.cmdGO.PerformClick()
+        End Using
+        Dim left As DataTable = db.Rows("SELECT QuakeID, Magnitude, AutoID FROM tbl_USGSDataQVS ORDER BY AutoID")
+        Assert.Equal({"d1", "d2", "d2"}, left.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()))
+        Dim pair As DataRow = db.Rows("SELECT Provider, AID1, AID2 FROM tbl_AIDProblemPairs").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"USGS", left.Rows(1)("AutoID").ToString(), left.Rows(2)("AutoID").ToString()}, {pair("Provider").ToString(), pair("AID1").ToString(), pair("AID2").ToString()})
+    End Sub
+
+    <Fact>
+    Public Sub TheThirtyDayCheckReadsTheFeedOfJobUS30M4AndLogsAnUpgrade()
+        db.Run(Path.Combine(db.Folder, "QDCData.sdf"), "DELETE FROM tbl_USGSDataQVS",
+               String.Format(Row, "tbl_USGSDataQVS", "5001", "us", "usgs", "2026-01-05T10:00:00.000Z", -20.25, -70.5, 5.6))
+        Dim feed As String = Path.Combine(Path.GetTempPath(), "qvs-30day-test.json")
+        Dim ms As Long = CLng((New DateTime(2026, 1, 5, 10, 0, 0, DateTimeKind.Utc) - New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds)
+        Dim feature As String = "{{""type"":""Feature"",""properties"":{{""mag"":{0},""place"":""Off the coast"",""time"":" & ms & ",""updated"":" & ms & ",""felt"":null,""status"":""reviewed"",""tsunami"":0,""net"":""us"",""code"":""{1}"",""nst"":12,""magType"":""mww"",""type"":""earthquake""}},""geometry"":{{""type"":""Point"",""coordinates"":[{2},35]}},""id"":""us{1}""}}"
+        File.WriteAllText(feed, "{""type"":""FeatureCollection"",""features"":[" & String.Format(feature, "6.2", "5001", "-70.5,-20.25") & "," & String.Format(feature, "4.9", "5002", "100.5,-3.5") & "]}")
+        db.Run(Path.Combine(db.Folder, "ConfigDB.sdf"), "UPDATE DataJobs SET BaseURL = '" & New Uri(feed).AbsoluteUri & "' WHERE DataClass = 'US30M4'")
+
+        Dim check As New CThirtyDayCheck With {.NoServiceRunning = True}
+        Assert.True(check.Perform30DayChecks())
+
+        Dim rows As DataTable = db.Rows("SELECT QuakeID, Magnitude FROM tbl_USGSDataQVS ORDER BY QuakeID")
+        Assert.Equal({"5001:6.2", "5002:4.9"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString() & ":" & CDec(r("Magnitude")).ToString(Globalization.CultureInfo.InvariantCulture)))
+        Dim log As String = Directory.GetFiles(Path.Combine(db.Folder, "Logs"), "30DayChecker_*.log").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Last()
+        Assert.Contains(File.ReadAllLines(log), Function(l) l.StartsWith("Upgraded quake us5001|"))
+    End Sub
+End Class
