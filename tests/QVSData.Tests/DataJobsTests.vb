@@ -108,7 +108,24 @@ Public Class DataJobsTests
     <Fact>
     Public Sub TheNOAItemOfTheRawViewerShowsTheGreekTable()
         Using main As New FQDMain
-            GetType(FQDMain).GetMethod("ReadMainData", Flags).Invoke(main, {main.mnuNOAData, EventArgs.Empty})
+            ' An unmapped item says "That table appears to contain no data!": the box is answered
+            ' so the test fails rather than waits.
+            Dim finished As New Threading.ManualResetEventSlim(False)
+            Dim answerer As New Threading.Thread(
+                Sub()
+                    Do Until finished.IsSet
+                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToArray()
+                            box.BeginInvoke(New MethodInvoker(AddressOf box.Close))
+                        Next
+                        Threading.Thread.Sleep(200)
+                    Loop
+                End Sub) With {.IsBackground = True}
+            answerer.Start()
+            Try
+                GetType(FQDMain).GetMethod("ReadMainData", Flags).Invoke(main, {main.mnuNOAData, EventArgs.Empty})
+            Finally
+                finished.Set()
+            End Try
             Dim grid As FRawDataGrid = main.MdiChildren.OfType(Of FRawDataGrid)().Single()
             Dim shown As DataTable = CType(grid.DataGridView1.DataSource, DataTable)
             Assert.Equal("gr1", shown.Rows.Cast(Of DataRow)().Single()("QuakeID").ToString())
