@@ -553,7 +553,7 @@ Public Class FCPlot
                             intWorkingDate += 1
                         Loop Until DateValue(computedate) = DateValue(dtEndDate)
                     End If
-                    sbSQL.Append("SELECT DateTimeAsString FROM ")
+                    sbSQL.Append("SELECT SUBSTRING(DateTimeAsString,1,10),COUNT(*) FROM ")
                     stJobDetail = CType(tscboDataSource.SelectedItem, CfgLists.TT)
                     sbSQL.Append(Config.DataTableFromClass(stJobDetail.SecondEntry) & " WHERE (DateTimeAsString >= '")
                     ' Only the first ten characters of the ZuluDate form are kept, and a fixed
@@ -608,7 +608,7 @@ Public Class FCPlot
                                 sbSQL.Append(strWhereCap)
                                 ' Ascending order is required because ProcessInternalData matches
                                 ' rows to days by walking forward only.
-                                sbSQL.Append(" ORDER BY DateTimeAsString")
+                                sbSQL.Append(" GROUP BY SUBSTRING(DateTimeAsString,1,10) ORDER BY SUBSTRING(DateTimeAsString,1,10)")
                             Else
                                 blnError = True
                             End If
@@ -617,7 +617,7 @@ Public Class FCPlot
                         End If
                     Else
                         sbSQL.Append(ReturnMagnitudeCode)
-                        sbSQL.Append(" ORDER BY DateTimeAsString")
+                        sbSQL.Append(" GROUP BY SUBSTRING(DateTimeAsString,1,10) ORDER BY SUBSTRING(DateTimeAsString,1,10)")
                     End If
 
                 Case MAG_ONLY
@@ -1196,7 +1196,7 @@ Public Class FCPlot
                 strSQL = ""
                 comingOK = False
                 stJobDetail = New CfgLists.TT
-                tablename = ""
+                tablename = If(tscboDataSource.SelectedIndex < 0, "", CType(tscboDataSource.SelectedItem, CfgLists.TT).SecondEntry)
                 'Don't ever allow an index value to be less than 0!
 
                 If Me.tscboDataSource.SelectedIndex < 0 Then

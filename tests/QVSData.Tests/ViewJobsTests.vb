@@ -1,0 +1,104 @@
+Imports System.Drawing
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports QVSData
+Imports CynoZa
+
+''' <summary>
+''' The View menu's jobs that read the data database or local files: the chart form (FCPlot) as
+''' View › Chart Data opens it, and the webcam snagger (FCamSnatch) taking an image from a
+''' file:// camera URL. The databases are ListTests' (USGS, EMSC and ANSS events).
+''' </summary>
+<Collection("QVS databases")>
+Public Class ViewJobsTests
+    Implements IClassFixture(Of ViewJobsTests.ChartDatabases)
+
+    ''' <summary>
+    ''' ListTests' databases with the chart form's diagnostics switch, which MConfigCreate seeds
+    ''' off and which the form reads as a Boolean when it loads.
+    ''' </summary>
+    Public Class ChartDatabases
+        Inherits ListTests.DataDatabases
+
+        Public Sub New()
+            MyBase.New()
+            Using cn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" & Path.Combine(Folder, "ConfigDB.sdf") & ";Encrypt Database=False;Max Database Size=4091;Persist Security Info=False;Max Buffer Size=1024;Password='';")
+                cn.Open()
+                Using cmd As New System.Data.SqlServerCe.SqlCeCommand("INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (11920,3,'DiagsPlot','0','0','1',1,'Plot diagnostics')", cn)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+        End Sub
+    End Class
+
+    Public Sub New(Fixture As ChartDatabases)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the chart form as LaunchPlotForm does, with the given source job chosen.
+    ''' </summary>
+    Private Shared Function OpenChart(PlotCode As String, Source As String) As FCPlot
+        Dim frm As New FCPlot
+        frm.PlotCode = PlotCode
+        frm.Show()
+        frm.tscboDataSource.SelectedItem = frm.tscboDataSource.Items.Cast(Of QVSConfiguration.CfgLists.TT).First(Function(t) t.SecondEntry = Source)
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub TheCumulativeChartCountsTheEventsOfEachDayAndTheirRunningTotal()
+        Dim frm As FCPlot = OpenChart("CUMCOUNT", "US07M1")
+        frm.txtSearch.Text = "CHILE|ALASKA"
+        frm.tsbtnPlot.PerformClick()
+        Dim daily = frm.zgrphPlot.GraphPane.CurveList("Daily").Points
+        Dim totals = frm.zgrphPlot.GraphPane.CurveList("Totals").Points
+        ' Eight days, the last week to today: ALASKA two days ago, CHILE one day ago.
+        Assert.Equal(8, daily.Count)
+        Assert.Equal({0, 0, 0, 0, 0, 1, 1, 0}, Enumerable.Range(0, 8).Select(Function(i) CInt(daily(i).Y)).ToArray)
+        Assert.Equal({0, 0, 0, 0, 0, 1, 2, 2}, Enumerable.Range(0, 8).Select(Function(i) CInt(totals(i).Y)).ToArray)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheLocationTabListsThePlacesOfTheChosenSource()
+        Dim frm As FCPlot = OpenChart("MAGONLY", "EMSC")
+        Dim places = CType(frm.cboLocation.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray
+        Assert.Equal({"CENTRAL ITALY", "GREECE"}, places)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheWebcamSnaggerStoresTheCameraImageUnderItsUtcTime()
+        Dim work As String = Path.Combine(Path.GetTempPath(), "camsnag" & Guid.NewGuid.ToString("N"))
+        Dim store As String = Path.Combine(work, "store")
+        Directory.CreateDirectory(store)
+        Dim camera As String = Path.Combine(work, "cam.png")
+        Using bmp As New Bitmap(4, 3)
+            bmp.Save(camera, Imaging.ImageFormat.Png)
+        End Using
+        Dim frm As New FCamSnatch
+        frm.Show()
+        ' What Set Source Base and Set Store Folder keep from their dialogs.
+        Dim priv As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(FCamSnatch).GetField("m_strSourceBase", priv).SetValue(frm, New Uri(camera).AbsoluteUri)
+        frm.lblBaseURL.BackColor = Color.LightGreen
+        GetType(FCamSnatch).GetField("m_strOutputFolder", priv).SetValue(frm, store)
+        frm.lblOutFolder.BackColor = Color.LightGreen
+        frm.chkFileInURL.Checked = True
+        frm.txtPrefix.Text = "etna_"
+        Dim before As Date = Date.UtcNow.AddSeconds(-1)
+        frm.tsbtnStart.PerformClick()
+        frm.tsbtnStop.PerformClick()
+        Dim taken As String = Path.GetFileName(Directory.GetFiles(store).Single)
+        Dim stamp As Date = Date.ParseExact(taken.Substring(5, 15), "yyyyMMdd_HHmmss", Globalization.CultureInfo.InvariantCulture)
+        Assert.StartsWith("etna_", taken)
+        Assert.EndsWith(".png", taken)
+        Assert.InRange(stamp, before, Date.UtcNow)
+        Assert.Equal(File.ReadAllBytes(camera), File.ReadAllBytes(Path.Combine(store, taken)))
+        Assert.False(frm.lblImageError.Visible)
+        frm.Close()
+        Directory.Delete(work, True)
+    End Sub
+
+End Class
