@@ -29,6 +29,9 @@ Public Class DataJobsTests
             Run(Path.Combine(Folder, "QDCData.sdf"),
                 MGeneral.CreateQVSTable("tbl_GRNOADataQVS", "noa", "grnoa"),
                 MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"),
+                MGeneral.CreateQVSTable("tbl_JMADataQVS", "jma", "jma"),
+                "CREATE TABLE tbl_DiscardPairs(DateTimeAsString nvarchar(24) NOT NULL,PrimeEvent nvarchar(50) NOT NULL,MatchedEvent nvarchar(50) NOT NULL,AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_tbl_DiscardPairs PRIMARY KEY(DateTimeAsString,AutoID))",
+                "CREATE TABLE tbl_WaitReview(AutoID int IDENTITY(1,1) NOT NULL,ImportDate datetime NULL,Provider nvarchar(20) NOT NULL CONSTRAINT DF_tbl_WaitReview_provider  DEFAULT (''),ValuesString nvarchar(500) NOT NULL CONSTRAINT DF_tbl_WaitReview_valuesstring  DEFAULT (''),FailureReason nvarchar(100) NOT NULL CONSTRAINT DF_tbl_WaitReview_failurereason  DEFAULT (''), CONSTRAINT PK_tbl_WaitReview PRIMARY KEY (AutoID))",
                 "CREATE TABLE tbl_AIDProblemPairs(Provider nvarchar(20) NOT NULL,AID1 int NOT NULL,AID2 int NOT NULL)",
                 String.Format(Row, "tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 38.1, 23.5, 4.1))
             Run(Path.Combine(Folder, "ConfigDB.sdf"),
@@ -105,27 +108,33 @@ Public Class DataJobsTests
         End Sub
     End Class
 
+    ''' <summary>Runs Action while each message box the program shows is answered OK.</summary>
+    Private Shared Sub Answered(Action As Action)
+        Dim finished As New Threading.ManualResetEventSlim(False)
+        Dim answerer As New Threading.Thread(
+            Sub()
+                Do Until finished.IsSet
+                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToArray()
+                        Dim ok As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK")
+                        box.BeginInvoke(If(ok Is Nothing, New MethodInvoker(AddressOf box.Close), New MethodInvoker(AddressOf ok.PerformClick)))
+                    Next
+                    Threading.Thread.Sleep(200)
+                Loop
+            End Sub) With {.IsBackground = True}
+        answerer.Start()
+        Try
+            Action()
+        Finally
+            finished.Set()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TheNOAItemOfTheRawViewerShowsTheGreekTable()
         Using main As New FQDMain
             ' An unmapped item says "That table appears to contain no data!": the box is answered
             ' so the test fails rather than waits.
-            Dim finished As New Threading.ManualResetEventSlim(False)
-            Dim answerer As New Threading.Thread(
-                Sub()
-                    Do Until finished.IsSet
-                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToArray()
-                            box.BeginInvoke(New MethodInvoker(AddressOf box.Close))
-                        Next
-                        Threading.Thread.Sleep(200)
-                    Loop
-                End Sub) With {.IsBackground = True}
-            answerer.Start()
-            Try
-                GetType(FQDMain).GetMethod("ReadMainData", Flags).Invoke(main, {main.mnuNOAData, EventArgs.Empty})
-            Finally
-                finished.Set()
-            End Try
+            Answered(Sub() GetType(FQDMain).GetMethod("ReadMainData", Flags).Invoke(main, {main.mnuNOAData, EventArgs.Empty}))
             Dim grid As FRawDataGrid = main.MdiChildren.OfType(Of FRawDataGrid)().Single()
             Dim shown As DataTable = CType(grid.DataGridView1.DataSource, DataTable)
             Assert.Equal("gr1", shown.Rows.Cast(Of DataRow)().Single()("QuakeID").ToString())
@@ -202,5 +211,27 @@ Public Class DataJobsTests
         Assert.Equal({"5001:6.2", "5002:4.9"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString() & ":" & CDec(r("Magnitude")).ToString(Globalization.CultureInfo.InvariantCulture)))
         Dim log As String = Directory.GetFiles(Path.Combine(db.Folder, "Logs"), "30DayChecker_*.log").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Last()
         Assert.Contains(File.ReadAllLines(log), Function(l) l.StartsWith("Upgraded quake us5001|"))
+    End Sub
+
+    <Fact>
+    Public Sub AQueuedQuakeMarkedAsARevisionReplacesTheStoredOneAndKeepsItsFormerValues()
+        Dim qdc As String = Path.Combine(db.Folder, "QDCData.sdf")
+        db.Run(qdc, "DELETE FROM tbl_JMADataQVS", "DELETE FROM tbl_WaitReview", "DELETE FROM tbl_QDFormerValues",
+               String.Format(Row, "tbl_JMADataQVS", "JQ1", "jma", "jma", "2026-01-05T03:00:00.000Z", 35.56, 139.5, 4.5))
+        Dim aid As String = db.Rows("SELECT AutoID FROM tbl_JMADataQVS").Rows(0)(0).ToString()
+        ' The two records as an import queues them: the stored one (with its AutoID last), then the new one.
+        db.Run(qdc, "INSERT INTO tbl_WaitReview (ImportDate,Provider,ValuesString,FailureReason) VALUES (getdate(),'JMA','" &
+               "JQ1,jma,jma,1,2026-01-05T03:00:00.000Z,35.56,139.5,4.5,0,mb,0,0,12,10,Somewhere,0,0,0,,0,U,0," & aid & "|" &
+               "JQ1,jma,jma,1,2026-01-05T03:00:00.000Z,35.5,139.5,4.5,4.7105,ML,0,0,3,10,Tokyo Bay,19,230,230,,0,U,0,0','Within the parameters range but not a close match')")
+        Using review As New FImportMsgProcess
+            review.Show()
+            GetType(FImportMsgProcess).GetMethod("FormLoadComplete", Flags).Invoke(review, {Nothing, EventArgs.Empty})
+            review.cmdRevisionToExisting.PerformClick()
+            Answered(Sub() review.cmdProcessAll.PerformClick())
+        End Using
+        Dim stored As DataRow = db.Rows("SELECT Latitude, Location FROM tbl_JMADataQVS").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"35.5", "Tokyo Bay"}, {CDec(stored("Latitude")).ToString(Globalization.CultureInfo.InvariantCulture), stored("Location").ToString()})
+        Assert.Equal(35.56D, CDec(db.Rows("SELECT Latitude FROM tbl_QDFormerValues WHERE QuakeID = 'JQ1'").Rows(0)(0)))
+        Assert.Equal(0, db.Rows("SELECT AutoID FROM tbl_WaitReview").Rows.Count)
     End Sub
 End Class
