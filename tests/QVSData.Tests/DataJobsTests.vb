@@ -205,7 +205,15 @@ Public Class DataJobsTests
         db.Run(Path.Combine(db.Folder, "ConfigDB.sdf"), "UPDATE DataJobs SET BaseURL = '" & New Uri(feed).AbsoluteUri & "' WHERE DataClass = 'US30M4'")
 
         Dim check As New CThirtyDayCheck With {.NoServiceRunning = True}
-        Assert.True(check.Perform30DayChecks())
+        Try
+            Assert.True(check.Perform30DayChecks())
+        Finally
+            ' The check started 011, whose configuration keeps its connection to this ConfigDB.sdf
+            ' open; closed, it opens again on the databases of the next class (ImportTests).
+            Dim mdi As Type = GetType(QVSDataClass.DataImportController).Assembly.GetType("QVSDataClass.MDIGeneral")
+            Dim cfg As Object = mdi.GetField("m_config", Flags).GetValue(Nothing)
+            CType(cfg.GetType().GetField("cnnConfig", Flags).GetValue(cfg), SqlCeConnection).Close()
+        End Try
 
         Dim rows As DataTable = db.Rows("SELECT QuakeID, Magnitude FROM tbl_USGSDataQVS ORDER BY QuakeID")
         Assert.Equal({"5001:6.2", "5002:4.9"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString() & ":" & CDec(r("Magnitude")).ToString(Globalization.CultureInfo.InvariantCulture)))
