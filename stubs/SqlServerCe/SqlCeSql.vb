@@ -143,6 +143,8 @@ Friend Module SqlCeSql
         s = ReplaceCode(s, "\bCONVERT\s*\(\s*(\[?\w+\]?(?:\s*\(\s*(?:\d+|max)\s*\))?)\s*,",
                         Function(m) "CONVERT('" & m.Groups(1).Value & "',")
         s = CastDecimal(s)
+        ' LEFT(text, n) is a keyword to SQLite: its SUBSTR gives the same n first characters.
+        s = ReplaceCode(s, "\bLEFT\s*\(\s*([^(),]+?)\s*,\s*(\d+)\s*\)", Function(m) "SUBSTR(" & m.Groups(1).Value & ",1," & m.Groups(2).Value & ")")
         ' SELECT TOP(n) / TOP n … becomes SELECT … LIMIT n.
         Dim top As Match = Regex.Match(s, "^(\s*SELECT\s+(?:DISTINCT\s+)?)TOP\s*(?:\(\s*(\d+)\s*\)|(\d+))\s*", RX)
         If top.Success Then
