@@ -217,7 +217,34 @@ Public Class ToolJobsTests
     ''' <summary>Job 54: a link saved by the menu maintenance is in the My… menu at the next start.</summary>
     <Fact>
     Public Sub SavedMenuLinkAppearsInTheMyMenu()
-        Assert.True(MGeneral.Config.ExecuteTextQuery("INSERT INTO MyWebsItems (MenuLevel,KeyName,MenuText,Hyperlink) VALUES (1,'LocalPage','Local Page','file:///tmp/local.html')"))
+        Using f As New FDynamicMenuMaint
+            f.Show()
+            Dim all As New List(Of TreeNode)
+            Dim walk As Action(Of TreeNodeCollection) = Sub(nodes)
+                                                            For Each n As TreeNode In nodes
+                                                                all.Add(n)
+                                                                walk(n.Nodes)
+                                                            Next
+                                                        End Sub
+            walk(f.tvwMenus.Nodes)
+            f.tvwMenus.SelectedNode = all.First(Function(n) n.Text.StartsWith("My Web Sites"))
+            Answering("Yes", Function()
+                                 f.tsmnuAddMenu.PerformClick()
+                                 Return Nothing
+                             End Function, InputBoxAnswer("Local Page"))
+            f.txtUrlAddress.Text = "file:///tmp/local.html"
+            f.cmdSaveChanges.PerformClick()
+            ' The reminder to restart is the program's own dialog box.
+            Answering("OK", Function()
+                                f.tsbtnSaveChanges.PerformClick()
+                                Return Nothing
+                            End Function,
+                      Sub()
+                          For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.Name = "FDontAsk" AndAlso b.Visible).ToList()
+                              box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                          Next
+                      End Sub)
+        End Using
         Using main As New FQDMain
             Run(main, "LoadMenus")
             Dim link As ToolStripItem = main.mnuMyWebUrls.DropDownItems("mnu_LocalPage")
