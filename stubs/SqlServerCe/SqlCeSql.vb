@@ -143,6 +143,8 @@ Friend Module SqlCeSql
         s = ReplaceCode(s, "\bCONVERT\s*\(\s*(\[?\w+\]?(?:\s*\(\s*(?:\d+|max)\s*\))?)\s*,",
                         Function(m) "CONVERT('" & m.Groups(1).Value & "',")
         s = CastDecimal(s)
+        ' A + beside a text literal joins text, as SQLite's || does (SQLite's + only adds numbers).
+        s = ReplaceCode(s, "(?<='\s*)\+|\+(?=\s*')", Function(m) "||")
         ' LEFT(text, n) is a keyword to SQLite: its SUBSTR gives the same n first characters.
         s = ReplaceCode(s, "\bLEFT\s*\(\s*([^(),]+?)\s*,\s*(\d+)\s*\)", Function(m) "SUBSTR(" & m.Groups(1).Value & ",1," & m.Groups(2).Value & ")")
         ' SELECT TOP(n) / TOP n … becomes SELECT … LIMIT n.
