@@ -761,7 +761,8 @@ Public Class FANSSImport
                 intNewANSSID = CInt(Config.GetParameterForID(EnumSets.PValues.numsLastANSSIDForDate))
             End If
             oOutputFile = New IO.StreamReader(ANSSCsvFile)
-            ' Lines up to and including the first one starting with "Date" count as header. The
+            ' Lines up to and including the first one starting with "Date" (the new catalogue's
+            ' "time") count as header. The
             ' first later line that does not start with "-----" is the first data line and ends
             ' this loop. If the file ends first, ReadLine returns Nothing and the StartsWith call
             ' throws. That is reported through the outer Catch.
@@ -769,7 +770,7 @@ Public Class FANSSImport
                 '-- Run through the header to the first data line
                 strFileLine = oOutputFile.ReadLine()
                 If Not fHeaderOver Then
-                    If strFileLine.StartsWith("Date") Then
+                    If strFileLine.StartsWith("Date") OrElse strFileLine.StartsWith("time") Then
                         fHeaderOver = True
                     End If
                 ElseIf Not strFileLine.StartsWith("-----") Then
@@ -837,7 +838,31 @@ Public Class FANSSImport
         PumpMessages()
     End Sub
 
+    ''' <summary>
+    ''' A GeoJSON search file holds the new catalogue's events as features: each becomes a line of the
+    ''' new catalogue CSV (time, latitude, longitude, depth, mag, magType, nst, ..., net, ..., place,
+    ''' ..., status), written beside the file and imported as such a file is.
+    ''' </summary>
     Private Sub ConvertANSSJsonFiletoQVSData(ByVal ANSSCsvFile As String)
+        Dim jReader As New QuavoVo.CJSONReader
+        Dim slLines As New List(Of String)
+        Dim strCsvFile As String = IO.Path.ChangeExtension(ANSSCsvFile, ".csv")
+
+        slLines.Add("time,latitude,longitude,depth,mag,magType,nst,gap,dmin,rms,net,id,updated,place,type,horizontalError,depthError,magError,magNst,status")
+        jReader.FileToParse = ANSSCsvFile
+        For Each strRow As String In jReader.GetUSGSRows
+            Dim dicValues As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+            For Each strPair As String In strRow.Split("|"c)
+                If strPair.Contains("=") AndAlso Not dicValues.ContainsKey(strPair.Split("="c)(0)) Then dicValues.Add(strPair.Split("="c)(0), strPair.Substring(strPair.IndexOf("="c) + 1))
+            Next
+            If Not dicValues.ContainsKey("coordinates") OrElse Not dicValues.ContainsKey("time") Then Continue For
+            Dim strXYZ() As String = dicValues("coordinates").Split(","c)
+            Dim strField As Func(Of String, String) = Function(Name As String) If(dicValues.ContainsKey(Name), dicValues(Name), "")
+            slLines.Add(String.Join(",", {jReader.ConvertFromUnixTimestamp(dicValues("time")), strXYZ(1), strXYZ(0), strXYZ(2), strField("mag"), strField("magType"), strField("nst"), "", "", "",
+                                          strField("net"), "", "", """" & strField("place").Replace("""", "") & """", "", "", "", "", "", strField("status")}))
+        Next
+        IO.File.WriteAllLines(strCsvFile, slLines)
+        ConvertANSSCSVFiletoQVSData(strCsvFile)
     End Sub
 
     Private Sub PumpMessages()
@@ -1003,7 +1028,47 @@ Public Class FANSSImport
         '------------------------------------------------------------------------------
         'We have a line from the new catalogue to import into the database
         '------------------------------------------------------------------------------
+        '   Its columns: time,latitude,longitude,depth,mag,magType,nst,gap,dmin,rms,net,id,updated,
+        '   place,type,...,status; the time is already in the stored layout, the place is quoted.
+        '------------------------------------------------------------------------------
+        Dim strItems() As String
         Dim sbThistoSend As New StringBuilder("")
+        Dim dcMagnitude As Decimal = 0
+        Dim dcMagnitudeConv As Decimal = 0
+        Dim strMagType As String = ""
+        Dim lsXYValues As New List(Of Object)
+        Dim eStyle As MireZa.FEGLPlaceStyles = Nothing
+
+        If classFEGL Is Nothing Then classFEGL = New MireZa.MireZa
+        eStyle = CType(Config.GetParameterForID(EnumSets.PValues.genLocationStyle, MireZa.FEGLPlaceStyles.psAsIs), MireZa.FEGLPlaceStyles)
+
+        Using parser As New FileIO.TextFieldParser(New IO.StringReader(LineIN))
+            parser.SetDelimiters(",")
+            parser.HasFieldsEnclosedInQuotes = True
+            strItems = parser.ReadFields()
+        End Using
+        ReDim Preserve strItems(Math.Max(strItems.Length - 1, 19))
+        For i As Integer = 0 To strItems.Length - 1
+            strItems(i) = If(strItems(i), "").Trim
+        Next
+
+        sbThistoSend.Append("'TEMP" & ANSSDateID.ToString & Format(ANSSID, "000000") & "',")
+        sbThistoSend.Append("'" & If(strItems(10) = "", "NEI", strItems(10)).Replace("'", "''") & "',")
+        sbThistoSend.Append("'ANSS','1',")
+        sbThistoSend.Append("'" & strItems(0).Replace("'", "''") & "',")
+        sbThistoSend.Append(CDec(Val(strItems(1))).ToString & "," & CDec(Val(strItems(2))).ToString & ",")
+        dcMagnitude = CDec(Val(strItems(4)))
+        strMagType = If(strItems(5) = "", "M", strItems(5))
+        dcMagnitudeConv = MGeneral.cCommon().ConvertMagnitude(dcMagnitude, strMagType)
+        sbThistoSend.Append(dcMagnitude.ToString & "," & dcMagnitudeConv.ToString & ",'" & strMagType.Replace("'", "''") & "',")
+        sbThistoSend.Append(If(dcMagnitude <> 0, MGeneral.cCommon().MagnitudeToEnergyKJ(dcMagnitude), 0D).ToString & ",")
+        sbThistoSend.Append(If(dcMagnitudeConv <> 0, MGeneral.cCommon().MagnitudeToEnergyKJ(dcMagnitudeConv), 0D).ToString & ",")
+        sbThistoSend.Append(Val(strItems(6)).ToString & "," & CDec(Val(strItems(3))).ToString & ",")
+        '-- location text and the seismic region, area and sub-area of the point
+        lsXYValues = classFEGL.ApplyStyleReturnAll(CDec(Val(strItems(1))), CDec(Val(strItems(2))), strItems(13), eStyle, CBool(Config.GetParameterForID(EnumSets.PValues.FEG_ConvertToUpper, False)), "ANSS")
+        sbThistoSend.Append("'" & CStr(lsXYValues(0)).Replace("'", "''") & "'," & CStr(CInt(lsXYValues(1))) & "," & CStr(CInt(lsXYValues(2))) & "," & CStr(CInt(lsXYValues(3))) & ",")
+        '-- SeismicLocality, FeltFlag, Status (first letter of the catalogue's status), uniqueID, Revised
+        sbThistoSend.Append("'',0,'" & If(strItems(19) = "", "U", strItems(19).Substring(0, 1).ToUpper).Replace("'", "''") & "','',0)")
         Return sbThistoSend.ToString
     End Function
 

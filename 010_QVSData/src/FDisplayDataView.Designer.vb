@@ -24,8 +24,12 @@ Partial Class FDisplayDataView
         Me.ssBottom = New System.Windows.Forms.StatusStrip()
         Me.sslblRows = New System.Windows.Forms.ToolStripStatusLabel()
         Me.tmrAutoRefresh = New System.Windows.Forms.Timer(Me.components)
+        Me.pnlTop = New System.Windows.Forms.Panel()
+        Me.tsMain = New System.Windows.Forms.ToolStrip()
+        Me.tslblAutoRefCap = New System.Windows.Forms.Label()
         CType(Me.EA8BD8266812D198, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ssBottom.SuspendLayout()
+        Me.pnlTop.SuspendLayout()
         Me.SuspendLayout()
         '
         'EA8BD8266812D198
@@ -61,6 +65,28 @@ Partial Class FDisplayDataView
         '
         Me.tmrAutoRefresh.Interval = 300000
         '
+        'pnlTop
+        '
+        Me.pnlTop.Controls.Add(Me.tsMain)
+        Me.pnlTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlTop.Name = "pnlTop"
+        Me.pnlTop.Size = New System.Drawing.Size(784, 25)
+        '
+        'tsMain (the auto-refresh caption is a label it hosts, so it is one of its controls)
+        '
+        Me.tsMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tsMain.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.tsMain.Items.Add(New System.Windows.Forms.ToolStripControlHost(Me.tslblAutoRefCap))
+        Me.tsMain.Name = "tsMain"
+        '
+        'tslblAutoRefCap
+        '
+        Me.tslblAutoRefCap.AutoSize = True
+        Me.tslblAutoRefCap.BackColor = System.Drawing.Color.Transparent
+        Me.tslblAutoRefCap.Name = "tslblAutoRefCap"
+        Me.tslblAutoRefCap.Tag = "0"
+        Me.tslblAutoRefCap.Text = "Auto-Refresh OFF"
+        '
         'FDisplayDataView
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
@@ -69,12 +95,14 @@ Partial Class FDisplayDataView
         Me.CloseButtonVisible = False
         Me.Controls.Add(Me.EA8BD8266812D198)
         Me.Controls.Add(Me.ssBottom)
+        Me.Controls.Add(Me.pnlTop)
         Me.DockAreas = WeifenLuo.WinFormsUI.Docking.DockAreas.Document
         Me.Name = "FDisplayDataView"
         Me.Text = "Quake Events"
         CType(Me.EA8BD8266812D198, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ssBottom.ResumeLayout(False)
         Me.ssBottom.PerformLayout()
+        Me.pnlTop.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -83,4 +111,7 @@ Partial Class FDisplayDataView
     Friend WithEvents ssBottom As System.Windows.Forms.StatusStrip
     Friend WithEvents sslblRows As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents tmrAutoRefresh As System.Windows.Forms.Timer
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents tslblAutoRefCap As System.Windows.Forms.Label
 End Class

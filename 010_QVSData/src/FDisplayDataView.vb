@@ -42,7 +42,9 @@ Partial Public Class FDisplayDataView
 
     ''' <summary>
     ''' Auto-refresh starts as the AutoRefreshDisplay setting (parameter 600) says, as the providers
-    ''' panel's box does; the panel's changes arrive through AutoRefreshMode.
+    ''' panel's box does; the panel's changes arrive through AutoRefreshMode. The caption
+    ''' tslblAutoRefCap shows it, its Tag "1" on and "0" off; the main window sets the Tag to "-1"
+    ''' (Suspended) while it reads the list to print it or fly to its events.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
@@ -51,6 +53,7 @@ Partial Public Class FDisplayDataView
         Catch ex As Exception
             tmrAutoRefresh.Enabled = False
         End Try
+        AutoRefreshMode = tmrAutoRefresh.Enabled
     End Sub
 
     Friend Property BGSUKEnabled As Boolean
@@ -105,6 +108,8 @@ Partial Public Class FDisplayDataView
     Friend WriteOnly Property AutoRefreshMode() As Boolean
         Set(ByVal Value As Boolean)
             tmrAutoRefresh.Enabled = Value
+            tslblAutoRefCap.Tag = If(Value, "1", "0")
+            tslblAutoRefCap.Text = If(Value, "Auto-Refresh ON", "Auto-Refresh OFF")
         End Set
     End Property
 
@@ -305,8 +310,37 @@ Partial Public Class FDisplayDataView
         Return listTables
     End Function
 
+    ''' <summary>
+    ''' Writes an event saved in the edit panel back to the table of its provider (its file source,
+    ''' as the edit panel names the provider), found by its ID and network.
+    ''' </summary>
+    Friend Sub SaveEditedEvent(ByVal eData As EventData)
+        Dim strSQL As String = MGeneral.SQLText(EnumSets.SQLTextID.stEditQuakeDetails, eData.FileSource.ToUpper) &
+            "Depth = @Depth, Location = @Location, Latitude = @Lat, Longitude = @Lon, Magnitude = @Mag, MagType = @MagType, [Version] = @Ver, " &
+            "NumReportingStations = @NS, FeltFlag = @Felt, [Status] = @Status WHERE QuakeID = @ID AND NetworkSource = @Net"
+
+        Using cnn As New SqlCeConnection(MGeneral.cCommon.ReadConnectionDetails), cmd As New SqlCeCommand(strSQL, cnn)
+            With cmd.Parameters
+                .AddWithValue("@Depth", eData.Depth)
+                .AddWithValue("@Location", eData.Location)
+                .AddWithValue("@Lat", eData.Latitude)
+                .AddWithValue("@Lon", eData.Longitude)
+                .AddWithValue("@Mag", eData.Magnitude)
+                .AddWithValue("@MagType", eData.MagType)
+                .AddWithValue("@Ver", eData.Version)
+                .AddWithValue("@NS", eData.NumberOfStations)
+                .AddWithValue("@Felt", eData.FeltFlag)
+                .AddWithValue("@Status", eData.Status)
+                .AddWithValue("@ID", eData.EventID)
+                .AddWithValue("@Net", eData.Network)
+            End With
+            cnn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
     Private Sub tmrAutoRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrAutoRefresh.Tick
-        If Not m_bAutoRefreshSuspended Then RefreshTheDisplay(True)
+        If Not m_bAutoRefreshSuspended AndAlso tslblAutoRefCap.Tag.ToString <> "-1" Then RefreshTheDisplay(True)
     End Sub
 
     ''' <summary>

@@ -261,10 +261,8 @@ Public Class FDisplayPro
         ShapeData = Criteria.LatLonData
     End Sub
 
-    ''' <summary>
-    ''' Both parameters are ignored. Saving only hides the label and reloads with filters applied.
-    ''' </summary>
     Private Sub SaveEditedData(ByVal QuakeData As EventData, ByVal WasEditing As Boolean) Handles QuakeEdit.SaveData
+        If WasEditing Then EQData.SaveEditedEvent(QuakeData)
         tslblEDIT.Visible = False
         RefreshTheData(True)
     End Sub

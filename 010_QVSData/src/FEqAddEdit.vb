@@ -69,6 +69,7 @@ Public Class FEqAddEdit
 
             ' Loading a record marks the panel as editing, and SaveData passes this flag on.
             m_bEditing = True
+            cmdSave.Enabled = True
 
         End Set
     End Property

@@ -49,7 +49,9 @@ Partial Public Class FQDMain
                         ' finding the dock panel or its active content sets contNotFound instead
                         ' of stopping the print.
                         Dim active3dPanel As DockPanel = CType(ActiveChildForm.Controls("dockPanel"), DockPanel)
-                        activeForm3D = CType(active3dPanel.ActiveContent, Form)
+                        ' Under Mono the dock panel tracks no ActiveContent (its focus hook is
+                        ' Windows-only), so the list, its document, stands in.
+                        activeForm3D = CType(If(active3dPanel.ActiveContent, active3dPanel.ActiveDocument), Form)
                         ' Other docked content returns early with a prompt. This happens before
                         ' refresh is turned off, so there is nothing to restore.
                         If activeForm3D.Name <> "FDisplayDataView" Then
@@ -60,9 +62,7 @@ Partial Public Class FQDMain
                         contNotFound = True
                     End Try
                     If contNotFound = False Then
-                        ' The grid is looked up on the child form itself, while the HTML export
-                        ' looks it up on the docked content form.
-                        dgvMain = CType(ActiveChildForm.Controls("EA8BD8266812D198"), DataGridView)
+                        dgvMain = CType(activeForm3D.Controls("EA8BD8266812D198"), DataGridView)
                         If dgvMain Is Nothing = True Then
                             dgvNotFound = True
                         End If
@@ -85,11 +85,11 @@ Partial Public Class FQDMain
                         Try
                             ' Refresh stays off while rows are read so the grid is not repopulated
                             ' mid-copy. The Finally below always turns it back on.
-                            TurnDataRefreshOFF(ActiveChildForm)
+                            TurnDataRefreshOFF(activeForm3D)
                             ' The grid is fetched again after refresh is off. If contNotFound was
                             ' set, this is the first lookup, and a missing grid makes the whole
                             ' print a silent no-op.
-                            dgvMain = CType(ActiveChildForm.Controls("EA8BD8266812D198"), DataGridView)
+                            dgvMain = CType(activeForm3D.Controls("EA8BD8266812D198"), DataGridView)
                             If dgvMain Is Nothing = False Then
                                 ' The warning only appears above 500 rows, and its default button
                                 ' is No.
@@ -316,7 +316,7 @@ Partial Public Class FQDMain
                         Finally
                             ' Runs on every exit from the Try, including the early Return and
                             ' exceptions, keeping refresh on/off paired.
-                            TurnDataRefreshON(ActiveChildForm)
+                            TurnDataRefreshON(activeForm3D)
                         End Try
                     Else
                         d3dErrorMessage = "Sorry, an internal error has resulted in the program being unable to determine the controls. Please try again later. If this error persists please report it to IxneNex."
@@ -377,7 +377,6 @@ Partial Public Class FQDMain
                             contNotFound = True
                         End Try
                         If contNotFound = False Then
-                            ' Unlike printing, the grid is looked up on the docked content form.
                             dgvMain = CType(activeForm3D.Controls("EA8BD8266812D198"), DataGridView)
                             If dgvMain Is Nothing = True Then
                                 dgvNotFound = True

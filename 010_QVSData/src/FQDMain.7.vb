@@ -42,7 +42,7 @@ Partial Public Class FQDMain
                     ' IsDataFormError, which skips the grid lookup.
                     Try
                         dataPanel = active.Controls("dockPanel")
-                        childForm = dataPanel.ActiveContent
+                        childForm = If(dataPanel.ActiveContent, dataPanel.ActiveDocument)
 
                         If childForm.Name <> "FDisplayDataView" Then
                             MessageBox.Show("Can't determine the active form. Please click the listing once and try again.", AppTitle, MessageBoxButtons.OK)
@@ -54,7 +54,7 @@ Partial Public Class FQDMain
                     End Try
 
                     If Not IsDataFormError Then
-                        eDataGrid = active.Controls("EA8BD8266812D198")
+                        eDataGrid = childForm.Controls("EA8BD8266812D198")
 
                         If eDataGrid Is Nothing Then
                             IsDataGridError = True
@@ -67,7 +67,7 @@ Partial Public Class FQDMain
 
                 ' Auto-refresh is suspended while the selected rows are read and sent. It is
                 ' resumed only after the group has been flown.
-                TurnDataRefreshOFF(active)
+                TurnDataRefreshOFF(childForm)
 
                 With FlyToObj
                     .ClearEventData()
@@ -113,7 +113,7 @@ Partial Public Class FQDMain
 
                 FlyToObj = Nothing
 
-                TurnDataRefreshON(active)
+                TurnDataRefreshON(childForm)
 
             Else
 

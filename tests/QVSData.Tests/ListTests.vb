@@ -32,10 +32,12 @@ Public Class ListTests
                      Quake("tbl_USGSDataQVS", "us3", "us", "usgs", 20, 6.0D, 38.3D, 142.4D, "NEAR EAST COAST OF HONSHU, JAPAN"),
                      Quake("tbl_EMSCDataQVS", "em1", "emsc", "emsc", 1.2, 4.6D, 38.0D, 23.7D, "GREECE"),
                      Quake("tbl_EMSCDataQVS", "em2", "emsc", "emsc", 3, 2.4D, 42.3D, 13.4D, "CENTRAL ITALY"),
-                     Quake("tbl_ANSSDataQVS", "an1", "nc", "anss", 2, 4.0D, 37.5D, -122.1D, "SAN FRANCISCO BAY AREA"))
+                     Quake("tbl_ANSSDataQVS", "an1", "nc", "anss", 2, 4.0D, 37.5D, -122.1D, "SAN FRANCISCO BAY AREA"),
+                     Quake("tbl_EMSCDataQVS", "em3", "emsc", "emsc", 10, 3.3D, 35.2D, 25.1D, "CRETE, GREECE").Replace("Depth,", "NumReportingStations,Depth,").Replace(",'mb',10,", ",'mb',12,10,"))
             Run(Path.Combine(Folder, "ConfigDB.sdf"),
                 "CREATE TABLE tbl_realtimeStations(network nvarchar(50) NOT NULL,station nvarchar(50) NOT NULL,location nvarchar(150) NOT NULL CONSTRAINT DF_tbl_realtimeStations_location  DEFAULT (''),latitude numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_latitude  DEFAULT ((0)),longitude numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_longitude  DEFAULT ((0)),elevation numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_elevation  DEFAULT ((0)),parsed bit NOT NULL CONSTRAINT DF_tbl_realtimeStations_parsed  DEFAULT ((0)),amended bit NOT NULL CONSTRAINT DF_tbl_realtimeStations_amended  DEFAULT ((0)), CONSTRAINT PK_tbl_realtimeStations PRIMARY KEY(network,station))",
                 "CREATE TABLE tbl_realtimeChannels(networkStation nvarchar(50) NOT NULL,location nvarchar(5) NOT NULL CONSTRAINT DF_tbl_realtimeChannels_location  DEFAULT (''),channel nvarchar(5) NOT NULL CONSTRAINT DF_tbl_realtimeChannels_channel  DEFAULT (''),sampleRate numeric(8, 2) NOT NULL CONSTRAINT DF_tbl_realtimeChannels_sampleRate  DEFAULT ((0)), CONSTRAINT PK_tbl_realtimeChannels PRIMARY KEY (networkStation,location,channel))",
+                "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (1000,3,'ShowBackgroundImage','0','0','1',1,'If On | True displays the system or User background image.')",
                 "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (200,11,'LastANSSIDForDate','0','','',0,'The last used ID number for the current date.')",
                 "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (210,11,'LastANSSImportDate','0','','',0,'The last/current import date in Office format')",
                 "INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude) VALUES ('C','GO04','Santiago',-33.4,-70.6)",
@@ -44,6 +46,8 @@ Public Class ListTests
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('C.GO04','','BHZ',40)",
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','BHZ',40)",
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','LHZ',1)")
+            ' The magnitude scales of the dots a fly-to draws (parameters 30051-30059 and 30061-30069).
+            Run(Path.Combine(Folder, "ConfigDB.sdf"), {30050, 30060}.SelectMany(Function(b) Enumerable.Range(b + 1, 9)).Select(Function(id) "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (" & id & ",2,'GEScale" & id & "','1.0','','',0,'')").ToArray)
             ' MGeneral's configuration object is made once a process and keeps its connection open;
             ' after an earlier class's databases were replaced it would read the removed file, so
             ' it is made afresh on these databases, as the program makes it at its start.
@@ -175,10 +179,10 @@ Public Class ListTests
     ''' Runs Process File of the ANSS import form on a file as Get File leaves it (file name and
     ''' preview lines), closing the message boxes and viewers the import shows at the end.
     ''' </summary>
-    Private Shared Sub ImportAnssFile(Lines As String())
+    Private Shared Sub ImportAnssFile(Lines As String(), Optional FileName As String = "anss.csv")
         Dim folder As String = Path.Combine(Path.GetTempPath(), "anss" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        Dim file As String = Path.Combine(folder, "anss.csv")
+        Dim file As String = Path.Combine(folder, FileName)
         IO.File.WriteAllLines(file, Lines)
         Dim frm As New FANSSImport
         frm.Show()
@@ -197,10 +201,10 @@ Public Class ListTests
         frm.Close()
     End Sub
 
-    Private Shared Function AnssRows() As DataTable
+    Private Shared Function AnssRows(Optional FromDate As String = "2010", Optional ToDate As String = "2012") As DataTable
         Dim dt As New DataTable
         Using cn As New SqlCeConnection(MGeneral.cCommon.ReadConnectionDetails)
-            Using da As New SqlCeDataAdapter("SELECT QuakeID,NetworkSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,NumReportingStations,Depth FROM tbl_ANSSDataQVS WHERE QuakeID LIKE 'TEMP%' ORDER BY DateTimeAsString", cn)
+            Using da As New SqlCeDataAdapter("SELECT QuakeID,NetworkSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,NumReportingStations,Depth,Status FROM tbl_ANSSDataQVS WHERE QuakeID LIKE 'TEMP%' AND DateTimeAsString >= '" & FromDate & "' AND DateTimeAsString < '" & ToDate & "' ORDER BY DateTimeAsString", cn)
                 da.Fill(dt)
             End Using
         End Using
@@ -233,5 +237,129 @@ Public Class ListTests
         Assert.Equal(before, AnssRows().Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub ANewCatalogueCsvIsImportedAsTempEvents()
+        ImportAnssFile({"time,latitude,longitude,depth,mag,magType,nst,gap,dmin,rms,net,id,updated,place,type,horizontalError,depthError,magError,magNst,status,locationSource,magSource",
+                        "2014-08-24T10:20:44.070Z,38.2152,-122.3123,11.12,6.02,mw,227,27,0.04,0.19,nc,nc72282711,2014-09-02T05:31:14.000Z,""6km NW of American Canyon, California"",earthquake,0.1,0.3,,12,reviewed,nc,nc"})
+        Dim rows As DataTable = AnssRows("2014", "2015")
+        Assert.Equal(1, rows.Rows.Count)
+        Dim r As DataRow = rows.Rows(0)
+        Assert.Equal("nc", r("NetworkSource"))
+        Assert.Equal("2014-08-24T10:20:44.070Z", r("DateTimeAsString"))
+        Assert.Equal(38.2152D, CDec(r("Latitude")))
+        Assert.Equal(-122.3123D, CDec(r("Longitude")))
+        Assert.Equal(6.02D, CDec(r("Magnitude")))
+        Assert.Equal(11.12D, CDec(r("Depth")))
+        Assert.Equal(227, CInt(r("NumReportingStations")))
+        Assert.Equal("R", r("Status").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub AGeoJsonSearchFileIsImportedAsTempEvents()
+        ImportAnssFile({"{""type"":""FeatureCollection"",""metadata"":{""count"":2},""features"":[" &
+                        "{""type"":""Feature"",""properties"":{""mag"":5.8,""place"":""12km E of Mina, Nevada"",""time"":1481360573530,""status"":""reviewed"",""net"":""nn"",""nst"":31,""magType"":""mww""},""geometry"":{""type"":""Point"",""coordinates"":[-117.9,38.4,7.5]},""id"":""nn00568396""}," &
+                        "{""type"":""Feature"",""properties"":{""mag"":4.1,""place"":""Fiji region"",""time"":1481400000120,""status"":""automatic"",""net"":""us"",""nst"":null,""magType"":""mb""},""geometry"":{""type"":""Point"",""coordinates"":[178.1,-17.9,560]},""id"":""us1000abcd""}]}"}, "anss.geojson")
+        Dim rows As DataTable = AnssRows("2016", "2017")
+        Assert.Equal(2, rows.Rows.Count)
+        Assert.Equal("nn", rows.Rows(0)("NetworkSource"))
+        Assert.Equal("2016-12-10T09:02:53.530Z", rows.Rows(0)("DateTimeAsString"))
+        Assert.Equal(38.4D, CDec(rows.Rows(0)("Latitude")))
+        Assert.Equal(-117.9D, CDec(rows.Rows(0)("Longitude")))
+        Assert.Equal(5.8D, CDec(rows.Rows(0)("Magnitude")))
+        Assert.Equal(7.5D, CDec(rows.Rows(0)("Depth")))
+        Assert.Equal(31, CInt(rows.Rows(0)("NumReportingStations")))
+        Assert.Equal(-17.9D, CDec(rows.Rows(1)("Latitude")))
+        Assert.Equal("A", rows.Rows(1)("Status").ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Runs a job of the main window, handing each modal window it shows to Answer (which must close
+    ''' it), and returns the names of their types.
+    ''' </summary>
+    Private Shared Function RunAnswering(Job As Action, Answer As Action(Of Form)) As List(Of String)
+        Dim shown As New List(Of String)
+        Using answerer As New Timer With {.Interval = 200}
+            AddHandler answerer.Tick, Sub()
+                                          For Each dlg As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+                                              shown.Add(dlg.GetType.Name)
+                                              Answer(dlg)
+                                          Next
+                                      End Sub
+            answerer.Start()
+            Job()
+        End Using
+        Return shown
+    End Function
+
+    ''' <summary>
+    ''' The main window (its start-up checks held back) with a 7-day list of USGS and EMSC events
+    ''' open in it, as View › Quake event lists opens it.
+    ''' </summary>
+    Private Function MainWindowWithList(ByRef List As FDisplayPro) As FQDMain
+        Dim main As New FQDMain
+        main.Show()
+        main.tmrLoad.Enabled = False
+        List = New FDisplayPro With {.MdiParent = main}
+        List.ViewingMode = "Q"
+        List.SpanNumber = 7
+        List.Show()
+        For Each chk As CheckBox In Panel(Of FProviders)(List).gboxProviders.Controls
+            chk.Checked = chk.Name = "chkUSGS" OrElse chk.Name = "chkEMSC"
+        Next
+        List.RefreshTheData(False)
+        Return main
+    End Function
+
+    <Fact>
+    Public Sub PrintingTheListReachesThePrinterChoiceWithTheListsAutoRefreshSuspended()
+        Dim frm As FDisplayPro = Nothing
+        Dim main As FQDMain = MainWindowWithList(frm)
+        Dim view As FDisplayDataView = Panel(Of FDisplayDataView)(frm)
+        view.AutoRefreshMode = True
+        Dim during As String = ""
+        Dim shown As List(Of String) = RunAnswering(Sub() main.mnuPrintFull.PerformClick(),
+                                                    Sub(dlg)
+                                                        during = view.tslblAutoRefCap.Text
+                                                        dlg.Close()
+                                                    End Sub)
+        Assert.Equal({"Print"}, shown.Select(Function(n) If(n = "DialogForm", "Print", n)))
+        Assert.Equal("Suspended", during)
+        Assert.Equal("Auto-Refresh ON", view.tslblAutoRefCap.Text)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub FlyingToAGroupWritesTheKmlOfTheSelectedRows()
+        Dim frm As FDisplayPro = Nothing
+        Dim main As FQDMain = MainWindowWithList(frm)
+        Dim grid As DataGridView = ListTests.Grid(frm)
+        Panel(Of FDisplayDataView)(frm).MultiSelectMode = True
+        grid.ClearSelection()
+        grid.Rows(0).Selected = True
+        grid.Rows(3).Selected = True
+        RunAnswering(Sub() GetType(FQDMain).GetMethod("FlyToQuakeGroup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {Nothing, EventArgs.Empty, False}),
+                     Sub(dlg) dlg.Close())
+        Dim kml As String = File.ReadAllText(Directory.GetFiles(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "qvskmz"), "eqgrp*.kml").Single)
+        Assert.Contains("Location: NEAR COAST OF CENTRAL CHILE<", kml)
+        Assert.Contains("Location: CENTRAL ITALY<", kml)
+        Assert.DoesNotContain("GREECE", kml)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AnEventEditedInTheEditPanelIsSavedToItsTable()
+        Dim frm As FDisplayPro = OpenList(30, "chkEMSC")
+        Dim row As Integer = IDs(frm).ToList.IndexOf("em3")
+        GetType(FDisplayDataView).GetMethod("EventDoubleClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel(Of FDisplayDataView)(frm), {Nothing, New DataGridViewCellEventArgs(0, row)})
+        Dim edit As FEqAddEdit = Panel(Of FEqAddEdit)(frm)
+        edit.txtLocation.Text = "CRETE, GREECE (EDITED)"
+        edit.nudMag.Value = 3.6D
+        ' Save as a click gives it (a click on the auto-hidden panel's button would do nothing here)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(edit.cmdSave, {EventArgs.Empty})
+        Dim saved As DataRow = Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em3'").Single
+        Assert.Equal("CRETE, GREECE (EDITED)", saved("Location"))
+        Assert.Equal(3.6D, CDec(saved("Magnitude")))
+        frm.Close()
+    End Sub
 
 End Class
