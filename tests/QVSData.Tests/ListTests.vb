@@ -352,6 +352,7 @@ Public Class ListTests
         Dim row As Integer = IDs(frm).ToList.IndexOf("em3")
         GetType(FDisplayDataView).GetMethod("EventDoubleClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel(Of FDisplayDataView)(frm), {Nothing, New DataGridViewCellEventArgs(0, row)})
         Dim edit As FEqAddEdit = Panel(Of FEqAddEdit)(frm)
+        Assert.True(edit.cmdSave.Enabled)
         edit.txtLocation.Text = "CRETE, GREECE (EDITED)"
         edit.nudMag.Value = 3.6D
         ' Save as a click gives it (a click on the auto-hidden panel's button would do nothing here)
