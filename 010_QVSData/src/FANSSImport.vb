@@ -762,8 +762,8 @@ Public Class FANSSImport
             End If
             oOutputFile = New IO.StreamReader(ANSSCsvFile)
             ' Lines up to and including the first one starting with "Date" (the new catalogue's
-            ' "time") count as header. The
-            ' first later line that does not start with "-----" is the first data line and ends
+            ' "time") count as header. The first later line that does not start with "-----" is
+            ' the first data line and ends
             ' this loop. If the file ends first, ReadLine returns Nothing and the StartsWith call
             ' throws. That is reported through the outer Catch.
             Do

@@ -86,9 +86,7 @@ Partial Public Class FQDMain
                             ' Refresh stays off while rows are read so the grid is not repopulated
                             ' mid-copy. The Finally below always turns it back on.
                             TurnDataRefreshOFF(activeForm3D)
-                            ' The grid is fetched again after refresh is off. If contNotFound was
-                            ' set, this is the first lookup, and a missing grid makes the whole
-                            ' print a silent no-op.
+                            ' The grid is fetched again after refresh is off.
                             dgvMain = CType(activeForm3D.Controls("EA8BD8266812D198"), DataGridView)
                             If dgvMain Is Nothing = False Then
                                 ' The warning only appears above 500 rows, and its default button
