@@ -419,7 +419,7 @@ Partial Public Class FQDMain
                             'Hack to deal with the new docking form
                             'Gets the current form
                             dpnls = CType(currentDoc.Controls("dockPanel"), DockPanel)
-                            Dim dcc As IDockContent = dpnls.ActiveContent
+                            Dim dcc As IDockContent = If(dpnls.ActiveContent, dpnls.ActiveDocument)
                             frm = CType(dcc, Form)
                             If Not frm.Name = "FDisplayDataView" Then
                                 MessageBox.Show("Can't determine the active form. Please click the listing once and try again.", MGeneral.AppTitle, MessageBoxButtons.OK)

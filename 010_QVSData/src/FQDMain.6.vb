@@ -366,7 +366,7 @@ Partial Public Class FQDMain
                     Try
                         Try
                             Dim active3dPanel As DockPanel = CType(ActiveChildForm.Controls("dockPanel"), DockPanel)
-                            activeForm3D = CType(active3dPanel.ActiveContent, Form)
+                            activeForm3D = CType(If(active3dPanel.ActiveContent, active3dPanel.ActiveDocument), Form)
                             If activeForm3D.Name <> "FDisplayDataView" Then
                                 MessageBox.Show("Can't determine the active form. Please click the listing once and try again.", AppTitle, MessageBoxButtons.OK)
                                 Return

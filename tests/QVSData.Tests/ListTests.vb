@@ -158,15 +158,17 @@ Public Class ListTests
     End Sub
 
     <Fact>
-    Public Sub TheListsCsvLinesHoldItsRows()
-        Dim frm As FDisplayPro = OpenList(7, "chkEMSC", "chkANSS")
-        Dim lines As String() = Grid(frm).Rows.Cast(Of DataGridViewRow).Select(Function(r) MGeneral.CreateSingleDisplayLine(r)).ToArray
-        Assert.Equal(3, lines.Length)
-        Assert.StartsWith("em1,emsc,emsc,0,", lines(0))
-        Assert.Contains(",GREECE,", lines(0))
-        Assert.StartsWith("an1,nc,anss,0,", lines(1))
-        Assert.StartsWith("em2,emsc,emsc,0,", lines(2))
-        frm.Close()
+    Public Sub TheListsShortCsvOnTheClipboardHoldsItsRows()
+        Dim frm As FDisplayPro = Nothing
+        Dim main As FQDMain = MainWindowWithList(frm)
+        Clipboard.Clear()
+        RunAnswering(Sub() GetType(FQDMain).GetMethod("CSVListingsOutput", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.mnuShortToClipboard, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)}),
+                     Sub(dlg) dlg.Close())
+        Dim lines As String() = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Dim listed As String() = IDs(frm)
+        main.Dispose()
+        Assert.Equal(listed.Length + 1, lines.Length)
+        Assert.Equal(listed, lines.Skip(1).Select(Function(l) l.Split(","c)(0)).ToArray)
     End Sub
 
     <Fact>

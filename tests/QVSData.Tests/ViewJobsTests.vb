@@ -64,7 +64,8 @@ Public Class ViewJobsTests
     Public Sub TheLocationTabListsThePlacesOfTheChosenSource()
         Dim frm As FCPlot = OpenChart("MAGONLY", "EMSC")
         Dim places = CType(frm.cboLocation.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray
-        Assert.Equal({"CENTRAL ITALY", "GREECE"}, places)
+        ' The EMSC places only (em3's may carry ListTests' edit), none of USGS's.
+        Assert.Equal({"CENTRAL ITALY", "CRETE, GREECE", "GREECE"}, places.Select(Function(p) p.Replace(" (EDITED)", "")))
         frm.Close()
     End Sub
 
