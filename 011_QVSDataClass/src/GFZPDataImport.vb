@@ -2,9 +2,8 @@ Imports QVSConfiguration
 Imports QVSConfiguration.EnumSets
 
 ''' <summary>
-''' Imports the GFZ Potsdam (GEOFON) HTML event list into an EQJob. The rows follow the job's
-''' first seek string; each row starts with its terminator string and holds the cells origin
-''' time (linked to the event id), magnitude, latitude, longitude, depth, status and region.
+''' Imports the GFZ Potsdam (GEOFON) HTML event list into an EQJob through CHTMLTableFinder's
+''' GFZP rows (id, datetime, mag, lat, lon, depth, status and place).
 ''' </summary>
 Public Class GFZPDataImport
 
@@ -35,43 +34,41 @@ Public Class GFZPDataImport
         Dim bSuccess As Boolean = True
         Dim FirstDateDone As Boolean = False
         Dim ePlaceStyle As MireZa.FEGLPlaceStyles = CType(qvsConfig().GetParameterForID(PValues.genLocStyleGFZ, CType(0, MireZa.FEGLPlaceStyles)), MireZa.FEGLPlaceStyles)
-        Dim strText As String
-        Dim strRowStart As String = "<tr"
-        Dim iStart As Integer
+        Dim tableFinder As New CHTMLTableFinder
 
         If NQuakes.StoreFileName.Trim() > "" AndAlso My.Computer.FileSystem.FileExists(NQuakes.StoreFileName) Then
             Try
                 WriteDiagnostic("GFZ Potsdam HTML data import has started.", "GFZPImportFile")
-                strText = My.Computer.FileSystem.ReadAllText(NQuakes.StoreFileName)
-                ' Rows are read only after the list's opening marker when the job names one.
-                If NQuakes.GetSeekString(0) IsNot Nothing AndAlso NQuakes.GetSeekString(0).Trim() > "" Then
-                    iStart = strText.IndexOf(NQuakes.GetSeekString(0), StringComparison.OrdinalIgnoreCase)
-                    If iStart >= 0 Then strText = strText.Substring(iStart + NQuakes.GetSeekString(0).Length)
-                End If
-                If NQuakes.TerminatorString.Trim() > "" Then strRowStart = NQuakes.TerminatorString.Trim()
+                ' The list starts at the job's first seek string and its rows at its terminator
+                ' string; the table's end closes the last row.
+                tableFinder.ProviderCode = "GFZP"
+                tableFinder.FileToParse = NQuakes.StoreFileName
+                tableFinder.FirstElementOfTable = NQuakes.GetSeekString(0)
+                tableFinder(1) = NQuakes.TerminatorString
+                tableFinder.TableHasHeaderRows = True
+                tableFinder.TerminatorPhrase = "</table>"
 
-                For Each strRow As String In strText.Split(New String() {strRowStart}, StringSplitOptions.RemoveEmptyEntries)
-                    Dim mID As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(strRow, "id=([A-Za-z0-9]+)")
-                    Dim cells As New List(Of String)
-                    For Each mCell As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(strRow, "<td[^>]*>(.*?)</td>", Text.RegularExpressions.RegexOptions.Singleline Or Text.RegularExpressions.RegexOptions.IgnoreCase)
-                        cells.Add(Net.WebUtility.HtmlDecode(Text.RegularExpressions.Regex.Replace(mCell.Groups(1).Value, "<[^>]+>", "")).Replace(ChrW(160), " "c).Trim())
+                For Each strRow As String In tableFinder.GetTableRows()
+                    Dim cells As New Dictionary(Of String, String)
+                    For Each strCell As String In strRow.Split("|"c)
+                        If strCell.IndexOf("="c) > 0 Then cells(strCell.Substring(0, strCell.IndexOf("="c))) = strCell.Substring(strCell.IndexOf("="c) + 1).Trim()
                     Next
-                    If Not mID.Success OrElse cells.Count < 7 Then Continue For
+                    If Not cells.ContainsKey("id") OrElse Not cells.ContainsKey("datetime") Then Continue For
 
-                    Dim decLat As Decimal = GFZCoordinate(cells(2), "S")
-                    Dim decLong As Decimal = GFZCoordinate(cells(3), "W")
-                    Dim decMagnitude As Decimal = CDec(Val(cells(1).TrimStart("M"c, "m"c, " "c)))
-                    Dim listItems As List(Of Object) = FEGL().ApplyStyleReturnAll(decLat, decLong, cells(6), ePlaceStyle, False, strSourceCode)
-                    Dim strID As String = NQuakes.Quakes.Add(mID.Groups(1).Value, strSourceCode)
+                    Dim decLat As Decimal = CDec(Val(cells("lat")))
+                    Dim decLong As Decimal = CDec(Val(cells("lon")))
+                    Dim decMagnitude As Decimal = CDec(Val(cells("mag")))
+                    Dim listItems As List(Of Object) = FEGL().ApplyStyleReturnAll(decLat, decLong, cells("place"), ePlaceStyle, False, strSourceCode)
+                    Dim strID As String = NQuakes.Quakes.Add(cells("id"), strSourceCode)
                     NQuakes.Quakes.Item(strID).IsNew = True
 
                     Dim Params As OriginalData = NQuakes.Quakes.Item(strID).Original
                     Params.Version = Hex(1)
                     Params.FeltFlag = False
-                    Params.Status = If(cells(5) > "", cells(5).Substring(0, 1).ToUpper(), "U")
-                    Params.DateTimeIn = CDate(cells(0)).ToString("yyyy-MM-ddTHH:mm:ss") & ".000Z"
+                    Params.Status = If(cells.ContainsKey("status") AndAlso cells("status") > "", cells("status").Substring(0, 1).ToUpper(), "U")
+                    Params.DateTimeIn = CDate(cells("datetime")).ToString("yyyy-MM-ddTHH:mm:ss") & ".000Z"
                     If Not FirstDateDone Then
-                        NQuakes.LatestFileDate = CheckDateOfFirstEvent(mID.Groups(1).Value, strSourceCode, Params.EventDateAsString)
+                        NQuakes.LatestFileDate = CheckDateOfFirstEvent(cells("id"), strSourceCode, Params.EventDateAsString)
                         NQuakes.EarliestFileDate = Params.EventDateAsString
                         FirstDateDone = True
                     Else
@@ -79,7 +76,7 @@ Public Class GFZPDataImport
                     End If
                     Params.Latitude = decLat
                     Params.Longitude = decLong
-                    Params.Depth = CDec(Val(cells(4)))
+                    Params.Depth = CDec(Val(cells("depth")))
                     Params.Magnitude = decMagnitude
                     Params.MagType = "M"
                     Params.EnergyKJ = cCommon().MagnitudeToEnergyKJ(decMagnitude)
@@ -104,15 +101,5 @@ Public Class GFZPDataImport
         WriteDiagnostic("GFZ Potsdam import has ended. " & CStr(NQuakes.Quakes.Count) & " records processed.", "GFZPImportFile")
         NQuakes.FileParseSuccess = bSuccess
     End Sub
-
-    ''' <summary>
-    ''' Reads "12.34 S" or "-12.34" as a signed decimal; the given hemisphere letter
-    ''' makes it negative.
-    ''' </summary>
-    Private Function GFZCoordinate(ByVal CellText As String, ByVal NegativeHemisphere As String) As Decimal
-        Dim decValue As Decimal = CDec(Val(CellText))
-        If CellText.TrimEnd().ToUpper().EndsWith(NegativeHemisphere) Then decValue = -Math.Abs(decValue)
-        Return decValue
-    End Function
 
 End Class

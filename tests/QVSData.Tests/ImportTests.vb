@@ -305,8 +305,8 @@ Partial Public Class ImportTests
     Public Sub PotsdamListIsRead()
         Dim j As EQJob = Job("potsdam.html", "<html><body><div id=""eqlist""><table>" & vbLf &
             "<tr ><th>Origin time</th><th>Mag</th><th>Lat</th><th>Lon</th><th>Depth</th><th>Status</th><th>Region</th></tr>" & vbLf &
-            "<tr ><td><a href=""event.php?id=gfz2024abcd"">2024-01-05&nbsp;03:34:00</a></td><td>5.2</td><td>12.34&deg;S</td><td>166.25&deg;E</td><td>35</td><td>A</td><td>Vanuatu Islands</td></tr>" & vbLf &
-            "<tr ><td><a href=""event.php?id=gfz2024abce"">2024-01-05&nbsp;02:10:30</a></td><td>M 4.6</td><td>36.5&deg;N</td><td>70.75&deg;W</td><td>10</td><td>M</td><td>North Atlantic Ocean</td></tr>" & vbLf &
+            "<tr ><td align='left'><a href='event.php?id=gfz2024abcd'>2024-01-05 03:34:00</a></td><td class='mag'>5.2</td><td align='right'>12.34&deg;S</td><td align='right'>166.25&deg;E</td><td class='depth'>35</td><td align='center'><font style='color: green;'>A</font></td><td align='left'>Vanuatu Islands</td></tr>" & vbLf &
+            "<tr ><td align='left'><a href='event.php?id=gfz2024abce'>2024-01-05 02:10:30</a></td><td class='mag'>4.6</td><td align='right'>36.5&deg;N</td><td align='right'>70.75&deg;W</td><td class='depth'>10</td><td align='center'><font style='color: red;'>M</font></td><td align='left'>North Atlantic Ocean</td></tr>" & vbLf &
             "</table></div></body></html>", "<div id=""eqlist"">", "", "", "", "", "", "", "", "", "")
         j.TerminatorString = "<tr >"
         Dim import As New GFZPDataImport
