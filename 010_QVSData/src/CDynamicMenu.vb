@@ -144,13 +144,10 @@ Public Class CDynamicMenu
         End Set
     End Property
 
-    Public Property WasEdited() As Boolean
+    Public ReadOnly Property WasEdited() As Boolean
         Get
             Return m_bWasEdited
         End Get
-        Set(ByVal value As Boolean)
-            m_bWasEdited = value
-        End Set
     End Property
 
     Public Property WasDeleted() As Boolean
@@ -175,10 +172,7 @@ Public Class CDynamicMenu
     ''' Raised while a record is filled from the database, so the values set then do not count as
     ''' edits.
     ''' </summary>
-    Public Property Loading() As Boolean
-        Get
-            Return m_bLoading
-        End Get
+    Public WriteOnly Property Loading() As Boolean
         Set(ByVal value As Boolean)
             m_bLoading = value
         End Set

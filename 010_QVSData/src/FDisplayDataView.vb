@@ -27,11 +27,6 @@ Partial Public Class FDisplayDataView
     Friend Event PassLatLonData(ByVal ShapeData As CfgLists.T4N)
     Friend Event RequestLatLonData(ByRef ShapeData As CfgLists.T4N)
 
-    ''' <summary>
-    ''' The layout of DateTimeAsString in the provider tables, e.g. 2011-03-11T05:46:23.120Z.
-    ''' </summary>
-    Private Const DATE_FORMAT As String = "yyyy-MM-dd'T'HH:mm:ss.fff'Z'"
-
     Private m_dtEvents As New DataTable
     Private m_strDataStart As String = ""
     Private m_strDataFinish As String = ""
@@ -151,8 +146,8 @@ Partial Public Class FDisplayDataView
             prms.Add("@DateStart", m_strDataStart)
             prms.Add("@DateFinish", m_strDataFinish)
         Else
-            prms.Add("@DateStart", Date.UtcNow.Date.AddDays(-m_shtSpanNumber).ToString(DATE_FORMAT, inv))
-            prms.Add("@DateFinish", Date.UtcNow.Date.AddDays(1).AddMilliseconds(-1).ToString(DATE_FORMAT, inv))
+            prms.Add("@DateStart", Date.UtcNow.Date.AddDays(-m_shtSpanNumber).ToString(MGeneral.ZuluDate, inv))
+            prms.Add("@DateFinish", Date.UtcNow.Date.AddDays(1).AddMilliseconds(-1).ToString(MGeneral.ZuluDate, inv))
         End If
 
         ' Magnitudes: a blank minimum or a blank or zero maximum sets no bound.
