@@ -38,7 +38,12 @@ Public Class ConfigTests
             If File.Exists(sdf) Then File.Delete(sdf)
             Dim connect As String = "Data Source=" & sdf & ";Encrypt Database=False;Max Database Size=4091;Persist Security Info=False;Max Buffer Size=1024;Password='';"
             Call New SqlCeEngine(connect).CreateDatabase()
-            Using cn As New SqlCeConnection(connect)
+            Run(sdf, Statements)
+        End Sub
+
+        ''' <summary>Runs the statements on the database File (the other test classes' fixtures too).</summary>
+        Public Shared Sub Run(File As String, ParamArray Statements() As String)
+            Using cn As New SqlCeConnection("Data Source=" & File & ";Password='';")
                 cn.Open()
                 For Each sql As String In Statements
                     Using cmd As New SqlCeCommand(sql, cn)
@@ -47,6 +52,17 @@ Public Class ConfigTests
                 Next
             End Using
         End Sub
+
+        ''' <summary>The rows Sql selects from QDCData.sdf.</summary>
+        Public Function Rows(Sql As String) As DataTable
+            Dim dt As New DataTable
+            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(Folder, "QDCData.sdf") & ";Password='';")
+                Using da As New SqlCeDataAdapter(Sql, cn)
+                    da.Fill(dt)
+                End Using
+            End Using
+            Return dt
+        End Function
     End Class
 
     Private ReadOnly db As Databases

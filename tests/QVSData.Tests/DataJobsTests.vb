@@ -40,27 +40,6 @@ Public Class DataJobsTests
             GetType(FQDMain).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Flags).SetValue(Nothing, New QVSConfiguration.QVSConfig)
             MGeneral.InitialiseCommonModule()
         End Sub
-
-        Public Sub Run(File As String, ParamArray Statements() As String)
-            Using cn As New SqlCeConnection("Data Source=" & File & ";Password='';")
-                cn.Open()
-                For Each sql As String In Statements
-                    Using cmd As New SqlCeCommand(sql, cn)
-                        cmd.ExecuteNonQuery()
-                    End Using
-                Next
-            End Using
-        End Sub
-
-        Public Function Rows(Sql As String) As DataTable
-            Dim dt As New DataTable
-            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(Folder, "QDCData.sdf") & ";Password='';")
-                Using da As New SqlCeDataAdapter(Sql, cn)
-                    da.Fill(dt)
-                End Using
-            End Using
-            Return dt
-        End Function
     End Class
 
     Private ReadOnly db As DataDatabases
@@ -69,8 +48,8 @@ Public Class DataJobsTests
         db = Fixture
     End Sub
 
-    ''' <summary>Serves pages by the last part of the asked URL, as this process's web proxy.</summary>
-    Private Class Pages
+    ''' <summary>Serves pages by the last part of the asked URL, as this process's web proxy (ImportTests' too).</summary>
+    Friend Class Pages
         Implements IDisposable
         Private ReadOnly listener As New TcpListener(IPAddress.Loopback, 0)
         Private ReadOnly files As Dictionary(Of String, String)
@@ -110,23 +89,10 @@ Public Class DataJobsTests
 
     ''' <summary>Runs Action while each message box the program shows is answered OK.</summary>
     Private Shared Sub Answered(Action As Action)
-        Dim finished As New Threading.ManualResetEventSlim(False)
-        Dim answerer As New Threading.Thread(
-            Sub()
-                Do Until finished.IsSet
-                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToArray()
-                        Dim ok As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK")
-                        box.BeginInvoke(If(ok Is Nothing, New MethodInvoker(AddressOf box.Close), New MethodInvoker(AddressOf ok.PerformClick)))
-                    Next
-                    Threading.Thread.Sleep(200)
-                Loop
-            End Sub) With {.IsBackground = True}
-        answerer.Start()
-        Try
-            Action()
-        Finally
-            finished.Set()
-        End Try
+        ToolJobsTests.Answering("OK", Function()
+                                          Action()
+                                          Return Nothing
+                                      End Function)
     End Sub
 
     <Fact>

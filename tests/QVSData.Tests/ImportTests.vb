@@ -16,11 +16,11 @@ Partial Public Class ImportTests
     Implements IClassFixture(Of ImportTests.ImportDatabases)
 
     Public Class ImportDatabases
-        Public ReadOnly Folder As String
+        Inherits ConfigTests.Databases
         Public ReadOnly Feeds As String = Path.Combine(Path.GetTempPath(), "qvs-import-feeds")
 
         Public Sub New()
-            Folder = New ConfigTests.Databases().Folder
+            MyBase.New()
             Directory.CreateDirectory(Feeds)
             Dim tables As New List(Of String) From {
                 "CREATE TABLE tbl_DiscardPairs(DateTimeAsString nvarchar(24) NOT NULL,PrimeEvent nvarchar(50) NOT NULL,MatchedEvent nvarchar(50) NOT NULL,AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_tbl_DiscardPairs PRIMARY KEY(DateTimeAsString,AutoID))",
@@ -46,25 +46,8 @@ Partial Public Class ImportTests
         End Function
 
         Public Sub Exec(FileName As String, ParamArray Statements() As String)
-            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(Folder, FileName) & ";Password='';")
-                cn.Open()
-                For Each sql As String In Statements
-                    Using cmd As New SqlCeCommand(sql, cn)
-                        cmd.ExecuteNonQuery()
-                    End Using
-                Next
-            End Using
+            Run(Path.Combine(Folder, FileName), Statements)
         End Sub
-
-        Public Function Rows(Sql As String) As DataTable
-            Dim dt As New DataTable
-            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(Folder, "QDCData.sdf") & ";Password='';")
-                Using da As New SqlCeDataAdapter(Sql, cn)
-                    da.Fill(dt)
-                End Using
-            End Using
-            Return dt
-        End Function
 
         ''' <summary>Writes a feed file and gives its file:// URL.</summary>
         Public Function Feed(Name As String, Text As String) As String
@@ -89,49 +72,6 @@ Partial Public Class ImportTests
     Private Shared Function UsgsFeed(ParamArray Features() As String) As String
         Return "{""type"":""FeatureCollection"",""features"":[" & String.Join(",", Features) & "]}"
     End Function
-
-    ''' <summary>
-    ''' JMA's list page links each quake to a detail page on www.jma.go.jp, a name the code fixes.
-    ''' The pages are served here from loopback, as the web proxy of this process.
-    ''' </summary>
-    Private Class JmaPages
-        Implements IDisposable
-        Private ReadOnly listener As New TcpListener(IPAddress.Loopback, 0)
-        Private ReadOnly pages As Dictionary(Of String, String)
-        Private ReadOnly oldProxy As IWebProxy = WebRequest.DefaultWebProxy
-
-        Public Sub New(Pages As Dictionary(Of String, String))
-            Me.pages = Pages
-            listener.Start()
-            WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(listener.LocalEndpoint, IPEndPoint).Port.ToString())
-            Dim t As New Threading.Thread(AddressOf Serve) With {.IsBackground = True}
-            t.Start()
-        End Sub
-
-        Private Sub Serve()
-            Try
-                Do
-                    Using client As TcpClient = listener.AcceptTcpClient(), s As NetworkStream = client.GetStream()
-                        Dim reader As New StreamReader(s)
-                        Dim request As String = reader.ReadLine()
-                        Do While reader.ReadLine() <> ""
-                        Loop
-                        Dim name As String = request.Split(" "c)(1).Split("/"c).Last()
-                        Dim body As Byte() = Text.Encoding.UTF8.GetBytes(If(pages.ContainsKey(name), pages(name), ""))
-                        Dim head As Byte() = Text.Encoding.ASCII.GetBytes(If(pages.ContainsKey(name), "HTTP/1.0 200 OK", "HTTP/1.0 404 Not Found") & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
-                        s.Write(head, 0, head.Length)
-                        s.Write(body, 0, body.Length)
-                    End Using
-                Loop
-            Catch ex As Exception
-            End Try
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            WebRequest.DefaultWebProxy = oldProxy
-            listener.Stop()
-        End Sub
-    End Class
 
     ''' <summary>The JMA list page rows and one detail page in the layout the importer reads.</summary>
     Private Shared Function JmaList(ParamArray Pages() As String) As String
@@ -175,7 +115,7 @@ Partial Public Class ImportTests
                 "UPDATE DataJobs SET BaseURL = '" & jma & "', Suspended = 0 WHERE DataClass = 'JMA'")
 
         Dim jst As String = t0.AddHours(9).ToString("HH:mm \J\S\T dd MMM yyyy", Globalization.CultureInfo.InvariantCulture)
-        Using New JmaPages(New Dictionary(Of String, String) From {{"20240105123400-01.html", JmaDetail(jst, "35.5N", "139.5E", "10 km", "4.5", "Tokyo Bay")}})
+        Using New DataJobsTests.Pages(New Dictionary(Of String, String) From {{"20240105123400-01.html", JmaDetail(jst, "35.5N", "139.5E", "10 km", "4.5", "Tokyo Bay")}})
             Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
             controller.InitialiseComponent()
             controller.StartDownloads(0)
@@ -215,7 +155,7 @@ Partial Public Class ImportTests
                 String.Format(StoredRow, "tbl_JMADataQVS", jmaID, "jma", "jma", t0.ToString("yyyy-MM-ddTHH:mm:ss.000Z"), "35.56", "139.5", 4.5, 10))
         Dim jst As String = t0.AddHours(9).ToString("HH:mm \J\S\T dd MMM yyyy", Globalization.CultureInfo.InvariantCulture)
         Try
-            Using New JmaPages(New Dictionary(Of String, String) From {{"20240106000000-02.html", JmaDetail(jst, "35.5N", "139.5E", "10 km", "4.5", "Tokyo Bay")}})
+            Using New DataJobsTests.Pages(New Dictionary(Of String, String) From {{"20240106000000-02.html", JmaDetail(jst, "35.5N", "139.5E", "10 km", "4.5", "Tokyo Bay")}})
                 Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
                 controller.InitialiseComponent()
                 controller.StartDownloads(0)

@@ -64,17 +64,6 @@ Public Class ListTests
             Return "INSERT INTO " & Table & " (QuakeID,NetworkSource,FileSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,Depth,Location) VALUES ('" &
                    ID & "','" & Net & "','" & Src & "','" & dt & "'," & Lat.ToString(inv) & "," & Lon.ToString(inv) & "," & Mag.ToString(inv) & ",'mb',10,'" & Location & "')"
         End Function
-
-        Private Shared Sub Run(File As String, ParamArray Statements() As String)
-            Using cn As New SqlCeConnection("Data Source=" & File & ";Encrypt Database=False;Max Database Size=4091;Persist Security Info=False;Max Buffer Size=1024;Password='';")
-                cn.Open()
-                For Each sql As String In Statements
-                    Using cmd As New SqlCeCommand(sql, cn)
-                        cmd.ExecuteNonQuery()
-                    End Using
-                Next
-            End Using
-        End Sub
     End Class
 
     Private ReadOnly db As DataDatabases

@@ -27,29 +27,11 @@ Public Class TablesTests
         Return Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, Args)
     End Function
 
-    ''' <summary>Runs Act while a timer presses the Reply button of each message box it shows.</summary>
-    Private Shared Function Answering(Reply As String, Act As Func(Of Object)) As Object
-        Dim answer As New Timer With {.Interval = 100}
-        AddHandler answer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.GetType().Name = "MessageBoxForm").ToList()
-                    Dim press As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply)
-                    If press Is Nothing Then box.Close() Else press.PerformClick()
-                Next
-            End Sub
-        answer.Start()
-        Try
-            Return Act()
-        Finally
-            answer.Dispose()
-        End Try
-    End Function
-
     <Fact>
     Public Sub DuplicatePairsFoundByDeDuplicateAreReadByTheResolver()
         ' A new QDCData.sdf, made by FCompactCreate without the Centennial fill.
         Using f As New FCompactCreate
-            Assert.True(CBool(Answering("No", Function() Run(f, "CreateCompactDatabase"))))
+            Assert.True(CBool(ToolJobsTests.Answering("No", Function() Run(f, "CreateCompactDatabase"))))
         End Using
         MGeneral.InitialiseCommonModule()
         Dim day As String = Format(Today.AddDays(-1), "yyyy-MM-dd'T'10:00:00.000'Z'")

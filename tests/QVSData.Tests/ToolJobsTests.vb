@@ -39,8 +39,8 @@ Public Class ToolJobsTests
         Return Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, Args.Select(Function(a) a.GetType()).ToArray(), Nothing).Invoke(Target, Args)
     End Function
 
-    ''' <summary>Runs Act while a timer presses the Reply button of each message box shown (or closes it).</summary>
-    Private Shared Function Answering(Reply As String, Act As Func(Of Object), Optional Other As Action = Nothing) As Object
+    ''' <summary>Runs Act while a timer presses the Reply button of each message box shown (or closes it); TablesTests and DataJobsTests use it too.</summary>
+    Friend Shared Function Answering(Reply As String, Act As Func(Of Object), Optional Other As Action = Nothing) As Object
         Dim answer As New Timer With {.Interval = 100}
         AddHandler answer.Tick,
             Sub()
