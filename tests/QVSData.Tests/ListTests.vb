@@ -180,15 +180,7 @@ Public Class ListTests
         frm.TabControl1.SelectedTab = frm.tabFile
         frm.lblCSVFile.Text = file
         frm.lstFileLines.Items.AddRange(Lines)
-        Using closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each dlg As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
-                                            dlg.Close()
-                                        Next
-                                    End Sub
-            closer.Start()
-            frm.cmdProcessFile.PerformClick()
-        End Using
+        RunAnswering(Sub() frm.cmdProcessFile.PerformClick(), Sub(dlg) dlg.Close())
         frm.Close()
     End Sub
 
@@ -265,9 +257,9 @@ Public Class ListTests
 
     ''' <summary>
     ''' Runs a job of the main window, handing each modal window it shows to Answer (which must close
-    ''' it), and returns the names of their types.
+    ''' it), and returns the names of their types. TablesTests uses it too.
     ''' </summary>
-    Private Shared Function RunAnswering(Job As Action, Answer As Action(Of Form)) As List(Of String)
+    Friend Shared Function RunAnswering(Job As Action, Answer As Action(Of Form)) As List(Of String)
         Dim shown As New List(Of String)
         Using answerer As New Timer With {.Interval = 200}
             AddHandler answerer.Tick, Sub()

@@ -135,18 +135,15 @@ Public Class TablesTests
         ' too): the config patches bring it up to date.
         Dim older As New ConfigTests.Databases()
         ' Answers the prompt for the plot's details and closes any other box.
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                    Dim details As TextBox = box.Controls.OfType(Of TextBox)().FirstOrDefault()
-                    If details Is Nothing Then
-                        box.Close()
-                    Else
-                        details.Text = "Canyon"
-                        box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
-                    End If
-                Next
+        Dim answer As Action(Of Form) =
+            Sub(box)
+                Dim details As TextBox = box.Controls.OfType(Of TextBox)().FirstOrDefault()
+                If details Is Nothing Then
+                    box.Close()
+                Else
+                    details.Text = "Canyon"
+                    box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                End If
             End Sub
         Try
             Dim report As List(Of CfgLists.TI) = New PatchClass().RunConfigPatches()
@@ -154,26 +151,27 @@ Public Class TablesTests
             ' MGeneral's configuration object keeps its connection open: made afresh on these databases.
             GetType(MGeneral).GetField("classConfig", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New QVSConfig)
 
-            answer.Start()
-            Using viewer As New FWebicorderViewer
-                viewer.Show()
-                viewer.txtStation.Text = "B206"
-                viewer.txtNetwork.Text = "PB"
-                viewer.txtChannel.Text = "EHZ"
-                viewer.picTrace.Tag = "B206.PB..EHZ.2024.065_h800_w600"
-                viewer.cmdMainFolder.Tag = "/plots"
-                viewer.nudThumSize.Value = 25
-                viewer.tabctrlFavs.SelectedIndex = 3
-                CType(GetType(FWebicorderViewer).GetProperty("tsbtnAddToFavs", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(viewer), ToolStripButton).PerformClick()
-            End Using
-            Using viewer As New FWebicorderViewer
-                viewer.Show()
-                Assert.Equal({"B206.PB..EHZ { Canyon }"}, viewer.lstFavsSpecial.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
-            End Using
-            Dim kept As SpecialPlotsClass = MGeneral.Config.GetSpecialPlotList().Single()
-            Assert.Equal({"/plots", "25"}, {kept.MainFolder, kept.ThumbScaledValue.ToString})
+            ListTests.RunAnswering(
+                Sub()
+                    Using viewer As New FWebicorderViewer
+                        viewer.Show()
+                        viewer.txtStation.Text = "B206"
+                        viewer.txtNetwork.Text = "PB"
+                        viewer.txtChannel.Text = "EHZ"
+                        viewer.picTrace.Tag = "B206.PB..EHZ.2024.065_h800_w600"
+                        viewer.cmdMainFolder.Tag = "/plots"
+                        viewer.nudThumSize.Value = 25
+                        viewer.tabctrlFavs.SelectedIndex = 3
+                        CType(GetType(FWebicorderViewer).GetProperty("tsbtnAddToFavs", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(viewer), ToolStripButton).PerformClick()
+                    End Using
+                    Using viewer As New FWebicorderViewer
+                        viewer.Show()
+                        Assert.Equal({"B206.PB..EHZ { Canyon }"}, viewer.lstFavsSpecial.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
+                    End Using
+                    Dim kept As SpecialPlotsClass = MGeneral.Config.GetSpecialPlotList().Single()
+                    Assert.Equal({"/plots", "25"}, {kept.MainFolder, kept.ThumbScaledValue.ToString})
+                End Sub, answer)
         Finally
-            answer.Dispose()
             ' The class's other tests find an older ConfigDB.sdf again.
             older = New ConfigTests.Databases()
         End Try
