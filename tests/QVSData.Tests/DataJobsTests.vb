@@ -17,7 +17,6 @@ Public Class DataJobsTests
     Implements IClassFixture(Of DataJobsTests.DataDatabases)
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
-    Private Const Row As String = "INSERT INTO {0} (QuakeID,NetworkSource,FileSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,Depth,Location) VALUES ('{1}','{2}','{3}','{4}',{5},{6},{7},'mb',10,'Somewhere')"
 
     Public Class DataDatabases
         Inherits ConfigTests.Databases
@@ -33,7 +32,7 @@ Public Class DataJobsTests
                 "CREATE TABLE tbl_DiscardPairs(DateTimeAsString nvarchar(24) NOT NULL,PrimeEvent nvarchar(50) NOT NULL,MatchedEvent nvarchar(50) NOT NULL,AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_tbl_DiscardPairs PRIMARY KEY(DateTimeAsString,AutoID))",
                 "CREATE TABLE tbl_WaitReview(AutoID int IDENTITY(1,1) NOT NULL,ImportDate datetime NULL,Provider nvarchar(20) NOT NULL CONSTRAINT DF_tbl_WaitReview_provider  DEFAULT (''),ValuesString nvarchar(500) NOT NULL CONSTRAINT DF_tbl_WaitReview_valuesstring  DEFAULT (''),FailureReason nvarchar(100) NOT NULL CONSTRAINT DF_tbl_WaitReview_failurereason  DEFAULT (''), CONSTRAINT PK_tbl_WaitReview PRIMARY KEY (AutoID))",
                 "CREATE TABLE tbl_AIDProblemPairs(Provider nvarchar(20) NOT NULL,AID1 int NOT NULL,AID2 int NOT NULL)",
-                String.Format(Row, "tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 38.1, 23.5, 4.1))
+                ListTests.DataDatabases.QuakeRow("tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 4.1D, 38.1D, 23.5D, "Somewhere"))
             Run(Path.Combine(Folder, "ConfigDB.sdf"),
                 "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('US30M4','',1,0,'usgs45M.json','" & Folder & "\QVS Data Folder\Import')")
             ' As in ListTests: MGeneral's configuration object is made afresh on these databases.
@@ -145,10 +144,10 @@ Public Class DataJobsTests
         Dim first As String = Date.Today.AddDays(-2).ToString("yyyy-MM-dd'T'10:00:00.000'Z'")
         Dim other As String = Date.Today.AddDays(-1).ToString("yyyy-MM-dd'T'10:00:00.000'Z'")
         db.Run(Path.Combine(db.Folder, "QDCData.sdf"),
-               String.Format(Row, "tbl_USGSDataQVS", "d1", "us", "usgs", first, 10, 20, 5.5),
-               String.Format(Row, "tbl_USGSDataQVS", "d1", "us", "usgs", first, 10, 20, 5.5),
-               String.Format(Row, "tbl_USGSDataQVS", "d2", "us", "usgs", other, 11, 21, 4.5),
-               String.Format(Row, "tbl_USGSDataQVS", "d2", "us", "usgs", other, 11, 21, 4.7))
+               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "d1", "us", "usgs", first, 5.5D, 10D, 20D, "Somewhere"),
+               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "d1", "us", "usgs", first, 5.5D, 10D, 20D, "Somewhere"),
+               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "d2", "us", "usgs", other, 4.5D, 11D, 21D, "Somewhere"),
+               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "d2", "us", "usgs", other, 4.7D, 11D, 21D, "Somewhere"))
         Using dedup As New FDeDuplicate
             dedup.Show()
             dedup.cboProviders.SelectedIndex = dedup.cboProviders.Items.Count - 1
@@ -163,7 +162,7 @@ Public Class DataJobsTests
     <Fact>
     Public Sub TheThirtyDayCheckReadsTheFeedOfJobUS30M4AndLogsAnUpgrade()
         db.Run(Path.Combine(db.Folder, "QDCData.sdf"), "DELETE FROM tbl_USGSDataQVS",
-               String.Format(Row, "tbl_USGSDataQVS", "5001", "us", "usgs", "2026-01-05T10:00:00.000Z", -20.25, -70.5, 5.6))
+               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "5001", "us", "usgs", "2026-01-05T10:00:00.000Z", 5.6D, -20.25D, -70.5D, "Somewhere"))
         Dim feed As String = Path.Combine(Path.GetTempPath(), "qvs-30day-test.json")
         Dim ms As Long = CLng((New DateTime(2026, 1, 5, 10, 0, 0, DateTimeKind.Utc) - New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds)
         Dim feature As String = "{{""type"":""Feature"",""properties"":{{""mag"":{0},""place"":""Off the coast"",""time"":" & ms & ",""updated"":" & ms & ",""felt"":null,""status"":""reviewed"",""tsunami"":0,""net"":""us"",""code"":""{1}"",""nst"":12,""magType"":""mww"",""type"":""earthquake""}},""geometry"":{{""type"":""Point"",""coordinates"":[{2},35]}},""id"":""us{1}""}}"
@@ -191,7 +190,7 @@ Public Class DataJobsTests
     Public Sub AQueuedQuakeMarkedAsARevisionReplacesTheStoredOneAndKeepsItsFormerValues()
         Dim qdc As String = Path.Combine(db.Folder, "QDCData.sdf")
         db.Run(qdc, "DELETE FROM tbl_JMADataQVS", "DELETE FROM tbl_WaitReview", "DELETE FROM tbl_QDFormerValues",
-               String.Format(Row, "tbl_JMADataQVS", "JQ1", "jma", "jma", "2026-01-05T03:00:00.000Z", 35.56, 139.5, 4.5))
+               ListTests.DataDatabases.QuakeRow("tbl_JMADataQVS", "JQ1", "jma", "jma", "2026-01-05T03:00:00.000Z", 4.5D, 35.56D, 139.5D, "Somewhere"))
         Dim aid As String = db.Rows("SELECT AutoID FROM tbl_JMADataQVS").Rows(0)(0).ToString()
         ' The two records as an import queues them: the stored one (with its AutoID last), then the new one.
         db.Run(qdc, "INSERT INTO tbl_WaitReview (ImportDate,Provider,ValuesString,FailureReason) VALUES (getdate(),'JMA','" &

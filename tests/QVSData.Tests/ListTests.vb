@@ -59,8 +59,12 @@ Public Class ListTests
         ''' An event DaysAgo days before today (UTC), at 10:00 less any fraction of a day.
         ''' </summary>
         Private Shared Function Quake(Table As String, ID As String, Net As String, Src As String, DaysAgo As Double, Mag As Decimal, Lat As Decimal, Lon As Decimal, Location As String) As String
+            Return QuakeRow(Table, ID, Net, Src, Date.UtcNow.Date.AddHours(10).AddDays(-DaysAgo).ToString("yyyy-MM-dd'T'HH:mm:ss.fff'Z'", CultureInfo.InvariantCulture), Mag, Lat, Lon, Location)
+        End Function
+
+        ''' <summary>The INSERT of one event at dt (DataJobsTests' rows too).</summary>
+        Friend Shared Function QuakeRow(Table As String, ID As String, Net As String, Src As String, dt As String, Mag As Decimal, Lat As Decimal, Lon As Decimal, Location As String) As String
             Dim inv As CultureInfo = CultureInfo.InvariantCulture
-            Dim dt As String = Date.UtcNow.Date.AddHours(10).AddDays(-DaysAgo).ToString("yyyy-MM-dd'T'HH:mm:ss.fff'Z'", inv)
             Return "INSERT INTO " & Table & " (QuakeID,NetworkSource,FileSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,Depth,Location) VALUES ('" &
                    ID & "','" & Net & "','" & Src & "','" & dt & "'," & Lat.ToString(inv) & "," & Lon.ToString(inv) & "," & Mag.ToString(inv) & ",'mb',10,'" & Location & "')"
         End Function

@@ -36,13 +36,10 @@ Public Class WebicorderTests
                         cmd.ExecuteNonQuery()
                     End Using
                 Next
-                For Each sql As String In {"CREATE TABLE PlotStore(PlotList int NOT NULL, PlotName nvarchar(50) NOT NULL, PlotDetails nvarchar(50) NOT NULL, CONSTRAINT PK_PlotStore PRIMARY KEY (PlotName))",
-                                           "INSERT INTO PlotStore (PlotList, PlotName, PlotDetails) VALUES (1,'B206.PB..EHZ','Yellowstone - Canyon')"}
-                    Using cmd As New SqlCeCommand(sql, cn)
-                        cmd.ExecuteNonQuery()
-                    End Using
-                Next
             End Using
+            ConfigTests.Databases.Run(Path.Combine(db.Folder, "ConfigDB.sdf"),
+                                      "CREATE TABLE PlotStore(PlotList int NOT NULL, PlotName nvarchar(50) NOT NULL, PlotDetails nvarchar(50) NOT NULL, CONSTRAINT PK_PlotStore PRIMARY KEY (PlotName))",
+                                      "INSERT INTO PlotStore (PlotList, PlotName, PlotDetails) VALUES (1,'B206.PB..EHZ','Yellowstone - Canyon')")
             ' MGeneral's configuration object keeps its connection open: made afresh on these databases.
             GetType(MGeneral).GetField("classConfig", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
         End Sub
