@@ -36,7 +36,7 @@ Public Class DataJobsTests
             Run(Path.Combine(Folder, "ConfigDB.sdf"),
                 "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('US30M4','',1,0,'usgs45M.json','" & Folder & "\QVS Data Folder\Import')")
             ' As in ListTests: MGeneral's configuration object is made afresh on these databases.
-            GetType(FQDMain).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Flags).SetValue(Nothing, New QVSConfiguration.QVSConfig)
+            ListTests.DataDatabases.NewConfig()
             MGeneral.InitialiseCommonModule()
         End Sub
     End Class

@@ -51,8 +51,13 @@ Public Class ListTests
             ' MGeneral's configuration object is made once a process and keeps its connection open;
             ' after an earlier class's databases were replaced it would read the removed file, so
             ' it is made afresh on these databases, as the program makes it at its start.
-            GetType(FDisplayPro).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
+            NewConfig()
             MGeneral.InitialiseCommonModule()
+        End Sub
+
+        ''' <summary>Makes MGeneral's configuration object afresh on the present databases (the other classes' fixtures too).</summary>
+        Friend Shared Sub NewConfig()
+            GetType(FDisplayPro).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
         End Sub
 
         ''' <summary>

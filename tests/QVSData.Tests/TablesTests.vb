@@ -149,7 +149,7 @@ Public Class TablesTests
             Dim report As List(Of CfgLists.TI) = New PatchClass().RunConfigPatches()
             Assert.Contains(report, Function(m) m.ItemData = 42 AndAlso m.FirstEntry = "All items in the patch were successfully installed.")
             ' MGeneral's configuration object keeps its connection open: made afresh on these databases.
-            GetType(MGeneral).GetField("classConfig", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New QVSConfig)
+            ListTests.DataDatabases.NewConfig()
 
             ListTests.RunAnswering(
                 Sub()

@@ -24,7 +24,7 @@ Public Class ToolJobsTests
                                 Return Nothing
                             End Function)
             ' MGeneral's configuration object keeps its connection open: made afresh on this database.
-            GetType(MGeneral).GetField("classConfig", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
+            ListTests.DataDatabases.NewConfig()
         End Sub
     End Class
 

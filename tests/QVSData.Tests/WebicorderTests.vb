@@ -41,7 +41,7 @@ Public Class WebicorderTests
                                       "CREATE TABLE PlotStore(PlotList int NOT NULL, PlotName nvarchar(50) NOT NULL, PlotDetails nvarchar(50) NOT NULL, CONSTRAINT PK_PlotStore PRIMARY KEY (PlotName))",
                                       "INSERT INTO PlotStore (PlotList, PlotName, PlotDetails) VALUES (1,'B206.PB..EHZ','Yellowstone - Canyon')")
             ' MGeneral's configuration object keeps its connection open: made afresh on these databases.
-            GetType(MGeneral).GetField("classConfig", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
+            ListTests.DataDatabases.NewConfig()
         End Sub
     End Class
 
