@@ -58,6 +58,16 @@ Public Class ToolJobsTests
         End Try
     End Function
 
+    ''' <summary>Every node of a tree, depth first.</summary>
+    Private Shared Function AllNodes(Nodes As TreeNodeCollection) As List(Of TreeNode)
+        Dim all As New List(Of TreeNode)
+        For Each n As TreeNode In Nodes
+            all.Add(n)
+            all.AddRange(AllNodes(n.Nodes))
+        Next
+        Return all
+    End Function
+
     ''' <summary>Answers the open InputBox (a plain Form with a text box under Mono) with Text.</summary>
     Private Shared Function InputBoxAnswer(Text As String) As Action
         Return Sub()
@@ -219,14 +229,7 @@ Public Class ToolJobsTests
     Public Sub SavedMenuLinkAppearsInTheMyMenu()
         Using f As New FDynamicMenuMaint
             f.Show()
-            Dim all As New List(Of TreeNode)
-            Dim walk As Action(Of TreeNodeCollection) = Sub(nodes)
-                                                            For Each n As TreeNode In nodes
-                                                                all.Add(n)
-                                                                walk(n.Nodes)
-                                                            Next
-                                                        End Sub
-            walk(f.tvwMenus.Nodes)
+            Dim all As List(Of TreeNode) = AllNodes(f.tvwMenus.Nodes)
             f.tvwMenus.SelectedNode = all.First(Function(n) n.Text.StartsWith("My Web Sites"))
             Answering("Yes", Function()
                                  f.tsmnuAddMenu.PerformClick()
@@ -356,14 +359,7 @@ Public Class ToolJobsTests
     Public Sub ProgramSettingIsChangedAndSaved()
         Using f As New FConfigDB
             f.Show()
-            Dim all As New List(Of TreeNode)
-            Dim walk As Action(Of TreeNodeCollection) = Sub(nodes)
-                                                            For Each n As TreeNode In nodes
-                                                                all.Add(n)
-                                                                walk(n.Nodes)
-                                                            Next
-                                                        End Sub
-            walk(f.TreeView1.Nodes)
+            Dim all As List(Of TreeNode) = AllNodes(f.TreeView1.Nodes)
             f.TreeView1.SelectedNode = all.First(Function(n) CStr(n.Tag) = "845")
             f.txtParamValue.Text = "3"
             f.cmdSaveChange.PerformClick()
