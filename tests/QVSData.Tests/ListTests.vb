@@ -51,30 +51,28 @@ Public Class ListTests
             ' MGeneral's configuration object is made once a process and keeps its connection open;
             ' after an earlier class's databases were replaced it would read the removed file, so
             ' it is made afresh on these databases, as the program makes it at its start.
-            GetType(FDisplayPro).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
+            NewConfig()
             MGeneral.InitialiseCommonModule()
+        End Sub
+
+        ''' <summary>Makes MGeneral's configuration object afresh on the present databases (the other classes' fixtures too).</summary>
+        Friend Shared Sub NewConfig()
+            GetType(FDisplayPro).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
         End Sub
 
         ''' <summary>
         ''' An event DaysAgo days before today (UTC), at 10:00 less any fraction of a day.
         ''' </summary>
         Private Shared Function Quake(Table As String, ID As String, Net As String, Src As String, DaysAgo As Double, Mag As Decimal, Lat As Decimal, Lon As Decimal, Location As String) As String
+            Return QuakeRow(Table, ID, Net, Src, Date.UtcNow.Date.AddHours(10).AddDays(-DaysAgo).ToString("yyyy-MM-dd'T'HH:mm:ss.fff'Z'", CultureInfo.InvariantCulture), Mag, Lat, Lon, Location)
+        End Function
+
+        ''' <summary>The INSERT of one event at dt (DataJobsTests' rows too).</summary>
+        Friend Shared Function QuakeRow(Table As String, ID As String, Net As String, Src As String, dt As String, Mag As Decimal, Lat As Decimal, Lon As Decimal, Location As String) As String
             Dim inv As CultureInfo = CultureInfo.InvariantCulture
-            Dim dt As String = Date.UtcNow.Date.AddHours(10).AddDays(-DaysAgo).ToString("yyyy-MM-dd'T'HH:mm:ss.fff'Z'", inv)
             Return "INSERT INTO " & Table & " (QuakeID,NetworkSource,FileSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,Depth,Location) VALUES ('" &
                    ID & "','" & Net & "','" & Src & "','" & dt & "'," & Lat.ToString(inv) & "," & Lon.ToString(inv) & "," & Mag.ToString(inv) & ",'mb',10,'" & Location & "')"
         End Function
-
-        Private Shared Sub Run(File As String, ParamArray Statements() As String)
-            Using cn As New SqlCeConnection("Data Source=" & File & ";Encrypt Database=False;Max Database Size=4091;Persist Security Info=False;Max Buffer Size=1024;Password='';")
-                cn.Open()
-                For Each sql As String In Statements
-                    Using cmd As New SqlCeCommand(sql, cn)
-                        cmd.ExecuteNonQuery()
-                    End Using
-                Next
-            End Using
-        End Sub
     End Class
 
     Private ReadOnly db As DataDatabases
@@ -191,15 +189,7 @@ Public Class ListTests
         frm.TabControl1.SelectedTab = frm.tabFile
         frm.lblCSVFile.Text = file
         frm.lstFileLines.Items.AddRange(Lines)
-        Using closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each dlg As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
-                                            dlg.Close()
-                                        Next
-                                    End Sub
-            closer.Start()
-            frm.cmdProcessFile.PerformClick()
-        End Using
+        RunAnswering(Sub() frm.cmdProcessFile.PerformClick(), Sub(dlg) dlg.Close())
         frm.Close()
     End Sub
 
@@ -276,9 +266,9 @@ Public Class ListTests
 
     ''' <summary>
     ''' Runs a job of the main window, handing each modal window it shows to Answer (which must close
-    ''' it), and returns the names of their types.
+    ''' it), and returns the names of their types. TablesTests uses it too.
     ''' </summary>
-    Private Shared Function RunAnswering(Job As Action, Answer As Action(Of Form)) As List(Of String)
+    Friend Shared Function RunAnswering(Job As Action, Answer As Action(Of Form)) As List(Of String)
         Dim shown As New List(Of String)
         Using answerer As New Timer With {.Interval = 200}
             AddHandler answerer.Tick, Sub()

@@ -27,29 +27,11 @@ Public Class TablesTests
         Return Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, Args)
     End Function
 
-    ''' <summary>Runs Act while a timer presses the Reply button of each message box it shows.</summary>
-    Private Shared Function Answering(Reply As String, Act As Func(Of Object)) As Object
-        Dim answer As New Timer With {.Interval = 100}
-        AddHandler answer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.GetType().Name = "MessageBoxForm").ToList()
-                    Dim press As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply)
-                    If press Is Nothing Then box.Close() Else press.PerformClick()
-                Next
-            End Sub
-        answer.Start()
-        Try
-            Return Act()
-        Finally
-            answer.Dispose()
-        End Try
-    End Function
-
     <Fact>
     Public Sub DuplicatePairsFoundByDeDuplicateAreReadByTheResolver()
         ' A new QDCData.sdf, made by FCompactCreate without the Centennial fill.
         Using f As New FCompactCreate
-            Assert.True(CBool(Answering("No", Function() Run(f, "CreateCompactDatabase"))))
+            Assert.True(CBool(ToolJobsTests.Answering("No", Function() Run(f, "CreateCompactDatabase"))))
         End Using
         MGeneral.InitialiseCommonModule()
         Dim day As String = Format(Today.AddDays(-1), "yyyy-MM-dd'T'10:00:00.000'Z'")
@@ -153,45 +135,43 @@ Public Class TablesTests
         ' too): the config patches bring it up to date.
         Dim older As New ConfigTests.Databases()
         ' Answers the prompt for the plot's details and closes any other box.
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                    Dim details As TextBox = box.Controls.OfType(Of TextBox)().FirstOrDefault()
-                    If details Is Nothing Then
-                        box.Close()
-                    Else
-                        details.Text = "Canyon"
-                        box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
-                    End If
-                Next
+        Dim answer As Action(Of Form) =
+            Sub(box)
+                Dim details As TextBox = box.Controls.OfType(Of TextBox)().FirstOrDefault()
+                If details Is Nothing Then
+                    box.Close()
+                Else
+                    details.Text = "Canyon"
+                    box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                End If
             End Sub
         Try
             Dim report As List(Of CfgLists.TI) = New PatchClass().RunConfigPatches()
             Assert.Contains(report, Function(m) m.ItemData = 42 AndAlso m.FirstEntry = "All items in the patch were successfully installed.")
             ' MGeneral's configuration object keeps its connection open: made afresh on these databases.
-            GetType(MGeneral).GetField("classConfig", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New QVSConfig)
+            ListTests.DataDatabases.NewConfig()
 
-            answer.Start()
-            Using viewer As New FWebicorderViewer
-                viewer.Show()
-                viewer.txtStation.Text = "B206"
-                viewer.txtNetwork.Text = "PB"
-                viewer.txtChannel.Text = "EHZ"
-                viewer.picTrace.Tag = "B206.PB..EHZ.2024.065_h800_w600"
-                viewer.cmdMainFolder.Tag = "/plots"
-                viewer.nudThumSize.Value = 25
-                viewer.tabctrlFavs.SelectedIndex = 3
-                CType(GetType(FWebicorderViewer).GetProperty("tsbtnAddToFavs", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(viewer), ToolStripButton).PerformClick()
-            End Using
-            Using viewer As New FWebicorderViewer
-                viewer.Show()
-                Assert.Equal({"B206.PB..EHZ { Canyon }"}, viewer.lstFavsSpecial.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
-            End Using
-            Dim kept As SpecialPlotsClass = MGeneral.Config.GetSpecialPlotList().Single()
-            Assert.Equal({"/plots", "25"}, {kept.MainFolder, kept.ThumbScaledValue.ToString})
+            ListTests.RunAnswering(
+                Sub()
+                    Using viewer As New FWebicorderViewer
+                        viewer.Show()
+                        viewer.txtStation.Text = "B206"
+                        viewer.txtNetwork.Text = "PB"
+                        viewer.txtChannel.Text = "EHZ"
+                        viewer.picTrace.Tag = "B206.PB..EHZ.2024.065_h800_w600"
+                        viewer.cmdMainFolder.Tag = "/plots"
+                        viewer.nudThumSize.Value = 25
+                        viewer.tabctrlFavs.SelectedIndex = 3
+                        CType(GetType(FWebicorderViewer).GetProperty("tsbtnAddToFavs", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(viewer), ToolStripButton).PerformClick()
+                    End Using
+                    Using viewer As New FWebicorderViewer
+                        viewer.Show()
+                        Assert.Equal({"B206.PB..EHZ { Canyon }"}, viewer.lstFavsSpecial.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
+                    End Using
+                    Dim kept As SpecialPlotsClass = MGeneral.Config.GetSpecialPlotList().Single()
+                    Assert.Equal({"/plots", "25"}, {kept.MainFolder, kept.ThumbScaledValue.ToString})
+                End Sub, answer)
         Finally
-            answer.Dispose()
             ' The class's other tests find an older ConfigDB.sdf again.
             older = New ConfigTests.Databases()
         End Try

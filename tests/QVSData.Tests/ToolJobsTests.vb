@@ -24,7 +24,7 @@ Public Class ToolJobsTests
                                 Return Nothing
                             End Function)
             ' MGeneral's configuration object keeps its connection open: made afresh on this database.
-            GetType(MGeneral).GetField("classConfig", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
+            ListTests.DataDatabases.NewConfig()
         End Sub
     End Class
 
@@ -39,8 +39,8 @@ Public Class ToolJobsTests
         Return Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, Args.Select(Function(a) a.GetType()).ToArray(), Nothing).Invoke(Target, Args)
     End Function
 
-    ''' <summary>Runs Act while a timer presses the Reply button of each message box shown (or closes it).</summary>
-    Private Shared Function Answering(Reply As String, Act As Func(Of Object), Optional Other As Action = Nothing) As Object
+    ''' <summary>Runs Act while a timer presses the Reply button of each message box shown (or closes it); TablesTests and DataJobsTests use it too.</summary>
+    Friend Shared Function Answering(Reply As String, Act As Func(Of Object), Optional Other As Action = Nothing) As Object
         Dim answer As New Timer With {.Interval = 100}
         AddHandler answer.Tick,
             Sub()
@@ -56,6 +56,16 @@ Public Class ToolJobsTests
         Finally
             answer.Dispose()
         End Try
+    End Function
+
+    ''' <summary>Every node of a tree, depth first.</summary>
+    Private Shared Function AllNodes(Nodes As TreeNodeCollection) As List(Of TreeNode)
+        Dim all As New List(Of TreeNode)
+        For Each n As TreeNode In Nodes
+            all.Add(n)
+            all.AddRange(AllNodes(n.Nodes))
+        Next
+        Return all
     End Function
 
     ''' <summary>Answers the open InputBox (a plain Form with a text box under Mono) with Text.</summary>
@@ -219,14 +229,7 @@ Public Class ToolJobsTests
     Public Sub SavedMenuLinkAppearsInTheMyMenu()
         Using f As New FDynamicMenuMaint
             f.Show()
-            Dim all As New List(Of TreeNode)
-            Dim walk As Action(Of TreeNodeCollection) = Sub(nodes)
-                                                            For Each n As TreeNode In nodes
-                                                                all.Add(n)
-                                                                walk(n.Nodes)
-                                                            Next
-                                                        End Sub
-            walk(f.tvwMenus.Nodes)
+            Dim all As List(Of TreeNode) = AllNodes(f.tvwMenus.Nodes)
             f.tvwMenus.SelectedNode = all.First(Function(n) n.Text.StartsWith("My Web Sites"))
             Answering("Yes", Function()
                                  f.tsmnuAddMenu.PerformClick()
@@ -356,14 +359,7 @@ Public Class ToolJobsTests
     Public Sub ProgramSettingIsChangedAndSaved()
         Using f As New FConfigDB
             f.Show()
-            Dim all As New List(Of TreeNode)
-            Dim walk As Action(Of TreeNodeCollection) = Sub(nodes)
-                                                            For Each n As TreeNode In nodes
-                                                                all.Add(n)
-                                                                walk(n.Nodes)
-                                                            Next
-                                                        End Sub
-            walk(f.TreeView1.Nodes)
+            Dim all As List(Of TreeNode) = AllNodes(f.TreeView1.Nodes)
             f.TreeView1.SelectedNode = all.First(Function(n) CStr(n.Tag) = "845")
             f.txtParamValue.Text = "3"
             f.cmdSaveChange.PerformClick()
