@@ -334,6 +334,44 @@ Partial Public Class FDisplayDataView
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Adds an event entered in the edit panel to the table of its provider, with its energies,
+    ''' Mw and seismic region worked out as the imports do.
+    ''' </summary>
+    Friend Sub SaveNewEvent(ByVal eData As EventData)
+        Dim strSQL As String = MGeneral.SQLText(EnumSets.SQLTextID.stNewRecordInsert, eData.FileSource.ToUpper) &
+            " (@ID, @Net, @Src, @Ver, @Time, @Lat, @Lon, @Mag, @MagMw, @MagType, @Energy, @EnergyMw, @NS, @Depth, @Location, @Region, @Area, @SubArea, '', @Felt, @Status, '', 0)"
+        Dim decMw As Decimal = MGeneral.cCommon.ConvertMagnitude(eData.Magnitude, eData.MagType)
+        Dim place As MireZa.GeoDat = New MireZa.MireZa().LookUpAll(eData.Latitude, eData.Longitude, False)
+
+        Using cnn As New SqlCeConnection(MGeneral.cCommon.ReadConnectionDetails), cmd As New SqlCeCommand(strSQL, cnn)
+            With cmd.Parameters
+                .AddWithValue("@ID", eData.EventID)
+                .AddWithValue("@Net", eData.Network)
+                .AddWithValue("@Src", eData.FileSource)
+                .AddWithValue("@Ver", eData.Version)
+                .AddWithValue("@Time", eData.EventDateAsString)
+                .AddWithValue("@Lat", eData.Latitude)
+                .AddWithValue("@Lon", eData.Longitude)
+                .AddWithValue("@Mag", eData.Magnitude)
+                .AddWithValue("@MagMw", decMw)
+                .AddWithValue("@MagType", eData.MagType)
+                .AddWithValue("@Energy", MGeneral.cCommon.MagnitudeToEnergyKJ(eData.Magnitude))
+                .AddWithValue("@EnergyMw", MGeneral.cCommon.MagnitudeToEnergyKJ(decMw))
+                .AddWithValue("@NS", eData.NumberOfStations)
+                .AddWithValue("@Depth", eData.Depth)
+                .AddWithValue("@Location", eData.Location)
+                .AddWithValue("@Region", place.SeismicRegionNumber)
+                .AddWithValue("@Area", place.GeoAreaNumber)
+                .AddWithValue("@SubArea", place.SubAreaNumber)
+                .AddWithValue("@Felt", eData.FeltFlag)
+                .AddWithValue("@Status", eData.Status)
+            End With
+            cnn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
     Private Sub tmrAutoRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrAutoRefresh.Tick
         If Not m_bAutoRefreshSuspended AndAlso tslblAutoRefCap.Tag.ToString <> "-1" Then RefreshTheDisplay(True)
     End Sub

@@ -54,9 +54,11 @@ Public Class FDisplayPro
 
     ''' <summary>
     ''' The Criteria clear button runs first, so the refresh reads the criteria after the clear
-    ''' handler has finished.
+    ''' handler has finished. An auto-hidden criteria panel is opened first, as its button can't
+    ''' be clicked while the panel is closed.
     ''' </summary>
     Friend Sub RefreshTheData(ByVal UseFilters As Boolean, ByVal ClearFilters As Boolean)
+        If WeifenLuo.WinFormsUI.Docking.DockHelper.IsDockStateAutoHide(Criteria.DockState) Then dockPanel.ActiveAutoHideContent = Criteria
         Criteria.cmdClear.PerformClick()
         EQData.RefreshTheDisplay(UseFilters)
     End Sub
@@ -262,7 +264,7 @@ Public Class FDisplayPro
     End Sub
 
     Private Sub SaveEditedData(ByVal QuakeData As EventData, ByVal WasEditing As Boolean) Handles QuakeEdit.SaveData
-        If WasEditing Then EQData.SaveEditedEvent(QuakeData)
+        If WasEditing Then EQData.SaveEditedEvent(QuakeData) Else EQData.SaveNewEvent(QuakeData)
         tslblEDIT.Visible = False
         RefreshTheData(True)
     End Sub

@@ -69,6 +69,7 @@ Public Class FEqAddEdit
 
             ' Loading a record marks the panel as editing, and SaveData passes this flag on.
             m_bEditing = True
+            m_bInNew = False
             cmdSave.Enabled = True
 
         End Set
@@ -113,6 +114,7 @@ Public Class FEqAddEdit
         dtpQuakeDate.Value = Today
         dtpQuakeTime.Value = "01/01/2000 12:00:00"
         cboDType.SelectedIndex = 0
+        cboStatus.SelectedIndex = 0
 
     End Sub
 
@@ -137,6 +139,8 @@ Public Class FEqAddEdit
         gboxSource.Enabled = True
         cmdSave.Enabled = True
 
+        m_objDV = New EventData
+        m_bEditing = False
         m_bInNew = True
 
     End Sub
@@ -157,8 +161,14 @@ Public Class FEqAddEdit
 
         If bDoSave Then
 
-            ' Only these fields are copied back. Provider, ID, network, date and time stay as they
-            ' were on the record.
+            ' Provider, ID, network, date and time are copied only for a new quake; an edited
+            ' record keeps its own.
+            If m_bInNew Then
+                m_objDV.FileSource = cboDataProvider.Text.ToLower
+                m_objDV.EventID = txtQuakeID.Text
+                m_objDV.Network = txtNetSource.Text
+                m_objDV.DateTimeIn = dtpQuakeDate.Value.Date.Add(dtpQuakeTime.Value.TimeOfDay).ToString(MGeneral.ZuluDate, Globalization.CultureInfo.InvariantCulture)
+            End If
             m_objDV.Depth = txtDepth.Text
             m_objDV.Location = txtLocation.Text
             m_objDV.Latitude = nudLat.Value

@@ -273,6 +273,21 @@ Partial Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub IcelandPageIsRead()
+        ' Months in the page's dates count from 0; two events in one second keep both.
+        Dim j As EQJob = Job("allicelandquakes.htm", "<html><script>" & vbLf &
+            "VI.quakeInfo = [{'t':new Date(2024,0,5,3,34,0),'a':63.936,'lo':-21.156,'dep':5.4,'s':1.2,'q':90.0,'dD':'3.5 km','dR':'SSW','dL':'of Hveragerdi'}," & vbLf &
+            "{'t':new Date(2024,0,5,3,34,0),'a':64.657,'lo':-17.448,'dep':7.1,'s':0.8,'q':54.2,'dD':'5.3 km','dR':'ENE','dL':'of Bardarbunga'}];" & vbLf &
+            "</script></html>", "VI.quakeInfo = [{")
+        Dim import As New ICEDataImport
+        import.ImportICEDataFile(j)
+        Assert.True(j.FileParseSuccess)
+        Assert.Equal(2, j.Quakes.Count)
+        AssertQuake(j.Quakes("VEDURIC20240105T033400N01"), "2024-01-05T03:34:00.000Z", 63.936D, -21.156D, 1.2D, 5.4D)
+        AssertQuake(j.Quakes("VEDURIC20240105T033400N02"), "2024-01-05T03:34:00.000Z", 64.657D, -17.448D, 0.8D, 7.1D)
+    End Sub
+
+    <Fact>
     Public Sub TaiwanPageIsRead()
         Dim j As EQJob = Job("taiwan.html", "<html><table><tr><th>No.</th><th>Time</th><th>Longitude</th><th>Latitude</th><th>Magnitude</th><th>Depth</th><th>Location</th></tr>" & vbLf &
             "<tr><td><a href='?ItemId=51&loc=en&fileString=2024010511340012&gis=n'>113001</a></td><td class=""c"">2024-01-05 11:34:00</td><td class=""c"">121.55</td><td class=""c"">24.1</td><td class=""c"">4.8</td><td class=""c"">15.2</td><td class=""c"">Hualien County, 20 km E</td></tr>" & vbLf &

@@ -149,6 +149,17 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub ClearFiltersClearsAMagnitudeSetWhileTheCriteriaPanelWasClosed()
+        ' A custom-dates list sets its minimum magnitude without opening the criteria panel.
+        Dim frm As FDisplayPro = OpenList(7, "chkUSGS", "chkEMSC")
+        frm.MinMagnitude = 4
+        frm.tsbtnClear.PerformClick()
+        frm.RefreshTheData(True)
+        Assert.Equal({"us1", "em1", "us2", "em2"}, IDs(frm))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub TheDeletedEventsListShowsTheDeletedEvents()
         Dim frm As FDisplayPro = OpenList("D", 7, "chkUSGS", "chkEMSC")
         Assert.Equal({"usX"}, IDs(frm))
@@ -352,6 +363,34 @@ Public Class ListTests
         Dim saved As DataRow = Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em3'").Single
         Assert.Equal("CRETE, GREECE (EDITED)", saved("Location"))
         Assert.Equal(3.6D, CDec(saved("Magnitude")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ANewEventEnteredAfterAnEditIsAddedToItsProvidersTable()
+        Dim frm As FDisplayPro = OpenList(30, "chkEMSC")
+        Dim onClick As Reflection.MethodInfo = GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        GetType(FDisplayDataView).GetMethod("EventDoubleClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel(Of FDisplayDataView)(frm), {Nothing, New DataGridViewCellEventArgs(0, IDs(frm).ToList.IndexOf("em3"))})
+        Dim edit As FEqAddEdit = Panel(Of FEqAddEdit)(frm)
+        frm.dockPanel.ActiveAutoHideContent = edit
+        onClick.Invoke(edit.cmdNew, {EventArgs.Empty})
+        edit.cboDataProvider.SelectedIndex = edit.cboDataProvider.FindStringExact("EMSC")
+        edit.txtQuakeID.Text = "em9"
+        edit.txtNetSource.Text = "emsc"
+        edit.dtpQuakeDate.Value = Date.UtcNow.Date.AddDays(-25)
+        edit.dtpQuakeTime.Value = #1/1/2000 8:30:15 AM#
+        edit.nudLat.Value = 37.1D
+        edit.nudLon.Value = 22.9D
+        edit.nudMag.Value = 4.1D
+        edit.txtDepth.Text = "15"
+        edit.txtLocation.Text = "SOUTHERN GREECE"
+        onClick.Invoke(edit.cmdSave, {EventArgs.Empty})
+        Dim added As DataRow = Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em9'").Single
+        Assert.Equal("SOUTHERN GREECE", added("Location"))
+        Assert.Equal(4.1D, CDec(added("Magnitude")))
+        Assert.Equal(Date.UtcNow.Date.AddDays(-25).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "T08:30:15.000Z",
+                     db.Rows("SELECT DateTimeAsString FROM tbl_EMSCDataQVS WHERE QuakeID = 'em9'").Rows(0)(0).ToString)
+        Assert.NotEqual(4.1D, CDec(Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em3'").Single()("Magnitude")))
         frm.Close()
     End Sub
 
