@@ -306,31 +306,35 @@ Partial Public Class FDisplayDataView
     End Function
 
     ''' <summary>
-    ''' Writes an event saved in the edit panel back to the table of its provider (its file source,
-    ''' as the edit panel names the provider), found by its ID and network.
+    ''' Writes an event saved in the edit panel back to the table of its provider, found by its ID,
+    ''' network and file source among the tables the list reads (a file source such as "vedur" or
+    ''' "noa" is not the name of its provider's job).
     ''' </summary>
     Friend Sub SaveEditedEvent(ByVal eData As EventData)
-        Dim strSQL As String = MGeneral.SQLText(EnumSets.SQLTextID.stEditQuakeDetails, eData.FileSource.ToUpper) &
-            "Depth = @Depth, Location = @Location, Latitude = @Lat, Longitude = @Lon, Magnitude = @Mag, MagType = @MagType, [Version] = @Ver, " &
-            "NumReportingStations = @NS, FeltFlag = @Felt, [Status] = @Status WHERE QuakeID = @ID AND NetworkSource = @Net"
-
-        Using cnn As New SqlCeConnection(MGeneral.cCommon.ReadConnectionDetails), cmd As New SqlCeCommand(strSQL, cnn)
-            With cmd.Parameters
-                .AddWithValue("@Depth", eData.Depth)
-                .AddWithValue("@Location", eData.Location)
-                .AddWithValue("@Lat", eData.Latitude)
-                .AddWithValue("@Lon", eData.Longitude)
-                .AddWithValue("@Mag", eData.Magnitude)
-                .AddWithValue("@MagType", eData.MagType)
-                .AddWithValue("@Ver", eData.Version)
-                .AddWithValue("@NS", eData.NumberOfStations)
-                .AddWithValue("@Felt", eData.FeltFlag)
-                .AddWithValue("@Status", eData.Status)
-                .AddWithValue("@ID", eData.EventID)
-                .AddWithValue("@Net", eData.Network)
-            End With
+        Using cnn As New SqlCeConnection(MGeneral.cCommon.ReadConnectionDetails)
             cnn.Open()
-            cmd.ExecuteNonQuery()
+            For Each strTable As String In ProviderTables()
+                Using cmd As New SqlCeCommand(MGeneral.SQLText(EnumSets.SQLTextID.stEditQuakeDetails, MGeneral.Config.DataClassFromTableName(strTable)) &
+                    "Depth = @Depth, Location = @Location, Latitude = @Lat, Longitude = @Lon, Magnitude = @Mag, MagType = @MagType, [Version] = @Ver, " &
+                    "NumReportingStations = @NS, FeltFlag = @Felt, [Status] = @Status WHERE QuakeID = @ID AND NetworkSource = @Net AND FileSource = @Src", cnn)
+                    With cmd.Parameters
+                        .AddWithValue("@Depth", eData.Depth)
+                        .AddWithValue("@Location", eData.Location)
+                        .AddWithValue("@Lat", eData.Latitude)
+                        .AddWithValue("@Lon", eData.Longitude)
+                        .AddWithValue("@Mag", eData.Magnitude)
+                        .AddWithValue("@MagType", eData.MagType)
+                        .AddWithValue("@Ver", eData.Version)
+                        .AddWithValue("@NS", eData.NumberOfStations)
+                        .AddWithValue("@Felt", eData.FeltFlag)
+                        .AddWithValue("@Status", eData.Status)
+                        .AddWithValue("@ID", eData.EventID)
+                        .AddWithValue("@Net", eData.Network)
+                        .AddWithValue("@Src", eData.FileSource)
+                    End With
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
         End Using
     End Sub
 

@@ -291,7 +291,7 @@ Partial Class FEqAddEdit
         '
         Me.nudStns.Location = New System.Drawing.Point(153, 97)
         Me.nudStns.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
-        Me.nudStns.Minimum = New Decimal(New Integer() {3, 0, 0, 0})
+        Me.nudStns.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nudStns.Name = "nudStns"
         Me.nudStns.Size = New System.Drawing.Size(50, 22)
         Me.nudStns.TabIndex = 10
@@ -400,7 +400,6 @@ Partial Class FEqAddEdit
         Me.cmdNew.TabIndex = 7
         Me.cmdNew.Text = "&New"
         Me.cmdNew.UseVisualStyleBackColor = True
-        Me.cmdNew.Visible = False
         '
         'cmdCancel
         '

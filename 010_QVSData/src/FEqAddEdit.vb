@@ -47,7 +47,8 @@ Public Class FEqAddEdit
             cboDType.SelectedIndex = 0
             txtLocation.Text = m_objDV.Location
             ' NumericUpDown throws if a value falls outside its range: latitude -90 to 90,
-            ' longitude -180 to 180, magnitude -3 to 10.5, stations 3 to 1000.
+            ' longitude -180 to 180, magnitude -3 to 10.5, stations 0 (an import's unknown count)
+            ' to 1000.
             nudLat.Value = m_objDV.Latitude
             nudLon.Value = m_objDV.Longitude
             nudMag.Value = m_objDV.Magnitude
@@ -219,9 +220,9 @@ Public Class FEqAddEdit
     '               ENTER
     'Returns:       None                          
     '************************************************************************************
-    Private Sub TextBoxEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDepth.Enter, txtLocation.Enter, txtNetSource.Enter, txtQuakeID.Enter, txtVersion.Enter
-        ' Only the five text boxes report editing. Numeric, combo and check box changes raise
-        ' nothing.
+    Private Sub TextBoxEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDepth.Enter, txtLocation.Enter, txtNetSource.Enter, txtQuakeID.Enter, txtVersion.Enter, nudMag.Enter, nudLat.Enter, nudLon.Enter, nudStns.Enter, dtpQuakeDate.Enter, dtpQuakeTime.Enter
+        ' The boxes typed into report editing, so the main window's list keys (1, 7, M, Y...) stay
+        ' text. Combo and check box changes raise nothing.
         RaiseEvent StartedEditing()
     End Sub
 
@@ -237,7 +238,7 @@ Public Class FEqAddEdit
     '               LEAVE
     'Returns:       None                          
     '************************************************************************************
-    Private Sub TextBoxLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDepth.Leave, txtLocation.Leave, txtNetSource.Leave, txtQuakeID.Leave, txtVersion.Leave
+    Private Sub TextBoxLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDepth.Leave, txtLocation.Leave, txtNetSource.Leave, txtQuakeID.Leave, txtVersion.Leave, nudMag.Leave, nudLat.Leave, nudLon.Leave, nudStns.Leave, dtpQuakeDate.Leave, dtpQuakeTime.Leave
         RaiseEvent FinishedEditing()
     End Sub
 

@@ -33,6 +33,7 @@ Public Class ListTests
                      Quake("tbl_EMSCDataQVS", "em1", "emsc", "emsc", 1.2, 4.6D, 38.0D, 23.7D, "GREECE"),
                      Quake("tbl_EMSCDataQVS", "em2", "emsc", "emsc", 3, 2.4D, 42.3D, 13.4D, "CENTRAL ITALY"),
                      Quake("tbl_ANSSDataQVS", "an1", "nc", "anss", 2, 4.0D, 37.5D, -122.1D, "SAN FRANCISCO BAY AREA"),
+                     Quake("tbl_CENTDataQVS", "cc1", "ccat", "ccat", 15, 5.5D, 39.9D, 41.3D, "TURKEY"),
                      Quake("tbl_EMSCDataQVS", "em3", "emsc", "emsc", 10, 3.3D, 35.2D, 25.1D, "CRETE, GREECE").Replace("Depth,", "NumReportingStations,Depth,").Replace(",'mb',10,", ",'mb',12,10,"))
             Run(Path.Combine(Folder, "ConfigDB.sdf"),
                 "CREATE TABLE tbl_realtimeStations(network nvarchar(50) NOT NULL,station nvarchar(50) NOT NULL,location nvarchar(150) NOT NULL CONSTRAINT DF_tbl_realtimeStations_location  DEFAULT (''),latitude numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_latitude  DEFAULT ((0)),longitude numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_longitude  DEFAULT ((0)),elevation numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_elevation  DEFAULT ((0)),parsed bit NOT NULL CONSTRAINT DF_tbl_realtimeStations_parsed  DEFAULT ((0)),amended bit NOT NULL CONSTRAINT DF_tbl_realtimeStations_amended  DEFAULT ((0)), CONSTRAINT PK_tbl_realtimeStations PRIMARY KEY(network,station))",
@@ -351,7 +352,7 @@ Public Class ListTests
 
     <Fact>
     Public Sub AnEventEditedInTheEditPanelIsSavedToItsTable()
-        Dim frm As FDisplayPro = OpenList(30, "chkEMSC")
+        Dim frm As FDisplayPro = OpenList(30, "chkEMSC", "chkCent")
         Dim row As Integer = IDs(frm).ToList.IndexOf("em3")
         GetType(FDisplayDataView).GetMethod("EventDoubleClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel(Of FDisplayDataView)(frm), {Nothing, New DataGridViewCellEventArgs(0, row)})
         Dim edit As FEqAddEdit = Panel(Of FEqAddEdit)(frm)
@@ -363,6 +364,11 @@ Public Class ListTests
         Dim saved As DataRow = Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em3'").Single
         Assert.Equal("CRETE, GREECE (EDITED)", saved("Location"))
         Assert.Equal(3.6D, CDec(saved("Magnitude")))
+        ' A Centennial event: its file source (ccat) is not its provider's job name (CENT).
+        GetType(FDisplayDataView).GetMethod("EventDoubleClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel(Of FDisplayDataView)(frm), {Nothing, New DataGridViewCellEventArgs(0, IDs(frm).ToList.IndexOf("cc1"))})
+        edit.txtLocation.Text = "EASTERN TURKEY"
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(edit.cmdSave, {EventArgs.Empty})
+        Assert.Equal("EASTERN TURKEY", Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'cc1'").Single()("Location"))
         frm.Close()
     End Sub
 
@@ -379,6 +385,9 @@ Public Class ListTests
         edit.txtNetSource.Text = "emsc"
         edit.dtpQuakeDate.Value = Date.UtcNow.Date.AddDays(-25)
         edit.dtpQuakeTime.Value = #1/1/2000 8:30:15 AM#
+        ' Typing a magnitude holds off the main window's list keys (1, 7, M, Y) as the text boxes do.
+        GetType(Control).GetMethod("OnEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(edit.nudMag, {EventArgs.Empty})
+        Assert.True(frm.Filtering)
         edit.nudLat.Value = 37.1D
         edit.nudLon.Value = 22.9D
         edit.nudMag.Value = 4.1D
