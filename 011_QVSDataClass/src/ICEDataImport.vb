@@ -44,7 +44,6 @@ Public Class ICEDataImport
         ' always replaced by the result.
         PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.psAsIs), FEGLPlaceStyles)
 
-        Dim blnReadCompleted As Boolean = True
         Dim blnFirstEvent As Boolean = True
         Dim objInfoFile As StreamReader = Nothing
         Dim sbData As New System.Text.StringBuilder("")
@@ -142,7 +141,7 @@ Public Class ICEDataImport
                 Next
 
             Catch ex As Exception
-                blnReadCompleted = False
+                blnRtnFlag = False
                 If objInfoFile IsNot Nothing Then objInfoFile.Close()
                 Call WriteDiagnostic("[120] Error in Import Data File.", "5C1E0D7A4B2F9E8163AD")
                 Call WriteDiagnostic(ex.Message, "5C1E0D7A4B2F9E8163AD")
@@ -155,7 +154,7 @@ Public Class ICEDataImport
             m_strProcessMessage = "ICE (Iceland) Events processed: " & NQuakes.Quakes.Count
         End If
         Call WriteDiagnostic("ICE ImportDataFile has ended. " & NQuakes.Quakes.Count & " records processed.", "5C1E0D7A4B2F9E8163AD")
-        NQuakes.FileParseSuccess = blnReadCompleted
+        NQuakes.FileParseSuccess = blnRtnFlag
     End Sub
 
 End Class
