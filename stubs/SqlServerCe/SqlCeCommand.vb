@@ -1,6 +1,7 @@
 ' Stands in for System.Data.SqlServerCe.SqlCeCommand (SQL Server Compact 4.0): runs its text on
 ' SQLite after SqlCeSql has adapted the SQL CE dialect.
 Imports System.Data.Common
+Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Public Class SqlCeCommand
@@ -142,10 +143,37 @@ Public Class SqlCeCommand
         End Try
     End Function
 
+    ' SQL CE gives a numeric(p,s) column's values as decimals of s places (64.05000), where SQLite
+    ' gives the plain number (64.05); a result holding such columns is read through a table that
+    ' gives them their scale.
     Protected Overrides Function ExecuteDbDataReader(ByVal behavior As CommandBehavior) As DbDataReader
         Try
             Ready()
-            Return m_inner.ExecuteReader(behavior)
+            Dim rdr As SqliteDataReader = m_inner.ExecuteReader(behavior)
+            Dim scales(rdr.FieldCount - 1) As Integer
+            For i As Integer = 0 To rdr.FieldCount - 1
+                Dim m As Match = Regex.Match(rdr.GetDataTypeName(i), "^\s*(?:numeric|decimal)\s*\(\s*\d+\s*,\s*(\d+)\s*\)", RegexOptions.IgnoreCase)
+                scales(i) = If(m.Success, CInt(m.Groups(1).Value), -1)
+            Next
+            If scales.All(Function(s) s < 0) Then Return rdr
+            Dim dt As New DataTable
+            For i As Integer = 0 To rdr.FieldCount - 1
+                Dim name As String = rdr.GetName(i)
+                Do While dt.Columns.Contains(name)
+                    name &= "1"
+                Loop
+                dt.Columns.Add(name, rdr.GetFieldType(i))
+            Next
+            Dim values(rdr.FieldCount - 1) As Object
+            Do While rdr.Read()
+                rdr.GetValues(values)
+                For i As Integer = 0 To values.Length - 1
+                    If scales(i) >= 0 AndAlso TypeOf values(i) Is Decimal Then values(i) = Decimal.Round(CDec(values(i)), scales(i)) + New Decimal(0, 0, 0, False, CByte(scales(i)))
+                Next
+                dt.Rows.Add(values)
+            Loop
+            rdr.Close()
+            Return dt.CreateDataReader()
         Catch ex As SqliteException
             Throw New SqlCeException(ex.Message, ex)
         End Try

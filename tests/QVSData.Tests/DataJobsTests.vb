@@ -181,7 +181,7 @@ Public Class DataJobsTests
         End Try
 
         Dim rows As DataTable = db.Rows("SELECT QuakeID, Magnitude FROM tbl_USGSDataQVS ORDER BY QuakeID")
-        Assert.Equal({"5001:6.2", "5002:4.9"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString() & ":" & CDec(r("Magnitude")).ToString(Globalization.CultureInfo.InvariantCulture)))
+        Assert.Equal({"5001:6.2000", "5002:4.9000"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString() & ":" & CDec(r("Magnitude")).ToString(Globalization.CultureInfo.InvariantCulture)))
         Dim log As String = Directory.GetFiles(Path.Combine(db.Folder, "Logs"), "30DayChecker_*.log").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Last()
         Assert.Contains(File.ReadAllLines(log), Function(l) l.StartsWith("Upgraded quake us5001|"))
     End Sub
@@ -203,7 +203,7 @@ Public Class DataJobsTests
             Answered(Sub() review.cmdProcessAll.PerformClick())
         End Using
         Dim stored As DataRow = db.Rows("SELECT Latitude, Location FROM tbl_JMADataQVS").Rows.Cast(Of DataRow).Single()
-        Assert.Equal({"35.5", "Tokyo Bay"}, {CDec(stored("Latitude")).ToString(Globalization.CultureInfo.InvariantCulture), stored("Location").ToString()})
+        Assert.Equal({"35.50000", "Tokyo Bay"}, {CDec(stored("Latitude")).ToString(Globalization.CultureInfo.InvariantCulture), stored("Location").ToString()})
         Assert.Equal(35.56D, CDec(db.Rows("SELECT Latitude FROM tbl_QDFormerValues WHERE QuakeID = 'JQ1'").Rows(0)(0)))
         Assert.Equal(0, db.Rows("SELECT AutoID FROM tbl_WaitReview").Rows.Count)
     End Sub

@@ -182,6 +182,22 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub TheForumCodedListOnTheClipboardHoldsItsRowsWithCutCoordinates()
+        Dim frm As FDisplayPro = Nothing
+        Dim main As FQDMain = MainWindowWithList(frm)
+        Clipboard.Clear()
+        RunAnswering(Sub() GetType(FQDMain).GetMethod("CSVListingsOutput", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.mnuBlogCSVToClip, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)}),
+                     Sub(dlg) dlg.Close())
+        Dim lines As String() = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        main.Dispose()
+        Assert.StartsWith("[ex]Prov,", lines(0))
+        ' The stored -36.1 (numeric(10,5)) is cut to three places.
+        Assert.StartsWith("usgs,us1, us, ", lines(1))
+        Assert.Contains(", -36.100, -72.900, 5.2, ", lines(1))
+        Assert.Equal("[/ex]", lines(5))
+    End Sub
+
+    <Fact>
     Public Sub TheStationsNearestAPointComeNearestFirstWithTheirChannels()
         Dim stations As List(Of String) = MGeneral.FindClosestStationsToThisEvent(-33.0D, -71.6D)
         Assert.Equal({"C.GO04.--.BHZ", "---------------------", "IU.LVC.00.BHZ", "IU.LVC.00.LHZ", ""}, stations)
