@@ -257,8 +257,8 @@ Public Class QVSEventsHandler
     End Sub
 
     ''' <summary>
-    ''' Returns the text after the last backslash, or before it when ExtractPath is True.
-    ''' "C:\Logs\A_x.log" gives "A_x.log" or "C:\Logs". Text with no backslash is returned
+    ''' Returns the text after the last path separator, or before it when ExtractPath is True.
+    ''' "C:\Logs\A_x.log" gives "A_x.log" or "C:\Logs" on Windows. Text with no separator is returned
     ''' unchanged.
     ''' </summary>
     Private Function NameFromPathAndFilename(PathAndFileName As String, ExtractPath As Boolean) As String

@@ -212,7 +212,9 @@ Partial Public Class MireZa
             RSR = S515to510(Longitude, GL)
 
         ElseIf Latitude >= -51 And Latitude < -50.5D Then
-            RSR = S510to505(Longitude, GL)
+            ' Both half-degree bands of a whole-degree cell hold the same table (as S500To495 and
+            ' S495To490 do), so this band reads its other half.
+            RSR = S505To500(Longitude, GL)
 
         ElseIf Latitude >= -50.5D And Latitude < -50 Then
             RSR = S505to500(Longitude, GL)
@@ -377,7 +379,8 @@ Partial Public Class MireZa
             RSR = S250to245(Longitude, GL)
 
         ElseIf Latitude >= -24.5 And Latitude < -24 Then
-            RSR = S245to240(Longitude, GL)
+            ' The northern half of the cell -25 to -24 reads its southern half, as above.
+            RSR = S250To245(Longitude, GL)
 
         ElseIf Latitude >= -24 And Latitude < -23.5 Then
             RSR = S240to235(Longitude, GL)

@@ -946,15 +946,16 @@ End Enum
         FEG_ConvertToUpper = 14010
         FormerVersionParameter = 14020
         ModifyMedianUsgsLevel1 = 14030
-        FEGLNEWChars = 11300 '// 011 import option; no seeded parameter, so the caller's default applies
-        EncodeNothingEvents = 11310 '// 011 import option; no seeded parameter, so the caller's default applies
-        TAIWDataImportFEGLDisplayOption = 11320 '// 011 import option; no seeded parameter, so the caller's default applies
-        TAIWDataImportFFLFlagsAllTsunamiEvents = 11330 '// 011 import option; no seeded parameter, so the caller's default applies
-        WorldWideEventMode = 11340 '// 011 import option; no seeded parameter, so the caller's default applies
-        LargeQuakeMode = 11350 '// 011 import option; no seeded parameter, so the caller's default applies
-        DoDownloadFiles = 11360 '// 011 import option; no seeded parameter, so the caller's default applies
-        ItemCodesLegacyFormat = 11370 '// 011 import option; no seeded parameter, so the caller's default applies
-        DoITCVS_Stores = 11380 '// 011 import option; no seeded parameter, so the caller's default applies
+        '// 011 import options; no seeded parameter, so the caller's default applies
+        FEGLNEWChars = 11300
+        EncodeNothingEvents = 11310
+        TAIWDataImportFEGLDisplayOption = 11320
+        TAIWDataImportFFLFlagsAllTsunamiEvents = 11330
+        WorldWideEventMode = 11340
+        LargeQuakeMode = 11350
+        DoDownloadFiles = 11360
+        ItemCodesLegacyFormat = 11370
+        DoITCVS_Stores = 11380
     End Enum
 
     Public Enum puPositions As Integer

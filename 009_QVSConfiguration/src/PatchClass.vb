@@ -860,56 +860,42 @@ Public Class PatchClass
     ''''''''''''''''''''''''''''''''''''''''''
     ' Patch041
     ' This patch creates the table UnattachedMenus, which Menu Maintenance keeps menu items in.
-    ''''''''''''''''''''''''''''''''''''''''''
-    Private Sub Patch041()
-        Dim SQL As String = ""
-        Dim errorOccurred As Integer = 0
-
-        ' Set the current patch number for reporting
-        CurrentPatchNumber = 41
-        ''''''''''''''''''''''''''''''''''''
-
-        Try
-            If Not Config.TableExistsInConfig("UnattachedMenus") Then
-                SQL = "CREATE TABLE UnattachedMenus(KeyName nvarchar(100) NOT NULL,MenuText nvarchar(100) NOT NULL,ToolTipText nvarchar(100) NOT NULL,HasIcon bit NOT NULL,IconName nvarchar(100) NOT NULL,IconSource nvarchar(250) NOT NULL,InfoField1 nvarchar(2000) NOT NULL,InfoField2 nvarchar(200) NOT NULL,Hyperlink nvarchar(300) NOT NULL)"
-                If Not Config.ExecuteTextQuery(SQL) Then errorOccurred += 1
-                Me.AddPatchCompleteMessage(errorOccurred)
-            Else
-                Me.AddPatchMessage("The UnattachedMenus table exists.", True)
-            End If
-        Catch ex As Exception
-            SQL = "A patch execution error has occurred. Please report this to IxneNex: [" & ex.Message & "]"
-            Me.AddPatchMessage(SQL, True)
-        End Try
-
-    End Sub 'Patch041
-
-    ''''''''''''''''''''''''''''''''''''''''''
     ' Patch042
     ' This patch creates the table SpecialPlots, which the webicorder viewer keeps its special favourites in.
+    ' A new config database gets both from MConfigCreate, with the same text.
     ''''''''''''''''''''''''''''''''''''''''''
+    Public Const UnattachedMenusTable As String = "CREATE TABLE UnattachedMenus(KeyName nvarchar(100) NOT NULL,MenuText nvarchar(100) NOT NULL,ToolTipText nvarchar(100) NOT NULL,HasIcon bit NOT NULL,IconName nvarchar(100) NOT NULL,IconSource nvarchar(250) NOT NULL,InfoField1 nvarchar(2000) NOT NULL,InfoField2 nvarchar(200) NOT NULL,Hyperlink nvarchar(300) NOT NULL)"
+    Public Const SpecialPlotsTable As String = "CREATE TABLE SpecialPlots(plotCode nvarchar(50) NOT NULL,plotDetails nvarchar(100) NOT NULL,psvActive bit NOT NULL,psv01 smallint NOT NULL,psv02 smallint NOT NULL,psv03 smallint NOT NULL,psv04 smallint NOT NULL,psv05 smallint NOT NULL,psv06 smallint NOT NULL,mainMono bit NOT NULL,mainOutType smallint NOT NULL,mainHeight smallint NOT NULL,mainWidth smallint NOT NULL,mainFolder nvarchar(300) NOT NULL,pic2ScaledOutput bit NOT NULL,pic2ScaledValue smallint NOT NULL,pic2Mono bit NOT NULL,pic2OutType smallint NOT NULL,pic2Folder nvarchar(300) NOT NULL,useThumb bit NOT NULL,fromImage2 bit NOT NULL,folderasmain bit NOT NULL,thumbScaledValue smallint NOT NULL,thumbMono bit NOT NULL,thumbFolder nvarchar(300) NOT NULL,thumbOutType smallint NOT NULL,CONSTRAINT PK_SpecialPlots PRIMARY KEY(plotCode))"
+
+    Private Sub Patch041()
+        CreateMissingTable(41, "UnattachedMenus", UnattachedMenusTable)
+    End Sub 'Patch041
+
     Private Sub Patch042()
+        CreateMissingTable(42, "SpecialPlots", SpecialPlotsTable)
+    End Sub 'Patch042
+
+    Private Sub CreateMissingTable(ByVal PatchNumber As Integer, ByVal TableName As String, ByVal CreateSQL As String)
         Dim SQL As String = ""
         Dim errorOccurred As Integer = 0
 
         ' Set the current patch number for reporting
-        CurrentPatchNumber = 42
+        CurrentPatchNumber = PatchNumber
         ''''''''''''''''''''''''''''''''''''
 
         Try
-            If Not Config.TableExistsInConfig("SpecialPlots") Then
-                SQL = "CREATE TABLE SpecialPlots(plotCode nvarchar(50) NOT NULL,plotDetails nvarchar(100) NOT NULL,psvActive bit NOT NULL,psv01 smallint NOT NULL,psv02 smallint NOT NULL,psv03 smallint NOT NULL,psv04 smallint NOT NULL,psv05 smallint NOT NULL,psv06 smallint NOT NULL,mainMono bit NOT NULL,mainOutType smallint NOT NULL,mainHeight smallint NOT NULL,mainWidth smallint NOT NULL,mainFolder nvarchar(300) NOT NULL,pic2ScaledOutput bit NOT NULL,pic2ScaledValue smallint NOT NULL,pic2Mono bit NOT NULL,pic2OutType smallint NOT NULL,pic2Folder nvarchar(300) NOT NULL,useThumb bit NOT NULL,fromImage2 bit NOT NULL,folderasmain bit NOT NULL,thumbScaledValue smallint NOT NULL,thumbMono bit NOT NULL,thumbFolder nvarchar(300) NOT NULL,thumbOutType smallint NOT NULL,CONSTRAINT PK_SpecialPlots PRIMARY KEY(plotCode))"
-                If Not Config.ExecuteTextQuery(SQL) Then errorOccurred += 1
+            If Not Config.TableExistsInConfig(TableName) Then
+                If Not Config.ExecuteTextQuery(CreateSQL) Then errorOccurred += 1
                 Me.AddPatchCompleteMessage(errorOccurred)
             Else
-                Me.AddPatchMessage("The SpecialPlots table exists.", True)
+                Me.AddPatchMessage("The " & TableName & " table exists.", True)
             End If
         Catch ex As Exception
             SQL = "A patch execution error has occurred. Please report this to IxneNex: [" & ex.Message & "]"
             Me.AddPatchMessage(SQL, True)
         End Try
 
-    End Sub 'Patch042
+    End Sub
 
     Private Sub PatchTemplate()
         Dim lstPatch As New List(Of String)

@@ -43,11 +43,7 @@ Partial Public Class FDisplayDataView
     ''' </summary>
     Public Sub New()
         InitializeComponent()
-        Try
-            tmrAutoRefresh.Enabled = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.genAutoRefreshDisplay, False))
-        Catch ex As Exception
-            tmrAutoRefresh.Enabled = False
-        End Try
+        tmrAutoRefresh.Enabled = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.genAutoRefreshDisplay, False))
         AutoRefreshMode = tmrAutoRefresh.Enabled
     End Sub
 
@@ -276,13 +272,8 @@ Partial Public Class FDisplayDataView
     ''' </summary>
     Private Function ProviderTables() As List(Of String)
         Dim listTables As New List(Of String)
-        Dim intLimit As Integer = 8
+        Dim intLimit As Integer = CInt(Val(MGeneral.Config.GetParameterForID(EnumSets.PValues.genSelectLimit, 8)))
 
-        Try
-            intLimit = CInt(Val(MGeneral.Config.GetParameterForID(EnumSets.PValues.genSelectLimit, 8)))
-        Catch ex As Exception
-            intLimit = 8
-        End Try
         If USGSEnabled AndAlso MGeneral.USGSShow Then listTables.Add("USGS")
         If EMSCEnabled AndAlso MGeneral.EMSCShow Then listTables.Add("EMSC")
         If GNTNZEnabled AndAlso MGeneral.GNTNZShow Then listTables.Add("NEWZ")
@@ -317,21 +308,7 @@ Partial Public Class FDisplayDataView
                 Using cmd As New SqlCeCommand(MGeneral.SQLText(EnumSets.SQLTextID.stEditQuakeDetails, MGeneral.Config.DataClassFromTableName(strTable)) &
                     "Depth = @Depth, Location = @Location, Latitude = @Lat, Longitude = @Lon, Magnitude = @Mag, MagType = @MagType, [Version] = @Ver, " &
                     "NumReportingStations = @NS, FeltFlag = @Felt, [Status] = @Status WHERE QuakeID = @ID AND NetworkSource = @Net AND FileSource = @Src", cnn)
-                    With cmd.Parameters
-                        .AddWithValue("@Depth", eData.Depth)
-                        .AddWithValue("@Location", eData.Location)
-                        .AddWithValue("@Lat", eData.Latitude)
-                        .AddWithValue("@Lon", eData.Longitude)
-                        .AddWithValue("@Mag", eData.Magnitude)
-                        .AddWithValue("@MagType", eData.MagType)
-                        .AddWithValue("@Ver", eData.Version)
-                        .AddWithValue("@NS", eData.NumberOfStations)
-                        .AddWithValue("@Felt", eData.FeltFlag)
-                        .AddWithValue("@Status", eData.Status)
-                        .AddWithValue("@ID", eData.EventID)
-                        .AddWithValue("@Net", eData.Network)
-                        .AddWithValue("@Src", eData.FileSource)
-                    End With
+                    AddEventValues(cmd, eData)
                     cmd.ExecuteNonQuery()
                 End Using
             Next
@@ -349,31 +326,38 @@ Partial Public Class FDisplayDataView
         Dim place As MireZa.GeoDat = New MireZa.MireZa().LookUpAll(eData.Latitude, eData.Longitude, False)
 
         Using cnn As New SqlCeConnection(MGeneral.cCommon.ReadConnectionDetails), cmd As New SqlCeCommand(strSQL, cnn)
+            AddEventValues(cmd, eData)
             With cmd.Parameters
-                .AddWithValue("@ID", eData.EventID)
-                .AddWithValue("@Net", eData.Network)
-                .AddWithValue("@Src", eData.FileSource)
-                .AddWithValue("@Ver", eData.Version)
                 .AddWithValue("@Time", eData.EventDateAsString)
-                .AddWithValue("@Lat", eData.Latitude)
-                .AddWithValue("@Lon", eData.Longitude)
-                .AddWithValue("@Mag", eData.Magnitude)
                 .AddWithValue("@MagMw", decMw)
-                .AddWithValue("@MagType", eData.MagType)
                 .AddWithValue("@Energy", MGeneral.cCommon.MagnitudeToEnergyKJ(eData.Magnitude))
                 .AddWithValue("@EnergyMw", MGeneral.cCommon.MagnitudeToEnergyKJ(decMw))
-                .AddWithValue("@NS", eData.NumberOfStations)
-                .AddWithValue("@Depth", eData.Depth)
-                .AddWithValue("@Location", eData.Location)
                 .AddWithValue("@Region", place.SeismicRegionNumber)
                 .AddWithValue("@Area", place.GeoAreaNumber)
                 .AddWithValue("@SubArea", place.SubAreaNumber)
-                .AddWithValue("@Felt", eData.FeltFlag)
-                .AddWithValue("@Status", eData.Status)
             End With
             cnn.Open()
             cmd.ExecuteNonQuery()
         End Using
+    End Sub
+
+    ''' <summary>The values of the edit panel's fields, as both saves name them.</summary>
+    Private Shared Sub AddEventValues(ByVal cmd As SqlCeCommand, ByVal eData As EventData)
+        With cmd.Parameters
+            .AddWithValue("@ID", eData.EventID)
+            .AddWithValue("@Net", eData.Network)
+            .AddWithValue("@Src", eData.FileSource)
+            .AddWithValue("@Ver", eData.Version)
+            .AddWithValue("@Lat", eData.Latitude)
+            .AddWithValue("@Lon", eData.Longitude)
+            .AddWithValue("@Mag", eData.Magnitude)
+            .AddWithValue("@MagType", eData.MagType)
+            .AddWithValue("@NS", eData.NumberOfStations)
+            .AddWithValue("@Depth", eData.Depth)
+            .AddWithValue("@Location", eData.Location)
+            .AddWithValue("@Felt", eData.FeltFlag)
+            .AddWithValue("@Status", eData.Status)
+        End With
     End Sub
 
     Private Sub tmrAutoRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrAutoRefresh.Tick

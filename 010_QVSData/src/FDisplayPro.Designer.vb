@@ -156,7 +156,7 @@ Partial Class FDisplayPro
         dockPaneStripToolWindowGradient6.InactiveTabGradient = tabGradient25
         dockPaneStripSkin6.ToolWindowGradient = dockPaneStripToolWindowGradient6
         dockPanelSkin6.DockPaneStripSkin = dockPaneStripSkin6
-        Me.dockPanel.Theme = New QVSDockPanelTheme
+        Me.dockPanel.Theme = New QVSDockPanelTheme(dockPanelSkin6)
         Me.dockPanel.TabIndex = 1
         '
         'FDisplayPro

@@ -70,7 +70,6 @@ Public Class FEqAddEdit
 
             ' Loading a record marks the panel as editing, and SaveData passes this flag on.
             m_bEditing = True
-            m_bInNew = False
             cmdSave.Enabled = True
 
         End Set
@@ -164,7 +163,7 @@ Public Class FEqAddEdit
 
             ' Provider, ID, network, date and time are copied only for a new quake; an edited
             ' record keeps its own.
-            If m_bInNew Then
+            If Not m_bEditing Then
                 m_objDV.FileSource = cboDataProvider.Text.ToLower
                 m_objDV.EventID = txtQuakeID.Text
                 m_objDV.Network = txtNetSource.Text
@@ -183,6 +182,8 @@ Public Class FEqAddEdit
 
             ' The same EventData instance held by this panel is handed to the listener.
             RaiseEvent SaveData(m_objDV, m_bEditing)
+            ' A new quake once saved is edited by the next save, not added again.
+            m_bEditing = True
 
         End If
 

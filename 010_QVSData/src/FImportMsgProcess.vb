@@ -557,7 +557,7 @@ Public Class FImportMsgProcess
     End Sub
 
     ''' <summary>
-    ''' Builds a full INSERT for the new event. The values follow the column order of the NewEvents
+    ''' Builds a full INSERT for the new event. The values follow the column order of the stNewRecordInsert
     ''' SQL text for this provider.
     ''' </summary>
     Private Sub CreateNewKeepExisting(ByRef RevisionRecord As CImportRecord)

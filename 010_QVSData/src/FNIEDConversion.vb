@@ -49,7 +49,7 @@ Public Class FNIEDConversion
                     dblRate = Val(strLine.Substring(18).Trim)
                 ElseIf strLine.StartsWith("Scale Factor") Then
                     Dim parts() As String = strLine.Substring(18).Trim.Split("/"c)
-                    dblScale = Val(parts(0).Replace("(gal)", "")) / Val(parts(1))
+                    dblScale = Val(parts(0)) / Val(parts(1))
                 End If
             Else
                 For Each strValue As String In strLine.Split(New Char() {" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
@@ -59,10 +59,7 @@ Public Class FNIEDConversion
         Next
         If dblRate <= 0 OrElse dblScale = 0 Then Throw New IO.InvalidDataException("no sampling frequency or scale factor in the header")
 
-        Dim dblMean As Double = 0
-        For Each dblCount As Double In counts
-            dblMean += dblCount * dblScale / counts.Count
-        Next
+        Dim dblMean As Double = If(counts.Count > 0, counts.Average() * dblScale, 0)
         Using sw As New IO.StreamWriter(OutFile, False)
             For Each strHeader As String In header
                 sw.WriteLine("# " & strHeader)

@@ -1,7 +1,4 @@
-Imports System.Runtime.InteropServices
-
 Public Class FPlaceNames
-
 
 #Region "Closing"
 

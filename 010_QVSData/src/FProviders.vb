@@ -17,16 +17,13 @@ Partial Public Class FProviders
     Public Sub New()
         InitializeComponent()
         EnableProviders()
-        Try
-            chkAutoRefresh.Checked = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.genAutoRefreshDisplay, False))
-        Catch ex As Exception
-            chkAutoRefresh.Checked = False
-        End Try
+        chkAutoRefresh.Checked = CBool(MGeneral.Config.GetParameterForID(EnumSets.PValues.genAutoRefreshDisplay, False))
     End Sub
 
     ''' <summary>
     ''' Enables each provider that has a data job, and ticks every enabled provider when no list
-    ''' has chosen any provider yet. Otherwise the boxes start from the module-wide flags.
+    ''' has chosen any provider yet. Otherwise the list's first refresh sets them from the
+    ''' module-wide flags (FDisplayPro's ShouldUpdateJobFlags handler).
     ''' </summary>
     Private Sub EnableProviders()
         Dim jobs As List(Of String) = Nothing
@@ -36,7 +33,7 @@ Partial Public Class FProviders
         Catch ex As Exception
             jobs = Nothing
         End Try
-        chkUSGS.Enabled = HasJob(jobs, "US30M2", "US30M4", "US07M1", "US07M2", "US07M4", "USGS")
+        chkUSGS.Enabled = HasJob(jobs, "USGS")
         chkEMSC.Enabled = HasJob(jobs, "EMSC")
         chkGNTNZ.Enabled = HasJob(jobs, "NEWZ")
         chkPotsdam.Enabled = HasJob(jobs, "GFZP")
@@ -54,32 +51,15 @@ Partial Public Class FProviders
             For Each chk As CheckBox In gboxProviders.Controls
                 chk.Checked = chk.Enabled
             Next
-        Else
-            chkUSGS.Checked = MGeneral.USGSShow
-            chkEMSC.Checked = MGeneral.EMSCShow
-            chkGNTNZ.Checked = MGeneral.GNTNZShow
-            chkPotsdam.Checked = MGeneral.GFZPotsShow
-            chkAUST.Checked = MGeneral.AUSTShow
-            chkJMA.Checked = MGeneral.JMAShow
-            chkNRCAN.Checked = MGeneral.NRCANShow
-            chkUK.Checked = MGeneral.BGSUKShow
-            chkGRNOA.Checked = MGeneral.GRNOAShow
-            chkIRAN.Checked = MGeneral.IRANShow
-            chkVEDUR.Checked = MGeneral.VEDURShow
-            chkANSS.Checked = MGeneral.ANSSShow
-            chkCent.Checked = MGeneral.CENTShow
         End If
     End Sub
 
     ''' <summary>
-    ''' Without a job list (no config database) every provider counts as available.
+    ''' A job whose table is the provider's counts (any of the USGS feeds for USGS). Without a job
+    ''' list (no config database) every provider counts as available.
     ''' </summary>
-    Private Function HasJob(ByVal Jobs As List(Of String), ByVal ParamArray JobClasses() As String) As Boolean
-        If Jobs Is Nothing Then Return True
-        For Each strClass As String In JobClasses
-            If Jobs.Contains(strClass) Then Return True
-        Next
-        Return False
+    Private Function HasJob(ByVal Jobs As List(Of String), ByVal JobClass As String) As Boolean
+        Return Jobs Is Nothing OrElse Jobs.Exists(Function(j) MGeneral.Config.DataTableFromClass(j) = MGeneral.Config.DataTableFromClass(JobClass))
     End Function
 
     Private Sub ProviderTicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles _

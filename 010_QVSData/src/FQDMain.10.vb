@@ -278,7 +278,7 @@ Partial Public Class FQDMain
     Dim dlg As DASMsgDialog.DialogBox = Nothing
 
     ok = False
-    ' The warning is shown only while UseDatImpWarning is False. Ticking the box stores "1", so it
+    ' The warning is shown only while noaskSingleFileImport is False. Ticking the box stores "1", so it
     ' is not shown again.
     If Not CBool(Config.GetParameterForID(EnumSets.PValues.noaskSingleFileImport, False)) Then
       dlg = New DASMsgDialog.DialogBox

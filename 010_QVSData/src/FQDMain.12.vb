@@ -326,7 +326,7 @@ Partial Class FQDMain
 
 
     ''' <summary>
-    ''' The Browser_Multi parameter switches on a choice of browser. If no preferred browser is set,
+    ''' The genBrowserSelect parameter switches on a choice of browser. If no preferred browser is set,
     ''' the user picks from &lt;Default&gt; plus every configured browser with a non-blank value.
     ''' Cancelling, picking &lt;Default&gt;, or a browser that fails to start all fall back to the
     ''' system default.
@@ -346,7 +346,7 @@ Partial Class FQDMain
             If PrefBrowser.Trim = "" Then
                 'go find out what is in the browsers list
                 BrowserList.Add(New CfgLists.TT("<Default>", "<Default>"))
-                ' The range is inclusive of both Browser_Start and Browser_Last.
+                ' The range is inclusive of both brwsr01 and brwsr10.
                 For k As Integer = EnumSets.PValues.brwsr01 To EnumSets.PValues.brwsr10
                     drBrowser = MGeneral.Config.GetParameterRecordForID(k)
                     'so if the parameter exists, put it in

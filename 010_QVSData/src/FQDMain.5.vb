@@ -258,7 +258,7 @@ Partial Public Class FQDMain
                     ' A stored value that cannot convert to Boolean throws here, and the outer
                     ' Catch reports it as a data error.
                     DataController.StopProcessingOnError = CType(Config.GetParameterForID(EnumSets.PValues.jobStopOnError), Boolean)
-                    ' As this is a manual (MenuOperated) (not a service) system for importing data,
+                    ' As this is a manual (modeQVSProg) (not a service) system for importing data,
                     ' there is no need to check for duplicates with events already downloaded. THey were checked on the last download when
                     ' imported by the service.
                     DataController.StartDownloads(0)

@@ -20,10 +20,7 @@ Partial Class FRawDataGrid
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
-        Me.sstBottom = New System.Windows.Forms.StatusStrip()
-        Me.sslblRows = New System.Windows.Forms.ToolStripStatusLabel()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.sstBottom.SuspendLayout()
         Me.SuspendLayout()
         '
         'DataGridView1
@@ -35,21 +32,8 @@ Partial Class FRawDataGrid
         Me.DataGridView1.Location = New System.Drawing.Point(0, 0)
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.ReadOnly = True
-        Me.DataGridView1.Size = New System.Drawing.Size(800, 428)
+        Me.DataGridView1.Size = New System.Drawing.Size(800, 450)
         Me.DataGridView1.TabIndex = 0
-        '
-        'sstBottom
-        '
-        Me.sstBottom.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.sslblRows})
-        Me.sstBottom.Location = New System.Drawing.Point(0, 428)
-        Me.sstBottom.Name = "sstBottom"
-        Me.sstBottom.Size = New System.Drawing.Size(800, 22)
-        Me.sstBottom.TabIndex = 1
-        '
-        'sslblRows
-        '
-        Me.sslblRows.Name = "sslblRows"
-        Me.sslblRows.Size = New System.Drawing.Size(0, 17)
         '
         'FRawDataGrid
         '
@@ -57,17 +41,12 @@ Partial Class FRawDataGrid
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(800, 450)
         Me.Controls.Add(Me.DataGridView1)
-        Me.Controls.Add(Me.sstBottom)
         Me.Name = "FRawDataGrid"
         Me.Text = "Raw Data View"
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.sstBottom.ResumeLayout(False)
-        Me.sstBottom.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
-    Friend WithEvents sstBottom As System.Windows.Forms.StatusStrip
-    Friend WithEvents sslblRows As System.Windows.Forms.ToolStripStatusLabel
 End Class

@@ -4,8 +4,4 @@
 ''' </summary>
 Public Class FRawDataGrid
 
-    Private Sub RowCountChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.DataBindingComplete
-        sslblRows.Text = DataGridView1.Rows.Count.ToString & " rows"
-    End Sub
-
 End Class

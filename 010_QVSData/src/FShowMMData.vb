@@ -64,7 +64,7 @@ Public Class FShowMMData
         sBuild.Append("---------------------------------------------------------------------------------------------------------------------------" & vbCrLf)
 
         If Not m_bFromDisplay Then
-            ' Only DB2 input reports the provider and the date range. All three strings are
+            ' Only mmfPROG input reports the provider and the date range. All three strings are
             ' appended as given and show as empty if their properties were never set.
             If m_fileformat = MMFileFormats.mmfPROG Then
                 sBuild.Append("The data provider for this job is: " & m_strProvider & ". ")

@@ -86,7 +86,7 @@ Public Class FTSPlot
 
         If m_bLaunchedByDisplay Then
             Try
-                strStationList = ReturnLocalDBClosestStationTSQuery(Me.m_ndecLDBLatitude, m_ndecLDBLongitude)
+                strStationList = StationsNearestPoint(Me.m_ndecLDBLatitude, m_ndecLDBLongitude)
 
                 If strStationList.Count > 0 Then
                     For Each strS In strStationList

@@ -6,8 +6,6 @@
 ''' </summary>
 Public Class FTauPSelect
 
-    Private Const MAX_EVENTS As Integer = 200
-
     Private m_strSQL As String = ""
     Private m_bOK As Boolean = False
 
@@ -25,19 +23,16 @@ Public Class FTauPSelect
 
     Private Sub ProviderChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboProvider.SelectedIndexChanged
         Dim dtEvents As DataTable
-        Dim intCount As Integer = 0
 
         lstEvents.Items.Clear()
         cmdOK.Enabled = False
-        m_strSQL = "SELECT QuakeID,DateTimeAsString,Latitude,Longitude,Depth,Magnitude,Location FROM " &
+        m_strSQL = "SELECT TOP(200) QuakeID,DateTimeAsString,Latitude,Longitude,Depth,Magnitude,Location FROM " &
                    MGeneral.Config.DataTableFromClass(cboProvider.SelectedItem.ToString) & " ORDER BY DateTimeAsString DESC"
         dtEvents = MGeneral.cCommon.SelectRowsIntoDataTable(m_strSQL)
         If dtEvents Is Nothing Then Exit Sub
         For Each row As DataRow In dtEvents.Rows
             lstEvents.Items.Add(row("QuakeID").ToString & "  " & row("DateTimeAsString").ToString & "  M" &
                                 Val(row("Magnitude")).ToString("0.0") & "  " & row("Location").ToString)
-            intCount += 1
-            If intCount >= MAX_EVENTS Then Exit For
         Next
     End Sub
 

@@ -17,7 +17,6 @@ Public Class FTimedNotice
     Private Sub tmrClose_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrClose.Tick
         tmrClose.Enabled = False
         Me.DialogResult = Windows.Forms.DialogResult.OK
-        Me.Close()
     End Sub
 
 End Class

@@ -58,7 +58,7 @@ Public Class FWebSounds
         If m_bLaunchedByDisplay Then
 
             Try
-                FoundLocations = MGeneral.FindClosestStationsToThisEvent(Me.m_ndecLDBLatitude, Me.m_ndecLDBLongitude)
+                FoundLocations = MGeneral.StationsNearestPoint(Me.m_ndecLDBLatitude, Me.m_ndecLDBLongitude)
 
                 If FoundLocations.Count > 0 Then
 
@@ -188,7 +188,7 @@ Public Class FWebSounds
 
                 ElseIf Me.optScale.Checked Then
                     SaveValue = 1
-                    ' Scale and divscale share the WEBSscale key, so saving one overwrites the
+                    ' Scale and divscale share the tsaudioScaleValue key, so saving one overwrites the
                     ' value of the other.
                     MGeneral.Config.SetParameterForID(EnumSets.PValues.tsaudioScaleValue, Me.txtScale.Text)
 

@@ -176,8 +176,7 @@ Partial Public Class FWebicorderViewer
 
             strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISMdaBase, _
                                                          uos("/d/d.iis/:thamuesr.d/pt")))
-            ' FWeb01's WebBrowser has no engine under Mono, so there the page opens in the system browser.
-            If e.Button = Windows.Forms.MouseButtons.Left OrElse Type.GetType("Mono.Runtime") IsNot Nothing Then
+            If e.Button = Windows.Forms.MouseButtons.Left Then
                 Process.Start(strComponent)
             Else
                 Dim prjWebBrowser As New FWeb01
@@ -261,8 +260,7 @@ Partial Public Class FWebicorderViewer
                 strAddress = strComponent
             End If
 
-            ' FWeb01's WebBrowser has no engine under Mono, so there the page opens in the system browser.
-            If e.Button = Windows.Forms.MouseButtons.Left OrElse Type.GetType("Mono.Runtime") IsNot Nothing Then
+            If e.Button = Windows.Forms.MouseButtons.Left Then
                 Process.Start(strAddress)
             Else
                 Dim prjWebBrowser As New FWeb01

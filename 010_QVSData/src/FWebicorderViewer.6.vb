@@ -259,7 +259,6 @@ Partial Public Class FWebicorderViewer
                 If chkUseP2.Checked Then sngThumb = CSng(sngThumb * nudP2ScalePercent.Value / 100)
                 SaveImage(imgPlot, sngThumb, PlotFolder(If(chkUseMainFolder.Checked, cmdMainFolder, cmdThumbFolder)), m_strCurrentPlot & "_thumb", cboThumbType.SelectedIndex, chkThumbMono.Checked)
             End If
-            m_bSaved = True
         Catch ex As Exception
             MessageBox.Show("The plot could not be saved. [" & ex.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -23,7 +23,6 @@ Partial Class Ftcalc
         Me.nudHrs = New System.Windows.Forms.NumericUpDown()
         Me.lblMinutes = New System.Windows.Forms.Label()
         Me.nudMinutes = New System.Windows.Forms.NumericUpDown()
-        Me.lblSeconds = New System.Windows.Forms.Label()
         Me.cmdOK = New System.Windows.Forms.Button()
         Me.cmdCancel = New System.Windows.Forms.Button()
         CType(Me.nudHrs, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -64,15 +63,6 @@ Partial Class Ftcalc
         Me.nudMinutes.Size = New System.Drawing.Size(60, 20)
         Me.nudMinutes.TabIndex = 3
         '
-        'lblSeconds
-        '
-        Me.lblSeconds.AutoSize = True
-        Me.lblSeconds.Location = New System.Drawing.Point(12, 72)
-        Me.lblSeconds.Name = "lblSeconds"
-        Me.lblSeconds.Size = New System.Drawing.Size(70, 13)
-        Me.lblSeconds.TabIndex = 4
-        Me.lblSeconds.Text = "= 0 seconds"
-        '
         'cmdOK
         '
         Me.cmdOK.Location = New System.Drawing.Point(12, 96)
@@ -101,7 +91,6 @@ Partial Class Ftcalc
         Me.ClientSize = New System.Drawing.Size(186, 133)
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdOK)
-        Me.Controls.Add(Me.lblSeconds)
         Me.Controls.Add(Me.nudMinutes)
         Me.Controls.Add(Me.lblMinutes)
         Me.Controls.Add(Me.nudHrs)
@@ -123,7 +112,6 @@ Partial Class Ftcalc
     Friend WithEvents nudHrs As System.Windows.Forms.NumericUpDown
     Friend WithEvents lblMinutes As System.Windows.Forms.Label
     Friend WithEvents nudMinutes As System.Windows.Forms.NumericUpDown
-    Friend WithEvents lblSeconds As System.Windows.Forms.Label
     Friend WithEvents cmdOK As System.Windows.Forms.Button
     Friend WithEvents cmdCancel As System.Windows.Forms.Button
 End Class

@@ -17,10 +17,6 @@ Public Class Ftcalc
         End Get
     End Property
 
-    Private Sub ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudHrs.ValueChanged, nudMinutes.ValueChanged
-        lblSeconds.Text = "= " & SecondsValue & " seconds"
-    End Sub
-
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         m_bUserCancelled = False
         Me.DialogResult = Windows.Forms.DialogResult.OK

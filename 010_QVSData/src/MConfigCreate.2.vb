@@ -343,7 +343,7 @@ Partial Module MConfigCreate
 
                 ' Menu items that Menu Maintenance takes off a menu table, kept here until it adds
                 ' them back. KeyName is the item's own key, not the compound one.
-                cMDList.Add("CREATE TABLE UnattachedMenus(KeyName nvarchar(100) NOT NULL,MenuText nvarchar(100) NOT NULL,ToolTipText nvarchar(100) NOT NULL,HasIcon bit NOT NULL,IconName nvarchar(100) NOT NULL,IconSource nvarchar(250) NOT NULL,InfoField1 nvarchar(2000) NOT NULL,InfoField2 nvarchar(200) NOT NULL,Hyperlink nvarchar(300) NOT NULL)")
+                cMDList.Add(QVSConfiguration.PatchClass.UnattachedMenusTable)
 
                 ' numeric(8,4) keeps four decimals and up to four whole digits, which is enough
                 ' for ±180. All bounds default to 0, so a shape inserted without them is a point
@@ -355,7 +355,7 @@ Partial Module MConfigCreate
 
                 ' The webicorder viewer's special favourites with their output settings, one row per
                 ' plot code (the update and the delete find the row by PlotCode).
-                cMDList.Add("CREATE TABLE SpecialPlots(plotCode nvarchar(50) NOT NULL,plotDetails nvarchar(100) NOT NULL,psvActive bit NOT NULL,psv01 smallint NOT NULL,psv02 smallint NOT NULL,psv03 smallint NOT NULL,psv04 smallint NOT NULL,psv05 smallint NOT NULL,psv06 smallint NOT NULL,mainMono bit NOT NULL,mainOutType smallint NOT NULL,mainHeight smallint NOT NULL,mainWidth smallint NOT NULL,mainFolder nvarchar(300) NOT NULL,pic2ScaledOutput bit NOT NULL,pic2ScaledValue smallint NOT NULL,pic2Mono bit NOT NULL,pic2OutType smallint NOT NULL,pic2Folder nvarchar(300) NOT NULL,useThumb bit NOT NULL,fromImage2 bit NOT NULL,folderasmain bit NOT NULL,thumbScaledValue smallint NOT NULL,thumbMono bit NOT NULL,thumbFolder nvarchar(300) NOT NULL,thumbOutType smallint NOT NULL,CONSTRAINT PK_SpecialPlots PRIMARY KEY(plotCode))")
+                cMDList.Add(QVSConfiguration.PatchClass.SpecialPlotsTable)
 
                 ' These three tables have the same two-column form, keyed on DisplayName, so each
                 ' display name can occur only once per table.

@@ -1993,7 +1993,7 @@ Module MGeneral
     ' Private Function to process colour values
     ' ############################################################################################################
     Private Sub CCV(ByRef BackColour As Color, ByRef TextColour As Color, ByVal colourCreateMode As QVSConfiguration.EnumSets.ColourCreateMode, ByVal MagValue As Integer, ByVal providerID As String)
-        ' Fills BackColour and, in cvcThree mode only, TextColour. In the other modes TextColour
+        ' Fills BackColour and, in ccmForm mode only, TextColour. In the other modes TextColour
         ' is left unchanged, which is why callers pass a local they ignore.
         Dim strValue() As String
         Dim strColours As String = ""

@@ -280,7 +280,7 @@ Module MMapper
 
         strMessage = ""
 
-        ' This is the same input-folder setting that FrameString swaps for the private folder.
+        ' This is the same private-side setting that FrameString swaps for the public side.
         Dim strTestFile As String = MGeneral.Config.GetParameterForID(PValues.pppKMLPrivateSide, "").ToString.Trim
 
         If bRetVal Then
@@ -417,7 +417,7 @@ Module MMapper
         s2 = MGeneral.Config.GetParameterForID(PValues.pppKMLPublicSide, "").ToString.Trim
 
         sb = New Text.StringBuilder(m_strOutputKML_KMZFile)
-        ' The input-folder setting must not be empty here, because StringBuilder.Replace throws
+        ' The private-side setting must not be empty here, because StringBuilder.Replace throws
         ' ArgumentException on an empty search string.
         sb.Replace(s1, s2)
         ' This order turns both separator kinds into %2F, so the whole path travels as one query

@@ -48,6 +48,9 @@ Public Class MagNotePopup
                 Case Is = QVSConfiguration.EnumSets.puPositions.pupTopRight
                     ptDisplayPos.Y = rcWA.Top
                     ptDisplayPos.X = rcWA.Right - Me.Width
+                Case Is = QVSConfiguration.EnumSets.puPositions.CenterScreen
+                    ptDisplayPos.Y = (rcWA.Bottom - rcWA.Top) \ 2 - Me.Height \ 2
+                    ptDisplayPos.X = (rcWA.Right - rcWA.Left) \ 2 - Me.Width \ 2
             End Select
             Me.Location = ptDisplayPos
         End Set

@@ -180,7 +180,7 @@ Public Class MapperOutput
             Return bRetVal
         End If
 
-        ' Any output style other than GooglEarthKML falls through to the inline-style writer.
+        ' Any output style other than mmoGEarth falls through to the inline-style writer.
         Select Case MMapper.MMData.MapOutputStyle
             Case EnumSets.MMOutStyle.mmoGEarth
                 Call CreateGoogleEarthFile()
@@ -877,7 +877,7 @@ Public Class MapperOutput
     ''' <summary>
     ''' Writes the inline-style variant. There is no shared style block, and date or magnitude bands
     ''' get an extra outer folder around the band folders. WritePlacemark writes an inline style per
-    ''' placemark because the output style is not GooglEarthKML.
+    ''' placemark because the output style is not mmoGEarth.
     ''' </summary>
     Private Sub CreateGoogleMapsFile()
 

@@ -11,7 +11,9 @@ Imports WeifenLuo.WinFormsUI.Docking
 Public Class QVSDockPanelTheme
     Inherits ThemeBase
 
-    Public Sub New()
+    ''' <param name="PanelSkin">The colours of the panel's tabs and strips (the form's designer skin).</param>
+    Public Sub New(ByVal PanelSkin As DockPanelSkin)
+        Skin = PanelSkin
         Dim defaultTheme As ThemeBase = CType(Activator.CreateInstance(GetType(ThemeBase).Assembly.GetType("WeifenLuo.WinFormsUI.Docking.DefaultTheme"), True), ThemeBase)
 
         For Each part As Reflection.PropertyInfo In GetType(DockPanelExtender).GetProperties()

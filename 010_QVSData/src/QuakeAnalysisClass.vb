@@ -17,43 +17,6 @@ Imports QVSConfiguration
 Public Class QuakeAnalysisClass
 
 #Region "Variables"
-    ' Inputs
-    Private m_intSeismicAreaType As Integer             ' 0 seismic regions, 1 geographic areas, 2 sub areas
-    Private m_intSelectedPeriod As Integer              ' 0 List, 1 Day, 2 Week, 3 Month, 4 Quarter, 5 Year
-    Private m_bGlobalCalc As Boolean
-    Private m_listSeismicCodes As List(Of Integer)
-    Private m_ndecMinMagnitude As Decimal
-    Private m_ndecMaxMagnitude As Decimal
-    Private m_bNoMagnitudeBanding As Boolean
-    Private m_bConvertEnergyValues As Boolean
-    Private m_eScaleFactor As EnumSets.analysisScaleFactor
-    Private m_bPeriodMagnitudeEquivalent As Boolean
-    Private m_bCalculateEnergy As Boolean
-    Private m_strFirstSelectedTable As String
-    Private m_strSecondSelectedTable As String
-    Private m_strListStartDate As String
-    Private m_strListEndDate As String
-    Private m_strListSplitDate As String
-    Private m_intPeriodStartDay As Integer
-    Private m_intPeriodStartWeek As Integer
-    Private m_intPeriodStartMonth As Integer
-    Private m_intPeriodStartQtr As Integer
-    Private m_intPeriodStartYear As Integer
-    Private m_intPeriodSplitDay As Integer
-    Private m_intPeriodSplitWeek As Integer
-    Private m_intPeriodSplitMonth As Integer
-    Private m_intPeriodSplitQtr As Integer
-    Private m_intPeriodSplitYear As Integer
-    Private m_intPeriodEndDay As Integer
-    Private m_intPeriodEndWeek As Integer
-    Private m_intPeriodEndMonth As Integer
-    Private m_intPeriodEndQtr As Integer
-    Private m_intPeriodEndYear As Integer
-    Private m_bGroupSelectedOnly As Boolean
-    Private m_bCalculateStress As Boolean
-    Private m_ndecStressLoadingMultiplier As Decimal
-    Private m_intStressAveragePeriod As Integer         ' 0 complete set, 1 first year, 2 last year
-
     ' Outputs
     Private m_bSuccess As Boolean
     Private m_strOutputMessage As String
@@ -77,41 +40,41 @@ Public Class QuakeAnalysisClass
     ''' Puts every input back to its starting value and empties the outputs.
     ''' </summary>
     Public Sub ClearAll()
-        m_intSeismicAreaType = 0
-        m_intSelectedPeriod = 0
-        m_bGlobalCalc = False
-        m_listSeismicCodes = New List(Of Integer)
-        m_ndecMinMagnitude = 0D
-        m_ndecMaxMagnitude = 10D
-        m_bNoMagnitudeBanding = True
-        m_bConvertEnergyValues = False
-        m_eScaleFactor = EnumSets.analysisScaleFactor.scaleMega
-        m_bPeriodMagnitudeEquivalent = False
-        m_bCalculateEnergy = False
-        m_strFirstSelectedTable = ""
-        m_strSecondSelectedTable = ""
-        m_strListStartDate = ""
-        m_strListEndDate = ""
-        m_strListSplitDate = ""
-        m_intPeriodStartDay = 1
-        m_intPeriodStartWeek = 1
-        m_intPeriodStartMonth = 1
-        m_intPeriodStartQtr = 1
-        m_intPeriodStartYear = Date.Today.Year
-        m_intPeriodSplitDay = 365
-        m_intPeriodSplitWeek = 52
-        m_intPeriodSplitMonth = 12
-        m_intPeriodSplitQtr = 4
-        m_intPeriodSplitYear = Date.Today.Year
-        m_intPeriodEndDay = 365
-        m_intPeriodEndWeek = 52
-        m_intPeriodEndMonth = 12
-        m_intPeriodEndQtr = 4
-        m_intPeriodEndYear = Date.Today.Year
-        m_bGroupSelectedOnly = False
-        m_bCalculateStress = False
-        m_ndecStressLoadingMultiplier = 1.3D
-        m_intStressAveragePeriod = 0
+        SeismicAreaType = 0
+        SelectedPeriod = 0
+        GlobalCalc = False
+        SelectedSeismicCodes = New List(Of Integer)
+        MinMagnitude = 0D
+        MaxMagnitude = 10D
+        NoMagnitudeBanding = True
+        ConvertEnergyValues = False
+        ScaleFactor = EnumSets.analysisScaleFactor.scaleMega
+        PeriodMagnitudeEquivalent = False
+        CalculateEnergy = False
+        FirstSelectedTable = ""
+        SecondSelectedTable = ""
+        ListStartDate = ""
+        ListEndDate = ""
+        ListSplitDate = ""
+        PeriodStartDay = 1
+        PeriodStartWeek = 1
+        PeriodStartMonth = 1
+        PeriodStartQtr = 1
+        PeriodStartYear = Date.Today.Year
+        PeriodSplitDay = 365
+        PeriodSplitWeek = 52
+        PeriodSplitMonth = 12
+        PeriodSplitQtr = 4
+        PeriodSplitYear = Date.Today.Year
+        PeriodEndDay = 365
+        PeriodEndWeek = 52
+        PeriodEndMonth = 12
+        PeriodEndQtr = 4
+        PeriodEndYear = Date.Today.Year
+        GroupSelectedOnly = False
+        CalculateStress = False
+        StressLoadingMultiplier = 1.3D
+        StressAveragePeriod = 0
 
         m_bSuccess = False
         m_strOutputMessage = ""
@@ -125,373 +88,115 @@ Public Class QuakeAnalysisClass
     ''' The element list the codes come from: 0 seismic regions (SeismicRegion), 1 geographic areas
     ''' (SeismicArea), 2 geographic sub areas (SeismicSubArea).
     ''' </summary>
-    Public Property SeismicAreaType() As Integer
-        Get
-            Return m_intSeismicAreaType
-        End Get
-        Set(ByVal value As Integer)
-            m_intSeismicAreaType = value
-        End Set
-    End Property
+    Public Property SeismicAreaType As Integer
 
     ''' <summary>
     ''' 0 List, 1 Day, 2 Week, 3 Month, 4 Quarter, 5 Year (the ItemData of the form's period list).
     ''' </summary>
-    Public Property SelectedPeriod() As Integer
-        Get
-            Return m_intSelectedPeriod
-        End Get
-        Set(ByVal value As Integer)
-            m_intSelectedPeriod = value
-        End Set
-    End Property
+    Public Property SelectedPeriod As Integer
 
     ''' <summary>
     ''' True takes every event, whatever its region codes.
     ''' </summary>
-    Public Property GlobalCalc() As Boolean
-        Get
-            Return m_bGlobalCalc
-        End Get
-        Set(ByVal value As Boolean)
-            m_bGlobalCalc = value
-        End Set
-    End Property
+    Public Property GlobalCalc As Boolean
 
-    Public Property SelectedSeismicCodes() As List(Of Integer)
-        Get
-            Return m_listSeismicCodes
-        End Get
-        Set(ByVal value As List(Of Integer))
-            m_listSeismicCodes = value
-        End Set
-    End Property
-
-    Public Property MinMagnitude() As Decimal
-        Get
-            Return m_ndecMinMagnitude
-        End Get
-        Set(ByVal value As Decimal)
-            m_ndecMinMagnitude = value
-        End Set
-    End Property
-
-    Public Property MaxMagnitude() As Decimal
-        Get
-            Return m_ndecMaxMagnitude
-        End Get
-        Set(ByVal value As Decimal)
-            m_ndecMaxMagnitude = value
-        End Set
-    End Property
+    Public Property SelectedSeismicCodes As List(Of Integer)
+    Public Property MinMagnitude As Decimal
+    Public Property MaxMagnitude As Decimal
 
     ''' <summary>
     ''' True counts all magnitudes together ("Count"); False counts each whole magnitude band
     ''' ("Count-M5" holds 5.0 to 5.99, "Count-M9" holds 9.0 and above).
     ''' </summary>
-    Public Property NoMagnitudeBanding() As Boolean
-        Get
-            Return m_bNoMagnitudeBanding
-        End Get
-        Set(ByVal value As Boolean)
-            m_bNoMagnitudeBanding = value
-        End Set
-    End Property
+    Public Property NoMagnitudeBanding As Boolean
 
     ''' <summary>
     ''' True computes each energy from the magnitude converted to Mw (mb, ML, Ms, Md) as the imports
     ''' do for MagMw.
     ''' </summary>
-    Public Property ConvertEnergyValues() As Boolean
-        Get
-            Return m_bConvertEnergyValues
-        End Get
-        Set(ByVal value As Boolean)
-            m_bConvertEnergyValues = value
-        End Set
-    End Property
+    Public Property ConvertEnergyValues As Boolean
 
     ''' <summary>
     ''' The unit of the energy and stress values shown: kilojoules to exajoules.
     ''' </summary>
-    Public Property ScaleFactor() As EnumSets.analysisScaleFactor
-        Get
-            Return m_eScaleFactor
-        End Get
-        Set(ByVal value As EnumSets.analysisScaleFactor)
-            m_eScaleFactor = value
-        End Set
-    End Property
+    Public Property ScaleFactor As EnumSets.analysisScaleFactor
 
     ''' <summary>
     ''' True adds the magnitude of one quake releasing the period's whole energy ("MagEquiv").
     ''' </summary>
-    Public Property PeriodMagnitudeEquivalent() As Boolean
-        Get
-            Return m_bPeriodMagnitudeEquivalent
-        End Get
-        Set(ByVal value As Boolean)
-            m_bPeriodMagnitudeEquivalent = value
-        End Set
-    End Property
+    Public Property PeriodMagnitudeEquivalent As Boolean
 
-    Public Property CalculateEnergy() As Boolean
-        Get
-            Return m_bCalculateEnergy
-        End Get
-        Set(ByVal value As Boolean)
-            m_bCalculateEnergy = value
-        End Set
-    End Property
+    Public Property CalculateEnergy As Boolean
 
     ''' <summary>
     ''' The table of the earlier data, "" when none.
     ''' </summary>
-    Public Property FirstSelectedTable() As String
-        Get
-            Return m_strFirstSelectedTable
-        End Get
-        Set(ByVal value As String)
-            m_strFirstSelectedTable = value
-        End Set
-    End Property
+    Public Property FirstSelectedTable As String
 
     ''' <summary>
     ''' The table of the later data, "" when none.
     ''' </summary>
-    Public Property SecondSelectedTable() As String
-        Get
-            Return m_strSecondSelectedTable
-        End Get
-        Set(ByVal value As String)
-            m_strSecondSelectedTable = value
-        End Set
-    End Property
+    Public Property SecondSelectedTable As String
 
     ''' <summary>
     ''' The list dates are Zulu date texts (yyyy-MM-ddTHH:mm:ss.fffZ); only their days count. The
     ''' start and end days are included, and the split day is the last day of the first table.
     ''' </summary>
-    Public Property ListStartDate() As String
-        Get
-            Return m_strListStartDate
-        End Get
-        Set(ByVal value As String)
-            m_strListStartDate = value
-        End Set
-    End Property
+    Public Property ListStartDate As String
 
-    Public Property ListEndDate() As String
-        Get
-            Return m_strListEndDate
-        End Get
-        Set(ByVal value As String)
-            m_strListEndDate = value
-        End Set
-    End Property
-
-    Public Property ListSplitDate() As String
-        Get
-            Return m_strListSplitDate
-        End Get
-        Set(ByVal value As String)
-            m_strListSplitDate = value
-        End Set
-    End Property
+    Public Property ListEndDate As String
+    Public Property ListSplitDate As String
 
     ''' <summary>
     ''' Days run 1 to 365 in the year (day 365 takes 31 December of a leap year too).
     ''' </summary>
-    Public Property PeriodStartDay() As Integer
-        Get
-            Return m_intPeriodStartDay
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodStartDay = value
-        End Set
-    End Property
+    Public Property PeriodStartDay As Integer
 
     ''' <summary>
     ''' Weeks run 1 to 52 as 7-day blocks from 1 January; week 52 runs to the end of the year.
     ''' </summary>
-    Public Property PeriodStartWeek() As Integer
-        Get
-            Return m_intPeriodStartWeek
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodStartWeek = value
-        End Set
-    End Property
+    Public Property PeriodStartWeek As Integer
 
-    Public Property PeriodStartMonth() As Integer
-        Get
-            Return m_intPeriodStartMonth
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodStartMonth = value
-        End Set
-    End Property
-
-    Public Property PeriodStartQtr() As Integer
-        Get
-            Return m_intPeriodStartQtr
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodStartQtr = value
-        End Set
-    End Property
-
-    Public Property PeriodStartYear() As Integer
-        Get
-            Return m_intPeriodStartYear
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodStartYear = value
-        End Set
-    End Property
+    Public Property PeriodStartMonth As Integer
+    Public Property PeriodStartQtr As Integer
+    Public Property PeriodStartYear As Integer
 
     ''' <summary>
     ''' The split period (with PeriodSplitYear) is the last period taken from the first table.
     ''' </summary>
-    Public Property PeriodSplitDay() As Integer
-        Get
-            Return m_intPeriodSplitDay
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodSplitDay = value
-        End Set
-    End Property
+    Public Property PeriodSplitDay As Integer
 
-    Public Property PeriodSplitWeek() As Integer
-        Get
-            Return m_intPeriodSplitWeek
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodSplitWeek = value
-        End Set
-    End Property
-
-    Public Property PeriodSplitMonth() As Integer
-        Get
-            Return m_intPeriodSplitMonth
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodSplitMonth = value
-        End Set
-    End Property
-
-    Public Property PeriodSplitQtr() As Integer
-        Get
-            Return m_intPeriodSplitQtr
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodSplitQtr = value
-        End Set
-    End Property
-
-    Public Property PeriodSplitYear() As Integer
-        Get
-            Return m_intPeriodSplitYear
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodSplitYear = value
-        End Set
-    End Property
-
-    Public Property PeriodEndDay() As Integer
-        Get
-            Return m_intPeriodEndDay
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodEndDay = value
-        End Set
-    End Property
-
-    Public Property PeriodEndWeek() As Integer
-        Get
-            Return m_intPeriodEndWeek
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodEndWeek = value
-        End Set
-    End Property
-
-    Public Property PeriodEndMonth() As Integer
-        Get
-            Return m_intPeriodEndMonth
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodEndMonth = value
-        End Set
-    End Property
-
-    Public Property PeriodEndQtr() As Integer
-        Get
-            Return m_intPeriodEndQtr
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodEndQtr = value
-        End Set
-    End Property
-
-    Public Property PeriodEndYear() As Integer
-        Get
-            Return m_intPeriodEndYear
-        End Get
-        Set(ByVal value As Integer)
-            m_intPeriodEndYear = value
-        End Set
-    End Property
+    Public Property PeriodSplitWeek As Integer
+    Public Property PeriodSplitMonth As Integer
+    Public Property PeriodSplitQtr As Integer
+    Public Property PeriodSplitYear As Integer
+    Public Property PeriodEndDay As Integer
+    Public Property PeriodEndWeek As Integer
+    Public Property PeriodEndMonth As Integer
+    Public Property PeriodEndQtr As Integer
+    Public Property PeriodEndYear As Integer
 
     ''' <summary>
     ''' False groups the whole run from the start period of the start year to the end period of the
     ''' end year. True takes, in each year from the start year to the end year, only the periods from
     ''' the start period to the end period.
     ''' </summary>
-    Public Property GroupSelectedOnly() As Boolean
-        Get
-            Return m_bGroupSelectedOnly
-        End Get
-        Set(ByVal value As Boolean)
-            m_bGroupSelectedOnly = value
-        End Set
-    End Property
+    Public Property GroupSelectedOnly As Boolean
 
     ''' <summary>
     ''' True adds the "Stress" column: a load that starts at StressLoadingMultiplier times the
     ''' average energy per period, grows by that average each period and falls by the energy the
     ''' period's quakes release.
     ''' </summary>
-    Public Property CalculateStress() As Boolean
-        Get
-            Return m_bCalculateStress
-        End Get
-        Set(ByVal value As Boolean)
-            m_bCalculateStress = value
-        End Set
-    End Property
+    Public Property CalculateStress As Boolean
 
-    Public Property StressLoadingMultiplier() As Decimal
-        Get
-            Return m_ndecStressLoadingMultiplier
-        End Get
-        Set(ByVal value As Decimal)
-            m_ndecStressLoadingMultiplier = value
-        End Set
-    End Property
+    Public Property StressLoadingMultiplier As Decimal
 
     ''' <summary>
     ''' The average energy per period the stress load grows by: 0 over all periods, 1 over the
     ''' periods of the first year, 2 over the periods of the last year.
     ''' </summary>
-    Public Property StressAveragePeriod() As Integer
-        Get
-            Return m_intStressAveragePeriod
-        End Get
-        Set(ByVal value As Integer)
-            m_intStressAveragePeriod = value
-        End Set
-    End Property
+    Public Property StressAveragePeriod As Integer
 #End Region
 
 #Region "Outputs"
@@ -550,31 +255,31 @@ Public Class QuakeAnalysisClass
         m_listRows = New List(Of String())
         m_dtRows = New DataTable
 
-        If m_strFirstSelectedTable.Trim = "" And m_strSecondSelectedTable.Trim = "" Then
+        If FirstSelectedTable.Trim = "" And SecondSelectedTable.Trim = "" Then
             m_strOutputMessage = "No data table has been selected."
             Return m_listRows
         End If
-        If m_bGlobalCalc = False AndAlso (m_listSeismicCodes Is Nothing OrElse m_listSeismicCodes.Count = 0) Then
+        If GlobalCalc = False AndAlso (SelectedSeismicCodes Is Nothing OrElse SelectedSeismicCodes.Count = 0) Then
             m_strOutputMessage = "No region or area has been selected."
             Return m_listRows
         End If
-        If m_ndecMaxMagnitude < m_ndecMinMagnitude Then
+        If MaxMagnitude < MinMagnitude Then
             m_strOutputMessage = "The maximum magnitude is below the minimum magnitude."
             Return m_listRows
         End If
-        If m_intSelectedPeriod < 0 Or m_intSelectedPeriod > 5 Then
+        If SelectedPeriod < 0 Or SelectedPeriod > 5 Then
             m_strOutputMessage = "The period selection is not known."
             Return m_listRows
         End If
 
         ' Energies are computed in kJ; each scale step is a further thousand.
         m_ndecDivisor = 1D
-        For i As Integer = 1 To CInt(m_eScaleFactor)
+        For i As Integer = 1 To CInt(ScaleFactor)
             m_ndecDivisor = m_ndecDivisor * 1000D
         Next
 
-        If m_intSelectedPeriod = 0 Then
-            If Not (DayOf(m_strListStartDate, dtFrom) And DayOf(m_strListEndDate, dtTo) And DayOf(m_strListSplitDate, dtSplit)) Then
+        If SelectedPeriod = 0 Then
+            If Not (DayOf(ListStartDate, dtFrom) And DayOf(ListEndDate, dtTo) And DayOf(ListSplitDate, dtSplit)) Then
                 m_strOutputMessage = "The list dates could not be read."
                 Return m_listRows
             End If
@@ -586,23 +291,23 @@ Public Class QuakeAnalysisClass
                 m_strOutputMessage = "The end of the period selection is before its start."
                 Return m_listRows
             End If
-            dtFrom = PeriodStart(m_intPeriodStartYear, PeriodValue(0))
-            dtTo = PeriodEnd(m_intPeriodEndYear, PeriodValue(2))
-            dtSplit = PeriodEnd(m_intPeriodSplitYear, PeriodValue(1))
+            dtFrom = PeriodStart(PeriodStartYear, PeriodValue(0))
+            dtTo = PeriodEnd(PeriodEndYear, PeriodValue(2))
+            dtSplit = PeriodEnd(PeriodSplitYear, PeriodValue(1))
         End If
 
         ' The first table up to the split, the second after it; a lone table takes the whole range.
         For intTable As Integer = 1 To 2
             If intTable = 1 Then
-                strTable = m_strFirstSelectedTable.Trim
-                If strTable > "" And m_strSecondSelectedTable.Trim > "" Then
+                strTable = FirstSelectedTable.Trim
+                If strTable > "" And SecondSelectedTable.Trim > "" Then
                     dtEvents = ReadEvents(strTable, dtFrom, If(dtSplit < dtTo, dtSplit, dtTo))
                 ElseIf strTable > "" Then
                     dtEvents = ReadEvents(strTable, dtFrom, dtTo)
                 End If
             Else
-                strTable = m_strSecondSelectedTable.Trim
-                If strTable > "" And m_strFirstSelectedTable.Trim > "" Then
+                strTable = SecondSelectedTable.Trim
+                If strTable > "" And FirstSelectedTable.Trim > "" Then
                     dtEvents = ReadEvents(strTable, If(dtSplit > dtFrom, dtSplit, dtFrom), dtTo)
                 ElseIf strTable > "" Then
                     dtEvents = ReadEvents(strTable, dtFrom, dtTo)
@@ -622,7 +327,7 @@ Public Class QuakeAnalysisClass
             End If
         Next
 
-        If m_intSelectedPeriod > 0 Then
+        If SelectedPeriod > 0 Then
             FillPeriodRows()
         End If
 
@@ -650,8 +355,8 @@ Public Class QuakeAnalysisClass
         sbSQL.Append(TableName)
         sbSQL.Append(" WHERE DateTimeAsString >= @FromDay AND DateTimeAsString < @ToDay")
         sbSQL.Append(" AND Magnitude >= @MinMag AND Magnitude <= @MaxMag")
-        If m_bGlobalCalc = False Then
-            Select Case m_intSeismicAreaType
+        If GlobalCalc = False Then
+            Select Case SeismicAreaType
                 Case 1
                     strCodeColumn = "SeismicArea"
                 Case 2
@@ -660,7 +365,7 @@ Public Class QuakeAnalysisClass
                     strCodeColumn = "SeismicRegion"
             End Select
             sbSQL.Append(" AND " & strCodeColumn & " IN (")
-            For i = 0 To m_listSeismicCodes.Count - 1
+            For i = 0 To SelectedSeismicCodes.Count - 1
                 If i > 0 Then sbSQL.Append(",")
                 sbSQL.Append("@Code" & i.ToString)
             Next
@@ -674,11 +379,11 @@ Public Class QuakeAnalysisClass
                 Using cmd As New SqlCeCommand(sbSQL.ToString, cn)
                     cmd.Parameters.AddWithValue("@FromDay", FromDay.ToString(DATE_ONLY, CultureInfo.InvariantCulture))
                     cmd.Parameters.AddWithValue("@ToDay", ToDay.ToString(DATE_ONLY, CultureInfo.InvariantCulture))
-                    cmd.Parameters.AddWithValue("@MinMag", CDbl(m_ndecMinMagnitude))
-                    cmd.Parameters.AddWithValue("@MaxMag", CDbl(m_ndecMaxMagnitude))
-                    If m_bGlobalCalc = False Then
-                        For i = 0 To m_listSeismicCodes.Count - 1
-                            cmd.Parameters.AddWithValue("@Code" & i.ToString, m_listSeismicCodes(i))
+                    cmd.Parameters.AddWithValue("@MinMag", CDbl(MinMagnitude))
+                    cmd.Parameters.AddWithValue("@MaxMag", CDbl(MaxMagnitude))
+                    If GlobalCalc = False Then
+                        For i = 0 To SelectedSeismicCodes.Count - 1
+                            cmd.Parameters.AddWithValue("@Code" & i.ToString, SelectedSeismicCodes(i))
                         Next
                     End If
                     Using da As New SqlCeDataAdapter(cmd)
@@ -715,13 +420,13 @@ Public Class QuakeAnalysisClass
         End If
 
         ' Energy from the magnitude as the imports compute Energy and EnergyMw.
-        If m_bConvertEnergyValues Then
+        If ConvertEnergyValues Then
             ndecEnergy = MGeneral.cCommon.MagnitudeToEnergyKJ(MGeneral.cCommon.ConvertMagnitude(ndecMag, strMagType))
         Else
             ndecEnergy = MGeneral.cCommon.MagnitudeToEnergyKJ(ndecMag)
         End If
 
-        If m_intSelectedPeriod = 0 Then
+        If SelectedPeriod = 0 Then
             dRow = m_dtRows.NewRow
             dRow("DateTime") = dtEvent
             dRow("Magnitude") = CDbl(ndecMag)
@@ -734,7 +439,7 @@ Public Class QuakeAnalysisClass
             dRow("SArea") = EventRow("SArea").ToString
             dRow("SSArea") = EventRow("SSArea").ToString
             dRow("Source") = TableName
-            If m_bCalculateEnergy Then dRow("Energy") = ndecEnergy / m_ndecDivisor
+            If CalculateEnergy Then dRow("Energy") = ndecEnergy / m_ndecDivisor
             m_dtRows.Rows.Add(dRow)
 
             For Each col As DataColumn In m_dtRows.Columns
@@ -757,7 +462,7 @@ Public Class QuakeAnalysisClass
         intBand = CInt(Math.Floor(ndecMag))
         If intBand > 9 Then intBand = 9
         If intBand < 0 Then intBand = 0
-        If m_bNoMagnitudeBanding Then intBand = 0
+        If NoMagnitudeBanding Then intBand = 0
         cMag = cPeriod.Magnitudes.Item(MagKey(intBand))
         If cMag Is Nothing Then Return False
 
@@ -781,7 +486,7 @@ Public Class QuakeAnalysisClass
         m_dtRows.Columns.Add("SArea", GetType(String))
         m_dtRows.Columns.Add("SSArea", GetType(String))
         m_dtRows.Columns.Add("Source", GetType(String))
-        If m_bCalculateEnergy Then m_dtRows.Columns.Add("Energy", GetType(Decimal))
+        If CalculateEnergy Then m_dtRows.Columns.Add("Energy", GetType(Decimal))
 
         m_listRows.Add(ColumnNames)
     End Sub
@@ -799,24 +504,24 @@ Public Class QuakeAnalysisClass
         m_cYears = New AnalysisYears
         m_listBands = New List(Of Integer)
 
-        If m_bNoMagnitudeBanding Then
+        If NoMagnitudeBanding Then
             m_listBands.Add(0)
         Else
-            For intBand = Math.Max(0, CInt(Math.Floor(m_ndecMinMagnitude))) To Math.Min(9, CInt(Math.Floor(m_ndecMaxMagnitude)))
+            For intBand = Math.Max(0, CInt(Math.Floor(MinMagnitude))) To Math.Min(9, CInt(Math.Floor(MaxMagnitude)))
                 m_listBands.Add(intBand)
             Next
         End If
 
-        If m_intPeriodEndYear < m_intPeriodStartYear Then Return False
-        If m_intPeriodEndYear = m_intPeriodStartYear Or m_bGroupSelectedOnly Then
+        If PeriodEndYear < PeriodStartYear Then Return False
+        If PeriodEndYear = PeriodStartYear Or GroupSelectedOnly Then
             If PeriodValue(2) < PeriodValue(0) Then Return False
         End If
 
-        For intYear As Integer = m_intPeriodStartYear To m_intPeriodEndYear
+        For intYear As Integer = PeriodStartYear To PeriodEndYear
             m_cYears.Add(intYear)
             intFirst = FirstPeriodOfYear(intYear)
             intLast = intPeriods
-            If m_bGroupSelectedOnly Or intYear = m_intPeriodEndYear Then intLast = PeriodValue(2)
+            If GroupSelectedOnly Or intYear = PeriodEndYear Then intLast = PeriodValue(2)
             For intPeriod As Integer = intFirst To intLast
                 m_cYears.Item("Y" & intYear.ToString).Periods.Add()
                 For Each intBand In m_listBands
@@ -829,13 +534,13 @@ Public Class QuakeAnalysisClass
         For Each intBand In m_listBands
             m_dtRows.Columns.Add(BandColumn("Count", intBand), GetType(Integer))
         Next
-        If m_bCalculateEnergy Then
+        If CalculateEnergy Then
             For Each intBand In m_listBands
                 m_dtRows.Columns.Add(BandColumn("Energy", intBand), GetType(Decimal))
             Next
         End If
-        If m_bPeriodMagnitudeEquivalent Then m_dtRows.Columns.Add("MagEquiv", GetType(Decimal))
-        If m_bCalculateStress Then m_dtRows.Columns.Add("Stress", GetType(Decimal))
+        If PeriodMagnitudeEquivalent Then m_dtRows.Columns.Add("MagEquiv", GetType(Decimal))
+        If CalculateStress Then m_dtRows.Columns.Add("Stress", GetType(Decimal))
 
         m_listHeader.Add(ColumnNames)
         Return True
@@ -856,11 +561,11 @@ Public Class QuakeAnalysisClass
         Dim ndecTotals(9) As Decimal
         Dim ndecAllEnergy As Decimal = 0D
 
-        If m_bCalculateStress Then
+        If CalculateStress Then
             For Each cYear In m_cYears
                 intPeriodCount += cYear.Periods.Count
             Next
-            Select Case m_intStressAveragePeriod
+            Select Case StressAveragePeriod
                 Case 1
                     cYear = m_cYears.Item(1)
                     If cYear.Periods.Count > 0 Then ndecRate = cYear.Periods.TotalEnergy / cYear.Periods.Count
@@ -870,7 +575,7 @@ Public Class QuakeAnalysisClass
                 Case Else
                     If intPeriodCount > 0 Then ndecRate = m_cYears.TotalEnergy / intPeriodCount
             End Select
-            ndecStress = ndecRate * m_ndecStressLoadingMultiplier
+            ndecStress = ndecRate * StressLoadingMultiplier
         End If
 
         For Each cYear In m_cYears
@@ -885,18 +590,18 @@ Public Class QuakeAnalysisClass
                     intTotals(intBand) += cPeriod.Magnitudes.Item(MagKey(intBand)).QuakeCount
                     listRow.Add(dRow(BandColumn("Count", intBand)).ToString)
                 Next
-                If m_bCalculateEnergy Then
+                If CalculateEnergy Then
                     For Each intBand As Integer In m_listBands
                         dRow(BandColumn("Energy", intBand)) = cPeriod.Magnitudes.Item(MagKey(intBand)).EnergyValue / m_ndecDivisor
                         ndecTotals(intBand) += cPeriod.Magnitudes.Item(MagKey(intBand)).EnergyValue
                         listRow.Add(EnergyText(cPeriod.Magnitudes.Item(MagKey(intBand)).EnergyValue))
                     Next
                 End If
-                If m_bPeriodMagnitudeEquivalent Then
+                If PeriodMagnitudeEquivalent Then
                     dRow("MagEquiv") = MagnitudeEquivalent(cPeriod.Magnitudes.TotalEnergy)
                     listRow.Add(dRow("MagEquiv").ToString)
                 End If
-                If m_bCalculateStress Then
+                If CalculateStress Then
                     ndecStress = ndecStress + ndecRate - cPeriod.Magnitudes.TotalEnergy
                     dRow("Stress") = ndecStress / m_ndecDivisor
                     listRow.Add(EnergyText(ndecStress))
@@ -912,13 +617,13 @@ Public Class QuakeAnalysisClass
         For Each intBand As Integer In m_listBands
             listRow.Add(intTotals(intBand).ToString)
         Next
-        If m_bCalculateEnergy Then
+        If CalculateEnergy Then
             For Each intBand As Integer In m_listBands
                 listRow.Add(EnergyText(ndecTotals(intBand)))
             Next
         End If
-        If m_bPeriodMagnitudeEquivalent Then listRow.Add(MagnitudeEquivalent(m_cYears.TotalEnergy).ToString)
-        If m_bCalculateStress Then listRow.Add("")
+        If PeriodMagnitudeEquivalent Then listRow.Add(MagnitudeEquivalent(m_cYears.TotalEnergy).ToString)
+        If CalculateStress Then listRow.Add("")
         m_listHeader.Add(listRow.ToArray)
     End Sub
 
@@ -930,7 +635,7 @@ Public Class QuakeAnalysisClass
         Dim intPeriod As Integer
 
         If cYear Is Nothing Then Return Nothing
-        Select Case m_intSelectedPeriod
+        Select Case SelectedPeriod
             Case 1
                 intPeriod = Math.Min(EventDate.DayOfYear, 365)
             Case 2
@@ -948,7 +653,7 @@ Public Class QuakeAnalysisClass
 
 #Region "Periods"
     Private Function PeriodsInYear() As Integer
-        Select Case m_intSelectedPeriod
+        Select Case SelectedPeriod
             Case 1
                 Return 365
             Case 2
@@ -966,29 +671,29 @@ Public Class QuakeAnalysisClass
     ''' The start (0), split (1) or end (2) period of the selected period kind.
     ''' </summary>
     Private Function PeriodValue(ByVal Which As Integer) As Integer
-        Select Case m_intSelectedPeriod
+        Select Case SelectedPeriod
             Case 1
-                Return CInt(Choose(Which + 1, m_intPeriodStartDay, m_intPeriodSplitDay, m_intPeriodEndDay))
+                Return CInt(Choose(Which + 1, PeriodStartDay, PeriodSplitDay, PeriodEndDay))
             Case 2
-                Return CInt(Choose(Which + 1, m_intPeriodStartWeek, m_intPeriodSplitWeek, m_intPeriodEndWeek))
+                Return CInt(Choose(Which + 1, PeriodStartWeek, PeriodSplitWeek, PeriodEndWeek))
             Case 3
-                Return CInt(Choose(Which + 1, m_intPeriodStartMonth, m_intPeriodSplitMonth, m_intPeriodEndMonth))
+                Return CInt(Choose(Which + 1, PeriodStartMonth, PeriodSplitMonth, PeriodEndMonth))
             Case 4
-                Return CInt(Choose(Which + 1, m_intPeriodStartQtr, m_intPeriodSplitQtr, m_intPeriodEndQtr))
+                Return CInt(Choose(Which + 1, PeriodStartQtr, PeriodSplitQtr, PeriodEndQtr))
             Case Else
                 Return 1
         End Select
     End Function
 
     Private Function FirstPeriodOfYear(ByVal YearValue As Integer) As Integer
-        If m_bGroupSelectedOnly Or YearValue = m_intPeriodStartYear Then
+        If GroupSelectedOnly Or YearValue = PeriodStartYear Then
             Return PeriodValue(0)
         End If
         Return 1
     End Function
 
     Private Function PeriodStart(ByVal YearValue As Integer, ByVal Period As Integer) As Date
-        Select Case m_intSelectedPeriod
+        Select Case SelectedPeriod
             Case 1
                 Return New Date(YearValue, 1, 1).AddDays(Period - 1)
             Case 2
@@ -1011,7 +716,7 @@ Public Class QuakeAnalysisClass
     End Function
 
     Private Function PeriodLabel(ByVal YearValue As Integer, ByVal Period As Integer) As String
-        Select Case m_intSelectedPeriod
+        Select Case SelectedPeriod
             Case 1
                 Return YearValue.ToString & "-D" & Period.ToString("000")
             Case 2
@@ -1043,7 +748,7 @@ Public Class QuakeAnalysisClass
     End Function
 
     Private Function BandColumn(ByVal Kind As String, ByVal Band As Integer) As String
-        If m_bNoMagnitudeBanding Then Return Kind
+        If NoMagnitudeBanding Then Return Kind
         Return Kind & "-M" & Band.ToString
     End Function
 

@@ -45,11 +45,7 @@ Public Class ServiceStatusDC
             If IO.File.Exists("/proc/" & intPid.ToString & "/cmdline") Then
                 Dim strCmd As String = IO.File.ReadAllText("/proc/" & intPid.ToString & "/cmdline")
                 If strCmd.Contains("mono-service") AndAlso strCmd.Contains(strAssembly) Then Return ServiceState.Running
-                Return ServiceState.Stopped
             End If
-            Using p As Process = Process.GetProcessById(intPid)
-                If Not p.HasExited Then Return ServiceState.Running
-            End Using
         Catch ex As Exception
             ' No such process, or its details cannot be read: the lock file is left over.
         End Try

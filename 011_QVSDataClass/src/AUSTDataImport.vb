@@ -12,7 +12,7 @@ Imports MireZa
 Public Class AUSTDataImport
 
     ''' <summary>
-    ''' Filled only when the import runs in ui mode; otherwise it keeps its previous value.
+    ''' Filled only when the import runs in program mode (modeQVSProg); otherwise it keeps its previous value.
     ''' </summary>
     Private m_strProcessMessage As String = ""
 

@@ -1017,10 +1017,10 @@ Public Class DataImportController
         If Not m_bOutputToCSV Then
             If NQuakes.StoreFileName.Trim > "" Then
                 Try
-                    ' serviceFileRemoval values: 0 deletes the file if deleteServiceDownloadFile
+                    ' genRenameMoveAction values: 0 deletes the file if genDeleteAfterImport
                     ' is set. 1 moves it to the archive under its own name, replacing an older
                     ' copy. 2 moves it with a timestamp. Other values leave the file in place.
-                    ' Nothing happens at all unless serviceArchiveFolder is non-blank.
+                    ' Nothing happens at all unless filesArchiveLocation is non-blank.
                     intServiceFileRemovalDays = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genRenameMoveAction)))
                     serviceStoreFileName = MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesArchiveLocation).ToString
                     If serviceStoreFileName.Trim > "" Then
@@ -3317,7 +3317,7 @@ Public Class DataImportController
         Dim sglStartDay As Double = 0.0
         sglNumberOfDays = 8.0
         sglNumberOfDays = CDbl(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesDefaultDataDownloadDays, 8)))
-        ' The rolling window runs from UtcNow minus numberOfDays days up to UtcNow.
+        ' The rolling window runs from UtcNow minus filesDefaultDataDownloadDays days up to UtcNow.
         sglStartDay = -sglNumberOfDays
 
         If Not m_bDatedImport Then

@@ -38,7 +38,7 @@ Public Class GFZPDataImport
 
         If NQuakes.StoreFileName.Trim() > "" AndAlso My.Computer.FileSystem.FileExists(NQuakes.StoreFileName) Then
             Try
-                WriteDiagnostic("GFZ Potsdam HTML data import has started.", "GFZPImportFile")
+                WriteDiagnostic("GFZ Potsdam HTML data import has started.", "6B1F0E9A3C2D48E7A5B0")
                 ' The list starts at the job's first seek string and its rows at its terminator
                 ' string; the table's end closes the last row.
                 tableFinder.ProviderCode = "GFZP"
@@ -69,11 +69,9 @@ Public Class GFZPDataImport
                     Params.DateTimeIn = CDate(cells("datetime")).ToString("yyyy-MM-ddTHH:mm:ss") & ".000Z"
                     If Not FirstDateDone Then
                         NQuakes.LatestFileDate = CheckDateOfFirstEvent(cells("id"), strSourceCode, Params.EventDateAsString)
-                        NQuakes.EarliestFileDate = Params.EventDateAsString
                         FirstDateDone = True
-                    Else
-                        NQuakes.EarliestFileDate = Params.EventDateAsString
                     End If
+                    NQuakes.EarliestFileDate = Params.EventDateAsString
                     Params.Latitude = decLat
                     Params.Longitude = decLong
                     Params.Depth = CDec(Val(cells("depth")))
@@ -89,8 +87,8 @@ Public Class GFZPDataImport
                 Next
             Catch ex As Exception
                 bSuccess = False
-                WriteDiagnostic("[2]Error importing GFZ Potsdam data file.", "GFZPImportFile")
-                WriteDiagnostic(ex.Message, "GFZPImportFile")
+                WriteDiagnostic("[2]Error importing GFZ Potsdam data file.", "6B1F0E9A3C2D48E7A5B0")
+                WriteDiagnostic(ex.Message, "6B1F0E9A3C2D48E7A5B0")
                 IncrementErrorCount()
                 NQuakes.Quakes().Clear()
             End Try
@@ -98,7 +96,7 @@ Public Class GFZPDataImport
                 m_strProcessMessage = "GFZ Potsdam Events processed: " & NQuakes.Quakes().Count()
             End If
         End If
-        WriteDiagnostic("GFZ Potsdam import has ended. " & CStr(NQuakes.Quakes.Count) & " records processed.", "GFZPImportFile")
+        WriteDiagnostic("GFZ Potsdam import has ended. " & CStr(NQuakes.Quakes.Count) & " records processed.", "6B1F0E9A3C2D48E7A5B0")
         NQuakes.FileParseSuccess = bSuccess
     End Sub
 

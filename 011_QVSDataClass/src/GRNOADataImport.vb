@@ -65,7 +65,7 @@ Public Class GRNOADataImport
         Dim bParamValues As Boolean = False
         Dim bSuccess As Boolean = True
 
-        ' The NOA default place style is Continental. bParamValues holds LargeQuakeMode.
+        ' The NOA default place style is psFEOnly. bParamValues holds LargeQuakeMode.
         ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.psFEOnly), FEGLPlaceStyles)
         bIsWorld = CType(qvsConfig().GetParameterForID(PValues.WorldWideEventMode, False), Boolean)
         bParamValues = CType(qvsConfig().GetParameterForID(PValues.LargeQuakeMode, False), Boolean)

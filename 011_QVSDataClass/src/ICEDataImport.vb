@@ -40,7 +40,7 @@ Public Class ICEDataImport
         Dim blnRtnFlag As Boolean = True
         Dim PlaceStyle As FEGLPlaceStyles = FEGLPlaceStyles.psFEOnly
 
-        ' C_na is passed as the default for this parameter, and the C02 starting value is
+        ' psAsIs is passed as the default for this parameter, and the psFEOnly starting value is
         ' always replaced by the result.
         PlaceStyle = CType(QVSConfig.GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.psAsIs), FEGLPlaceStyles)
 

@@ -985,7 +985,7 @@ Escape:
         ' Failures are swallowed so that writing a diagnostic can never interrupt the routine
         ' that reports it.
         Try
-            ' "S" marks System mode and "P" marks every other mode.
+            ' "S" marks the service's mode (modeQVSServ) and "P" every other mode.
             If OperationMode = QVSOperationalMode.modeQVSServ Then
                 strOPmoded = "S"
             Else
@@ -1080,7 +1080,7 @@ Escape:
             End If
             Fout.WriteLine("++ End of Run ++")
             Fout.Close()
-            ' A warning text is returned only in Application mode when errors or warnings were
+            ' A warning text is returned only in program mode (modeQVSProg) when errors or warnings were
             ' counted. In every other case the result is "".
             If OperationMode = QVSOperationalMode.modeQVSProg Then
                 If ReadErrorCount > 0 Or ReadWarningCount > 0 Then

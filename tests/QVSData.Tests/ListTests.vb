@@ -199,7 +199,7 @@ Public Class ListTests
 
     <Fact>
     Public Sub TheStationsNearestAPointComeNearestFirstWithTheirChannels()
-        Dim stations As List(Of String) = MGeneral.FindClosestStationsToThisEvent(-33.0D, -71.6D)
+        Dim stations As List(Of String) = MGeneral.StationsNearestPoint(-33.0D, -71.6D)
         Assert.Equal({"C.GO04.--.BHZ", "---------------------", "IU.LVC.00.BHZ", "IU.LVC.00.LHZ", ""}, stations)
     End Sub
 
@@ -409,6 +409,8 @@ Public Class ListTests
         edit.nudMag.Value = 4.1D
         edit.txtDepth.Text = "15"
         edit.txtLocation.Text = "SOUTHERN GREECE"
+        onClick.Invoke(edit.cmdSave, {EventArgs.Empty})
+        ' A second save of the same new quake updates it rather than adding it again.
         onClick.Invoke(edit.cmdSave, {EventArgs.Empty})
         Dim added As DataRow = Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em9'").Single
         Assert.Equal("SOUTHERN GREECE", added("Location"))
