@@ -42,24 +42,6 @@ Public Class SqlCeCommand
         End Set
     End Property
 
-    Public Shadows Property Connection As SqlCeConnection
-        Get
-            Return m_conn
-        End Get
-        Set(ByVal value As SqlCeConnection)
-            m_conn = value
-        End Set
-    End Property
-
-    Public Shadows Property Transaction As SqlCeTransaction
-        Get
-            Return m_tx
-        End Get
-        Set(ByVal value As SqlCeTransaction)
-            m_tx = value
-        End Set
-    End Property
-
     Public Shadows ReadOnly Property Parameters As SqlCeParameterCollection
         Get
             Return m_parameters
@@ -86,7 +68,7 @@ Public Class SqlCeCommand
 
     Protected Overrides ReadOnly Property DbParameterCollection As DbParameterCollection
         Get
-            Return m_parameters
+            Return m_inner.Parameters
         End Get
     End Property
 

@@ -73,14 +73,6 @@ Public Class SqlCeConnection
         TransactionDepth = 0
     End Sub
 
-    Public Overloads Function BeginTransaction() As SqlCeTransaction
-        Return New SqlCeTransaction(Me, IsolationLevel.ReadCommitted)
-    End Function
-
-    Public Overloads Function BeginTransaction(ByVal isolationLevel As IsolationLevel) As SqlCeTransaction
-        Return New SqlCeTransaction(Me, isolationLevel)
-    End Function
-
     Protected Overrides Function BeginDbTransaction(ByVal isolationLevel As IsolationLevel) As DbTransaction
         Return New SqlCeTransaction(Me, isolationLevel)
     End Function

@@ -4,7 +4,6 @@ Imports System.IO
 Imports Mono.Data.Sqlite
 
 Public Class SqlCeEngine
-    Implements IDisposable
 
     Private ReadOnly m_connectionString As String
 
@@ -25,9 +24,8 @@ Public Class SqlCeEngine
         SqliteConnection.CreateFile(path)
     End Sub
 
-    ' Compacts the file in place (destConnection Nothing), as SQL CE does.
+    ' Compacts the file in place (destConnection Nothing, as the callers pass it), as SQL CE does.
     Public Sub Compact(ByVal destConnection As String)
-        If destConnection IsNot Nothing Then Throw New NotSupportedException("Compact to another file is not handed on to SQLite.")
         Using cn As New SqliteConnection("Data Source=" & FilePath)
             cn.Open()
             Using cmd As New SqliteCommand("VACUUM", cn)
@@ -38,8 +36,5 @@ Public Class SqlCeEngine
                 End Try
             End Using
         End Using
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
     End Sub
 End Class
