@@ -6,8 +6,6 @@
 ''' </summary>
 Public Class DialogBox
 
-    Private m_strCaption As String = ""
-    Private m_imgIcon As Image = Nothing
     Private m_iHeightIncrement As Integer = 0
     Private m_bHeightAsPercent As Boolean = False
     Private m_bBoxIsChecked As Boolean = False
@@ -41,24 +39,10 @@ Public Class DialogBox
         m_bHeightAsPercent = AsPercent
     End Sub
 
-    Public Property Caption() As String
-        Get
-            Return m_strCaption
-        End Get
-        Set(ByVal value As String)
-            m_strCaption = value
-        End Set
-    End Property
+    Public Property Caption As String = ""
 
     ''' <summary>The picture at the top left; without one the box keeps its blank one.</summary>
-    Public Property IconImage() As Image
-        Get
-            Return m_imgIcon
-        End Get
-        Set(ByVal value As Image)
-            m_imgIcon = value
-        End Set
-    End Property
+    Public Property IconImage As Image
 
     Public Property CheckboxVisible() As Boolean
         Get
@@ -135,9 +119,9 @@ Public Class DialogBox
     Public Function ShowMessageBox() As DialogResult
         Dim s As My.MySettings = My.Settings
         Using frm As New FDontAsk
-            frm.Text = m_strCaption
+            frm.Text = Caption
             frm.BackColor = s.DialogBackColor
-            If m_imgIcon IsNot Nothing Then frm.picIcon.BackgroundImage = m_imgIcon
+            If IconImage IsNot Nothing Then frm.picIcon.BackgroundImage = IconImage
             frm.lblFirst.Text = s.DialogText
             frm.lblFirst.ForeColor = s.TextForeColor
             frm.lblFirst.BackColor = If(s.TextBackgroundTransparent, Color.Transparent, s.TextBackColor)

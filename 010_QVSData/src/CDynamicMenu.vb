@@ -9,17 +9,11 @@ Public Class CDynamicMenu
     Private m_strIconName As String = ""
     Private m_strIconPath As String = ""
     Private m_strMenuURL As String = ""
-    Private m_strParentMenuName As String = ""
     Private m_intOrdinal As Integer = 0
     Private m_bIsResourceIcon As Boolean = False
     Private m_bIsSeparator As Boolean = False
-    Private m_bUnderMenu As Boolean = False
-    Private m_bFixedMenu As Boolean = False
     Private m_bWasEdited As Boolean = False
-    Private m_bWasDeleted As Boolean = False
-    Private m_bFromUnattached As Boolean = False
     Private m_bLoading As Boolean = False
-    Private m_clsNextLevel As New CDynamicMenus
 
     Public Property ID() As String
         Get
@@ -31,11 +25,7 @@ Public Class CDynamicMenu
         End Set
     End Property
 
-    Public ReadOnly Property NextLevel() As CDynamicMenus
-        Get
-            Return m_clsNextLevel
-        End Get
-    End Property
+    Public ReadOnly Property NextLevel As New CDynamicMenus
 
     Public Property MenuText() As String
         Get
@@ -117,32 +107,9 @@ Public Class CDynamicMenu
         End Set
     End Property
 
-    Public Property ParentMenuName() As String
-        Get
-            Return m_strParentMenuName
-        End Get
-        Set(ByVal value As String)
-            m_strParentMenuName = value
-        End Set
-    End Property
-
-    Public Property UnderMenu() As Boolean
-        Get
-            Return m_bUnderMenu
-        End Get
-        Set(ByVal value As Boolean)
-            m_bUnderMenu = value
-        End Set
-    End Property
-
-    Public Property FixedMenu() As Boolean
-        Get
-            Return m_bFixedMenu
-        End Get
-        Set(ByVal value As Boolean)
-            m_bFixedMenu = value
-        End Set
-    End Property
+    Public Property ParentMenuName As String = ""
+    Public Property UnderMenu As Boolean
+    Public Property FixedMenu As Boolean
 
     Public ReadOnly Property WasEdited() As Boolean
         Get
@@ -150,23 +117,8 @@ Public Class CDynamicMenu
         End Get
     End Property
 
-    Public Property WasDeleted() As Boolean
-        Get
-            Return m_bWasDeleted
-        End Get
-        Set(ByVal value As Boolean)
-            m_bWasDeleted = value
-        End Set
-    End Property
-
-    Public Property FromUnattached() As Boolean
-        Get
-            Return m_bFromUnattached
-        End Get
-        Set(ByVal value As Boolean)
-            m_bFromUnattached = value
-        End Set
-    End Property
+    Public Property WasDeleted As Boolean
+    Public Property FromUnattached As Boolean
 
     ''' <summary>
     ''' Raised while a record is filled from the database, so the values set then do not count as

@@ -11,8 +11,6 @@ Public Class SqlCeCommand
     Private ReadOnly m_parameters As SqlCeParameterCollection
     Private m_conn As SqlCeConnection
     Private m_tx As SqlCeTransaction
-    Private m_text As String = ""
-    Private m_type As CommandType = CommandType.Text
 
     Public Sub New()
         m_parameters = New SqlCeParameterCollection(m_inner.Parameters)
@@ -20,27 +18,13 @@ Public Class SqlCeCommand
 
     Public Sub New(ByVal commandText As String, ByVal connection As SqlCeConnection)
         Me.New()
-        m_text = commandText
+        Me.CommandText = commandText
         m_conn = connection
     End Sub
 
-    Public Overrides Property CommandText As String
-        Get
-            Return m_text
-        End Get
-        Set(ByVal value As String)
-            m_text = value
-        End Set
-    End Property
+    Public Overrides Property CommandText As String = ""
 
-    Public Overrides Property CommandType As CommandType
-        Get
-            Return m_type
-        End Get
-        Set(ByVal value As CommandType)
-            m_type = value
-        End Set
-    End Property
+    Public Overrides Property CommandType As CommandType = CommandType.Text
 
     Public Shadows ReadOnly Property Parameters As SqlCeParameterCollection
         Get
@@ -101,7 +85,7 @@ Public Class SqlCeCommand
         If m_conn.State <> ConnectionState.Open Then Throw New InvalidOperationException("ExecuteNonQuery requires an open and available Connection. The connection's current state is closed.")
         m_inner.Connection = m_conn.Inner
         Dim changesRows As Boolean
-        m_inner.CommandText = SqlCeSql.Translate(m_text, m_conn.Inner, changesRows)
+        m_inner.CommandText = SqlCeSql.Translate(CommandText, m_conn.Inner, changesRows)
         Return changesRows
     End Function
 

@@ -7,12 +7,11 @@ Imports Mono.Data.Sqlite
 Public Class SqlCeConnection
     Inherits DbConnection
 
-    Private m_connectionString As String = ""
     Private ReadOnly m_inner As New SqliteConnection()
     Friend TransactionDepth As Integer
 
     Public Sub New(ByVal connectionString As String)
-        m_connectionString = connectionString
+        Me.ConnectionString = connectionString
     End Sub
 
     Friend ReadOnly Property Inner As SqliteConnection
@@ -21,14 +20,7 @@ Public Class SqlCeConnection
         End Get
     End Property
 
-    Public Overrides Property ConnectionString As String
-        Get
-            Return m_connectionString
-        End Get
-        Set(ByVal value As String)
-            m_connectionString = value
-        End Set
-    End Property
+    Public Overrides Property ConnectionString As String = ""
 
     Public Overrides ReadOnly Property Database As String
         Get
@@ -38,7 +30,7 @@ Public Class SqlCeConnection
 
     Public Overrides ReadOnly Property DataSource As String
         Get
-            Return SqlCeSql.FilePath(m_connectionString)
+            Return SqlCeSql.FilePath(ConnectionString)
         End Get
     End Property
 
@@ -56,7 +48,7 @@ Public Class SqlCeConnection
 
     Public Overrides Sub Open()
         If m_inner.State = ConnectionState.Open Then Throw New InvalidOperationException("The connection is already open.")
-        Dim path As String = SqlCeSql.FilePath(m_connectionString)
+        Dim path As String = SqlCeSql.FilePath(ConnectionString)
         ' SQL CE opens only a file that exists (SqlCeEngine.CreateDatabase makes it).
         If Not File.Exists(path) Then Throw New SqlCeException("The database file cannot be found. Check the path to the database. [ Data Source = " & path & " ]", Nothing)
         m_inner.ConnectionString = "Data Source=" & path

@@ -23,13 +23,11 @@ Public Class ConfigTests
             Make("ConfigDB.sdf",
                  "CREATE TABLE [ParameterValues] ([ParameterID] int NOT NULL,[ParameterDataType] smallint NOT NULL CONSTRAINT DF_ParameterValues_ParameterDataType  DEFAULT ((1)),[ParameterName] nvarchar(100) NOT NULL CONSTRAINT DF_ParameterValues_ParameterName  DEFAULT (''),[ParameterValue] nvarchar(300) NOT NULL CONSTRAINT DF_ParameterValues_ParameterValue  DEFAULT (''),[LowerLimit] nvarchar(100) NOT NULL CONSTRAINT DF_ParameterValues_LowerLimit  DEFAULT (''),[UpperLimit] nvarchar(100) NOT NULL CONSTRAINT DF_ParameterValues_UpperLimit  DEFAULT (''),[UsesLimits] bit NOT NULL CONSTRAINT DF_ParameterValues_UsesLimits  DEFAULT ((1)),[Description] nvarchar(1000) NOT NULL CONSTRAINT DF_ParameterValues_Description  DEFAULT (''),CONSTRAINT PK_ParameterValues PRIMARY KEY ([ParameterID]))",
                  "CREATE TABLE [DataJobs] ([DataClass] nvarchar(100) NOT NULL,[AddDays] int NOT NULL CONSTRAINT DF_DataJobs_adddays  DEFAULT ((0)),[BaseURL] nvarchar(300) NOT NULL,[DatedDownload] bit NOT NULL CONSTRAINT DF_DataJobs_dateddownload  DEFAULT ((0)),[DateFormat] nvarchar(20) NOT NULL CONSTRAINT DF_DataJobs_dateformat  DEFAULT (('yyyy-MM-dd')),[IncomingFileName] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_incomingfilename  DEFAULT (('')),[IncomingName] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_incomingname  DEFAULT (('')),[IncomingExtension] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_incomingextension  DEFAULT (('')),[PartFormat1] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_partformat1  DEFAULT (('')),[PartFormat2] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_partformat2  DEFAULT (('')),[PartFormat3] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_partformat3  DEFAULT (('')),[Initialised] bit NOT NULL CONSTRAINT DF_DataJobs_initialised  DEFAULT ((0)),[MasterJob] bit NOT NULL CONSTRAINT DF_DataJobs_masterjob  DEFAULT ((0)),[OutputFolder] nvarchar(300) NOT NULL CONSTRAINT DF_DataJobs_outputfolder  DEFAULT (('')),[PhysicalFile] bit NOT NULL CONSTRAINT DF_DataJobs_physicalfile  DEFAULT ((0)),[SecondaryURL] nvarchar(300) NOT NULL CONSTRAINT DF_DataJobs_secondaryurl  DEFAULT (('')),[Seek0] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek0  DEFAULT (('')),[Seek1] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek1  DEFAULT (('')),[Seek2] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek2  DEFAULT (('')),[Seek3] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek3  DEFAULT (('')),[Seek4] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek4  DEFAULT (('')),[Seek5] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek5  DEFAULT (('')),[Seek6] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek6  DEFAULT (('')),[Seek7] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek7  DEFAULT (('')),[Seek8] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek8  DEFAULT (('')),[Seek9] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seek9  DEFAULT (('')),[SeekTerminator] nvarchar(50) NOT NULL CONSTRAINT DF_DataJobs_seekterminator  DEFAULT (('')),[StoreUnzipAs] nvarchar(300) NOT NULL CONSTRAINT DF_DataJobs_storeunzipas  DEFAULT (('')),[Suspended] bit NOT NULL CONSTRAINT DF_DataJobs_suspended  DEFAULT ((1)),[ZippedFile] bit NOT NULL CONSTRAINT DF_DataJobs_zippedfile  DEFAULT ((0)),[ZipType] int NOT NULL CONSTRAINT DF_DataJobs_ziptype  DEFAULT ((0)),[IgnoreInClassList] bit NOT NULL CONSTRAINT DF_DataJobs_ignoreinclasslist  DEFAULT ((0)),[JobTicks] int NOT NULL CONSTRAINT DF_DataJobs_jobticks  DEFAULT ((0)), CONSTRAINT PK_DataJobs PRIMARY KEY ([DataClass]))",
-                 "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (630,1,'ProviderDaysUSGS','30','1','30',1,'The number of days from when a USGS event was posted after which the provider details will not be available.')",
+                 Parameter & "630,1,'ProviderDaysUSGS','30','1','30',1,'The number of days from when a USGS event was posted after which the provider details will not be available.')",
                  jobs & "'US07M1',0,'http://earthquake.usgs.gov/earthquakes/feed/v1.0/summary/1.0_week.geojson',0,'yyyy-MM-dd','usgs10W.json','','','','','',1,1,'" & Folder & "\QVS Data Folder\Import',0,'','','','','','','','','','','','','',0,0,0,0,0)",
                  jobs & "'US07M2',0,'http://earthquake.usgs.gov/earthquakes/feed/v1.0/summary/2.5_week.geojson',0,'yyyy-MM-dd','usgs25W.json','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',0,'','','','','','','','','','','','','',1,0,0,0,0)",
                  jobs & "'EMSC',0,'http://www.emsc-csem.org/Earthquake/index.php?filter=yes&start_date=|1|&end_date=|2|&min_intens=0&max_intens=8&export=kml',1,'yyyy-MM-dd','export_EMSC.kml','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',1,'','<Placemark>','![CDATA[ ','','','','','','','','','</Folder>','',0,0,0,0,0)")
-            Dim t As String = "tbl_USGSDataQVS"
-            Make("QDCData.sdf",
-                 "CREATE TABLE " & t & "(QuakeID nvarchar(50) NOT NULL,NetworkSource nvarchar(20) NOT NULL CONSTRAINT DF_" & t & "_NetworkSource  DEFAULT ('usgs'),FileSource nvarchar(20) NOT NULL CONSTRAINT DF_" & t & "_FileSource  DEFAULT ('usgs'),Version nvarchar(10) NOT NULL CONSTRAINT DF_" & t & "_Version  DEFAULT ('0'),DateTimeAsString nvarchar(24) NOT NULL,Latitude numeric(10, 5) NOT NULL CONSTRAINT DF_" & t & "_Latitude  DEFAULT ((0)),Longitude numeric(10, 5) NOT NULL CONSTRAINT DF_" & t & "_Longitude  DEFAULT ((0)),Magnitude numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_Magnitude  DEFAULT ((0)),MagMw numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_MagMw  DEFAULT ((0)),MagType nvarchar(20) NOT NULL CONSTRAINT DF_" & t & "_MagType  DEFAULT ('M'),Energy numeric(20, 1) NOT NULL CONSTRAINT DF_" & t & "_Energy  DEFAULT ((0)),EnergyMw numeric(20, 1) NOT NULL CONSTRAINT DF_" & t & "_EnergyMw  DEFAULT ((0)),NumReportingStations smallint NOT NULL CONSTRAINT DF_" & t & "_NumReportingStations  DEFAULT ((0)),Depth numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_Depth  DEFAULT ((0)),Location nvarchar(200) NOT NULL CONSTRAINT DF_" & t & "_Location  DEFAULT (''),SeismicRegion int NOT NULL CONSTRAINT DF_" & t & "_seismicregion  DEFAULT ((0)),SeismicArea int NOT NULL CONSTRAINT DF_" & t & "_seismicarea  DEFAULT ((0)),SeismicSubArea int NOT NULL CONSTRAINT DF_" & t & "_seismicsubarea  DEFAULT ((0)),SeismicLocality nvarchar(100) NOT NULL CONSTRAINT DF_" & t & "_seismiclocality  DEFAULT (''),FeltFlag bit NOT NULL CONSTRAINT DF_" & t & "_FeltFlag  DEFAULT ((0)),Status nchar(1) NOT NULL CONSTRAINT DF_" & t & "_Status  DEFAULT ('U'),uniqueID nvarchar(50) NOT NULL CONSTRAINT DF_" & t & "_uniqueid  DEFAULT (''),Revised bit NOT NULL CONSTRAINT DF_" & t & "_Revised  DEFAULT ((0)),AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_" & t & " PRIMARY KEY(AutoID))")
+            Make("QDCData.sdf", QVSData.MGeneral.CreateQVSTable("tbl_USGSDataQVS", "usgs", "usgs"))
             If File.Exists(Path.Combine(Folder, "admin-notes.txt")) Then File.Delete(Path.Combine(Folder, "admin-notes.txt"))
         End Sub
 
@@ -41,6 +39,13 @@ Public Class ConfigTests
             Run(sdf, Statements)
         End Sub
 
+        ''' <summary>The start of an INSERT of a row of ParameterValues, its values to follow.</summary>
+        Friend Const Parameter As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
+
+        ''' <summary>Tables of QDCData.sdf as 010's FCompactCreate makes them.</summary>
+        Friend Const DiscardPairsTable As String = "CREATE TABLE tbl_DiscardPairs(DateTimeAsString nvarchar(24) NOT NULL,PrimeEvent nvarchar(50) NOT NULL,MatchedEvent nvarchar(50) NOT NULL,AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_tbl_DiscardPairs PRIMARY KEY(DateTimeAsString,AutoID))"
+        Friend Const WaitReviewTable As String = "CREATE TABLE tbl_WaitReview(AutoID int IDENTITY(1,1) NOT NULL,ImportDate datetime NULL,Provider nvarchar(20) NOT NULL CONSTRAINT DF_tbl_WaitReview_provider  DEFAULT (''),ValuesString nvarchar(500) NOT NULL CONSTRAINT DF_tbl_WaitReview_valuesstring  DEFAULT (''),FailureReason nvarchar(100) NOT NULL CONSTRAINT DF_tbl_WaitReview_failurereason  DEFAULT (''), CONSTRAINT PK_tbl_WaitReview PRIMARY KEY (AutoID))"
+
         ''' <summary>Runs the statements on the database File (the other test classes' fixtures too).</summary>
         Public Shared Sub Run(File As String, ParamArray Statements() As String)
             Using cn As New SqlCeConnection("Data Source=" & File & ";Password='';")
@@ -51,6 +56,28 @@ Public Class ConfigTests
                     End Using
                 Next
             End Using
+        End Sub
+
+        ''' <summary>Runs the statements on the database FileName of the folder.</summary>
+        Public Sub Exec(FileName As String, ParamArray Statements() As String)
+            Run(Path.Combine(Folder, FileName), Statements)
+        End Sub
+
+        ''' <summary>Runs Sql on the database FileName of the folder, Values as its parameters @p0, @p1, ...</summary>
+        Public Sub ExecWith(FileName As String, Sql As String, ParamArray Values() As Object)
+            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(Folder, FileName) & ";Password='';"), cmd As New SqlCeCommand(Sql, cn)
+                cn.Open()
+                For i As Integer = 0 To Values.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, Values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Sub
+
+        ''' <summary>Adds an event at Time (M-type mb, 10 km deep) to Table of QDCData.sdf.</summary>
+        Public Sub AddQuake(Table As String, ID As String, Net As String, Src As String, Time As String, Mag As Decimal, Lat As Decimal, Lon As Decimal, Location As String, Optional Stations As Integer = 0)
+            ExecWith("QDCData.sdf", "INSERT INTO " & Table & " (QuakeID,NetworkSource,FileSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,NumReportingStations,Depth,Location) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,'mb',@p7,10,@p8)",
+                     ID, Net, Src, Time, Lat, Lon, Mag, Stations, Location)
         End Sub
 
         ''' <summary>The rows Sql selects from QDCData.sdf.</summary>

@@ -3,7 +3,6 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Data.SqlServerCe
-Imports System.Windows.Forms
 Imports QVSData
 
 ''' <summary>
@@ -25,15 +24,14 @@ Public Class DataJobsTests
             MyBase.New()
             Directory.CreateDirectory(Path.Combine(Folder, "QVS Data Folder", "Import"))
             Directory.CreateDirectory(Path.Combine(Folder, "Logs"))
-            Run(Path.Combine(Folder, "QDCData.sdf"),
+            Exec("QDCData.sdf",
                 MGeneral.CreateQVSTable("tbl_GRNOADataQVS", "noa", "grnoa"),
                 MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"),
                 MGeneral.CreateQVSTable("tbl_JMADataQVS", "jma", "jma"),
-                "CREATE TABLE tbl_DiscardPairs(DateTimeAsString nvarchar(24) NOT NULL,PrimeEvent nvarchar(50) NOT NULL,MatchedEvent nvarchar(50) NOT NULL,AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_tbl_DiscardPairs PRIMARY KEY(DateTimeAsString,AutoID))",
-                "CREATE TABLE tbl_WaitReview(AutoID int IDENTITY(1,1) NOT NULL,ImportDate datetime NULL,Provider nvarchar(20) NOT NULL CONSTRAINT DF_tbl_WaitReview_provider  DEFAULT (''),ValuesString nvarchar(500) NOT NULL CONSTRAINT DF_tbl_WaitReview_valuesstring  DEFAULT (''),FailureReason nvarchar(100) NOT NULL CONSTRAINT DF_tbl_WaitReview_failurereason  DEFAULT (''), CONSTRAINT PK_tbl_WaitReview PRIMARY KEY (AutoID))",
-                "CREATE TABLE tbl_AIDProblemPairs(Provider nvarchar(20) NOT NULL,AID1 int NOT NULL,AID2 int NOT NULL)",
-                ListTests.DataDatabases.QuakeRow("tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 4.1D, 38.1D, 23.5D, "Somewhere"))
-            Run(Path.Combine(Folder, "ConfigDB.sdf"),
+                DiscardPairsTable, WaitReviewTable,
+                "CREATE TABLE tbl_AIDProblemPairs(Provider nvarchar(20) NOT NULL,AID1 int NOT NULL,AID2 int NOT NULL)")
+            AddQuake("tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 4.1D, 38.1D, 23.5D, "Somewhere")
+            Exec("ConfigDB.sdf",
                 "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('US30M4','',1,0,'usgs45M.json','" & Folder & "\QVS Data Folder\Import')")
             ' As in ListTests: MGeneral's configuration object is made afresh on these databases.
             ListTests.DataDatabases.NewConfig()
@@ -86,20 +84,12 @@ Public Class DataJobsTests
         End Sub
     End Class
 
-    ''' <summary>Runs Action while each message box the program shows is answered OK.</summary>
-    Private Shared Sub Answered(Action As Action)
-        ToolJobsTests.Answering("OK", Function()
-                                          Action()
-                                          Return Nothing
-                                      End Function)
-    End Sub
-
     <Fact>
     Public Sub TheNOAItemOfTheRawViewerShowsTheGreekTable()
         Using main As New FQDMain
             ' An unmapped item says "That table appears to contain no data!": the box is answered
             ' so the test fails rather than waits.
-            Answered(Sub() GetType(FQDMain).GetMethod("ReadMainData", Flags).Invoke(main, {main.mnuNOAData, EventArgs.Empty}))
+            ToolJobsTests.Answering("OK", Function() ToolJobsTests.Run(main, "ReadMainData", main.mnuNOAData, EventArgs.Empty))
             Dim grid As FRawDataGrid = main.MdiChildren.OfType(Of FRawDataGrid)().Single()
             Dim shown As DataTable = CType(grid.DataGridView1.DataSource, DataTable)
             Assert.Equal("gr1", shown.Rows.Cast(Of DataRow)().Single()("QuakeID").ToString())
@@ -140,14 +130,13 @@ Public Class DataJobsTests
 
     <Fact>
     Public Sub DeDuplicationDeletesTheLaterExactCopyAndRecordsANearCopy()
-        db.Run(Path.Combine(db.Folder, "QDCData.sdf"), "DELETE FROM tbl_USGSDataQVS", "DELETE FROM tbl_AIDProblemPairs")
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS", "DELETE FROM tbl_AIDProblemPairs")
         Dim first As String = Date.Today.AddDays(-2).ToString("yyyy-MM-dd'T'10:00:00.000'Z'")
         Dim other As String = Date.Today.AddDays(-1).ToString("yyyy-MM-dd'T'10:00:00.000'Z'")
-        db.Run(Path.Combine(db.Folder, "QDCData.sdf"),
-               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "d1", "us", "usgs", first, 5.5D, 10D, 20D, "Somewhere"),
-               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "d1", "us", "usgs", first, 5.5D, 10D, 20D, "Somewhere"),
-               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "d2", "us", "usgs", other, 4.5D, 11D, 21D, "Somewhere"),
-               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "d2", "us", "usgs", other, 4.7D, 11D, 21D, "Somewhere"))
+        db.AddQuake("tbl_USGSDataQVS", "d1", "us", "usgs", first, 5.5D, 10D, 20D, "Somewhere")
+        db.AddQuake("tbl_USGSDataQVS", "d1", "us", "usgs", first, 5.5D, 10D, 20D, "Somewhere")
+        db.AddQuake("tbl_USGSDataQVS", "d2", "us", "usgs", other, 4.5D, 11D, 21D, "Somewhere")
+        db.AddQuake("tbl_USGSDataQVS", "d2", "us", "usgs", other, 4.7D, 11D, 21D, "Somewhere")
         Using dedup As New FDeDuplicate
             dedup.Show()
             dedup.cboProviders.SelectedIndex = dedup.cboProviders.Items.Count - 1
@@ -161,13 +150,12 @@ Public Class DataJobsTests
 
     <Fact>
     Public Sub TheThirtyDayCheckReadsTheFeedOfJobUS30M4AndLogsAnUpgrade()
-        db.Run(Path.Combine(db.Folder, "QDCData.sdf"), "DELETE FROM tbl_USGSDataQVS",
-               ListTests.DataDatabases.QuakeRow("tbl_USGSDataQVS", "5001", "us", "usgs", "2026-01-05T10:00:00.000Z", 5.6D, -20.25D, -70.5D, "Somewhere"))
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS")
+        db.AddQuake("tbl_USGSDataQVS", "5001", "us", "usgs", "2026-01-05T10:00:00.000Z", 5.6D, -20.25D, -70.5D, "Somewhere")
         Dim feed As String = Path.Combine(Path.GetTempPath(), "qvs-30day-test.json")
         Dim ms As Long = CLng((New DateTime(2026, 1, 5, 10, 0, 0, DateTimeKind.Utc) - New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds)
-        Dim feature As String = "{{""type"":""Feature"",""properties"":{{""mag"":{0},""place"":""Off the coast"",""time"":" & ms & ",""updated"":" & ms & ",""felt"":null,""status"":""reviewed"",""tsunami"":0,""net"":""us"",""code"":""{1}"",""nst"":12,""magType"":""mww"",""type"":""earthquake""}},""geometry"":{{""type"":""Point"",""coordinates"":[{2},35]}},""id"":""us{1}""}}"
-        File.WriteAllText(feed, "{""type"":""FeatureCollection"",""features"":[" & String.Format(feature, "6.2", "5001", "-70.5,-20.25") & "," & String.Format(feature, "4.9", "5002", "100.5,-3.5") & "]}")
-        db.Run(Path.Combine(db.Folder, "ConfigDB.sdf"), "UPDATE DataJobs SET BaseURL = '" & New Uri(feed).AbsoluteUri & "' WHERE DataClass = 'US30M4'")
+        File.WriteAllText(feed, ImportTests.UsgsFeed(ImportTests.UsgsFeature("5001", 6.2D, ms, -70.5D, -20.25D, 35, "Off the coast", "mww"), ImportTests.UsgsFeature("5002", 4.9D, ms, 100.5D, -3.5D, 35, "Off the coast", "mww")))
+        db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET BaseURL = '" & New Uri(feed).AbsoluteUri & "' WHERE DataClass = 'US30M4'")
 
         Dim check As New CThirtyDayCheck With {.NoServiceRunning = True}
         Try
@@ -177,7 +165,7 @@ Public Class DataJobsTests
             ' open; closed, it opens again on the databases of the next class (ImportTests).
             Dim mdi As Type = GetType(QVSDataClass.DataImportController).Assembly.GetType("QVSDataClass.MDIGeneral")
             Dim cfg As Object = mdi.GetField("m_config", Flags).GetValue(Nothing)
-            CType(cfg.GetType().GetField("cnnConfig", Flags).GetValue(cfg), SqlCeConnection).Close()
+            CType(ToolJobsTests.Field(cfg, "cnnConfig"), SqlCeConnection).Close()
         End Try
 
         Dim rows As DataTable = db.Rows("SELECT QuakeID, Magnitude FROM tbl_USGSDataQVS ORDER BY QuakeID")
@@ -188,19 +176,21 @@ Public Class DataJobsTests
 
     <Fact>
     Public Sub AQueuedQuakeMarkedAsARevisionReplacesTheStoredOneAndKeepsItsFormerValues()
-        Dim qdc As String = Path.Combine(db.Folder, "QDCData.sdf")
-        db.Run(qdc, "DELETE FROM tbl_JMADataQVS", "DELETE FROM tbl_WaitReview", "DELETE FROM tbl_QDFormerValues",
-               ListTests.DataDatabases.QuakeRow("tbl_JMADataQVS", "JQ1", "jma", "jma", "2026-01-05T03:00:00.000Z", 4.5D, 35.56D, 139.5D, "Somewhere"))
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_JMADataQVS", "DELETE FROM tbl_WaitReview", "DELETE FROM tbl_QDFormerValues")
+        db.AddQuake("tbl_JMADataQVS", "JQ1", "jma", "jma", "2026-01-05T03:00:00.000Z", 4.5D, 35.56D, 139.5D, "Somewhere")
         Dim aid As String = db.Rows("SELECT AutoID FROM tbl_JMADataQVS").Rows(0)(0).ToString()
         ' The two records as an import queues them: the stored one (with its AutoID last), then the new one.
-        db.Run(qdc, "INSERT INTO tbl_WaitReview (ImportDate,Provider,ValuesString,FailureReason) VALUES (getdate(),'JMA','" &
+        db.Exec("QDCData.sdf", "INSERT INTO tbl_WaitReview (ImportDate,Provider,ValuesString,FailureReason) VALUES (getdate(),'JMA','" &
                "JQ1,jma,jma,1,2026-01-05T03:00:00.000Z,35.56,139.5,4.5,0,mb,0,0,12,10,Somewhere,0,0,0,,0,U,0," & aid & "|" &
                "JQ1,jma,jma,1,2026-01-05T03:00:00.000Z,35.5,139.5,4.5,4.7105,ML,0,0,3,10,Tokyo Bay,19,230,230,,0,U,0,0','Within the parameters range but not a close match')")
         Using review As New FImportMsgProcess
             review.Show()
-            GetType(FImportMsgProcess).GetMethod("FormLoadComplete", Flags).Invoke(review, {Nothing, EventArgs.Empty})
+            ToolJobsTests.Run(review, "FormLoadComplete", Nothing, EventArgs.Empty)
             review.cmdRevisionToExisting.PerformClick()
-            Answered(Sub() review.cmdProcessAll.PerformClick())
+            ToolJobsTests.Answering("OK", Function()
+                                              review.cmdProcessAll.PerformClick()
+                                              Return Nothing
+                                          End Function)
         End Using
         Dim stored As DataRow = db.Rows("SELECT Latitude, Location FROM tbl_JMADataQVS").Rows.Cast(Of DataRow).Single()
         Assert.Equal({"35.50000", "Tokyo Bay"}, {CDec(stored("Latitude")).ToString(Globalization.CultureInfo.InvariantCulture), stored("Location").ToString()})

@@ -1,7 +1,4 @@
 Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Data.SqlServerCe
 Imports QVSConfiguration
 Imports QVSDataClass
 
@@ -22,31 +19,16 @@ Partial Public Class ImportTests
         Public Sub New()
             MyBase.New()
             Directory.CreateDirectory(Feeds)
-            Dim tables As New List(Of String) From {
-                "CREATE TABLE tbl_DiscardPairs(DateTimeAsString nvarchar(24) NOT NULL,PrimeEvent nvarchar(50) NOT NULL,MatchedEvent nvarchar(50) NOT NULL,AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_tbl_DiscardPairs PRIMARY KEY(DateTimeAsString,AutoID))",
-                "CREATE TABLE tbl_WaitReview(AutoID int IDENTITY(1,1) NOT NULL,ImportDate datetime NULL,Provider nvarchar(20) NOT NULL CONSTRAINT DF_tbl_WaitReview_provider  DEFAULT (''),ValuesString nvarchar(500) NOT NULL CONSTRAINT DF_tbl_WaitReview_valuesstring  DEFAULT (''),FailureReason nvarchar(100) NOT NULL CONSTRAINT DF_tbl_WaitReview_failurereason  DEFAULT (''), CONSTRAINT PK_tbl_WaitReview PRIMARY KEY (AutoID))"}
-            For Each t As String In {"tbl_JMADataQVS", "tbl_QDFormerValues", "tbl_QuakeDataDeleted"}
-                tables.Add(QVSTable(t))
-            Next
-            Exec("QDCData.sdf", tables.ToArray())
+            Exec("QDCData.sdf", DiscardPairsTable, WaitReviewTable, QVSData.MGeneral.CreateQVSTable("tbl_JMADataQVS", "jma", "jma"),
+                 QVSData.MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"), QVSData.MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"))
             Dim jobs As String = "INSERT INTO DataJobs(DataClass,AddDays,BaseURL,DatedDownload,DateFormat,IncomingFileName,IncomingName,IncomingExtension,PartFormat1,PartFormat2,PartFormat3,Initialised,MasterJob,OutputFolder,PhysicalFile,SecondaryURL,Seek0,Seek1,Seek2,Seek3,Seek4,Seek5,Seek6,Seek7,Seek8,Seek9,SeekTerminator,StoreUnzipAs,Suspended,ZippedFile,ZipType,IgnoreInClassList,JobTicks) VALUES ("
-            Dim par As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
             Exec("ConfigDB.sdf",
                  "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'EMSC'",
                  jobs & "'JMA',0,'http://www.jma.go.jp/en/quake/quake_local_index.html',0,'yyyy-MM-dd','jmaquakes.htm','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',0,'http://www.jma.go.jp/en/quake/','','','','','','','','','','','','',1,0,0,0,15)",
-                 par & "8900,3,'ImmediateDataLaunch','1','0','1',1,'')",
-                 par & "8910,1,'DataLapseTime','1','5','200',1,'')",
-                 par & "10050,2,'RevisionsLimiter','3.5','3','6',1,'')",
-                 par & "11930,3,'DiagsService','1','0','1',1,'')")
-        End Sub
-
-        ''' <summary>The table 010's MGeneral.CreateQVSTable makes for a provider.</summary>
-        Public Shared Function QVSTable(t As String) As String
-            Return "CREATE TABLE " & t & "(QuakeID nvarchar(50) NOT NULL,NetworkSource nvarchar(20) NOT NULL,FileSource nvarchar(20) NOT NULL,Version nvarchar(10) NOT NULL CONSTRAINT DF_" & t & "_Version  DEFAULT ('0'),DateTimeAsString nvarchar(24) NOT NULL,Latitude numeric(10, 5) NOT NULL CONSTRAINT DF_" & t & "_Latitude  DEFAULT ((0)),Longitude numeric(10, 5) NOT NULL CONSTRAINT DF_" & t & "_Longitude  DEFAULT ((0)),Magnitude numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_Magnitude  DEFAULT ((0)),MagMw numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_MagMw  DEFAULT ((0)),MagType nvarchar(20) NOT NULL CONSTRAINT DF_" & t & "_MagType  DEFAULT ('M'),Energy numeric(20, 1) NOT NULL CONSTRAINT DF_" & t & "_Energy  DEFAULT ((0)),EnergyMw numeric(20, 1) NOT NULL CONSTRAINT DF_" & t & "_EnergyMw  DEFAULT ((0)),NumReportingStations smallint NOT NULL CONSTRAINT DF_" & t & "_NumReportingStations  DEFAULT ((0)),Depth numeric(12, 4) NOT NULL CONSTRAINT DF_" & t & "_Depth  DEFAULT ((0)),Location nvarchar(200) NOT NULL CONSTRAINT DF_" & t & "_Location  DEFAULT (''),SeismicRegion int NOT NULL CONSTRAINT DF_" & t & "_seismicregion  DEFAULT ((0)),SeismicArea int NOT NULL CONSTRAINT DF_" & t & "_seismicarea  DEFAULT ((0)),SeismicSubArea int NOT NULL CONSTRAINT DF_" & t & "_seismicsubarea  DEFAULT ((0)),SeismicLocality nvarchar(100) NOT NULL CONSTRAINT DF_" & t & "_seismiclocality  DEFAULT (''),FeltFlag bit NOT NULL CONSTRAINT DF_" & t & "_FeltFlag  DEFAULT ((0)),Status nchar(1) NOT NULL CONSTRAINT DF_" & t & "_Status  DEFAULT ('U'),uniqueID nvarchar(50) NOT NULL CONSTRAINT DF_" & t & "_uniqueid  DEFAULT (''),Revised bit NOT NULL CONSTRAINT DF_" & t & "_Revised  DEFAULT ((0)),AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_" & t & " PRIMARY KEY(AutoID))"
-        End Function
-
-        Public Sub Exec(FileName As String, ParamArray Statements() As String)
-            Run(Path.Combine(Folder, FileName), Statements)
+                 Parameter & "8900,3,'ImmediateDataLaunch','1','0','1',1,'')",
+                 Parameter & "8910,1,'DataLapseTime','1','5','200',1,'')",
+                 Parameter & "10050,2,'RevisionsLimiter','3.5','3','6',1,'')",
+                 Parameter & "11930,3,'DiagsService','1','0','1',1,'')")
         End Sub
 
         ''' <summary>Writes a feed file and gives its file:// URL.</summary>
@@ -63,13 +45,13 @@ Partial Public Class ImportTests
     End Sub
 
     ''' <summary>A USGS GeoJSON feature, as the summary feeds give them.</summary>
-    Private Shared Function UsgsFeature(Code As String, Mag As Decimal, UnixMs As Long, Lon As Decimal, Lat As Decimal, Depth As Decimal, Place As String) As String
+    Friend Shared Function UsgsFeature(Code As String, Mag As Decimal, UnixMs As Long, Lon As Decimal, Lat As Decimal, Depth As Decimal, Place As String, Optional MagType As String = "mb") As String
         Return String.Format(Globalization.CultureInfo.InvariantCulture,
-            "{{""type"":""Feature"",""properties"":{{""mag"":{0},""place"":""{1}"",""time"":{2},""updated"":{2},""felt"":null,""status"":""reviewed"",""tsunami"":0,""net"":""us"",""code"":""{3}"",""nst"":12,""magType"":""mb"",""type"":""earthquake""}},""geometry"":{{""type"":""Point"",""coordinates"":[{4},{5},{6}]}},""id"":""us{3}""}}",
-            Mag, Place, UnixMs, Code, Lon, Lat, Depth)
+            "{{""type"":""Feature"",""properties"":{{""mag"":{0},""place"":""{1}"",""time"":{2},""updated"":{2},""felt"":null,""status"":""reviewed"",""tsunami"":0,""net"":""us"",""code"":""{3}"",""nst"":12,""magType"":""{7}"",""type"":""earthquake""}},""geometry"":{{""type"":""Point"",""coordinates"":[{4},{5},{6}]}},""id"":""us{3}""}}",
+            Mag, Place, UnixMs, Code, Lon, Lat, Depth, MagType)
     End Function
 
-    Private Shared Function UsgsFeed(ParamArray Features() As String) As String
+    Friend Shared Function UsgsFeed(ParamArray Features() As String) As String
         Return "{""type"":""FeatureCollection"",""features"":[" & String.Join(",", Features) & "]}"
     End Function
 
@@ -89,6 +71,19 @@ Partial Public Class ImportTests
             f & Depth & "</font></td>" & vbLf & f & Mag & "</font></td>" & vbLf & f & Region & "</font></td>" & vbLf & "</tr>" & vbLf &
             "<tr><td rowspan=""2"">Tokyo</td><td>Int=3,2</td></tr>" & vbLf & "</table></html>" & vbLf
     End Function
+
+    ''' <summary>
+    ''' A whole run of the data jobs, as the program starts it, while the JMA detail page Page of a
+    ''' quake at T0 (35.5N 139.5E, 10 km, M4.5, Tokyo Bay) is served.
+    ''' </summary>
+    Private Shared Sub RunJobs(Page As String, T0 As DateTime)
+        Dim jst As String = T0.AddHours(9).ToString("HH:mm \J\S\T dd MMM yyyy", Globalization.CultureInfo.InvariantCulture)
+        Using New DataJobsTests.Pages(New Dictionary(Of String, String) From {{Page, JmaDetail(jst, "35.5N", "139.5E", "10 km", "4.5", "Tokyo Bay")}})
+            Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
+            controller.InitialiseComponent()
+            controller.StartDownloads(0)
+        End Using
+    End Sub
 
     Private Const StoredRow As String = "INSERT INTO {0} (QuakeID,NetworkSource,FileSource,Version,DateTimeAsString,Latitude,Longitude,Magnitude,MagMw,MagType,Energy,EnergyMw,NumReportingStations,Depth,Location,SeismicRegion,SeismicArea,SeismicSubArea,SeismicLocality,FeltFlag,Status,uniqueID,Revised) VALUES ('{1}','{2}','{3}','1','{4}',{5},{6},{7},{7},'mb',0,0,12,{8},'Stored place',0,0,0,'',0,'U','',0)"
 
@@ -114,12 +109,7 @@ Partial Public Class ImportTests
         db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET BaseURL = '" & usgs & "' WHERE DataClass = 'US07M1'",
                 "UPDATE DataJobs SET BaseURL = '" & jma & "', Suspended = 0 WHERE DataClass = 'JMA'")
 
-        Dim jst As String = t0.AddHours(9).ToString("HH:mm \J\S\T dd MMM yyyy", Globalization.CultureInfo.InvariantCulture)
-        Using New DataJobsTests.Pages(New Dictionary(Of String, String) From {{"20240105123400-01.html", JmaDetail(jst, "35.5N", "139.5E", "10 km", "4.5", "Tokyo Bay")}})
-            Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
-            controller.InitialiseComponent()
-            controller.StartDownloads(0)
-        End Using
+        RunJobs("20240105123400-01.html", t0)
         db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'JMA'")
 
         Dim rows As DataTable = db.Rows("SELECT QuakeID, Magnitude, Latitude, DateTimeAsString, Revised FROM tbl_USGSDataQVS ORDER BY QuakeID")
@@ -145,21 +135,15 @@ Partial Public Class ImportTests
         ' now the same quake, revised in place.
         Dim t0 As DateTime = DateTime.UtcNow.Date.AddHours(DateTime.UtcNow.Hour - 3)
         Dim jmaID As String = "JQ" & t0.ToString("yyyyMMddTHHmm") & "N01"
-        Dim par As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
         Dim group As String() = {"10958,1,'JMAVarGroup','2'", "10300,2,'LatVarInnerGrp2','0.2'", "10310,2,'LatVarOuterGrp2','0.3'", "10320,2,'LonVarInnerGrp2','0.2'", "10330,2,'LonVarOuterGrp2','0.3'",
             "10340,2,'MagVarInnerGrp2','0.2'", "10350,2,'MagVarOuterGrp2','0.3'", "10360,1,'DepthVarInnerGrp2','50'", "10370,1,'DepthVarOuterGrp2','150'", "10380,1,'TimeVarInnerGrp2','120'", "10390,1,'TimeVarOuterGrp2','300'"}
-        db.Exec("ConfigDB.sdf", group.Select(Function(g) par & g & ",'0','9',0,'')").Concat({
+        db.Exec("ConfigDB.sdf", group.Select(Function(g) ConfigTests.Databases.Parameter & g & ",'0','9',0,'')").Concat({
                 "UPDATE DataJobs SET BaseURL = '" & db.Feed("jma-group.html", JmaList("20240106000000-02.html")) & "', Suspended = 0 WHERE DataClass = 'JMA'",
                 "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'US07M1'"}).ToArray())
         db.Exec("QDCData.sdf", "DELETE FROM tbl_JMADataQVS", "DELETE FROM tbl_WaitReview",
                 String.Format(StoredRow, "tbl_JMADataQVS", jmaID, "jma", "jma", t0.ToString("yyyy-MM-ddTHH:mm:ss.000Z"), "35.56", "139.5", 4.5, 10))
-        Dim jst As String = t0.AddHours(9).ToString("HH:mm \J\S\T dd MMM yyyy", Globalization.CultureInfo.InvariantCulture)
         Try
-            Using New DataJobsTests.Pages(New Dictionary(Of String, String) From {{"20240106000000-02.html", JmaDetail(jst, "35.5N", "139.5E", "10 km", "4.5", "Tokyo Bay")}})
-                Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
-                controller.InitialiseComponent()
-                controller.StartDownloads(0)
-            End Using
+            RunJobs("20240106000000-02.html", t0)
         Finally
             db.Exec("ConfigDB.sdf", "DELETE FROM ParameterValues WHERE ParameterID = 10958 OR ParameterID BETWEEN 10300 AND 10390",
                     "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'JMA'", "UPDATE DataJobs SET Suspended = 0 WHERE DataClass = 'US07M1'")

@@ -10,9 +10,6 @@ Imports QVSConfiguration
 Public Class LibrariesTests
     Implements IClassFixture(Of ConfigTests.Databases)
 
-    Public Sub New(Fixture As ConfigTests.Databases)
-    End Sub
-
     <Fact>
     Public Sub AnImageJobFetchesItsImageIntoTheOutputFolderUnderADatedName()
         Dim work As String = Path.Combine(Path.GetTempPath(), "qvs-images-" & Guid.NewGuid().ToString("N"))

@@ -1,4 +1,3 @@
-Imports System.Data.SqlServerCe
 Imports System.Globalization
 Imports System.IO
 Imports System.Windows.Forms
@@ -21,26 +20,25 @@ Public Class ListTests
 
         Public Sub New()
             MyBase.New()
-            Dim qdc As String = Path.Combine(Folder, "QDCData.sdf")
-            Run(qdc, MGeneral.CreateQVSTable("tbl_EMSCDataQVS", "emsc", "emsc"),
-                     MGeneral.CreateQVSTable("tbl_ANSSDataQVS", "anss", "anss"),
-                     MGeneral.CreateQVSTable("tbl_CENTDataQVS", "ccat", "ccat"),
-                     MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"),
-                     Quake("tbl_QuakeDataDeleted", "usX", "us", "usgs", 2, 4.4D, 10.0D, 120.0D, "PHILIPPINE ISLANDS REGION"),
-                     Quake("tbl_USGSDataQVS", "us1", "us", "usgs", 1, 5.2D, -36.1D, -72.9D, "NEAR COAST OF CENTRAL CHILE"),
-                     Quake("tbl_USGSDataQVS", "us2", "ak", "usgs", 2, 3.1D, 61.2D, -150.1D, "SOUTHERN ALASKA"),
-                     Quake("tbl_USGSDataQVS", "us3", "us", "usgs", 20, 6.0D, 38.3D, 142.4D, "NEAR EAST COAST OF HONSHU, JAPAN"),
-                     Quake("tbl_EMSCDataQVS", "em1", "emsc", "emsc", 1.2, 4.6D, 38.0D, 23.7D, "GREECE"),
-                     Quake("tbl_EMSCDataQVS", "em2", "emsc", "emsc", 3, 2.4D, 42.3D, 13.4D, "CENTRAL ITALY"),
-                     Quake("tbl_ANSSDataQVS", "an1", "nc", "anss", 2, 4.0D, 37.5D, -122.1D, "SAN FRANCISCO BAY AREA"),
-                     Quake("tbl_CENTDataQVS", "cc1", "ccat", "ccat", 15, 5.5D, 39.9D, 41.3D, "TURKEY"),
-                     Quake("tbl_EMSCDataQVS", "em3", "emsc", "emsc", 10, 3.3D, 35.2D, 25.1D, "CRETE, GREECE").Replace("Depth,", "NumReportingStations,Depth,").Replace(",'mb',10,", ",'mb',12,10,"))
-            Run(Path.Combine(Folder, "ConfigDB.sdf"),
+            Exec("QDCData.sdf", MGeneral.CreateQVSTable("tbl_EMSCDataQVS", "emsc", "emsc"),
+                 MGeneral.CreateQVSTable("tbl_ANSSDataQVS", "anss", "anss"),
+                 MGeneral.CreateQVSTable("tbl_CENTDataQVS", "ccat", "ccat"),
+                 MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"))
+            Quake("tbl_QuakeDataDeleted", "usX", "us", "usgs", 2, 4.4D, 10.0D, 120.0D, "PHILIPPINE ISLANDS REGION")
+            Quake("tbl_USGSDataQVS", "us1", "us", "usgs", 1, 5.2D, -36.1D, -72.9D, "NEAR COAST OF CENTRAL CHILE")
+            Quake("tbl_USGSDataQVS", "us2", "ak", "usgs", 2, 3.1D, 61.2D, -150.1D, "SOUTHERN ALASKA")
+            Quake("tbl_USGSDataQVS", "us3", "us", "usgs", 20, 6.0D, 38.3D, 142.4D, "NEAR EAST COAST OF HONSHU, JAPAN")
+            Quake("tbl_EMSCDataQVS", "em1", "emsc", "emsc", 1.2, 4.6D, 38.0D, 23.7D, "GREECE")
+            Quake("tbl_EMSCDataQVS", "em2", "emsc", "emsc", 3, 2.4D, 42.3D, 13.4D, "CENTRAL ITALY")
+            Quake("tbl_ANSSDataQVS", "an1", "nc", "anss", 2, 4.0D, 37.5D, -122.1D, "SAN FRANCISCO BAY AREA")
+            Quake("tbl_CENTDataQVS", "cc1", "ccat", "ccat", 15, 5.5D, 39.9D, 41.3D, "TURKEY")
+            Quake("tbl_EMSCDataQVS", "em3", "emsc", "emsc", 10, 3.3D, 35.2D, 25.1D, "CRETE, GREECE", 12)
+            Exec("ConfigDB.sdf",
                 "CREATE TABLE tbl_realtimeStations(network nvarchar(50) NOT NULL,station nvarchar(50) NOT NULL,location nvarchar(150) NOT NULL CONSTRAINT DF_tbl_realtimeStations_location  DEFAULT (''),latitude numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_latitude  DEFAULT ((0)),longitude numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_longitude  DEFAULT ((0)),elevation numeric(10, 5) NOT NULL CONSTRAINT DF_tbl_realtimeStations_elevation  DEFAULT ((0)),parsed bit NOT NULL CONSTRAINT DF_tbl_realtimeStations_parsed  DEFAULT ((0)),amended bit NOT NULL CONSTRAINT DF_tbl_realtimeStations_amended  DEFAULT ((0)), CONSTRAINT PK_tbl_realtimeStations PRIMARY KEY(network,station))",
                 "CREATE TABLE tbl_realtimeChannels(networkStation nvarchar(50) NOT NULL,location nvarchar(5) NOT NULL CONSTRAINT DF_tbl_realtimeChannels_location  DEFAULT (''),channel nvarchar(5) NOT NULL CONSTRAINT DF_tbl_realtimeChannels_channel  DEFAULT (''),sampleRate numeric(8, 2) NOT NULL CONSTRAINT DF_tbl_realtimeChannels_sampleRate  DEFAULT ((0)), CONSTRAINT PK_tbl_realtimeChannels PRIMARY KEY (networkStation,location,channel))",
-                "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (1000,3,'ShowBackgroundImage','0','0','1',1,'If On | True displays the system or User background image.')",
-                "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (200,11,'LastANSSIDForDate','0','','',0,'The last used ID number for the current date.')",
-                "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (210,11,'LastANSSImportDate','0','','',0,'The last/current import date in Office format')",
+                Parameter & "1000,3,'ShowBackgroundImage','0','0','1',1,'If On | True displays the system or User background image.')",
+                Parameter & "200,11,'LastANSSIDForDate','0','','',0,'The last used ID number for the current date.')",
+                Parameter & "210,11,'LastANSSImportDate','0','','',0,'The last/current import date in Office format')",
                 "INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude) VALUES ('C','GO04','Santiago',-33.4,-70.6)",
                 "INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude) VALUES ('IU','LVC','Limon Verde',-22.6,-68.9)",
                 "INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude) VALUES ('IU','ANMO','Albuquerque',34.9,-106.5)",
@@ -48,7 +46,7 @@ Public Class ListTests
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','BHZ',40)",
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','LHZ',1)")
             ' The magnitude scales of the dots a fly-to draws (parameters 30051-30059 and 30061-30069).
-            Run(Path.Combine(Folder, "ConfigDB.sdf"), {30050, 30060}.SelectMany(Function(b) Enumerable.Range(b + 1, 9)).Select(Function(id) "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (" & id & ",2,'GEScale" & id & "','1.0','','',0,'')").ToArray)
+            Exec("ConfigDB.sdf", {30050, 30060}.SelectMany(Function(b) Enumerable.Range(b + 1, 9)).Select(Function(id) Parameter & id & ",2,'GEScale" & id & "','1.0','','',0,'')").ToArray)
             ' MGeneral's configuration object is made once a process and keeps its connection open;
             ' after an earlier class's databases were replaced it would read the removed file, so
             ' it is made afresh on these databases, as the program makes it at its start.
@@ -61,19 +59,10 @@ Public Class ListTests
             GetType(FDisplayPro).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
         End Sub
 
-        ''' <summary>
-        ''' An event DaysAgo days before today (UTC), at 10:00 less any fraction of a day.
-        ''' </summary>
-        Private Shared Function Quake(Table As String, ID As String, Net As String, Src As String, DaysAgo As Double, Mag As Decimal, Lat As Decimal, Lon As Decimal, Location As String) As String
-            Return QuakeRow(Table, ID, Net, Src, Date.UtcNow.Date.AddHours(10).AddDays(-DaysAgo).ToString("yyyy-MM-dd'T'HH:mm:ss.fff'Z'", CultureInfo.InvariantCulture), Mag, Lat, Lon, Location)
-        End Function
-
-        ''' <summary>The INSERT of one event at dt (DataJobsTests' rows too).</summary>
-        Friend Shared Function QuakeRow(Table As String, ID As String, Net As String, Src As String, dt As String, Mag As Decimal, Lat As Decimal, Lon As Decimal, Location As String) As String
-            Dim inv As CultureInfo = CultureInfo.InvariantCulture
-            Return "INSERT INTO " & Table & " (QuakeID,NetworkSource,FileSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,Depth,Location) VALUES ('" &
-                   ID & "','" & Net & "','" & Src & "','" & dt & "'," & Lat.ToString(inv) & "," & Lon.ToString(inv) & "," & Mag.ToString(inv) & ",'mb',10,'" & Location & "')"
-        End Function
+        ''' <summary>Adds an event DaysAgo days before today (UTC), at 10:00 less any fraction of a day.</summary>
+        Private Sub Quake(Table As String, ID As String, Net As String, Src As String, DaysAgo As Double, Mag As Decimal, Lat As Decimal, Lon As Decimal, Location As String, Optional Stations As Integer = 0)
+            AddQuake(Table, ID, Net, Src, Date.UtcNow.Date.AddHours(10).AddDays(-DaysAgo).ToString("yyyy-MM-dd'T'HH:mm:ss.fff'Z'", CultureInfo.InvariantCulture), Mag, Lat, Lon, Location, Stations)
+        End Sub
     End Class
 
     Private ReadOnly db As DataDatabases
@@ -87,11 +76,11 @@ Public Class ListTests
     ''' filters) with only the given providers ticked in its providers panel.
     ''' </summary>
     Private Function OpenList(Days As Short, ParamArray Ticked() As String) As FDisplayPro
-        Return OpenList("Q", Days, Ticked)
+        Return OpenList(Nothing, "Q", Days, Ticked)
     End Function
 
-    Private Function OpenList(Mode As String, Days As Short, ParamArray Ticked() As String) As FDisplayPro
-        Dim frm As New FDisplayPro
+    Private Function OpenList(Parent As Form, Mode As String, Days As Short, ParamArray Ticked() As String) As FDisplayPro
+        Dim frm As New FDisplayPro With {.MdiParent = Parent}
         frm.ViewingMode = Mode
         frm.SpanNumber = Days
         frm.Show()
@@ -162,34 +151,37 @@ Public Class ListTests
 
     <Fact>
     Public Sub TheDeletedEventsListShowsTheDeletedEvents()
-        Dim frm As FDisplayPro = OpenList("D", 7, "chkUSGS", "chkEMSC")
+        Dim frm As FDisplayPro = OpenList(Nothing, "D", 7S, "chkUSGS", "chkEMSC")
         Assert.Equal({"usX"}, IDs(frm))
         frm.Close()
     End Sub
 
-    <Fact>
-    Public Sub TheListsShortCsvOnTheClipboardHoldsItsRows()
+    ''' <summary>
+    ''' The lines the main window's CSVListingsOutput puts on the clipboard for its menu item Item,
+    ''' a 7-day list of USGS and EMSC events open in it (Listed: the IDs that list shows).
+    ''' </summary>
+    Private Function ClipboardLines(Item As Func(Of FQDMain, ToolStripItem), Optional ByRef Listed As String() = Nothing) As String()
         Dim frm As FDisplayPro = Nothing
         Dim main As FQDMain = MainWindowWithList(frm)
         Clipboard.Clear()
-        RunAnswering(Sub() GetType(FQDMain).GetMethod("CSVListingsOutput", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.mnuShortToClipboard, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)}),
-                     Sub(dlg) dlg.Close())
+        RunAnswering(Sub() ToolJobsTests.Run(main, "CSVListingsOutput", Item(main), New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)), Sub(dlg) dlg.Close())
         Dim lines As String() = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
-        Dim listed As String() = IDs(frm)
+        Listed = IDs(frm)
         main.Dispose()
+        Return lines
+    End Function
+
+    <Fact>
+    Public Sub TheListsShortCsvOnTheClipboardHoldsItsRows()
+        Dim listed As String() = Nothing
+        Dim lines As String() = ClipboardLines(Function(m) m.mnuShortToClipboard, listed)
         Assert.Equal(listed.Length + 1, lines.Length)
         Assert.Equal(listed, lines.Skip(1).Select(Function(l) l.Split(","c)(0)).ToArray)
     End Sub
 
     <Fact>
     Public Sub TheForumCodedListOnTheClipboardHoldsItsRowsWithCutCoordinates()
-        Dim frm As FDisplayPro = Nothing
-        Dim main As FQDMain = MainWindowWithList(frm)
-        Clipboard.Clear()
-        RunAnswering(Sub() GetType(FQDMain).GetMethod("CSVListingsOutput", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.mnuBlogCSVToClip, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)}),
-                     Sub(dlg) dlg.Close())
-        Dim lines As String() = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
-        main.Dispose()
+        Dim lines As String() = ClipboardLines(Function(m) m.mnuBlogCSVToClip)
         Assert.StartsWith("[ex]Prov,", lines(0))
         ' The stored -36.1 (numeric(10,5)) is cut to three places.
         Assert.StartsWith("usgs,us1, us, ", lines(1))
@@ -221,14 +213,8 @@ Public Class ListTests
         frm.Close()
     End Sub
 
-    Private Shared Function AnssRows(Optional FromDate As String = "2010", Optional ToDate As String = "2012") As DataTable
-        Dim dt As New DataTable
-        Using cn As New SqlCeConnection(MGeneral.cCommon.ReadConnectionDetails)
-            Using da As New SqlCeDataAdapter("SELECT QuakeID,NetworkSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,NumReportingStations,Depth,Status FROM tbl_ANSSDataQVS WHERE QuakeID LIKE 'TEMP%' AND DateTimeAsString >= '" & FromDate & "' AND DateTimeAsString < '" & ToDate & "' ORDER BY DateTimeAsString", cn)
-                da.Fill(dt)
-            End Using
-        End Using
-        Return dt
+    Private Function AnssRows(Optional FromDate As String = "2010", Optional ToDate As String = "2012") As DataTable
+        Return db.Rows("SELECT QuakeID,NetworkSource,DateTimeAsString,Latitude,Longitude,Magnitude,MagType,NumReportingStations,Depth,Status FROM tbl_ANSSDataQVS WHERE QuakeID LIKE 'TEMP%' AND DateTimeAsString >= '" & FromDate & "' AND DateTimeAsString < '" & ToDate & "' ORDER BY DateTimeAsString")
     End Function
 
     <Fact>
@@ -294,7 +280,7 @@ Public Class ListTests
 
     ''' <summary>
     ''' Runs a job of the main window, handing each modal window it shows to Answer (which must close
-    ''' it), and returns the names of their types. TablesTests uses it too.
+    ''' it), and returns the names of their types (other classes' tests too).
     ''' </summary>
     Friend Shared Function RunAnswering(Job As Action, Answer As Action(Of Form)) As List(Of String)
         Dim shown As New List(Of String)
@@ -319,14 +305,7 @@ Public Class ListTests
         Dim main As New FQDMain
         main.Show()
         main.tmrLoad.Enabled = False
-        List = New FDisplayPro With {.MdiParent = main}
-        List.ViewingMode = "Q"
-        List.SpanNumber = 7
-        List.Show()
-        For Each chk As CheckBox In Panel(Of FProviders)(List).gboxProviders.Controls
-            chk.Checked = chk.Name = "chkUSGS" OrElse chk.Name = "chkEMSC"
-        Next
-        List.RefreshTheData(False)
+        List = OpenList(main, "Q", 7, "chkUSGS", "chkEMSC")
         Return main
     End Function
 
@@ -357,7 +336,7 @@ Public Class ListTests
         grid.ClearSelection()
         grid.Rows(0).Selected = True
         grid.Rows(3).Selected = True
-        RunAnswering(Sub() GetType(FQDMain).GetMethod("FlyToQuakeGroup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {Nothing, EventArgs.Empty, False}),
+        RunAnswering(Sub() ToolJobsTests.Run(main, "FlyToQuakeGroup", Nothing, EventArgs.Empty, False),
                      Sub(dlg) dlg.Close())
         Dim kml As String = File.ReadAllText(Directory.GetFiles(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "qvskmz"), "eqgrp*.kml").Single)
         Assert.Contains("Location: NEAR COAST OF CENTRAL CHILE<", kml)
@@ -366,24 +345,32 @@ Public Class ListTests
         main.Dispose()
     End Sub
 
+    ''' <summary>Opens event ID of the list in its edit panel, as a double click on its row does.</summary>
+    Private Shared Sub EditEvent(frm As FDisplayPro, ID As String)
+        ToolJobsTests.Run(Panel(Of FDisplayDataView)(frm), "EventDoubleClicked", Nothing, New DataGridViewCellEventArgs(0, IDs(frm).ToList.IndexOf(ID)))
+    End Sub
+
+    ''' <summary>A click as the button's OnClick gives it (a click on an auto-hidden panel's button would do nothing here).</summary>
+    Private Shared Sub Click(Button As Button)
+        ToolJobsTests.Run(Button, "OnClick", EventArgs.Empty)
+    End Sub
+
     <Fact>
     Public Sub AnEventEditedInTheEditPanelIsSavedToItsTable()
         Dim frm As FDisplayPro = OpenList(30, "chkEMSC", "chkCent")
-        Dim row As Integer = IDs(frm).ToList.IndexOf("em3")
-        GetType(FDisplayDataView).GetMethod("EventDoubleClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel(Of FDisplayDataView)(frm), {Nothing, New DataGridViewCellEventArgs(0, row)})
+        EditEvent(frm, "em3")
         Dim edit As FEqAddEdit = Panel(Of FEqAddEdit)(frm)
         Assert.True(edit.cmdSave.Enabled)
         edit.txtLocation.Text = "CRETE, GREECE (EDITED)"
         edit.nudMag.Value = 3.6D
-        ' Save as a click gives it (a click on the auto-hidden panel's button would do nothing here)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(edit.cmdSave, {EventArgs.Empty})
+        Click(edit.cmdSave)
         Dim saved As DataRow = Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em3'").Single
         Assert.Equal("CRETE, GREECE (EDITED)", saved("Location"))
         Assert.Equal(3.6D, CDec(saved("Magnitude")))
         ' A Centennial event: its file source (ccat) is not its provider's job name (CENT).
-        GetType(FDisplayDataView).GetMethod("EventDoubleClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel(Of FDisplayDataView)(frm), {Nothing, New DataGridViewCellEventArgs(0, IDs(frm).ToList.IndexOf("cc1"))})
+        EditEvent(frm, "cc1")
         edit.txtLocation.Text = "EASTERN TURKEY"
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(edit.cmdSave, {EventArgs.Empty})
+        Click(edit.cmdSave)
         Assert.Equal("EASTERN TURKEY", Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'cc1'").Single()("Location"))
         frm.Close()
     End Sub
@@ -391,27 +378,26 @@ Public Class ListTests
     <Fact>
     Public Sub ANewEventEnteredAfterAnEditIsAddedToItsProvidersTable()
         Dim frm As FDisplayPro = OpenList(30, "chkEMSC")
-        Dim onClick As Reflection.MethodInfo = GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        GetType(FDisplayDataView).GetMethod("EventDoubleClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel(Of FDisplayDataView)(frm), {Nothing, New DataGridViewCellEventArgs(0, IDs(frm).ToList.IndexOf("em3"))})
+        EditEvent(frm, "em3")
         Dim edit As FEqAddEdit = Panel(Of FEqAddEdit)(frm)
         frm.dockPanel.ActiveAutoHideContent = edit
-        onClick.Invoke(edit.cmdNew, {EventArgs.Empty})
+        Click(edit.cmdNew)
         edit.cboDataProvider.SelectedIndex = edit.cboDataProvider.FindStringExact("EMSC")
         edit.txtQuakeID.Text = "em9"
         edit.txtNetSource.Text = "emsc"
         edit.dtpQuakeDate.Value = Date.UtcNow.Date.AddDays(-25)
         edit.dtpQuakeTime.Value = #1/1/2000 8:30:15 AM#
         ' Typing a magnitude holds off the main window's list keys (1, 7, M, Y) as the text boxes do.
-        GetType(Control).GetMethod("OnEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(edit.nudMag, {EventArgs.Empty})
+        ToolJobsTests.Run(edit.nudMag, "OnEnter", EventArgs.Empty)
         Assert.True(frm.Filtering)
         edit.nudLat.Value = 37.1D
         edit.nudLon.Value = 22.9D
         edit.nudMag.Value = 4.1D
         edit.txtDepth.Text = "15"
         edit.txtLocation.Text = "SOUTHERN GREECE"
-        onClick.Invoke(edit.cmdSave, {EventArgs.Empty})
+        Click(edit.cmdSave)
         ' A second save of the same new quake updates it rather than adding it again.
-        onClick.Invoke(edit.cmdSave, {EventArgs.Empty})
+        Click(edit.cmdSave)
         Dim added As DataRow = Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em9'").Single
         Assert.Equal("SOUTHERN GREECE", added("Location"))
         Assert.Equal(4.1D, CDec(added("Magnitude")))

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports System.Data.SqlServerCe
 Imports QVSData
 
 ''' <summary>
@@ -11,8 +8,6 @@ Imports QVSData
 Public Class QuakeAnalysisTests
     Implements IClassFixture(Of QuakeAnalysisTests.QuakeData)
 
-    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
-
     ''' <summary>
     ''' The config tests' databases, a tbl_EMSCDataQVS from 010's CreateQVSTable, and six quakes of
     ''' early 2020 in seismic regions 1 and 2.
@@ -20,29 +15,13 @@ Public Class QuakeAnalysisTests
     Public Class QuakeData
         Public Sub New()
             Dim db As New ConfigTests.Databases
-            Dim general As Type = GetType(QuakeAnalysisClass).Assembly.GetType("QVSData.MGeneral")
-            general.GetMethod("InitialiseCommonModule", Flags).Invoke(Nothing, Nothing)
-            Dim emsc As String = CStr(general.GetMethod("CreateQVSTable", Flags).Invoke(Nothing, {"tbl_EMSCDataQVS", "emsc", "emsc"}))
-            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(db.Folder, "QDCData.sdf") & ";Password='';")
-                cn.Open()
-                Call New SqlCeCommand(emsc, cn).ExecuteNonQuery()
-                AddQuake(cn, "tbl_USGSDataQVS", "2020-01-05T10:00:00.000Z", 4.7D, 1)
-                AddQuake(cn, "tbl_USGSDataQVS", "2020-01-20T10:00:00.000Z", 5.2D, 2)
-                AddQuake(cn, "tbl_USGSDataQVS", "2020-02-10T10:00:00.000Z", 5.0D, 1)
-                AddQuake(cn, "tbl_USGSDataQVS", "2020-03-10T10:00:00.000Z", 6.0D, 2)
-                AddQuake(cn, "tbl_EMSCDataQVS", "2020-01-12T10:00:00.000Z", 7.0D, 2)
-                AddQuake(cn, "tbl_EMSCDataQVS", "2020-03-11T10:00:00.000Z", 5.5D, 2)
-            End Using
-        End Sub
-
-        Private Sub AddQuake(cn As SqlCeConnection, Table As String, Stamp As String, Magnitude As Decimal, Region As Integer)
-            Using cmd As New SqlCeCommand("INSERT INTO " & Table & " (QuakeID,DateTimeAsString,Magnitude,MagType,SeismicRegion) VALUES (@id,@when,@mag,'Mw',@sr)", cn)
-                cmd.Parameters.AddWithValue("@id", Table & Stamp)
-                cmd.Parameters.AddWithValue("@when", Stamp)
-                cmd.Parameters.AddWithValue("@mag", Magnitude)
-                cmd.Parameters.AddWithValue("@sr", Region)
-                cmd.ExecuteNonQuery()
-            End Using
+            MGeneral.InitialiseCommonModule()
+            db.Exec("QDCData.sdf", MGeneral.CreateQVSTable("tbl_EMSCDataQVS", "emsc", "emsc"))
+            For Each q In {Tuple.Create("tbl_USGSDataQVS", "2020-01-05T10:00:00.000Z", 4.7D, 1), Tuple.Create("tbl_USGSDataQVS", "2020-01-20T10:00:00.000Z", 5.2D, 2),
+                           Tuple.Create("tbl_USGSDataQVS", "2020-02-10T10:00:00.000Z", 5.0D, 1), Tuple.Create("tbl_USGSDataQVS", "2020-03-10T10:00:00.000Z", 6.0D, 2),
+                           Tuple.Create("tbl_EMSCDataQVS", "2020-01-12T10:00:00.000Z", 7.0D, 2), Tuple.Create("tbl_EMSCDataQVS", "2020-03-11T10:00:00.000Z", 5.5D, 2)}
+                db.ExecWith("QDCData.sdf", "INSERT INTO " & q.Item1 & " (QuakeID,DateTimeAsString,Magnitude,MagType,SeismicRegion) VALUES (@p0,@p1,@p2,'Mw',@p3)", q.Item1 & q.Item2, q.Item2, q.Item3, q.Item4)
+            Next
         End Sub
     End Class
 
@@ -52,8 +31,7 @@ Public Class QuakeAnalysisTests
 
     ''' <summary>
     ''' The inputs QuakeAnalysis.SelectionCompleted passes for a grouped run by month with banding,
-    ''' energy in megajoules and one table (the form itself can't be made under Mono, whose Chart
-    ''' throws NotImplementedException in BeginInit).
+    ''' energy in megajoules and one table (the engine alone, without the form and its chart).
     ''' </summary>
     <Fact>
     Public Sub TheAssemblerCountsQuakesAndTheirEnergyPerMonthAndBand()

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Threading
 Imports System.Windows.Forms
 Imports System.Data.SqlServerCe
 
@@ -20,19 +19,13 @@ Public Class StartTests
         If File.Exists(cfgFile) Then File.Delete(cfgFile)
         If File.Exists(qdcFile) Then File.Delete(qdcFile)
 
-        Dim finished As New ManualResetEventSlim(False)
-        Dim answerer As New Thread(Sub() AnswerMessageBoxes(finished))
-        answerer.IsBackground = True
-        answerer.Start()
-        Try
-            Global.QVSData.MConfigCreate.CreateConfigDatabase()
-            Using create As New Global.QVSData.FCompactCreate()
-                create.Show()
-                create.cmdCreateDB.PerformClick()
-            End Using
-        Finally
-            finished.Set()
-        End Try
+        ListTests.RunAnswering(Sub()
+                                   Global.QVSData.MConfigCreate.CreateConfigDatabase()
+                                   Using create As New Global.QVSData.FCompactCreate()
+                                       create.Show()
+                                       create.cmdCreateDB.PerformClick()
+                                   End Using
+                               End Sub, Sub(box) box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) {"OK", "No"}.Contains(b.Text.Replace("&", "")))?.PerformClick())
 
         Assert.Equal(1, Count(cfgFile, "SELECT COUNT(*) FROM ParameterValues WHERE ParameterID = 10190 AND ParameterName = 'StopOnErrorImporting'"))
         Assert.Equal(1, Count(cfgFile, "SELECT COUNT(*) FROM DataJobs WHERE DataClass = 'US07M1'"))
@@ -42,22 +35,6 @@ Public Class StartTests
         For Each table As String In {"tbl_USGSDataQVS", "tbl_EMSCDataQVS", "tbl_WaitReview", "tbl_QDFormerValues", "tbl_QuakeDataDeleted", "tbl_DiscardPairs", "tbl_IDNumbers"}
             Assert.Equal(0, Count(qdcFile, "SELECT COUNT(*) FROM " & table))
         Next
-    End Sub
-
-    ' Clicks OK where a box has it, else No, on each message box the program shows.
-    Private Shared Sub AnswerMessageBoxes(finished As ManualResetEventSlim)
-        Dim answered As New HashSet(Of Form)
-        Do Until finished.IsSet
-            For Each box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If box.GetType().Name.Contains("MessageBox") AndAlso answered.Add(box) Then
-                    Dim buttons = box.Controls.OfType(Of Button)().ToList()
-                    Dim answer As Button = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK"),
-                                              buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "No"))
-                    If answer IsNot Nothing Then box.BeginInvoke(New MethodInvoker(AddressOf answer.PerformClick))
-                End If
-            Next
-            Thread.Sleep(200)
-        Loop
     End Sub
 
     Private Shared Function Count(sdf As String, sql As String) As Integer

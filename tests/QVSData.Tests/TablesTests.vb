@@ -6,7 +6,7 @@ Imports QVSConfiguration
 Imports QVSData
 
 ''' <summary>
-''' The tables jobs use that the databases gained late (issue 15): tbl_AIDProblemPairs and
+''' The tables jobs use that older databases lack: tbl_AIDProblemPairs and
 ''' tbl_PermNet in QDCData.sdf, UnattachedMenus and SpecialPlots in ConfigDB.sdf: made by
 ''' FCompactCreate in a new data database, added to an older one by its "Add additional tables that
 ''' are missing", and added to an older ConfigDB.sdf (as ConfigTests.Databases makes it) by the
@@ -22,16 +22,24 @@ Public Class TablesTests
         db = Fixture
     End Sub
 
-    ''' <summary>Calls a private method of a form.</summary>
-    Private Shared Function Run(Target As Object, Name As String, ParamArray Args() As Object) As Object
-        Return Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, Args)
-    End Function
+    ''' <summary>Commits Menu Maintenance with item etna (Etna, http://etna.example/) of MySIAItems, as Setup leaves it.</summary>
+    Private Shared Sub CommitEtna(Setup As Action(Of CDynamicMenu))
+        Using f As New FDynamicMenuMaint
+            Dim menus As CDynamicMenus = CType(ToolJobsTests.Field(f, "classDM"), CDynamicMenus)
+            menus.Add("MySIAItems")
+            menus("MySIAItems").NextLevel.Add("etna")
+            menus("MySIAItems").NextLevel("etna").MenuText = "Etna"
+            menus("MySIAItems").NextLevel("etna").MenuURL = "http://etna.example/"
+            Setup(menus("MySIAItems").NextLevel("etna"))
+            ToolJobsTests.Run(f, "EnumerateSubMenu", menus("MySIAItems"), "MySIAItems", "", "MySIAItems", 1)
+        End Using
+    End Sub
 
     <Fact>
     Public Sub DuplicatePairsFoundByDeDuplicateAreReadByTheResolver()
         ' A new QDCData.sdf, made by FCompactCreate without the Centennial fill.
         Using f As New FCompactCreate
-            Assert.True(CBool(ToolJobsTests.Answering("No", Function() Run(f, "CreateCompactDatabase"))))
+            Assert.True(CBool(ToolJobsTests.Answering("No", Function() ToolJobsTests.Run(f, "CreateCompactDatabase"))))
         End Using
         MGeneral.InitialiseCommonModule()
         Dim day As String = Format(Today.AddDays(-1), "yyyy-MM-dd'T'10:00:00.000'Z'")
@@ -60,12 +68,12 @@ Public Class TablesTests
         File.Delete(sdf)
         Call New SqlCeEngine("Data Source=" & sdf).CreateDatabase()
         Using f As New FCompactCreate
-            Run(f, "AppendDatabaseTables")
+            ToolJobsTests.Run(f, "AppendDatabaseTables")
         End Using
         MGeneral.InitialiseCommonModule()
         Assert.Equal(1, MGeneral.cCommon.ExecuteNonQueryFromText("INSERT INTO tbl_PermNet (Network,CollectType) VALUES ('IU','PSN')"))
         Dim cfg As New QVSConfig
-        Dim sSQL As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
+        Dim sSQL As String = ConfigTests.Databases.Parameter
         Assert.True(cfg.ExecuteTextQuery(sSQL & "4015,5,'IRISMBUDSeedPrefix','http://bud.example/','','',0,'The prefix web address for mini seed plots of BUD data.')"))
         Assert.True(cfg.ExecuteTextQuery(sSQL & "4020,5,'IRISMUSRASeedPrefix','http://usra.example/','','',0,'The prefix web address for mini seed plots of USRA data.')"))
 
@@ -75,9 +83,9 @@ Public Class TablesTests
             f.txtLocation.Text = "00"
             f.txtChannel.Text = "BHZ"
             f.txtNetwork.Text = "IU"
-            Assert.StartsWith("http://usra.example/ANMO.IU.00.BHZ.", CStr(Run(f, "IRISFile")))
+            Assert.StartsWith("http://usra.example/ANMO.IU.00.BHZ.", CStr(ToolJobsTests.Run(f, "IRISFile")))
             f.txtNetwork.Text = "II"
-            Assert.StartsWith("http://bud.example/ANMO.II.00.BHZ.", CStr(Run(f, "IRISFile")))
+            Assert.StartsWith("http://bud.example/ANMO.II.00.BHZ.", CStr(ToolJobsTests.Run(f, "IRISFile")))
         End Using
     End Sub
 
@@ -91,18 +99,10 @@ Public Class TablesTests
         Assert.Contains(report, Function(m) m.ItemData = 41 AndAlso m.FirstEntry = "All items in the patch were successfully installed.")
 
         ' The commit of Menu Maintenance after the item was deleted from the menu.
-        Using f As New FDynamicMenuMaint
-            Dim menus As CDynamicMenus = CType(f.GetType().GetField("classDM", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), CDynamicMenus)
-            menus.Add("MySIAItems")
-            menus("MySIAItems").NextLevel.Add("etna")
-            With menus("MySIAItems").NextLevel("etna")
-                .MenuText = "Etna"
-                .ToolTip = "Sicily"
-                .MenuURL = "http://etna.example/"
-                .WasDeleted = True
-            End With
-            Run(f, "EnumerateSubMenu", menus("MySIAItems"), "MySIAItems", "", "MySIAItems", 1)
-        End Using
+        CommitEtna(Sub(etna)
+                       etna.ToolTip = "Sicily"
+                       etna.WasDeleted = True
+                   End Sub)
         Assert.False(cfg.MenuItemExists("MySIAItems", "etna", 1))
         Dim kept As DataTable = cfg.ReturnUnattachedItems()
         Assert.True(cfg.ActionSucceeded)
@@ -110,17 +110,7 @@ Public Class TablesTests
                      {kept.Rows(0)("KeyName"), kept.Rows(0)("MenuText"), kept.Rows(0)("ToolTipText"), kept.Rows(0)("Hyperlink")})
 
         ' Added back from there: the commit puts it on the menu again and clears its copy.
-        Using f As New FDynamicMenuMaint
-            Dim menus As CDynamicMenus = CType(f.GetType().GetField("classDM", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), CDynamicMenus)
-            menus.Add("MySIAItems")
-            menus("MySIAItems").NextLevel.Add("etna")
-            With menus("MySIAItems").NextLevel("etna")
-                .MenuText = "Etna"
-                .MenuURL = "http://etna.example/"
-                .FromUnattached = True
-            End With
-            Run(f, "EnumerateSubMenu", menus("MySIAItems"), "MySIAItems", "", "MySIAItems", 1)
-        End Using
+        CommitEtna(Sub(etna) etna.FromUnattached = True)
         Assert.True(cfg.MenuItemExists("MySIAItems", "etna", 1))
         Assert.Equal(0, cfg.ReturnUnattachedItems().Rows.Count)
     End Sub

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports QVSData
 
 ''' <summary>
-''' The Tools menu's jobs and the configuration jobs (JOBS.md §4 D and E), each run through its own
+''' The Tools menu's jobs and the configuration jobs (the Tools and Configuration menus), each run through its own
 ''' form on a ConfigDB.sdf made by the program's first start (MConfigCreate.CreateConfigDatabase).
 ''' </summary>
 <Collection("QVS databases")>
@@ -34,9 +34,14 @@ Public Class ToolJobsTests
         cfg = Fixture
     End Sub
 
-    ''' <summary>Calls a private method.</summary>
-    Private Shared Function Run(Target As Object, Name As String, ParamArray Args() As Object) As Object
-        Return Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, Args.Select(Function(a) a.GetType()).ToArray(), Nothing).Invoke(Target, Args)
+    ''' <summary>Calls a private or protected method of Target, the one of that name taking as many arguments as Args (the other classes' tests too).</summary>
+    Friend Shared Function Run(Target As Object, Name As String, ParamArray Args() As Object) As Object
+        Return Target.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic).Single(Function(m) m.Name = Name AndAlso m.GetParameters().Length = Args.Length).Invoke(Target, Args)
+    End Function
+
+    ''' <summary>The value of a private field of Target (the other classes' tests too).</summary>
+    Friend Shared Function Field(Target As Object, Name As String) As Object
+        Return Target.GetType().GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Target)
     End Function
 
     ''' <summary>Runs Act while a timer presses the Reply button of each message box shown (or closes it); TablesTests and DataJobsTests use it too.</summary>
@@ -273,7 +278,7 @@ Public Class ToolJobsTests
         Using f As New FSlideViewer
             f.WebPlotMode = False
             f.Show()
-            CType(GetType(FSlideViewer).GetField("listImages", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), List(Of String)).AddRange(pics)
+            CType(Field(f, "listImages"), List(Of String)).AddRange(pics)
             Answering("OK", Function() Run(f, "LoadDisplayImages"))
             Assert.Equal("Displaying Image 1 of 2", f.sslblStatus.Text)
             Assert.Equal(folder, MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.filesLastViewerFolderJobs))

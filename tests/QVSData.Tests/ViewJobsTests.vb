@@ -23,17 +23,9 @@ Public Class ViewJobsTests
 
         Public Sub New()
             MyBase.New()
-            Using cn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" & Path.Combine(Folder, "ConfigDB.sdf") & ";Encrypt Database=False;Max Database Size=4091;Persist Security Info=False;Max Buffer Size=1024;Password='';")
-                cn.Open()
-                Using cmd As New System.Data.SqlServerCe.SqlCeCommand("INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (11920,3,'DiagsPlot','0','0','1',1,'Plot diagnostics')", cn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End Using
+            Exec("ConfigDB.sdf", Parameter & "11920,3,'DiagsPlot','0','0','1',1,'Plot diagnostics')")
         End Sub
     End Class
-
-    Public Sub New(Fixture As ChartDatabases)
-    End Sub
 
     ''' <summary>
     ''' Opens the chart form as LaunchPlotForm does, with the given source job chosen.

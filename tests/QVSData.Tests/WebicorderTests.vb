@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Data.SqlServerCe
 Imports System.Windows.Forms
 Imports QVSData
 
@@ -27,19 +26,13 @@ Public Class WebicorderTests
                 bmp.Save(Path.Combine(Site, "plot_fB206.PB..EHZ.2024.065_h800_w600.png"), Drawing.Imaging.ImageFormat.Png)
             End Using
             Dim db As New ConfigTests.Databases()
-            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(db.Folder, "ConfigDB.sdf"))
-                cn.Open()
-                For Each row As String In {"4010,5,'IRISWebiPrefix',@p,'','',0", "530,3,'LoopShows','0','0','1',1", "540,3,'ResetToZero','1','0','1',1",
-                                           "550,3,'ResizeToPic','1','0','1',1", "560,2,'TimerInterval','0.5','0.1','60',1"}
-                    Using cmd As New SqlCeCommand("INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES (" & row & ",'')", cn)
-                        cmd.Parameters.AddWithValue("@p", Prefix)
-                        cmd.ExecuteNonQuery()
-                    End Using
-                Next
-            End Using
-            ConfigTests.Databases.Run(Path.Combine(db.Folder, "ConfigDB.sdf"),
-                                      "CREATE TABLE PlotStore(PlotList int NOT NULL, PlotName nvarchar(50) NOT NULL, PlotDetails nvarchar(50) NOT NULL, CONSTRAINT PK_PlotStore PRIMARY KEY (PlotName))",
-                                      "INSERT INTO PlotStore (PlotList, PlotName, PlotDetails) VALUES (1,'B206.PB..EHZ','Yellowstone - Canyon')")
+            For Each row As String In {"4010,5,'IRISWebiPrefix',@p0,'','',0", "530,3,'LoopShows','0','0','1',1", "540,3,'ResetToZero','1','0','1',1",
+                                       "550,3,'ResizeToPic','1','0','1',1", "560,2,'TimerInterval','0.5','0.1','60',1"}
+                db.ExecWith("ConfigDB.sdf", ConfigTests.Databases.Parameter & row & ",'')", Prefix)
+            Next
+            db.Exec("ConfigDB.sdf",
+                    "CREATE TABLE PlotStore(PlotList int NOT NULL, PlotName nvarchar(50) NOT NULL, PlotDetails nvarchar(50) NOT NULL, CONSTRAINT PK_PlotStore PRIMARY KEY (PlotName))",
+                    "INSERT INTO PlotStore (PlotList, PlotName, PlotDetails) VALUES (1,'B206.PB..EHZ','Yellowstone - Canyon')")
             ' MGeneral's configuration object keeps its connection open: made afresh on these databases.
             ListTests.DataDatabases.NewConfig()
         End Sub
@@ -50,34 +43,6 @@ Public Class WebicorderTests
     Public Sub New(Fixture As PlotSite)
         site = Fixture
     End Sub
-
-    Private Shared Function Field(Form As Object, Name As String) As Object
-        Return Form.GetType().GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
-    End Function
-
-    ''' <summary>
-    ''' Closes any message box the viewer puts up (the test thread's own timer ticks inside its
-    ''' modal loop) and keeps its text, so a failing path fails the test instead of waiting.
-    ''' </summary>
-    Private Class DialogCloser
-        Implements IDisposable
-        Public ReadOnly Texts As New List(Of String)
-        Private WithEvents tick As New Timer With {.Interval = 500, .Enabled = True}
-
-        Private Sub Close(sender As Object, e As EventArgs) Handles tick.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If f.Modal Then
-                    Dim msg As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    Texts.Add(f.Text & ": " & If(msg Is Nothing, "", CStr(msg.GetValue(f))))
-                    f.Close()
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            tick.Dispose()
-        End Sub
-    End Class
 
     ''' <summary>
     ''' Shows plot B206.PB..EHZ of 5 March 2024 (day 065) as the user asks for it: station, network
@@ -95,25 +60,28 @@ Public Class WebicorderTests
 
     <Fact>
     Public Sub APlotCodeGivesTheWebicorderFileOfItsStation()
-        Using closer As New DialogCloser, viewer As FWebicorderViewer = ViewPlot()
-            Assert.Empty(closer.Texts)
-            Assert.Equal(site.Prefix & "B206.PB..EHZ.2024.065_h800_w600.png", Field(viewer, "m_strCurrentWebFile"))
-            Assert.Equal("B206.PB..EHZ.2024.065_h800_w600", viewer.picTrace.Tag)
-            Assert.Equal(New Drawing.Size(40, 30), viewer.picTrace.Size)
-        End Using
+        Assert.Empty(ListTests.RunAnswering(Sub()
+                                                Using viewer As FWebicorderViewer = ViewPlot()
+                                                    Assert.Equal(site.Prefix & "B206.PB..EHZ.2024.065_h800_w600.png", ToolJobsTests.Field(viewer, "m_strCurrentWebFile"))
+                                                    Assert.Equal("B206.PB..EHZ.2024.065_h800_w600", viewer.picTrace.Tag)
+                                                    Assert.Equal(New Drawing.Size(40, 30), viewer.picTrace.Size)
+                                                End Using
+                                            End Sub, Sub(dlg) dlg.Close()))
     End Sub
 
     <Fact>
     Public Sub TheLinkStylesGiveTheClipboardTextForThePlot()
         Dim url As String = site.Prefix & "B206.PB..EHZ.2024.065_h800_w600.png"
-        Using closer As New DialogCloser, viewer As FWebicorderViewer = ViewPlot()
-            viewer.tsmnuLinkOnly.PerformClick()
-            Assert.Equal(url, Clipboard.GetText())
-            viewer.tsmnuBBStyle.PerformClick()
-            Assert.Equal("[url=" & url & "]B206.PB..EHZ.2024.065_h800_w600[/url]", Clipboard.GetText())
-            viewer.tsmnuWebStyle.PerformClick()
-            Assert.Equal("<a href=""" & url & """>B206.PB..EHZ.2024.065_h800_w600</a>", Clipboard.GetText())
-        End Using
+        ListTests.RunAnswering(Sub()
+                                   Using viewer As FWebicorderViewer = ViewPlot()
+                                       viewer.tsmnuLinkOnly.PerformClick()
+                                       Assert.Equal(url, Clipboard.GetText())
+                                       viewer.tsmnuBBStyle.PerformClick()
+                                       Assert.Equal("[url=" & url & "]B206.PB..EHZ.2024.065_h800_w600[/url]", Clipboard.GetText())
+                                       viewer.tsmnuWebStyle.PerformClick()
+                                       Assert.Equal("<a href=""" & url & """>B206.PB..EHZ.2024.065_h800_w600</a>", Clipboard.GetText())
+                                   End Using
+                               End Sub, Sub(dlg) dlg.Close())
     End Sub
 
     ''' <summary>
@@ -124,14 +92,15 @@ Public Class WebicorderTests
     Public Sub SavePlotWritesThePlotAndItsThumbnailIntoTheMainFolder()
         Dim saved As String = Path.Combine(Path.GetTempPath(), "webi-saved")
         If Directory.Exists(saved) Then Directory.Delete(saved, True)
-        Using closer As New DialogCloser, viewer As FWebicorderViewer = ViewPlot()
-            viewer.cmdMainFolder.Tag = saved
-            viewer.chkCreateThumb.Checked = True
-            viewer.chkUseMainFolder.Checked = True
-            viewer.nudThumSize.Value = 25
-            viewer.tsbtnSavePlot.PerformClick()
-            Assert.Empty(closer.Texts)
-        End Using
+        Assert.Empty(ListTests.RunAnswering(Sub()
+                                                Using viewer As FWebicorderViewer = ViewPlot()
+                                                    viewer.cmdMainFolder.Tag = saved
+                                                    viewer.chkCreateThumb.Checked = True
+                                                    viewer.chkUseMainFolder.Checked = True
+                                                    viewer.nudThumSize.Value = 25
+                                                    viewer.tsbtnSavePlot.PerformClick()
+                                                End Using
+                                            End Sub, Sub(dlg) dlg.Close()))
         Using plot As Drawing.Image = Drawing.Image.FromFile(Path.Combine(saved, "B206.PB..EHZ.2024.065_h800_w600.png")),
               thumb As Drawing.Image = Drawing.Image.FromFile(Path.Combine(saved, "B206.PB..EHZ.2024.065_h800_w600_thumb.png"))
             Assert.Equal(New Drawing.Size(40, 30), plot.Size)
@@ -145,16 +114,18 @@ Public Class WebicorderTests
     ''' </summary>
     <Fact>
     Public Sub AFavouriteOfTheListIsShownByTheListMenu()
-        Using closer As New DialogCloser, viewer As New FWebicorderViewer
-            viewer.Show()
-            Dim plot As String = "B206.PB..EHZ." & Date.UtcNow.Year & "." & Date.UtcNow.DayOfYear.ToString("000") & "_h" & viewer.nudHeight.Value & "_w" & viewer.nudWidth.Value
-            Using bmp As New Drawing.Bitmap(40, 30)
-                bmp.Save(Path.Combine(site.Site, "plot_f" & plot & ".png"), Drawing.Imaging.ImageFormat.Png)
-            End Using
-            viewer.lstFavs01.SelectedIndex = 0
-            viewer.cmsmnuDisplayListPlot.PerformClick()
-            Assert.Equal(plot, viewer.picTrace.Tag)
-        End Using
+        ListTests.RunAnswering(Sub()
+                                   Using viewer As New FWebicorderViewer
+                                       viewer.Show()
+                                       Dim plot As String = "B206.PB..EHZ." & Date.UtcNow.Year & "." & Date.UtcNow.DayOfYear.ToString("000") & "_h" & viewer.nudHeight.Value & "_w" & viewer.nudWidth.Value
+                                       Using bmp As New Drawing.Bitmap(40, 30)
+                                           bmp.Save(Path.Combine(site.Site, "plot_f" & plot & ".png"), Drawing.Imaging.ImageFormat.Png)
+                                       End Using
+                                       viewer.lstFavs01.SelectedIndex = 0
+                                       viewer.cmsmnuDisplayListPlot.PerformClick()
+                                       Assert.Equal(plot, viewer.picTrace.Tag)
+                                   End Using
+                               End Sub, Sub(dlg) dlg.Close())
     End Sub
 
     ''' <summary>
@@ -183,7 +154,7 @@ Public Class WebicorderTests
             viewer.tsmnuStoredSlideShow.PerformClick()
         End Using
         Dim slides As Form = QVSData.My.MyProject.Forms.FQDMain.MdiChildren.Single(Function(f) TypeOf f Is FSlideViewer)
-        Assert.Equal(picked.OrderBy(Function(f) f), CType(Field(slides, "listImages"), List(Of String)))
+        Assert.Equal(picked.OrderBy(Function(f) f), CType(ToolJobsTests.Field(slides, "listImages"), List(Of String)))
         slides.Close()
     End Sub
 
