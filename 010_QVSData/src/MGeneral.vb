@@ -613,6 +613,20 @@ Module MGeneral
     End Property
 
     ''' <summary>
+    ''' Opens a web address or a document with the program the system gives it. Process.Start of
+    ''' a URL or a document throws under Mono, so there xdg-open is started with the target (a
+    ''' file path with the platform's separators). Callers keep their own Try/Catch.
+    ''' </summary>
+    Friend Sub LaunchUrlOrDocument(ByVal target As String)
+        If Type.GetType("Mono.Runtime") Is Nothing Then
+            System.Diagnostics.Process.Start(target)
+        Else
+            If Not target.Contains("://") Then target = target.Replace("\", "/")
+            System.Diagnostics.Process.Start("xdg-open", Chr(34) & target & Chr(34))
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Opens a help page. With only a local page, it opens under LocalHelpRoot. With only a web
     ''' page, it opens that. With both, LocalHelpON decides. With neither, the exception thrown
     ''' below is shown as an information message.
@@ -622,14 +636,14 @@ Module MGeneral
 
             ' Trim > "" is a string comparison and is True for any non-blank text.
             If localHelpPageAddress.Trim = "" And webHelpPageAddress.Trim > "" Then
-                System.Diagnostics.Process.Start(webHelpPageAddress)
+                LaunchUrlOrDocument(webHelpPageAddress)
             ElseIf localHelpPageAddress.Trim > "" And webHelpPageAddress.Trim = "" Then
-                System.Diagnostics.Process.Start(LocalHelpRoot & "\" & localHelpPageAddress)
+                LaunchUrlOrDocument(LocalHelpRoot & "\" & localHelpPageAddress)
             ElseIf localHelpPageAddress.Trim > "" And webHelpPageAddress.Trim > "" Then
                 If LocalHelpON Then
-                    System.Diagnostics.Process.Start(LocalHelpRoot & "\" & localHelpPageAddress)
+                    LaunchUrlOrDocument(LocalHelpRoot & "\" & localHelpPageAddress)
                 Else
-                    System.Diagnostics.Process.Start(webHelpPageAddress)
+                    LaunchUrlOrDocument(webHelpPageAddress)
                 End If
             Else
                 ' This message is what the user sees, because the Catch shows ex.Message for the
@@ -650,7 +664,7 @@ Module MGeneral
                 If LocalHelpON = False Then
                     If MessageBox.Show("Failed to connect. Do you wish to try the local version?", MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         Try
-                            System.Diagnostics.Process.Start(LocalHelpRoot & "\" & localHelpPageAddress)
+                            LaunchUrlOrDocument(LocalHelpRoot & "\" & localHelpPageAddress)
                         Catch exx As Exception
                             MessageBox.Show("Oops, that did not work either. Please try again later. [" & vbCrLf & vbCrLf & _
                                                 "The error message was: " & exx.Message & "]", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
