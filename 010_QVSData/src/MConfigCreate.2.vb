@@ -692,6 +692,16 @@ Partial Module MConfigCreate
                             .CreateDirectory(sApp & "\Plots_Images")
                         End If
 
+                        ' The plots folder that parameter 140 names, and the Temp folder the
+                        ' space weather reader saves into.
+                        If .DirectoryExists(sApp & "\PLot and Image Files") = False Then
+                            .CreateDirectory(sApp & "\PLot and Image Files")
+                        End If
+
+                        If .DirectoryExists(sApp & "\Temp") = False Then
+                            .CreateDirectory(sApp & "\Temp")
+                        End If
+
 
                     End With
 
@@ -715,6 +725,7 @@ Partial Module MConfigCreate
                     LoadDefaultPlots()
 
                     LoadLissData()
+                    LoadNZDrums()
 
                     LoadHashValues()
 
