@@ -211,11 +211,9 @@ Public Class FSWCalc
 
             '* scale secs according to sample rate/original sample rate
             nSecs = nSecs / secScale
-            dtWStart = dtWStart.AddSeconds(nSecs)
-            ' Minute and second of the clock time start plus the scaled seconds. Hours are not
-            ' shown.
-            txtOutMin3.Text = Minute(dtWStart)
-            txtOutSec3.Text = Second(dtWStart)
+            ' The scaled seconds from the wave start, as whole minutes and seconds.
+            txtOutMin3.Text = Fix(nSecs / 60)
+            txtOutSec3.Text = Fix(nSecs Mod 60)
         Else
             MessageBox.Show("One or more parameters were invalid. Please check and try again.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

@@ -74,8 +74,11 @@ Public Class FTauP
         Try
 
             ' A new folder gets both files. An existing folder only gets the files it lacks, so
-            ' files already there are never overwritten.
-            If My.Computer.FileSystem.DirectoryExists(tauP) = False Then
+            ' files already there are never overwritten. Off Windows neither is needed: the
+            ' stand-in taup_time.exe in the program folder runs in their place (cmdDoIt_Click).
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                My.Computer.FileSystem.CreateDirectory(TAUP)
+            ElseIf My.Computer.FileSystem.DirectoryExists(tauP) = False Then
                 My.Computer.FileSystem.CreateDirectory(tauP)
 
                 ' copy taup.jar (needs updating to current version) to it. 
@@ -447,7 +450,13 @@ Public Class FTauP
 
             ' Process.Start returns as soon as atc.bat is launched and does not wait for TauP to
             ' finish, so the polling loop below is what waits for the output.
-            System.Diagnostics.Process.Start(TAUP & "\atc.bat")
+            ' Off Windows the batch file can't run: mono runs the stand-in taup_time.exe from the
+            ' program folder, in the TauP folder, with the batch file's arguments.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                System.Diagnostics.Process.Start(New ProcessStartInfo("mono", """" & FilePathTauP & "/taup_time.exe"" " & str.ToString.Substring(str.ToString.IndexOf("-evt")).Trim) With {.WorkingDirectory = TAUP.Replace("\", "/"), .UseShellExecute = False})
+            Else
+                System.Diagnostics.Process.Start(TAUP & "\atc.bat")
+            End If
             ' wait until the file exists
             ' input file, means the program executed properly.
             ' be careful if file name not found program will just halt, though as we
@@ -559,7 +568,7 @@ Public Class FTauP
             ' MouseUp is handled because a button's Click fires only for the left button. Left
             ' opens the default browser, and any other button opens the in-app viewer.
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                Process.Start(helplink)
+                LaunchUrlOrDocument(helplink)
             Else
                 Dim web As New FWeb01
                 web.SiteName = sitename ' text to put in the lower banner.

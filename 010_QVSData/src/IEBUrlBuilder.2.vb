@@ -332,7 +332,7 @@ Partial Public Class IEBUrlBuilder
         Try
             Select Case Me.cboBrowser.SelectedIndex
                 Case 0      'Default
-                    System.Diagnostics.Process.Start(URLLink)
+                    LaunchUrlOrDocument(URLLink)
                 Case 1      'Chrome
                     sBrowserPath = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.brwsr01, "")
                     ' A string compares greater than "" whenever it is non-empty, so this tests
@@ -370,7 +370,7 @@ Partial Public Class IEBUrlBuilder
         Catch ex As Exception
             ' Any failure starting the chosen browser falls back to the default handler. An
             ' exception thrown by this call is not caught here.
-            System.Diagnostics.Process.Start(URLLink)
+            LaunchUrlOrDocument(URLLink)
         End Try
     End Sub
 
@@ -397,8 +397,8 @@ Partial Public Class IEBUrlBuilder
         'See if user is asking for all dates
         If chkAllDates.Checked = True Then
             If FirstItem = False Then sbOut.Append("&")
-            ' All dates sends one fixed range and ignores both pickers.
-            sbOut.Append(sStartVal & "=" & "1970-01-01" & "&" & sEndVal & "=" & "2025-01-01")
+            ' All dates sends 1970-01-01 to tomorrow and ignores both pickers.
+            sbOut.Append(sStartVal & "=" & "1970-01-01" & "&" & sEndVal & "=" & Date.Today.AddDays(1).ToString("yyyy-MM-dd"))
         Else
 
             'Check dates if they are in wrong order

@@ -193,7 +193,7 @@ Partial Public Class IEBUrlBuilder
     End Sub
 
     Private Sub HelpClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
-        Process.Start("http://help.example/iris-earthquake-browser-url-builder/")
+        LaunchUrlOrDocument("http://help.example/iris-earthquake-browser-url-builder/")
     End Sub
 
     Private Sub SaveShapeData(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveShape.Click
@@ -269,10 +269,9 @@ Partial Public Class IEBUrlBuilder
                 If Not IsDup And Not ipt.FlagStatus Then
                     ShapeCombo.Items.Add(New CfgLists.T4N(sPrs.ToUpper, LatMin, LatMax, LonMin, LonMax, OtherData))  ' can't use "ipt" here - duplicate returned
                     ShapeCombo.SelectedIndex = ShapeCombo.FindStringExact(sPrs.ToUpper)
-                    ShapeCombo.Items.Add(ipt)
                 End If
-                ' IsDup is passed so the store can tell an existing name from a new one.
-                bValOK = Config.SaveAShape(ipt, IsDup)
+                ' A name not yet listed is a new record (an INSERT); a listed one is updated.
+                bValOK = Config.SaveAShape(ipt, Not IsDup)
             End If
         Catch ex As Exception
             MessageBox.Show("Oops, failed to save the shape. Sorry!" & ControlChars.NewLine & ControlChars.NewLine _

@@ -173,6 +173,13 @@ Public Class ISCollectionForm
 
     End Sub
 
+    Private Sub cmdErrors_Click(sender As Object, e As EventArgs) Handles cmdErrors.Click
+
+        'Show the images the ImageSeriesCollector failed to collect
+        MessageBox.Show(String.Join(ControlChars.NewLine, isc.FailedImages), "Failed images", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+    End Sub
+
     Private Sub isc_MessageUpdate(MessageText As String) Handles isc.MessageUpdate
 
         'Show updates from ImageSeriesCollector
