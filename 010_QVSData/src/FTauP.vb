@@ -453,7 +453,7 @@ Public Class FTauP
             ' Off Windows the batch file can't run: mono runs the stand-in taup_time.exe from the
             ' program folder, in the TauP folder, with the batch file's arguments.
             If Environment.OSVersion.Platform = PlatformID.Unix Then
-                System.Diagnostics.Process.Start(New ProcessStartInfo("mono", """" & FilePathTauP & "/taup_time.exe"" " & str.ToString.Substring(str.ToString.IndexOf("-evt")).Trim) With {.WorkingDirectory = TAUP.Replace("\", "/"), .UseShellExecute = False})
+                System.Diagnostics.Process.Start(New ProcessStartInfo("mono", """" & FilePathTauP & "/taup_time.exe"" " & str.ToString.Substring(str.ToString.IndexOf("-evt")).Trim.Replace("\", "/")) With {.WorkingDirectory = TAUP.Replace("\", "/"), .UseShellExecute = False})
             Else
                 System.Diagnostics.Process.Start(TAUP & "\atc.bat")
             End If

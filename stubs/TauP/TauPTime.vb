@@ -28,7 +28,7 @@ Module TauPTime
                     Case "-h"
                         depth = Number(args(i + 1)) : i += 1
                     Case "-o"
-                        outFile = args(i + 1).Replace("\"c, Path.DirectorySeparatorChar) : i += 1
+                        outFile = args(i + 1) : i += 1
                 End Select
                 i += 1
             Loop
