@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports QVSData
 
 ' Windows Forms under Mono is not thread-safe: two test classes showing forms at once (each xunit
@@ -9,11 +11,14 @@ Imports QVSData
 ''' <summary>
 ''' 010's tools that stand apart from the databases: the date-format detector of DateStrings, the
 ''' list printout, and the data service's status, which on this host is that of mono-service running
-''' QVSDataService.exe (its lock file, /tmp/QVSDataService.exe.lock by default). The service uses
-''' the databases, so these tests run in their collection.
+''' QVSDataService.exe (its lock file, /tmp/QVSDataService.exe.lock by default); and the Tools menu's
+''' IRIS Earthquake Browser URL builder, arrival times (FTauP with the TauP stand-in), event locator
+''' (FSWCalc) and image series downloader, on ToolJobsTests' ConfigDB.sdf of the first start. The
+''' service uses the databases, so these tests run in their collection.
 ''' </summary>
 <Collection("QVS databases")>
 Public Class ToolsTests
+    Implements IClassFixture(Of ToolJobsTests.FullConfig)
 
     <Fact>
     Public Sub DateStringsTellsTheFormatOfADate()
@@ -78,6 +83,99 @@ Public Class ToolsTests
         rpt.AddColumn(col)
         Assert.InRange(rpt.PrintAllPages(), 2, 10)
         Assert.Equal(150, cells)
+    End Sub
+
+    ''' <summary>Tools › IRIS Earthquake Browser URL Builder: All Available asks for the events up to tomorrow.</summary>
+    <Fact>
+    Public Sub AllAvailableAsksForTheEventsUpToToday()
+        Using f As New IEBUrlBuilder
+            f.Show()
+            f.chkAllDates.Checked = True
+            f.chkSend2HTML.Checked = False
+            f.chkSendTo3DV.Checked = False
+            f.chkSend2Map.Checked = True
+            f.optClipboard.Checked = True
+            f.cmdSend.PerformClick()
+            Assert.Contains("&endtime=" & Date.Today.AddDays(1).ToString("yyyy-MM-dd") & "&", Clipboard.GetText())
+        End Using
+    End Sub
+
+    ''' <summary>Its Save to list stores a new shape under the name given and lists it once.</summary>
+    <Fact>
+    Public Sub ANewShapeIsSavedAndListedOnce()
+        Dim answer As Action = CType(GetType(ToolJobsTests).GetMethod("InputBoxAnswer", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {"Test area"}), Action)
+        Using f As New IEBUrlBuilder
+            f.Show()
+            f.txtLatMin.Text = "10" : f.txtLatMax.Text = "20" : f.txtLonMin.Text = "30" : f.txtLonMax.Text = "40"
+            ToolJobsTests.Answering("OK", Function()
+                                              f.cmdSaveShape.PerformClick()
+                                              Return Nothing
+                                          End Function, answer)
+            Assert.Single(f.cboAreaShapes.Items.Cast(Of QVSConfiguration.CfgLists.T4N).Where(Function(s) s.Text = "TEST AREA"))
+            Assert.Equal(40D, CDec(MGeneral.Config.GetShapesTable().Select("ShapeName = 'TEST AREA'").Single()("MaxLongitude")))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Tools › Additional Tools › Arrival Times Interface: the TauP stand-in's arrivals (P and S over
+    ''' 45 degrees from a surface event) are listed as times at the station.
+    ''' </summary>
+    <Fact>
+    Public Sub ArrivalTimesListTheArrivalsAtTheStation()
+        MGeneral.InitialiseCommonModule()
+        Using f As New FTauP
+            ' The program's folder is where the build puts the stand-in (xunit runs a shadow copy).
+            GetType(FTauP).GetField("FilePathTauP", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, AppDomain.CurrentDomain.BaseDirectory)
+            ' This ConfigDB.sdf has no station list: the form says so and offers the station boxes.
+            ToolJobsTests.Answering("OK", Function()
+                                              f.Show()
+                                              Return Nothing
+                                          End Function)
+            f.EventData = New List(Of String) From {"0", "0", "0", "120000"}
+            f.txtStaLat.Text = "0"
+            f.txtStaLon.Text = "45"
+            f.cmdDoIt.PerformClick()
+            Assert.Contains("Phase = P     Arrival time at station:   12:08:07", f.txtOutput.Text)
+            Assert.Contains("Phase = S     Arrival time at station:   12:14:30", f.txtOutput.Text)
+        End Using
+    End Sub
+
+    ''' <summary>Tools › Audio › Locate An Event In a File: Calc 3 gives the place in the wave file from its start.</summary>
+    <Fact>
+    Public Sub TheEventIsLocatedFromTheWaveStart()
+        Using f As New FSWCalc
+            f.Show()
+            f.txtQuakeInHr.Text = "10" : f.txtQuakeInMin.Text = "05" : f.txtQuakeInSec.Text = "00"
+            f.txtWTravMin.Text = "0" : f.txtWTravSec.Text = "7"
+            f.txtWStartHr3.Text = "10" : f.txtWStartMin3.Text = "05" : f.txtWStartSec3.Text = "00"
+            f.txtOrigHZ3.Text = "100" : f.txtSampleHZ3.Text = "100"
+            f.cmdCalc3.PerformClick()
+            Assert.Equal({"0", "7"}, {f.txtOutMin3.Text, f.txtOutSec3.Text})
+        End Using
+    End Sub
+
+    ''' <summary>Tools › Image Series Downloader: the failed images list shows the image that could not be collected.</summary>
+    <Fact>
+    Public Sub TheFailedImagesListShowsTheImageNotCollected()
+        Dim work As String = Path.Combine(Path.GetTempPath(), "iscol" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(work)
+        File.WriteAllBytes(Path.Combine(work, "img_" & Date.Today.AddDays(-1).ToString("yyyyMMdd") & ".png"), {1, 2, 3})
+        Dim shown As String = ""
+        Using f As New ISCollectionForm
+            f.Show()
+            f.txtURLMask.Text = "file://" & work & "/img_{date:yyyyMMdd}.png"
+            f.txtTargetFolder.Text = Path.Combine(work, "out")
+            f.txtTargetFileMask.Text = "out_{date:yyyyMMdd}.png"
+            f.dtpStartDate.Value = Date.Today.AddDays(-1)
+            f.dtpEndDate.Value = Date.Today
+            f.cmdStart.PerformClick()
+            ListTests.RunAnswering(Sub() f.cmdErrors.PerformClick(), Sub(dlg)
+                                                                         shown = CStr(ToolJobsTests.Field(dlg, "msgbox_text"))
+                                                                         dlg.Close()
+                                                                     End Sub)
+        End Using
+        Assert.Equal("file://" & work & "/img_" & Date.Today.ToString("yyyyMMdd") & ".png", shown)
+        Directory.Delete(work, True)
     End Sub
 
     ''' <summary>
