@@ -451,7 +451,8 @@ Public Class FTauP
             ' Process.Start returns as soon as atc.bat is launched and does not wait for TauP to
             ' finish, so the polling loop below is what waits for the output.
             ' Off Windows the batch file can't run: mono runs the stand-in taup_time.exe from the
-            ' program folder, in the TauP folder, with the batch file's arguments.
+            ' program folder, in the TauP folder, with the batch file's arguments (slashes for
+            ' backslashes, which mono's argument parsing drops).
             If Environment.OSVersion.Platform = PlatformID.Unix Then
                 System.Diagnostics.Process.Start(New ProcessStartInfo("mono", """" & FilePathTauP & "/taup_time.exe"" " & str.ToString.Substring(str.ToString.IndexOf("-evt")).Trim.Replace("\", "/")) With {.WorkingDirectory = TAUP.Replace("\", "/"), .UseShellExecute = False})
             Else
