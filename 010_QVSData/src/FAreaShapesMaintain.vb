@@ -280,7 +280,7 @@ Public Class FAreaShapesMaintain
 
     Private Sub tsbtnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnHelp.Click
         'Launch the associated help page in a new window
-        System.Diagnostics.Process.Start("http://help-site.example/area-shapes-maintenance/")
+        LaunchUrlOrDocument("http://help-site.example/area-shapes-maintenance/")
         '
     End Sub
 

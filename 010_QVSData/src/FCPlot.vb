@@ -1272,7 +1272,7 @@ Public Class FCPlot
 
     Private Sub tsbtnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnHelp.Click
         Try
-            Process.Start("http://help.example/graphs/")
+            LaunchUrlOrDocument("http://help.example/graphs/")
         Catch ex As Exception
             MessageBox.Show("Unabled to display the help at this time: [" & ex.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

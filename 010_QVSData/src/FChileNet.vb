@@ -448,7 +448,7 @@ Public Class FChileNet
     Private Sub cmdHelp_Click(sender As Object, e As EventArgs) Handles cmdHelp.Click
         If MessageBox.Show("This will open a web page. OK?", AppTitle, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
             Try
-                Process.Start("http://docs.example/chilean-data-capture/")
+                LaunchUrlOrDocument("http://docs.example/chilean-data-capture/")
             Catch ex As Exception
                 MessageBox.Show("Failed to launch the browser. The web address has been copied to the clipboard so you can try manually.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Clipboard.Clear()

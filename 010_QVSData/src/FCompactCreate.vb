@@ -626,7 +626,6 @@ Public Class FCompactCreate
                 Me.DialogResult = Windows.Forms.DialogResult.Cancel
             End Try
             m_bLoading = False
-            Me.Hide()
         End If
 
     End Sub

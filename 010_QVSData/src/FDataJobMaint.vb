@@ -189,7 +189,7 @@ Public Class FDataJobMaint
         Try
             ' Tag holds the help address, which is opened by the shell's default handler. Any
             ' failure is reported rather than thrown.
-            Diagnostics.Process.Start(cmdJobTickHelp.Tag.ToString)
+            LaunchUrlOrDocument(cmdJobTickHelp.Tag.ToString)
         Catch ee As Exception
             MessageBox.Show("Oops! Sorry this did not work out. [" & ee.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -73,12 +73,11 @@ Public Class FDateSelect
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         m_bCancelled = True
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     ''' <summary>
-    ''' Hiding a modal form ends ShowDialog with DialogResult Cancel even here, so callers should
-    ''' read UserCancelled rather than the dialog result.
+    ''' Callers read UserCancelled rather than the dialog result.
     ''' </summary>
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         m_bCancelled = False
@@ -88,7 +87,7 @@ Public Class FDateSelect
         m_dteEnd = mcalEnd.SelectionStart
         m_dteStart = mcalStart.SelectionStart
         m_ndecMinMag = nudMagMin.Value
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Public Sub New()

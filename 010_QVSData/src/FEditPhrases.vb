@@ -190,8 +190,8 @@ Public Class FEditPhrases
         End If
         ' The setting is stored as "1" or "0".
         MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.genSaveMultiFilters, IIf(m_bSaveMultiFilters, "1", "0"))
-        ' Hide does not raise FormClosing, so the joined phrases stay readable through Phrases.
-        Me.Hide()
+        ' Ending the dialog is no user closing, so the joined phrases stay readable through Phrases.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub FEditPhrases_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -160,9 +160,8 @@ Public Class FFileSelectDialog
 
     Private Sub tsbtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnClose.Click
         m_strSelectedFile = ""
-        ' Hide rather than Close keeps the instance alive for the caller; an empty SelectedFile
-        ' means the user abandoned.
-        Me.Hide()
+        ' The instance stays alive for the caller; an empty SelectedFile means the user abandoned.
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub tsbtnOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnOpenFile.Click
@@ -171,7 +170,7 @@ Public Class FFileSelectDialog
             Exit Sub
         End If
         m_strSelectedFile = m_strFolder & "\" & Me.dgvFiles.SelectedRows(0).Cells(0).Value.ToString
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
 
@@ -182,7 +181,7 @@ Public Class FFileSelectDialog
         End If
         Try
             If strFolder.Trim > "" Then
-                System.Diagnostics.Process.Start(strFolder)
+                LaunchUrlOrDocument(strFolder)
             End If
         Catch ex As Exception
             ' Any failure to open the folder is reduced to a beep.

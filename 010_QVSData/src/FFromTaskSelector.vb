@@ -59,12 +59,12 @@ Public Class FFromTaskSelector
 
     Private Sub cmdAccept_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAccept.Click
         intSelectedindex = cboSelections.SelectedIndex
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         intSelectedindex = -1
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub FFromTaskSelector_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -225,7 +225,7 @@ Partial Public Class FGMapper
         ' An empty URL or a failure to start the browser is shown as a message instead of being
         ' raised.
         Try
-            Process.Start(strHlpURL)
+            LaunchUrlOrDocument(strHlpURL)
         Catch exc As Exception
             MessageBox.Show("Oops - error: " & exc.Message, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

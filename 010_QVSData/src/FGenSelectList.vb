@@ -91,7 +91,6 @@ Public Class FGenSelectList
     End Sub
     Private Sub tsbtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCancel.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Hide()
     End Sub
 
     Private Sub tsbtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnOK.Click
@@ -100,15 +99,13 @@ Public Class FGenSelectList
             Exit Sub
         End If
         ' see which one was selected
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         If m_bUsingClass = False Then
             m_strSelectedItem = lstItems.SelectedItem.ToString
         Else
             m_classSelectedItem = CType(lstItems.SelectedItem, QVSConfiguration.CfgLists.TT)
         End If
-        ' Hiding ends ShowDialog but keeps the form, so the caller can still read the selected
-        ' item.
-        Me.Hide()
+        ' Ending ShowDialog keeps the form, so the caller can still read the selected item.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub lstItems_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstItems.DoubleClick

@@ -80,8 +80,8 @@ Public Class FHeliBuilder
         ' The shortcut points at the saved copy in the application data folder, never at the
         ' preview in Temp.
         Dim imageURL As String = "file://" & MGeneral.Config.ApplicationDataFolder & "\qvswebhelis.html"
-        ' Any earlier MyHelis.url on the desktop is overwritten.
-        Dim fileName As String = My.Computer.FileSystem.SpecialDirectories.Desktop & "\MyHelis.url"
+        ' Any earlier MyHelis.url on the desktop (made if missing) is overwritten.
+        Dim fileName As String = IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)).FullName & "\MyHelis.url"
 
         With New StreamWriter(fileName)
             .WriteLine("[InternetShortcut]")

@@ -4,11 +4,10 @@ Public Class FIconEdit
 
 
   ''' <summary>
-  ''' Hiding instead of closing keeps the entered values readable after the dialog returns OK.
+  ''' Ending ShowDialog keeps the form, so the entered values stay readable after it returns OK.
   ''' </summary>
   Private Sub cmdAccept_Click(sender As System.Object, e As System.EventArgs) Handles cmdAccept.Click
     Me.DialogResult = Windows.Forms.DialogResult.OK
-    Me.Hide()
 
   End Sub
 
@@ -17,7 +16,6 @@ Public Class FIconEdit
   ''' </summary>
   Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
     Me.DialogResult = Windows.Forms.DialogResult.Cancel
-    Me.Hide()
 
   End Sub
 

@@ -27,19 +27,16 @@ Public Class FImportType
     End Sub
 
     Private Sub ImportClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImport.Click
+        ' Ending ShowDialog keeps the form, so the caller can still read SelectedType.
         Me.DialogResult = Windows.Forms.DialogResult.OK
-        ' The form is hidden, not closed, so the caller can still read SelectedType.
-        Me.Hide()
     End Sub
 
     Private Sub CloseButtonClicked() Handles BrirenixControlBox1.CloseForm
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
-        Me.Hide()
     End Sub
 
     Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
-        Me.Hide()
     End Sub
 
 End Class

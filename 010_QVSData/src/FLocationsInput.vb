@@ -73,9 +73,9 @@ Public Class FLocationsInput
         ' are also cleared here.
         m_strTempFolder = ""
         m_strOutputFolder = ""
-        ' Hide, not Close, keeps this instance and its values readable after ShowDialog returns.
+        ' Ending ShowDialog keeps this instance and its values readable after it returns.
         ' The form's CancelButton is cmdCancel, so Escape also comes here.
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
     '==================================================================================================================
     Private Sub AcceptInput(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
@@ -115,7 +115,7 @@ Public Class FLocationsInput
         ' This is copied even in upper-only mode, so OutputFolder may then be blank or hold
         ' whatever text was left in the box.
         m_strOutputFolder = txtDownload.Text
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
     '==================================================================================================================
     Private Sub GetFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseOutput.Click, cmdBrowseTemp.Click

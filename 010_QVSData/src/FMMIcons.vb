@@ -436,16 +436,16 @@ Public Class FMMIcons
         ' existing folder is left as it is.
         If Not My.Computer.FileSystem.DirectoryExists(Config.ApplicationDataFolder & "\MapIcons") Then
             My.Computer.FileSystem.CreateDirectory(Config.ApplicationDataFolder & "\MapIcons")
-            My.Resources.m1_dot.Save(Config.ApplicationDataFolder & "\MapIcons\m1_dot.png", ImageFormat.Png)
-            My.Resources.m2_dot.Save(Config.ApplicationDataFolder & "\MapIcons\m2_dot.png", ImageFormat.Png)
-            My.Resources.m3_dot.Save(Config.ApplicationDataFolder & "\MapIcons\m3_dot.png", ImageFormat.Png)
-            My.Resources.m4_dot.Save(Config.ApplicationDataFolder & "\MapIcons\m4_dot.png", ImageFormat.Png)
-            My.Resources.m5_dot.Save(Config.ApplicationDataFolder & "\MapIcons\m5_dot.png", ImageFormat.Png)
-            My.Resources.m6_dot.Save(Config.ApplicationDataFolder & "\MapIcons\m6_dot.png", ImageFormat.Png)
-            My.Resources.m7_dot.Save(Config.ApplicationDataFolder & "\MapIcons\m7_dot.png", ImageFormat.Png)
-            My.Resources.m8_dot.Save(Config.ApplicationDataFolder & "\MapIcons\m8_dot.png", ImageFormat.Png)
-            My.Resources.m9_dot.Save(Config.ApplicationDataFolder & "\MapIcons\m9_dot.png", ImageFormat.Png)
-            My.Resources.QVSLegend.Save(Config.ApplicationDataFolder & "\MapIcons\QVSLegend.jpg", ImageFormat.Jpeg)
+            My.Resources.m1_dot.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "m1_dot.png"), ImageFormat.Png)
+            My.Resources.m2_dot.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "m2_dot.png"), ImageFormat.Png)
+            My.Resources.m3_dot.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "m3_dot.png"), ImageFormat.Png)
+            My.Resources.m4_dot.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "m4_dot.png"), ImageFormat.Png)
+            My.Resources.m5_dot.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "m5_dot.png"), ImageFormat.Png)
+            My.Resources.m6_dot.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "m6_dot.png"), ImageFormat.Png)
+            My.Resources.m7_dot.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "m7_dot.png"), ImageFormat.Png)
+            My.Resources.m8_dot.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "m8_dot.png"), ImageFormat.Png)
+            My.Resources.m9_dot.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "m9_dot.png"), ImageFormat.Png)
+            My.Resources.QVSLegend.Save(IO.Path.Combine(Config.ApplicationDataFolder, "MapIcons", "QVSLegend.jpg"), ImageFormat.Jpeg)
         End If
 
         LoadIconSchemes()
@@ -1046,7 +1046,7 @@ Public Class FMMIcons
                     strLocalIcon = Config.IconData.LocalIconFile.Trim
                 End If
                 ' Image.FromFile throws if the file is missing, so the resolved path must exist.
-                imageBox.BackgroundImage = Image.FromFile(strLocalIcon)
+                imageBox.BackgroundImage = Image.FromFile(strLocalIcon.Replace("\", IO.Path.DirectorySeparatorChar))
                 ToolTip1.SetToolTip(imageBox, strLocalIcon)
             Else
                 imageBox.BackgroundImage = Nothing
@@ -1063,7 +1063,7 @@ Public Class FMMIcons
         Try
             ' Opens the help page with the system's default handler. A failure to launch is
             ' reported rather than thrown.
-            System.Diagnostics.Process.Start("http://iconhelp.example/mapping-icons-set-up/")
+            LaunchUrlOrDocument("http://iconhelp.example/mapping-icons-set-up/")
         Catch ex As Exception
             MessageBox.Show("An error occurred launching help. Please try again later.", AppTitle, MessageBoxButtons.OK)
         End Try

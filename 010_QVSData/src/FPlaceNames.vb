@@ -138,12 +138,8 @@ Public Class FPlaceNames
         Dim strURL1 As String
         strURL1 = "http://www.geonames.org/"
         Me.llblGeoNames.Text = "Visit the GeoNames.org web site"
-        Dim oLink1 As New LinkLabel.Link()
-        oLink1.LinkData = strURL1
-        oLink1.Start = 0
-        ' The link covers the whole text, so it must be set after the Text assignment.
-        oLink1.Length = llblGeoNames.Text.Length
-        Me.llblGeoNames.Links.Add(oLink1)
+        ' The link covers the whole text, so it must be added after the Text assignment.
+        Me.llblGeoNames.Links.Add(0, llblGeoNames.Text.Length, strURL1)
     End Sub
 
     Private Sub linkClicked(ByVal sender As System.Object, _
@@ -158,7 +154,7 @@ Public Class FPlaceNames
 
         ' If it is not nothing, we launch it in the executing machine's default browser.
         If target <> Nothing And target.Contains("http:") Then
-            System.Diagnostics.Process.Start(target)
+            LaunchUrlOrDocument(target)
         Else
             MessageBox.Show("Unable to determine the target.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

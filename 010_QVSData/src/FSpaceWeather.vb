@@ -284,7 +284,7 @@ Public Class FSpaceWeather
                     ' The extension is the format label lower-cased, so "JPG" saves as ".jpg" in
                     ' JPEG format; a label matching no case above keeps the GIF encoder with that
                     ' label's extension.
-                    SelectedImage.Save(.SelectedPath & "\" & sFileName.ToString & "_" & datatime.ToString("yyyyMMdd-HHmmss") & "." & sslblType.Text.ToLower, imgType)
+                    SelectedImage.Save(IO.Path.Combine(.SelectedPath, sFileName.ToString & "_" & datatime.ToString("yyyyMMdd-HHmmss") & "." & sslblType.Text.ToLower), imgType)
                 End If
             End With
 

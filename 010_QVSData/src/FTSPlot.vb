@@ -386,7 +386,7 @@ Public Class FTSPlot
     Private Sub LinkLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel1.LinkClicked
         'Opens the IRIS Time Series web page help
         Try
-            Process.Start("http://service.iris.edu/irisws/timeseries/docs/1/help/")
+            LaunchUrlOrDocument("http://service.iris.edu/irisws/timeseries/docs/1/help/")
         Catch ex As Exception
             'Show an error to the user
             MessageBox.Show("Unable to launch web page. Please try again later.", _

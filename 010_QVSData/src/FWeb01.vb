@@ -29,11 +29,12 @@ Public Class FWeb01
     Private Sub Navigate(ByVal address As String)
         ' A null or empty address leaves the page blank.
         If String.IsNullOrEmpty(address) Then Exit Sub
-        If Not address.StartsWith("http://") And Not address.StartsWith("https://") AndAlso Not address.StartsWith("file://") Then address = "http://" + address
+        ' A local file is opened as that file.
+        If Not address.StartsWith("http://") And Not address.StartsWith("https://") AndAlso Not address.StartsWith("file://") AndAlso Not IO.File.Exists(address) Then address = "http://" + address
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
             ' The WebBrowser control has no engine under Mono: the system browser shows the page.
             Try
-                Process.Start(address)
+                LaunchUrlOrDocument(address)
             Catch ex As Exception
                 MessageBox.Show("Unable to navigate to the web page. [" + ex.Message + "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

@@ -804,7 +804,6 @@ Public Class FWebSounds
                             fStream = New System.IO.FileStream(strSoundFile, IO.FileMode.Open)
                             MGeneral.LoadSound(fStream)
 
-                            fStream.Close()
                         Else
                             ' Launch audacity
                             LaunchAudacity(strSoundFile)
@@ -830,7 +829,6 @@ Public Class FWebSounds
                                 fStream = New System.IO.FileStream(strSoundFile, IO.FileMode.Open)
                                 MGeneral.LoadSound(fStream)
 
-                                fStream.Close()
                             Else
                                 ' Launch audacity
                                 LaunchAudacity(strSoundFile)
@@ -908,7 +906,7 @@ Public Class FWebSounds
                 If SoundFile.Trim > "" Then
                     ' The file path is quoted so that a path with spaces reaches the editor as a
                     ' single argument.
-                    System.Diagnostics.Process.Start(strAudacityLocn, """" & SoundFile & """")
+                    System.Diagnostics.Process.Start(strAudacityLocn, """" & SoundFile.Replace("\", IO.Path.DirectorySeparatorChar) & """")
                 Else
                     System.Diagnostics.Process.Start(strAudacityLocn)
 

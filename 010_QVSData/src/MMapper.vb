@@ -379,7 +379,7 @@ Module MMapper
                         MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                         ' The file opens in whatever application the shell associates with .txt
                         ' files.
-                        System.Diagnostics.Process.Start(strEmbeddingFile)
+                        LaunchUrlOrDocument(strEmbeddingFile)
                     End If
                 Catch ex As Exception
                     Clipboard.Clear()
@@ -402,7 +402,7 @@ Module MMapper
             If MessageBox.Show(strMessage, MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Error) = Windows.Forms.DialogResult.Yes Then
                 ' Opens the error log from the application data folder through its shell
                 ' association.
-                System.Diagnostics.Process.Start(MGeneral.Config.ApplicationDataFolder & "\fielderrors.txt")
+                LaunchUrlOrDocument(MGeneral.Config.ApplicationDataFolder & "\fielderrors.txt")
             End If
         End If
 

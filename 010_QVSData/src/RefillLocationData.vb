@@ -127,7 +127,7 @@ Public Class RefillLocationData
         If bHadError Then
             If MessageBox.Show("Error were encountered. Do you wish to view the error file?", AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Try
-                    Process.Start(strTargetError)
+                    LaunchUrlOrDocument(strTargetError)
                 Catch ex As Exception
                     MessageBox.Show("Launch of text file '" & strTargetError & "' failed.", AppTitle, MessageBoxButtons.OK)
                 End Try

@@ -50,12 +50,12 @@ Friend Class UpDownSelect
     Private Sub CancelAction(sender As Object, e As System.EventArgs) Handles cmdCancel.Click
 
         m_bCancelled = True
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub OKAction(sender As Object, e As System.EventArgs) Handles cmdOK.Click
 
         m_bCancelled = False
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 End Class

@@ -641,7 +641,7 @@ Public Class FCamSnatch
 
     Private Sub tsbtnHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbtnHelp.Click
         Try
-            Process.Start("http://help.example/the-webcam-snagger/")
+            LaunchUrlOrDocument("http://help.example/the-webcam-snagger/")
         Catch ex As Exception
             MessageBox.Show("Oops! Problem. [" & ex.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try

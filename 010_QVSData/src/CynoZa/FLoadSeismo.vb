@@ -108,7 +108,7 @@ Public Class FLoadSeismo
         MessageBox.Show("The help page is currently from Seismology In Schools but is basically the same.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Try
-            Process.Start("http://sac-audio-help.example/convert-sac-to-sound/")
+            LaunchUrlOrDocument("http://sac-audio-help.example/convert-sac-to-sound/")
         Catch ex As Exception
             MessageBox.Show("Oops! Something went wrong! [" & ex.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
