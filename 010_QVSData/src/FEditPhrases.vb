@@ -190,12 +190,13 @@ Public Class FEditPhrases
         End If
         ' The setting is stored as "1" or "0".
         MGeneral.Config.SetParameterForID(QVSConfiguration.EnumSets.PValues.genSaveMultiFilters, IIf(m_bSaveMultiFilters, "1", "0"))
-        ' Ending the dialog is no user closing, so the joined phrases stay readable through Phrases.
+        ' Closing asks nothing once the result is OK (Mono reports this end as UserClosing), so the
+        ' joined phrases stay readable through Phrases.
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub FEditPhrases_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If e.CloseReason = CloseReason.UserClosing Then
+        If e.CloseReason = CloseReason.UserClosing AndAlso Me.DialogResult <> Windows.Forms.DialogResult.OK Then
             If MessageBox.Show("Closing using the X will abandon ANY changes you have made. Do you wish to do this?" & vbCrLf & vbCrLf & "Use the finished button to exit and save changes.", MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 ' Abandoning clears Phrases, so the caller gets an empty string rather than the
                 ' list it passed in.
