@@ -7,12 +7,12 @@ Public Class FWeb01
         End Set
     End Property
     ''' <summary>
-    ''' Activated fires each time the window regains focus. This flag makes the title, info button
-    ''' and first navigation happen only once, so SiteAddress, SiteName and InfoMessage must be set
-    ''' before the form is first shown.
+    ''' Activated fires each time the window regains focus (under Mono not for a dialog, so Shown
+    ''' starts it too). This flag makes the title, info button and first navigation happen only
+    ''' once, so SiteAddress, SiteName and InfoMessage must be set before the form is first shown.
     ''' </summary>
     Dim m_bActivated As Boolean = False
-    Private Sub FWeb01_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FWeb01_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
         If m_bActivated = False Then
             Dim strSiteAddress As String = ""
             strSiteAddress = SiteAddress : Text = SiteName
@@ -32,9 +32,10 @@ Public Class FWeb01
         ' A local file is opened as that file.
         If Not address.StartsWith("http://") And Not address.StartsWith("https://") AndAlso Not address.StartsWith("file://") AndAlso Not IO.File.Exists(address) Then address = "http://" + address
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
-            ' The WebBrowser control has no engine under Mono: the system browser shows the page.
+            ' The WebBrowser control has no engine under Mono: the system browser shows the page (a
+            ' file:// address with the platform's separators).
             Try
-                LaunchUrlOrDocument(address)
+                LaunchUrlOrDocument(If(address.StartsWith("file://"), address.Replace("\", "/"), address))
             Catch ex As Exception
                 MessageBox.Show("Unable to navigate to the web page. [" + ex.Message + "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
