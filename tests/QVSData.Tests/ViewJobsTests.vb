@@ -94,4 +94,24 @@ Public Class ViewJobsTests
         Directory.Delete(work, True)
     End Sub
 
+    <Fact>
+    Public Sub CustomDatesEndsItsDialogWithOkAndTheDatesChosen()
+        Using dlg As New FDateSelect
+            Dim result As DialogResult
+            ListTests.RunAnswering(Sub() result = dlg.ShowDialog(), Sub(f) CType(f, FDateSelect).cmdOK.PerformClick())
+            Assert.Equal(DialogResult.OK, result)
+            Assert.False(dlg.UserCancelled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditPhrasesFinishedHandsBackThePhrasesWithoutTheAbandonQuestion()
+        Using dlg As New FEditPhrases With {.Phrases = "alaska;chile"}
+            ' The abandon question, if asked, is answered Yes: it would clear the phrases.
+            ListTests.RunAnswering(Sub() dlg.ShowDialog(),
+                                   Sub(f) If TypeOf f Is FEditPhrases Then CType(f, FEditPhrases).cmdFinished.PerformClick() Else f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+            Assert.Equal("alaska;chile", dlg.Phrases)
+        End Using
+    End Sub
+
 End Class

@@ -1,0 +1,80 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports QVSData
+
+''' <summary>
+''' Tools jobs that ended the program under Mono: Map Maker's icon set-up, Place names, the
+''' helicorder page's desktop shortcut and its preview, which hands its page to the browser.
+''' </summary>
+<Collection("QVS databases")>
+Public Class MonoJobsTests
+    Implements IClassFixture(Of ToolJobsTests.FullConfig)
+
+    Private ReadOnly cfg As ToolJobsTests.FullConfig
+
+    Public Sub New(Fixture As ToolJobsTests.FullConfig)
+        cfg = Fixture
+    End Sub
+
+    <Fact>
+    Public Sub SetUpIconsWritesTheBundledIconsIntoMapIcons()
+        Dim icons As String = Path.Combine(cfg.Folder, "MapIcons")
+        If Directory.Exists(icons) Then Directory.Delete(icons, True)
+        Using f As New FMMIcons
+            f.Show()
+        End Using
+        Assert.True(File.Exists(Path.Combine(icons, "m1_dot.png")))
+        Assert.True(File.Exists(Path.Combine(icons, "QVSLegend.jpg")))
+    End Sub
+
+    <Fact>
+    Public Sub PlaceNamesOpensWithItsGeoNamesLink()
+        Using f As New FPlaceNames
+            f.Show()
+            Assert.Equal("http://www.geonames.org/", f.llblGeoNames.Links.Cast(Of LinkLabel.Link)().Single().LinkData)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheHelicorderShortcutIsWrittenOnTheDesktop()
+        Dim desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+        Dim made As Boolean = Not Directory.Exists(desktop)
+        Using f As New FHeliBuilder
+            f.CreateInternetShortcut()
+        End Using
+        Dim shortcut As String = Path.Combine(desktop, "MyHelis.url")
+        Assert.Contains("URL=file://", File.ReadAllText(shortcut))
+        File.Delete(shortcut)
+        If made Then Directory.Delete(desktop)
+    End Sub
+
+    <Fact>
+    Public Sub APageShownModallyHandsItsLocalFileToTheBrowserAndCloses()
+        ' A stand-in xdg-open first on PATH writes what it is given.
+        Dim bin As String = Path.Combine(Path.GetTempPath(), "xdg" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & bin & "/args""" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
+        Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+        Dim page As String = Path.Combine(bin, "page.html")
+        File.WriteAllText(page, "<html></html>")
+        Using fw As New FWeb01 With {.SiteAddress = page}
+            ' A window left blank is closed after 5 s, so the test ends either way.
+            Using closer As New Timer With {.Interval = 5000}
+                AddHandler closer.Tick, Sub() fw.Close()
+                closer.Start()
+                fw.ShowDialog()
+            End Using
+        End Using
+        Environment.SetEnvironmentVariable("PATH", oldPath)
+        Dim args As String = Path.Combine(bin, "args")
+        For i As Integer = 1 To 50
+            If File.Exists(args) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal(page, File.ReadAllText(args).Trim())
+        Directory.Delete(bin, True)
+    End Sub
+
+End Class
