@@ -107,9 +107,11 @@ Public Class ViewJobsTests
     <Fact>
     Public Sub EditPhrasesFinishedHandsBackThePhrasesWithoutTheAbandonQuestion()
         Using dlg As New FEditPhrases With {.Phrases = "alaska;chile"}
+            Dim result As DialogResult
             ' The abandon question, if asked, is answered Yes: it would clear the phrases.
-            ListTests.RunAnswering(Sub() dlg.ShowDialog(),
+            ListTests.RunAnswering(Sub() result = dlg.ShowDialog(),
                                    Sub(f) If TypeOf f Is FEditPhrases Then CType(f, FEditPhrases).cmdFinished.PerformClick() Else f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+            Assert.Equal(DialogResult.OK, result)
             Assert.Equal("alaska;chile", dlg.Phrases)
         End Using
     End Sub
