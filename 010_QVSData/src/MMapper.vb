@@ -417,9 +417,9 @@ Module MMapper
         s2 = MGeneral.Config.GetParameterForID(PValues.pppKMLPublicSide, "").ToString.Trim
 
         sb = New Text.StringBuilder(m_strOutputKML_KMZFile)
-        ' The private-side setting must not be empty here, because StringBuilder.Replace throws
-        ' ArgumentException on an empty search string.
-        sb.Replace(s1, s2)
+        ' A blank private-side setting (which lets every output folder through) swaps nothing:
+        ' StringBuilder.Replace throws ArgumentException on an empty search string.
+        If s1 > "" Then sb.Replace(s1, s2)
         ' This order turns both separator kinds into %2F, so the whole path travels as one query
         ' value. Example: with s1 "D:\in" and s2 "X:/pv", "D:\in\a.kmz" becomes "X:/pv\a.kmz",
         ' then "X:/pv/a.kmz", then "X:%2Fpv%2Fa.kmz".
