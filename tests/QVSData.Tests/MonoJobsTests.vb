@@ -22,6 +22,8 @@ Public Class MonoJobsTests
         If Directory.Exists(icons) Then Directory.Delete(icons, True)
         Using f As New FMMIcons
             f.Show()
+            ' The default scheme's M1 plain icon, read back from MapIcons.
+            Assert.NotNull(f.picPUM.BackgroundImage)
         End Using
         Assert.True(File.Exists(Path.Combine(icons, "m1_dot.png")))
         Assert.True(File.Exists(Path.Combine(icons, "QVSLegend.jpg")))
