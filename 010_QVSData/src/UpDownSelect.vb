@@ -1,7 +1,7 @@
 Option Explicit On
 
 ''' <summary>
-''' Buttons only hide the form, so its value and ActionCancelled stay readable afterwards.
+''' Buttons only end the dialog, so its value and ActionCancelled stay readable afterwards.
 ''' </summary>
 Friend Class UpDownSelect
 
