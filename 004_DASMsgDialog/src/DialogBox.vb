@@ -138,6 +138,8 @@ Public Class DialogBox
             frm.chkDontAsk.Text = s.CheckboxText
             frm.chkDontAsk.Visible = s.ShowCheckbox
             Dim increment As Integer = If(m_bHeightAsPercent, frm.Height * m_iHeightIncrement \ 100, m_iHeightIncrement)
+            ' The box also grows by whatever the wrapped message needs beyond the label's height.
+            increment += Math.Max(0, TextRenderer.MeasureText(s.DialogText, frm.lblFirst.Font, New Size(frm.lblFirst.Width, Integer.MaxValue), TextFormatFlags.WordBreak).Height - frm.lblFirst.Height - increment)
             frm.Height += increment
             frm.lblFirst.Height += increment
             frm.ShowDialog()

@@ -257,7 +257,7 @@ Public Class CThirtyDayCheck
                                         USGSUrl.Clear()
                                         USGSUrl.Append(SQLText(SQLTextID.stRevisionInsert, "US30M4"))
                                         USGSUrl.Append(drData.Item("AutoID").ToString)
-                                        sqlStatements.Add(USGSUrl.ToString)
+                                        sqlStatements.Insert(sqlStatements.Count - 1, USGSUrl.ToString)
                                         ' We need to keep a track for those earthquakes whose classifications change between small and large.
                                     End If
                                     ' Counts quakes, not statements; one quake can add two
@@ -639,7 +639,7 @@ Public Class CThirtyDayCheck
                                         USGSUrl.Clear()
                                         USGSUrl.Append(SQLText(SQLTextID.stRevisionInsert, "US30M4"))
                                         USGSUrl.Append(drData.Item("AutoID").ToString)
-                                        sqlStatements.Add(USGSUrl.ToString)
+                                        sqlStatements.Insert(sqlStatements.Count - 1, USGSUrl.ToString)
                                         ' We need to keep a track for those earthquakes whose classifications change between small and large.
                                     End If
                                     nUpdatedRows += 1

@@ -263,7 +263,7 @@ Public Class FANSSImport
                     ' Empty dates make ConvertTempToFinal skip the date filter.
                     intNumberConverted = ConvertTempToFinal("", "")
                 Else
-                    intNumberConverted = ConvertTempToFinal(cboTempStart.SelectedItem.ToString, cboTempEnd.SelectedItem.ToString)
+                    intNumberConverted = ConvertTempToFinal(cboTempStart.SelectedItem.ToString, cboTempEnd.SelectedItem.ToString & "T23:59:59.999Z")
                 End If
                 Me.Cursor = Cursors.Default
                 ' A return of -1 is reported as failure. Any other value is shown as a count,
@@ -316,7 +316,7 @@ Public Class FANSSImport
                 ' combos show.
                 intNumberRemoved = RemoveTEMPAnss()
             Else
-                intNumberRemoved = RemoveTEMPAnss(cboTempStart.SelectedItem.ToString, cboTempEnd.SelectedItem.ToString)
+                intNumberRemoved = RemoveTEMPAnss(cboTempStart.SelectedItem.ToString, cboTempEnd.SelectedItem.ToString & "T23:59:59.999Z")
             End If
             Me.Cursor = Cursors.Default
             If intNumberRemoved = -1 Then
@@ -565,10 +565,10 @@ Public Class FANSSImport
         ' Change the color of the link text by setting LinkVisited 
         ' to true.
         LinkLabel1.LinkVisited = True
-        ' Call the Process.Start method to open the default browser 
+        ' Call LaunchUrlOrDocument to open the default browser 
         ' with a URL:
         Try
-            System.Diagnostics.Process.Start("http://www.timeanddate.com/time/map/")
+            LaunchUrlOrDocument("http://www.timeanddate.com/time/map/")
         Catch ex As Exception
             MessageBox.Show("Sorry, I was unabled to display the link.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -583,10 +583,10 @@ Public Class FANSSImport
         ' Change the color of the link text by setting LinkVisited 
         ' to true.
         LinkLabel2.LinkVisited = True
-        ' Call the Process.Start method to open the default browser 
+        ' Call LaunchUrlOrDocument to open the default browser 
         ' with a URL:
         Try
-            System.Diagnostics.Process.Start("http://earthquake.usgs.gov/earthquakes/search/")
+            LaunchUrlOrDocument("http://earthquake.usgs.gov/earthquakes/search/")
         Catch ex As Exception
             MessageBox.Show("Sorry, I was unabled to display the link.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -600,10 +600,10 @@ Public Class FANSSImport
         ' Change the color of the link text by setting LinkVisited 
         ' to true.
         LinkLabel3.LinkVisited = True
-        ' Call the Process.Start method to open the default browser 
+        ' Call LaunchUrlOrDocument to open the default browser 
         ' with a URL:
         Try
-            System.Diagnostics.Process.Start("http://earthquake.usgs.gov/earthquakes/map/doc_aboutdata.php")
+            LaunchUrlOrDocument("http://earthquake.usgs.gov/earthquakes/map/doc_aboutdata.php")
         Catch ex As Exception
             MessageBox.Show("Sorry, I was unabled to display the link.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -689,9 +689,10 @@ Public Class FANSSImport
         '------------------------------------------------------------------------------
         Dim intResult As Integer = 0
 
-        ' The tests run in order. Empty lines, lines containing "=" or "your search", and dashed
-        ' lines are skipped as null lines before any format test.
-        If LineIN.Trim.ToLower.Contains("your search") OrElse LineIN.Trim.Contains("=") OrElse LineIN.Trim = "" Then
+        ' The tests run in order. Empty lines, a lone "{", lines containing "=" (unless they name a
+        ' FeatureCollection) or "your search", and dashed lines are skipped as null lines before any
+        ' format test.
+        If LineIN.Trim.ToLower.Contains("your search") OrElse (LineIN.Trim.Contains("=") AndAlso Not LineIN.ToLower.Contains("featurecollection")) OrElse LineIN.Trim = "" OrElse LineIN.Trim = "{" Then
             intResult = AnssCsvFileType.NullLine
         Else
             If LineIN.Trim.ToLower.Contains("------") Then 'counted at the bottom of a catsearch. no need to process the line so mark it as a blank line
@@ -753,12 +754,12 @@ Public Class FANSSImport
             ' used.
             dbObjectValue = CDbl(Config.GetParameterForID(EnumSets.PValues.numsLastANSSImportDate, Date.Today.ToOADate))
             ' The counter restarts at 0 on a new day. A later import on the same day carries on
-            ' from the stored counter.
+            ' after the stored counter, the last one used.
             If dbObjectValue <> Date.Today.ToOADate Then
                 dbObjectValue = Date.Today.ToOADate
                 intNewANSSID = 0
             Else
-                intNewANSSID = CInt(Config.GetParameterForID(EnumSets.PValues.numsLastANSSIDForDate))
+                intNewANSSID = CInt(Config.GetParameterForID(EnumSets.PValues.numsLastANSSIDForDate)) + 1
             End If
             oOutputFile = New IO.StreamReader(ANSSCsvFile)
             ' Lines up to and including the first one starting with "Date" (the new catalogue's

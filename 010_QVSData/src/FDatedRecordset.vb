@@ -69,7 +69,7 @@ Public Class FDatedRecordset
         Try
             ' Starting a folder path opens it in the shell. Any failure is shown as a message, not
             ' thrown.
-            Process.Start(MGeneral.DownloadFolderLocation)
+            LaunchUrlOrDocument(MGeneral.DownloadFolderLocation)
         Catch ex As Exception
             MessageBox.Show("Oops! Something went wrong! [" & ex.Message & "]", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -253,7 +253,7 @@ Public Class FDatedRecordset
                             strDate = DateValue(part.Trim).ToString("yyyy-MM-dd") & "T" & part.Substring(11).Trim & ".000Z,"
                             sbEmerge.Append(strDate)
                         ElseIf intCount = 5 Then
-                            sbEmerge.Append(part.Trim & ",No,")
+                            sbEmerge.Append(part.Trim & ",")
                         Else
                             sbEmerge.Append(part.Trim & ",")
                         End If
@@ -291,7 +291,7 @@ Public Class FDatedRecordset
         ' Taiwan mode opens its own Import folder and closes the form here, apart from the checks
         ' in GetTheData.
         If chkOpenFolder.Checked Then
-            Process.Start(MGeneral.Config.ApplicationDataFolder & "\QVS Data Folder\Import")
+            LaunchUrlOrDocument(MGeneral.Config.ApplicationDataFolder & "\QVS Data Folder\Import")
         End If
         If chkCloseForm.Checked Then
             Me.Close()

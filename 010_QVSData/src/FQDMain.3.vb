@@ -438,7 +438,7 @@ Partial Public Class FQDMain
                                 End If
                             Case "mag"
                                 lnRedMag = Val(laParts(1))
-                            Case "magnitudetype"
+                            Case "magtype"
                                 If laParts(1).Trim > "" Then
                                     lsRedMagType = laParts(1).Trim()
                                 Else
@@ -558,7 +558,7 @@ Partial Public Class FQDMain
                 Try
                     ' Falls back to the program associated with the file type when the built-in
                     ' viewer throws.
-                    Process.Start(lSelected)
+                    LaunchUrlOrDocument(lSelected)
                 Catch ex2 As Exception
                     MessageBox.Show("The built-in viewer failed and so did the launch of your default text viewer. Sorry!", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try

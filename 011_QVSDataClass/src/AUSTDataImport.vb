@@ -246,23 +246,21 @@ Public Class AUSTDataImport
 
                                 If value.ToLower.StartsWith("source=") Then
                                     strVector3 = value.Split("=")
-                                    ' A value longer than five characters is taken as a path. The
-                                    ' part before the first backslash, upper-cased, becomes the
-                                    ' source, e.g. "abc\x\y.txt" gives "ABC"; a long value with no
-                                    ' backslash gives "AUST". Shorter values are used directly as
-                                    ' the code.
+                                    ' Whatever the source (a path or a code such as "GA"), the
+                                    ' event is stored under "AUST", the network it is keyed under
+                                    ' above, so stored events are matched again on the next run.
                                     If strVector3(1).Trim.Length > 5 Then
                                         'This contains the file path
                                         strSource = strVector3(1)
                                         If strSource.Contains("\") Then
                                             strVector3 = strSource.Split(CChar("\"))
-                                            NQuakes.Quakes.Item(strEventID).Original.NetworkSource = strVector3(0).ToUpper
+                                            NQuakes.Quakes.Item(strEventID).Original.NetworkSource = "AUST"
                                         Else
                                             NQuakes.Quakes.Item(strEventID).Original.NetworkSource = "AUST"
                                         End If
                                     Else
                                         'Assume we found the source code
-                                        NQuakes.Quakes.Item(strEventID).Original.NetworkSource = strVector3(1).ToUpper
+                                        NQuakes.Quakes.Item(strEventID).Original.NetworkSource = "AUST"
                                     End If
                                 End If
 

@@ -341,7 +341,7 @@ Public Class BGSUKDataImport
                                                 objEnergyList.Clear()
                                                 ' The list holds the location text, seismic region,
                                                 ' area and sub-area at indexes 0 to 3.
-                                                objEnergyList = FEGL.ApplyStyleReturnAll(.Latitude, .Longitude, .Location, BGSStyle, BGSNewChar, strSiteName)
+                                                objEnergyList = FEGL.ApplyStyleReturnAll(.Latitude, .Longitude, strFEGLWork, BGSStyle, BGSNewChar, strSiteName)
                                                 .Location = CStr(objEnergyList(0))
                                                 .SeismicRegion = CInt(objEnergyList(1))
                                                 .SeismicArea = CInt(objEnergyList(2))

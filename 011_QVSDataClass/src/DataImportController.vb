@@ -1985,7 +1985,7 @@ Public Class DataImportController
                             If singleEvent.IsRevision Then
                                 stbDiags.Append(" It was identified as a revision")
                                 MDIGeneral.eCounts.Revisions = 1
-                                allTokens = ProcessARevision(singleEvent.ID).Split("|".ToCharArray)
+                                allTokens = ProcessARevision(singleEvent.PossibleMatches).Split("|".ToCharArray)
                                 If allTokens(0).Trim = "" OrElse allTokens(1).Trim = "" Then
                                     singleEvent.IsAmended = False
                                     singleEvent.IsNew = False
@@ -2865,8 +2865,8 @@ Public Class DataImportController
     ''' <summary>
     ''' Compares one stored candidate with the incoming event and records every difference in the
     ''' candidate's Amended set, with its Changed flag. Returns True, and marks the incoming event
-    ''' as a revision, when anything differs. There is no Try here, so an exception reaches the
-    ''' handler in CheckForNonIDNonVersionDuplicate.
+    ''' as a revision of that candidate (kept in its PossibleMatches), when anything differs. There
+    ''' is no Try here, so an exception reaches the handler in CheckForNonIDNonVersionDuplicate.
     ''' </summary>
     Private Function CheckForRevision(ByVal FoundQuake As String, ByRef NewQuake As EQEvent) As Boolean
         Dim bHasNonVersionChanges As Boolean = False
@@ -2986,6 +2986,7 @@ Public Class DataImportController
         If bHasNonVersionChanges Then
             NewQuake.IsNew = False
             NewQuake.IsRevision = True
+            NewQuake.PossibleMatches = FoundQuake
         End If
         singleEvent = Nothing
 
