@@ -1265,8 +1265,8 @@ Module MGeneral
 
     ''' <summary>
     ''' Downloads the centennial CSV and inserts one row per line into tbl_CENTDataQVS. With
-    ''' ClearOut set, the table is emptied first in a separate call, so the delete is not undone if
-    ''' the inserts then fail.
+    ''' ClearOut set, and only once the file downloaded and was read, the table is emptied first in
+    ''' a separate call, so the delete is not undone if the inserts then fail.
     ''' </summary>
     Private Function FillCent(ByVal ClearOut As Boolean) As Boolean
         Dim bOK As Boolean
@@ -1327,8 +1327,7 @@ Module MGeneral
             End Try
         End If
 
-        bOK = True
-        If ClearOut Then
+        If bOK AndAlso ClearOut Then
             listTemp.Add("DELETE FROM tbl_CENTDataQVS")
             rowsDone = cCommon.ExecuteNonQueryFromList(listTemp, bOK, True)
         End If
