@@ -288,8 +288,9 @@ Public Class FDeDupeResolver
             'Renumber everything
             For Each dgvr1 As DataGridViewRow In dgvFormerValues.Rows
                 bOK = False
+                ' A selected former value is skipped only when it was removed above.
                 For Each dgvr In dgvFormerValues.SelectedRows
-                    If dgvr1.Cells(dgvFormerValues.Columns.Count - 1).Value.ToString _
+                    If chkRemoveMarkedFV.Checked AndAlso dgvr1.Cells(dgvFormerValues.Columns.Count - 1).Value.ToString _
                         = dgvr.Cells(dgvFormerValues.Columns.Count - 1).Value.ToString Then
                         bOK = True
                         Exit For
@@ -319,12 +320,13 @@ Public Class FDeDupeResolver
             SB.Append("Only remaining former values to be renumbered starting from 1." & vbNewLine)
             'Renumber the FV only
             For Each dgvr1 As DataGridViewRow In dgvFormerValues.Rows
-                ' Every grid row is numbered here, selected ones included, so the numbering can
-                ' have gaps once the marked rows are deleted.
-                listOfCommands.Add("UPDATE tbl_QDFormerValues SET Version = '" _
-                    & lngVersion.ToString & "' WHERE AutoID = " _
-                    & dgvr1.Cells(dgvFormerValues.Columns.Count - 1).Value.ToString)
-                lngVersion += 1
+                ' Rows removed above (marked, with the removal ticked) are not numbered.
+                If Not (chkRemoveMarkedFV.Checked AndAlso dgvr1.Selected) Then
+                    listOfCommands.Add("UPDATE tbl_QDFormerValues SET Version = '" _
+                        & lngVersion.ToString & "' WHERE AutoID = " _
+                        & dgvr1.Cells(dgvFormerValues.Columns.Count - 1).Value.ToString)
+                    lngVersion += 1
+                End If
             Next
         ElseIf optRenumMainOnlyFromLastFV.Checked = True Then
             SB.Append("Only main record to be renumbered from the last former value." & vbNewLine)
