@@ -127,9 +127,6 @@ Public Class FGreeceUpdate
         Report.RemovesList = RemovesList
         Report.ReadFile()
 
-        If Report.Tables.Count > 0 Then
-        End If
-
         'Set the limits of the data we want to look at.
         If Me.chkLimit.Checked = True Then
             'We have a limit to the dates being entered.
@@ -153,8 +150,22 @@ Public Class FGreeceUpdate
                     intDaysInMonth = 30
             End Select
 
-            datEnd = DateSerial(Me.cboYear.SelectedItem, Me.cboMonth.SelectedIndex + 1, intDaysInMonth)
+            ' The day after the month's last day, at 00:00, so the whole last day is counted.
+            datEnd = DateSerial(Me.cboYear.SelectedItem, Me.cboMonth.SelectedIndex + 1, intDaysInMonth + 1)
 
+        End If
+
+        ' The downloaded month goes to the NOA archive import, and its events between the limits
+        ' are listed.
+        If Report.Tables.Count > 0 Then
+            Dim job As New EQJob With {.StoreFileName = strTargetFile}
+            Call New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg).GreekArchiveImport(False).ImportArchiveData(job)
+            Me.lstEvents.Items.Clear()
+            For Each quake As EQEvent In job.Quakes
+                If quake.Original.EventDate >= datStart AndAlso quake.Original.EventDate < datEnd Then
+                    Me.lstEvents.Items.Add(quake.Original.EventDateAsString & "  M" & quake.Original.Magnitude.ToString & "  " & quake.Original.Location)
+                End If
+            Next
         End If
 
     End Sub

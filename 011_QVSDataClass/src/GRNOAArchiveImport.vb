@@ -93,13 +93,13 @@ Public Class GRNOAArchiveImport
 
                     For Each strRowText As String In FileTextLines
                         ' Lines are parsed only after the start marker line has been seen.
-                        ' Every line after it, blank ones included, is read as data.
-                        If bDataStarted = True Then
+                        ' Every line after it long enough to hold the columns is read as data;
+                        ' shorter ones (blank lines, the page's closing tags) are passed over.
+                        If bDataStarted = True AndAlso strRowText.Length > 46 Then
 
                             strFileText.Clear()
                             ' Columns are: date 0-11, time 15-24, latitude 25-32, longitude
-                            ' 33-40, depth 41-45, and magnitude from 46. A data line shorter
-                            ' than 46 characters makes Substring throw, and the job is reset.
+                            ' 33-40, depth 41-45, and magnitude from 46.
                             strFileText.Append(strRowText.Substring(0, 12).Trim())
 
                             ' Month names are turned into numbers only when they are upper
