@@ -12,6 +12,11 @@ Public Class FImportMsgProcess
     Private Sub ImportMessageFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MGeneral.CreateColourValue(Me.BackColor, Me.ForeColor)
         StatusStrip1.BackColor = BackColor
+        ' The value boxes of both sides too short for a line of text size to their text, so a font
+        ' taller than the designer's (Mono's stand-in for Microsoft Sans Serif) still shows them.
+        For Each lbl As Label In GroupBox1.Controls.OfType(Of Label)().Concat(GroupBox2.Controls.OfType(Of Label)()).Where(Function(l) l.Height < l.PreferredHeight)
+            lbl.AutoSize = True
+        Next
         Timer1.Enabled = True
 
     End Sub

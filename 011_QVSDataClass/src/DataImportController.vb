@@ -1999,6 +1999,9 @@ Public Class DataImportController
                                     stbDiags.Append(vbCrLf & allTokens(1))
                                     singleEvent.IsNew = False
                                     singleEvent.WasProcessed = True
+                                    ' The revised stored event is in the feed under the new ID, so
+                                    ' the check for deletions below passes it over.
+                                    EQuakes.Quakes.Item(singleEvent.PossibleMatches).WasProcessed = True
                                 End If
                             ElseIf singleEvent.RequiresReview Then
                                 Dim listReviews As List(Of String) = CreateAReviewRecord(singleEvent)
@@ -2056,7 +2059,7 @@ Public Class DataImportController
                     eventEnum.Reset()
                     While eventEnum.MoveNext
                         singleEvent = DirectCast(eventEnum.Current, EQEvent)
-                        If (singleEvent.Original.EventDateAsString >= minimumDate And singleEvent.Original.EventDateAsString <= maximumDate) AndAlso Not serviceQuakeDataSet.Quakes.Contains(singleEvent.ID) Then
+                        If (singleEvent.Original.EventDateAsString >= minimumDate And singleEvent.Original.EventDateAsString <= maximumDate) AndAlso Not serviceQuakeDataSet.Quakes.Contains(singleEvent.ID) AndAlso Not singleEvent.WasProcessed Then
                             'deletion routine
                             MDIGeneral.eCounts.Deletions = 1
                             ' A deleted event is copied to the former-values table and then

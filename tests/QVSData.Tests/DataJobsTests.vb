@@ -28,6 +28,7 @@ Public Class DataJobsTests
                 MGeneral.CreateQVSTable("tbl_GRNOADataQVS", "noa", "grnoa"),
                 MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"),
                 MGeneral.CreateQVSTable("tbl_JMADataQVS", "jma", "jma"),
+                MGeneral.CreateQVSTable("tbl_CENTDataQVS", "cent", "cent"),
                 DiscardPairsTable, WaitReviewTable,
                 "CREATE TABLE tbl_AIDProblemPairs(Provider nvarchar(20) NOT NULL,AID1 int NOT NULL,AID2 int NOT NULL)")
             AddQuake("tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 4.1D, 38.1D, 23.5D, "Somewhere")
@@ -99,7 +100,7 @@ Public Class DataJobsTests
     <Fact>
     Public Sub AChileanDayBecomesACsvLineAndTheFormClosesOnCompletion()
         Dim page As String = "<table><tr><th>Fecha Local</th></tr>" & vbLf &
-            "<tr><td><a href=/events/sensibles/2014/05/1399007772410.html>2014-05-01 23:49:32 </a></td><td>2014-05-02 03:49:32</td><td>-19.72</td><td>-70.00</td><td>82</td><td>2.9 Mw</td><td>RED-CSN/UCH</td></tr>" & vbLf &
+            "<tr><td><a href=/events/sensibles/2014/05/1399007772410.html>2014-05-01 23:49:32 </a></td><td>2014-05-02 03:49:32</td><td>-19.72</td><td>-70.00</td><td>82</td><td>2.9 Mw GUC</td><td>9 km al NE de Pozo Almonte</td></tr>" & vbLf &
             "</tbody></table>" & vbLf
         Dim csv As String = MGeneral.DownloadFolderLocation() & "\Chile_20140502-20140502.csv"
         Using server As New Pages(New Dictionary(Of String, String) From {{"20140502.html", page}}), dated As New FDatedRecordset
@@ -112,7 +113,36 @@ Public Class DataJobsTests
             dated.tsbtnGetData.PerformClick()
             Assert.False(dated.Visible)
         End Using
-        Assert.Equal("2014-05-01T23:49:32.000Z,2014-05-02T03:49:32.000Z,-19.72,-70.00,82,2.9,Mw,,No,RED-CSN/UCH", File.ReadAllLines(csv.Replace("\"c, "/"c))(1))
+        ' Under the header's nine columns: the magnitude cell gives Mag, MagType and Agency, the last cell the Place.
+        Assert.Equal("2014-05-01T23:49:32.000Z,2014-05-02T03:49:32.000Z,-19.72,-70.00,82,2.9,Mw,GUC,9 km al NE de Pozo Almonte", File.ReadAllLines(csv.Replace("\"c, "/"c))(1))
+    End Sub
+
+    <Fact>
+    Public Sub NOAUpdateListsTheMonthsEventsBetweenTheChosenDays()
+        Dim row As Func(Of String, String, String) = Function(Day, Mag) "2024 JAN " & Day & "    03 34 00.0  37.900  23.650   12 " & Mag
+        Dim page As String = String.Join(vbCrLf, "<html><body><table><tr><td>NOA</td></tr></table><pre>", "&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;DATE TIME LAT LON DEPTH ML",
+                                         row(" 5", "3.2"), row("20", "4.1"), row("31", "2.7"), "</pre></body></html>", "")
+        Using server As New Pages(New Dictionary(Of String, String) From {{"manual_alerts_01_2024.html", page}}), noa As New FGreeceUpdate
+            noa.Show()
+            noa.cboYear.SelectedItem = "2024"
+            noa.cboMonth.SelectedIndex = 0
+            ToolJobsTests.Run(noa, "SetDatePickers")
+            noa.chkLimit.Checked = True
+            noa.dtpStart.Value = New Date(2024, 1, 5)
+            noa.dtpEnd.Value = New Date(2024, 1, 20)
+            noa.Button1.PerformClick()
+            Assert.Equal({"2024-01-05T03:34:00.000Z", "2024-01-20T03:34:00.000Z"}, noa.lstEvents.Items.Cast(Of String)().Select(Function(i) i.Substring(0, 24)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFailedCentennialDownloadLeavesTheTableAsItWas()
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_CENTDataQVS")
+        db.AddQuake("tbl_CENTDataQVS", "c1", "cent", "cent", "1906-04-18T13:12:00.000Z", 7.9D, 37.75D, -122.55D, "San Francisco")
+        Using main As New FQDMain
+            ToolJobsTests.Answering("Yes", Function() ToolJobsTests.Run(main, "RefillCentennialTable", main.mnuPROFillCentennial, EventArgs.Empty))
+        End Using
+        Assert.Equal(1, db.Rows("SELECT QuakeID FROM tbl_CENTDataQVS").Rows.Count)
     End Sub
 
     <Fact>
@@ -150,7 +180,7 @@ Public Class DataJobsTests
 
     <Fact>
     Public Sub TheThirtyDayCheckReadsTheFeedOfJobUS30M4AndLogsAnUpgrade()
-        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS")
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS", "DELETE FROM tbl_QDFormerValues")
         db.AddQuake("tbl_USGSDataQVS", "5001", "us", "usgs", "2026-01-05T10:00:00.000Z", 5.6D, -20.25D, -70.5D, "Somewhere")
         Dim feed As String = Path.Combine(Path.GetTempPath(), "qvs-30day-test.json")
         Dim ms As Long = CLng((New DateTime(2026, 1, 5, 10, 0, 0, DateTimeKind.Utc) - New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds)
@@ -172,6 +202,8 @@ Public Class DataJobsTests
         Assert.Equal({"5001:6.2000", "5002:4.9000"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString() & ":" & CDec(r("Magnitude")).ToString(Globalization.CultureInfo.InvariantCulture)))
         Dim log As String = Directory.GetFiles(Path.Combine(db.Folder, "Logs"), "30DayChecker_*.log").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Last()
         Assert.Contains(File.ReadAllLines(log), Function(l) l.StartsWith("Upgraded quake us5001|"))
+        ' The former values are the stored ones, copied before the update.
+        Assert.Equal(5.6D, CDec(db.Rows("SELECT Magnitude FROM tbl_QDFormerValues WHERE QuakeID = '5001'").Rows(0)(0)))
     End Sub
 
     <Fact>
@@ -186,6 +218,7 @@ Public Class DataJobsTests
         Using review As New FImportMsgProcess
             review.Show()
             ToolJobsTests.Run(review, "FormLoadComplete", Nothing, EventArgs.Empty)
+            Assert.True(review.lblOldLatitude.Height >= review.lblOldLatitude.PreferredHeight, "the value boxes are tall enough to show their text")
             review.cmdRevisionToExisting.PerformClick()
             ToolJobsTests.Answering("OK", Function()
                                               review.cmdProcessAll.PerformClick()

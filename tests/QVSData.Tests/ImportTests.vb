@@ -20,10 +20,11 @@ Partial Public Class ImportTests
             MyBase.New()
             Directory.CreateDirectory(Feeds)
             Exec("QDCData.sdf", DiscardPairsTable, WaitReviewTable, QVSData.MGeneral.CreateQVSTable("tbl_JMADataQVS", "jma", "jma"),
-                 QVSData.MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"), QVSData.MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"))
+                 QVSData.MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"), QVSData.MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"), QVSData.MGeneral.CreateQVSTable("tbl_ICEDataQVS", "vedur", "vedur"))
             Dim jobs As String = "INSERT INTO DataJobs(DataClass,AddDays,BaseURL,DatedDownload,DateFormat,IncomingFileName,IncomingName,IncomingExtension,PartFormat1,PartFormat2,PartFormat3,Initialised,MasterJob,OutputFolder,PhysicalFile,SecondaryURL,Seek0,Seek1,Seek2,Seek3,Seek4,Seek5,Seek6,Seek7,Seek8,Seek9,SeekTerminator,StoreUnzipAs,Suspended,ZippedFile,ZipType,IgnoreInClassList,JobTicks) VALUES ("
             Exec("ConfigDB.sdf",
                  "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'EMSC'",
+                 jobs & "'ICE',0,'',0,'yyyy-MM-dd','allicelandquakes.htm','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',0,'','VI.quakeInfo = [{','','','','','','','','','','','',1,0,0,0,15)",
                  jobs & "'JMA',0,'http://www.jma.go.jp/en/quake/quake_local_index.html',0,'yyyy-MM-dd','jmaquakes.htm','','','','','',1,0,'" & Folder & "\QVS Data Folder\Import',0,'http://www.jma.go.jp/en/quake/','','','','','','','','','','','','',1,0,0,0,15)",
                  Parameter & "8900,3,'ImmediateDataLaunch','1','0','1',1,'')",
                  Parameter & "8910,1,'DataLapseTime','1','5','200',1,'')",
@@ -156,6 +157,31 @@ Partial Public Class ImportTests
         Assert.True(CBool(stored.Rows(0)("Revised")))
     End Sub
 
+    <Fact>
+    Public Sub AnIcelandicEventNearAStoredOneRevisesIt()
+        ' The stored event of 03:34:20 comes in at 03:34:00 (so under another ID) and 0.01 further
+        ' north: the proximity check takes it for a revision of the stored one; the page's other
+        ' (newer, listed first) event is new.
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_ICEDataQVS", "DELETE FROM tbl_QDFormerValues",
+                String.Format(StoredRow, "tbl_ICEDataQVS", "VEDURIC20240105T033420N01", "vedur", "vedur", "2024-01-05T03:34:20.000Z", "63.926", "-21.156", 3.6, 5.4))
+        Dim page As String = db.Feed("allicelandquakes.htm", "<html><script>" & vbLf &
+            "VI.quakeInfo = [{'t':new Date(2024,0,5,4,10,0),'a':64.657,'lo':-17.448,'dep':7.1,'s':0.8,'q':54.2,'dD':'5.3 km','dR':'ENE','dL':'of Bardarbunga'}," & vbLf &
+            "{'t':new Date(2024,0,5,3,34,0),'a':63.936,'lo':-21.156,'dep':5.4,'s':3.6,'q':90.0,'dD':'3.5 km','dR':'SSW','dL':'of Hveragerdi'}];" & vbLf & "</script></html>")
+        db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET BaseURL = '" & page & "', Suspended = 0 WHERE DataClass = 'ICE'", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'US07M1'")
+        Try
+            Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
+            controller.InitialiseComponent()
+            controller.StartDownloads(0)
+        Finally
+            db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'ICE'", "UPDATE DataJobs SET Suspended = 0 WHERE DataClass = 'US07M1'")
+        End Try
+
+        Dim rows As DataTable = db.Rows("SELECT Latitude, Revised FROM tbl_ICEDataQVS ORDER BY DateTimeAsString")
+        Assert.Equal({63.936D, 64.657D}, rows.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Latitude"))))
+        Assert.True(CBool(rows.Rows(0)("Revised")))
+        Assert.Equal(63.926D, CDec(db.Rows("SELECT Latitude FROM tbl_QDFormerValues").Rows(0)(0)))
+    End Sub
+
     ''' <summary>A job holding a feed file made here, as the download leaves it for the parser.</summary>
     Private Function Job(Name As String, Text As String, ParamArray Seeks() As String) As EQJob
         Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSServ)
@@ -190,6 +216,8 @@ Partial Public Class ImportTests
         Assert.Equal(12, q.Original.NumberOfStations)
         Assert.True(q.Original.FeltFlag)
         Assert.Equal("F", q.Original.Status)
+        ' Stored under the network it is keyed by, so the next run finds it again.
+        Assert.Equal("AUST", q.Original.NetworkSource)
     End Sub
 
     <Fact>
@@ -201,6 +229,7 @@ Partial Public Class ImportTests
         import.ImportBGSXMLFile(j)
         Assert.Equal(1, j.Quakes.Count)
         AssertQuake(j.Quakes("GB20240105033400"), "2024-01-05T03:34:00.000Z", 56.412D, -3.503D, 1.5D, 7D)
+        Assert.Contains("PERTH", j.Quakes("GB20240105033400").Original.Location)
     End Sub
 
     <Fact>
