@@ -14,7 +14,7 @@ Public Class FImportMsgProcess
         StatusStrip1.BackColor = BackColor
         ' The value boxes of both sides too short for a line of text size to their text, so a font
         ' taller than the designer's (Mono's stand-in for Microsoft Sans Serif) still shows them.
-        For Each lbl As Label In GroupBox1.Controls.OfType(Of Label)().Concat(GroupBox2.Controls.OfType(Of Label)()).Where(Function(l) l.Height < l.PreferredHeight)
+        For Each lbl As Label In GroupBox1.Controls.OfType(Of Label)().Concat(GroupBox2.Controls.OfType(Of Label)()).Where(Function(l) l.Height <= l.Font.Height)
             lbl.AutoSize = True
         Next
         Timer1.Enabled = True

@@ -1344,7 +1344,7 @@ Module MGeneral
                 MessageBox.Show("An error or errors occurred: " & vbCrLf & sbBuild.ToString, MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Else
-            MessageBox.Show("An error occurred - Failed to delete the existing data.", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("An error occurred - Failed to get the new data or to delete the existing data.", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             bOK = False
         End If
 
