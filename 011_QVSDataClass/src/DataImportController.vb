@@ -1999,9 +1999,6 @@ Public Class DataImportController
                                     stbDiags.Append(vbCrLf & allTokens(1))
                                     singleEvent.IsNew = False
                                     singleEvent.WasProcessed = True
-                                    ' The revised stored event is in the feed under the new ID, so
-                                    ' the check for deletions below passes it over.
-                                    EQuakes.Quakes.Item(singleEvent.PossibleMatches).WasProcessed = True
                                 End If
                             ElseIf singleEvent.RequiresReview Then
                                 Dim listReviews As List(Of String) = CreateAReviewRecord(singleEvent)
@@ -2809,6 +2806,9 @@ Public Class DataImportController
                 ' differs, the incoming event is an exact duplicate: processed, not new and not
                 ' for review.
                 If duplicateCandidates.Count = 1 Then
+                    ' The stored event is in this feed (perhaps under another ID), so the check
+                    ' for deletions passes it over.
+                    EQuakes.Quakes.Item(duplicateCandidates.Item(0)).WasProcessed = True
                     If Not CheckForRevision(duplicateCandidates.Item(0), NewQuake) Then
                         NewQuake.RequiresReview = False
                         NewQuake.WasProcessed = True

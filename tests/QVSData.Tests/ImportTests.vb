@@ -169,9 +169,12 @@ Partial Public Class ImportTests
             "{'t':new Date(2024,0,5,3,34,0),'a':63.936,'lo':-21.156,'dep':5.4,'s':3.6,'q':90.0,'dD':'3.5 km','dR':'SSW','dL':'of Hveragerdi'}];" & vbLf & "</script></html>")
         db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET BaseURL = '" & page & "', Suspended = 0 WHERE DataClass = 'ICE'", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'US07M1'")
         Try
-            Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
-            controller.InitialiseComponent()
-            controller.StartDownloads(0)
+            ' A second run of the same page finds the revised event again and keeps it.
+            For run As Integer = 1 To 2
+                Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
+                controller.InitialiseComponent()
+                controller.StartDownloads(0)
+            Next
         Finally
             db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'ICE'", "UPDATE DataJobs SET Suspended = 0 WHERE DataClass = 'US07M1'")
         End Try
