@@ -29,11 +29,13 @@ Public Class DataJobsTests
                 MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"),
                 MGeneral.CreateQVSTable("tbl_JMADataQVS", "jma", "jma"),
                 MGeneral.CreateQVSTable("tbl_CENTDataQVS", "cent", "cent"),
+                MGeneral.CreateQVSTable("tbl_ANSSDataQVS", "anss", "anss"),
                 DiscardPairsTable, WaitReviewTable,
                 "CREATE TABLE tbl_AIDProblemPairs(Provider nvarchar(20) NOT NULL,AID1 int NOT NULL,AID2 int NOT NULL)")
             AddQuake("tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 4.1D, 38.1D, 23.5D, "Somewhere")
             Exec("ConfigDB.sdf",
-                "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('US30M4','',1,0,'usgs45M.json','" & Folder & "\QVS Data Folder\Import')")
+                "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('US30M4','',1,0,'usgs45M.json','" & Folder & "\QVS Data Folder\Import')",
+                Parameter & "200,11,'LastANSSIDForDate','0','','',0,'')", Parameter & "210,11,'LastANSSImportDate','0','','',0,'')")
             ' As in ListTests: MGeneral's configuration object is made afresh on these databases.
             ListTests.DataDatabases.NewConfig()
             MGeneral.InitialiseCommonModule()
@@ -143,6 +145,60 @@ Public Class DataJobsTests
             ToolJobsTests.Answering("Yes", Function() ToolJobsTests.Run(main, "RefillCentennialTable", main.mnuPROFillCentennial, EventArgs.Empty))
         End Using
         Assert.Equal(1, db.Rows("SELECT QuakeID FROM tbl_CENTDataQVS").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TheRapidDisplayShowsEachQuakesMagnitudeType()
+        Using server As New Pages(New Dictionary(Of String, String) From {{"all_hour.geojson", ImportTests.UsgsFeed(ImportTests.UsgsFeature("7001", 4.7D, 1765792503000, 142.3D, 38.1D, 35, "Off Japan", "mww"))}}), main As New FQDMain
+            ToolJobsTests.Run(main, "DoRedStuff")
+            Assert.StartsWith("Mag 4.7 mww  - ", main.lstRedQuakes.Items(0).ToString())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AComCatGeoJsonFileImportsTwiceUnderNewTempIDsAndItsMonthConvertsToTheLastDay()
+        ' The catalogue's one-line GeoJSON, its metadata URL holding "=": quakes on the 1st and the 31st of January.
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_ANSSDataQVS")
+        Dim feed As String = ImportTests.UsgsFeed(ImportTests.UsgsFeature("a1", 6.1D, 1767261600000, -71.5D, -30.2D, 45, "Off Chile"), ImportTests.UsgsFeature("a2", 5.4D, 1769889600000, 142.3D, 38.1D, 35, "Off Japan")).
+            Replace("""features"":", """metadata"":{""url"":""https://earthquake.usgs.gov/fdsnws/event/1/query?format=geojson&minmagnitude=5""},""features"":")
+        Using anss As New FANSSImport
+            anss.Show()
+            For run As Integer = 1 To 2
+                Dim file As String = Path.Combine(Path.GetTempPath(), "qvs-anss-" & run & ".geojson")
+                IO.File.WriteAllText(file, feed)
+                anss.lblCSVFile.Text = file
+                anss.lstFileLines.Items.Clear()
+                anss.lstFileLines.Items.AddRange(IO.File.ReadAllLines(file))
+                ToolJobsTests.Answering("OK", Function() ToolJobsTests.Run(anss, "ProcessTheFile", anss.cmdProcessFile, EventArgs.Empty))
+            Next
+            anss.cboTempStart.SelectedIndex = 0
+            anss.cboTempEnd.SelectedIndex = 0
+            ToolJobsTests.Answering("OK", Function() ToolJobsTests.Run(anss, "cmdConvertTemp_Click", anss.cmdConvertTemp, EventArgs.Empty))
+        End Using
+        Dim ids As String() = db.Rows("SELECT QuakeID FROM tbl_ANSSDataQVS").Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()).ToArray()
+        Assert.Equal(4, ids.Distinct().Count())
+        Assert.All(ids, Sub(id) Assert.StartsWith("ANSS", id))
+    End Sub
+
+    <Fact>
+    Public Sub RenumberAllNumbersASelectedFormerValueThatIsNotRemoved()
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS", "DELETE FROM tbl_AIDProblemPairs", "DELETE FROM tbl_QDFormerValues")
+        For Each id As String In {"dd1", "dd1", "dd2", "dd2"}
+            db.AddQuake("tbl_USGSDataQVS", id, "us", "usgs", "2026-01-05T10:00:00.000Z", 5.5D, 10D, 20D, "Somewhere")
+        Next
+        db.AddQuake("tbl_QDFormerValues", "dd1", "us", "usgs", "2026-01-05T10:00:00.000Z", 5.1D, 10D, 20D, "Somewhere")
+        db.AddQuake("tbl_QDFormerValues", "dd1", "us", "usgs", "2026-01-05T10:00:00.000Z", 5.3D, 10D, 20D, "Somewhere")
+        db.Exec("QDCData.sdf", "INSERT INTO tbl_AIDProblemPairs SELECT 'USGS', MIN(AutoID), MAX(AutoID) FROM tbl_USGSDataQVS GROUP BY QuakeID ORDER BY QuakeID")
+        Using resolver As New FDeDupeResolver
+            resolver.Show()
+            ' As the grid selects its first row when filled; the removal of marked rows stays unticked.
+            resolver.dgvFormerValues.Rows(0).Selected = True
+            resolver.optRenumAll.Checked = True
+            ToolJobsTests.Answering("Yes", Function() ToolJobsTests.Run(resolver, "cmdDeDupe_Click", resolver.cmdDeDupe, EventArgs.Empty))
+            ToolJobsTests.Run(resolver, "ProcessSelections")
+        End Using
+        Assert.Equal({"1", "2"}, db.Rows("SELECT Version FROM tbl_QDFormerValues ORDER BY AutoID").Rows.Cast(Of DataRow).Select(Function(r) r("Version").ToString()))
+        Assert.Equal("3", db.Rows("SELECT Version FROM tbl_USGSDataQVS WHERE QuakeID = 'dd1'").Rows(0)(0).ToString())
     End Sub
 
     <Fact>
