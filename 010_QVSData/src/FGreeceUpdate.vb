@@ -86,7 +86,8 @@ Public Class FGreeceUpdate
     Private Sub ProcessRequest(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         'This uses the HTMLTableReader class to load the tables of NOA events for the
-        'chosen month and year, then works out the date limits of the events to look at.
+        'chosen month and year, works out the date limits of the events to look at, and
+        'hands the month to the NOA archive import, listing its events within those limits.
         Dim Report As New HTMLTableReader
 
         Dim strTargetFile As String
