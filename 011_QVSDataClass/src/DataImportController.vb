@@ -1985,7 +1985,7 @@ Public Class DataImportController
                             If singleEvent.IsRevision Then
                                 stbDiags.Append(" It was identified as a revision")
                                 MDIGeneral.eCounts.Revisions = 1
-                                allTokens = ProcessARevision(singleEvent.ID).Split("|".ToCharArray)
+                                allTokens = ProcessARevision(singleEvent.PossibleMatches).Split("|".ToCharArray)
                                 If allTokens(0).Trim = "" OrElse allTokens(1).Trim = "" Then
                                     singleEvent.IsAmended = False
                                     singleEvent.IsNew = False
@@ -2056,7 +2056,7 @@ Public Class DataImportController
                     eventEnum.Reset()
                     While eventEnum.MoveNext
                         singleEvent = DirectCast(eventEnum.Current, EQEvent)
-                        If (singleEvent.Original.EventDateAsString >= minimumDate And singleEvent.Original.EventDateAsString <= maximumDate) AndAlso Not serviceQuakeDataSet.Quakes.Contains(singleEvent.ID) Then
+                        If (singleEvent.Original.EventDateAsString >= minimumDate And singleEvent.Original.EventDateAsString <= maximumDate) AndAlso Not serviceQuakeDataSet.Quakes.Contains(singleEvent.ID) AndAlso Not singleEvent.WasProcessed Then
                             'deletion routine
                             MDIGeneral.eCounts.Deletions = 1
                             ' A deleted event is copied to the former-values table and then
@@ -2806,6 +2806,9 @@ Public Class DataImportController
                 ' differs, the incoming event is an exact duplicate: processed, not new and not
                 ' for review.
                 If duplicateCandidates.Count = 1 Then
+                    ' The stored event is in this feed (perhaps under another ID), so the check
+                    ' for deletions passes it over.
+                    EQuakes.Quakes.Item(duplicateCandidates.Item(0)).WasProcessed = True
                     If Not CheckForRevision(duplicateCandidates.Item(0), NewQuake) Then
                         NewQuake.RequiresReview = False
                         NewQuake.WasProcessed = True
@@ -2865,8 +2868,8 @@ Public Class DataImportController
     ''' <summary>
     ''' Compares one stored candidate with the incoming event and records every difference in the
     ''' candidate's Amended set, with its Changed flag. Returns True, and marks the incoming event
-    ''' as a revision, when anything differs. There is no Try here, so an exception reaches the
-    ''' handler in CheckForNonIDNonVersionDuplicate.
+    ''' as a revision of that candidate (kept in its PossibleMatches), when anything differs. There
+    ''' is no Try here, so an exception reaches the handler in CheckForNonIDNonVersionDuplicate.
     ''' </summary>
     Private Function CheckForRevision(ByVal FoundQuake As String, ByRef NewQuake As EQEvent) As Boolean
         Dim bHasNonVersionChanges As Boolean = False
@@ -2986,6 +2989,7 @@ Public Class DataImportController
         If bHasNonVersionChanges Then
             NewQuake.IsNew = False
             NewQuake.IsRevision = True
+            NewQuake.PossibleMatches = FoundQuake
         End If
         singleEvent = Nothing
 

@@ -28,11 +28,14 @@ Public Class DataJobsTests
                 MGeneral.CreateQVSTable("tbl_GRNOADataQVS", "noa", "grnoa"),
                 MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"),
                 MGeneral.CreateQVSTable("tbl_JMADataQVS", "jma", "jma"),
+                MGeneral.CreateQVSTable("tbl_CENTDataQVS", "cent", "cent"),
+                MGeneral.CreateQVSTable("tbl_ANSSDataQVS", "anss", "anss"),
                 DiscardPairsTable, WaitReviewTable,
                 "CREATE TABLE tbl_AIDProblemPairs(Provider nvarchar(20) NOT NULL,AID1 int NOT NULL,AID2 int NOT NULL)")
             AddQuake("tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 4.1D, 38.1D, 23.5D, "Somewhere")
             Exec("ConfigDB.sdf",
-                "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('US30M4','',1,0,'usgs45M.json','" & Folder & "\QVS Data Folder\Import')")
+                "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('US30M4','',1,0,'usgs45M.json','" & Folder & "\QVS Data Folder\Import')",
+                Parameter & "200,11,'LastANSSIDForDate','0','','',0,'')", Parameter & "210,11,'LastANSSImportDate','0','','',0,'')")
             ' As in ListTests: MGeneral's configuration object is made afresh on these databases.
             ListTests.DataDatabases.NewConfig()
             MGeneral.InitialiseCommonModule()
@@ -99,7 +102,7 @@ Public Class DataJobsTests
     <Fact>
     Public Sub AChileanDayBecomesACsvLineAndTheFormClosesOnCompletion()
         Dim page As String = "<table><tr><th>Fecha Local</th></tr>" & vbLf &
-            "<tr><td><a href=/events/sensibles/2014/05/1399007772410.html>2014-05-01 23:49:32 </a></td><td>2014-05-02 03:49:32</td><td>-19.72</td><td>-70.00</td><td>82</td><td>2.9 Mw</td><td>RED-CSN/UCH</td></tr>" & vbLf &
+            "<tr><td><a href=/events/sensibles/2014/05/1399007772410.html>2014-05-01 23:49:32 </a></td><td>2014-05-02 03:49:32</td><td>-19.72</td><td>-70.00</td><td>82</td><td>2.9 Mw GUC</td><td>9 km al NE de Pozo Almonte</td></tr>" & vbLf &
             "</tbody></table>" & vbLf
         Dim csv As String = MGeneral.DownloadFolderLocation() & "\Chile_20140502-20140502.csv"
         Using server As New Pages(New Dictionary(Of String, String) From {{"20140502.html", page}}), dated As New FDatedRecordset
@@ -112,7 +115,90 @@ Public Class DataJobsTests
             dated.tsbtnGetData.PerformClick()
             Assert.False(dated.Visible)
         End Using
-        Assert.Equal("2014-05-01T23:49:32.000Z,2014-05-02T03:49:32.000Z,-19.72,-70.00,82,2.9,Mw,,No,RED-CSN/UCH", File.ReadAllLines(csv.Replace("\"c, "/"c))(1))
+        ' Under the header's nine columns: the magnitude cell gives Mag, MagType and Agency, the last cell the Place.
+        Assert.Equal("2014-05-01T23:49:32.000Z,2014-05-02T03:49:32.000Z,-19.72,-70.00,82,2.9,Mw,GUC,9 km al NE de Pozo Almonte", File.ReadAllLines(csv.Replace("\"c, "/"c))(1))
+    End Sub
+
+    <Fact>
+    Public Sub NOAUpdateListsTheMonthsEventsBetweenTheChosenDays()
+        Dim row As Func(Of String, String, String) = Function(Day, Mag) "2024 JAN " & Day & "    03 34 00.0  37.900  23.650   12 " & Mag
+        Dim page As String = String.Join(vbCrLf, "<html><body><table><tr><td>NOA</td></tr></table><pre>", "&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;DATE TIME LAT LON DEPTH ML",
+                                         row(" 5", "3.2"), row("20", "4.1"), row("31", "2.7"), "</pre></body></html>", "")
+        Using server As New Pages(New Dictionary(Of String, String) From {{"manual_alerts_01_2024.html", page}}), noa As New FGreeceUpdate
+            noa.Show()
+            noa.cboYear.SelectedItem = "2024"
+            noa.cboMonth.SelectedIndex = 0
+            ToolJobsTests.Run(noa, "SetDatePickers")
+            noa.chkLimit.Checked = True
+            noa.dtpStart.Value = New Date(2024, 1, 5)
+            noa.dtpEnd.Value = New Date(2024, 1, 20)
+            noa.Button1.PerformClick()
+            Assert.Equal({"2024-01-05T03:34:00.000Z", "2024-01-20T03:34:00.000Z"}, noa.lstEvents.Items.Cast(Of String)().Select(Function(i) i.Substring(0, 24)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFailedCentennialDownloadLeavesTheTableAsItWas()
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_CENTDataQVS")
+        db.AddQuake("tbl_CENTDataQVS", "c1", "cent", "cent", "1906-04-18T13:12:00.000Z", 7.9D, 37.75D, -122.55D, "San Francisco")
+        Using main As New FQDMain
+            ToolJobsTests.Answering("Yes", Function() ToolJobsTests.Run(main, "RefillCentennialTable", main.mnuPROFillCentennial, EventArgs.Empty))
+        End Using
+        Assert.Equal(1, db.Rows("SELECT QuakeID FROM tbl_CENTDataQVS").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TheRapidDisplayShowsEachQuakesMagnitudeType()
+        Using server As New Pages(New Dictionary(Of String, String) From {{"all_hour.geojson", ImportTests.UsgsFeed(ImportTests.UsgsFeature("7001", 4.7D, 1765792503000, 142.3D, 38.1D, 35, "Off Japan", "mww"))}}), main As New FQDMain
+            ToolJobsTests.Run(main, "DoRedStuff")
+            Assert.StartsWith("Mag 4.7 mww  - ", main.lstRedQuakes.Items(0).ToString())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AComCatGeoJsonFileImportsTwiceUnderNewTempIDsAndItsMonthConvertsToTheLastDay()
+        ' The catalogue's one-line GeoJSON, its metadata URL holding "=": quakes on the 1st and the 31st of January.
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_ANSSDataQVS")
+        Dim feed As String = ImportTests.UsgsFeed(ImportTests.UsgsFeature("a1", 6.1D, 1767261600000, -71.5D, -30.2D, 45, "Off Chile"), ImportTests.UsgsFeature("a2", 5.4D, 1769889600000, 142.3D, 38.1D, 35, "Off Japan")).
+            Replace("""features"":", """metadata"":{""url"":""https://earthquake.usgs.gov/fdsnws/event/1/query?format=geojson&minmagnitude=5""},""features"":")
+        Using anss As New FANSSImport
+            anss.Show()
+            For run As Integer = 1 To 2
+                Dim file As String = Path.Combine(Path.GetTempPath(), "qvs-anss-" & run & ".geojson")
+                IO.File.WriteAllText(file, feed)
+                anss.lblCSVFile.Text = file
+                anss.lstFileLines.Items.Clear()
+                anss.lstFileLines.Items.AddRange(IO.File.ReadAllLines(file))
+                ToolJobsTests.Answering("OK", Function() ToolJobsTests.Run(anss, "ProcessTheFile", anss.cmdProcessFile, EventArgs.Empty))
+            Next
+            anss.cboTempStart.SelectedIndex = 0
+            anss.cboTempEnd.SelectedIndex = 0
+            ToolJobsTests.Answering("OK", Function() ToolJobsTests.Run(anss, "cmdConvertTemp_Click", anss.cmdConvertTemp, EventArgs.Empty))
+        End Using
+        Dim ids As String() = db.Rows("SELECT QuakeID FROM tbl_ANSSDataQVS").Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()).ToArray()
+        Assert.Equal(4, ids.Distinct().Count())
+        Assert.All(ids, Sub(id) Assert.StartsWith("ANSS", id))
+    End Sub
+
+    <Fact>
+    Public Sub RenumberAllNumbersASelectedFormerValueThatIsNotRemoved()
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS", "DELETE FROM tbl_AIDProblemPairs", "DELETE FROM tbl_QDFormerValues")
+        For Each id As String In {"dd1", "dd1", "dd2", "dd2"}
+            db.AddQuake("tbl_USGSDataQVS", id, "us", "usgs", "2026-01-05T10:00:00.000Z", 5.5D, 10D, 20D, "Somewhere")
+        Next
+        db.AddQuake("tbl_QDFormerValues", "dd1", "us", "usgs", "2026-01-05T10:00:00.000Z", 5.1D, 10D, 20D, "Somewhere")
+        db.AddQuake("tbl_QDFormerValues", "dd1", "us", "usgs", "2026-01-05T10:00:00.000Z", 5.3D, 10D, 20D, "Somewhere")
+        db.Exec("QDCData.sdf", "INSERT INTO tbl_AIDProblemPairs SELECT 'USGS', MIN(AutoID), MAX(AutoID) FROM tbl_USGSDataQVS GROUP BY QuakeID ORDER BY QuakeID")
+        Using resolver As New FDeDupeResolver
+            resolver.Show()
+            ' As the grid selects its first row when filled; the removal of marked rows stays unticked.
+            resolver.dgvFormerValues.Rows(0).Selected = True
+            resolver.optRenumAll.Checked = True
+            ToolJobsTests.Answering("Yes", Function() ToolJobsTests.Run(resolver, "cmdDeDupe_Click", resolver.cmdDeDupe, EventArgs.Empty))
+            ToolJobsTests.Run(resolver, "ProcessSelections")
+        End Using
+        Assert.Equal({"1", "2"}, db.Rows("SELECT Version FROM tbl_QDFormerValues ORDER BY AutoID").Rows.Cast(Of DataRow).Select(Function(r) r("Version").ToString()))
+        Assert.Equal("3", db.Rows("SELECT Version FROM tbl_USGSDataQVS WHERE QuakeID = 'dd1'").Rows(0)(0).ToString())
     End Sub
 
     <Fact>
@@ -150,7 +236,7 @@ Public Class DataJobsTests
 
     <Fact>
     Public Sub TheThirtyDayCheckReadsTheFeedOfJobUS30M4AndLogsAnUpgrade()
-        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS")
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS", "DELETE FROM tbl_QDFormerValues")
         db.AddQuake("tbl_USGSDataQVS", "5001", "us", "usgs", "2026-01-05T10:00:00.000Z", 5.6D, -20.25D, -70.5D, "Somewhere")
         Dim feed As String = Path.Combine(Path.GetTempPath(), "qvs-30day-test.json")
         Dim ms As Long = CLng((New DateTime(2026, 1, 5, 10, 0, 0, DateTimeKind.Utc) - New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds)
@@ -172,6 +258,8 @@ Public Class DataJobsTests
         Assert.Equal({"5001:6.2000", "5002:4.9000"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString() & ":" & CDec(r("Magnitude")).ToString(Globalization.CultureInfo.InvariantCulture)))
         Dim log As String = Directory.GetFiles(Path.Combine(db.Folder, "Logs"), "30DayChecker_*.log").OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Last()
         Assert.Contains(File.ReadAllLines(log), Function(l) l.StartsWith("Upgraded quake us5001|"))
+        ' The former values are the stored ones, copied before the update.
+        Assert.Equal(5.6D, CDec(db.Rows("SELECT Magnitude FROM tbl_QDFormerValues WHERE QuakeID = '5001'").Rows(0)(0)))
     End Sub
 
     <Fact>
@@ -186,6 +274,7 @@ Public Class DataJobsTests
         Using review As New FImportMsgProcess
             review.Show()
             ToolJobsTests.Run(review, "FormLoadComplete", Nothing, EventArgs.Empty)
+            Assert.True(review.lblOldLatitude.Height >= review.lblOldLatitude.PreferredHeight, "the value boxes are tall enough to show their text")
             review.cmdRevisionToExisting.PerformClick()
             ToolJobsTests.Answering("OK", Function()
                                               review.cmdProcessAll.PerformClick()
