@@ -81,7 +81,8 @@ Partial Class FDisplayDataView
         '
         'tslblAutoRefCap
         '
-        Me.tslblAutoRefCap.AutoSize = True
+        Me.tslblAutoRefCap.AutoSize = False
+        Me.tslblAutoRefCap.Size = New System.Drawing.Size(120, 22)
         Me.tslblAutoRefCap.BackColor = System.Drawing.Color.Transparent
         Me.tslblAutoRefCap.Name = "tslblAutoRefCap"
         Me.tslblAutoRefCap.Tag = "0"

@@ -306,7 +306,7 @@ Partial Public Class FDisplayDataView
             cnn.Open()
             For Each strTable As String In ProviderTables()
                 Using cmd As New SqlCeCommand(MGeneral.SQLText(EnumSets.SQLTextID.stEditQuakeDetails, MGeneral.Config.DataClassFromTableName(strTable)) &
-                    "Depth = @Depth, Location = @Location, Latitude = @Lat, Longitude = @Lon, Magnitude = @Mag, MagType = @MagType, [Version] = @Ver, " &
+                    "Depth = @Depth, Location = @Location, Latitude = @Lat, Longitude = @Lon, Magnitude = @Mag, MagMw = @MagMw, MagType = @MagType, Energy = @Energy, EnergyMw = @EnergyMw, [Version] = @Ver, " &
                     "NumReportingStations = @NS, FeltFlag = @Felt, [Status] = @Status WHERE QuakeID = @ID AND NetworkSource = @Net AND FileSource = @Src", cnn)
                     AddEventValues(cmd, eData)
                     cmd.ExecuteNonQuery()
@@ -322,16 +322,12 @@ Partial Public Class FDisplayDataView
     Friend Sub SaveNewEvent(ByVal eData As EventData)
         Dim strSQL As String = MGeneral.SQLText(EnumSets.SQLTextID.stNewRecordInsert, eData.FileSource.ToUpper) &
             " (@ID, @Net, @Src, @Ver, @Time, @Lat, @Lon, @Mag, @MagMw, @MagType, @Energy, @EnergyMw, @NS, @Depth, @Location, @Region, @Area, @SubArea, '', @Felt, @Status, '', 0)"
-        Dim decMw As Decimal = MGeneral.cCommon.ConvertMagnitude(eData.Magnitude, eData.MagType)
         Dim place As MireZa.GeoDat = New MireZa.MireZa().LookUpAll(eData.Latitude, eData.Longitude, False)
 
         Using cnn As New SqlCeConnection(MGeneral.cCommon.ReadConnectionDetails), cmd As New SqlCeCommand(strSQL, cnn)
             AddEventValues(cmd, eData)
             With cmd.Parameters
                 .AddWithValue("@Time", eData.EventDateAsString)
-                .AddWithValue("@MagMw", decMw)
-                .AddWithValue("@Energy", MGeneral.cCommon.MagnitudeToEnergyKJ(eData.Magnitude))
-                .AddWithValue("@EnergyMw", MGeneral.cCommon.MagnitudeToEnergyKJ(decMw))
                 .AddWithValue("@Region", place.SeismicRegionNumber)
                 .AddWithValue("@Area", place.GeoAreaNumber)
                 .AddWithValue("@SubArea", place.SubAreaNumber)
@@ -341,8 +337,12 @@ Partial Public Class FDisplayDataView
         End Using
     End Sub
 
-    ''' <summary>The values of the edit panel's fields, as both saves name them.</summary>
+    ''' <summary>
+    ''' The values of the edit panel's fields, as both saves name them, with the energies and Mw of
+    ''' the magnitude worked out as the imports do.
+    ''' </summary>
     Private Shared Sub AddEventValues(ByVal cmd As SqlCeCommand, ByVal eData As EventData)
+        Dim decMw As Decimal = MGeneral.cCommon.ConvertMagnitude(eData.Magnitude, eData.MagType)
         With cmd.Parameters
             .AddWithValue("@ID", eData.EventID)
             .AddWithValue("@Net", eData.Network)
@@ -352,6 +352,9 @@ Partial Public Class FDisplayDataView
             .AddWithValue("@Lon", eData.Longitude)
             .AddWithValue("@Mag", eData.Magnitude)
             .AddWithValue("@MagType", eData.MagType)
+            .AddWithValue("@MagMw", decMw)
+            .AddWithValue("@Energy", MGeneral.cCommon.MagnitudeToEnergyKJ(eData.Magnitude))
+            .AddWithValue("@EnergyMw", MGeneral.cCommon.MagnitudeToEnergyKJ(decMw))
             .AddWithValue("@NS", eData.NumberOfStations)
             .AddWithValue("@Depth", eData.Depth)
             .AddWithValue("@Location", eData.Location)

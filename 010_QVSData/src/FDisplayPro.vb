@@ -50,6 +50,8 @@ Public Class FDisplayPro
 
     Friend Sub RefreshTheData(ByVal UseFilters As Boolean)
         EQData.RefreshTheDisplay(UseFilters)
+        ' The list is read after the window was activated, so the status bar is given its count here.
+        FDisplayPro_Activated(Me, EventArgs.Empty)
     End Sub
 
     ''' <summary>
@@ -60,7 +62,7 @@ Public Class FDisplayPro
     Friend Sub RefreshTheData(ByVal UseFilters As Boolean, ByVal ClearFilters As Boolean)
         If WeifenLuo.WinFormsUI.Docking.DockHelper.IsDockStateAutoHide(Criteria.DockState) Then dockPanel.ActiveAutoHideContent = Criteria
         Criteria.cmdClear.PerformClick()
-        EQData.RefreshTheDisplay(UseFilters)
+        RefreshTheData(UseFilters)
     End Sub
 
     Friend ReadOnly Property Filtering() As Boolean

@@ -59,6 +59,12 @@ Public Class FEqAddEdit
                 cboMagType.SelectedIndex = 0
             End If
 
+            ' The event's own date and time (UTC), where the list's text reads as one.
+            Dim dteEvent As Date
+            If Date.TryParse(m_objDV.EventDateAsString, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.AdjustToUniversal, dteEvent) Then
+                dtpQuakeDate.Value = dteEvent
+                dtpQuakeTime.Value = dteEvent
+            End If
             txtVersion.Text = m_objDV.Version
             nudStns.Value = m_objDV.NumberOfStations
             chkFelt.Checked = m_objDV.FeltFlag

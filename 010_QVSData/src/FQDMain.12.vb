@@ -21,7 +21,7 @@ Partial Class FQDMain
     Dim m_strUpgradeFile As String = ""
     Dim m_bBreakOP As Boolean = False
     Dim m_startErrors As List(Of ClassErrorData) = New List(Of ClassErrorData)
-    Dim m_bBackupBeforeRestore As Boolean = True      'True if we want to backup prior to the restore option
+    Dim m_bBackupBeforeRestore As Boolean = False     'True if we want to backup prior to the restore option
     Dim m_bBackupBeforeAbandoned As Boolean = False
     Delegate Function ThirtyDayChecker() As Boolean
     Delegate Sub MapperProcess(ByVal FileName As String, ByVal Header As Boolean)
@@ -298,7 +298,7 @@ Partial Class FQDMain
             Dim MyMenu As ToolStripMenuItem = DirectCast(sender, ToolStripMenuItem)
             If MyMenu.Tag.ToString.Trim > "" Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
-                    Process.Start(MyMenu.Tag.ToString)
+                    LaunchUrlOrDocument(MyMenu.Tag.ToString)
                 Else
                     LaunchSiteLocally(MyMenu.Tag.ToString, MyMenu.Text)
                 End If
@@ -361,28 +361,28 @@ Partial Class FQDMain
                 If GenSL.DialogResult = DialogResult.OK Then
                     BrowserSelection = GenSL.SelectedClassItem
                     If BrowserSelection.FirstEntry = "<Default>" Then
-                        Process.Start(SiteAddress)
+                        LaunchUrlOrDocument(SiteAddress)
                     Else
                         Try
                             Process.Start(BrowserSelection.SecondEntry, SiteAddress)
                         Catch ex As Exception
-                            Process.Start(SiteAddress)
+                            LaunchUrlOrDocument(SiteAddress)
                         End Try
                     End If
                 Else
-                    Process.Start(SiteAddress)
+                    LaunchUrlOrDocument(SiteAddress)
                 End If
             Else
                 'there is a preferred one set
                 Try
                     Process.Start(BrowserSelection.SecondEntry, SiteAddress)
                 Catch ex As Exception
-                    Process.Start(SiteAddress)
+                    LaunchUrlOrDocument(SiteAddress)
                 End Try
             End If
         Else
             'use the operating system default to pick a browser
-            Process.Start(SiteAddress)
+            LaunchUrlOrDocument(SiteAddress)
         End If
 
     End Sub

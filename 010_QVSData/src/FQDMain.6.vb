@@ -419,10 +419,7 @@ Partial Public Class FQDMain
                                         Else
                                             For Each rwDataGridViewRowMS In dgvMain.SelectedRows
                                                 htmlDataTextBox.Text += "<tr>" & "<td>" & rwDataGridViewRowMS.Cells(2).Value.ToString & "</td>"
-                                                ' The second argument here is False, while the
-                                                ' all-rows path passes True, so the two paths can
-                                                ' produce different field sets.
-                                                sReportLine = CreateSingleDisplayLine(rwDataGridViewRowMS, False, True, "|")
+                                                sReportLine = CreateSingleDisplayLine(rwDataGridViewRowMS, True, True, "|")
                                                 rptFields = sReportLine.Split(CChar("|"))
                                                 For Each sReportedArrayValue In rptFields
                                                     htmlDataTextBox.Text += "<td>" & sReportedArrayValue & "</td>"
@@ -445,11 +442,11 @@ Partial Public Class FQDMain
                                                 ' upper case.
                                                 htmlDataTextBox.Text += rwDataGridViewRow.Cells(4).Value.ToString & vbNewLine      'Date and time
                                                 htmlDataTextBox.Text += "<ul>"                          'Begin an unordered list of items
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(3) & ":&nbsp: " & rwDataGridViewRow.Cells(7).Value.ToString & " " & rwDataGridViewRow.Cells(8).Value.ToString & "</li>"
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(4) & ":&nbsp: " & rwDataGridViewRow.Cells(11).Value.ToString & "</li>"
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(5) & ":&nbsp: " & rwDataGridViewRow.Cells(12).Value.ToString & "</li>"
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(1) & ":&nbsp: " & rwDataGridViewRow.Cells(5).Value.ToString & "</li>"
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(2) & ":&nbsp: " & rwDataGridViewRow.Cells(6).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(3) & ":&nbsp;" & rwDataGridViewRow.Cells(7).Value.ToString & " " & rwDataGridViewRow.Cells(8).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(4) & ":&nbsp;" & rwDataGridViewRow.Cells(11).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(5) & ":&nbsp;" & rwDataGridViewRow.Cells(12).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(1) & ":&nbsp;" & rwDataGridViewRow.Cells(5).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(2) & ":&nbsp;" & rwDataGridViewRow.Cells(6).Value.ToString & "</li>"
                                                 htmlDataTextBox.Text += "<li>" & "Provider: " & rwDataGridViewRow.Cells(2).Value.ToString.ToUpper & "</li>"
                                                 htmlDataTextBox.Text += "</ul>" & vbNewLine
                                             Next
@@ -457,11 +454,11 @@ Partial Public Class FQDMain
                                             For Each rwDataGridViewRowMS In dgvMain.SelectedRows
                                                 htmlDataTextBox.Text += rwDataGridViewRowMS.Cells(4).Value.ToString & vbNewLine      'Date and time
                                                 htmlDataTextBox.Text += "<ul>"                          'Begin an unordered list of items
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(3) & ":&nbsp: " & rwDataGridViewRowMS.Cells(7).Value.ToString & " " & rwDataGridViewRowMS.Cells(8).Value.ToString & "</li>"
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(4) & ":&nbsp: " & rwDataGridViewRowMS.Cells(11).Value.ToString & "</li>"
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(5) & ":&nbsp: " & rwDataGridViewRowMS.Cells(12).Value.ToString & "</li>"
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(1) & ":&nbsp: " & rwDataGridViewRowMS.Cells(5).Value.ToString & "</li>"
-                                                htmlDataTextBox.Text += "<li>" & ULListFields(2) & ":&nbsp: " & rwDataGridViewRowMS.Cells(6).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(3) & ":&nbsp;" & rwDataGridViewRowMS.Cells(7).Value.ToString & " " & rwDataGridViewRowMS.Cells(8).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(4) & ":&nbsp;" & rwDataGridViewRowMS.Cells(11).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(5) & ":&nbsp;" & rwDataGridViewRowMS.Cells(12).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(1) & ":&nbsp;" & rwDataGridViewRowMS.Cells(5).Value.ToString & "</li>"
+                                                htmlDataTextBox.Text += "<li>" & ULListFields(2) & ":&nbsp;" & rwDataGridViewRowMS.Cells(6).Value.ToString & "</li>"
                                                 htmlDataTextBox.Text += "<li>" & "Provider: " & rwDataGridViewRowMS.Cells(2).Value.ToString.ToUpper & "</li>"
                                                 htmlDataTextBox.Text += "</ul>" & vbNewLine
                                             Next

@@ -246,8 +246,8 @@ Partial Public Class FQDMain
     End Function
 
     ''' <summary>
-    ''' HTML table header with a leading "Prov" cell, followed by columns 4, 5, 6, 7, 11 and 12.
-    ''' Data rows must put the provider cell first to line up.
+    ''' HTML table header with a leading "Prov" cell, followed by the columns of the short display
+    ''' line (0, 1, 4, 5, 6, 7, 11, 12 and 18) that the data rows give.
     ''' </summary>
     Private Function GetTabularHeader(ByRef dGrid As DataGridView) As String
         Dim sLine As New StringBuilder("")
@@ -255,7 +255,7 @@ Partial Public Class FQDMain
 
         For Each hCol As DataGridViewColumn In dGrid.Columns
             Select Case hCol.Index
-                Case 4, 5, 6, 7, 11, 12
+                Case 0, 1, 4, 5, 6, 7, 11, 12, 18
                     Headers.Add(hCol.Name)
             End Select
         Next
@@ -274,7 +274,7 @@ Partial Public Class FQDMain
     End Function
 
     ''' <summary>
-    ''' Same column set as GetTabularHeader, without the "Prov" entry.
+    ''' Columns 4, 5, 6, 7, 11 and 12, the fields of the bullet style.
     ''' </summary>
     Private Function GetULFields(ByRef dGrid As DataGridView) As List(Of String)
         Dim Headers As New List(Of String)
@@ -526,7 +526,7 @@ Partial Public Class FQDMain
         Dim msg As String = "This feature is currently under construction. Would you like to go to the Darwin VAAC web site?"
 
         If MessageBox.Show(msg, MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
-            Process.Start("http://www.bom.gov.au/products/Volc_ash_recent.shtml")
+            LaunchUrlOrDocument("http://www.bom.gov.au/products/Volc_ash_recent.shtml")
 
         End If
 
@@ -559,7 +559,7 @@ Partial Public Class FQDMain
         ' and any other button opens it with LaunchSiteLocally.
         If My.Computer.FileSystem.FileExists(HelicorderListFile) Then
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                Process.Start(HelicorderListFile)
+                LaunchUrlOrDocument(HelicorderListFile)
             Else
                 LaunchSiteLocally(HelicorderListFile, "My Helicorder List")
             End If

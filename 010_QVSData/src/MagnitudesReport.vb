@@ -38,6 +38,8 @@ Public Class MagnitudesReport
     Handles tsbtnCreateCharts.Click
 
         Dim intCount As Integer = 0
+        ' The job code of the provider chosen, whose table the profiles read.
+        Dim strProvider As String = CType(Me.cboProvider.SelectedItem, QVSConfiguration.CfgLists.TT).SecondEntry
 
         ' Allows 15 seconds per selected band, so all four selected quote 60 seconds.
         If chkCalcM5.Checked Then intCount += 15
@@ -87,7 +89,7 @@ Public Class MagnitudesReport
             Me.ShowStatusMessage("Calculating Mag 5 data: This may take more than 10 to 15 seconds - please be patient")
             'Calculate and get the data into the list
             qis.Magnitude = 5
-            m_listChartData = qis.CreateMagDataProfile
+            m_listChartData = qis.CreateMagDataProfile(strProvider)
             ' Fields for unselected bands keep their values from any earlier run.
             m_intMaxM5Count = qis.MaxCountValue
             m_intMinM5Count = qis.MinCountValue
@@ -104,7 +106,7 @@ Public Class MagnitudesReport
             Me.ShowStatusMessage("Calculating Mag 6 data: This may take more than 10 to 15 seconds - please be patient")
             'Calculate and get the data into the list
             qis.Magnitude = 6
-            m_listChartData = qis.CreateMagDataProfile
+            m_listChartData = qis.CreateMagDataProfile(strProvider)
             m_intMaxM6Count = qis.MaxCountValue
             m_intMinM6Count = qis.MinCountValue
             m_ndecMaxM6Mag = qis.MaxMagValue
@@ -120,7 +122,7 @@ Public Class MagnitudesReport
             Me.ShowStatusMessage("Calculating Mag 7 data: This may take more than 10 to 15 seconds - please be patient")
             'Calculate and get the data into the list
             qis.Magnitude = 7
-            m_listChartData = qis.CreateMagDataProfile
+            m_listChartData = qis.CreateMagDataProfile(strProvider)
             m_intMaxM7Count = qis.MaxCountValue
             m_intMinM7Count = qis.MinCountValue
             m_ndecMaxM7Mag = qis.MaxMagValue
@@ -136,7 +138,7 @@ Public Class MagnitudesReport
             Me.ShowStatusMessage("Calculating Mag 8 data: This may take more than 10 to 15 seconds - please be patient")
             'Calculate and get the data into the list
             qis.Magnitude = 8
-            m_listChartData = qis.CreateMagDataProfile
+            m_listChartData = qis.CreateMagDataProfile(strProvider)
             m_intMaxM8Count = qis.MaxCountValue
             m_intMinM8Count = qis.MinCountValue
             m_ndecMaxM8Mag = qis.MaxMagValue
@@ -498,15 +500,15 @@ Public Class MagnitudesReport
 
         Try
             If LocalHelpON Then
-                Process.Start(LocalHelpRoot & "\magnitude-reports.html")
+                LaunchUrlOrDocument(LocalHelpRoot & "\magnitude-reports.html")
             Else
-                Process.Start("http://help.example/magnitude-reports")
+                LaunchUrlOrDocument("http://help.example/magnitude-reports")
             End If
         Catch ex As Exception
             If LocalHelpON = False Then
                 If MessageBox.Show("Failed to connect. Do you wish to try the local version?", AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Try
-                        Process.Start(LocalHelpRoot & "\magnitude-reports.html")
+                        LaunchUrlOrDocument(LocalHelpRoot & "\magnitude-reports.html")
                     Catch exHelp As Exception
                         System.Windows.Forms.MessageBox.Show("Oops, that did not work either. Please try again later. [" & vbNewLine & vbNewLine & "The error message was: " & exHelp.Message & "]" _
                                                              , AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -826,6 +828,18 @@ Public Class MagnitudesReport
             ' 2.
             Me.dtpStartDate.Value = Me.dtpFinishDate.Value.AddYears(-1)
         End If
+
+    End Sub
+
+    'Name the provider chosen in the standard titles
+    Private Sub cboProvider_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) _
+    Handles cboProvider.SelectedIndexChanged
+
+        If Me.m_bLoading = True Then Exit Sub
+        Me.txtM5Title.Text = CreateTitleText(5, Me.dtpFinishDate.Value)
+        Me.txtM6Title.Text = CreateTitleText(6, Me.dtpFinishDate.Value)
+        Me.txtM7Title.Text = CreateTitleText(7, Me.dtpFinishDate.Value)
+        Me.txtM8Title.Text = CreateTitleText(8, Me.dtpFinishDate.Value)
 
     End Sub
 

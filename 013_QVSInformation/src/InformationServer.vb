@@ -314,7 +314,7 @@ Public Class InformationServer
                 Else
                     strSQL.Clear()
                     strSQL.Append("SELECT COUNT(Magnitude) AS TheCount ")
-                    strSQL.Append("FROM tbl_USGSDataQVS WHERE (SUBSTRING(DateTimeAsString,1,10) > '" & PeriodStart.ToString("yyyy-MM-dd") & "'")
+                    strSQL.Append("FROM " & providerTable & " WHERE (SUBSTRING(DateTimeAsString,1,10) > '" & PeriodStart.ToString("yyyy-MM-dd") & "'")
                     strSQL.Append(" AND SUBSTRING(DateTimeAsString,1,10) <= '" & DateValue(rtnList(listIndex2).SecondTextEntry).ToString("yyyy-MM-dd") & "')")
                     strSQL.Append(" AND (Magnitude >= " & magValueStart.ToString() & " AND Magnitude < " & magValueEnd.ToString() & ")")
 
@@ -340,7 +340,7 @@ Public Class InformationServer
                     magnitudeList.Clear()
                     strSQL.Clear()
                     strSQL.Append("SELECT Magnitude, MagType ")
-                    strSQL.Append("FROM tbl_USGSDataQVS WHERE (SUBSTRING(DateTimeAsString,1,10) = '" & DateValue(rtnList(listIndex2).SecondTextEntry).ToString("yyyy-MM-dd") & "')")
+                    strSQL.Append("FROM " & providerTable & " WHERE (SUBSTRING(DateTimeAsString,1,10) = '" & DateValue(rtnList(listIndex2).SecondTextEntry).ToString("yyyy-MM-dd") & "')")
                     strSQL.Append(" AND (Magnitude >= " & magValueStart.ToString() & " AND Magnitude < " & magValueEnd.ToString() & ")")
 
                     tmpBandTable = QVSIGeneralModule.cCommon().SelectRowsIntoDataTable(strSQL.ToString(), useBand)
@@ -373,7 +373,7 @@ Public Class InformationServer
                     ' returns an integer and the large powers overflow. SUM over no matching
                     ' rows returns NULL, which is handled below.
                     strSQL.Append("SELECT SUM(POWER(CAST(10 AS float), 4.8 + (Magnitude * CAST(1.5 AS float))) / POWER(CAST(10 AS float),9)) AS Energy ")
-                    strSQL.Append("FROM tbl_USGSDataQVS ")
+                    strSQL.Append("FROM " & providerTable & " ")
                     strSQL.Append("WHERE (SUBSTRING(DateTimeAsString,1,10) = '" & PeriodStart.ToString("yyyy-MM-dd") & "') ")
                     strSQL.Append("AND (Magnitude >= " & magValueStart.ToString())
                     strSQL.Append(" AND Magnitude < " & magValueEnd.ToString() & ")")
@@ -511,6 +511,7 @@ Public Class InformationServer
                     ' start in March gives 1 April; a start in December gives 1 January of the
                     ' next year.
                     returnDate = DateSerial(Year(returnDate), 1, 1).AddMonths((periodCounter))
+                    periodCounter = Month(returnDate)
                     numberOfPeriods = DateDiff(DateInterval.Month, DateValue(m_strStartDateAsString), DateValue(m_strFinishDateAsString), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
                 Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek
@@ -570,7 +571,7 @@ Public Class InformationServer
                         rtnList.Add(New QVSConfiguration.CfgLists.TT2Dec(dateString, returnDate.ToString("yyyy-MM-dd"), 0D, 0D))
 
                         returnDate = returnDate.AddMonths(1)
-                        periodCounter = returnDate.DayOfYear
+                        periodCounter = Month(returnDate)
 
                     Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek
                         dateString = Year(returnDate).ToString() & "-" & Format(periodCounter, "00")
