@@ -82,7 +82,7 @@ Partial Class FDisplayDataView
         'tslblAutoRefCap
         '
         Me.tslblAutoRefCap.AutoSize = False
-        Me.tslblAutoRefCap.Size = New System.Drawing.Size(120, 22)
+        Me.tslblAutoRefCap.MinimumSize = New System.Drawing.Size(150, 0)
         Me.tslblAutoRefCap.BackColor = System.Drawing.Color.Transparent
         Me.tslblAutoRefCap.Name = "tslblAutoRefCap"
         Me.tslblAutoRefCap.Tag = "0"

@@ -157,17 +157,27 @@ Public Class ListTests
     End Sub
 
     ''' <summary>
-    ''' The lines the main window's CSVListingsOutput puts on the clipboard for its menu item Item,
-    ''' a 7-day list of USGS and EMSC events open in it (Listed: the IDs that list shows).
+    ''' The lines the main window's CSVListingsOutput (or Job) puts on the clipboard for its menu
+    ''' item Item, a 7-day list of USGS and EMSC events open in it (Listed: the IDs that list shows;
+    ''' Selected: rows picked with multi-select on).
     ''' </summary>
-    Private Function ClipboardLines(Item As Func(Of FQDMain, ToolStripItem), Optional ByRef Listed As String() = Nothing) As String()
+    Private Function ClipboardLines(Item As Func(Of FQDMain, ToolStripItem), Optional ByRef Listed As String() = Nothing, Optional Job As String = "CSVListingsOutput", Optional Selected As Integer() = Nothing) As String()
         Dim frm As FDisplayPro = Nothing
         Dim main As FQDMain = MainWindowWithList(frm)
+        If Selected IsNot Nothing Then
+            ' Multi-select ticked in the providers panel, as the user does, then the rows picked.
+            Panel(Of FProviders)(frm).chkMultiSelect.Checked = True
+            Grid(frm).ClearSelection()
+            For Each i As Integer In Selected
+                Grid(frm).Rows(i).Selected = True
+            Next
+        End If
         Clipboard.Clear()
-        RunAnswering(Sub() ToolJobsTests.Run(main, "CSVListingsOutput", Item(main), New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)), Sub(dlg) dlg.Close())
+        RunAnswering(Sub() ToolJobsTests.Run(main, Job, Item(main), New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)), Sub(dlg) dlg.Close())
         Dim lines As String() = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Listed = IDs(frm)
         main.Dispose()
+        MGeneral.DataMultiSelectOn = False
         Return lines
     End Function
 
@@ -187,6 +197,33 @@ Public Class ListTests
         Assert.StartsWith("usgs,us1, us, ", lines(1))
         Assert.Contains(", -36.100, -72.900, 5.2, ", lines(1))
         Assert.Equal("[/ex]", lines(5))
+    End Sub
+
+    <Fact>
+    Public Sub TheHtmlTableHasAHeaderCellForEachCellOfItsRowsAllOrSelected()
+        For Each selected As Integer() In {Nothing, New Integer() {0, 3}}
+            Dim lines As String() = ClipboardLines(Function(m) m.mnuListTableStyle, Nothing, "HTMLListOptions", selected)
+            Dim header As String() = lines(1).Split({"<th>"}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal({"Prov</th>", "EQ ID</th>", "Net Src</th>"}, header.Take(3))
+            Dim rows As String() = lines.Where(Function(l) l.StartsWith("<tr><td>")).ToArray
+            Assert.Equal(If(selected Is Nothing, 4, 2), rows.Length)
+            Assert.All(rows, Sub(r) Assert.Equal(header.Length, r.Split({"<td>"}, StringSplitOptions.RemoveEmptyEntries).Length - 1))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TheMainWindowsStatusBarCountsTheRowsTheListRead()
+        Dim frm As FDisplayPro = OpenList(7, "chkUSGS", "chkEMSC")
+        Assert.Equal("Viewing 4 rows of data.", QVSData.My.MyProject.Forms.FQDMain.sslblStatus.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheAutoRefreshCaptionIsWideEnoughForItsText()
+        Dim frm As FDisplayPro = OpenList(7, "chkUSGS")
+        Dim cap As Label = Panel(Of FDisplayDataView)(frm).tslblAutoRefCap
+        Assert.InRange(cap.Width, TextRenderer.MeasureText(cap.Text, cap.Font).Width, 1000)
+        frm.Close()
     End Sub
 
     <Fact>
@@ -363,10 +400,18 @@ Public Class ListTests
         Assert.True(edit.cmdSave.Enabled)
         edit.txtLocation.Text = "CRETE, GREECE (EDITED)"
         edit.nudMag.Value = 3.6D
+        ' The panel shows the event's own date and time (10:00 UTC, ten days ago).
+        Assert.Equal(Date.UtcNow.Date.AddDays(-10).AddHours(10), edit.dtpQuakeDate.Value.Date.Add(edit.dtpQuakeTime.Value.TimeOfDay))
         Click(edit.cmdSave)
         Dim saved As DataRow = Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em3'").Single
         Assert.Equal("CRETE, GREECE (EDITED)", saved("Location"))
         Assert.Equal(3.6D, CDec(saved("Magnitude")))
+        ' Its energy and Mw follow the new magnitude as an import works them out.
+        Dim cr As QVSCR.CommonRoutines = MGeneral.cCommon
+        Dim row As DataRow = db.Rows("SELECT MagMw, Energy, EnergyMw FROM tbl_EMSCDataQVS WHERE QuakeID = 'em3'").Rows(0)
+        Dim mw As Decimal = cr.ConvertMagnitude(3.6D, "mb")
+        Assert.Equal({Math.Round(mw, 4), Math.Round(cr.MagnitudeToEnergyKJ(3.6D)), Math.Round(cr.MagnitudeToEnergyKJ(mw))},
+                     {CDec(row("MagMw")), Math.Round(CDec(row("Energy"))), Math.Round(CDec(row("EnergyMw")))})
         ' A Centennial event: its file source (ccat) is not its provider's job name (CENT).
         EditEvent(frm, "cc1")
         edit.txtLocation.Text = "EASTERN TURKEY"

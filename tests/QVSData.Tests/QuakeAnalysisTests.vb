@@ -22,6 +22,9 @@ Public Class QuakeAnalysisTests
                            Tuple.Create("tbl_EMSCDataQVS", "2020-01-12T10:00:00.000Z", 7.0D, 2), Tuple.Create("tbl_EMSCDataQVS", "2020-03-11T10:00:00.000Z", 5.5D, 2)}
                 db.ExecWith("QDCData.sdf", "INSERT INTO " & q.Item1 & " (QuakeID,DateTimeAsString,Magnitude,MagType,SeismicRegion) VALUES (@p0,@p1,@p2,'Mw',@p3)", q.Item1 & q.Item2, q.Item2, q.Item3, q.Item4)
             Next
+            ListTests.DataDatabases.NewConfig()
+            ' 013's module keeps its data connection open as well: it is made afresh on these databases.
+            Type.GetType("QVSInformation.QVSIGeneralModule, QVSInformation").GetField("classCommon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSCR.CommonRoutines(QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg))
         End Sub
     End Class
 
@@ -125,6 +128,29 @@ Public Class QuakeAnalysisTests
         Assert.Equal(3, stress.Length)
         Assert.Equal(average * 1.5D + average - jan, stress(0))
         Assert.Equal(average * 1.5D, Math.Round(stress(2), 6))
+    End Sub
+
+    ''' <summary>
+    ''' View › Chart Data › Magnitude Report Charts, monthly, with EMSC chosen: the Mag 5 profile
+    ''' counts EMSC's M5.5 of 11 March 2020 (not USGS's M5 events) and labels its slots by month.
+    ''' </summary>
+    <Fact>
+    Public Sub TheMagnitudeReportReadsTheProviderChosenAndLabelsMonths()
+        Using rpt As New MagnitudesReport
+            rpt.Show()
+            rpt.cboProvider.SelectedIndex = rpt.cboProvider.Items.Cast(Of QVSConfiguration.CfgLists.TT).ToList.FindIndex(Function(t) t.SecondEntry = "EMSC")
+            Assert.EndsWith("Data from " & rpt.cboProvider.Text & ".", rpt.txtM5Title.Text)
+            rpt.opt12.Checked = True
+            rpt.dtpFinishDate.Value = #12/12/2020#
+            rpt.chkCalcM6.Checked = False : rpt.chkCalcM7.Checked = False : rpt.chkCalcM8.Checked = False
+            ToolJobsTests.Answering("Yes", Function()
+                                               rpt.tsbtnCreateCharts.PerformClick()
+                                               Return Nothing
+                                           End Function)
+            Dim slots As List(Of QVSConfiguration.CfgLists.TT2Dec) = ToolJobsTests.Field(rpt, "m_listChartData")
+            Assert.Equal({"2020-01", "2020-02", "2020-03", "2020-04", "2020-05"}, slots.Take(5).Select(Function(t) t.FirstTextEntry))
+            Assert.Equal({0D, 0D, 0D, 1D}, slots.Take(4).Select(Function(t) t.ItemData2))
+        End Using
     End Sub
 
     <Fact>
