@@ -303,6 +303,14 @@ Partial Public Class QVSConfig
         Return GetUserMenuTags("SU")
     End Function
 
+    Public Function GetToolWebMenuTags() As List(Of CfgLists.T3B2)
+        Return GetWebMenuTags("TW")
+    End Function
+
+    Public Function GetDataWebMenuTags() As List(Of CfgLists.T3B2)
+        Return GetWebMenuTags("DW")
+    End Function
+
     ''' <summary>
     ''' Lists every menu entry whose MenuIdentifier starts with FilterLetter, suspended ones
     ''' included, in MenuIdentifier order. Returns an empty list when the query does not succeed.

@@ -1415,7 +1415,7 @@ Public Class FConfigDB
 
         Try
             ' Opens in the default browser. Any failure gives only a beep.
-            System.Diagnostics.Process.Start("http://help.example/configdb")
+            LaunchUrlOrDocument("http://help.example/configdb")
         Catch ex As Exception
             Beep()
         End Try

@@ -1911,6 +1911,12 @@ Public Class FDynamicMenuMaint
             End If
         End While
         objDM = Nothing
+        ' The tree and collections are read again from the tables just written, so entries deleted,
+        ' cut or brought back in this commit are not written again by a later one.
+        tvwMenus.Nodes.Clear()
+        classDM.Clear()
+        LoadFixedMenus()
+        LoadMenus()
 
         ' m_bRemovedOrAdded is set by any successful insert, update or delete, so edits alone also
         ' show this notice.

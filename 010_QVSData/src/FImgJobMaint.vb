@@ -660,7 +660,7 @@ Public Class FImgJobMaint
 
     Private Sub tsbtnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnHelp.Click
         Try
-            Process.Start("http://help.example/services/maintaining-image-jobs/")
+            LaunchUrlOrDocument("http://help.example/services/maintaining-image-jobs/")
         Catch ex As Exception
             ' A failure to open the help page only beeps.
             Beep()

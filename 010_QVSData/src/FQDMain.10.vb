@@ -440,7 +440,7 @@ Partial Public Class FQDMain
 
   Private Sub ProgramRevisions(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRevisions.Click
     Try
-      System.Diagnostics.Process.Start("http://seismic-viewer.example/qvs-data-revisions-page/")
+      LaunchUrlOrDocument("http://seismic-viewer.example/qvs-data-revisions-page/")
     Catch ex As Exception
       MessageBox.Show("Oops! Sorry something went wrong! [" & ex.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
@@ -491,7 +491,7 @@ Partial Public Class FQDMain
   ''' </remarks>
   Private Sub BriefGuide(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBriefGuide.Click
     Try
-      System.Diagnostics.Process.Start("http://seismic-viewer.example/qvsdata-help-web/")
+      LaunchUrlOrDocument("http://seismic-viewer.example/qvsdata-help-web/")
     Catch ex As Exception
 
       MessageBox.Show("Oops! Sorry something went wrong! [" & ex.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -513,7 +513,7 @@ Partial Public Class FQDMain
   Private Sub FeedbackForm(ByVal sender As Object, ByVal e As EventArgs) Handles mnuFdback.Click
     If MessageBox.Show("This will open up the feedback web page. Alternatively you can send feeback to support [ at ] seismic-viewer.example" & vbCrLf & vbCrLf & "Proceed to the web?", AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
       Try
-        System.Diagnostics.Process.Start("http://seismic-viewer.example/qvsdata-program-feedback-page/")
+        LaunchUrlOrDocument("http://seismic-viewer.example/qvsdata-program-feedback-page/")
       Catch ex As Exception
         MessageBox.Show("Oops! Sorry something went wrong! [" & ex.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
       End Try
@@ -574,7 +574,7 @@ Partial Public Class FQDMain
             ' The program closes whether or not the upgrade is started or fails to start.
             If MessageBox.Show("The upgrade will now commence unless you click on Cancel.", AppTitle, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
               Try
-                System.Diagnostics.Process.Start(m_strUpgradeFile)
+                LaunchUrlOrDocument(m_strUpgradeFile)
               Catch ex As Exception
                 MessageBox.Show(uos("[.drp h culo eiF eaguethna tdla") & ex.Message & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
               End Try
@@ -630,6 +630,14 @@ Partial Public Class FQDMain
       QVSEventsLog.WriteLogEntry(strMsg, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 3314, "Form Load")
     End Try
     If Not (m_bCommonFailure) Then
+      ' A Recreate answered Yes (MConfigCreate) removes the old ConfigDB here, so the first-start
+      ' path makes the new one and its patches run at the start after.
+      If My.Settings.DeleteConfig Then
+        My.Computer.FileSystem.DeleteFile(Config.ApplicationDataFolder & "\ConfigDB.sdf")
+        My.Settings.DeleteConfig = False
+        My.Settings.LastTopPatchNumber = 0
+        My.Settings.Save()
+      End If
       m_bConfigFound = My.Computer.FileSystem.FileExists(Config.ApplicationDataFolder & "\ConfigDB.sdf")
     End If
     sslblVersion.Text = "Compact Pro"

@@ -114,6 +114,7 @@ Partial Public Class FQDMain
                     AddVolcanoCamHandlers()
                     AddSolarWebHandlers()
                     AddClimateWebHandlers()
+                    AddToolWebHandlers()
 
                     ' Check if any data that needs a review is present
                     Try
@@ -195,7 +196,7 @@ Partial Public Class FQDMain
             If MessageBox.Show(uos(" ei tntiwne a tdrreeT:lfo etr ebshaa or h") & sError & _
                                ControlChars.CrLf & ControlChars.CrLf & "Do you wish to open that folder now?", AppTitle, _
                                MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments)
+                LaunchUrlOrDocument(My.Computer.FileSystem.SpecialDirectories.MyDocuments)
             End If
         End If
 

@@ -57,7 +57,7 @@ Partial Public Class FQDMain
                 If My.Computer.FileSystem.FileExists(MGeneral.Config().ApplicationDataFolder & "\admin-notes.txt") = True Then
                     ' The path is handed to the shell, which opens it with whatever program is
                     ' associated with .txt files.
-                    Process.Start(MGeneral.Config().ApplicationDataFolder & "\admin-notes.txt")
+                    LaunchUrlOrDocument(MGeneral.Config().ApplicationDataFolder & "\admin-notes.txt")
                 End If
             Catch ex As Exception
                 MessageBox.Show("Failed to launch the file '" & MGeneral.Config().ApplicationDataFolder & "\admin-notes.txt' using your default text file reader", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -67,9 +67,9 @@ Partial Public Class FQDMain
                 ' LocalHelpON picks the help source up front. The fallback below only runs one
                 ' way, from online to local, never back.
                 If MGeneral.LocalHelpON Then
-                    Process.Start(MGeneral.LocalHelpRoot & "\admin-notes.html")
+                    LaunchUrlOrDocument(MGeneral.LocalHelpRoot & "\admin-notes.html")
                 Else
-                    Process.Start("http://help.example/admin-notes")
+                    LaunchUrlOrDocument("http://help.example/admin-notes")
                 End If
             Catch ex As Exception
                 ' A local failure gets a plain error. Only a failed online attempt offers the
@@ -78,7 +78,7 @@ Partial Public Class FQDMain
                     Dim msg1 As String = "Failed to connect. Do you wish to try the local version?"
                     If MessageBox.Show(msg1, MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         Try
-                            Process.Start(MGeneral.LocalHelpRoot & "\admin-notes.html")
+                            LaunchUrlOrDocument(MGeneral.LocalHelpRoot & "\admin-notes.html")
                         Catch ex1 As Exception
                             ' This is the second failure in the same click, and no further retry
                             ' is offered.
@@ -109,7 +109,7 @@ Partial Public Class FQDMain
                 ' An item with no Tag throws here on ToString, which happens when no config row
                 ' named it or its row hid it. That, and any failure to start the browser, ends in
                 ' a beep with no message.
-                Process.Start(clickedMnuItem.Tag.ToString)
+                LaunchUrlOrDocument(clickedMnuItem.Tag.ToString)
             Catch ex As Exception
                 Beep()
             End Try
@@ -243,6 +243,7 @@ Partial Public Class FQDMain
             ' Runs last. CheckQWebTagsList catches its own errors, so the handler below only sees
             ' failures from the AddHandler lines.
             CheckQWebTagsList()
+            LoadUserWebMenu(MGeneral.Config().GetQuakeUserMenuTags(), mnuMyQuakeWebs, sepQUsers, AddressOf QuakeWebMenusHandler)
         Catch ex As Exception
             m_startErrors.Add(New ClassErrorData(804, 112, ex.Message, "AddQuakeWebHandlers", ex.Source, ex.StackTrace))
         End Try
@@ -257,7 +258,7 @@ Partial Public Class FQDMain
         Dim clickedMnuItem As ToolStripMenuItem = TryCast(sender, ToolStripMenuItem)
         If clickedMnuItem IsNot Nothing Then
             Try
-                Process.Start(clickedMnuItem.Tag.ToString)
+                LaunchUrlOrDocument(clickedMnuItem.Tag.ToString)
             Catch ex As Exception
                 Beep()
             End Try
@@ -272,7 +273,7 @@ Partial Public Class FQDMain
         Dim clickedMnuItem As ToolStripMenuItem = TryCast(sender, ToolStripMenuItem)
         If clickedMnuItem IsNot Nothing Then
             Try
-                Process.Start(clickedMnuItem.Tag.ToString)
+                LaunchUrlOrDocument(clickedMnuItem.Tag.ToString)
             Catch ex As Exception
                 Beep()
             End Try
@@ -479,8 +480,10 @@ Partial Public Class FQDMain
             AddHandler VW202.Click, AddressOf VolcanoWebMenusHandler
             AddHandler VW203.Click, AddressOf VolcanoWebMenusHandler
             AddHandler VW204.Click, AddressOf VolcanoWebMenusHandler
+            AddHandler mnuVolcanoWatch.Click, AddressOf VolcanoWebMenusHandler
 
             CheckVWebTagsList()
+            LoadUserWebMenu(MGeneral.Config().GetVolcanoUserMenuTags(), mnuMyVolcanoWebs, sepVUsers, AddressOf VolcanoWebMenusHandler)
         Catch ex As Exception
             m_startErrors.Add(New ClassErrorData(1032, 112, ex.Message, "AddVolcanoWebHandlers", ex.Source, ex.StackTrace))
         End Try
@@ -492,6 +495,7 @@ Partial Public Class FQDMain
     ''' </summary>
     Private Sub AddVolcanoCamHandlers()
         Try
+            AddHandler WCAFRI101.Click, AddressOf VolcanoCamMenusHandler
             AddHandler WCAMER101.Click, AddressOf VolcanoCamMenusHandler
             AddHandler WCAMER102.Click, AddressOf VolcanoCamMenusHandler
             AddHandler WCAMER103.Click, AddressOf VolcanoCamMenusHandler
@@ -526,7 +530,7 @@ Partial Public Class FQDMain
         Dim clickedMnuItem As ToolStripMenuItem = TryCast(sender, ToolStripMenuItem)
         If clickedMnuItem IsNot Nothing Then
             Try
-                Process.Start(clickedMnuItem.Tag.ToString)
+                LaunchUrlOrDocument(clickedMnuItem.Tag.ToString)
             Catch ex As Exception
                 Beep()
             End Try
@@ -607,6 +611,7 @@ Partial Public Class FQDMain
             AddHandler SW204.Click, AddressOf SolarWebMenusHandler
 
             CheckSWebTagsList()
+            LoadUserWebMenu(MGeneral.Config().GetSolarUserMenuTags(), mnuMySolarWebs, sepSUsers, AddressOf SolarWebMenusHandler)
         Catch ex As Exception
             m_startErrors.Add(New ClassErrorData(1149, 112, ex.Message, "AddSolarWebHandlers", ex.Source, ex.StackTrace))
         End Try
@@ -630,7 +635,7 @@ Partial Public Class FQDMain
                     pWebRoot = "http://earth.nullschool.net/#current/wind/surface/level/orthographic="
                 End If
                 ' A sub-item without a Tag throws on ToString and only beeps.
-                Process.Start(pWebRoot & clickedMnuItem.Tag.ToString)
+                LaunchUrlOrDocument(pWebRoot & clickedMnuItem.Tag.ToString)
             Catch ex As Exception
                 Beep()
             End Try
@@ -651,7 +656,7 @@ Partial Public Class FQDMain
         Dim clickedMnuItem As ToolStripMenuItem = TryCast(sender, ToolStripMenuItem)
         If clickedMnuItem IsNot Nothing Then
             Try
-                Process.Start(clickedMnuItem.Tag.ToString)
+                LaunchUrlOrDocument(clickedMnuItem.Tag.ToString)
             Catch ex As Exception
                 Beep()
             End Try

@@ -47,6 +47,7 @@ Partial Public Class FQDMain
             Dim climateMnu, earthMnu As ToolStripMenuItem
             climateMnu = Nothing : earthMnu = Nothing
             climateMnu = CType(MainMenuStrip.Items("mnuClimateWebs"), ToolStripMenuItem)
+            earthMnu = CType(climateMnu.DropDownItems("mnuOtherCWebs"), ToolStripMenuItem)
 
             webs = Config.GetClimateWebMenuTags
 
@@ -59,6 +60,8 @@ Partial Public Class FQDMain
                     mnuitem = TryCast(climateMnu.DropDownItems(web.FirstText), ToolStripMenuItem)
                 Else
                     mnuitem = TryCast(earthMnu.DropDownItems(web.FirstText), ToolStripMenuItem)
+                    ' The Other menu has no designer items: a row gets its own, named by its identifier.
+                    If mnuitem Is Nothing Then mnuitem = CType(earthMnu.DropDownItems.Add(If(web.ThirdText.Trim > "", web.ThirdText, web.SecondText), Nothing, AddressOf ClimateWebMenusHandler), ToolStripMenuItem) : mnuitem.Name = web.FirstText
                 End If
 
                 ' If the webs not hidden
@@ -119,6 +122,7 @@ Partial Public Class FQDMain
             ' Runs after the handlers are attached. It catches its own errors, so a bad tag list
             ' never removes the handlers.
             CheckCWebTagsList()
+            LoadUserWebMenu(Config.GetClimateUserMenuTags(), mnuMyClimateWebs, sepCUsers, AddressOf ClimateWebMenusHandler)
         Catch ex As Exception
             m_startErrors.Add(New ClassErrorData(1269, 112, ex.Message, "AddClimateWebHandlers", ex.Source, ex.StackTrace))
         End Try
@@ -131,7 +135,7 @@ Partial Public Class FQDMain
             ' tell them apart.
             AddHandler mnuAfrica.Click, AddressOf Me.CW101SubMnuItem
             AddHandler mnuAntarctica.Click, AddressOf Me.CW101SubMnuItem
-            AddHandler mnuAfrica.Click, AddressOf Me.CW101SubMnuItem
+            AddHandler mnuArctic.Click, AddressOf Me.CW101SubMnuItem
             AddHandler mnuAustralasia.Click, AddressOf Me.CW101SubMnuItem
             AddHandler mnuEurope.Click, AddressOf Me.CW101SubMnuItem
             AddHandler mnuIndia.Click, AddressOf Me.CW101SubMnuItem
@@ -143,6 +147,40 @@ Partial Public Class FQDMain
             AddHandler mnuSouthernAtlantic.Click, AddressOf Me.CW101SubMnuItem
         Catch ex As Exception
             m_startErrors.Add(New ClassErrorData(1287, 112, ex.Message, "AddEarthHandlers", ex.Source, ex.StackTrace))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Lists the user's own rows (QU, VU, SU, CU; Get*UserMenuTags leaves suspended ones out) under
+    ''' their My ... Webs menu, each opening its address through the handler of the menu's other
+    ''' items. The menu and its separator show only when the menu holds an item.
+    ''' </summary>
+    Private Sub LoadUserWebMenu(ByVal Rows As List(Of CfgLists.T3B2), ByVal UserMenu As ToolStripMenuItem, ByVal UserSep As ToolStripSeparator, ByVal Handler As EventHandler)
+        For Each row As CfgLists.T3B2 In Rows
+            UserMenu.DropDownItems.Add(If(row.ThirdText.Trim > "", row.ThirdText, row.SecondText), Nothing, Handler).Tag = row.SecondText
+        Next
+        UserMenu.Visible = Rows.Count > 0
+        UserSep.Visible = UserMenu.Visible
+    End Sub
+
+    ''' <summary>
+    ''' Tools › Additional Tools (TW rows) and Data › Search Earthquake Archives (DW101) open their
+    ''' WebMenuTags address through the web handler, with the same hide and text rules as the
+    ''' QuakeWeb items.
+    ''' </summary>
+    Private Sub AddToolWebHandlers()
+        Try
+            Dim mnuTags As List(Of CfgLists.T3B2) = Config.GetToolWebMenuTags()
+            mnuTags.AddRange(Config.GetDataWebMenuTags())
+            For Each row As CfgLists.T3B2 In mnuTags
+                Dim mnuItem As ToolStripMenuItem = If(row.FirstText = CStr(mnuSearchArchives.Tag), mnuSearchArchives, CType(mnuAdditionalTools.DropDownItems(row.FirstText), ToolStripMenuItem))
+                mnuItem.Tag = row.SecondText
+                mnuItem.Visible = Not row.SecondFlag
+                If row.FirstFlag Then mnuItem.Text = row.ThirdText
+                AddHandler mnuItem.Click, AddressOf QuakeWebMenusHandler
+            Next
+        Catch ex As Exception
+            m_startErrors.Add(New ClassErrorData(1288, 112, ex.Message, "AddToolWebHandlers", ex.Source, ex.StackTrace))
         End Try
     End Sub
 

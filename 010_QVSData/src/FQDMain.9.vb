@@ -170,9 +170,9 @@ Partial Public Class FQDMain
         sCnPath = "Data Source=" & sDB & ";Encrypt Database=False;Max Database Size=4091;" & _
               "Persist Security Info=False;Max Buffer Size=1024;Password='';"
         Using cnStation As New SqlCeConnection(sCnPath)
-            ' A True return means the fill was cancelled and rolled back. The Using block disposes
-            ' the connection either way.
-            bCancelled = MGeneral.FillRealtimeStations(cnStation, True)
+            ' FillRealtimeStations returns True when the table was filled; False means the fill failed
+            ' and was rolled back. The Using block disposes the connection either way.
+            bCancelled = Not MGeneral.FillRealtimeStations(cnStation, True)
             If bCancelled = True Then
                 '   Screwed up somewhere, inform the user
                 MessageBox.Show("Failed to fill the Stations/Channels Table. The transactions have been rolled back and the data is as it was.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -185,7 +185,7 @@ Partial Public Class FQDMain
 
 #Region " --- REALTIME STATIONS --- "
 
-    Private Sub UpdateRTStations(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateRTStations(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRefreshRTStations.Click
         '---------------------------------------------------------------------------------------
         ' Procedure    : UpdateRTStations
         ' Purpose      : Checks for mis-matches in the list of stations compared to IRIS
@@ -503,10 +503,10 @@ Partial Public Class FQDMain
                                     '   Now put it in the SQL CEv3.5 database...
                                     dbi = New SqlCeConnection(sCnStr)
                                     Using dbi
-                                        ' A True return from FillRealtimeStations is treated as
-                                        ' failure here, the same as in RefillRTStations.
+                                        ' A False return from FillRealtimeStations is a failure,
+                                        ' the same as in RefillRTStations.
                                         bGoForSave = FillRealtimeStations(dbi, True, True)
-                                        If bGoForSave Then
+                                        If Not bGoForSave Then
 
                                             MessageBox.Show(uos("swt as tdetdaka elrne vhsotanr h " & _
                                                             "ebTsenh/niaSetli tdlaa is iaa h n cbdlo ebea nicsateT.la lnaCsott h lfo eiF"), _

@@ -28,8 +28,8 @@ Partial Module MConfigCreate
 
         Try
             ' An existing file is never touched here. The user is told it must be removed by hand.
-            ' Answering Yes only sets DeleteConfig so the rebuild can happen on the next start,
-            ' and either answer ends the method.
+            ' Answering Yes sets DeleteConfig: the next start (FQDMain_Load) removes the file and
+            ' makes a new one as on a first start. Either answer ends the method.
             If My.Computer.FileSystem.FileExists(m_strServer) = True Then
                 MessageBox.Show("The database exists. You cannot delete the config database while it is in use. To rewrite the config database close and then delete it in the program folder." & vbCrLf & vbCrLf & "The file and location are: " & m_strServer, "Existing database found", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 ' The default button is No, so pressing Enter keeps the existing menus.
