@@ -1912,11 +1912,13 @@ Public Class FDynamicMenuMaint
         End While
         objDM = Nothing
         ' The tree and collections are read again from the tables just written, so entries deleted,
-        ' cut or brought back in this commit are not written again by a later one.
+        ' cut or brought back in this commit are not written again by a later one. Selecting the
+        ' first node moves ActiveNode and the toolbar onto the new tree.
         tvwMenus.Nodes.Clear()
         classDM.Clear()
         LoadFixedMenus()
         LoadMenus()
+        tvwMenus.SelectedNode = tvwMenus.Nodes(0)
 
         ' m_bRemovedOrAdded is set by any successful insert, update or delete, so edits alone also
         ' show this notice.
