@@ -83,6 +83,56 @@ Public Class ToolJobsTests
                End Sub
     End Function
 
+    ''' <summary>Runs Sql on ConfigDB.sdf, Values as its parameters @p0, @p1, ...</summary>
+    Private Sub ExecConfig(Sql As String, ParamArray Values() As Object)
+        Using cn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" & Path.Combine(cfg.Folder, "ConfigDB.sdf") & ";Password='';"), cmd As New System.Data.SqlServerCe.SqlCeCommand(Sql, cn)
+            cn.Open()
+            For i As Integer = 0 To Values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, Values(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Commits the menu maintenance's changes, pressing OK on its own reminder box (FDontAsk).</summary>
+    Private Shared Sub CommitMenus(f As FDynamicMenuMaint)
+        Answering("OK", Function()
+                            f.tsbtnSaveChanges.PerformClick()
+                            Return Nothing
+                        End Function,
+                  Sub()
+                      For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.Name = "FDontAsk" AndAlso b.Visible).ToList()
+                          box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                      Next
+                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The targets Act hands to the browser: under Mono MGeneral.LaunchUrlOrDocument starts xdg-open,
+    ''' here a stand-in first on PATH that logs its argument. Waits for Count of them.
+    ''' </summary>
+    Private Shared Function Browsed(Act As Action, Count As Integer) As List(Of String)
+        Dim bin As String = Path.Combine(Path.GetTempPath(), "xdg-stand-in")
+        Dim log As String = Path.Combine(bin, "opened.log")
+        Directory.CreateDirectory(bin)
+        If File.Exists(log) Then File.Delete(log)
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$*"" >> '" & log & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
+        Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+        Try
+            Act()
+            Dim waited As Integer = 0
+            Do Until (File.Exists(log) AndAlso File.ReadAllLines(log).Length >= Count) OrElse waited > 10000
+                Threading.Thread.Sleep(100)
+                waited += 100
+            Loop
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+        End Try
+        Return If(File.Exists(log), File.ReadAllLines(log).ToList(), New List(Of String))
+    End Function
+
     ''' <summary>Job 35: the ticked LISS stations are written to qvswebhelis.html in the data folder.</summary>
     <Fact>
     Public Sub HelicorderPageHoldsTheTickedStations()
@@ -243,21 +293,55 @@ Public Class ToolJobsTests
             f.txtUrlAddress.Text = "file:///tmp/local.html"
             f.cmdSaveChanges.PerformClick()
             ' The reminder to restart is the program's own dialog box.
-            Answering("OK", Function()
-                                f.tsbtnSaveChanges.PerformClick()
-                                Return Nothing
-                            End Function,
-                      Sub()
-                          For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.Name = "FDontAsk" AndAlso b.Visible).ToList()
-                              box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
-                          Next
-                      End Sub)
+            CommitMenus(f)
         End Using
         Using main As New FQDMain
             Run(main, "LoadMenus")
             Dim link As ToolStripItem = main.mnuMyWebUrls.DropDownItems("mnu_LocalPage")
             Assert.Equal("file:///tmp/local.html", link.Tag)
         End Using
+    End Sub
+
+    ''' <summary>Job 54: a link deleted and committed is in UnattachedMenus once, whatever commits follow.</summary>
+    <Fact>
+    Public Sub DeletedMenuLinkIsUnattachedOnce()
+        ExecConfig("INSERT INTO MyCamsItems (MenuLevel,KeyName,MenuText,ToolTipText,HasIcon,IconName,IconSource,Ordinal,InfoField1,InfoField2,Hyperlink) VALUES (1,@p0,@p1,'',0,'','',1,'','',@p2)",
+                   "CamTwo", "Cam Two", "file:///tmp/cam2.html")
+        Using f As New FDynamicMenuMaint
+            f.Show()
+            Application.DoEvents()
+            f.tvwMenus.SelectedNode = AllNodes(f.tvwMenus.Nodes).First(Function(n) n.Text = "Cam Two")
+            Answering("OK", Function()
+                                f.tsbtnDeleteMenu.PerformClick()
+                                Return Nothing
+                            End Function)
+            CommitMenus(f)
+            CommitMenus(f)
+        End Using
+        Assert.Equal(1, MGeneral.Config.ReturnUnattachedItems().Rows.Cast(Of DataRow)().Count(Function(r) CStr(r("KeyName")) = "CamTwo"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 11: the web items joined to their WebMenuTags rows (a Reunion Island cam, Volcano Watch,
+    ''' Arctic, Antipodes Map, Search Earthquake Archives, the user's own My Quake Webs row) open
+    ''' their address.
+    ''' </summary>
+    <Fact>
+    Public Sub WebMenuItemsOpenTheirRows()
+        ExecConfig("UPDATE WebMenuTags SET MenuURL = @p0, MenuDetail = @p1, Suspended = 0 WHERE MenuIdentifier = 'QU01'", "file:///tmp/my-quakes.html", "My Quakes")
+        Dim opened As List(Of String) = Browsed(
+            Sub()
+                Using main As New FQDMain
+                    For Each join As String In {"AddQuakeWebHandlers", "AddVolcanoWebHandlers", "AddVolcanoCamHandlers", "AddClimateWebHandlers", "AddToolWebHandlers"}
+                        Run(main, join)
+                    Next
+                    For Each item As ToolStripItem In {main.WCAFRI101, main.mnuVolcanoWatch, main.mnuArctic, main.TW103, main.mnuSearchArchives, main.mnuMyQuakeWebs.DropDownItems(0)}
+                        item.PerformClick()
+                    Next
+                End Using
+            End Sub, 6)
+        Assert.Equal({"file:///tmp/my-quakes.html", "http://blog.example/", "http://earth.nullschool.net/#current/wind/surface/level/orthographic=-90.00,90.00,764",
+                      "http://earthquake.usgs.gov/earthquakes/search/", "http://www.antipodemap.com/", "https://cam-pages.example/volcano-web-cams/#afriislandscams"}, opened.OrderBy(Function(u) u, StringComparer.Ordinal))
     End Sub
 
     ''' <summary>
@@ -357,6 +441,67 @@ Public Class ToolJobsTests
             f.cmdTestImage.PerformClick()
         End Using
         Assert.Single(Directory.GetFiles(target, "cam_*.png"))
+    End Sub
+
+    ''' <summary>Job 62: the job spec shipped in ImageJobSpecsFile.xml is picked, loaded into the form and saved.</summary>
+    <Fact>
+    Public Sub ImageJobSpecIsLoadedFromTheXmlFileAndSaved()
+        Using f As New FImgJobMaint
+            f.Show()
+            Run(f, "Timer1_Tick", f, EventArgs.Empty)
+            ' The runner shadow-copies the program: the shipped file is put beside the copy it runs.
+            File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(FImgJobMaint).Assembly.CodeBase).LocalPath), "ImageJobSpecsFile.xml"),
+                      Path.Combine(Path.GetDirectoryName(GetType(FImgJobMaint).Assembly.Location), "ImageJobSpecsFile.xml"), True)
+            Answering("OK", Function()
+                                f.tsmnuLoadImgJobSpec.PerformClick()
+                                Return Nothing
+                            End Function,
+                      Sub()
+                          For Each pick As FGenSelectList In Application.OpenForms.OfType(Of FGenSelectList)().Where(Function(p) p.Visible).ToList()
+                              pick.Controls.OfType(Of ListBox)().Single().SelectedIndex = 0
+                              Run(pick, "tsbtnOK_Click", pick, EventArgs.Empty)
+                          Next
+                      End Sub)
+            Assert.Equal("http://images.example/webcam/latest.jpg", f.txtBaseURL.Text)
+            Answering("OK", Function()
+                                f.tsbtnSaveChanges.PerformClick()
+                                Return Nothing
+                            End Function)
+        End Using
+        Assert.Contains("ExampleCam", MGeneral.Config.GetImageJobsList(True, True))
+    End Sub
+
+    ''' <summary>Job 58: Refill The Stations Data reports a fill that failed (here its download).</summary>
+    <Fact>
+    Public Sub RefillReportsAFailedFill()
+        Dim reported As Boolean = False
+        Using main As New FQDMain
+            Answering("OK", Function() Run(main, "RefillRTStations", main.mnuRefillRTStations, EventArgs.Empty),
+                      Sub() reported = reported OrElse Application.OpenForms.Cast(Of Form)().Any(Function(b) b.GetType().Name = "MessageBoxForm"))
+        End Using
+        Assert.True(reported)
+    End Sub
+
+    ''' <summary>
+    ''' Job 57: Create / Recreate Config DB answered Yes; the next start removes the old ConfigDB.sdf
+    ''' and makes a new one as a first start does.
+    ''' </summary>
+    <Fact>
+    Public Sub RecreatedConfigIsMadeAtTheNextStart()
+        Assert.True(MGeneral.Config.ExecuteTextQuery("DELETE FROM WebMenuTags"))
+        Answering("Yes", Function()
+                             MConfigCreate.CreateConfigDatabase()
+                             Return Nothing
+                         End Function)
+        Using main As New FQDMain
+            Answering("Yes", Function()
+                                 Run(main, "FQDMain_Load", main, EventArgs.Empty)
+                                 Return Run(main, "tmrLoad_Tick", main, EventArgs.Empty)
+                             End Function)
+        End Using
+        ListTests.DataDatabases.NewConfig()
+        Assert.False(Global.QVSData.My.MySettings.Default.DeleteConfig)
+        Assert.NotEmpty(MGeneral.Config.GetQuakeWebMenuTags())
     End Sub
 
     ''' <summary>Job 53: a parameter picked in the settings tree is changed and saved.</summary>
