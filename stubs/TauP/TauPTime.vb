@@ -5,9 +5,6 @@
 ' It takes taup_time's arguments: -evt lat lon, -h depth (km), -sta lat lon, -o file (other
 ' options and their values are ignored), and writes taup_time's table, one row per phase under a
 ' dashed line, with the phase name in columns 19-23 and the travel time in 24-33.
-Imports System.Globalization
-Imports System.IO
-Imports System.Text
 
 Module TauPTime
 
