@@ -319,7 +319,7 @@ Public Class CFlyTo
         Else
             strFileName = strImagesDirectory & "\" & strFinalFilename & ".kml"
         End If
-        sbKmlCode.Append("<?xml version=""" & 1.0 & """ encoding=""UTF-8""?>")
+        sbKmlCode.Append("<?xml version=""1.0"" encoding=""UTF-8""?>")
         sbKmlCode.Append("<kml xmlns=""http://www.opengis.net/kml/2.2"" xmlns:gx=""http://www.google.com/kml/ext/2.2""  xmlns:atom=""http://www.w3.org/2005/Atom"">")
         ' The folder name shows in the viewer's places list as "QVS_" followed by the output file
         ' name.
@@ -484,10 +484,8 @@ Public Class CFlyTo
             End Try
             If NoLaunch = False Then
                 If bAllOK = True Then
-                    ' The path is quoted so that Process.Start opens it as one path even when it
-                    ' contains spaces. The associated viewer then opens it.
-                    strFileName = """" & strFileName & """"
-                    Process.Start(strFileName)
+                    ' The associated viewer opens it.
+                    LaunchUrlOrDocument(strFileName)
                 End If
             End If
 
@@ -799,7 +797,7 @@ Public Class CFlyTo
     End Function
     Private Sub CreateLaunchKML(ByVal ViewLatitude As String, ByVal ViewLongitude As String, ByVal TargetHeight As String)
         Dim strFileName As String = ""
-        Dim xmlDoc As String = "<?xml version=""" & 1.0 & """ encoding=""UTF-8""?>"
+        Dim xmlDoc As String = "<?xml version=""1.0"" encoding=""UTF-8""?>"
 
         xmlDoc += "<kml xmlns=""http://www.opengis.net/kml/2.2"">"
         xmlDoc += "<Document><open>1</open><Folder><open>1</open>"
@@ -845,9 +843,8 @@ Public Class CFlyTo
         swframe.WriteLine(xmlDoc)
         swframe.Close()
 
-        strFileName = """" & strFileName & """"
         'run the kml
-        Process.Start(strFileName)
+        LaunchUrlOrDocument(strFileName)
     End Sub
 #End Region
 

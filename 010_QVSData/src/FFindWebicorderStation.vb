@@ -51,9 +51,9 @@ Public Class FFindWebicorderStation
 
         End If
 
-        ' Hides rather than closes, so the form and its selection properties stay available to the
-        ' caller afterwards.
-        Me.Hide()
+        ' The dialog result ends the dialog without disposing it, so the form and its selection
+        ' properties stay available to the caller afterwards.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
 

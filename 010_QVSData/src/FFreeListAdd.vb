@@ -19,10 +19,9 @@ Public Class FFreeListAdd
                 If bVal Then
                     EntryDescription = txtDesc.Text.Trim
                     WebAddress = txtWeb.Text.Trim
+                    ' The dialog result ends the dialog without disposing it, so the caller can still
+                    ' read EntryDescription and WebAddress.
                     Me.DialogResult = Windows.Forms.DialogResult.OK
-                    ' Hidden rather than closed, so the caller can still read EntryDescription and
-                    ' WebAddress.
-                    Me.Hide()
                 End If
             End If
         End If
@@ -30,6 +29,5 @@ Public Class FFreeListAdd
 
     Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
-        Me.Hide()
     End Sub
 End Class

@@ -3,14 +3,14 @@ Public Class FSlideOptions
     Public TimerValue As Int32 = 0
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         UserCancelled = True
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         UserCancelled = False
         ' Stored in milliseconds: 2.5 secs becomes 2500.
         TimerValue = Me.NumericUpDown1.Value * 1000
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub FOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -208,10 +208,8 @@ Public Class FSlideViewer
                 End If
             End If
             m_bShowRunning = True
-            ' A Bitmap built from a path keeps its file open until disposed, so the previous image
-            ' is released before the next one is set.
             Me.picSlides.BackgroundImage.Dispose()
-            Me.picSlides.BackgroundImage = New Bitmap(listImages(m_intCurrentImage))
+            Me.picSlides.BackgroundImage = MGeneral.GetPlotPic(listImages(m_intCurrentImage))
             Me.sslblStatus.Text = "Displaying Image " & m_intCurrentImage + 1 & " of " & listImages.Count
             sslblImage.Text = MGeneral.NameFromPathAndFilename(listImages(m_intCurrentImage), False)
             ' Lets the picture and status repaint before the first tick, which comes one interval

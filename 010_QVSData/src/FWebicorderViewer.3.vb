@@ -137,6 +137,8 @@ Partial Public Class FWebicorderViewer
         cmdProcessSelections.Tag = "EISTUDLILM" ' used to store id for processing
         m_bFavsListInSelectionMode = True
         lstFavs01.SelectionMode = SelectionMode.MultiExtended
+        cmdProcessSelections.Visible = True
+        cmdProcessSelections.Enabled = True
         MessageBox.Show(uos(".sleteoatu niclSseoP cl etdawi tta o eiuvfetteeti h vb sj'otee scr'kicnh n evo nwuystroa h clS"), _
                         AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -156,6 +158,8 @@ Partial Public Class FWebicorderViewer
         cmdProcessSelections.Tag = uos("SSTUBILM") 'SBS program uses this tag value
         m_bFavsListInSelectionMode = True
         lstFavs01.SelectionMode = SelectionMode.MultiExtended
+        cmdProcessSelections.Visible = True
+        cmdProcessSelections.Enabled = True
         MessageBox.Show(uos(".sleteoatu niclSseoP cl etdawi tta o eiuvfetteeti h vb sj'otee scr'kicnh n evo nwuystroa h clS"), _
                         AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -177,7 +181,7 @@ Partial Public Class FWebicorderViewer
             strComponent = CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISMdaBase, _
                                                          uos("/d/d.iis/:thamuesr.d/pt")))
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                Process.Start(strComponent)
+                LaunchUrlOrDocument(strComponent)
             Else
                 Dim prjWebBrowser As New FWeb01
                 prjWebBrowser.SiteName = uos("aaae M IItdtMCDSR")
@@ -230,7 +234,7 @@ Partial Public Class FWebicorderViewer
     Private Sub tsbtnITTO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnITTO.Click
 
         Try
-            Process.Start("http://www.isthisthingon.org/Yellowstone/daythumbs.php")
+            LaunchUrlOrDocument("http://www.isthisthingon.org/Yellowstone/daythumbs.php")
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show("Oops, sorry something went wrong. Try again later.", AppTitle, _
                                            MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -254,14 +258,14 @@ Partial Public Class FWebicorderViewer
                                                         MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 Else
-                    strAddress = strComponent & "/" & txtNetwork.Text.Trim.ToUpper & "/" & txtStation.Text.Trim.ToUpper
+                    strAddress = strComponent
                 End If
             Else
-                strAddress = strComponent
+                strAddress = strComponent & "/" & txtNetwork.Text.Trim.ToUpper & "/" & txtStation.Text.Trim.ToUpper
             End If
 
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                Process.Start(strAddress)
+                LaunchUrlOrDocument(strAddress)
             Else
                 Dim prjWebBrowser As New FWeb01
                 prjWebBrowser.SiteName = uos("rtnMniaSSRoio ott II")
@@ -293,6 +297,14 @@ Partial Public Class FWebicorderViewer
     End Sub
 
     Private Sub cmsPmnuPutPlotInfoInBoxes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsPmnuPutPlotInfoInBoxes.Click
+        ' A webicorder plot's name starts with its station, network, location and channel.
+        Dim strParts() As String = m_strCurrentPlot.Split("."c)
+        If strParts.Length > 3 Then
+            txtStation.Text = strParts(0)
+            txtNetwork.Text = strParts(1)
+            txtLocation.Text = strParts(2)
+            txtChannel.Text = strParts(3)
+        End If
     End Sub
 
     Private Sub cmsPmnuSavePlot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsPmnuSavePlot.Click
@@ -507,6 +519,34 @@ Partial Public Class FWebicorderViewer
         Dim lstSeismographFilenames As New List(Of String)
         Dim strInstruction As String = ""
         Dim strSBSProcessing As String = ""
+
+        ' The menu that put the list into selection mode left its instruction in the Tag. Each
+        ' selected favourite's plot is downloaded as a double click shows it, and its file kept.
+        strInstruction = cmdProcessSelections.Tag.ToString
+        strSBSProcessing = uos("SSTUBILM")
+        For Each objFav As Object In lstFavs01.SelectedItems
+            DisplayWebicorderPlot(objFav.ToString.Split("{"c)(0).Trim, "IRIS")
+            If Not MGeneral.CurrentImage Is Nothing Then lstSeismographFilenames.Add(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, m_strCurrentPlot & ".png"))
+        Next
+
+        m_bFavsListInSelectionMode = False
+        lstFavs01.SelectionMode = SelectionMode.One
+        cmdProcessSelections.Visible = False
+
+        If lstSeismographFilenames.Count > 0 Then
+            If strInstruction = strSBSProcessing Then
+                Dim objSBSv As New FSBSViewer
+                objSBSv.SetImages = lstSeismographFilenames
+                objSBSv.MdiParent = FQDMain
+                objSBSv.Show()
+            Else
+                Dim objSlideV As New FSlideViewer
+                objSlideV.SetImages = lstSeismographFilenames
+                objSlideV.MdiParent = FQDMain
+                objSlideV.WebPlotMode = True
+                objSlideV.Show()
+            End If
+        End If
 
     End Sub
 

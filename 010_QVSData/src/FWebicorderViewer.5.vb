@@ -169,7 +169,7 @@ Partial Public Class FWebicorderViewer
         ' Only targets containing "www" are opened. Anything else, including an empty link, shows
         ' a message instead.
         If target <> Nothing AndAlso target.Contains("www") Then
-            Process.Start(target)
+            LaunchUrlOrDocument(target)
         Else
             MessageBox.Show("Unable to determine the target.", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

@@ -293,7 +293,8 @@ Partial Public Class FWebicorderViewer
                 g.DrawImage(Picture, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, Picture.Width, Picture.Height, GraphicsUnit.Pixel, attr)
             End Using
             Directory.CreateDirectory(Folder)
-            bmp.Save(Path.Combine(Folder, PlotName & extns(intType)), fmts(intType))
+            ' GDI+ opens the path itself, so it gets the platform's separators.
+            bmp.Save(Path.Combine(Folder, PlotName & extns(intType)).Replace("\"c, Path.DirectorySeparatorChar), fmts(intType))
         End Using
     End Sub
 
@@ -330,6 +331,25 @@ Partial Public Class FWebicorderViewer
         CopyPlotLink("<a href=""" & m_strCurrentWebFile & """>" & m_strCurrentPlot & "</a>")
     End Sub
 
+    Private Sub CopyBBImgStyle(ByVal sender As Object, ByVal e As EventArgs) Handles tsmnuBBImgStyle.Click
+        CopyPlotLink("[img]" & m_strCurrentWebFile & "[/img]")
+    End Sub
+
+    Private Sub CopyHTMLImgStyle(ByVal sender As Object, ByVal e As EventArgs) Handles tsmnuHTMLImgStyle.Click
+        CopyPlotLink("<img src=""" & m_strCurrentWebFile & """ alt=""" & m_strCurrentPlot & """>")
+    End Sub
+
+    ''' <summary>
+    ''' Puts the plot on show on the clipboard as a picture.
+    ''' </summary>
+    Private Sub ImageToClipboard(ByVal sender As Object, ByVal e As EventArgs) Handles tsbtnImageToClipboard.Click
+        If MGeneral.CurrentImage Is Nothing Then
+            MessageBox.Show("There is no plot to copy.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            Clipboard.SetImage(MGeneral.CurrentImage)
+        End If
+    End Sub
+
     Private Sub CopyPlotLink(ByVal LinkText As String)
         If m_strCurrentWebFile = "" Then
             MessageBox.Show("No plot has been downloaded yet.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -345,7 +365,7 @@ Partial Public Class FWebicorderViewer
         If m_strCurrentWebFile = "" Then
             MessageBox.Show("No plot has been downloaded yet.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            Process.Start(m_strCurrentWebFile)
+            LaunchUrlOrDocument(m_strCurrentWebFile)
         End If
     End Sub
 

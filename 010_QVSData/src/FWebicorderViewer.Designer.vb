@@ -470,7 +470,7 @@ Partial Class FWebicorderViewer
         '
         'cmsPmnuPutPlotInfoInBoxes
         '
-        Me.cmsPmnuPutPlotInfoInBoxes.Enabled = False
+        Me.cmsPmnuPutPlotInfoInBoxes.Enabled = True
         Me.cmsPmnuPutPlotInfoInBoxes.Image = My.Resources.Resources.txt
         Me.cmsPmnuPutPlotInfoInBoxes.Name = "cmsPmnuPutPlotInfoInBoxes"
         Me.cmsPmnuPutPlotInfoInBoxes.Size = New System.Drawing.Size(247, 22)
@@ -612,7 +612,7 @@ Partial Class FWebicorderViewer
         Me.tsmnuBBImgStyle.Name = "tsmnuBBImgStyle"
         Me.tsmnuBBImgStyle.Size = New System.Drawing.Size(213, 22)
         Me.tsmnuBBImgStyle.Text = "Bulletin Board &Img Style"
-        Me.tsmnuBBImgStyle.Visible = False
+        Me.tsmnuBBImgStyle.Visible = True
         '
         'tsmnuHTMLImgStyle
         '
@@ -620,7 +620,7 @@ Partial Class FWebicorderViewer
         Me.tsmnuHTMLImgStyle.Name = "tsmnuHTMLImgStyle"
         Me.tsmnuHTMLImgStyle.Size = New System.Drawing.Size(213, 22)
         Me.tsmnuHTMLImgStyle.Text = "HTML &Web Img Style"
-        Me.tsmnuHTMLImgStyle.Visible = False
+        Me.tsmnuHTMLImgStyle.Visible = True
         '
         'ToolStripSeparator9
         '
