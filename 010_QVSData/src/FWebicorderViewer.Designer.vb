@@ -434,14 +434,14 @@ Partial Class FWebicorderViewer
         '
         'cmsPic
         '
-        Me.cmsPic.Enabled = False
+        Me.cmsPic.Enabled = True
         Me.cmsPic.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmsPmnuSavePlot, Me.ToolStripSeparator7, Me.cmsPmnuGetLatestPic, Me.cmsPmnuGetStationInfo, Me.cmsPmnuPutPlotInfoInBoxes})
         Me.cmsPic.Name = "cmsPic"
         Me.cmsPic.Size = New System.Drawing.Size(248, 98)
         '
         'cmsPmnuSavePlot
         '
-        Me.cmsPmnuSavePlot.Enabled = False
+        Me.cmsPmnuSavePlot.Enabled = True
         Me.cmsPmnuSavePlot.Image = My.Resources.Resources.save_16
         Me.cmsPmnuSavePlot.Name = "cmsPmnuSavePlot"
         Me.cmsPmnuSavePlot.Size = New System.Drawing.Size(247, 22)
@@ -454,7 +454,7 @@ Partial Class FWebicorderViewer
         '
         'cmsPmnuGetLatestPic
         '
-        Me.cmsPmnuGetLatestPic.Enabled = False
+        Me.cmsPmnuGetLatestPic.Enabled = True
         Me.cmsPmnuGetLatestPic.Image = My.Resources.Resources.Plot48
         Me.cmsPmnuGetLatestPic.Name = "cmsPmnuGetLatestPic"
         Me.cmsPmnuGetLatestPic.Size = New System.Drawing.Size(247, 22)
@@ -462,7 +462,7 @@ Partial Class FWebicorderViewer
         '
         'cmsPmnuGetStationInfo
         '
-        Me.cmsPmnuGetStationInfo.Enabled = False
+        Me.cmsPmnuGetStationInfo.Enabled = True
         Me.cmsPmnuGetStationInfo.Image = My.Resources.Resources.info_16
         Me.cmsPmnuGetStationInfo.Name = "cmsPmnuGetStationInfo"
         Me.cmsPmnuGetStationInfo.Size = New System.Drawing.Size(247, 22)
