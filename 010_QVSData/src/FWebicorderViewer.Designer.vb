@@ -434,14 +434,14 @@ Partial Class FWebicorderViewer
         '
         'cmsPic
         '
-        Me.cmsPic.Enabled = False
+        Me.cmsPic.Enabled = True
         Me.cmsPic.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmsPmnuSavePlot, Me.ToolStripSeparator7, Me.cmsPmnuGetLatestPic, Me.cmsPmnuGetStationInfo, Me.cmsPmnuPutPlotInfoInBoxes})
         Me.cmsPic.Name = "cmsPic"
         Me.cmsPic.Size = New System.Drawing.Size(248, 98)
         '
         'cmsPmnuSavePlot
         '
-        Me.cmsPmnuSavePlot.Enabled = False
+        Me.cmsPmnuSavePlot.Enabled = True
         Me.cmsPmnuSavePlot.Image = My.Resources.Resources.save_16
         Me.cmsPmnuSavePlot.Name = "cmsPmnuSavePlot"
         Me.cmsPmnuSavePlot.Size = New System.Drawing.Size(247, 22)
@@ -454,7 +454,7 @@ Partial Class FWebicorderViewer
         '
         'cmsPmnuGetLatestPic
         '
-        Me.cmsPmnuGetLatestPic.Enabled = False
+        Me.cmsPmnuGetLatestPic.Enabled = True
         Me.cmsPmnuGetLatestPic.Image = My.Resources.Resources.Plot48
         Me.cmsPmnuGetLatestPic.Name = "cmsPmnuGetLatestPic"
         Me.cmsPmnuGetLatestPic.Size = New System.Drawing.Size(247, 22)
@@ -462,7 +462,7 @@ Partial Class FWebicorderViewer
         '
         'cmsPmnuGetStationInfo
         '
-        Me.cmsPmnuGetStationInfo.Enabled = False
+        Me.cmsPmnuGetStationInfo.Enabled = True
         Me.cmsPmnuGetStationInfo.Image = My.Resources.Resources.info_16
         Me.cmsPmnuGetStationInfo.Name = "cmsPmnuGetStationInfo"
         Me.cmsPmnuGetStationInfo.Size = New System.Drawing.Size(247, 22)
@@ -470,7 +470,7 @@ Partial Class FWebicorderViewer
         '
         'cmsPmnuPutPlotInfoInBoxes
         '
-        Me.cmsPmnuPutPlotInfoInBoxes.Enabled = False
+        Me.cmsPmnuPutPlotInfoInBoxes.Enabled = True
         Me.cmsPmnuPutPlotInfoInBoxes.Image = My.Resources.Resources.txt
         Me.cmsPmnuPutPlotInfoInBoxes.Name = "cmsPmnuPutPlotInfoInBoxes"
         Me.cmsPmnuPutPlotInfoInBoxes.Size = New System.Drawing.Size(247, 22)
@@ -612,7 +612,7 @@ Partial Class FWebicorderViewer
         Me.tsmnuBBImgStyle.Name = "tsmnuBBImgStyle"
         Me.tsmnuBBImgStyle.Size = New System.Drawing.Size(213, 22)
         Me.tsmnuBBImgStyle.Text = "Bulletin Board &Img Style"
-        Me.tsmnuBBImgStyle.Visible = False
+        Me.tsmnuBBImgStyle.Visible = True
         '
         'tsmnuHTMLImgStyle
         '
@@ -620,7 +620,7 @@ Partial Class FWebicorderViewer
         Me.tsmnuHTMLImgStyle.Name = "tsmnuHTMLImgStyle"
         Me.tsmnuHTMLImgStyle.Size = New System.Drawing.Size(213, 22)
         Me.tsmnuHTMLImgStyle.Text = "HTML &Web Img Style"
-        Me.tsmnuHTMLImgStyle.Visible = False
+        Me.tsmnuHTMLImgStyle.Visible = True
         '
         'ToolStripSeparator9
         '
