@@ -65,7 +65,12 @@ Public Class ConfigTests
 
         ''' <summary>Runs Sql on the database FileName of the folder, Values as its parameters @p0, @p1, ...</summary>
         Public Sub ExecWith(FileName As String, Sql As String, ParamArray Values() As Object)
-            Using cn As New SqlCeConnection("Data Source=" & Path.Combine(Folder, FileName) & ";Password='';"), cmd As New SqlCeCommand(Sql, cn)
+            RunWith(Path.Combine(Folder, FileName), Sql, Values)
+        End Sub
+
+        ''' <summary>Runs Sql on the database File, Values as its parameters @p0, @p1, ...</summary>
+        Public Shared Sub RunWith(File As String, Sql As String, ParamArray Values() As Object)
+            Using cn As New SqlCeConnection("Data Source=" & File & ";Password='';"), cmd As New SqlCeCommand(Sql, cn)
                 cn.Open()
                 For i As Integer = 0 To Values.Length - 1
                     cmd.Parameters.AddWithValue("@p" & i, Values(i))

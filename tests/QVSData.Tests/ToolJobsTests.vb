@@ -85,13 +85,7 @@ Public Class ToolJobsTests
 
     ''' <summary>Runs Sql on ConfigDB.sdf, Values as its parameters @p0, @p1, ...</summary>
     Private Sub ExecConfig(Sql As String, ParamArray Values() As Object)
-        Using cn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" & Path.Combine(cfg.Folder, "ConfigDB.sdf") & ";Password='';"), cmd As New System.Data.SqlServerCe.SqlCeCommand(Sql, cn)
-            cn.Open()
-            For i As Integer = 0 To Values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, Values(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
+        ConfigTests.Databases.RunWith(Path.Combine(cfg.Folder, "ConfigDB.sdf"), Sql, Values)
     End Sub
 
     ''' <summary>Commits the menu maintenance's changes, pressing OK on its own reminder box (FDontAsk).</summary>
