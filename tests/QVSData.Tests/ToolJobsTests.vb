@@ -74,7 +74,7 @@ Public Class ToolJobsTests
     End Function
 
     ''' <summary>Answers the open InputBox (a plain Form with a text box under Mono) with Text.</summary>
-    Private Shared Function InputBoxAnswer(Text As String) As Action
+    Friend Shared Function InputBoxAnswer(Text As String) As Action
         Return Sub()
                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.GetType() Is GetType(Form) AndAlso b.Controls.OfType(Of TextBox)().Any()).ToList()
                        box.Controls.OfType(Of TextBox)().Single().Text = Text

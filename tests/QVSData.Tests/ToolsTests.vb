@@ -103,7 +103,7 @@ Public Class ToolsTests
     ''' <summary>Its Save to list stores a new shape under the name given and lists it once.</summary>
     <Fact>
     Public Sub ANewShapeIsSavedAndListedOnce()
-        Dim answer As Action = CType(GetType(ToolJobsTests).GetMethod("InputBoxAnswer", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {"Test area"}), Action)
+        Dim answer As Action = ToolJobsTests.InputBoxAnswer("Test area")
         Using f As New IEBUrlBuilder
             f.Show()
             f.txtLatMin.Text = "10" : f.txtLatMax.Text = "20" : f.txtLonMin.Text = "30" : f.txtLonMax.Text = "40"
