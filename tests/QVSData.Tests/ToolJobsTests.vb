@@ -469,10 +469,17 @@ Public Class ToolJobsTests
     <Fact>
     Public Sub RefillReportsAFailedFill()
         Dim reported As Boolean = False
-        Using main As New FQDMain
-            Answering("OK", Function() Run(main, "RefillRTStations", main.mnuRefillRTStations, EventArgs.Empty),
-                      Sub() reported = reported OrElse Application.OpenForms.Cast(Of Form)().Any(Function(b) b.GetType().Name = "MessageBoxForm"))
-        End Using
+        ' The download of the station list goes to a proxy on this machine where nothing listens, so it fails at once.
+        Dim oldProxy As System.Net.IWebProxy = System.Net.WebRequest.DefaultWebProxy
+        System.Net.WebRequest.DefaultWebProxy = New System.Net.WebProxy("http://127.0.0.1:9")
+        Try
+            Using main As New FQDMain
+                Answering("OK", Function() Run(main, "RefillRTStations", main.mnuRefillRTStations, EventArgs.Empty),
+                          Sub() reported = reported OrElse Application.OpenForms.Cast(Of Form)().Any(Function(b) b.GetType().Name = "MessageBoxForm"))
+            End Using
+        Finally
+            System.Net.WebRequest.DefaultWebProxy = oldProxy
+        End Try
         Assert.True(reported)
     End Sub
 
