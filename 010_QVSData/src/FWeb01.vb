@@ -32,10 +32,9 @@ Public Class FWeb01
         ' A local file is opened as that file.
         If Not address.StartsWith("http://") And Not address.StartsWith("https://") AndAlso Not address.StartsWith("file://") AndAlso Not IO.File.Exists(address) Then address = "http://" + address
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
-            ' The WebBrowser control has no engine under Mono: the system browser shows the page (a
-            ' file:// address with the platform's separators).
+            ' The WebBrowser control has no engine under Mono: the system browser shows the page.
             Try
-                LaunchUrlOrDocument(If(address.StartsWith("file://"), address.Replace("\", "/"), address))
+                LaunchUrlOrDocument(address)
             Catch ex As Exception
                 MessageBox.Show("Unable to navigate to the web page. [" + ex.Message + "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

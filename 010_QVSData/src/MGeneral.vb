@@ -615,13 +615,14 @@ Module MGeneral
     ''' <summary>
     ''' Opens a web address or a document with the program the system gives it. Process.Start of
     ''' a URL or a document throws under Mono, so there xdg-open is started with the target (a
-    ''' file path with the platform's separators). Callers keep their own Try/Catch.
+    ''' file path or file:// address with the platform's separators). Callers keep their own
+    ''' Try/Catch.
     ''' </summary>
     Friend Sub LaunchUrlOrDocument(ByVal target As String)
         If Type.GetType("Mono.Runtime") Is Nothing Then
             System.Diagnostics.Process.Start(target)
         Else
-            If Not target.Contains("://") Then target = target.Replace("\", "/")
+            If Not target.Contains("://") OrElse target.StartsWith("file://") Then target = target.Replace("\", "/")
             System.Diagnostics.Process.Start("xdg-open", Chr(34) & target & Chr(34))
         End If
     End Sub
