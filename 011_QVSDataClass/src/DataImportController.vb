@@ -2821,6 +2821,7 @@ Public Class DataImportController
                     ' CreateAReviewRecord splits PossibleMatches on "@", one candidate key per
                     ' part.
                     For Each foundQuake In duplicateCandidates
+                        EQuakes.Quakes.Item(foundQuake).WasProcessed = True
                         NewQuake.IsNew = False
                         NewQuake.PossibleMatches = foundQuake
                         NewQuake.RequiresReview = True
@@ -2848,6 +2849,7 @@ Public Class DataImportController
 
                 If duplicateCandidates.Count > 0 Then
                     For Each foundQuake In duplicateCandidates
+                        EQuakes.Quakes.Item(foundQuake).WasProcessed = True
                         NewQuake.IsNew = False
                         NewQuake.PossibleMatches = foundQuake
                         NewQuake.RequiresReview = True

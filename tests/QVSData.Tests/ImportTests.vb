@@ -167,10 +167,35 @@ Partial Public Class ImportTests
         Dim page As String = db.Feed("allicelandquakes.htm", "<html><script>" & vbLf &
             "VI.quakeInfo = [{'t':new Date(2024,0,5,4,10,0),'a':64.657,'lo':-17.448,'dep':7.1,'s':0.8,'q':54.2,'dD':'5.3 km','dR':'ENE','dL':'of Bardarbunga'}," & vbLf &
             "{'t':new Date(2024,0,5,3,34,0),'a':63.936,'lo':-21.156,'dep':5.4,'s':3.6,'q':90.0,'dD':'3.5 km','dR':'SSW','dL':'of Hveragerdi'}];" & vbLf & "</script></html>")
-        db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET BaseURL = '" & page & "', Suspended = 0 WHERE DataClass = 'ICE'", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'US07M1'")
+        ' A second run of the same page finds the revised event again and keeps it.
+        RunIcelandPage(page, 2)
+
+        Dim rows As DataTable = db.Rows("SELECT Latitude, Revised FROM tbl_ICEDataQVS ORDER BY DateTimeAsString")
+        Assert.Equal({63.936D, 64.657D}, rows.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Latitude"))))
+        Assert.True(CBool(rows.Rows(0)("Revised")))
+        Assert.Equal(63.926D, CDec(db.Rows("SELECT Latitude FROM tbl_QDFormerValues").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub AnIcelandicNearMatchWaitsForReviewAndTheStoredEventStays()
+        ' The stored event of 03:35 comes in at 03:34 and 0.06 further north: outside the close
+        ' window, inside the wide one, so the pair waits for review, and the stored event, within
+        ' the page's span (up to 04:10), is not taken for deleted.
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_ICEDataQVS", "DELETE FROM tbl_WaitReview",
+                String.Format(StoredRow, "tbl_ICEDataQVS", "IC20240105T033500N01", "vedur", "vedur", "2024-01-05T03:35:00.000Z", "63.876", "-21.156", 3.3, 5.4))
+        RunIcelandPage(db.Feed("allicelandquakes.htm", "<html><script>" & vbLf &
+            "VI.quakeInfo = [{'t':new Date(2024,0,5,4,10,0),'a':64.657,'lo':-17.448,'dep':7.1,'s':0.8,'q':54.2,'dD':'5.3 km','dR':'ENE','dL':'of Bardarbunga'}," & vbLf &
+            "{'t':new Date(2024,0,5,3,34,0),'a':63.936,'lo':-21.156,'dep':5.4,'s':3.3,'q':90.0,'dD':'3.5 km','dR':'SSW','dL':'of Hveragerdi'}];" & vbLf & "</script></html>"), 1)
+
+        Assert.Equal("Within the parameters range but not a close match", db.Rows("SELECT FailureReason FROM tbl_WaitReview").Rows.Cast(Of DataRow).Single()(0).ToString())
+        Assert.Equal({"IC20240105T033500N01", "IC20240105T041000N01"}, db.Rows("SELECT QuakeID FROM tbl_ICEDataQVS ORDER BY DateTimeAsString").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+    End Sub
+
+    ''' <summary>Runs the data jobs Runs times with only the ICE job, on the Icelandic page at the URL Page.</summary>
+    Private Sub RunIcelandPage(Page As String, Runs As Integer)
+        db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET BaseURL = '" & Page & "', Suspended = 0 WHERE DataClass = 'ICE'", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'US07M1'")
         Try
-            ' A second run of the same page finds the revised event again and keeps it.
-            For run As Integer = 1 To 2
+            For run As Integer = 1 To Runs
                 Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
                 controller.InitialiseComponent()
                 controller.StartDownloads(0)
@@ -178,11 +203,6 @@ Partial Public Class ImportTests
         Finally
             db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'ICE'", "UPDATE DataJobs SET Suspended = 0 WHERE DataClass = 'US07M1'")
         End Try
-
-        Dim rows As DataTable = db.Rows("SELECT Latitude, Revised FROM tbl_ICEDataQVS ORDER BY DateTimeAsString")
-        Assert.Equal({63.936D, 64.657D}, rows.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Latitude"))))
-        Assert.True(CBool(rows.Rows(0)("Revised")))
-        Assert.Equal(63.926D, CDec(db.Rows("SELECT Latitude FROM tbl_QDFormerValues").Rows(0)(0)))
     End Sub
 
     ''' <summary>A job holding a feed file made here, as the download leaves it for the parser.</summary>
