@@ -87,7 +87,7 @@ Public Class FGreeceUpdate
 
         'This uses the HTMLTableReader class to load the tables of NOA events for the
         'chosen month and year, works out the date limits of the events to look at, and
-        'hands the month to the NOA archive import, listing its events within those limits.
+        'hands the month to the NOA archive import, storing and listing its events within those limits.
         Dim Report As New HTMLTableReader
 
         Dim strTargetFile As String
@@ -156,17 +156,25 @@ Public Class FGreeceUpdate
 
         End If
 
-        ' The downloaded month goes to the NOA archive import, and its events between the limits
-        ' are listed.
+        ' The downloaded month goes to the NOA archive import. Its events between the limits are
+        ' written to the GRNOA table, matched by time and position against the stored events of
+        ' those days (the dates as DateTimeAsString prefixes, so the end day stays exclusive), and
+        ' listed.
         If Report.Tables.Count > 0 Then
             Dim job As New EQJob With {.StoreFileName = strTargetFile}
-            Call New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg).GreekArchiveImport(False).ImportArchiveData(job)
+            Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
+            controller.GreekArchiveImport(False).ImportArchiveData(job)
             Me.lstEvents.Items.Clear()
-            For Each quake As EQEvent In job.Quakes
+            For Each quake As EQEvent In job.Quakes.Cast(Of EQEvent).ToList()
                 If quake.Original.EventDate >= datStart AndAlso quake.Original.EventDate < datEnd Then
                     Me.lstEvents.Items.Add(quake.Original.EventDateAsString & "  M" & quake.Original.Magnitude.ToString & "  " & quake.Original.Location)
+                Else
+                    job.Quakes.Delete(quake.ID)
                 End If
             Next
+            job.EarliestFileDate = datStart.ToString("yyyy-MM-dd")
+            job.LatestFileDate = datEnd.ToString("yyyy-MM-dd")
+            controller.WriteNonIDEvents("GRNOA", "noa", job)
         End If
 
     End Sub

@@ -803,6 +803,25 @@ Public Class DataImportController
     End Property
 
     ''' <summary>
+    ''' Writes events already parsed into Events (the NOA Updater's month) as the job ClassCode,
+    ''' file source JobFileSource, through the write pass of the sources without IDs, after the
+    ''' per-job reset StartJobFileProcessing does. Stored events are matched between Events'
+    ''' EarliestFileDate and LatestFileDate.
+    ''' </summary>
+    Public Sub WriteNonIDEvents(ByVal ClassCode As String, ByVal JobFileSource As String, ByVal Events As EQJob)
+        MDIGeneral.ZeroWECounts()
+        m_listEQID.Clear()
+        MDIGeneral.DiagsMessages.Clear()
+        EQuakes = New EQJob
+        NQuakes = Events
+        NQuakes.IncomingRecords = NQuakes.Quakes.Count
+        NQuakes.ProcessedIncoming = NQuakes.Quakes.Count > 0
+        MDIGeneral.CurrentJobClass = ClassCode
+        m_strJobFileSource = JobFileSource
+        Call BeginNONIDWriteLines()
+    End Sub
+
+    ''' <summary>
     ''' The operation mode is shared through MDIGeneral, not held per controller. Every controller
     ''' sees the last value set here or through SetOperationMode.
     ''' </summary>

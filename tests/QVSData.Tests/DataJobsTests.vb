@@ -120,7 +120,7 @@ Public Class DataJobsTests
     End Sub
 
     <Fact>
-    Public Sub NOAUpdateListsTheMonthsEventsBetweenTheChosenDays()
+    Public Sub NOAUpdateStoresAndListsTheMonthsEventsBetweenTheChosenDaysOnce()
         Dim row As Func(Of String, String, String) = Function(Day, Mag) "2024 JAN " & Day & "    03 34 00.0  37.900  23.650   12 " & Mag
         Dim page As String = String.Join(vbCrLf, "<html><body><table><tr><td>NOA</td></tr></table><pre>", "&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;DATE TIME LAT LON DEPTH ML",
                                          row(" 5", "3.2"), row("20", "4.1"), row("31", "2.7"), "</pre></body></html>", "")
@@ -132,9 +132,26 @@ Public Class DataJobsTests
             noa.chkLimit.Checked = True
             noa.dtpStart.Value = New Date(2024, 1, 5)
             noa.dtpEnd.Value = New Date(2024, 1, 20)
-            noa.Button1.PerformClick()
-            Assert.Equal({"2024-01-05T03:34:00.000Z", "2024-01-20T03:34:00.000Z"}, noa.lstEvents.Items.Cast(Of String)().Select(Function(i) i.Substring(0, 24)))
+            Try
+                noa.Button1.PerformClick()
+                Assert.Equal({"2024-01-05T03:34:00.000Z", "2024-01-20T03:34:00.000Z"}, noa.lstEvents.Items.Cast(Of String)().Select(Function(i) i.Substring(0, 24)))
+                ' A second run of the page finds both stored and adds nothing.
+                noa.Button1.PerformClick()
+                Assert.Equal({"2024-01-05T03:34:00.000Z", "2024-01-20T03:34:00.000Z"}, db.Rows("SELECT DateTimeAsString FROM tbl_GRNOADataQVS WHERE FileSource = 'noa' ORDER BY DateTimeAsString").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+            Finally
+                db.Exec("QDCData.sdf", "DELETE FROM tbl_GRNOADataQVS WHERE FileSource = 'noa'")
+                CloseDataClassConfig()
+            End Try
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' 011's configuration keeps its connection to this ConfigDB.sdf open once a job of 011 ran;
+    ''' closed, it opens again on the databases of the next class (ImportTests).
+    ''' </summary>
+    Private Shared Sub CloseDataClassConfig()
+        Dim mdi As Type = GetType(QVSDataClass.DataImportController).Assembly.GetType("QVSDataClass.MDIGeneral")
+        CType(ToolJobsTests.Field(mdi.GetField("m_config", Flags).GetValue(Nothing), "cnnConfig"), SqlCeConnection).Close()
     End Sub
 
     <Fact>
@@ -247,11 +264,7 @@ Public Class DataJobsTests
         Try
             Assert.True(check.Perform30DayChecks())
         Finally
-            ' The check started 011, whose configuration keeps its connection to this ConfigDB.sdf
-            ' open; closed, it opens again on the databases of the next class (ImportTests).
-            Dim mdi As Type = GetType(QVSDataClass.DataImportController).Assembly.GetType("QVSDataClass.MDIGeneral")
-            Dim cfg As Object = mdi.GetField("m_config", Flags).GetValue(Nothing)
-            CType(ToolJobsTests.Field(cfg, "cnnConfig"), SqlCeConnection).Close()
+            CloseDataClassConfig()
         End Try
 
         Dim rows As DataTable = db.Rows("SELECT QuakeID, Magnitude FROM tbl_USGSDataQVS ORDER BY QuakeID")
