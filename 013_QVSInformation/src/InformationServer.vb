@@ -374,7 +374,7 @@ Public Class InformationServer
                     ' rows returns NULL, which is handled below.
                     strSQL.Append("SELECT SUM(POWER(CAST(10 AS float), 4.8 + (Magnitude * CAST(1.5 AS float))) / POWER(CAST(10 AS float),9)) AS Energy ")
                     strSQL.Append("FROM " & providerTable & " ")
-                    strSQL.Append("WHERE (SUBSTRING(DateTimeAsString,1,10) = '" & PeriodStart.ToString("yyyy-MM-dd") & "') ")
+                    strSQL.Append("WHERE (SUBSTRING(DateTimeAsString,1,10) = '" & DateValue(rtnList(listIndex2).SecondTextEntry).ToString("yyyy-MM-dd") & "') ")
                     strSQL.Append("AND (Magnitude >= " & magValueStart.ToString())
                     strSQL.Append(" AND Magnitude < " & magValueEnd.ToString() & ")")
 

@@ -132,7 +132,8 @@ Public Class QuakeAnalysisTests
 
     ''' <summary>
     ''' View › Chart Data › Magnitude Report Charts, monthly, with EMSC chosen: the Mag 5 profile
-    ''' counts EMSC's M5.5 of 11 March 2020 (not USGS's M5 events) and labels its slots by month.
+    ''' counts EMSC's M5.5 of 11 March 2020 (not USGS's M5 events) and labels its slots by month;
+    ''' daily, that quake's energy stands on its own day alone.
     ''' </summary>
     <Fact>
     Public Sub TheMagnitudeReportReadsTheProviderChosenAndLabelsMonths()
@@ -150,6 +151,13 @@ Public Class QuakeAnalysisTests
             Dim slots As List(Of QVSConfiguration.CfgLists.TT2Dec) = ToolJobsTests.Field(rpt, "m_listChartData")
             Assert.Equal({"2020-01", "2020-02", "2020-03", "2020-04", "2020-05"}, slots.Take(5).Select(Function(t) t.FirstTextEntry))
             Assert.Equal({0D, 0D, 0D, 1D}, slots.Take(4).Select(Function(t) t.ItemData2))
+            rpt.opt52D.Checked = True
+            ToolJobsTests.Answering("Yes", Function()
+                                               rpt.tsbtnCreateCharts.PerformClick()
+                                               Return Nothing
+                                           End Function)
+            slots = ToolJobsTests.Field(rpt, "m_listChartData")
+            Assert.Equal({"2020-03-11"}, slots.Where(Function(t) t.ItemData1 > 0D).Select(Function(t) t.SecondTextEntry))
         End Using
     End Sub
 
