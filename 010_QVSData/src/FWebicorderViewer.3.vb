@@ -469,7 +469,10 @@ Partial Public Class FWebicorderViewer
 
                     End Select
 
-                    If tabctrlFavs.SelectedIndex < 3 Then
+                    If bInteractive Then
+                        Dim strCode() As String = ttlist.FirstEntry.Split("{"c)(0).Trim.ToUpper.Split("."c)
+                        LaunchUrlOrDocument(CStr(Config.GetParameterForID(EnumSets.PValues.plotIRISStationMonitorsBase, "")) & "/" & strCode(1) & "/" & strCode(0))
+                    ElseIf tabctrlFavs.SelectedIndex < 3 Then
 
                         Dim strTemp() As String = ttlist.FirstEntry.Split("{")
                         Dim strNetwork() As String = strTemp(0).Split(("["))

@@ -197,6 +197,20 @@ Public Class WebicorderTests
         Assert.Contains("http://monitor.example/PB/B206", opened)
     End Sub
 
+    ''' <summary>The list's Display the IRIS Station Monitor hands the favourite's monitor address to the browser.</summary>
+    <Fact>
+    Public Sub TheListMenuShowsTheStationMonitorOfAFavourite()
+        File.Delete(site.Launched)
+        ListTests.RunAnswering(Sub()
+                                   Using viewer As New FWebicorderViewer
+                                       viewer.Show()
+                                       viewer.lstFavs01.SelectedIndex = 0
+                                       viewer.cmsmnuListDisplayIMonitor.PerformClick()
+                                   End Using
+                               End Sub, Sub(dlg) dlg.Close())
+        Assert.Equal({"http://monitor.example/PB/B206"}, Launches(1))
+    End Sub
+
     ''' <summary>View in Google Earth writes the station's .kml as XML 1.0 and opens it.</summary>
     <Fact>
     Public Sub ViewInGoogleEarthWritesTheStationKmlAndOpensIt()
