@@ -144,6 +144,12 @@ Public Class FTauP
 
         End If
 
+        ' The event boxes size to their text (GDI+ measuring counts their border), so a font taller
+        ' than the designer's (Mono's stand-in for Microsoft Sans Serif) still shows the values.
+        For Each lbl As Label In {lblEvtLat, lblEvtLon, lblEvtDeep, lblEvtTime}
+            lbl.UseCompatibleTextRendering = True
+            lbl.AutoSize = True
+        Next
         ' set default values. The others are manually set at design time.
         Me.cboPhases.SelectedIndex = 0
         ' list of all the phases which are available.

@@ -118,7 +118,8 @@ Public Class ToolsTests
 
     ''' <summary>
     ''' Tools › Additional Tools › Arrival Times Interface: the TauP stand-in's arrivals (P and S over
-    ''' 45 degrees from a surface event) are listed as times at the station.
+    ''' 45 degrees from a surface event) are listed as times at the station; the event's values show
+    ''' in their boxes.
     ''' </summary>
     <Fact>
     Public Sub ArrivalTimesListTheArrivalsAtTheStation()
@@ -132,6 +133,7 @@ Public Class ToolsTests
                                               Return Nothing
                                           End Function)
             f.EventData = New List(Of String) From {"0", "0", "0", "120000"}
+            Assert.True(f.lblEvtTime.ClientSize.Height >= f.lblEvtTime.Font.Height, "the event boxes are tall enough to show their values")
             f.txtStaLat.Text = "0"
             f.txtStaLon.Text = "45"
             f.cmdDoIt.PerformClick()
