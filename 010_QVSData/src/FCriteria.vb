@@ -243,6 +243,8 @@ Partial Public Class FCriteria
 
             'Reload the combobox data
             txtFilter.AutoCompleteCustomSource = UserACData
+            ' Stored whole, so phrases deleted in the dialog are gone from ConfigDB too.
+            MGeneral.Config.ReplaceFilters(SplitArray.ToList)
         End If
         ' Read even when the phrase list was left unchanged, so the multi-phrase setting always
         ' follows the dialog.

@@ -44,7 +44,9 @@ Public Class ListTests
                 "INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude) VALUES ('IU','ANMO','Albuquerque',34.9,-106.5)",
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('C.GO04','','BHZ',40)",
                 "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','BHZ',40)",
-                "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','LHZ',1)")
+                "INSERT INTO tbl_realtimeChannels (networkStation,location,channel,sampleRate) VALUES ('IU.LVC','00','LHZ',1)",
+                "CREATE TABLE [FiltersList] ([FilterText] nvarchar(100) NOT NULL,CONSTRAINT PK_FiltersList PRIMARY KEY ([FilterText]))",
+                "INSERT INTO FiltersList (FilterText) VALUES ('alaska')", "INSERT INTO FiltersList (FilterText) VALUES ('chile')")
             ' The magnitude scales of the dots a fly-to draws (parameters 30051-30059 and 30061-30069).
             Exec("ConfigDB.sdf", {30050, 30060}.SelectMany(Function(b) Enumerable.Range(b + 1, 9)).Select(Function(id) Parameter & id & ",2,'GEScale" & id & "','1.0','','',0,'')").ToArray)
             ' MGeneral's configuration object is made once a process and keeps its connection open;
@@ -135,6 +137,31 @@ Public Class ListTests
         frm.RefreshTheData(True)
         Assert.Equal({"us2"}, IDs(frm))
         Assert.Equal({"50", "70", "-160", "-140"}, {crit.txtLatMin.Text, crit.txtLatMax.Text, crit.txtLonMin.Text, crit.txtLonMax.Text})
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PhrasesEditedInEditPhrasesAreThereInTheNextList()
+        Dim frm As FDisplayPro = OpenList(7, "chkUSGS")
+        ' The auto-hidden criteria panel reads the stored phrases when the user first opens it.
+        frm.dockPanel.ActiveAutoHideContent = Panel(Of FCriteria)(frm)
+        ' In the dialog: chile picked in the list and deleted, greece added, then Finished.
+        RunAnswering(Sub() Click(Panel(Of FCriteria)(frm).cmdEditPhrases),
+                     Sub(f)
+                         Dim dlg As FEditPhrases = CType(f, FEditPhrases)
+                         dlg.lstPhrases.SelectedItem = "chile"
+                         ToolJobsTests.Run(dlg.lstPhrases, "OnClick", EventArgs.Empty)
+                         dlg.cmdDelete.PerformClick()
+                         dlg.cmdAdd.PerformClick()
+                         dlg.txtPhrase.Text = "greece"
+                         dlg.cmdSavePhrase.PerformClick()
+                         dlg.cmdFinished.PerformClick()
+                     End Sub)
+        frm.Close()
+        ' A list opened afterwards reads its phrases from ConfigDB, as at the next start.
+        frm = OpenList(7, "chkUSGS")
+        frm.dockPanel.ActiveAutoHideContent = Panel(Of FCriteria)(frm)
+        Assert.Equal({"alaska", "greece"}, Panel(Of FCriteria)(frm).txtFilter.AutoCompleteCustomSource.Cast(Of String))
         frm.Close()
     End Sub
 
