@@ -144,10 +144,12 @@ Public Class FTauP
 
         End If
 
-        ' The event boxes size to their text (GDI+ measuring counts their border), so a font taller
-        ' than the designer's (Mono's stand-in for Microsoft Sans Serif) still shows the values.
+        ' The event boxes grow from their designer size to their text (GDI+ measuring counts their
+        ' border), so a font taller than the designer's (Mono's stand-in for Microsoft Sans Serif)
+        ' still shows the values.
         For Each lbl As Label In {lblEvtLat, lblEvtLon, lblEvtDeep, lblEvtTime}
             lbl.UseCompatibleTextRendering = True
+            lbl.MinimumSize = lbl.Size
             lbl.AutoSize = True
         Next
         ' set default values. The others are manually set at design time.
