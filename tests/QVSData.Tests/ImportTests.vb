@@ -164,11 +164,8 @@ Partial Public Class ImportTests
         ' (newer, listed first) event is new.
         db.Exec("QDCData.sdf", "DELETE FROM tbl_ICEDataQVS", "DELETE FROM tbl_QDFormerValues",
                 String.Format(StoredRow, "tbl_ICEDataQVS", "VEDURIC20240105T033420N01", "vedur", "vedur", "2024-01-05T03:34:20.000Z", "63.926", "-21.156", 3.6, 5.4))
-        Dim page As String = db.Feed("allicelandquakes.htm", "<html><script>" & vbLf &
-            "VI.quakeInfo = [{'t':new Date(2024,0,5,4,10,0),'a':64.657,'lo':-17.448,'dep':7.1,'s':0.8,'q':54.2,'dD':'5.3 km','dR':'ENE','dL':'of Bardarbunga'}," & vbLf &
-            "{'t':new Date(2024,0,5,3,34,0),'a':63.936,'lo':-21.156,'dep':5.4,'s':3.6,'q':90.0,'dD':'3.5 km','dR':'SSW','dL':'of Hveragerdi'}];" & vbLf & "</script></html>")
         ' A second run of the same page finds the revised event again and keeps it.
-        RunIcelandPage(page, 2)
+        RunIcelandPage(2)
 
         Dim rows As DataTable = db.Rows("SELECT Latitude, Revised FROM tbl_ICEDataQVS ORDER BY DateTimeAsString")
         Assert.Equal({63.936D, 64.657D}, rows.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Latitude"))))
@@ -182,18 +179,22 @@ Partial Public Class ImportTests
         ' window, inside the wide one, so the pair waits for review, and the stored event, within
         ' the page's span (up to 04:10), is not taken for deleted.
         db.Exec("QDCData.sdf", "DELETE FROM tbl_ICEDataQVS", "DELETE FROM tbl_WaitReview",
-                String.Format(StoredRow, "tbl_ICEDataQVS", "IC20240105T033500N01", "vedur", "vedur", "2024-01-05T03:35:00.000Z", "63.876", "-21.156", 3.3, 5.4))
-        RunIcelandPage(db.Feed("allicelandquakes.htm", "<html><script>" & vbLf &
-            "VI.quakeInfo = [{'t':new Date(2024,0,5,4,10,0),'a':64.657,'lo':-17.448,'dep':7.1,'s':0.8,'q':54.2,'dD':'5.3 km','dR':'ENE','dL':'of Bardarbunga'}," & vbLf &
-            "{'t':new Date(2024,0,5,3,34,0),'a':63.936,'lo':-21.156,'dep':5.4,'s':3.3,'q':90.0,'dD':'3.5 km','dR':'SSW','dL':'of Hveragerdi'}];" & vbLf & "</script></html>"), 1)
+                String.Format(StoredRow, "tbl_ICEDataQVS", "IC20240105T033500N01", "vedur", "vedur", "2024-01-05T03:35:00.000Z", "63.876", "-21.156", 3.6, 5.4))
+        RunIcelandPage(1)
 
         Assert.Equal("Within the parameters range but not a close match", db.Rows("SELECT FailureReason FROM tbl_WaitReview").Rows.Cast(Of DataRow).Single()(0).ToString())
         Assert.Equal({"IC20240105T033500N01", "IC20240105T041000N01"}, db.Rows("SELECT QuakeID FROM tbl_ICEDataQVS ORDER BY DateTimeAsString").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
     End Sub
 
-    ''' <summary>Runs the data jobs Runs times with only the ICE job, on the Icelandic page at the URL Page.</summary>
-    Private Sub RunIcelandPage(Page As String, Runs As Integer)
-        db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET BaseURL = '" & Page & "', Suspended = 0 WHERE DataClass = 'ICE'", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'US07M1'")
+    ''' <summary>
+    ''' Runs the data jobs Runs times with only the ICE job, on an Icelandic page of two events:
+    ''' 04:10 at 64.657 (listed first) and 03:34 at 63.936, -21.156, M3.6, 5.4 km deep.
+    ''' </summary>
+    Private Sub RunIcelandPage(Runs As Integer)
+        Dim page As String = db.Feed("allicelandquakes.htm", "<html><script>" & vbLf &
+            "VI.quakeInfo = [{'t':new Date(2024,0,5,4,10,0),'a':64.657,'lo':-17.448,'dep':7.1,'s':0.8,'q':54.2,'dD':'5.3 km','dR':'ENE','dL':'of Bardarbunga'}," & vbLf &
+            "{'t':new Date(2024,0,5,3,34,0),'a':63.936,'lo':-21.156,'dep':5.4,'s':3.6,'q':90.0,'dD':'3.5 km','dR':'SSW','dL':'of Hveragerdi'}];" & vbLf & "</script></html>")
+        db.Exec("ConfigDB.sdf", "UPDATE DataJobs SET BaseURL = '" & page & "', Suspended = 0 WHERE DataClass = 'ICE'", "UPDATE DataJobs SET Suspended = 1 WHERE DataClass = 'US07M1'")
         Try
             For run As Integer = 1 To Runs
                 Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSProg)
