@@ -71,13 +71,14 @@ Public Class FEditPhrases
             m_intEditStatus = BROWSING
             m_bLoading = True
             txtPhrase.Text = lstPhrases.SelectedItem
+            txtPhrase.Tag = txtPhrase.Text
             m_bLoading = False
         End If
     End Sub
 
     Private Sub txtPhrase_Enter(sender As Object, e As System.EventArgs) Handles txtPhrase.Enter
-        ' Tag keeps the text as it was on entry; Leave compares against it, and Save and Delete
-        ' use it to find the original list entry.
+        ' Tag keeps the text as it was on entry or as chosen in the list; Leave compares against
+        ' it, and Save and Delete use it to find the original list entry.
         txtPhrase.Tag = txtPhrase.Text
     End Sub
 

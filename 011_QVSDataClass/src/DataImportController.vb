@@ -2178,7 +2178,7 @@ Public Class DataImportController
 
                         insertValues.Append(EQuake.EventID & ",")
                         insertValues.Append(EQuake.NetworkCode & ",")
-                        insertValues.Append("jma,")
+                        insertValues.Append(m_strJobFileSource & ",")
                         insertValues.Append(EQuake.Original.Version & ",")
                         insertValues.Append(EQuake.Original.EventDateAsString & ",")
                         insertValues.Append(EQuake.Original.Latitude.ToString & ",")
@@ -2220,7 +2220,7 @@ Public Class DataImportController
                         'For the discards create the 2nd part of the value to be inserted to reject this candidate and move to accepted action
                         insertValues.Append(Quake.EventID & ",")
                         insertValues.Append(Quake.NetworkCode & ",")
-                        insertValues.Append("jma,")
+                        insertValues.Append(m_strJobFileSource & ",")
                         insertValues.Append(Quake.Original.Version & ",")
                         insertValues.Append(Quake.Original.EventDateAsString & ",")
                         insertValues.Append(Quake.Original.Latitude.ToString & ",")
@@ -2228,8 +2228,8 @@ Public Class DataImportController
                         insertValues.Append(Quake.Original.Magnitude.ToString & ",")
                         insertValues.Append(Quake.Original.MagMw.ToString & ",")
                         insertValues.Append(Quake.Original.MagType & ",")
-                        insertValues.Append(EQuake.Original.EnergyKJ.ToString & ",")
-                        insertValues.Append(EQuake.Original.EnergyMwKJ.ToString & ",")
+                        insertValues.Append(Quake.Original.EnergyKJ.ToString & ",")
+                        insertValues.Append(Quake.Original.EnergyMwKJ.ToString & ",")
                         insertValues.Append(Quake.Original.NumberOfStations.ToString & ",")
                         insertValues.Append(Quake.Original.Depth.ToString & ",")
                         insertValues.Append(Quake.Original.Location & ",")

@@ -182,7 +182,13 @@ Partial Public Class ImportTests
                 String.Format(StoredRow, "tbl_ICEDataQVS", "IC20240105T033500N01", "vedur", "vedur", "2024-01-05T03:35:00.000Z", "63.876", "-21.156", 3.6, 5.4))
         RunIcelandPage(1)
 
-        Assert.Equal("Within the parameters range but not a close match", db.Rows("SELECT FailureReason FROM tbl_WaitReview").Rows.Cast(Of DataRow).Single()(0).ToString())
+        Dim review As DataRow = db.Rows("SELECT FailureReason, ValuesString FROM tbl_WaitReview").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("Within the parameters range but not a close match", review(0).ToString())
+        ' Stored half | incoming half: both carry the ICE job's file source, and the incoming half
+        ' its own energy (the stored row's is 0).
+        Dim halves As String()() = review(1).ToString().Split("|"c).Select(Function(h) h.Split(","c)).ToArray()
+        Assert.Equal({"vedur", "vedur"}, halves.Select(Function(h) h(2)))
+        Assert.Equal(New QVSCR.CommonRoutines(EnumSets.QVSOperationalMode.modeQVSProg).MagnitudeToEnergyKJ(3.6D).ToString(), halves(1)(10))
         Assert.Equal({"IC20240105T033500N01", "IC20240105T041000N01"}, db.Rows("SELECT QuakeID FROM tbl_ICEDataQVS ORDER BY DateTimeAsString").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
     End Sub
 

@@ -145,10 +145,12 @@ Public Class ListTests
         Dim frm As FDisplayPro = OpenList(7, "chkUSGS")
         ' The auto-hidden criteria panel reads the stored phrases when the user first opens it.
         frm.dockPanel.ActiveAutoHideContent = Panel(Of FCriteria)(frm)
-        ' In the dialog: chile picked in the list and deleted, greece added, then Finished.
+        ' In the dialog: the phrase box once entered, chile picked in the list and deleted, greece
+        ' added, then Finished.
         RunAnswering(Sub() Click(Panel(Of FCriteria)(frm).cmdEditPhrases),
                      Sub(f)
                          Dim dlg As FEditPhrases = CType(f, FEditPhrases)
+                         ToolJobsTests.Run(dlg.txtPhrase, "OnEnter", EventArgs.Empty)
                          dlg.lstPhrases.SelectedItem = "chile"
                          ToolJobsTests.Run(dlg.lstPhrases, "OnClick", EventArgs.Empty)
                          dlg.cmdDelete.PerformClick()
