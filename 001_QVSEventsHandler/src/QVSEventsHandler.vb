@@ -83,13 +83,20 @@ Public Class QVSEventsHandler
             'No  then we will start a new file when the file name is specified
             strFilter(0) = m_strProgramClass & "_*.log"
             ' The wildcard also matches other classes that extend this one after an underscore:
-            ' "App_*.log" matches "App_Tool_yyyyMMdd.log".
+            ' "App_*.log" matches "App_Tool_yyyyMMdd.log". Only names with exactly eight digits
+            ' after the underscore are kept.
             For Each strFile As String In My.Computer.FileSystem.GetFiles(
                                                  m_strLogFolder,
                                                  Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly,
                                                  strFilter)
-                colSearch.Add(strFile)
+                Dim strName As String = NameFromPathAndFilename(strFile, False)
+                If strName.Length = m_strProgramClass.Length + 13 AndAlso
+                   strName.Substring(m_strProgramClass.Length + 1, 8) Like "########" Then
+                    colSearch.Add(strFile)
+                End If
             Next
+            ' Oldest first, as NTFS lists them: the names differ only in their date.
+            colSearch.Sort()
 
             'Check how many log files are in the folder Max is 7 for us
             intCount = 0
@@ -252,6 +259,12 @@ Public Class QVSEventsHandler
 
         Catch ex As Exception
             strError = ex.Message()
+            If wlog IsNot Nothing Then
+                Try
+                    wlog.Close()
+                Catch
+                End Try
+            End If
         End Try
 
     End Sub
