@@ -14,11 +14,13 @@ Friend Class FDontAsk
         ' whatever result the caller assigned it.
         Me.DialogResult = sender.dialogresult
         Me.CheckboxIsChecked = Me.chkDontAsk.Checked
+        Me.m_bActivated = False
         Me.Hide()
     End Sub
 
     Private Sub FDontAsk_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If Me.m_bActivated = False Then
+            Me.m_bActivated = True
             If Me.AutoTimeOut Then
                 ' Seconds to milliseconds, e.g. 30 gives 30000.
                 Me.tmrAbort.Interval = Me.TimeoutValue * 1000
