@@ -291,9 +291,9 @@ Public Class MapRoutines
             If ImgWidth > 640 Then ImgWidth = 640
             If ScaleMode < 1 Or ScaleMode > 2 Then ScaleMode = 1
 
-            sb.Append(ImgHeight.ToString & "x" & ImgWidth.ToString & "&scale=" & ScaleMode.ToString)
+            sb.Append(ImgWidth.ToString & "x" & ImgHeight.ToString & "&scale=" & ScaleMode.ToString)
             sb.Append("&center=")
-            sb.Append(Lat.ToString & "," & Lon.ToString)
+            sb.Append(Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Lon.ToString(System.Globalization.CultureInfo.InvariantCulture))
 
             ' A zoom outside 3..18 is replaced rather than rejected. Images under 200 px tall get
             ' 3, and all others get 8.
@@ -316,7 +316,7 @@ Public Class MapRoutines
             sb.Append("&zoom=" & Zoom.ToString & "&maptype=" & strMapType)
             ' %7C is the URL-encoded "|" separating the marker options.
             sb.Append("&markers=size:mid%7Ccolor:red%7C")
-            sb.Append(Lat.ToString & "," & Lon.ToString)
+            sb.Append(Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Lon.ToString(System.Globalization.CultureInfo.InvariantCulture))
 
         Catch ex As Exception
             eNew = New ClassErrorData(113, ex.Message, "CreateStaticGMCode")
@@ -433,10 +433,10 @@ Public Class MapRoutines
         ' The search box is the centre plus or minus 4 degrees, with no clamping at ±90 or
         ' wrapping at ±180. For a centre of -27.5, 153.25 the box is lat -31.5 to -23.5 and lon
         ' 149.25 to 157.25.
-        sb.Append(strMaxLatitude & StripBackZeros(Format(m_classMapAttribs.CentreLatitude + 4, "0.0000")))
-        sb.Append(strMinLatitude & StripBackZeros(Format(m_classMapAttribs.CentreLatitude - 4, "0.0000")))
-        sb.Append(strMaxLongitude & StripBackZeros(Format(m_classMapAttribs.CentreLongitude + 4, "0.0000")))
-        sb.Append(strMinLongitude & StripBackZeros(Format(m_classMapAttribs.CentreLongitude - 4, "0.0000")))
+        sb.Append(strMaxLatitude & StripBackZeros((m_classMapAttribs.CentreLatitude + 4).ToString("0.0000", System.Globalization.CultureInfo.InvariantCulture)))
+        sb.Append(strMinLatitude & StripBackZeros((m_classMapAttribs.CentreLatitude - 4).ToString("0.0000", System.Globalization.CultureInfo.InvariantCulture)))
+        sb.Append(strMaxLongitude & StripBackZeros((m_classMapAttribs.CentreLongitude + 4).ToString("0.0000", System.Globalization.CultureInfo.InvariantCulture)))
+        sb.Append(strMinLongitude & StripBackZeros((m_classMapAttribs.CentreLongitude - 4).ToString("0.0000", System.Globalization.CultureInfo.InvariantCulture)))
 
         sb.Append(strAmpSign & "pbl=1")  '--- PhysicalLocation
 
@@ -470,8 +470,7 @@ Public Class MapRoutines
 
     ''' <summary>
     ''' Drops trailing zeros after the decimal point that Format leaves, so "-27.4700" becomes
-    ''' "-27.47". Text without a "." is returned unchanged, which includes numbers formatted with a
-    ''' comma as the decimal separator under the current culture.
+    ''' "-27.47". Text without a "." is returned unchanged.
     ''' </summary>
     Private Function StripBackZeros(ByVal TextIn As String) As String
         Dim strTextToReturn As String = ""

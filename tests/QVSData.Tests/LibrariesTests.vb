@@ -53,7 +53,7 @@ Public Class LibrariesTests
     Public Sub AStaticMapOutsideItsLimitsIsBroughtBackWithin()
         ' Sizes are capped at 640, the scale falls back to 1, an unknown type to terrain, and a zoom
         ' outside 3..18 becomes 3 for a map under 200 px tall.
-        Assert.Equal("https://maps.googleapis.com/maps/api/staticmap?size=100x640&scale=1&center=1,2&zoom=3&maptype=terrain&markers=size:mid%7Ccolor:red%7C1,2",
+        Assert.Equal("https://maps.googleapis.com/maps/api/staticmap?size=640x100&scale=1&center=1,2&zoom=3&maptype=terrain&markers=size:mid%7Ccolor:red%7C1,2",
                      New QVSMapping.MapRoutines().CreateStaticGMCode(1D, 2D, 0, 100, 900, 5, "moon"))
     End Sub
 
