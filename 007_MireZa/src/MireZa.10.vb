@@ -11,6 +11,7 @@ Partial Public Class MireZa
         ' A Lon below -180 matches no Case, so the fields stay as this freshly created RSRV holds
         ' them.
         Dim RRSRV As New RSRV
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If glr = False Then
             ' Each Case includes its lower bound and stops 0.00001 short of the next band. A
             ' whole-degree boundary therefore belongs to the band it starts. For example, -170
@@ -176,6 +177,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function S600To595(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim RRSRV As New RSRV
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If glr = False Then
             Select Case Lon
                 Case -180 To -170.00001D
