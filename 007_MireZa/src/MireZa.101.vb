@@ -11,9 +11,9 @@ Partial Public Class MireZa
         If glr = False Then    'Start If_1
             ' The ranges run upward from -180 without overlapping. A Lon below -180 falls through
             ' every case and comes back unchanged. The D suffix makes each bound a Decimal, so it
-            ' is compared with Lon in exact decimal arithmetic: -176 - 0.00001D is exactly
-            ' -176.00001.
-            Select Case Lon    'Start Select_1
+            ' is compared with Lon, floored to five decimal places, in exact decimal arithmetic:
+            ' -176 - 0.00001D is exactly -176.00001.
+            Select Case Math.Floor(Lon * 100000D) / 100000D    'Start Select_1
                 ' Each upper bound is the next range's start minus 0.00001, so a whole-degree
                 ' longitude belongs to the range that begins there. For example, -176 gives 624,
                 ' while -176.00001 still gives 632.
@@ -230,7 +230,7 @@ Partial Public Class MireZa
             ' the code times 10, and SubAreaCode is that value times 10 plus 1, so 632 becomes
             ' 6320 and 63201. The ranges must match Select_1 exactly, so any boundary change has
             ' to be made in both blocks.
-            Select Case Lon    'Start Select_2
+            Select Case Math.Floor(Lon * 100000D) / 100000D    'Start Select_2
                 Case -180 To -176 - 0.00001D
                     rs.SeismicRegion = 39
                     rs.GeoAreaCode = 6320
