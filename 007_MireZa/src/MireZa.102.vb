@@ -7,9 +7,12 @@ Partial Public Class MireZa
     Private Function S030To025(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         ' Build a new RSRV for each call. When no Case matches, it is returned with none of
         ' SeismicRegion, GeoAreaCode or SubAreaCode assigned. This happens for any Lon below
-        ' -180 and for a Lon that lies between one band's upper bound and the next band's
-        ' start.
+        ' -180.
         Dim RLev As New RSRV
+
+        ' Lon is floored to five decimal places, so a value just below a band's start falls
+        ' into the band before it.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         ' When glr is False, three-digit area codes are used and SubAreaCode always equals
         ' GeoAreaCode. When glr is True, the finer scheme in the Else branch is used. Both
@@ -23,9 +26,8 @@ Partial Public Class MireZa
                 ' Each band includes its integer lower bound and ends just below the next
                 ' band's start. Negative bands end at -N.00001 and positive ones at N.99999.
                 ' Lon is Decimal, so these comparisons are exact. A value with more than five
-                ' decimal places between a bound and the next start, such as -176.000005 or
-                ' 8.999995, matches no Case and leaves the result empty. Exactly -180 falls in
-                ' this first band.
+                ' decimal places, such as -176.000005 or 8.999995, has been floored above and
+                ' so falls in the lower band. Exactly -180 falls in this first band.
                 Case Lon >= -180 AndAlso Lon <= -176.00001D
                     RLev.SeismicRegion = 39
                     RLev.GeoAreaCode = 632
