@@ -10,6 +10,8 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function S025To020(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim defaultRSRV As New RSRV
+        ' Round down to five decimals so every value lands in the band that contains it.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Basic format: GeoAreaCode and SubAreaCode are the same three-digit value in every band,
         ' so a caller cannot tell sub-areas apart here.
         If glr = False Then
