@@ -13,7 +13,7 @@ Partial Public Class MireZa
         ' the area code format differs. Changing a boundary in one Select means changing it in the
         ' other.
         If Not glr Then
-            Select Case Lon
+            Select Case Decimal.Floor(Lon * 100000D) / 100000D
                 ' A Decimal Select Case range is inclusive at both ends, and cases are tested top
                 ' to bottom. With upper bounds ending in .00001 or .99999, -176.00001 stays here
                 ' while -176 goes to the next case.
@@ -248,7 +248,7 @@ Partial Public Class MireZa
             ' is the short code times 100 plus 1. For example, 632 becomes 6320 and 63201, and 104
             ' becomes 1040 and 10401. Keep this rule when adding a band so the two schemes stay in
             ' step.
-            Select Case Lon
+            Select Case Decimal.Floor(Lon * 100000D) / 100000D
                 ' Same bounds as the short scheme. A longitude of -178 returns region 39 with 6320
                 ' and 63201, where the short scheme gives 632 and 632.
                 Case (-180) To -176.00001D
