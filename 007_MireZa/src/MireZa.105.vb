@@ -11,6 +11,10 @@ Partial Public Class MireZa
         ' then gets whatever New RSRV sets, not an error.
         Dim RetVal As RSRV = New RSRV
 
+        ' Lon is floored to five decimals so a value between one band's upper limit and the next
+        ' band's start still falls in the lower band.
+        Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
+
 
         ' In the short codes, GeoAreaCode and SubAreaCode always hold the same value.
         If Not glr Then
