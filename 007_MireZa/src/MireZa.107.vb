@@ -9,10 +9,12 @@ Partial Public Class MireZa
         ' band. glr only switches between the three-digit codes and the finer code set, so any
         ' breakpoint edit has to be made in both Select blocks.
         Dim r As New RSRV
+        ' Lon is floored to five decimals so every value lands in exactly one band below.
+        Dim lonKey As Decimal = Decimal.Floor(Lon * 100000D) / 100000D
 
         ' With glr False, GeoAreaCode and SubAreaCode are always the same three-digit value.
         If glr = False Then
-            Select Case Lon
+            Select Case lonKey
                 ' Each lower bound is inclusive and each upper bound sits 0.00001 below the next
                 ' band's start, so bands meet at whole degrees. For example, -176 falls in the
                 ' next band and -176.00001 falls in this one. The bounds are Decimal literals, so
@@ -274,7 +276,7 @@ Partial Public Class MireZa
             ' With glr True, GeoAreaCode is the three-digit code times 10, and SubAreaCode is that
             ' value times 10 plus 1. For example, 632 becomes 6320 and then 63201. Each band here
             ' mirrors the band with the same bounds in the glr False block.
-            Select Case Lon
+            Select Case lonKey
                 ' Bounds are identical to the glr False table: inclusive whole-degree starts, with
                 ' ends 0.00001 short of the next start.
                 Case -180 To -176.00001D
