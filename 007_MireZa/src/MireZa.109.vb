@@ -14,6 +14,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N010To015(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim tempRSRV As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' The standard branch sets GeoAreaCode and SubAreaCode to the same number. The extended
         ' branch below derives its codes from these numbers.
@@ -21,8 +22,8 @@ Partial Public Class MireZa
 
             ' Each range covers [n, next breakpoint - 0.00001], so a whole-degree value belongs to
             ' the range that starts at it. For example, Lon = -165 gives 620 and Lon = -165.5
-            ' gives 611. A value with more than five decimals that falls inside one of these
-            ' 0.00001 gaps, such as -165.000005, matches no Case.
+            ' gives 611. Lon is first rounded down to five decimals, so a value such as
+            ' -165.000005 is treated as -165.00001 and falls in the range below the breakpoint.
             Select Case Lon
                 ' There is no Case below -180, so a longitude under -180 matches nothing. In that
                 ' case the RSRV is returned without any of these fields set.
@@ -343,8 +344,8 @@ Partial Public Class MireZa
             ' standard code × 10, and SubAreaCode is the standard code × 100 + 1. For example, 611
             ' becomes 6110 and 61101, and 1130 comes from 113. SeismicRegion is unchanged.
             Select Case Lon
-                ' The breakpoints here are identical to the standard branch, so the same 0.00001
-                ' gaps and the same below -180 case apply.
+                ' The breakpoints here are identical to the standard branch, so the same rounding
+                ' to 0.00001 and the same below -180 case apply.
                 Case -180 To -165.00001D
                     tempRSRV.SeismicRegion = 39
 
@@ -646,7 +647,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' If no Case matched (below -180, or inside a 0.00001 gap), the RSRV is returned exactly
+        ' If no Case matched (below -180), the RSRV is returned exactly
         ' as constructed.
         Return tempRSRV
     End Function
