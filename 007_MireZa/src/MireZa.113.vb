@@ -17,6 +17,9 @@ Partial Public Class MireZa
         ' Both branches use the same longitude bands and the same seismic regions. Only the code
         ' values differ. A boundary moved in one branch must be moved in the other, or the two
         ' schemes will disagree for the same point.
+        ' Lon is cut down to five decimals so that a value just below a boundary falls in the
+        ' band west of it instead of between two bands.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             ' Each band runs from its lower whole degree up to 0.00001 below the next band's
             ' start. A longitude exactly on a boundary therefore belongs to the band east of it.
