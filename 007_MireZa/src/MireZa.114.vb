@@ -7,8 +7,7 @@ Partial Public Class MireZa
     ''' Looks up one longitude within this band and returns its seismic region, geographic area code
     ''' and sub-area code. The ElseIf chain stops at the first range that contains Lon, and the
     ''' ranges run in ascending order without overlapping. If Lon matches no range, Rsrv is returned
-    ''' exactly as it was constructed. This happens for values below -180.0 and for values that fall
-    ''' in the small gaps between ranges.
+    ''' exactly as it was constructed. This happens for values below -180.0.
     ''' </summary>
     Private Function N035To040(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim Rsrv As New RSRV
@@ -17,10 +16,10 @@ Partial Public Class MireZa
         ' When glr is False, the standard codes are used, and SubAreaCode repeats GeoAreaCode.
         ' When glr is True, the extended codes are used.
         If glr = False Then
-            z = Lon
+            z = Decimal.Floor(Lon * 100000D) / 100000D
             ' West of zero, each range ends 0.00001 below the next range's start, for example at
-            ' -165.00001 before -165.0. A value strictly between those two, such as -165.000005,
-            ' satisfies neither test. Decimal literals are exact, so the bounds are compared
+            ' -165.00001 before -165.0. Lon is rounded down to five decimals first, so a value such
+            ' as -165.000005 becomes -165.00001. Decimal literals are exact, so the bounds are compared
             ' exactly as written.
             If (z >= -180.0D) AndAlso (z <= -165.00001D) Then
                 Rsrv.SeismicRegion = 39
@@ -226,7 +225,7 @@ Partial Public Class MireZa
             ' The extended branch uses the same ranges and seismic regions as the standard branch.
             ' Any change to a range boundary has to be made in both branches, or the two code sets
             ' will disagree for the same longitude.
-            z = Lon
+            z = Decimal.Floor(Lon * 100000D) / 100000D
             If (z >= -180.0D) AndAlso (z <= -165.00001D) Then
                 Rsrv.SeismicRegion = 39
                 ' Extended codes follow from the standard code. GeoAreaCode is the standard code
