@@ -8,6 +8,8 @@ Partial Public Class MireZa
     Private Function N040To045(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         'Determine the Seismic Region, Geographical Code and Sub-Area Codes
         Dim MyRSRV As New RSRV
+        ' Round down to five decimal places so a value just below a whole degree lands in the case west of it.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             ' Each case runs from a whole degree, inclusive, up to 0.00001 below the next case's
             ' start. A whole-degree boundary therefore belongs to the range east of it: -165 falls
