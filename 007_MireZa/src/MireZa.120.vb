@@ -18,6 +18,7 @@ Partial Public Class MireZa
         ' RR is created before any case is tested. A longitude that matches no case, such as
         ' anything below -180, comes back as constructed, with none of its three fields assigned.
         Dim RR As New RSRV
+        Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         ' The two Select blocks must keep the same breakpoints and regions. Editing a range or a
         ' region in one table without the other makes the two code sets disagree for the same
         ' location.
