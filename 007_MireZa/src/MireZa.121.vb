@@ -11,6 +11,9 @@ Partial Public Class MireZa
         ' New RSRV created it. Callers cannot tell that apart from a match by any flag.
         Dim data As New RSRV
 
+        ' Round down to five decimals so every value lands in the range its whole-degree bounds imply.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' When glr is False, the short scheme applies and SubAreaCode always equals GeoAreaCode,
         ' for example 611 and 611.
         If Not glr Then
@@ -21,7 +24,7 @@ Partial Public Class MireZa
                 ' a whole-degree longitude belongs to the eastern range. For example, -165.5 gives
                 ' 39/611 and -165 gives 39/620. The D suffix keeps each bound a Decimal literal,
                 ' so comparisons with Lon stay in Decimal. A value strictly between -165.00001 and
-                ' -165 falls inside neither bound.
+                ' -165 falls inside neither bound, so Lon is rounded down to five decimals first.
                 Case -180 To -165.00001D
                     data.SeismicRegion = 39
                     data.GeoAreaCode = 611
