@@ -8,6 +8,7 @@ Partial Public Class MireZa
         ' so that a Lon matching no case still comes back as this instance, holding whatever New
         ' RSRV gives it.
         N080To085 = New RSRV
+        If Lon >= -180 AndAlso Lon < 160 Then Lon = Math.Floor(Lon * 100000D) / 100000D
         ' In the short form SubAreaCode always equals GeoAreaCode. Both branches carry the same
         ' breakpoints and the same SeismicRegion values in the same order. A change to a range in
         ' one branch needs the matching change in the other.
@@ -16,9 +17,9 @@ Partial Public Class MireZa
             ' degree and stops 0.00001 short of the next, so a whole degree always falls to the
             ' case east of it. For example, Lon = -165 gives 620, while Lon = -165.00001 gives
             ' 611. Lon is Decimal and the bounds carry the D suffix, so the edges are compared
-            ' exactly, with no binary rounding. A Lon with more than five decimals lying between a
-            ' case's upper bound and the next whole degree, such as -165.000005, matches no case
-            ' here.
+            ' exactly, with no binary rounding. A Lon with more than five decimals is first cut to
+            ' five, rounding toward negative infinity, so -165.000005 is read as -165.00001 and
+            ' falls in the case west of the whole degree.
             Select Case Lon
                 ' -180 is the lowest bound, so a Lon below -180 matches nothing in this branch.
                 Case -180 To -165.00001D
