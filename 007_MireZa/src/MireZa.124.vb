@@ -16,12 +16,12 @@ Partial Public Class MireZa
         If glr = False Then
             ' Lon is a Decimal and the edges are Decimal literals, so comparisons such as V <=
             ' -165.00001D are exact, with no binary floating-point rounding at the edges.
-            V = Lon
+            V = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
             ' Each band runs from a whole degree up to 0.00001 below the next whole degree. A
             ' whole-degree boundary therefore belongs to the band that starts there: -165 exactly
-            ' gets 620, not 611. A value with more than five decimal places just under an edge,
-            ' such as -165.000005, matches no arm. So does a value below -180. In both cases RetV
-            ' is returned without any field set here.
+            ' gets 620, not 611. V is Lon cut down to five decimal places, so a value such as
+            ' -165.000005 falls in the band below the edge. A value below -180 matches no arm,
+            ' and RetV is returned without any field set here.
             If V >= -180 AndAlso V <= -165.00001D Then
                 RetV.SeismicRegion = 39
                 RetV.GeoAreaCode = 611
@@ -240,7 +240,7 @@ Partial Public Class MireZa
                 RetV.SubAreaCode = 615
             End If
         Else
-            V = Lon
+            V = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
             ' In detailed mode, GeoAreaCode is the short code times ten, and SubAreaCode is that
             ' value times ten plus one. For example, 611 gives 6110 and 61101, and 402 gives 4020
             ' and 40201.
