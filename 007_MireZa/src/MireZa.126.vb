@@ -7,6 +7,8 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N095To100(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim aRsrv As New RSRV
+        ' The longitude is cut to five decimals toward the west, so that it lands in one range.
+        Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         ' In the plain coding GeoAreaCode and SubAreaCode always hold the same number.
         If Not glr Then
             ' Each range runs from a whole degree up to just under the next breakpoint. A
@@ -20,8 +22,8 @@ Partial Public Class MireZa
                     aRsrv.GeoAreaCode = 611
                     aRsrv.SubAreaCode = 611
                 ' The upper bounds stop 0.00001 short of the next breakpoint. A longitude with
-                ' more than five decimals that lands in that sliver, such as -120.000005, matches
-                ' no case and leaves the fields unset.
+                ' more than five decimals that lands in that sliver, such as -120.000005, has
+                ' already been cut to -120.00001 and so matches the range west of the breakpoint.
                 Case -120D To -110.00001D
                     aRsrv.SeismicRegion = 44
                     aRsrv.GeoAreaCode = 693
@@ -123,7 +125,7 @@ Partial Public Class MireZa
                     aRsrv.GeoAreaCode = 750
                     aRsrv.SubAreaCode = 750
                 ' This range ends at -0.00001 and the next one starts at 0. A value such as
-                ' -0.000005 falls between the two and matches nothing.
+                ' -0.000005 has already been cut to -0.00001 and so matches this range.
                 Case -3D To -0.00001D
                     aRsrv.SeismicRegion = 37
                     aRsrv.GeoAreaCode = 752
