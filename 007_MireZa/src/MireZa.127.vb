@@ -10,6 +10,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N100To105(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim result As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Both branches hold the same longitude bands with the same SeismicRegion values; only the
         ' area codes differ. In the long scheme GeoAreaCode is the short code times ten, and
         ' SubAreaCode is the short code times one hundred plus one. For example, 611 becomes 6110
@@ -126,10 +127,9 @@ Partial Public Class MireZa
                     result.GeoAreaCode = 751
                     result.SubAreaCode = 751
 
-                ' Bounds stop at five decimal places, so input with more digits can land between
-                ' two bands. For example, -0.000005 lies after -0.00001 and before 0, matches no
-                ' case, and comes back as the result was first constructed. The same holds just
-                ' above each upper bound, such as -120.000005 or 3.999995.
+                ' Bounds stop at five decimal places, so the longitude is first rounded down to
+                ' five places. For example, -0.000005 becomes -0.00001 and lands in this band,
+                ' and 3.999995 becomes 3.99999 and lands in the 0 band.
                 Case -3 To -0.00001D 'Celtic Sea
                     result.SeismicRegion = 37
                     result.GeoAreaCode = 752
