@@ -11,11 +11,14 @@ Partial Public Class MireZa
         ' If Lon matches no case, this object is returned with its fields as the constructor left
         ' them. That happens for any value below -180.
         Dim RSRV As New RSRV
+        ' Lon rounded down to five decimals, so a value between a bound and the next case's start
+        ' lands in the case it lies in.
+        Dim LonKey As Decimal = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         ' In the standard set SubAreaCode always equals GeoAreaCode.
         If Not glr Then
             ' Lon is Decimal and every bound carries the D suffix, so comparisons are exact
             ' decimal comparisons. A bound such as -120.00001 is not rounded through Double.
-            Select Case Lon
+            Select Case LonKey
                 ' The first interval starts at -180 inclusive, and its upper end -120.00001 stops
                 ' just short of the next case's -120.
                 Case -180D To -120.00001D
@@ -258,7 +261,7 @@ Partial Public Class MireZa
             ' 6110 and SubAreaCode 61101. The boundaries and SeismicRegion values match the branch
             ' above case for case, so a boundary or region changed in one branch must be changed
             ' in the other.
-            Select Case Lon
+            Select Case LonKey
                 Case -180D To -120.00001D
                     RSRV.SeismicRegion = 39
                     RSRV.GeoAreaCode = 6110
