@@ -19,7 +19,7 @@ Partial Public Class MireZa
             ' Each case starts at a whole degree and runs to just below the next whole degree. For
             ' example, -120 To -113.00001 takes -120 and -113.5 but leaves -113 to the next case.
             ' The cases do not overlap, so their order does not change which one matches.
-            Select Case Lon
+            Select Case Math.Floor(Lon)
 
                 ' No case takes a longitude below -180, so such input returns R exactly as it was
                 ' constructed, with none of its fields set here.
@@ -347,7 +347,7 @@ Partial Public Class MireZa
             ' The extended set keeps the same SeismicRegion and multiplies the basic area code by
             ' 10. The sub-area code is that result times 10 plus 1. For example, basic 611 becomes
             ' GeoAreaCode 6110 and SubAreaCode 61101, and basic 63 becomes 630 and 6301.
-            Select Case Lon
+            Select Case Math.Floor(Lon)
 
                 Case -180 To -120.00001D
 
