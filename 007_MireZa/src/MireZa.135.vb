@@ -13,6 +13,10 @@ Partial Public Class MireZa
         ' them.
         N140To145 = New RSRV
 
+        ' Lon is cut down to five decimal places, rounding toward negative infinity, so that a
+        ' value just below a whole degree stays in the range that ends before that degree.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' The two Select blocks must keep the same range boundaries and the same region numbers.
         ' Any change to one range has to be made in both branches, or the two modes will disagree
         ' for the same longitude.
