@@ -16,6 +16,9 @@ Partial Public Class MireZa
         ' matches, it is returned without these three fields having been set here.
         Dim ret As New RSRV
 
+        ' Only the whole degree decides the band, so Lon is rounded down to it first.
+        Lon = Decimal.Floor(Lon)
+
         ' Both branches must keep the same longitude cuts and the same SeismicRegion values; only
         ' the two codes differ. Any range added, moved or removed in one branch has to be made in
         ' the other as well.
