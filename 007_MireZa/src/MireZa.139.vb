@@ -17,6 +17,10 @@ Partial Public Class MireZa
         ' constructed, and none of its three fields is assigned here.
         Dim result As New RSRV
 
+        ' Lon is cut down to five decimals, toward negative infinity, so that it lies on the same
+        ' grid as the Case bounds below.
+        Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
+
         ' Both Select blocks use the same band edges and the same SeismicRegion per band, and only
         ' the code values differ. Any change to a band edge or region has to be made in both
         ' blocks, or the two codings will disagree for the same Lon.
