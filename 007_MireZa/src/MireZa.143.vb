@@ -11,7 +11,7 @@ Partial Public Class MireZa
 
         ' Basic code set. In every range here, SubAreaCode holds the same value as GeoAreaCode.
         If Not glr Then
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Each lower bound is inclusive, and each upper bound stops just short of the next
                 ' range's lower bound. A whole-degree boundary such as -150 therefore falls in the
                 ' range to its east, so -150 gets 611, not 612. The first range starts at -180, so
@@ -299,7 +299,7 @@ Partial Public Class MireZa
             ' the basic code times 10, and SubAreaCode is the basic code times 100 plus 1. For
             ' example, basic 53 becomes 530 and 5301, and basic 612 becomes 6120 and 61201. Keep
             ' that relation when adding or editing a range in either branch.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Boundaries here match the basic branch case for case. -150 and other
                 ' whole-degree bounds still belong to the range to the east.
                 Case -180D To -150.00001D
