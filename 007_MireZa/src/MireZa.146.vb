@@ -13,15 +13,16 @@ Partial Public Class MireZa
 
         ' The two Select blocks must keep identical bounds in identical order. A bound changed in
         ' only one of them makes the short and long results disagree for the same longitude.
+        ' Lon is floored to five decimals so that every value inside the range lands in a band.
+        If Lon >= -180D AndAlso Lon < 150D Then Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             ' Select Case takes the first Case that matches, and "a To b" includes both ends. The
             ' bands do not overlap now. If an edit makes two bands overlap, the earlier Case wins
             ' without any error.
             Select Case Lon
-                ' Each band ends 0.00001 below the next band's start, so Decimal values strictly
-                ' inside that sliver match nothing. For example, -150.000005 is above -150.00001
-                ' and below -150, so it falls through and returns the unset result. Values below
-                ' -180 also match nothing.
+                ' Each band ends 0.00001 below the next band's start. Lon is floored to five
+                ' decimals above, so -150.000005 becomes -150.00001 and joins the lower band.
+                ' Values below -180 match nothing.
                 Case -180D To -150.00001D
                     temp.SeismicRegion = 39
                     temp.GeoAreaCode = 612
@@ -151,7 +152,7 @@ Partial Public Class MireZa
 
                 ' This band crosses zero and covers -6 through 2.99999. The positive bands that
                 ' follow stop at .99999 rather than .00001 below the next start, but the sliver is
-                ' the same size. For example, 2.999995 matches nothing.
+                ' the same size. For example, 2.999995 is floored to 2.99999.
                 Case -6D To 2.99999D
                     temp.SeismicRegion = 37
                     temp.GeoAreaCode = 745
@@ -300,7 +301,7 @@ Partial Public Class MireZa
             ' SubAreaCode differ here.
             Select Case Lon
                 ' The same 0.00001 slivers and the same lower limit of -180 apply here as in the
-                ' short branch. Values in a sliver, or below -180, leave temp unset.
+                ' short branch. Values below -180 leave temp unset.
                 Case -180D To -150.00001D
                     temp.SeismicRegion = 39
                     temp.GeoAreaCode = 6120
