@@ -10,11 +10,12 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N200To205(Lon As Decimal, glr As Boolean) As RSRV
         ' A new RSRV is built on every call. A Lon that matches no arm is returned with its fields
-        ' as New RSRV leaves them. That happens for Lon below -180, and for a value such as
-        ' -175.000005 or 0.999995 that falls between one arm's upper bound and the next arm's
-        ' lower bound.
+        ' as New RSRV leaves them. That happens for Lon below -180. Lon is first cut down to five
+        ' decimal places, so a value such as -175.000005 or 0.999995 lands in the arm whose
+        ' [a, b) range holds it.
         Dim myRSRV As RSRV
         myRSRV = New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' A VB "To" range includes both ends. Each upper bound sits 0.00001 below the next arm's
         ' start, so every arm covers [a, b) to five decimal places; for example -175 opens the
