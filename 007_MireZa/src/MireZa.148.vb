@@ -15,10 +15,10 @@ Partial Public Class MireZa
         ' value, e.g. 611 and 611.
         If glr = False Then
             ' Bands are tested in order and do not overlap, so the first match is the only match.
-            ' The bounds leave small holes, though. Negative bands stop 0.00001 short of the next
-            ' edge, so -175.000005 matches no Case. Bands from 1 upward stop at .99999, so
-            ' 7.999995 matches no Case. Anything below -180 also matches nothing.
-            Select Case Lon
+            ' Lon is floored to whole degrees before testing, so a value just short of an edge,
+            ' such as -175.000005 or 7.999995, falls in the band below that edge. Anything below
+            ' -180 matches nothing.
+            Select Case Math.Floor(Lon)
                 ' Code 611 is used by three separate bands: this one, -150 to -120, and 150 and
                 ' above. Changing 611 here means changing all three.
                 Case -180D To -175.00001D
@@ -370,7 +370,7 @@ Partial Public Class MireZa
             ' code is that geo code times 10 plus 1. For example, 611 gives 6110 and then 61101,
             ' and 53 gives 530 and then 5301. The seismic region for every band matches the one in
             ' the first block.
-            Select Case Lon
+            Select Case Math.Floor(Lon)
                 ' Codes 6110 and 61101 repeat for -150 to -120 and for 150 and above, mirroring
                 ' 611 in the first block.
                 Case -180D To -175.00001D
