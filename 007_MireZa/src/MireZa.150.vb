@@ -11,6 +11,7 @@ Partial Public Class MireZa
         ' A fresh RSRV is made on each call, so a field that no case below assigns keeps the value
         ' a new RSRV starts with.
         Dim RSRVPartyData As New RSRV
+        Lon = Decimal.Floor(Lon)
 
         ' Both branches test the same breakpoints in the same order. Moving a boundary in one
         ' select means moving it in all six, or the region, area and sub-area for one longitude
