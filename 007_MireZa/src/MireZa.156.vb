@@ -16,6 +16,9 @@ Partial Public Class MireZa
         ' back whatever RSRV holds before any field is assigned, with no separate not-found
         ' signal.
         Dim rtnRsv As New RSRV
+        ' Lon is rounded down to five decimals so that it cannot fall between a band's upper limit
+        ' and the next band's start.
+        Lon = Floor(Lon * 100000D) / 100000D
         ' Both branches list the same bands and seismic regions in the same order. A change to a
         ' band edge or a region must be made in both branches, or the two code sets will disagree
         ' for the same longitude.
