@@ -23,8 +23,9 @@ Partial Public Class MireZa
             ' Select Case ranges include both ends. Each upper bound therefore stops 0.00001 below
             ' the next lower bound, so a whole-degree boundary belongs to exactly one case. For
             ' example, -150 falls in the second case, not the first. Lon is Decimal, so the
-            ' comparison against these bounds is exact.
-            Select Case Lon
+            ' comparison against these bounds is exact. Lon is first rounded down to five decimal
+            ' places, so a value between one upper bound and the next lower bound takes the lower case.
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' This case and the final Is >= 177 case return the same codes, 39 and 612. The
                 ' area wraps across the antimeridian, from 177 east through 180 to -150.
                 Case -180 To -150.00001D
@@ -241,7 +242,7 @@ Partial Public Class MireZa
             ' GeoAreaCode is the standard code times 10, and SubAreaCode is the standard code
             ' times 100 plus 1. For example, 612 becomes 6120 and 61201, and 47 becomes 470 and
             ' 4701. Keep this relation when adding or editing a case.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Same wrap as the standard branch: this case and Is >= 177 both return 6120 and
                 ' 61201.
                 Case -180 To -150.00001D
