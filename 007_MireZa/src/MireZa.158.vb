@@ -16,7 +16,7 @@ Partial Public Class MireZa
         If glr = False Then
             ' Lon is Decimal, so bounds such as -150.00001D compare exactly, with no binary
             ' rounding at the edges of a range.
-            Select Case Lon
+            Select Case Math.Floor(Lon)
                 ' -180 here and 180 in the last case both give region 39 and area 612. The same
                 ' meridian written either way yields one answer.
                 Case -180 To -150.00001D
@@ -227,7 +227,7 @@ Partial Public Class MireZa
         Else
             ' Same boundaries and seismic regions as the basic branch; only the area and sub-area
             ' codes differ.
-            Select Case Lon
+            Select Case Math.Floor(Lon)
                 Case -180 To -150.00001D
                     TmpRSRV.SeismicRegion = 39
                     ' Extended codes follow the basic ones by a fixed rule. The area code is the
