@@ -5,20 +5,21 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps one longitude in degrees to an RSRV holding a seismic region, a geo area code and a
     ''' sub-area code. Both branches use the same longitude bands and the same seismic regions; only
-    ''' the format of the two codes differs. A longitude below -180 matches no case. So does one
-    ''' that falls in the sliver between a band's upper bound and the next band's start. In either
-    ''' case the RSRV is returned as New RSRV left it, with no code assigned.
+    ''' the format of the two codes differs. A longitude below -180 matches no case, and the RSRV
+    ''' is returned as New RSRV left it, with no code assigned. Lon is first floored to five decimal
+    ''' places, so it cannot fall in the sliver between a band's upper bound and the next band's start.
     ''' </summary>
     Private Function N265To270(Lon As Decimal, glr As Boolean) As RSRV
         Dim Result As New RSRV
+        Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         ' With glr False the original codes are returned, and GeoAreaCode and SubAreaCode always
         ' hold the same value.
         If glr = False Then 'using the old GeoAreas 
             Select Case Lon
                 ' The bands do not overlap, and each upper bound sits 0.00001 below the next lower
-                ' bound. A longitude with more than five decimal places can therefore fall between
-                ' two bands. Example: -150.000005 is above -150.00001 and below -150, so no case
-                ' takes it.
+                ' bound. Lon has already been floored to five decimal places, so it cannot fall
+                ' between two bands. Example: -150.000005 becomes -150.00001 and lands in the band
+                ' below -150.
                 Case -180 To -150.00001D
                     'Alaska Area Split
                     Result.SeismicRegion = 39 '39
