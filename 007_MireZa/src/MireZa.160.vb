@@ -12,6 +12,8 @@ Partial Public Class MireZa
         ' The result is created before any test. A Lon that matches no Case, such as any value
         ' below -180, comes back in this fresh state with none of its three fields assigned here.
         Dim thisRSRV As New RSRV
+        ' Case bounds have five decimal places, so Lon is floored to five places to fall in one.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         ' In the old scheme SubAreaCode is always set equal to GeoAreaCode, so the old scheme has
         ' no finer split than the area itself.
         If Not glr Then 'old
