@@ -12,13 +12,15 @@ Partial Public Class MireZa
     Private Function N275To280(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
         Dim Geo As RSRV = New RSRV
+        ' Lon is floored to five decimal places so a value between two ranges lands in the lower one.
+        Lon = Floor(Lon * 100000D) / 100000D
         ' Base coding: GeoAreaCode and SubAreaCode always hold the same value in this branch.
         If Not glr Then
 
             ' Each Case runs from a whole degree up to 0.00001 short of the next boundary. On the
             ' negative side the upper bound is written as -160.00001, and on the positive side as
-            ' 9.99999. Because Lon is Decimal, a value strictly inside that last 0.00001, such as
-            ' -160.000005 or 9.999995, matches no Case and falls through with no codes set. The
+            ' 9.99999. Lon is floored to five places above, so a value such as -160.000005 or
+            ' 9.999995 still lands in the range that ends just below the boundary. The
             ' ranges do not overlap, so their order does not decide the result.
             Select Case Lon
                 ' There is no catch-all below -180, so a longitude under -180 matches nothing. The
@@ -491,7 +493,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' Geo is returned whether or not any Case matched. A caller cannot tell a gap or
+        ' Geo is returned whether or not any Case matched. A caller cannot tell an
         ' out-of-range longitude from a match except by looking at the unassigned fields.
         Return Geo
 
