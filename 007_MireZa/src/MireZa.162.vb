@@ -12,6 +12,8 @@ Partial Public Class MireZa
         ' Every matching Case sets fields on this new object. When no Case matches, the object is
         ' still returned with the values New RSRV() gave it, so the result is never Nothing.
         N285To290 = New RSRV()
+        ' Cut the longitude to five decimal places so that every value falls on a Case bound grid.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         ' When glr is False, the basic codes are used and GeoAreaCode equals SubAreaCode. When glr
         ' is True, the finer table in the Else branch is used. Both tables must keep the same
         ' interval bounds in the same order, or the two modes will disagree on which area a point
@@ -20,8 +22,9 @@ Partial Public Class MireZa
             Select Case Lon
                 ' Each interval includes the whole degree it starts at and ends five decimal
                 ' places short of the next one. So -160 falls in the next band, not this one. A
-                ' value between the end of one interval and the start of the next, such as
-                ' -160.000005 or 9.999995, matches no Case. Nothing below -180 matches either.
+                ' value with more decimal places, such as -160.000005 or 9.999995, has been cut
+                ' down to five places above, so it lands in the interval below the next whole
+                ' degree. Nothing below -180 matches.
                 Case -180 To -160.00001D
                     N285To290.SeismicRegion = 39 : N285To290.GeoAreaCode = 612 : N285To290.SubAreaCode = 612
 
