@@ -8,6 +8,8 @@ Partial Public Class MireZa
         ' If Lon matches no band, this instance is returned without this method setting any of its
         ' fields.
         Dim RSRVOut As New RSRV
+        ' Lon is floored to five decimal places so that it always lands on or below a band's upper bound.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         '-------------- NFIP Criteria ----------------
         If Not glr Then
             ' Select Case tests the bands top to bottom and stops at the first match. The bands
@@ -17,7 +19,7 @@ Partial Public Class MireZa
             Select Case Lon
                 ' Each band includes its lower whole degree. On the negative side it stops 0.00001
                 ' below the next band. A value strictly inside that gap, such as -165.000005,
-                ' matches no case and falls through unset. So does anything below -180.
+                ' is floored into the lower band. Anything below -180 matches no case and falls through unset.
                 Case -180 To -165.00001@
                     'Northwestern Alaska
                     RSRVOut.SeismicRegion = 39
@@ -129,7 +131,7 @@ Partial Public Class MireZa
                     RSRVOut.SubAreaCode = 395
                 ' This band spans zero, so a Lon of exactly 0 lands here. From this point the
                 ' upper bounds switch to the x.99999 form. Each still leaves a 0.00001 gap below
-                ' the next whole degree: a value such as 8.999995 matches no case.
+                ' the next whole degree: a value such as 8.999995 is floored to 8.99999.
                 Case -3 To 8.99999@
                     'Gulf of Mexico, North Texas and Eastern Texas
                     RSRVOut.SeismicRegion = 31
@@ -261,7 +263,7 @@ Partial Public Class MireZa
                     RSRVOut.GeoAreaCode = 611
                     RSRVOut.SubAreaCode = 611
                 ' This case is open-ended, so any value of 177 or more, including values past 180,
-                ' returns the 612 codes. Values between 176.99999 and 177 match nothing. Keep this
+                ' returns the 612 codes. Values between 176.99999 and 177 are floored into the band below. Keep this
                 ' case last if bands are added after it.
                 Case Is >= 177
                     'Western Aleutian Islands
