@@ -20,6 +20,12 @@ Partial Public Class MireZa
         ' below -180. Callers get an object back in that case, not an error.
         Dim rsrvOut As New RSRV
 
+        ' Lon is cut down to five decimals first, so a value between a band's last step and the
+        ' next edge stays in that band.
+        Dim lonStep As Decimal = Lon Mod 0.00001D
+        Lon -= lonStep
+        If lonStep < 0D Then Lon -= 0.00001D
+
         ' When glr is False, GeoAreaCode and SubAreaCode are always set to the same short code.
         If glr = False Then
             ' Each band includes its lower whole-degree edge and ends at the fifth decimal below
