@@ -8,13 +8,17 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N320To325(Lon As Decimal, glr As Boolean) As RSRV
         Dim rsrv As New RSRV
+        ' Lon is cut to five decimals toward minus infinity, so a value just below a slice edge
+        ' falls in the slice below that edge.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         ' With glr False, GeoAreaCode and SubAreaCode are always equal. With glr True, both come
         ' from the extended code set.
         If Not glr Then
             Select Case Lon
                 ' West of zero each slice ends 0.00001 short of the next whole degree. A Decimal
-                ' between the two, such as -125.000005, matches no Case. Lon below -180 also
-                ' matches none. In both cases the RSRV is returned with no field assigned here.
+                ' between the two, such as -125.000005, is cut to -125.00001 above and so falls in
+                ' the lower slice. Lon below -180 matches no Case, and the RSRV is returned with no
+                ' field assigned here.
                 Case -180D To -125.00001D
                     rsrv.SeismicRegion = 39
                     rsrv.GeoAreaCode = 611
@@ -99,7 +103,7 @@ Partial Public Class MireZa
                     rsrv.SubAreaCode = 395
                 ' This slice crosses zero, so its lower edge is a whole degree and its upper edge
                 ' is 7.99999. From here on, upper edges end in .99999. The Decimal values strictly
-                ' between 7.99999 and 8 (and likewise at every later edge) match no Case.
+                ' between 7.99999 and 8 are cut to 7.99999 above, and likewise at every later edge.
                 Case -1D To 7.99999D
                     rsrv.SeismicRegion = 31
                     rsrv.GeoAreaCode = 396
@@ -233,8 +237,8 @@ Partial Public Class MireZa
             ' becomes 6110 and 61101, and 38 becomes 380 and 3801. Only the first sub-area of each
             ' area is ever returned.
             Select Case Lon
-                ' Same edges as the glr False branch. A value in the gap before -125 falls through
-                ' here as well.
+                ' Same edges as the glr False branch. A value just below -125 falls in the lower
+                ' slice here as well.
                 Case -180D To -125.00001D
                     rsrv.SeismicRegion = 39
                     rsrv.GeoAreaCode = 6110
