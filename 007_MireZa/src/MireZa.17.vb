@@ -12,7 +12,7 @@ Partial Public Class MireZa
         ' each band. Only the two code fields differ, so an edge moved in one branch has to be
         ' moved in the other.
         If glr = False Then
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Each band runs from its whole-degree start to just below the next band's start,
                 ' so a whole-degree boundary always belongs to the band east of it. For example,
                 ' Lon = -170 gives region 39 and code 632, not 690. Lon = -180 exactly is taken by
@@ -135,7 +135,7 @@ Partial Public Class MireZa
                 Case Else
             End Select
         Else
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' In the extended scheme, GeoAreaCode is the standard code times 10 and
                 ' SubAreaCode is the standard code times 100 plus 1. For example, 690 becomes 6900
                 ' and 69001, and 742 becomes 7420 and 74201.
@@ -265,7 +265,7 @@ Partial Public Class MireZa
     Private Function S530To525(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim r As New RSRV
         If glr = False Then
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 Case -180 To -170.00001D
                     r.SeismicRegion = 43
                     r.GeoAreaCode = 690
@@ -386,7 +386,7 @@ Partial Public Class MireZa
             ' Extended codes follow the same rule as in S535To530. GeoAreaCode is the standard
             ' code times 10 and SubAreaCode is the standard code times 100 plus 1, for example
             ' 1430 and 14301 for 143.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 Case -180 To -170.00001D
                     r.SeismicRegion = 43
                     r.GeoAreaCode = 6900
