@@ -14,9 +14,9 @@ Partial Public Class MireZa
         If glr = False Then
             ' Each range's lower bound is inclusive and its upper bound stops 0.00001 short of
             ' the next whole degree. An exact boundary such as -125 therefore belongs to the
-            ' eastern range. Because Lon is a Decimal, a value strictly between -125.00001 and
-            ' -125, such as -125.000005, matches no Case.
-            Select Case Lon
+            ' eastern range. Lon is rounded down to five decimal places before matching, so a
+            ' value such as -125.000005 falls in the western range.
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Longitudes below -180 match nothing in this Select, and Region comes back
                 ' without any of its three fields set here.
                 Case -180 To -125.00001
@@ -242,7 +242,7 @@ Partial Public Class MireZa
             ' Detailed scheme: GeoAreaCode is the basic code times 10, and SubAreaCode is the
             ' basic code times 100 plus 1. For example, basic 38 becomes 380 and 3801, and
             ' basic 611 becomes 6110 and 61101.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Same range and same SeismicRegion as the first basic case. Only the area
                 ' codes are expanded.
                 Case -180 To -125.00001
@@ -455,8 +455,8 @@ Partial Public Class MireZa
                     Region.SubAreaCode = 61101
             End Select
         End If
-        ' If no Case matched, either below -180 or inside one of the 0.00001 gaps below a
-        ' breakpoint, Region is returned as constructed with none of its fields assigned here.
+        ' If no Case matched, which happens below -180, Region is returned as constructed
+        ' with none of its fields assigned here.
         ' Callers cannot tell that from a match unless they check for the unset values.
         Return Region
     End Function
