@@ -11,6 +11,9 @@ Partial Public Class MireZa
         ' A new RSRV is made on every call. A longitude that matches no Case below is returned
         ' with the fields as the constructor left them.
         Dim Reserve As New RSRV
+        ' Lon is taken down to five decimals, so a value between one band's upper bound and the
+        ' next band's start falls in the lower band.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         ' Both Select blocks below use the same bounds in the same order. A band changed in one
         ' must be changed the same way in the other, or the two modes will give different regions
         ' for the same longitude.
