@@ -17,7 +17,8 @@ Partial Public Class MireZa
             ' degree. The upper bound is written just under the next band's start (for example
             ' -127.00001 or 7.99999) so neighbouring bands do not overlap. Lon is Decimal, so
             ' these five-decimal bounds compare exactly rather than through binary rounding.
-            Select Case Lon
+            ' Lon is floored to five decimals first, so finer values between bands still match.
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' The westernmost band and the final open-ended band share region 39 and area 611,
                 ' so this area spans the 180 degree meridian.
                 Case -180 To -127.00001D
@@ -242,7 +243,7 @@ Partial Public Class MireZa
         Else
             ' In the extended table, bands and regions match the basic table case for case. Only
             ' the area codes differ, following the times-ten and times-one-hundred-plus-one rule.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 Case -180 To -127.00001D
                     P.SeismicRegion = 39
                     P.GeoAreaCode = 6110
