@@ -13,6 +13,8 @@ Partial Public Class MireZa
         ' the result comes back exactly as New RSRV left it. Any Lon below -180 is such a case,
         ' because no band reaches under -180.
         Dim result As New RSRV
+        ' A value between a band's upper bound and the next whole degree is placed on that bound.
+        If Lon - Math.Floor(Lon) > 0.99999D Then Lon = Math.Floor(Lon) + 0.99999D
         ' False takes the standard scheme. True takes the extended scheme further down, which
         ' applies a fixed arithmetic pattern to the same standard codes.
         If Not glr Then
