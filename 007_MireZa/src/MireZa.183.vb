@@ -11,14 +11,18 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N395To400(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         ' R is returned as constructed whenever Lon matches no Case. That happens for Lon below
-        ' -180, and for values that fall between one range's upper bound and the next range's
-        ' start.
+        ' -180.
         Dim R As New RSRV
+        ' Lon is first rounded down to a multiple of 0.00001, so a value lying between one
+        ' range's upper bound and the next range's start falls into the lower range.
+        Dim Rem5 As Decimal = Lon Mod 0.00001D
+        If Rem5 < 0D Then Rem5 += 0.00001D
+        Lon -= Rem5
         ' In the short-code branch GeoAreaCode and SubAreaCode always hold the same number.
         If Not glr Then
             ' Each Case is an inclusive range that ends 0.00001 below the next range's start. For
             ' example, -132D To -125.00001D is followed by -125D To -123.00001D. A Lon such as
-            ' -125.000005 lies between the two and matches neither. Lon is Decimal, so these
+            ' -125.000005 is rounded down to -125.00001 and matches the first. Lon is Decimal, so these
             ' literal bounds compare exactly with no binary floating-point rounding.
             Select Case Lon
                 ' This range and the final Is >= 148D case give the same codes. The area therefore
