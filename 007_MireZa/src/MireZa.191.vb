@@ -18,6 +18,9 @@ Partial Public Class MireZa
         ' That happens for any Lon below -180, because the first band starts at -180.
         N435To440 = New RSRV
 
+        ' Lon is cut down toward the west to five decimals, so it always lies inside one band.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
+
         'Seismic Region
         'Seismic Sub-region
 
