@@ -9,6 +9,7 @@ Partial Public Class MireZa
     Private Function N445To450(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
         Dim RSRV As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
 
 
         ' When glr is False, each band writes a single short code into both GeoAreaCode and
