@@ -8,15 +8,17 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N465To470(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         ' A new RSRV is built on every call, and its fields are only set when a Case matches. A
-        ' Lon below -180, or one that falls in a gap between two bands, comes back with the field
+        ' Lon below -180 comes back with the field
         ' values the RSRV was created with.
         Dim RSRV As New RSRV
+        Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         If glr = False Then
             Select Case Lon
                 ' Each band runs from a whole degree up to five decimal places short of the next
                 ' one. So a whole-degree boundary always belongs to the band that starts there:
                 ' -165 itself goes to the next Case, not this one. A Lon with finer precision,
-                ' such as -165.000005, lies between the two ranges and matches no Case. The D
+                ' such as -165.000005, is first rounded down to five decimal places, so it
+                ' falls in the band below the boundary. The D
                 ' suffix keeps the bounds Decimal, so the comparisons with Lon are exact. Cases
                 ' are tested top to bottom and the first match wins. Because the ranges do not
                 ' overlap, their order does not change the result, but keeping them sorted by
