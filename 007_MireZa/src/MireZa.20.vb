@@ -94,13 +94,12 @@ Partial Public Class MireZa
                     return_RSRV.SeismicRegion = 33
                     return_RSRV.GeoAreaCode = 425
                     return_RSRV.SubAreaCode = 425
-                Case 63D To 76.99999D                                '63` <= Lon < 77`
+                Case 63D To 75.99999D                                '63` <= Lon < 76`
                     return_RSRV.SeismicRegion = 33
                     return_RSRV.GeoAreaCode = 433
                     return_RSRV.SubAreaCode = 433
-                ' Select Case runs only the first matching Case, so 76 to 76.99999 is already
-                ' taken by the row above (code 433). This row only gets 77 up to 79.99999, and
-                ' reordering the two rows would change that result.
+                ' The row above ends at 75.99999, so this row gets all of 76 up to 79.99999 and
+                ' the two rows do not overlap.
                 Case 76D To 79.99999D                                '76` <= Lon < 80`
                     return_RSRV.SeismicRegion = 33
                     return_RSRV.GeoAreaCode = 436
@@ -235,8 +234,8 @@ Partial Public Class MireZa
                     return_RSRV.SeismicRegion = 33
                     return_RSRV.GeoAreaCode = 4250
                     return_RSRV.SubAreaCode = 42501
-                ' The upper bound is 75.99999, so this row does not overlap the 76 row as it does
-                ' in the older table.
+                ' The upper bound is 75.99999, so this row does not overlap the 76 row, as in
+                ' the older table.
                 Case 63D To 75.99999D                                '63` <= Lon < 76`
                 'Updated Code 4.0
                     return_RSRV.SeismicRegion = 33
