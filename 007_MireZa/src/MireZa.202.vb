@@ -13,11 +13,12 @@ Partial Public Class MireZa
         ' With glr False the standard codes are returned, and GeoAreaCode always equals
         ' SubAreaCode.
         If (glr = False) Then
-            Select Case Lon
+            Select Case Math.Floor(Lon)
                 ' Each lower bound is inclusive and each upper bound stops 0.00001 short of the
                 ' next whole degree, so a whole-degree longitude such as -172 belongs to the strip
-                ' east of it. A value inside that last 0.00001, such as -172.000005 or 0.999995,
-                ' matches no Case, and neither does anything below -180. RetVal then comes back as
+                ' east of it. Lon is floored before matching, so a value inside that last 0.00001,
+                ' such as -172.000005 or 0.999995, falls in the strip below the boundary. Anything
+                ' below -180 matches no Case, and RetVal then comes back as
                 ' New RSRV made it, with none of the three fields set here.
                 Case -180D To -172.00001D
                     RetVal.SeismicRegion = 1
