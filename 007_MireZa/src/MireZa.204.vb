@@ -12,14 +12,17 @@ Partial Public Class MireZa
 
         Dim tmpRSRV As New RSRV
 
+        ' Bring Lon down to five decimals so a value between two band limits lands in the lower band.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' With glr False, GeoAreaCode and SubAreaCode are always equal. For example, the band from
         ' -110 up to -102 gives region 34, area 438 and sub-area 438.
         If Not glr Then
             ' Each band starts at a whole degree and ends just short of the next one: negative
             ' bands stop .00001 below the next edge, positive bands at .99999. Bands do not
-            ' overlap, so the order of the Case lines does not change the result. Lon is a Decimal
-            ' and can hold a value between one band's upper limit and the next band's start, such
-            ' as -172.000005 or 1.999995; such a value matches no Case here.
+            ' overlap, so the order of the Case lines does not change the result. Lon is floored to
+            ' five decimals above, so a value such as -172.000005 or 1.999995 falls into the band
+            ' just below the next edge.
             Select Case Lon
                 ' No band reaches below -180, so a smaller Lon matches nothing and the returned
                 ' RSRV keeps whatever New RSRV gave it.
