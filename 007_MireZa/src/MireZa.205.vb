@@ -16,7 +16,7 @@ Partial Public Class MireZa
             ' longitude that lands exactly on a breakpoint therefore belongs to the band that
             ' starts there. For example, -172 gives code 9, not 7. The cases do not overlap, so
             ' only one can match.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' A longitude below -180 matches no case here. rsv is then returned as
                 ' constructed, with none of the three fields set by this method.
                 Case -180 To -172.00001D
@@ -238,7 +238,7 @@ Partial Public Class MireZa
             ' standard code times 10. SubAreaCode is the standard code times 100 plus 1. For
             ' example, 7 gives 70 and 701, and 438 gives 4380 and 43801. SeismicRegion is the same
             ' as in the standard branch.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' The case bounds here must match the standard branch one for one. Below -180, no
                 ' case matches, just as in that branch.
                 Case -180 To -172.00001D
