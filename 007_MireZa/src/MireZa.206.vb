@@ -7,16 +7,16 @@ Partial Public Class MireZa
     Private Function N520To525(ByVal Lon As [Decimal], ByVal glr As Boolean) As RSRV
 
         ' Every branch below sets all three codes, so a Lon that matches no case returns temp
-        ' exactly as New RSRV left it. That happens for Lon below -180 and for values in the
-        ' 0.00001-wide gaps between ranges, e.g. -172.000005, which is above -172.00001 and
-        ' below -172.
+        ' exactly as New RSRV left it. That happens only for Lon below -180; Lon is floored to
+        ' a whole degree before matching, so a value such as -172.000005 lands in the range
+        ' that ends just below -172.
         Dim temp As New RSRV
         ' glr selects the code scheme. In the standard branch GeoAreaCode and SubAreaCode
         ' always hold the same number. SeismicRegion is the same in both branches for every
         ' range, so a change to a range has to be made in both Select blocks to keep them in
         ' step.
         If glr = False Then
-            Select Case Lon
+            Select Case Math.Floor(Lon)
                 ' Ranges run west to east, each from a whole degree up to 0.00001 below the
                 ' next start. They never overlap, so the order of the cases does not change
                 ' which one matches. A Lon with at most five decimal places from -180 upward
@@ -230,7 +230,7 @@ Partial Public Class MireZa
             ' times 10, and SubAreaCode is that value times 10 plus 1, e.g. 438 -> 4380 ->
             ' 43801 and 7 -> 70 -> 701. Every case below keeps this rule, which is what ties
             ' each extended range to its standard one.
-            Select Case Lon
+            Select Case Math.Floor(Lon)
                 Case -180 To -172.00001 '520
                     temp.SeismicRegion = 1
                     temp.GeoAreaCode = 70
