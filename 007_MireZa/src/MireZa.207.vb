@@ -13,6 +13,9 @@ Partial Public Class MireZa
         ' below -180, since no case covers that range.
         Dim eR As New RSRV
 
+        ' Lon is rounded down to five decimal places, the precision of the band limits below.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
+
         ' Lon Seismic
         '---------------------------------------
         '180W to 172E 1 06 1 06 (07,07)
