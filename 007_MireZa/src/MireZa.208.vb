@@ -11,13 +11,16 @@ Partial Public Class MireZa
         'Based on table 11 of the Name and Numbering Rules pg21
         Dim LastRSRV As New RSRV
 
+        ' Round down to five decimal places so every value falls on a band edge grid.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
+
         ' In the base set, GeoAreaCode and SubAreaCode are always equal for every band.
         If glr = False Then
             Select Case Lon
-                ' Each Case ends 0.00001 below the start of the next one, so the bands only
-                ' meet for longitudes with at most five decimal places. For example,
-                ' -172.000005 lies between -172.00001 and -172, so it matches no Case and no
-                ' field of the result is assigned. Values below -180 also match nothing.
+                ' Each Case ends 0.00001 below the start of the next one, and Lon has been
+                ' rounded down to five decimal places, so the bands meet. For example,
+                ' -172.000005 becomes -172.00001 and falls in the first band. Values below
+                ' -180 match nothing.
                 Case -180 To -172.00001
                     LastRSRV.SeismicRegion = 1
                     LastRSRV.GeoAreaCode = 7
@@ -264,7 +267,7 @@ Partial Public Class MireZa
             ' band edge changes in one branch but not the other, the two code sets disagree
             ' for the same longitude.
             Select Case Lon
-                ' The same five-decimal gaps between bands apply here, so a longitude that
+                ' The same five-decimal band edges apply here, so a longitude that
                 ' misses every band in one set also misses every band in the other.
                 Case -180 To -172.00001
                     LastRSRV.SeismicRegion = 1
