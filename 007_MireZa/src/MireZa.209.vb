@@ -19,7 +19,7 @@ Partial Public Class MireZa
         ' Both Select blocks must keep the same band edges and seismic regions in the same order.
         ' A band changed in only one branch makes the result depend on glr beyond the code format.
         If glr = False Then
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
 
                 ' Each band runs from a whole-degree start up to just under the next band's start.
                 ' The upper bounds use exact Decimal literals, so a whole degree such as -172
@@ -272,7 +272,7 @@ Partial Public Class MireZa
             ' Extended scheme: GeoAreaCode is the plain code times 10, and SubAreaCode is the
             ' plain code times 100 plus 1. Example: 7 gives 70 and 701, and 438 gives 4380 and
             ' 43801. Every band below follows this, so a new band should too.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
 
                 ' Same edges as the first band of the plain scheme; only the code format differs.
                 Case -180D To -172.00001D
