@@ -109,13 +109,12 @@ Partial Public Class MireZa
                     p.SeismicRegion = 33
                     p.GeoAreaCode = 425
                     p.SubAreaCode = 425
-                Case 63 To 76.99999D
+                Case 63 To 75.99999D
                     p.SeismicRegion = 33
                     p.GeoAreaCode = 433
                     p.SubAreaCode = 433
-                ' Select Case takes the first matching case, and the band above already reaches
-                ' 76.99999. So 76 to 76.99999 gets 433, and this band only receives 77 up to
-                ' 79.99999. Reordering these two cases changes the result for that range.
+                ' Select Case takes the first matching case. The band above stops at 75.99999,
+                ' so this band receives 76 up to 79.99999.
                 Case 76 To 79.99999D
                     p.SeismicRegion = 33
                     p.GeoAreaCode = 436
@@ -238,8 +237,8 @@ Partial Public Class MireZa
                     p.SeismicRegion = 33
                     p.GeoAreaCode = 4250
                     p.SubAreaCode = 42501
-                ' This band ends at 75.99999, so 76 goes to 4360 here, while in the False table it
-                ' stays in the 63 band.
+                ' This band ends at 75.99999, so 76 goes to 4360 here, as it goes to 436 in the
+                ' False table.
                 Case 63 To 75.99999D
                     p.SeismicRegion = 33
                     p.GeoAreaCode = 4330
