@@ -18,7 +18,7 @@ Partial Public Class MireZa
             ' value belongs to the band to its east. For example, -172 falls in -172 To -165.00001
             ' and 8 falls in 8 To 13.99999. The D suffix keeps each bound a Decimal, like Lon. The
             ' bands don't overlap, so their order here doesn't decide which one matches.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 Case -180 To -172.00001D
                     temp.SeismicRegion = 1
                     temp.GeoAreaCode = 3
@@ -202,7 +202,7 @@ Partial Public Class MireZa
             ' In the extended numbering, GeoAreaCode is the standard code times ten and
             ' SubAreaCode is that result times ten plus one. For example, 438 becomes 4380 and
             ' 43801, and 3 becomes 30 and 301. Every band in this table uses sub-area 1.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 Case -180 To -172.00001D
                     temp.SeismicRegion = 1
                     temp.GeoAreaCode = 30
