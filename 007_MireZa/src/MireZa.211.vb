@@ -10,6 +10,8 @@ Partial Public Class MireZa
         ' This instance is returned unchanged when no Case matches. That happens for any Lon below
         ' -180, since no Case covers it.
         Dim lRSRV As New RSRV
+        ' Round down to the five-place step of the bounds, so every value lands in a band.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If glr = False Then
             Select Case Lon
                 ' Each band starts at a whole degree and ends 0.00001 below the next band's start.
