@@ -9,6 +9,7 @@ Partial Public Class MireZa
         ' A longitude below -180 matches no case, so this object is returned without any codes
         ' assigned here. Callers should expect that for out-of-range input.
         Dim RSRV As New RSRV
+        Lon = Math.Floor(Lon)
         If glr = False Then
             ' Each range is inclusive at both ends, and each band stops 0.00001 short of the next
             ' whole degree. A whole-degree value such as -172 therefore belongs to the band that
