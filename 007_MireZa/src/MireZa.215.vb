@@ -12,6 +12,9 @@ Partial Public Class MireZa
         ' with its fields as RSRV's constructor leaves them.
         Dim rsrv As New RSRV
 
+        ' Round Lon down to five decimals so that every value from -180 up to 170 lands in a band.
+        If Lon >= -180D AndAlso Lon < 170D Then Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' In this branch GeoAreaCode and SubAreaCode are always equal for every band.
         If Not glr Then
             ' Each band includes its lower integer bound and ends 0.00001 short of the next band's
