@@ -9,6 +9,9 @@ Partial Public Class MireZa
 
         Dim rs As New RSRV
 
+        ' Bands are listed to 5 decimals, so Lon is floored to that step before matching.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         If Not glr Then
             ' In the coarse set, SubAreaCode always equals GeoAreaCode. Only the glr set gives a
             ' distinct sub-area code.
