@@ -10,12 +10,13 @@ Partial Public Class MireZa
         ' This is created before the Select, so the result is never Nothing, even when no Case
         ' matches.
         Dim toReturn As New RSRV()
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If glr = False Then
             Select Case Lon
                 ' Each upper bound sits 0.00001 below the next whole degree, so bands never
                 ' overlap and a whole-degree value belongs to the band it starts. A longitude
-                ' with more than five decimals that falls between, say, -169.00001 and -169
-                ' matches no Case, and the fields stay as New RSRV() left them.
+                ' with more than five decimals, such as one between -169.00001 and -169, has
+                ' been floored to five decimals above and so falls in the band below.
                 Case -180 To -169.00001D
                     toReturn.SeismicRegion = 42
                     toReturn.GeoAreaCode = 671
