@@ -10,6 +10,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N665To670(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim tmp As New RSRV()
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Both branches must keep the same longitude boundaries and the same seismic regions. Only
         ' the code values differ, so a boundary change has to be made in both Select blocks.
         If Not glr Then
@@ -125,6 +126,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N670To675(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim tmp As New RSRV()
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             Select Case Lon
                 ' Longitudes below -180 match nothing here either, and tmp comes back unset.
