@@ -116,6 +116,10 @@ Partial Public Class MireZa
 
         Dim g As New RSRV
 
+        ' Lon is cut down to five decimals, never rounded up, so a value between two band limits
+        ' still lands in the band west of the next whole-degree border.
+        Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
+
         ' With glr False, GeoAreaCode and SubAreaCode are always equal and are the three-digit
         ' codes listed above.
         If glr = False Then
