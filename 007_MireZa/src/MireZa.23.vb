@@ -9,16 +9,16 @@ Partial Public Class MireZa
     Private Function S485To480(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
         Dim rv As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Both branches must cover the same longitudes. A band added to one and not the other
         ' leaves that range unmatched for one value of glr.
         If Not glr Then
 
             Select Case Lon
                 ' Each band runs from its start to five decimals below the next band's start, so
-                ' consecutive Cases never overlap. A Lon with more than five decimal places in
-                ' such a gap matches no Case, e.g. -170.000005, which lies between -170.00001 and
-                ' -170. Any Lon below -180 also matches nothing. In both situations rv is returned
-                ' as constructed.
+                ' consecutive Cases never overlap. Lon is first rounded down to five decimal
+                ' places, so e.g. -170.000005 becomes -170.00001 and falls in the lower band.
+                ' Any Lon below -180 matches nothing, and rv is returned as constructed.
                 Case -180 To -170.00001D
                     rv.SeismicRegion = 43
                     rv.GeoAreaCode = 690
