@@ -7,6 +7,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N695To700(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim geo As New RSRV
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         ' Plain lookup: GeoAreaCode and SubAreaCode always get the same three-digit value.
         If glr = False Then
             Select Case (Lon)
