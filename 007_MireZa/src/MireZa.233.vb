@@ -9,6 +9,8 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N725To730(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim r As RSRV = New RSRV
+        ' Lon is floored to five decimals so that every value lands in exactly one band.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         ' In this branch GeoAreaCode and SubAreaCode are always the same number.
         If Not glr Then
             Select Case Lon
