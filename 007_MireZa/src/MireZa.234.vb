@@ -7,6 +7,9 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N740To745(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim aRSRV As New RSRV
+        ' Round Lon down to five decimal places so that no value lies between a case's upper
+        ' bound and the next case's lower bound. This never moves Lon across a whole degree.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             Select Case Lon
                 ' Case ranges include both ends. Each upper bound sits 0.00001 below the next
@@ -194,6 +197,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N745To750(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim aRSRV As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             Select Case Lon
                 Case -180 To -166.00001D
@@ -366,6 +370,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N750To755(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim aRSRV As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             Select Case Lon
                 Case -180 To -166.00001D
