@@ -14,6 +14,10 @@ Partial Public Class MireZa
         ' the caller gets retval exactly as New RSRV left it.
         Dim retval As RSRV = New RSRV
 
+        ' Digits past the fifth decimal place are dropped toward the west, so a value just below a
+        ' band start stays in the band below it.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' Both branches must keep the same band bounds and the same SeismicRegion for each band;
         ' only the codes differ. A three-digit code c becomes GeoAreaCode c*10 and SubAreaCode
         ' c*100+1, so 669 gives 6690 and 66901.
