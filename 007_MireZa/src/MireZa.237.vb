@@ -8,6 +8,8 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N785To790(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim myRSRV As New RSRV
+        ' Longitudes finer than the 0.00001 step of the case bounds are floored onto that step.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' With glr False the standard codes are returned, and SubAreaCode always equals
         ' GeoAreaCode. The detailed branch below holds the same ranges and seismic regions in the
@@ -139,6 +141,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N790To795(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim myRSRV As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' As in the band above, the standard branch repeats GeoAreaCode in SubAreaCode, and the
         ' detailed branch must keep the same ranges and regions.
@@ -257,6 +260,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N795To800(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim myRSRV As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' Standard branch; SubAreaCode always equals GeoAreaCode.
         If glr = False Then
@@ -374,6 +378,7 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N800To805(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim myRSRV As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' Standard branch; SubAreaCode always equals GeoAreaCode. The detailed branch below must
         ' keep these fourteen ranges and regions in step.
