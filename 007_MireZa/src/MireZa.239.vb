@@ -12,6 +12,9 @@ Partial Public Class MireZa
 		' A longitude below -180 matches no case below, so this object comes back with whatever
 		' values New RSRV gives its fields.
 		Dim RSRV As New RSRV
+		' Flooring to five decimal places keeps a value from landing between an upper bound and
+		' the next lower bound.
+		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not glr Then
 			' Each upper bound stops 0.00001 short of the next lower bound, so an exact boundary
@@ -107,6 +110,7 @@ Partial Public Class MireZa
 	Private Function N835To840(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
+		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not glr Then
 			Select Case Lon
@@ -190,6 +194,7 @@ Partial Public Class MireZa
 	Private Function N840To845(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
+		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not glr Then
 			Select Case Lon
@@ -264,6 +269,7 @@ Partial Public Class MireZa
 	Private Function N845To850(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
+		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not glr Then
 			Select Case Lon
@@ -339,6 +345,7 @@ Partial Public Class MireZa
 	Private Function N850To855(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
+		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not glr Then
 			Select Case Lon
@@ -413,6 +420,7 @@ Partial Public Class MireZa
 	Private Function N855To860(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
+		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not glr Then
 			Select Case Lon
@@ -487,6 +495,7 @@ Partial Public Class MireZa
 	Private Function N860To865(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
+		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not glr Then
 			Select Case Lon
