@@ -10,6 +10,8 @@ Partial Public Class MireZa
         ' Fields are only set inside a matching Case, so an unmatched longitude keeps whatever
         ' defaults RSRV gives.
         Dim US As New RSRV
+        ' Bounds are given to five decimals, so round down to that step before matching.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             Select Case Lon '2.15.54
                 ' Both ends of a Case range are inclusive. Each upper bound sits just below where
