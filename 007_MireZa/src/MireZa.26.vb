@@ -11,6 +11,9 @@ Partial Public Class MireZa
     Private Function S465To460(Lon As [Decimal], glr As Boolean) As RSRV
         Dim rsrv As New RSRV()
 
+        ' Cut Lon down to five decimals, so that every value below a range's next start matches it.
+        Lon = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
+
         If Not glr Then
             ' Lon is Decimal, so the integer bounds and the D-suffixed bounds compare exactly,
             ' with no floating-point rounding at the edges.
