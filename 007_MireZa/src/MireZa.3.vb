@@ -35,13 +35,14 @@ Partial Public Class MireZa
         'For grids: BLR - OPR
         S790to785 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
             ' Lon is Decimal, so bounds such as 154.99999D compare exactly, with no binary
             ' rounding. The bands don't overlap, because each upper bound stops 0.00001 below the
-            ' next band's start. A Lon with more than five decimals inside such a step, like
-            ' 154.999995, matches no Case.
+            ' next band's start. Lon is first cut down to five decimals, so a value inside such a
+            ' step, like 154.999995, falls in the lower band.
             Select Case Lon
 
                 Case -180 To 154.99999D
@@ -116,6 +117,7 @@ Partial Public Class MireZa
         'For grids: BLR - BL3
         S785to780 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
@@ -184,6 +186,7 @@ Partial Public Class MireZa
         'For grids: BLR - BL4
         S780to775 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
@@ -284,6 +287,7 @@ Partial Public Class MireZa
         'For grids: BLR - BL5
         S775to770 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
@@ -380,6 +384,7 @@ Partial Public Class MireZa
         'For grids: BLR - BL6
         S770to765 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
@@ -493,6 +498,7 @@ Partial Public Class MireZa
         'For grids: BLR - BL7
         S765to760 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
@@ -603,6 +609,7 @@ Partial Public Class MireZa
 
         S760to755 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
@@ -715,6 +722,7 @@ Partial Public Class MireZa
         'For grids: BLR - BL9
         S755to750 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
@@ -824,6 +832,7 @@ Partial Public Class MireZa
         'For grids: BLR - BLA
         S750to745 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
@@ -953,6 +962,7 @@ Partial Public Class MireZa
         'For grids: BLR - BLB
         S745to740 = New RSRV
         '******************************
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
 
