@@ -39,6 +39,9 @@ Partial Public Class MireZa
 
         Dim RSpot As New RSRV
 
+        ' Bands are listed to five decimals, so Lon is first cut down to five decimals.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' With glr False the original table is used, in which SubAreaCode always equals
         ' GeoAreaCode. With glr True the extended table below is used.
         If (Not glr) Then
