@@ -11,12 +11,13 @@ Partial Public Class MireZa
         ' This is returned unchanged when Lon matches no case, so its fields then hold whatever
         ' New RSRV gives them.
         Dim res As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If glr = False Then
             Select Case Lon
 
                 ' Each range includes its lower bound and ends 0.00001 below the start of the next
-                ' one. A Lon with more than five decimals that falls in that gap matches no case,
-                ' for example -174.000005. Lon below -180 also matches nothing.
+                ' one. Lon is first rounded down to five decimals, so -174.000005 falls in the range
+                ' ending at -174.00001. Lon below -180 matches nothing.
                 Case -180D To -174.00001D
                     res.SeismicRegion = 43
                     res.GeoAreaCode = 688
