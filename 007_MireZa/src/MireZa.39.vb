@@ -16,6 +16,10 @@ Partial Public Class MireZa
         ' for a Lon below -180, since no case covers that.
         Dim val As New RSRV
 
+        ' Lon is cut down to five decimals toward the lower value, so a value between a band end
+        ' and the next whole-degree start falls into the lower band.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
+
         'Standard GL Format
         If glr = False Then
             ' Each band starts at a whole degree and ends 0.00001 below the next start, so a
