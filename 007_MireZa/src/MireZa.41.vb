@@ -15,6 +15,7 @@ Partial Public Class MireZa
         ' The result is created before either Select runs, so a longitude that matches no Case
         ' still returns an object. Its fields are whatever New RSRV() leaves them as.
         S365To360 = New RSRV()
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If Not (glr) Then
             ' Each Case runs from a whole degree up to 0.00001 below the next band's start. A
             ' whole-degree longitude therefore always lands in the band that starts there; for
