@@ -15,7 +15,7 @@ Partial Public Class MireZa
 
         ' Coarse table: the geographic area code and the sub-area code are always equal here.
         If Not glr Then
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Each upper limit sits 1/100000 below the next range's lower limit, so a value
                 ' exactly on a boundary, such as -174, matches only the higher range. Keep this
                 ' pattern when moving a boundary. Otherwise two cases share the boundary value and
@@ -177,7 +177,7 @@ Partial Public Class MireZa
             ' Fine table. Most codes are the coarse code times ten, and the sub-area code adds a
             ' trailing 1: coarse 688 becomes 6880 and 68801. Several boundaries also differ from
             ' the coarse table; for example, the 409/410 split is at -21 here instead of -23.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Only this table splits off -180 to -178 as region 11, the same region used at
                 ' the eastern end. In the coarse table this stretch is region 43, area 688.
                 Case -180 To -178 - (1D / 100000)
