@@ -8,6 +8,9 @@ Partial Public Class MireZa
     Private Function S350To345(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim rsrv As New RSRV
 
+        ' Round down to five decimals so every Lon lands on the grid the Case bounds use.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' Standard set. GeoAreaCode and SubAreaCode are equal in every branch here, so changing
         ' one means changing the other to match.
         If glr = False Then
