@@ -8,16 +8,19 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function S345To340(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         ' Any longitude that matches no case returns this object with its fields as constructed.
-        ' That covers values below -180 and values that fall into a gap between two ranges.
+        ' That covers values below -180.
         Dim result As New RSRV
+
+        ' Round down to five decimal places so that every longitude lands inside a range.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' In the standard set, SubAreaCode always equals GeoAreaCode.
         If glr = False Then
             Select Case Lon
                 ' Each upper bound stops 0.00001 short of the next lower bound. A longitude with
-                ' more than five decimal places, such as -170.000005, falls between the two ranges
-                ' and matches nothing. Moving a boundary means editing both ends to keep this
-                ' pattern.
+                ' more than five decimal places, such as -170.000005, is rounded down above and
+                ' so falls in the lower range. Moving a boundary means editing both ends to keep
+                ' this pattern.
                 Case -180 To -170.00001D
                     result.SeismicRegion = 12
                     result.GeoAreaCode = 179
