@@ -14,10 +14,10 @@ Partial Public Class MireZa
 
 			' Each range runs from a whole degree up to just below the next one, so a whole-degree
 			' boundary always belongs to the range on its east side. For example, -170 maps to
-			' region 39 and 15 maps to code 587. Bounds carry five decimal places, so a Lon
-			' between one range's end and the next range's start, such as 14.999995, matches no
-			' case.
-			Select Case Lon
+			' region 39 and 15 maps to code 587. Bounds carry five decimal places, so Lon is
+			' rounded down to five decimal places before matching; for example, 14.999995 is
+			' matched as 14.99999.
+			Select Case Math.Floor(Lon * 100000D) / 100000D
 				Case -180D To -170.00001D
 					rsrv.SeismicRegion = 12
 					rsrv.GeoAreaCode = 179
