@@ -10,8 +10,9 @@ Partial Public Class MireZa
         If Not glr Then
             ' Each case runs from a whole degree up to 0.00001 below the next one. A whole-degree
             ' longitude therefore belongs to the span that starts there: -170 gives region 39, not
-            ' 12. The bounds are Decimal literals, so comparison with the Decimal Lon is exact.
-            Select Case Lon
+            ' 12. The bounds are Decimal literals, and Lon is first floored to five decimals, so
+            ' no value falls between one span and the next.
+            Select Case Decimal.Floor(Lon * 100000D) / 100000D
                 ' A Lon below -180 matches no case in either table. No field is assigned here, so
                 ' the result keeps whatever New RSRV gave it.
                 Case -180 To -170.00001D
