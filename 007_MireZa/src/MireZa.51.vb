@@ -11,14 +11,13 @@ Partial Public Class MireZa
         Dim t As New RSRV
         ' The comparisons are done in Decimal, so the 0.00001D offsets are exact and no binary
         ' rounding moves a point across a bound.
-        Dim lng As Decimal = Lon '46 wf arrived dateline
+        Dim lng As Decimal = Decimal.Floor(Lon * 100000D) / 100000D '46 wf arrived dateline
         ' With glr False the area and sub-area codes are always the same three-digit value.
         If glr = False Then
             Select Case lng
                 ' Each band runs from its lower bound up to 0.00001 below the next bound, so an
-                ' exact bound such as -170 belongs to the band that starts there. A value strictly
-                ' between a trimmed upper edge and the next bound, such as -170.000005, matches no
-                ' band and reaches Case Else.
+                ' exact bound such as -170 belongs to the band that starts there. lng is floored to
+                ' five decimals, so a value such as -170.000005 falls in the band below the bound.
                 Case -180 To -170 - 0.00001D
                     t.SeismicRegion = 12
                     t.GeoAreaCode = 177
@@ -173,8 +172,8 @@ Partial Public Class MireZa
                     t.SeismicRegion = 12
                     t.GeoAreaCode = 177
                     t.SubAreaCode = 177
-                ' This branch is reached below -180 or inside the 0.00001 gaps between bands. It
-                ' assigns nothing, so the returned RSRV is exactly as New created it.
+                ' This branch is reached below -180. It assigns nothing, so the returned RSRV is
+                ' exactly as New created it.
                 Case Else
             End Select
         Else
