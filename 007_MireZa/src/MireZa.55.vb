@@ -14,7 +14,7 @@ Partial Public Class MireZa
 
         'Conditional Logic for S290
         If glr = False Then
-            Select Case Lon
+            Select Case Math.Floor(Lon)
                 ' Each band runs from a whole degree up to five decimal places short of the next
                 ' edge, e.g. -180 through -170.00001. The next band starts exactly at -170, so no
                 ' two Cases overlap and their order does not decide the result.
@@ -168,7 +168,7 @@ Partial Public Class MireZa
                     retRSRV.SubAreaCode = 177
             End Select
         Else
-            Select Case Lon
+            Select Case Math.Floor(Lon)
                 Case -180D To -174.00001D
                     ' Every extended sub-area code is the area code with a 1 appended, e.g. 1770
                     ' gives 17701 and 1792 gives 17921. Many extended area codes are the standard
