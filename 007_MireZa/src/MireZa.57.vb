@@ -15,8 +15,9 @@ Partial Public Class MireZa
     If Not glr Then
       ' Each range starts on a whole degree and ends just below the next one, so a whole-degree
       ' boundary belongs to the range east of it. For example, -170 maps to region 39, not 12. Lon
-      ' is Decimal, so bounds like -170.00001 compare exactly.
-      Select Case Lon
+      ' is rounded down to a whole degree before matching, so a value just below a bound still
+      ' falls in the range west of it.
+      Select Case Math.Floor(Lon)
         ' Region 12 and area 177 span the antimeridian: this range and the one at 178 and above
         ' both give 177.
         Case -180D To -170.00001D
@@ -167,8 +168,8 @@ Partial Public Class MireZa
     Else
       ' In this scheme the area code has four digits, and the sub-area code is always the area
       ' code times ten plus one. For example, 1792 gives 17921. Every case below follows this
-      ' relation.
-      Select Case Lon
+      ' relation. Lon is rounded down to a whole degree before matching, as above.
+      Select Case Math.Floor(Lon)
         ' The band from -180 to -170 is cut at -174 into areas 1770 and 1792.
         Case -180D To -174.00001D
           res.SeismicRegion = 12
