@@ -8,17 +8,16 @@ Partial Public Class MireZa
     ''' sets.
     ''' </summary>
     Private Function S270To265(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
-        ' This is returned as constructed when no band matches. That happens below -180 and for
-        ' values inside the small gaps between bands.
+        ' This is returned as constructed when no band matches. That happens only below -180.
         Dim result As New RSRV
         If glr = False Then
             ' Bands are listed in ascending order and never overlap, so at most one Case can
             ' match. VB Select Case takes the first matching Case and never falls through to the
             ' next.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Each band is a closed range that stops five decimal places short of where the
-                ' next band starts. A longitude in between, such as -176.000005, matches no Case
-                ' and gets no codes.
+                ' next band starts. Lon is first rounded down to five decimal places, so a
+                ' longitude in between, such as -176.000005, falls in the lower band.
                 Case -180D To -176.00001D
                     result.SeismicRegion = 12
                     result.GeoAreaCode = 171
@@ -112,8 +111,7 @@ Partial Public Class MireZa
                     result.GeoAreaCode = 410
                     result.SubAreaCode = 410
                     Exit Select
-                ' This band spans zero. Past its top, 13.999995 falls in the gap before 14 and
-                ' gets no codes.
+                ' This band spans zero. Past its top, 13.999995 is rounded down into it.
                 Case -9D To 13.99999D
                     result.SeismicRegion = 32
                     result.GeoAreaCode = 409
@@ -240,7 +238,7 @@ Partial Public Class MireZa
             ' The band edges here are the same as in the plain branch. An edge must be changed in
             ' both branches, or the two code sets will place the same longitude in different
             ' areas.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 Case -180D To -176.00001D
                     result.SeismicRegion = 12
                     result.GeoAreaCode = 1710
@@ -453,7 +451,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' A caller can tell a gap from a match only by the fields still holding what a new RSRV
+        ' A caller can tell a miss from a match only by the fields still holding what a new RSRV
         ' holds.
         Return result
 
