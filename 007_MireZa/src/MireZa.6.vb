@@ -10,13 +10,14 @@ Partial Public Class MireZa
         ' Only the matching Case sets fields, so a longitude below -180 returns r exactly as New
         ' RSRV left it.
         Dim r As RSRV = New RSRV
+        Lon = Floor(Lon * 100000D) / 100000D
         ' When glr is False the standard codes are returned, with GeoAreaCode and SubAreaCode
         ' always equal.
         If glr = False Then
             Select Case Lon
-                ' Upper bounds stop at five decimals below the next band's start. A Lon strictly
-                ' between -162.00001 and -162, such as -162.000005, matches no Case and leaves r
-                ' unset.
+                ' Upper bounds stop at five decimals below the next band's start. Lon is floored to
+                ' five decimals first, so a value such as -162.000005 falls in the band below
+                ' -162.
                 Case -180 To -162.00001
                     r.SeismicRegion = 43
                     r.GeoAreaCode = 691
@@ -143,6 +144,7 @@ Partial Public Class MireZa
     Private Function S675to670(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
         Dim r As RSRV = New RSRV
+        Lon = Floor(Lon * 100000D) / 100000D
         If glr = False Then
             Select Case Lon
                 Case -180 To -162.00001
@@ -260,10 +262,11 @@ Partial Public Class MireZa
     Private Function S670to665(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
         Dim r As RSRV = New RSRV
+        Lon = Floor(Lon * 100000D) / 100000D
         If glr = False Then
             Select Case Lon
-                ' As above, a Lon strictly between -159.00001 and -159, or between any other bound
-                ' and the next band's start, matches no Case.
+                ' As above, Lon is floored to five decimals first, so a value just below -159 or
+                ' any other band start falls in the band below it.
                 Case -180 To -159.00001
                     r.SeismicRegion = 43
                     r.GeoAreaCode = 691
@@ -405,6 +408,7 @@ Partial Public Class MireZa
     Private Function S665to660(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
 
         Dim r As RSRV = New RSRV
+        Lon = Floor(Lon * 100000D) / 100000D
         If glr = False Then
             ' The Case order matters only for readability, since the ranges do not overlap. Even
             ' so, Is >= 148 has to stay last or it would have to be bounded.
