@@ -27,7 +27,7 @@ Partial Public Class MireZa
             ' listed west to east and do not overlap. Select Case takes the first match, so an
             ' added band that overlaps an earlier one would never be reached for the shared
             ' values.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' -180 itself is included here. This pairs with the Is >= 175 case at the end,
                 ' so both sides of the 180th meridian get region 12, area 171.
                 Case -180 To -176.00001D
@@ -200,7 +200,7 @@ Partial Public Class MireZa
             ' Codes here follow from the old matrix. The geo area is the old code times ten,
             ' and the sub area is the old code times one hundred plus one. For example, old
             ' 632 becomes geo area 6320 and sub area 63201.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
 
                 ' Same boundaries and regions as the old matrix. The notes there on band
                 ' edges, repeated areas and the wrap at 175 apply here as well.
