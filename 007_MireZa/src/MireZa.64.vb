@@ -47,11 +47,13 @@ Partial Public Class MireZa
         'Geo Area 187 Sub Area 187
         'Geo Area 189 Sub Area 189
         'Geo Area 171 Sub Area 171
+        ' Round Lon down to five places so that every value falls inside one of the Cases below.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             ' Each Case starts at a whole degree and stops 0.00001 below the next start. The bands
-            ' never overlap, so reordering the Cases does not change the result. A Decimal with
-            ' more than five places inside that last step, such as -176.000005 or 13.999995, falls
-            ' between two Cases and matches none.
+            ' never overlap, so reordering the Cases does not change the result. Lon has already
+            ' been rounded down to five places, so a value such as -176.000005 or 13.999995 lands
+            ' in the band just below the break.
             Select Case Lon
                 ' -180 itself is included. Any Lon below -180 matches no Case.
                 Case -180 To -176.00001D
