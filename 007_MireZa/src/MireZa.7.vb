@@ -25,7 +25,7 @@ Partial Public Class MireZa
                     reserved.seismicRegion = 43
                     reserved.geoAreaCode = 691
                     reserved.subAreaCode = 691
-                Case -156.00000 To -67.00001
+                Case -159.00000 To -67.00001
                     reserved.seismicRegion = 43
                     reserved.geoAreaCode = 692
                     reserved.subAreaCode = 692
@@ -174,7 +174,7 @@ Partial Public Class MireZa
                     reserved.seismicRegion = 43
                     reserved.geoAreaCode = 691
                     reserved.subAreaCode = 691
-                Case -156.00000 To -67.00001
+                Case -159.00000 To -67.00001
                     reserved.seismicRegion = 43
                     reserved.geoAreaCode = 692
                     reserved.subAreaCode = 692
