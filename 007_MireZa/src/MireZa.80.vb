@@ -12,6 +12,9 @@ Partial Public Class MireZa
         ' A longitude below -180 matches no case, so this object is returned without any code
         ' assigned by this function.
         Dim SubArea As New RSRV()
+        ' Lon is taken down to five decimals so that a value between a band's upper bound and the
+        ' next band's start falls in the band to the west of the edge.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         ' When glr is False, the area and sub-area codes are the plain three-digit codes and are
         ' always equal to each other.
         If glr = False Then
