@@ -9,6 +9,7 @@ Partial Public Class MireZa
         ' Created before the Select so a Lon that matches no case still returns an object, with
         ' its fields left as the RSRV constructor sets them.
         Dim RSRV As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         ' With glr False each band's sub-area code equals its area code. With glr True both come
         ' from the same basic code: area code is basic times 10, sub-area code is basic times 100
         ' plus 1. For example, 181 becomes 1810 and 18101.
