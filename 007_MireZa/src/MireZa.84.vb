@@ -16,6 +16,8 @@ Partial Public Class MireZa
         ' If Lon matches no case, for example any value below -180, this object is returned as
         ' constructed. None of the three fields are assigned here in that case.
         Dim rsrv As New RSRV
+        ' Round down to five decimal places so that every value lands in one of the cases below.
+        Lon = Floor(Lon * 100000D) / 100000D
         ' When glr is False the basic codes are returned, and SubAreaCode always equals
         ' GeoAreaCode.
         If Not glr Then
