@@ -19,7 +19,7 @@ Partial Public Class MireZa
             ' band. A whole-degree value therefore belongs to the band to its east: -176 falls in
             ' the -176 band rather than the -180 one, and 13 falls in the 13 band. Because Lon is
             ' Decimal, these limits compare exactly, with no binary rounding.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' This band and the final Is >= 173 case give the same region and codes, so the
                 ' area on both sides of the 180th meridian gets one result. For example, -178 and
                 ' 179.5 both give region 13 and code 180.
@@ -244,7 +244,7 @@ Partial Public Class MireZa
             ' standard code times 10, and SubAreaCode is the standard code times 100 plus 1. For
             ' example, 626 becomes 6260 and 62601. A change to a band limit or region has to be
             ' made in both Select blocks to keep the two schemes in step.
-            Select Case Lon
+            Select Case Math.Floor(Lon * 100000D) / 100000D
                 Case -180 To -176.00001D
                     myr.SeismicRegion = 13
                     myr.GeoAreaCode = 1800
