@@ -22,7 +22,7 @@ Partial Public Class MireZa
             ' Cases are tried from the top and the first match wins. The ranges do not overlap, so
             ' order only matters if an inserted band overlaps an existing one. Each upper end is
             ' written 0.00001 below the start of the next band, as in -176.00001 and 21.99999.
-            Select Case Lon
+            Select Case Floor(Lon)
                 ' The western edge -180 is included here, and anything further west matches no
                 ' case.
                 Case -180 To -176.00001D
@@ -242,7 +242,7 @@ Partial Public Class MireZa
             ' base code times 10, and SubAreaCode is the base code times 100 plus 1. For base 626
             ' that gives 6260 and 62601. A new band added here should keep that pattern and match
             ' the base code used in the first table.
-            Select Case Lon
+            Select Case Floor(Lon)
                 Case -180 To -176.00001D
                     output.SeismicRegion = 13
                     output.GeoAreaCode = 1800
