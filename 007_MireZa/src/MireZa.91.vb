@@ -10,7 +10,7 @@ Partial Public Class MireZa
         Dim O As New RSRV
         ' Comparisons run in Decimal, so five-place bounds such as 11.99999D are exact values
         ' rather than binary approximations.
-        Dim D As Decimal = Lon
+        Dim D As Decimal = Decimal.Floor(Lon * 100000D) / 100000D
 
         If glr = False Then
             ' Each Case ends 0.00001 below the next range's lower bound, so it behaves as a
