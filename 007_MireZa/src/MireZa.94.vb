@@ -14,6 +14,9 @@ Partial Public Class MireZa
         ' rtn is created before the lookup, so a longitude that matches no case still returns an
         ' object, not Nothing.
         Dim rtn As New RSRV
+        ' Lon is cut down to five decimal places, rounding toward minus infinity, so that a value
+        ' just below a whole degree falls into the range below that degree.
+        Lon = Floor(Lon) + Floor((Lon - Floor(Lon)) * 100000D) / 100000D
         ' The standard table returns here, and the extended table below runs only when glr is
         ' True. Both tables use the same boundaries and the same region numbers. A change to one
         ' range must be made in both, or the two forms will give different regions for the same
@@ -22,9 +25,9 @@ Partial Public Class MireZa
             Select Case (Lon)
                 ' Each upper bound stops 0.00001 short of the next whole degree. CDec makes the
                 ' bound a Decimal like Lon rather than a Double literal, so the comparison is
-                ' exact. As a result the cases cover the band without gaps only for longitudes
-                ' with at most five decimal places. A value such as -178.000005 matches no case,
-                ' and rtn comes back with the fields New RSRV gave it.
+                ' exact. Since Lon was cut down to five decimal places above, the cases cover
+                ' the band without gaps. A value such as -178.000005 becomes -178.00001 and
+                ' matches the first case.
                 Case -180 To CDec(-178.00001)
                     rtn.SeismicRegion = 39
                     ' 0623 is the plain decimal value 623, so the leading zero is not kept. In the
