@@ -13,6 +13,8 @@ Partial Public Class MireZa
         ' A new RSRV is built on each call and returned even when no band matches, so the caller
         ' always receives an object rather than Nothing.
         Dim Temp As New RSRV
+        ' Lon is floored to five decimal places so it always lands on the grid of the band edges.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         ' In the short form, GeoAreaCode and SubAreaCode are the same three-digit value for every
         ' band.
         If glr = False Then
@@ -21,9 +23,9 @@ Partial Public Class MireZa
             ' its edges clear of its neighbours. Otherwise the earlier Case silently wins.
             Select Case Lon
                 ' Each band is a closed range whose upper edge stops 0.00001 short of the next
-                ' band's lower edge. A Lon strictly inside that sliver, such as -176.000005,
-                ' matches no Case, and Temp is returned with only what RSRV sets on creation. A
-                ' Lon below -180 also matches nothing.
+                ' band's lower edge. Because Lon is floored to five decimals above, a value inside
+                ' that sliver, such as -176.000005, falls into the lower band. A Lon below -180
+                ' still matches nothing.
                 Case -180D To -176.00001D
                     Temp.SeismicRegion = 39   'N FED AVIATION ADM INFR ONLY
                     Temp.GeoAreaCode = 632
@@ -110,8 +112,8 @@ Partial Public Class MireZa
                     Temp.SeismicRegion = 32
                     Temp.GeoAreaCode = 409
                     Temp.SubAreaCode = 409
-                ' On the east side the bands likewise end at .99999, so values such as 11.999995
-                ' match no Case. Whole seconds cannot land there, because the nearest value below
+                ' On the east side the bands likewise end at .99999; values such as 11.999995 are
+                ' floored to 11.99999 and stay in the lower band. Whole seconds cannot land there, because the nearest value below
                 ' 12 is 11 + 59/60 + 59/3600 ≈ 11.99972. A fractional second can: 11° 59' 59.99"
                 ' gives about 11.9999972.
                 Case 12D To 16.99999D
@@ -424,8 +426,8 @@ Partial Public Class MireZa
                     Temp.SubAreaCode = 62301
             End Select
         End If
-        ' Only the fields of the matched band are set. Nothing is validated or rounded before the
-        ' lookup, so Lon is compared exactly as passed in.
+        ' Only the fields of the matched band are set. Nothing is validated before the lookup;
+        ' Lon is only floored to five decimal places before it is compared.
         Return Temp
     End Function
 End Class
