@@ -15,6 +15,9 @@ Partial Public Class MireZa
         ' meaning anything below -180, comes back with none of the three fields set by this
         ' function.
         S045To040 = New RSRV
+        ' Lon is cut down to five decimals, toward minus infinity, so that it lands on the same
+        ' 0.00001 grid as the band bounds and no value falls between two bands.
+        Lon = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
         ' When glr is False the function gives the plain codes, and GeoAreaCode and SubAreaCode
         ' are always equal. When glr is True it gives the detailed codes built from those plain
         ' codes, as described at the second Select.
