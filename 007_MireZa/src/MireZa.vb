@@ -124,7 +124,7 @@ Partial Public Class MireZa
                         rString = ThisPlaceGL.SubAreaName
                     Case Else
                         If PlaceName.Trim = "" Then
-                            rString = ThisPlace.GeoAreaName
+                            rString = ThisPlaceGL.SubAreaName
                         End If
                 End Select
 
