@@ -16,6 +16,9 @@ Partial Public Class MireZa
         ' RSRV constructed it.
         Dim RSRVReturn As New RSRV
 
+        ' Round Lon down to five decimals so that every value falls inside one of the bands below.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' In the basic table, GeoAreaCode and SubAreaCode are set to the same number in every
         ' case.
         If glr = False Then
