@@ -11,6 +11,8 @@ Partial Public Class MireZa
         ' Any Lon that no Case below matches, such as one below -180, comes back in this freshly
         ' constructed rc with no field set here.
         Dim rc As New RSRV
+        ' Cut Lon down to five decimals, toward negative infinity, so it always lands in a Case.
+        Lon = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
         ' With glr False, SubAreaCode is always set equal to GeoAreaCode, so callers reading
         ' either field get the same number.
         If Not glr Then
