@@ -14,12 +14,12 @@ Partial Public Class MireZa
         ' The Case arms fill this and return it at once; it comes back unfilled only when no arm
         ' matches.
         Dim rsg As New RSRV
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not glr Then
             Select Case Lon
                 ' Each band runs from its whole-degree start to 0.00001 short of the next start,
-                ' and Case ranges include both ends, so bands never overlap. A Decimal landing
-                ' strictly between such an end and the next start, such as -179.000005, matches no
-                ' arm and falls through to the unfilled result.
+                ' and Case ranges include both ends, so bands never overlap. Lon is floored to
+                ' five decimals first, so a value such as -179.000005 lands on such an end.
                 Case -180 To -179.00001D
                     ' The same codes can serve bands that are not next to each other. Area 177
                     ' appears at -180 and again at -177 and at 178 and above, and 409, 587 and 425
@@ -190,8 +190,8 @@ Partial Public Class MireZa
 
         End If
 
-        ' Reached only when Lon matched no arm, such as values below -180 or in a gap between
-        ' bands. The caller then gets an RSRV whose fields this method never set.
+        ' Reached only when Lon matched no arm, such as values below -180. The caller then gets
+        ' an RSRV whose fields this method never set.
         Return rsg
 
     End Function
