@@ -11,6 +11,8 @@ Partial Public Class MireZa
         ' A new RSRV is built on every call, and fields are assigned only inside a matching Case.
         ' A longitude that matches no band comes back with whatever values RSRV starts with.
         Dim objS255 As New RSRV
+        ' Longitude is cut down to five decimal places so that it always lands on a band boundary grid.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
         If glr = False Then
             ' Select Case runs only the first Case that matches. The bands here do not overlap, so
             ' their order does not change the result. A new band that overlapped a neighbour would
@@ -19,7 +21,7 @@ Partial Public Class MireZa
                 ' Each range is inclusive at both ends, and each upper bound sits 0.00001 below
                 ' the next band's lower bound. The bands therefore meet only for longitudes with
                 ' at most five decimal places. For example, -176.00001 falls here and -176 falls
-                ' in the next band, but -176.000005 matches no Case. Nothing sits below -180, so
+                ' in the next band, and -176.000005 is first cut down to -176.00001. Nothing sits below -180, so
                 ' such input also matches no band.
                 Case -180 To -176.00001
                     objS255.SeismicRegion = SeismicRegionEnum.EnumNewZealand
