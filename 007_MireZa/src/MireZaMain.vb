@@ -18,6 +18,8 @@ Partial Public Class MireZa
         ' comes back with the fields as New RSRV left them.
         Dim rsrv As New RSRV
 
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' The two Select blocks list the same bands in the same order. A boundary or region
         ' changed in one must be changed in the other, so the short and long codes keep describing
         ' the same band.
