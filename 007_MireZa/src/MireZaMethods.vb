@@ -16,6 +16,11 @@ Partial Public Class MireZa
         ' RSRV gave it. That is what a longitude below -180 gets, because no branch accepts it.
         Dim SR As New RSRV
 
+        ' Lon is taken down to five decimal places, the step the span bounds below are written in,
+        ' so a value lying between one span's upper bound and the next lower bound stays in the
+        ' western span.
+        Lon = Math.Floor(Lon * 100000D) / 100000D
+
         ' Both halves use the same longitude splits and the same SeismicRegion numbers; only the
         ' code widths differ. In the finer scheme GeoAreaCode is the standard code times 10, and
         ' SubAreaCode is the standard code times 100 plus 1. For example, 632 becomes 6320 and
