@@ -7,6 +7,9 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function N005To010(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
         Dim RTN As New RSRV
+        ' Longitudes finer than 0.00001 are floored to that step, so a value just under a whole
+        ' degree lands in the band below it in both tables.
+        Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If glr = False Then
             Select Case Lon
                 ' Select Case ranges include both ends, so each upper bound stops 0.00001 short of
