@@ -489,7 +489,7 @@ Public Class CommonRoutines
         strQueryText = SQLText(QVSConfiguration.EnumSets.SQLTextID.stUpdateQuakeID, JobID, listParams)
 
         ' Make the transaction
-        boolRes = (ExecuteNonQueryFromText(strQueryText) <> 0)
+        boolRes = (ExecuteNonQueryFromText(strQueryText) > 0)
 
         ' Return the result
         Return boolRes
@@ -821,6 +821,9 @@ Public Class CommonRoutines
 
         End If
 
+        dbCmd.Dispose()
+        If Not dbTr Is Nothing Then dbTr.Dispose()
+
         Success = bSuccess
 
         ' OperationRecordsCount returns the same total as the return value, or 0 after a rollback.
@@ -913,7 +916,7 @@ Public Class CommonRoutines
         Else
 
             ' Section 113 with no critical flag. Unlike the other failure paths, no LogEntry is
-            ' raised and m_bOpSuccess is left unchanged.
+            ' raised.
             Dim emError As New ErrorData
 
             emError.nErrorSection = 113
@@ -924,8 +927,11 @@ Public Class CommonRoutines
             m_listOpErrors.Add(emError)
 
             TableHasData = False
+            m_bOpSuccess = False
 
         End If
+
+        dbCmd.Dispose()
 
         Return dbTable
 
@@ -1069,7 +1075,7 @@ Public Class CommonRoutines
             ' Does the database location exist?
             If My.Computer.FileSystem.FileExists(strDBLocation) = True Then
 
-                Dim eng As SqlCeEngine
+                Dim eng As SqlCeEngine = Nothing
 
                 ' If file exists already, convert if needs be.
                 Try
@@ -1122,6 +1128,10 @@ Public Class CommonRoutines
                     RaiseEvent LogEntry(CreateErrMsg(emError.sMessage), EventLogEntryType.Error, _
                                         109, _
                                         "5B4C5BE2C8C469D7439A")
+
+                Finally
+
+                    If Not eng Is Nothing Then eng.Dispose()
 
                 End Try
 

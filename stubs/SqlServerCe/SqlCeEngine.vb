@@ -4,6 +4,7 @@ Imports System.IO
 Imports Mono.Data.Sqlite
 
 Public Class SqlCeEngine
+    Implements IDisposable
 
     Private ReadOnly m_connectionString As String
 
@@ -36,5 +37,9 @@ Public Class SqlCeEngine
                 End Try
             End Using
         End Using
+    End Sub
+
+    ' Holds nothing open between calls: each call opens and closes its own connection.
+    Public Sub Dispose() Implements IDisposable.Dispose
     End Sub
 End Class
