@@ -255,7 +255,11 @@ Public Class CParamValues
       '# A Working-with-data exception has occured
       bSuccess = False
     Finally
-
+      '# Dispose of the objects used
+      If da.SelectCommand IsNot Nothing Then
+        da.SelectCommand.Dispose()
+      End If
+      da.Dispose()
     End Try
     Return bSuccess
   End Function
