@@ -159,15 +159,17 @@ Public Class EMSCUrlGenerator
                 ' This is reset before every pass, so only a count accepted in this pass ends the
                 ' loop early.
                 m_bCountsOK = False
+                m_bCountCheckFailed = False
                 gb.Clear()
                 gb.Append("http://www.seismicportal.eu/fdsnws/event/1/query?")
                 gbc.Clear()
                 gbc.Append("http://www.seismicportal.eu/fdsnws/event/1/counts?")
 
-                ' On each retry the window loses a day and the start is blanked. The start is then
-                ' rebuilt from the kept end date, so 7 days becomes 6, then 5.
+                ' On each retry the window loses a day, down to a single day, and the start is
+                ' blanked. The start is then rebuilt from the kept end date, so 7 days becomes 6, then 5.
                 If intX > 0 Then
-                    m_intNumOfDays -= 1
+                    m_intNumOfDays = Math.Min(m_intNumOfDays, DateValue(m_strDateEndAsString).Subtract(DateValue(m_strDateStartAsString)).Days)
+                    If m_intNumOfDays > 0 Then m_intNumOfDays -= 1
                     m_strDateStartAsString = ""
                 End If
                 'http://www.seismicportal.eu/fdsnws/event/1/query?start=2019-06-15T12:41&end=2019-06-15T12:38&format=text
