@@ -758,14 +758,14 @@ Partial Public Class QVSConfig
         ' of 6371 km, cast to one decimal place. Example: searching from 0,0 for a station at 0,1
         ' gives acos(cos 1°) = 0.017453 rad, times 6371 = 111.2 km.
         sbdIndata.Append("SELECT TOP(10) Network, Station, Latitude, Longitude, Location, " & _
-                         "CAST((6371 * acos(cos(radians(" & Lat & ")) * cos(radians(latitude)) * cos(radians(longitude) - (radians(" & Lon & "))) + sin(radians(" & Lat & ")) * sin(radians(latitude)))) AS decimal(8,1)) AS [Dist(Km)]")
+                         "CAST((6371 * acos(cos(radians(" & Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")) * cos(radians(latitude)) * cos(radians(longitude) - (radians(" & Lon.ToString(System.Globalization.CultureInfo.InvariantCulture) & "))) + sin(radians(" & Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")) * sin(radians(latitude)))) AS decimal(8,1)) AS [Dist(Km)]")
 
         sbdIndata.Append("FROM tbl_realtimeStations ")
         ' Grouping on every selected column collapses duplicated station rows, so each one takes
         ' only one of the ten places.
         sbdIndata.Append("GROUP BY Network, Station, Latitude, Longitude, Location ")
         'Limit to within 2000 Km of supplied lat/lon
-        sbdIndata.Append("HAVING (6371 * acos(cos(radians(" & Lat & ")) * cos(radians(latitude)) * cos(radians(longitude) - (radians(" & Lon & "))) + sin(radians(" & Lat & ")) * sin(radians(latitude)))) <= 2000 ")
+        sbdIndata.Append("HAVING (6371 * acos(cos(radians(" & Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")) * cos(radians(latitude)) * cos(radians(longitude) - (radians(" & Lon.ToString(System.Globalization.CultureInfo.InvariantCulture) & "))) + sin(radians(" & Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")) * sin(radians(latitude)))) <= 2000 ")
         sbdIndata.Append("ORDER BY [Dist(Km)],Network, Station")
 
         dtTemp = SelectRowsIntoDataTable(sbdIndata.ToString)
