@@ -309,9 +309,8 @@ Partial Public Class QVSConfig
         For Each tF As String In FiltersList
             If Not tmpListOFnoDups.Contains(tF) Then tmpListOFnoDups.Add(tF)
         Next
-        ' Clear empties the caller's own list. The next line only rebinds the local parameter, so
-        ' the caller ends up holding an empty list.
-        FiltersList.Clear()
+        ' The caller's own list is left as it is. The next line only rebinds the local parameter
+        ' to the stored filters.
         FiltersList = GetFiltersList()
         Dim FiltList As New List(Of String)
         For Each tF As String In tmpListOFnoDups
@@ -425,6 +424,9 @@ Partial Public Class QVSConfig
             m_bHasData = False
             eNew = New ClassErrorData(0, Enums.ErrorNumber.QvsParamClassFail, ex.Message, "83E4C26E7CFF4B2CD8D4", ex.Source, ex.StackTrace)
             e.Add(eNew)
+        Finally
+            If SqlCEda IsNot Nothing Then SqlCEda.Dispose()
+            If SqlCEcmd IsNot Nothing Then SqlCEcmd.Dispose()
         End Try
         Return dtResults    'If we have found no records then the datatable will be empty
     End Function
@@ -475,6 +477,8 @@ Partial Public Class QVSConfig
             m_bHasData = False
             eNew = New ClassErrorData(0, Enums.ErrorNumber.QvsParamClassFail, ex.Message, "978E5F6AAF96256222F4", ex.Source, ex.StackTrace)
             e.Add(eNew)
+        Finally
+            If SqlCEcmd IsNot Nothing Then SqlCEcmd.Dispose()
         End Try
         Return bRV
     End Function
@@ -574,15 +578,14 @@ Partial Public Class QVSConfig
             ' below then returns DefaultValue and sets the missing flag.
             If cPV.Fill(ParameterID, cnnConfig.ConnectionString) Then
                 Select Case cPV.ParameterDataType
-                    ' Types 13 and 14 are not handled here, so an ID lookup of those types returns
-                    ' DefaultValue. GPForName handles both.
+                    ' Types 13 and 14 are handled as 3 and 4, the same as in GPForName.
                     Case 1, 11
                         ObjectToReturn = CInt(Val(cPV.ParameterValue))
                     Case 2, 12
                         ObjectToReturn = CDec(Val(cPV.ParameterValue))
-                    Case 3
+                    Case 3, 13
                         ObjectToReturn = If(Val(cPV.ParameterValue) = 0, False, True)
-                    Case 4
+                    Case 4, 14
                         ' CDate parses with the current culture. An unparseable value throws,
                         ' which is caught below and gives DefaultValue.
                         ObjectToReturn = CDate(cPV.ParameterValue)
