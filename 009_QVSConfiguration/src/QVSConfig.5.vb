@@ -4,6 +4,7 @@ Imports System.Runtime.InteropServices
 Imports System.Drawing
 Imports System.Data.SqlServerCe
 Imports System.Text
+Imports System.Globalization
 
 Imports MireZa
 
@@ -191,6 +192,10 @@ Partial Public Class QVSConfig
         e.Clear()
 
         If ListOfParams.Count <> 24 Then success = False
+
+        ' Quotes are doubled in a copy, so a path such as C:\Users\O'Brien is stored and the
+        ' caller's list is left as it was.
+        If success = True Then ListOfParams = ListOfParams.ConvertAll(AddressOf QuoteSqlText)
 
         If success = True Then
             If ImageJobExists(ImageClass) Then
@@ -466,6 +471,7 @@ Partial Public Class QVSConfig
         Dim strQuery As New StringBuilder("SELECT IconSchemeName FROM MMIconSchemes WHERE ")
 
         Try
+            IconName = QuoteSqlText(IconName)
             strQuery.Append("(M1CombinedMarkerIcon = '" & IconName & "') OR ")
             strQuery.Append("(M1FeltMarkerIcon = '" & IconName & "') OR ")
             strQuery.Append("(M1InfoMarkerIcon = '" & IconName & "') OR ")
@@ -579,7 +585,7 @@ Partial Public Class QVSConfig
         Dim success As Boolean = False
 
 
-        success = ExecuteTextQuery("DELETE FROM MapMakerIcons WHERE MMIconName = '" & IconName & "'")
+        success = ExecuteTextQuery("DELETE FROM MapMakerIcons WHERE MMIconName = '" & QuoteSqlText(IconName) & "'")
 
         Return success
     End Function
@@ -618,6 +624,7 @@ Partial Public Class QVSConfig
 
         If StringField Then
             strSQL.Append("'")
+            FieldValue = QuoteSqlText(FieldValue)
         End If
 
         strSQL.Append(FieldValue)
@@ -626,7 +633,7 @@ Partial Public Class QVSConfig
             strSQL.Append("'")
         End If
 
-        strSQL.Append(" WHERE IconSchemeName = '" & SchemeName & "'")
+        strSQL.Append(" WHERE IconSchemeName = '" & QuoteSqlText(SchemeName) & "'")
 
 
         Try
@@ -654,7 +661,7 @@ Partial Public Class QVSConfig
                     ReDim strFoundFiles(0)
                     strFoundFiles(0) = iconDataClass.IconName & ".*"
                     For Each strFile As String In My.Computer.FileSystem.GetFiles(
-                        "", Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, strFoundFiles)
+                        GetParameterForID(EnumSets.PValues.pppIconPrivateSide, "").ToString.Trim, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, strFoundFiles)
                         strTest = strFile
                         Exit For
                     Next
@@ -684,31 +691,31 @@ Partial Public Class QVSConfig
 
             If IconExists(iconDataClass.IconName) Then
                 strSQL.Append("UPDATE MapMakerIcons SET ")
-                strSQL.Append("IconLocalFile = '" & iconDataClass.LocalIconFile & "',")
-                strSQL.Append("IconWebFile = '" & iconDataClass.IconFileOnWeb & "',")
+                strSQL.Append("IconLocalFile = '" & QuoteSqlText(iconDataClass.LocalIconFile) & "',")
+                strSQL.Append("IconWebFile = '" & QuoteSqlText(iconDataClass.IconFileOnWeb) & "',")
                 If iconDataClass.UseHotSpot = True Then
                     strSQL.Append("UseHotspot = 1,")
                 Else
                     strSQL.Append("UseHotspot = 0,")
                 End If
-                strSQL.Append("hotX = " & iconDataClass.HotX.ToString & ",")
+                strSQL.Append("hotX = " & iconDataClass.HotX.ToString(CultureInfo.InvariantCulture) & ",")
                 strSQL.Append("hotXmode = '" & iconDataClass.HotXMode & "',")
-                strSQL.Append("hotY = " & iconDataClass.HotY.ToString & ",")
+                strSQL.Append("hotY = " & iconDataClass.HotY.ToString(CultureInfo.InvariantCulture) & ",")
                 strSQL.Append("hotYmode = '" & iconDataClass.HotYMode & "'")
-                strSQL.Append(" WHERE MMIconName = '" & iconDataClass.IconName & "'")
+                strSQL.Append(" WHERE MMIconName = '" & QuoteSqlText(iconDataClass.IconName) & "'")
             Else
                 strSQL.Append("INSERT INTO MapMakerIcons (MMIconName, IconLocalFile, IconWebFile, UseHotspot, hotX, hotXmode, hotY, hotYmode) VALUES (")
-                strSQL.Append("'" & iconDataClass.IconName & "',")
-                strSQL.Append("'" & iconDataClass.LocalIconFile & "',")
-                strSQL.Append("'" & iconDataClass.IconFileOnWeb & "',")
+                strSQL.Append("'" & QuoteSqlText(iconDataClass.IconName) & "',")
+                strSQL.Append("'" & QuoteSqlText(iconDataClass.LocalIconFile) & "',")
+                strSQL.Append("'" & QuoteSqlText(iconDataClass.IconFileOnWeb) & "',")
                 If iconDataClass.UseHotSpot = True Then
                     strSQL.Append("1,")
                 Else
                     strSQL.Append("0,")
                 End If
-                strSQL.Append(iconDataClass.HotX.ToString & ",")
+                strSQL.Append(iconDataClass.HotX.ToString(CultureInfo.InvariantCulture) & ",")
                 strSQL.Append("'" & iconDataClass.HotXMode & "',")
-                strSQL.Append(iconDataClass.HotY.ToString & ",")
+                strSQL.Append(iconDataClass.HotY.ToString(CultureInfo.InvariantCulture) & ",")
                 strSQL.Append("'" & iconDataClass.HotYMode & "')")
             End If
 
@@ -728,7 +735,7 @@ Partial Public Class QVSConfig
         Dim bCheck As Boolean = False
 
         Try
-            dtTemp = SelectRowsIntoDataTable("SELECT * FROM MapMakerIcons WHERE MMIconName = '" & IconName & "'")
+            dtTemp = SelectRowsIntoDataTable("SELECT * FROM MapMakerIcons WHERE MMIconName = '" & QuoteSqlText(IconName) & "'")
             bCheck = m_bHasData
 
         Catch ex As Exception
