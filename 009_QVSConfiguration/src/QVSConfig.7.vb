@@ -269,7 +269,7 @@ Partial Public Class QVSConfig
                     .OverlayX = rRow.Item("OverlayX")
                     .OverlayXUnits = rRow.Item("OverlayXUnits")
                     .OverlayY = rRow.Item("OverlayY")
-                    .RotationYUnits = rRow.Item("RotationYUnits")
+                    .OverlayYUnits = rRow.Item("OverlayYUnits")
                     .RotationX = rRow.Item("RotationX")
                     .RotationXUnits = rRow.Item("RotationXUnits")
                     .RotationY = rRow.Item("RotationY")
@@ -358,7 +358,7 @@ Partial Public Class QVSConfig
                     .OverlayX = 0.0
                     .OverlayXUnits = "fraction"
                     .OverlayY = 0.0
-                    .RotationYUnits = "fraction"
+                    .OverlayYUnits = "fraction"
                     .RotationX = 0.0
                     .RotationXUnits = "fraction"
                     .RotationY = 0.0
