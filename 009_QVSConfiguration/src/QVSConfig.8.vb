@@ -132,8 +132,9 @@ Partial Public Class QVSConfig
             If ConnectString.Trim > "" Then
                 If My.Computer.FileSystem.FileExists(m_strServerPath & "\ConfigDB.sdf") Then
                     Try
-                        Dim se As New SqlCeEngine("Data Source=" & m_strServerPath & "\ConfigDB.sdf")
-                        SQLCompactUpgrader.SQLUpgradeModule.EnsureVersion40(se, m_strServerPath & "\ConfigDB.sdf")
+                        Using se As New SqlCeEngine("Data Source=" & m_strServerPath & "\ConfigDB.sdf")
+                            SQLCompactUpgrader.SQLUpgradeModule.EnsureVersion40(se, m_strServerPath & "\ConfigDB.sdf")
+                        End Using
                         If SQLCompactUpgrader.SQLUpgradeModule.SQLUpgradeConversionFailed Then
                             eNew = New ClassErrorData(604523, 108, SQLUpgradeFailMessage, "1A657F3B2800AA859CB1", "Conversion engine")
                             e.Add(eNew)
@@ -196,6 +197,8 @@ Partial Public Class QVSConfig
                     End If
                 End If
             Catch ex As Exception
+                eNew = New ClassErrorData(0, "Config migration copy error: " & ex.Message, "New")
+                e.Add(eNew)
                 m_strServerPath = classCAPF.ApplicationFolderPath
             End Try
         End If
