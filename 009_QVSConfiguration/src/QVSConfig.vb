@@ -58,9 +58,9 @@ Partial Public Class QVSConfig
                 cValue = "tbl_GNTNZDataQVS"
             Case "NRCAN"
                 cValue = "tbl_NRCANDataQVS"
-            ' TEMP matches but assigns nothing, and Visual Basic cases do not fall through, so
-            ' TEMP returns "" rather than the TURK table.
+            ' TEMP has its own table, the one offered in the table lists.
             Case "TEMP"
+                cValue = "tbl_TEMPDataQVS"
             Case "TURK"
                 cValue = "tbl_TURKDataQVS"
             Case "TAIW"
