@@ -47,9 +47,12 @@ Class AnalysisPeriods
             ' added.
             .PeriodValue = colRecords.Count + 1 'add one because index starts at one
             ' The third period gets "P003"; numbers above 999 grow past three digits. After a
-            ' Delete the next number can match an existing key, and that Add is then skipped by
-            ' the error handler.
-            .ID = "P" & Format(colRecords.Count + 1, "000")
+            ' Delete the number is moved on until it no longer matches an existing key.
+            Dim intNext As Integer = colRecords.Count + 1
+            Do While colRecords.Contains("P" & Format(intNext, "000"))
+                intNext = intNext + 1
+            Loop
+            .ID = "P" & Format(intNext, "000")
             'set the properties passed into the method
             colRecords.Add(objNewMember, .ID) 'Use Keys
 
