@@ -100,9 +100,10 @@ Friend Class CHTTPPageParser
                                     ' Is the TEXT IN THE COlUMN we want
                                     If strSrchFor.Contains(SearchFor) Then
                                         ' then extract and store that VALUE in the list of results
-                                        iPos = InStr(strSrchFor, ">")
+                                        iPos = InStr(strSrchFor, "<td")
+                                        iPos = InStr(If(iPos > 0, iPos, 1), strSrchFor, ">")
                                         ' InStr's 1-based position used as a 0-based start keeps
-                                        ' the text after the first ">". For `<td class="m">5.2`
+                                        ' the text after the cell tag's ">". For `<td class="m">5.2`
                                         ' that gives "5.2". With no ">", the whole piece is kept.
                                         lstProduced.Add(strSrchFor.Substring(iPos))
                                     End If
