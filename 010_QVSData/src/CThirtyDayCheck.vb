@@ -434,6 +434,7 @@ Public Class CThirtyDayCheck
             End If
 
         Catch ex As Exception
+            bImportOK = False
             If Not m_bLogFolderCreateFailed Then
                 If Not logStream Is Nothing Then
                     logStream.WriteLine("Failure: " & ex.Message)
@@ -457,7 +458,7 @@ Public Class CThirtyDayCheck
             End If
         End Try
 
-        ' False after a failed download, an empty quake list or a failed commit.
+        ' False after a failed download, an empty quake list, a failed commit or an error.
         Return bImportOK
 
     End Function
@@ -780,6 +781,7 @@ Public Class CThirtyDayCheck
             End If
 
         Catch ex As Exception
+            bImportOK = False
             If Not m_bLogFolderCreateFailed Then
                 If Not logStream Is Nothing Then
                     logStream.WriteLine("Failure: " & ex.Message)
