@@ -93,7 +93,7 @@ Public Class CleanDataTable
                         lblStats.Text = "This table is empty."
                     Else
                         ' With a comma group separator, 12345 shows as "12,345".
-                        lblStats.Text = "This table has " & Format(CInt(objRow("TotalRows")), "0,0") & " rows of data."
+                        lblStats.Text = "This table has " & Format(CInt(objRow("TotalRows")), "#,0") & " rows of data."
                     End If
                 End If
             End If
@@ -182,7 +182,7 @@ Public Class CleanDataTable
                     If CInt(objRow("TotalRows")) = 0 Then
                         lblStats.Text = "This table is empty."
                     Else
-                        lblStats.Text = "This table has " & Format(CInt(objRow("TotalRows")), "0,0") & " rows of data."
+                        lblStats.Text = "This table has " & Format(CInt(objRow("TotalRows")), "#,0") & " rows of data."
                     End If
                 End If
 
@@ -218,7 +218,7 @@ Public Class CleanDataTable
                 Panel1.Enabled = False
                 Exit Sub
             Else
-                lblStats.Text = "This table has " & Format(CInt(objRow("TotalRows")), "0,0") & " rows of data."
+                lblStats.Text = "This table has " & Format(CInt(objRow("TotalRows")), "#,0") & " rows of data."
             End If
         End If
 
@@ -231,7 +231,7 @@ Public Class CleanDataTable
         End If
 
         ' now add networks
-        objTable = cCommon.SelectRowsIntoDataTable("SELECT DISTINCT fileSource+' / '+networkSource AS provider FROM " & strDataTable & " ORDER BY provider")
+        objTable = cCommon.SelectRowsIntoDataTable("SELECT DISTINCT fileSource+' / '+networkSource AS provider FROM " & strDataTable & " ORDER BY provider", bOK)
         If bOK Then
             For Each objRow In objTable.Rows
                 Me.cboProviders.Items.Add(objRow("provider"))
@@ -239,7 +239,7 @@ Public Class CleanDataTable
         End If
 
         ' get min/max date
-        objTable = cCommon.SelectRowsIntoDataTable("SELECT MIN(DateTimeAsString) AS MinDate, MAX(DateTimeAsString) AS MaxDate FROM " & strDataTable)
+        objTable = cCommon.SelectRowsIntoDataTable("SELECT MIN(DateTimeAsString) AS MinDate, MAX(DateTimeAsString) AS MaxDate FROM " & strDataTable, bOK)
         If bOK Then
             objRow = objTable.Rows(0)
             ' MinDate is set before Value so the value is never below the allowed range.
