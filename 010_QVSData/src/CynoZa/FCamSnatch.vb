@@ -237,6 +237,7 @@ Public Class FCamSnatch
             lblSrcBase.Text = strTemp.Trim
             m_strSourceBase = strTemp.Trim
             lblBaseURL.BackColor = Color.LightGreen
+            AllReady()
         End If
     End Sub
 
