@@ -162,7 +162,7 @@ Public Class FLoadSeismo
             ' The temp name depends only on today's date, so each load on the same day overwrites
             ' it. The processing passes also place their scratch file in this folder.
             SingleData.TempFileName = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\TempFile_" & Today.ToString("yyyyMMdd") & "_01.bin"
-            SingleData.FilePath = SeismoFolderLocation
+            SingleData.FilePath = NameFromPathAndFilename(sResult, True)
             SingleData.FileName = NameFromPathAndFilename(sResult, False)
             SingleData.IsSAC = True
             ' The second argument is AutoCreateWave, taken from the Wave Auto toggle. In that mode
@@ -388,7 +388,13 @@ Public Class FLoadSeismo
         ByteOut = New BinaryWriter(OutFile)
         ' These opens sit outside the Try, so a missing input or a locked temp file throws to
         ' LoadFile's handler rather than showing this function's message.
-        Dim Instream As New FileStream(FileName, FileMode.Open, FileAccess.Read)
+        Dim Instream As FileStream = Nothing
+        Try
+            Instream = New FileStream(FileName, FileMode.Open, FileAccess.Read)
+        Catch
+            ByteOut.Close()
+            Throw
+        End Try
         BinR = New BinaryReader(Instream) 'put the streamreader into the binaryreader
         FileEnd = BinR.BaseStream.Length()
 
@@ -412,6 +418,7 @@ Public Class FLoadSeismo
             End If
             ' A delta of 0.01 s shows as 100 Hz.
             lblDeltaValue.Text = (1 / deltams).ToString & " Hz"
+            m_ndblIncomingHertz = Convert.ToDouble(1 / deltams)
             ' FileEnd counts the bytes not yet read. startBytesToRemove counts down from 632 and
             ' reaches 0 once the whole header has been consumed.
             FileEnd = FileEnd - 4
@@ -498,7 +505,7 @@ Public Class FLoadSeismo
             End If
             headerDate = headerDate.AddSeconds(a1t)
             ' The date is assigned through the current culture's date format. CreateWave later
-            ' parses this text back out of the graph title.
+            ' parses this text back.
             lblDataDate.Text = headerDate
             FileEnd = FileEnd - 4
             startBytesToRemove = startBytesToRemove - 4
@@ -532,7 +539,6 @@ Public Class FLoadSeismo
             'STA
             RA = BinR.ReadBytes(4)
             ' Only the first 4 of the 8 station bytes are used, and they are not trimmed.
-            ' CreateWave's Substring(4) on the graph title depends on this fixed length.
             lblStation.Text = Chr(RA(0)) & Chr(RA(1)) & Chr(RA(2)) & Chr(RA(3))
             FileEnd = FileEnd - 4
             startBytesToRemove = startBytesToRemove - 4
@@ -707,13 +713,15 @@ Public Class FLoadSeismo
         'Change the names of the files not the content!
         tWrongFile = SwapFiles(TempFileName)
 
+        Dim FileInstream As FileStream = Nothing
+        Dim OutStream As FileStream = Nothing
         Try
 
-            Dim FileInstream As New FileStream(tWrongFile, FileMode.Open)
+            FileInstream = New FileStream(tWrongFile, FileMode.Open)
             Dim bReader As BinaryReader = New BinaryReader(FileInstream)
             Filesize = bReader.BaseStream.Length()
 
-            Dim OutStream As New FileStream(outfilestring, FileMode.Create)
+            OutStream = New FileStream(outfilestring, FileMode.Create)
             Dim bWriter As BinaryWriter = New BinaryWriter(OutStream)
 
             ' Temp files are written in whole 8-byte records, so Filesize reaches exactly 0 after
@@ -739,6 +747,8 @@ Public Class FLoadSeismo
             My.Computer.FileSystem.DeleteFile(tWrongFile)
 
         Catch ex As Exception
+            If FileInstream IsNot Nothing Then FileInstream.Dispose()
+            If OutStream IsNot Nothing Then OutStream.Dispose()
             MessageBox.Show("Failed in the AdjustPointsValues routine." & ex.Message & " [Source: " & ex.Source & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             success = False
         End Try
@@ -772,12 +782,14 @@ Public Class FLoadSeismo
         'Flip the file
         tWrongfile = SwapFiles(TempFileName)
 
+        Dim FileInstream As FileStream = Nothing
+        Dim OutStream As FileStream = Nothing
         Try
-            Dim FileInstream As New FileStream(tWrongfile, FileMode.Open)
+            FileInstream = New FileStream(tWrongfile, FileMode.Open)
             Dim bReader As BinaryReader = New BinaryReader(FileInstream)
             Filesize = bReader.BaseStream.Length()
 
-            Dim OutStream As New FileStream(outfilestring, FileMode.Create)
+            OutStream = New FileStream(outfilestring, FileMode.Create)
             Dim bWriter As BinaryWriter = New BinaryWriter(OutStream)
 
             'Clip the wave and remove some of the spikes in the waveform for a better deal.
@@ -804,6 +816,8 @@ Public Class FLoadSeismo
             My.Computer.FileSystem.DeleteFile(tWrongfile)
 
         Catch ex As Exception
+            If FileInstream IsNot Nothing Then FileInstream.Dispose()
+            If OutStream IsNot Nothing Then OutStream.Dispose()
             MessageBox.Show("Failed in the ClipPoints routine." & ex.Message & " [Source: " & ex.Source & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             success = False
         End Try
@@ -845,8 +859,11 @@ Public Class FLoadSeismo
         counterpos = 0
         Filesize = 0
 
+        Dim FileInstream As FileStream = Nothing
+        Dim redFileInstream As FileStream = Nothing
+        Dim RedOutStream As FileStream = Nothing
         Try
-            Dim FileInstream As New FileStream(TempFileName, FileMode.Open)
+            FileInstream = New FileStream(TempFileName, FileMode.Open)
             Dim bReader As BinaryReader = New BinaryReader(FileInstream)
             Filesize = bReader.BaseStream.Length()
 
@@ -874,10 +891,10 @@ Public Class FLoadSeismo
             Application.DoEvents()
             tWrongfile = SwapFiles(TempFileName) 'Put this here cos this is the point at which the disaster could occur
             Try
-                Dim redFileInstream As New FileStream(tWrongfile, FileMode.Open)
+                redFileInstream = New FileStream(tWrongfile, FileMode.Open)
                 Dim redReader As BinaryReader = New BinaryReader(redFileInstream)
                 Filesize = redReader.BaseStream.Length()
-                Dim RedOutStream As New FileStream(outfilestring, FileMode.Create)
+                RedOutStream = New FileStream(outfilestring, FileMode.Create)
                 Dim RedbWriter As BinaryWriter = New BinaryWriter(RedOutStream)
 
                 waveMax = 100000
@@ -911,10 +928,13 @@ Public Class FLoadSeismo
 
                 My.Computer.FileSystem.DeleteFile(tWrongfile)
             Catch ex As Exception
+                If redFileInstream IsNot Nothing Then redFileInstream.Dispose()
+                If RedOutStream IsNot Nothing Then RedOutStream.Dispose()
                 MessageBox.Show("Failed in the NormaliseWave routine." & ex.Message & " [Source: " & ex.Source & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 success = False
             End Try
         Catch ex As Exception
+            If FileInstream IsNot Nothing Then FileInstream.Dispose()
             MessageBox.Show("Failed in the NormaliseWave routine." & ex.Message & " [Source: " & ex.Source & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             success = False
         End Try
@@ -956,6 +976,7 @@ Public Class FLoadSeismo
         waveMax = 0
         bitinst = 8
         waveval = 0
+        Dim Infile As FileStream = Nothing
         Try
             myPane = zgrphWave.GraphPane
             myPane.Title.Text = lblStation.Text & " " & lblDataDate.Text
@@ -972,7 +993,7 @@ Public Class FLoadSeismo
             Dim CurveLine As LineItem
 
             Dim BinRed As BinaryReader
-            Dim Infile As New FileStream(TempFile, FileMode.Open)
+            Infile = New FileStream(TempFile, FileMode.Open)
             BinRed = New BinaryReader(Infile)
             Dim datacount As Long
             datacount = BinRed.BaseStream.Length()
@@ -1030,6 +1051,7 @@ Public Class FLoadSeismo
             zgrphWave.Invalidate()
 
         Catch ex As Exception
+            If Infile IsNot Nothing Then Infile.Dispose()
             MessageBox.Show("Failed in the DrawGraph routine." & ex.Message & " [Source: " & ex.Source & "]", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             ClearForm()
             Success = False
@@ -1168,7 +1190,7 @@ Public Class FLoadSeismo
             FileAudioNameSound = "Batch_" & split(6) & "_" & split(7) & "_" & split(9)
             ' "1/1/" reads the same under day-first and month-first cultures.
             sacDate = CType("1/1/" & split(1), DateTime)
-            sacDate = sacDate.AddDays(split(2))
+            sacDate = sacDate.AddDays(split(2) - 1)
             sacDate = sacDate.AddHours(split(3))
             sacDate = sacDate.AddMinutes(split(4))
             sacDate = sacDate.AddSeconds(split(5))
@@ -1196,11 +1218,9 @@ Public Class FLoadSeismo
             If myPane Is Nothing Then
                 FileAudioNameSound = lblNet.Text & "_" & lblStation.Text & "_" & lblComponent.Text & "_" & Now.ToString("yyyyMMdd-HHmmss") & "_" & SampleRateAdjust.ToString & "sps"
             Else
-                ' Substring(4) drops the station and the following space from the title "station
-                ' date". This relies on lblStation always holding exactly four characters, which
-                ' LoadSac guarantees by leaving it untrimmed. The date text came from the same
+                ' The date label holds the current file's header date. Its text came from the same
                 ' culture's DateTime-to-String conversion, so the parse round-trips.
-                FileAudioNameSound = lblNet.Text & "_" & lblStation.Text & "_" & lblComponent.Text & "_" & CType(myPane.Title.Text.Substring(4), DateTime).ToString("yyyyMMdd-HHmmss") & "_" & SampleRateAdjust.ToString & "sps"
+                FileAudioNameSound = lblNet.Text & "_" & lblStation.Text & "_" & lblComponent.Text & "_" & CType(lblDataDate.Text, DateTime).ToString("yyyyMMdd-HHmmss") & "_" & SampleRateAdjust.ToString & "sps"
             End If
             FileAudioNameSoundOrig = FileAudioNameSound
             Do
@@ -1253,13 +1273,13 @@ Public Class FLoadSeismo
 
                 'CHUNK_SIZE
                 If BatchFileNumber = 0 Then
-                    ' Written as the data bytes plus 24, with one 2-byte Short per counted value.
-                    ' For example, 1000 samples give 2024.
-                    trackbegin = CInt((SingleData.CountedValues * dosw) + 24)
+                    ' Written as the data bytes plus 36, with one 2-byte Short per counted value.
+                    ' For example, 1000 samples give 2036.
+                    trackbegin = CInt((SingleData.CountedValues * dosw) + 36)
                 Else
-                    trackbegin = CInt((BatchData(BatchFileNumber).CountedValues * dosw) + 24)
+                    trackbegin = CInt((BatchData(BatchFileNumber).CountedValues * dosw) + 36)
                 End If
-                BinW.Write(trackbegin)      'CHUNK_SIZE (the total datalength above plus 24)
+                BinW.Write(trackbegin)      'CHUNK_SIZE (the total datalength above plus 36)
 
                 'FORMAT
                 WAVE_ID = New Byte() {87, 65, 86, 69}       'WAVE
@@ -1423,6 +1443,7 @@ Public Class FLoadSeismo
                 End If
 
             Catch exp As Exception
+                BinW.Close()
                 MessageBox.Show("An error occurred: " & exp.Message, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pbarWrite.Visible = False
                 Me.Cursor = Cursors.Default
@@ -1557,19 +1578,22 @@ Public Class FLoadSeismo
 
         'If not blank then 
         If filnam.Trim > "" Then
-            sWriter = New StreamWriter(filnam)
-
             ' Exports the processed temp data after centring, clipping and normalising, one
             ' "value,time" line per record.
             wiotemp = SingleData.TempFileName
+            If Not My.Computer.FileSystem.FileExists(wiotemp) Then
+                MessageBox.Show("The processed data is no longer available. Please reload the data file.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            sWriter = New StreamWriter(filnam)
 
             infile = New FileStream(wiotemp, FileMode.Open)
             BinR = New BinaryReader(infile)
             Filesize = BinR.BaseStream.Length()
 
             Do
-                wavetext = BinR.ReadSingle
-                timetext = BinR.ReadSingle
+                wavetext = BinR.ReadSingle.ToString(System.Globalization.CultureInfo.InvariantCulture)
+                timetext = BinR.ReadSingle.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Filesize = Filesize - 8
                 'add to a file.
                 Try
