@@ -3,7 +3,7 @@ Imports QVSConfiguration.CfgLists
 Public Class FAreaShapesMaintain
 
     ''' <summary>
-    ''' The item last selected in the list. An edit writes its new values into this same object.
+    ''' The item last selected in the list. A saved edit replaces it with a new object holding the new values.
     ''' </summary>
     Private CurrentElement As T4N
     ''' <summary>
@@ -70,6 +70,7 @@ Public Class FAreaShapesMaintain
     End Sub
 
     Private Sub tsbtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnEdit.Click
+        If lstShapes.SelectedIndex = -1 Then Exit Sub
         SetEditing(False)
     End Sub
 
@@ -160,7 +161,7 @@ Public Class FAreaShapesMaintain
         Dim sTemp As String = ""
         '
         'first check the values make sense. (basically not too large areas)
-        If Val(txtMaxLat.Text) > 90 Or Val(txtMaxLon.Text) > 180 Or Val(txtMinLat.Text) < -90 Or Val(txtMinLon.Text) < -180 Then
+        If Val(txtMaxLat.Text) > 90 Or Val(txtMinLat.Text) > 90 Or Val(txtMaxLat.Text) < -90 Or Val(txtMinLat.Text) < -90 Or Val(txtMaxLon.Text) > 180 Or Val(txtMinLon.Text) > 180 Or Val(txtMaxLon.Text) < -180 Or Val(txtMinLon.Text) < -180 Then
             MessageBox.Show("One or more of the coordinate boxes is out of range. Exiting save!", MGeneral.AppTitle, MessageBoxButtons.OK)
             Exit Sub
         End If
@@ -215,19 +216,22 @@ Public Class FAreaShapesMaintain
         '
         If m_bAdding = False Then 'then it's an edit to the existing dimension
             '
-            Me.CurrentElement.Value1 = Val(txtMinLat.Text)
-            Me.CurrentElement.Value2 = Val(txtMaxLat.Text)
-            Me.CurrentElement.Value3 = Val(txtMinLon.Text)
-            Me.CurrentElement.Value4 = Val(txtMaxLon.Text)
+            Dim shpEdit As New T4N
+            shpEdit.Text = Me.CurrentElement.Text
+            shpEdit.Value1 = Val(txtMinLat.Text)
+            shpEdit.Value2 = Val(txtMaxLat.Text)
+            shpEdit.Value3 = Val(txtMinLon.Text)
+            shpEdit.Value4 = Val(txtMaxLon.Text)
             ' The drop-down list style and SetEditing always leave an item selected here, so
             ' SelectedItem is set.
-            Me.CurrentElement.ItemData = Val(cboNumEvents.SelectedItem.ToString)
-            Me.CurrentElement.FlagStatus = chkIEBOnly.Checked
+            shpEdit.ItemData = Val(cboNumEvents.SelectedItem.ToString)
+            shpEdit.FlagStatus = chkIEBOnly.Checked
             '
-            If MGeneral.Config().SaveAShape(Me.CurrentElement, False) = False Then
+            If MGeneral.Config().SaveAShape(shpEdit, False) = False Then
                 MessageBox.Show("Failed to save the edited shape.", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Else
                 '
+                Me.CurrentElement = shpEdit
                 'update the list element
                 lstShapes.Items(lstShapes.SelectedIndex) = Me.CurrentElement 'force the draw method in the list
                 '
@@ -263,6 +267,7 @@ Public Class FAreaShapesMaintain
     Private Sub tsbtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDelete.Click
         'delete the currently selected shape after asking the user
         '
+        If Me.lstShapes.SelectedIndex = -1 Then Exit Sub
         If MessageBox.Show("Delete " & Me.lstShapes.SelectedItem.ToString & "?", MGeneral.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             'so , remove it from the db and the list box
             If MGeneral.Config().DeleteAShape(Me.lstShapes.SelectedItem.ToString) Then
