@@ -83,7 +83,7 @@ Public Class FChileNet
 
             ' The table is needed only when rows go to the database, so CSV-only runs never touch
             ' it.
-            If Not optSaveToCSVOnly.Checked Then CheckChileDatabaseTable()
+            If Not optSaveToCSVOnly.Checked AndAlso Not CheckChileDatabaseTable() Then Exit Sub
 
             Me.Cursor = Cursors.WaitCursor
             If optSaveToDB.Checked Or optSaveToDBCSV.Checked Then
@@ -94,6 +94,8 @@ Public Class FChileNet
                         If MessageBox.Show("The QVS Data Service is running and collecting data automatically. You should only continue if " &
                             "you are sure this will not conflict.",
                         AppTitle, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Cancel Then
+                            cDI = Nothing
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End If
@@ -102,6 +104,7 @@ Public Class FChileNet
                     nErrNumber = 12
                     cDI.StopProcessingOnError = False
                     cDI.InitiateAnImport(JOB_CLASS, m_strInfileName.Trim)   ' Do the import
+                    blnSuccess = True
 
                 Catch ex As Exception
                     MessageBox.Show("An error occured initialising the Chile import operation.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -115,9 +118,9 @@ Public Class FChileNet
                     MessageBox.Show("One or more records were not committed to the database as they fall outside permited parameters for revised records. These have been added to the records to be reviewed.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End If
-            ' The merged CSV is deleted only in database-only mode. Both CSV modes keep it on
-            ' disk.
-            If (Not optSaveToCSVOnly.Checked) AndAlso (Not optSaveToDBCSV.Checked) Then
+            ' The merged CSV is deleted only in database-only mode once the import has run. Both
+            ' CSV modes keep it on disk.
+            If (Not optSaveToCSVOnly.Checked) AndAlso (Not optSaveToDBCSV.Checked) AndAlso blnSuccess Then
                 My.Computer.FileSystem.DeleteFile(m_strInfileName) ' remove the temp file
                 m_strInfileName = ""
             End If
@@ -222,7 +225,7 @@ Public Class FChileNet
         If strFiledateErrors.Count > 0 Then
             Dim mesg As String
             strSourceFilename = ""
-            Dim wsman As New StreamWriter(StoreLocation & "\Date_Errors_" & Today.ToString("yyyyMMdd-HHmmss") & ".txt")
+            Dim wsman As New StreamWriter(StoreLocation & "\Date_Errors_" & Now.ToString("yyyyMMdd-HHmmss") & ".txt")
             For Each mesg In strFiledateErrors
                 wsman.WriteLine(mesg)
             Next
@@ -237,7 +240,7 @@ Public Class FChileNet
             My.Computer.FileSystem.DeleteFile(Fil)
         Next
 
-        Me.lstProgress.Items.Add("Completed. Result = " & CStr(IIf(blnSuccess, "OK", "FAILED")))
+        Me.lstProgress.Items.Add("Completed. Result = " & CStr(IIf(strFiledateErrors.Count = 0, "OK", "FAILED")))
         Me.lstProgress.SelectedIndex = Me.lstProgress.Items.Count - 1
         Application.DoEvents()
         Me.Cursor = Cursors.Default
