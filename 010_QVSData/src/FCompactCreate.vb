@@ -130,6 +130,7 @@ Public Class FCompactCreate
             Catch ex As Exception
                 AddMessage("Failed to delete the existing backup. Cannot continue.")
                 bShowCreated = False
+                Exit Sub
             End Try
             Try
                 My.Computer.FileSystem.CopyFile(CompactLocation, CompactBackupLocation & "\qvsdata.sdf")
@@ -157,6 +158,7 @@ Public Class FCompactCreate
         End If
 
         If bShowCreated Then 'ok to go ahead
+            Me.cmdCreateDB.Enabled = False
 
             If Me.optCreateNew.Checked Then
 
@@ -413,6 +415,7 @@ Public Class FCompactCreate
              "Password='';"
 
         'First get information about what is already in the database
+        Try
         Using conMaster As New SqlCeConnection(strDatabase)
 
             ' Fill opens and closes the connection itself, so no Open call is needed here.
@@ -432,6 +435,10 @@ Public Class FCompactCreate
                 Next
             End If
         End Using
+        Catch ex As Exception
+            MessageBox.Show("An error occurred reading the tables in the database.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
         If Not existingTables.Contains("tbl_ANSSDataQVS") Then
             listOfQueries.Add(CreateQVSTable("tbl_ANSSDataQVS", "anss", "anss"))
         End If
@@ -442,7 +449,7 @@ Public Class FCompactCreate
             listOfQueries.Add(CreateQVSTable("tbl_CENTDataQVS", "ccat", "ccat"))
         End If
         If Not existingTables.Contains("tbl_CLMBADataQVS") Then
-            listOfQueries.Add(CreateQVSTable("tbl_CLMBADataQVS", "clmba", "clmba"))
+            listOfQueries.Add(CreateQVSTable("tbl_CLMBADataQVS", "clmb", "clmba"))
         End If
         If Not existingTables.Contains("tbl_EMSCDataQVS") Then
             listOfQueries.Add(CreateQVSTable("tbl_EMSCDataQVS", "emsc", "emsc"))
