@@ -70,6 +70,7 @@ Public Class FConfigDB
         paramID = CInt(Val(ActiveNode.Tag.ToString()))
         If paramID > 0 Then
             CheckDT = classConfig.GetParameterRecordForID(paramID)
+            pnlSave.Visible = False
             If Not CheckDT Is Nothing Then
                 lblParamID.Text = CheckDT("ParameterID").ToString()
                 ' Each type entry starts with its two-digit code, so "11 - Numeric (System)" gives
@@ -209,6 +210,7 @@ Public Class FConfigDB
                     Case 800        ' ********** Grid Layout Settings
                         lblMsg.Text = "This setting cannot be edited here. Set this is the display screen."
                         pnlFileDialog.Visible = False
+                        pnlSave.Visible = False
 
                     Case 810, 820, 830      ' ********** Coords, Depth, Magnitude Format
                         cboParameterValue.Items.Clear()
@@ -304,7 +306,13 @@ Public Class FConfigDB
                         ' With no browsers set, the text panel stays up and only the warning is
                         ' shown.
                         If cboParameterValue.Items.Count > 0 Then
-                            cboParameterValue.SelectedIndex = CInt(Val(CheckDT("ParameterValue").ToString()))
+                            cboParameterValue.SelectedIndex = 0
+                            For tmpInt = 0 To cboParameterValue.Items.Count - 1
+                                If CStr(CType(cboParameterValue.Items(tmpInt), TTTI).FirstEntry) = CheckDT("ParameterValue").ToString() Then
+                                    cboParameterValue.SelectedIndex = tmpInt
+                                    Exit For
+                                End If
+                            Next
                             Call ShowComboPanel()
                         Else
                             MessageBox.Show("You have not made any browser selections yet. Select 1 or more browsers and try again.", _
