@@ -375,7 +375,6 @@ Partial Public Class FCriteria
 
                     'Select the new label
                     ShapeCombo.SelectedIndex = ShapeCombo.FindStringExact(ShapeName.ToUpper)
-                    ShapeCombo.Items.Add(NewShape)
                 End If
 
                 ' The shape is written to the configuration even when the name already exists or
