@@ -49,9 +49,11 @@ Public Class FDataJobMaint
 
         ' lstJobs is disabled while unlocked, so SelectedItem is still the job that was loaded for
         ' editing. The form is not reloaded, so it keeps the values as typed.
-        MGeneral.Config.SetDataJobParameter(lstJobs.SelectedItem.ToString, tmpParams)
-
-        LockForm()
+        If MGeneral.Config.SetDataJobParameter(lstJobs.SelectedItem.ToString, tmpParams) Then
+            LockForm()
+        Else
+            MessageBox.Show("The changes were NOT saved due to an error.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+        End If
 
     End Sub
 
@@ -127,10 +129,9 @@ Public Class FDataJobMaint
                     ElseIf TmpLine = "~~" Then
                         TmpData.Add("")
                     Else
-                        ' TmpCount counts every line read, including the tag line, comments and
-                        ' "~~" lines. So the folder prefix goes on the 27th line of the file,
-                        ' whatever parameter that line holds.
-                        If TmpCount = 26 Then
+                        ' TmpData.Count is the index of the parameter being added, so the folder
+                        ' prefix goes on parameter 12 (the output folder), whatever line holds it.
+                        If TmpData.Count = 12 Then
                             TmpData.Add(MGeneral.Config.ApplicationDataFolder & TmpLine)
                         Else
                             TmpData.Add(TmpLine)
