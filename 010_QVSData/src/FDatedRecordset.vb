@@ -110,8 +110,13 @@ Public Class FDatedRecordset
             intDaysDone += 1
             If bOK Then
                 'Extract lines and add to list
-                SplitLinesOut(strSaveAs, AllCSVLines)
-                lstCSVFiles.Add(strSaveAs)
+                Try
+                    SplitLinesOut(strSaveAs, AllCSVLines)
+                    lstCSVFiles.Add(strSaveAs)
+                Catch ex As Exception
+                    bOK = False
+                    lstErrorFiles.Add(Me.lblResult.Text)
+                End Try
             Else
                 lstErrorFiles.Add(Me.lblResult.Text)
             End If
@@ -130,7 +135,7 @@ Public Class FDatedRecordset
         AllCSVLines.Clear()
         'Output error days found as missing to file. Probably wasn't on server. Will display a warning message box to user if necessary later.
         If lstErrorFiles.Count > 0 Then
-            Dim strErrorLogFile As New IO.StreamWriter(MGeneral.DownloadFolderLocation & "\Date_Errors_" & Today.ToString("yyyyMMdd-HHmmss") & ".txt")
+            Dim strErrorLogFile As New IO.StreamWriter(MGeneral.DownloadFolderLocation & "\Date_Errors_" & Now.ToString("yyyyMMdd-HHmmss") & ".txt")
             For Each strFound As String In lstErrorFiles
                 strErrorLogFile.WriteLine(strFound)
             Next strFound
@@ -167,6 +172,7 @@ Public Class FDatedRecordset
         Dim intCount As Integer = 0
         Dim sbEmerge As New Text.StringBuilder("")
         Dim strDate As String
+        Try
         'Read lines till start of data table.
         While Not oFile.EndOfStream()
             strLine = oFile.ReadLine
@@ -224,8 +230,9 @@ Public Class FDatedRecordset
                                 'Odd one. Seems Value is split around magnitude value, but fortunately a comma typically comes after final number on value.
                                 strDetails(5) = strSplit(0) & "," & strSplit(1) & "," & strSplit(2)
                         End Select
+                    ElseIf strDetails.Length < 6 Then
+                        Continue While
                     Else
-                        Stop 'debug assumption it wouldn't just exceed these two situations.
                         'Deal with LaNeuN part
                         Dim strSplit() As String = strDetails(5).Split(" "c)
                         Select Case strSplit.Length
@@ -269,7 +276,9 @@ Public Class FDatedRecordset
                 End If
             End If
         End While
-        oFile.Close()
+        Finally
+            oFile.Close()
+        End Try
     End Sub
 
     Private Sub GetATaiwanFile()
@@ -514,6 +523,9 @@ Public Class FDatedRecordset
                     oWriter.Close()
                 Catch ex As Exception
                     bOK = False
+                Finally
+                    If xtrXML IsNot Nothing Then xtrXML.Close()
+                    If oWriter IsNot Nothing Then oWriter.Close()
                 End Try
             Else
                 bOK = False
@@ -537,7 +549,6 @@ Public Class FDatedRecordset
         Else
             lblResult.Text = "Completed. Result = " & CStr(IIf(bOK, "OK", "FAILED"))
         End If
-        lblResult.Text = "Completed. Result = " & CStr(IIf(bOK, "OK", "FAILED"))
         m_bSuccess = bOK
         If Not bOK Then
             lblResult.ForeColor = Color.Red
