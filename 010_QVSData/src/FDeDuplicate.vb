@@ -65,7 +65,7 @@ Public Class FDeDuplicate
                         ' Columns 0 to 12 must all match as strings for a row to count as an exact
                         ' duplicate.
                         For iLoop As Integer = 0 To 12
-                            If CStr(thisRow(iLoop)) <> CStr(previousRow(iLoop)) Then
+                            If thisRow(iLoop).ToString() <> previousRow(iLoop).ToString() Then
                                 bSuccess = False
                                 Exit For
                             End If
