@@ -1965,6 +1965,18 @@ Public Class FDynamicMenuMaint
         Return value.Replace("'", "''")
     End Function
 
+    Private Function KeyNameExists(ByVal TableName As String, ByVal KeyName As String, ByVal MenuLevel As Integer) As Boolean
+        '************************************************************************************
+        'True when a row with exactly this compound KeyName exists at this level of the table.
+        '************************************************************************************
+        Dim dtRows As DataTable = classConfig.ReturnSubLevelForTable(TableName, KeyName, MenuLevel)
+        If Not classConfig.ActionSucceeded Then Return False
+        For Each dr As DataRow In dtRows.Rows
+            If dr.Item("KeyName").ToString = KeyName Then Return True
+        Next
+        Return False
+    End Function
+
     ''' <summary>
     ''' Writes one level of one table and then recurses. For each entry it inserts the row if
     ''' missing, writes the entry's children, and then either updates the row, deletes it, or clears
@@ -2011,8 +2023,12 @@ Public Class FDynamicMenuMaint
             completedAction = False
             objDM = CType(enumDM.Current, CDynamicMenu)
             thisId = objDM.ID                                       'Necessary for compound key(s)
-            ' Existence is tested by table, ID and menu level.
-            boolExists = classConfig.MenuItemExists(ParentDataTable, objDM.ID, MenuLevel)
+            ' Existence is tested by table, full compound key and menu level.
+            If CompoundKey.Trim = "" Then
+                boolExists = KeyNameExists(ParentDataTable, objDM.ID, MenuLevel)
+            Else
+                boolExists = KeyNameExists(ParentDataTable, CompoundKey & "|" & objDM.ID, MenuLevel)
+            End If
             If Not boolExists Then                                  'Must insert
                 'Set up the SQL statement ...
                 completedAction = True
