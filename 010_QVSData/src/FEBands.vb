@@ -71,12 +71,15 @@ Public Class FEBands
     Public Function Add() As String
         Dim classFEBand As New FEBand
         ' The key is built from the current count. With two bands stored, the next key is
-        ' "BAND003". If that key is already in use, the Add fails silently and nothing is stored,
-        ' yet the key is still returned.
+        ' "BAND003". If that key is already in use, the next unused number is taken instead.
         Dim strID As String = ""
 
         ' build unique ID
-        strID = "BAND" & Format((colRecords.Count + 1), "000")
+        Dim nNext As Long = colRecords.Count
+        Do
+            nNext += 1
+            strID = "BAND" & Format(nNext, "000")
+        Loop While colRecords.Contains(strID)
 
         'ignore duplicates
         On Error Resume Next
