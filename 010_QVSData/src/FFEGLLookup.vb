@@ -40,10 +40,11 @@ Public Class FFEGLLookup
     Dim strNumberPrefixSeparator As String = " - "
 
     If txtLatOrLatLon.Text.Trim > "" Then
+      Try
       If txtLongitude.Text.Trim > "" Then
-        ' When both boxes are filled and the first holds a comma, no lookup runs and the labels
+        ' When both boxes are filled and either holds a comma, no lookup runs and the labels
         ' show the fields of a fresh GeoDat.
-        If Not txtLatOrLatLon.Text.Contains(",") AndAlso Not txtLatOrLatLon.Text.Contains(",") Then
+        If Not txtLatOrLatLon.Text.Contains(",") AndAlso Not txtLongitude.Text.Contains(",") Then
           ptrFFEGLInfo = classFEGL.LookUpAll(CDec(txtLatOrLatLon.Text), CDec(txtLongitude.Text), chkUseGL.Checked)
         End If
       Else
@@ -53,6 +54,9 @@ Public Class FFEGLLookup
           ptrFFEGLInfo = classFEGL.LookUpAll(CDec(astrLatLon(0)), CDec(astrLatLon(1)), chkUseGL.Checked)
         End If
       End If
+      Catch ex As InvalidCastException
+        ' Input that is not a number runs no lookup; the labels show the fields of a fresh GeoDat.
+      End Try
       If chkPrefixNumbers.Checked Then
         ' With no selection (-1), the defaults stay as in format 0. Example: format 2 gives region
         ' 5, area 12 as "05 - …" and "012 - …".
