@@ -231,12 +231,13 @@ Public Class FFindWebicorderStation
             lblDetails.Text = tt.SecondEntry
             LoadChannelsForStation(Network + "." + tt.FirstEntry)
         Else
-            cboNetwork.Enabled = False
+            cboNetwork.Enabled = True
+            cboChannel.Items.Clear()
             lblDetails.Text = "** Station Load Error **"
         End If
 
-        cmdOKLoad.Enabled = True
-        cmdOKRun.Enabled = True
+        cmdOKLoad.Enabled = cboChannel.Items.Count > 0
+        cmdOKRun.Enabled = cboChannel.Items.Count > 0
 
     End Sub
 
@@ -271,8 +272,8 @@ Public Class FFindWebicorderStation
             lblChanData.Text = "* No Data *"
         End If
 
-        cmdOKLoad.Enabled = True
-        cmdOKRun.Enabled = True
+        cmdOKLoad.Enabled = cboChannel.Items.Count > 0
+        cmdOKRun.Enabled = cboChannel.Items.Count > 0
 
     End Sub
 
@@ -325,8 +326,8 @@ Public Class FFindWebicorderStation
             End If
         Next
 
-        cmdOKLoad.Enabled = True
-        cmdOKRun.Enabled = True
+        cmdOKLoad.Enabled = cboChannel.Items.Count > 0
+        cmdOKRun.Enabled = cboChannel.Items.Count > 0
 
     End Sub
 
