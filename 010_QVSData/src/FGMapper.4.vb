@@ -236,6 +236,7 @@ Partial Public Class FGMapper
 
         Dim frmIcons As FMMIcons = New FMMIcons
         frmIcons.ShowDialog()
+        frmIcons.Dispose()
 
     End Sub
 #End Region
@@ -255,6 +256,8 @@ Partial Public Class FGMapper
             ' InputBox returns an empty string on Cancel.
             If schemeName > "" Then
                 sBuilder.Append("You are about to create a new scheme called " & schemeName.ToUpper)
+            Else
+                Exit Sub
             End If
         Else
 
