@@ -65,6 +65,9 @@ Partial Public Class FGMapper
             Loop
         Catch opError
             m_bFileRead = False
+            MessageBox.Show("An error occurred while reading the file: " & opError.Message, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            tfconnection.Close()
         End Try
 
         If lngCount > 0 Then
@@ -110,7 +113,7 @@ Partial Public Class FGMapper
             dgvInputRows.Rows.Add(dgvrCustomRow)
         Else
             strMessage = ""
-            For lngCount = 0 To m_intNumOfFields - 1
+            For lngCount = 0 To Math.Min(Record.Length, m_intNumOfFields) - 1
                 ' A separator is added only after non-blank text, so leading empty fields leave no
                 ' leading pipe. For example, {"", "x", "y"} gives "x|y".
                 If strMessage.Trim > "" Then
@@ -297,15 +300,15 @@ Partial Public Class FGMapper
                         dblMaxLatitude = t4n1.Value2
                         dblMinLongitude = t4n1.Value3
                         dblMaxLongitude = t4n1.Value4
-                    End If
-                    If dblMinLongitude < 0 And dblMaxLongitude > 0 Then
-                        If dblMaxLongitude >= 120 Then
-                            strSQL.Append("AND ((([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= -180)) AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= 180)))")
+                        If dblMinLongitude < 0 And dblMaxLongitude > 0 Then
+                            If dblMaxLongitude >= 120 Then
+                                strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
+                            Else
+                                strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
+                            End If
                         Else
                             strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
                         End If
-                    Else
-                        strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
                     End If
                 Case 2
                     '' Edit boxes with min/max values
@@ -315,6 +318,7 @@ Partial Public Class FGMapper
                         ' here, before any query.
                         If (Val(txtLatMin.Text.Trim) < -90) Or (Val(txtLatMin.Text.Trim) > 90) Then bInvalid = True
                         If (Val(txtLonMin.Text.Trim) < -180) Or (Val(txtLonMin.Text.Trim) > 180) Then bInvalid = True
+                        If Not IsNumeric(txtLatMin.Text.Trim) Or Not IsNumeric(txtLatMax.Text.Trim) Or Not IsNumeric(txtLonMin.Text.Trim) Or Not IsNumeric(txtLonMax.Text.Trim) Then bInvalid = True
                         If bInvalid = True Then
                             MessageBox.Show("Please check your entries. One or more entries is out of bounds.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit Sub
@@ -350,7 +354,7 @@ Partial Public Class FGMapper
 
                         If dblMinLongitude < 0 And dblMaxLongitude > 0 Then
                             If dblMaxLongitude >= 120 Then
-                                strSQL.Append("AND ((([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= -180)) AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= 180)))")
+                                strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
                             Else
                                 strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
                             End If
@@ -685,9 +689,17 @@ Partial Public Class FGMapper
 
             ' This runs asynchronously like the automatic mappings, so MapCols may change after
             ' this handler returns.
-            fieldmap.BeginInvoke(stbTagData, intColumnNumber, Nothing, Nothing)
+            fieldmap.BeginInvoke(stbTagData, intColumnNumber, AddressOf MappingDone, fieldmap)
 
         End If
+    End Sub
+
+    Private Sub MappingDone(ByVal ar As IAsyncResult)
+        Try
+            CType(ar.AsyncState, FieldMappingCode).EndInvoke(ar)
+        Catch ex As Exception
+            MessageBox.Show("The field mapping could not be recorded: " & ex.Message, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
 End Class
