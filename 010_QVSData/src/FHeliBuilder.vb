@@ -322,11 +322,13 @@ Public Class FHeliBuilder
 
             seps = sb.ToString.Split("|"c)
             sb.Length = 0
-            ' The parse depends on the exact single-column markup CreateHTMLFile writes: the text
-            ' after the first "</h1>", "</p>" closing each name, and the two-space "  />" closing
-            ' each image.
+            ' The parse depends on the exact markup CreateHTMLFile writes: the text after the
+            ' first "</h1>", "</p>" closing each name, table cell tags around each paired cell,
+            ' and the two-space "  />" closing each image.
             sb.Append(seps(1))
             sb.Replace("</p>", "|")
+            sb.Replace("<td>", "|")
+            sb.Replace("</td>", "|")
             sb.Replace("<p class=""centred"">", "")
             sb.Replace("<br />", "")
             sb.Replace("</div>", "")
