@@ -50,6 +50,23 @@ Public Class LibrariesTests
     End Sub
 
     <Fact>
+    Public Sub MapLinksKeepAPointInTheirCoordinatesUnderACommaCulture()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim map As New QVSMapping.MapRoutines
+            Assert.Equal("https://maps.googleapis.com/maps/api/staticmap?size=640x640&scale=2&center=-27.5,153.25&zoom=8&maptype=terrain&markers=size:mid%7Ccolor:red%7C-27.5,153.25",
+                         map.CreateStaticGMCode(-27.5D, 153.25D, 8, 640, 640, 2, "terrain"))
+            map.MapData.CentreLatitude = -27.5D
+            map.MapData.CentreLongitude = 153.25D
+            map.MapData.EventDateTime = "2024-03-09 10:11:12"
+            Assert.Contains("&amp;maxlat=-23.5&amp;minlat=-31.5&amp;maxlon=157.25&amp;minlon=149.25&amp;", map.CreateIEBCode(QVSMapping.MapRoutines.IRISMapMode.immBlockMap))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AStaticMapOutsideItsLimitsIsBroughtBackWithin()
         ' Sizes are capped at 640, the scale falls back to 1, an unknown type to terrain, and a zoom
         ' outside 3..18 becomes 3 for a map under 200 px tall.
