@@ -148,8 +148,8 @@ Public Class FDatedRecordset
             ' into the combined CSV.
             My.Computer.FileSystem.DeleteFile(file)
         Next file
-        ' bOK holds only the final day's download result. Failures on earlier days are reported
-        ' through the error file and message box.
+        ' The result is OK only when every day was downloaded and read.
+        bOK = (lstErrorFiles.Count = 0)
         lblResult.Text = "Completed. Result = " & CStr(IIf(bOK, "OK", "FAILED"))
         m_bSuccess = bOK
         If Not bOK Then
