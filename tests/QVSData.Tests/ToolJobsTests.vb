@@ -564,6 +564,41 @@ Public Class ToolJobsTests
     End Sub
 
     ''' <summary>
+    ''' Job 61: a job added from its .qvsdf file (the EMSC job's settings under another tag) is stored
+    ''' as the seeded EMSC job: the application data folder goes before its output folder alone.
+    ''' </summary>
+    <Fact>
+    Public Sub DataJobIsAddedFromItsFile()
+        Dim qvsdf As String = Path.Combine(Path.GetTempPath(), "emsccopy.qvsdf")
+        Dim lines As New List(Of String) From {"EMSCCOPY", "0", "http://www.emsc-csem.org/Earthquake/index.php?filter=yes&start_date=|1|&end_date=|2|&min_intens=0&max_intens=8&export=kml", "1", "yyyy-MM-dd", "export_EMSC.kml",
+                                               "~~", "~~", "~~", "~~", "~~", "1", "0", "\QVS Data Folder\Import", "1", "~~", "<Placemark>", "![CDATA[ "}
+        lines.AddRange(Enumerable.Repeat("~~", 8))
+        lines.AddRange({"</Folder>", "~~", "0", "0", "0", "0"})
+        File.WriteAllLines(qvsdf, lines)
+        Dim chosen As Boolean = False
+        Using f As New FDataJobMaint
+            f.Show()
+            ' The file is chosen in the open dialog (Mono's own form: a file name box and an Open button).
+            Answering("OK", Function()
+                                f.tsbtnAdd.PerformClick()
+                                Return Nothing
+                            End Function,
+                      Sub()
+                          Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(d) d.GetType().Name = "DialogForm")
+                          If dlg Is Nothing OrElse chosen Then Return
+                          chosen = True
+                          Dim all As Func(Of Control, IEnumerable(Of Control)) = Nothing
+                          all = Function(c) c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(all(k)))
+                          all(dlg).OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = qvsdf
+                          dlg.BeginInvoke(New MethodInvoker(AddressOf all(dlg).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick))
+                      End Sub)
+        End Using
+        For Each param In {QVSConfiguration.EnumSets.DataJobParams.djpOutputFolder, QVSConfiguration.EnumSets.DataJobParams.djpSeekTerminator, QVSConfiguration.EnumSets.DataJobParams.djpStoreUnzipAs}
+            Assert.Equal(MGeneral.Config.DataJobsParameter("EMSC", param), MGeneral.Config.DataJobsParameter("EMSCCOPY", param))
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Job 41: a small CSV file of quakes is read by the Map Maker, its columns mapped, and a KML
     ''' document for Google Earth is written with a placemark per quake.
     ''' </summary>
