@@ -2,7 +2,8 @@ Option Explicit On
 Partial Public Class MireZa
     ''' <summary>
     ''' Picks one latitude band table and returns whatever that table gives for Longitude. Longitude
-    ''' and GL are passed to it unchanged and are never read here, so any range rule for longitude,
+    ''' is first floored to five decimals, so a value in a band method's 0.00001 gap falls in the
+    ''' band below. GL is passed on unchanged and never read here, so any other longitude rule,
     ''' and whatever GL changes, lives in the band methods. Latitude is in degrees with south
     ''' negative. From -79 up to 88 the bands are half a degree wide, which makes 334 of them. One
     ''' wide table covers everything south of -79 and another covers everything from 88 north, so
@@ -19,6 +20,7 @@ Partial Public Class MireZa
         ' edited and a hole opens between two edges, a latitude in that hole quietly comes back as
         ' this newly created RSRV and raises no error.
         Dim RSR As New RSRV
+        Longitude = Decimal.Floor(Longitude * 100000D) / 100000D
 
         ' Latitudes below -90 are not rejected. They get the same table as the -90 to -79 band, so
         ' a caller passing an impossible southern value still receives an ordinary-looking result.
