@@ -30,4 +30,11 @@ Public Class MireZaTests
         Assert.Equal(expected, Fegl.ApplyStyleToPlace(-25.8D, 120D, place, style))
     End Sub
 
+    ' GL as-is geo style, blank name, at a point whose FE area (South Atlantic Ocean) and GL sub-area
+    ' differ: the name is the GL sub-area's, matching the GL sub-area number beside it.
+    <Fact>
+    Public Sub GLAsIsStyleNamesABlankPlaceByTheGLSubArea()
+        Assert.Equal("Southern Argentina (14601)", Fegl.ApplyStyleToPlace(-50.8D, -67.5D, "", FEGLPlaceStyles.psAaIsGLGeo))
+    End Sub
+
 End Class
