@@ -144,6 +144,30 @@ Public Class ToolJobsTests
         End Using
     End Sub
 
+    ''' <summary>Job 35: the page saved with paired thumbnails brings back its ticks when the builder opens again.</summary>
+    <Fact>
+    Public Sub PairedHelicorderPageKeepsTheTicks()
+        Dim stations As New List(Of String)
+        Using f As New FHeliBuilder
+            f.Show()
+            Run(f, "tmrLoad_Tick", f, EventArgs.Empty)
+            For i As Integer = 0 To 1
+                f.lstchkHelis.SetItemChecked(i, True)
+                stations.Add(f.lstchkHelis.Items(i).ToString)
+            Next
+            f.TabControl2.SelectedTab = f.tabDouble
+            Answering("OK", Function()
+                                f.cmdSave.PerformClick()
+                                Return Nothing
+                            End Function)
+        End Using
+        Using f As New FHeliBuilder
+            f.Show()
+            Run(f, "tmrLoad_Tick", f, EventArgs.Empty)
+            Assert.Equal(stations, f.lstchkHelis.CheckedItems.Cast(Of Object)().Select(Function(h) h.ToString))
+        End Using
+    End Sub
+
     ''' <summary>Job 38: seconds along a seismo display become minutes and seconds in the wave file.</summary>
     <Fact>
     Public Sub EventIsLocatedInTheWaveFile()
