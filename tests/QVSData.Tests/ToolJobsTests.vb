@@ -300,6 +300,9 @@ Public Class ToolJobsTests
     ''' <summary>Job 54: a link saved by the menu maintenance is in the My… menu at the next start.</summary>
     <Fact>
     Public Sub SavedMenuLinkAppearsInTheMyMenu()
+        ' An item whose key holds the new one is another item: the new one is still written.
+        ExecConfig("INSERT INTO MyWebsItems (MenuLevel,KeyName,MenuText,ToolTipText,HasIcon,IconName,IconSource,Ordinal,InfoField1,InfoField2,Hyperlink) VALUES (1,@p0,@p1,'',0,'','',1,'','',@p2)",
+                   "LocalPages", "Local Pages", "file:///tmp/pages.html")
         Using f As New FDynamicMenuMaint
             f.Show()
             Dim all As List(Of TreeNode) = AllNodes(f.tvwMenus.Nodes)
