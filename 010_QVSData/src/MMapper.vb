@@ -311,8 +311,8 @@ Module MMapper
                     Else
                         sbMapCode.Append("t=p&amp;")
                     End If
-                    sbMapCode.Append("ll=" & CStr(MMData.CentreLatitude) & "," & CStr(MMData.CentreLongitude) & "&amp;")
-                    sbMapCode.Append("spn=" & CStr(MMData.SpanLongitude) & "," & CStr(MMData.SpanLatitude) & "&amp;")
+                    sbMapCode.Append("ll=" & MMData.CentreLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.CentreLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
+                    sbMapCode.Append("spn=" & MMData.SpanLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.SpanLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
                     sbMapCode.Append("output=embed&amp;")
                     sbMapCode.Append("w=" & MMData.FrameWidth.ToString & "&amp;h=" & MMData.FrameHeight.ToString & "]")
 
@@ -333,8 +333,8 @@ Module MMapper
                         sbMapCode.Append("t=p&amp;")
                     End If
                     sbMapCode.Append("source=embed&amp;")
-                    sbMapCode.Append("ll=" & CStr(MMData.CentreLatitude) & "," & CStr(MMData.CentreLongitude) & "&amp;")
-                    sbMapCode.Append("spn=" & CStr(MMData.SpanLongitude) & "," & CStr(MMData.SpanLatitude) & "&amp;")
+                    sbMapCode.Append("ll=" & MMData.CentreLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.CentreLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
+                    sbMapCode.Append("spn=" & MMData.SpanLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.SpanLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
                     ' The frame is followed by a "View Larger Map" link that repeats the same
                     ' query, without output=embed.
                     sbMapCode.Append("output=embed&amp;""></iframe><br /><small><a href=""https://maps.google.com/maps?f=q&amp;geocode=&amp;")
@@ -350,8 +350,8 @@ Module MMapper
                         sbMapCode.Append("t=p&amp;")
                     End If
                     sbMapCode.Append("source=embed&amp;")
-                    sbMapCode.Append("ll=" & CStr(MMData.CentreLatitude) & "," & CStr(MMData.CentreLongitude) & "&amp;")
-                    sbMapCode.Append("spn=" & CStr(MMData.SpanLongitude) & "," & CStr(MMData.SpanLatitude) & """")
+                    sbMapCode.Append("ll=" & MMData.CentreLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.CentreLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
+                    sbMapCode.Append("spn=" & MMData.SpanLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.SpanLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & """")
                     sbMapCode.Append(" style=""color:#0000FF;text-align:left"">View Larger Map</a></small>")
 
                 End If
