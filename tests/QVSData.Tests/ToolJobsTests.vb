@@ -294,6 +294,19 @@ Public Class ToolJobsTests
             Assert.Equal("IU", f.lblNet.Text)
             Assert.Equal("100 Hz", f.lblDeltaValue.Text)
             Assert.Equal("100", f.lblDataElements.Text)
+
+            ' The wave made from it, saved under the name offered: its RIFF size counts every byte after that field.
+            Dim save As Button = CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f.SaveFileDialog1), Button)
+            Answering("OK", Function()
+                                f.cmdCreateWave.PerformClick()
+                                Return Nothing
+                            End Function,
+                      Sub()
+                          If save.FindForm() IsNot Nothing AndAlso save.FindForm().Visible Then save.PerformClick()
+                      End Sub)
+            Dim wave As Byte() = File.ReadAllBytes(CStr(Field(f, "m_strLastWaveWritten")))
+            Assert.Equal(44 + 200, wave.Length)
+            Assert.Equal(wave.Length - 8, BitConverter.ToInt32(wave, 4))
         End Using
     End Sub
 
