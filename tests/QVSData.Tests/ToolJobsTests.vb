@@ -573,11 +573,23 @@ Public Class ToolJobsTests
                                 f.cmdSaveShape.PerformClick()
                                 Return Nothing
                             End Function)
+            ' A minimum latitude past the pole is refused, not swapped in as the maximum.
+            f.tsbtnAdd.PerformClick()
+            f.txtShapeName.Text = "Pole Box"
+            f.txtMinLat.Text = "95"
+            f.txtMaxLat.Text = "60"
+            f.txtMinLon.Text = "20"
+            f.txtMaxLon.Text = "40"
+            Answering("OK", Function()
+                                f.cmdSaveShape.PerformClick()
+                                Return Nothing
+                            End Function)
         End Using
         Using f As New FAreaShapesMaintain
             f.Show()
             Dim box As QVSConfiguration.CfgLists.T4N = f.lstShapes.Items.Cast(Of QVSConfiguration.CfgLists.T4N)().Single(Function(t) t.Text = "TEST BOX")
             Assert.Equal(40D, CDec(box.Value4))
+            Assert.DoesNotContain(f.lstShapes.Items.Cast(Of QVSConfiguration.CfgLists.T4N)(), Function(t) t.Text = "POLE BOX")
         End Using
     End Sub
 
