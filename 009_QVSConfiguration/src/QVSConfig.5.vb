@@ -565,16 +565,16 @@ Partial Public Class QVSConfig
 
         Select Case TagCode
             Case "FM"
-                strQuery.Append("M" & MagnitudeRange.ToString.Trim & "FeltMarkerIcon = '" & ReplacementIcon & "'")
+                strQuery.Append("M" & MagnitudeRange.ToString.Trim & "FeltMarkerIcon = '" & QuoteSqlText(ReplacementIcon) & "'")
             Case "IFM"
-                strQuery.Append("M" & MagnitudeRange.ToString.Trim & "CombinedMarkerIcon = '" & ReplacementIcon & "'")
+                strQuery.Append("M" & MagnitudeRange.ToString.Trim & "CombinedMarkerIcon = '" & QuoteSqlText(ReplacementIcon) & "'")
             Case "IOM"
-                strQuery.Append("M" & MagnitudeRange.ToString.Trim & "InfoMarkerIcon = '" & ReplacementIcon & "'")
+                strQuery.Append("M" & MagnitudeRange.ToString.Trim & "InfoMarkerIcon = '" & QuoteSqlText(ReplacementIcon) & "'")
             Case "PUM"
-                strQuery.Append("M" & MagnitudeRange.ToString.Trim & "PlainMarkerIcon = '" & ReplacementIcon & "'")
+                strQuery.Append("M" & MagnitudeRange.ToString.Trim & "PlainMarkerIcon = '" & QuoteSqlText(ReplacementIcon) & "'")
         End Select
 
-        strQuery.Append(" WHERE IconSchemeName = '" & SchemeName & "'")
+        strQuery.Append(" WHERE IconSchemeName = '" & QuoteSqlText(SchemeName) & "'")
 
         success = ExecuteTextQuery(strQuery.ToString)
 
@@ -597,7 +597,7 @@ Partial Public Class QVSConfig
 
         Try
             iconDataClass.ClearClassData()
-            dtTemp = SelectRowsIntoDataTable("SELECT * FROM MapMakerIcons WHERE MMIconName = '" & IconName & "'")
+            dtTemp = SelectRowsIntoDataTable("SELECT * FROM MapMakerIcons WHERE MMIconName = '" & QuoteSqlText(IconName) & "'")
 
             If m_bHasData Then
                 drTemp = dtTemp.Rows(0)
