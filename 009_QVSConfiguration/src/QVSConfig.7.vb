@@ -25,7 +25,7 @@ Partial Public Class QVSConfig
         Dim dt As New DataTable
         ' The scheme name must match the stored value exactly, including the angle brackets.
         dt = SelectRowsIntoDataTable("SELECT * FROM MMMapSchemes " _
-         & "WHERE SchemeName = '<System Default>'")
+         & "WHERE MapSchemeName = '<System Default>'")
 
         If (m_bHasData) Then
             ' Should only have a single row for the next set of values
@@ -33,7 +33,7 @@ Partial Public Class QVSConfig
                 ' Only row 0 is read, so any further rows with the same name are ignored. Each
                 ' column Object is converted to the property type at run time under Option Strict
                 ' Off.
-                sdata.SchemeName = .Item("SchemeName")
+                sdata.SchemeName = .Item("MapSchemeName")
                 sdata.AltitudeMode = .Item("AltitudeMode")
                 sdata.AttachedIconScheme = .Item("AttachedIconScheme")
                 sdata.BalloonStyleText = .Item("BalloonStyleText")
@@ -59,7 +59,7 @@ Partial Public Class QVSConfig
                 sdata.IconsFromFile = .Item("IconsFromFile")
                 sdata.LocationParseMode = .Item("LocationParseMode")
                 sdata.LookAtAltitude = .Item("LookAtAltitude")
-                sdata.MapOutputStyle = .Item("MapOutputStyle")
+                sdata.MapOutputStyle = .Item("MapOutputMode")
                 sdata.NormalLabelScale = .Item("NormalLabelScale")
                 sdata.NormalLabelVisible = .Item("NormalLabelVisible")
                 ' The column is spelt OutfileType. DataRow.Item by name falls back to a
