@@ -704,6 +704,30 @@ Public Class ToolJobsTests
         Assert.Contains("174.8", text)
     End Sub
 
+    ''' <summary>Job 41: a map scheme saved (Save As Scheme) is read back by its name, and a changed output style is kept.</summary>
+    <Fact>
+    Public Sub MapSchemeIsSavedAndReadBack()
+        Dim scheme As New QVSConfiguration.MapSchemeData With {.SchemeName = "QUAKES", .FrameWidth = 640, .MapOutputStyle = QVSConfiguration.EnumSets.MMOutStyle.mmoWordpress}
+        Assert.True(MGeneral.Config.SetMapSchemeData(scheme))
+        Assert.Equal(640, MGeneral.Config.GetMapSchemeData("QUAKES").FrameWidth)
+        scheme.MapOutputStyle = QVSConfiguration.EnumSets.MMOutStyle.mmoGEarth
+        Assert.True(MGeneral.Config.SetMapSchemeData(scheme))
+        Assert.Equal(QVSConfiguration.EnumSets.MMOutStyle.mmoGEarth, MGeneral.Config.GetMapSchemeData("QUAKES").MapOutputStyle)
+    End Sub
+
+    ''' <summary>Job 41: an icon whose file name holds an apostrophe is added to the icon pool and read back.</summary>
+    <Fact>
+    Public Sub IconWithAnApostropheIsAddedToThePool()
+        With MGeneral.Config.IconData
+            .ClearClassData()
+            .IconName = "O'Hare"
+            .LocalIconFile = "$AppDir\O'Hare.png"
+            .IconFileOnWeb = "$WebDir/O'Hare.png"
+        End With
+        MGeneral.Config.SetIconData()
+        Assert.Contains("O'Hare", MGeneral.Config.GetAvailableIcons())
+    End Sub
+
     ''' <summary>Job 49: "lat,lon,description" becomes a Google Maps link on the clipboard.</summary>
     <Fact>
     Public Sub GoogleMapsLinkIsCopiedForAPoint()
