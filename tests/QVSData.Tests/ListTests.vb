@@ -259,6 +259,14 @@ Public Class ListTests
     Public Sub TheStationsNearestAPointComeNearestFirstWithTheirChannels()
         Dim stations As List(Of String) = MGeneral.StationsNearestPoint(-33.0D, -71.6D)
         Assert.Equal({"C.GO04.--.BHZ", "---------------------", "IU.LVC.00.BHZ", "IU.LVC.00.LHZ", ""}, stations)
+        ' The same search on a system whose decimal separator is a comma.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-CL")
+        Try
+            Assert.Equal(stations, MGeneral.StationsNearestPoint(-33.0D, -71.6D))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     ''' <summary>
