@@ -255,7 +255,8 @@ Partial Public Class FGMapper
                                   & " case with no spaces.", "Save Mapping Scheme")
             ' InputBox returns an empty string on Cancel.
             If schemeName > "" Then
-                sBuilder.Append("You are about to create a new scheme called " & schemeName.ToUpper)
+                schemeName = schemeName.ToUpper
+                sBuilder.Append("You are about to create a new scheme called " & schemeName)
             Else
                 Exit Sub
             End If
