@@ -289,7 +289,7 @@ Public Class FMMIcons
         End Select
 
         ' The write goes straight to the store by scheme name. currentScheme is not updated here.
-        blnSuccess = Config.UpdateIconSchemeMember(currentScheme.SchemeName, strScale, nudScale.Value.ToString, False)
+        blnSuccess = Config.UpdateIconSchemeMember(currentScheme.SchemeName, strScale, nudScale.Value.ToString(Globalization.CultureInfo.InvariantCulture), False)
 
         If Not blnSuccess Then
             MessageBox.Show("Failed to set the value. If this condition persists please contact IxneNex.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
