@@ -753,19 +753,22 @@ Partial Public Class QVSConfig
 
         Dim dtTemp As New DataTable
         Dim sbdIndata As New StringBuilder("")
+        ' Written with a decimal point under any culture.
+        Dim strLat As String = Lat.ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Dim strLon As String = Lon.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
         ' This is the great-circle distance by the spherical law of cosines with an Earth radius
         ' of 6371 km, cast to one decimal place. Example: searching from 0,0 for a station at 0,1
         ' gives acos(cos 1°) = 0.017453 rad, times 6371 = 111.2 km.
         sbdIndata.Append("SELECT TOP(10) Network, Station, Latitude, Longitude, Location, " & _
-                         "CAST((6371 * acos(cos(radians(" & Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")) * cos(radians(latitude)) * cos(radians(longitude) - (radians(" & Lon.ToString(System.Globalization.CultureInfo.InvariantCulture) & "))) + sin(radians(" & Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")) * sin(radians(latitude)))) AS decimal(8,1)) AS [Dist(Km)]")
+                         "CAST((6371 * acos(cos(radians(" & strLat & ")) * cos(radians(latitude)) * cos(radians(longitude) - (radians(" & strLon & "))) + sin(radians(" & strLat & ")) * sin(radians(latitude)))) AS decimal(8,1)) AS [Dist(Km)]")
 
         sbdIndata.Append("FROM tbl_realtimeStations ")
         ' Grouping on every selected column collapses duplicated station rows, so each one takes
         ' only one of the ten places.
         sbdIndata.Append("GROUP BY Network, Station, Latitude, Longitude, Location ")
         'Limit to within 2000 Km of supplied lat/lon
-        sbdIndata.Append("HAVING (6371 * acos(cos(radians(" & Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")) * cos(radians(latitude)) * cos(radians(longitude) - (radians(" & Lon.ToString(System.Globalization.CultureInfo.InvariantCulture) & "))) + sin(radians(" & Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")) * sin(radians(latitude)))) <= 2000 ")
+        sbdIndata.Append("HAVING (6371 * acos(cos(radians(" & strLat & ")) * cos(radians(latitude)) * cos(radians(longitude) - (radians(" & strLon & "))) + sin(radians(" & strLat & ")) * sin(radians(latitude)))) <= 2000 ")
         sbdIndata.Append("ORDER BY [Dist(Km)],Network, Station")
 
         dtTemp = SelectRowsIntoDataTable(sbdIndata.ToString)

@@ -214,40 +214,32 @@ Public Class FAreaShapesMaintain
             txtMaxLat.Text = sTemp
         End If
         '
+        ' An edit keeps the selected shape's name and replaces it only once it is saved.
+        Dim shpNew As New T4N
+        '
+        shpNew.Text = If(m_bAdding, txtShapeName.Text.ToUpper, Me.CurrentElement.Text)
+        shpNew.Value1 = Val(txtMinLat.Text)
+        shpNew.Value2 = Val(txtMaxLat.Text)
+        shpNew.Value3 = Val(txtMinLon.Text)
+        shpNew.Value4 = Val(txtMaxLon.Text)
+        ' The drop-down list style and SetEditing always leave an item selected here, so
+        ' SelectedItem is set.
+        shpNew.ItemData = Val(cboNumEvents.SelectedItem.ToString)
+        shpNew.FlagStatus = chkIEBOnly.Checked
+        '
         If m_bAdding = False Then 'then it's an edit to the existing dimension
             '
-            Dim shpEdit As New T4N
-            shpEdit.Text = Me.CurrentElement.Text
-            shpEdit.Value1 = Val(txtMinLat.Text)
-            shpEdit.Value2 = Val(txtMaxLat.Text)
-            shpEdit.Value3 = Val(txtMinLon.Text)
-            shpEdit.Value4 = Val(txtMaxLon.Text)
-            ' The drop-down list style and SetEditing always leave an item selected here, so
-            ' SelectedItem is set.
-            shpEdit.ItemData = Val(cboNumEvents.SelectedItem.ToString)
-            shpEdit.FlagStatus = chkIEBOnly.Checked
-            '
-            If MGeneral.Config().SaveAShape(shpEdit, False) = False Then
+            If MGeneral.Config().SaveAShape(shpNew, False) = False Then
                 MessageBox.Show("Failed to save the edited shape.", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Else
                 '
-                Me.CurrentElement = shpEdit
+                Me.CurrentElement = shpNew
                 'update the list element
                 lstShapes.Items(lstShapes.SelectedIndex) = Me.CurrentElement 'force the draw method in the list
                 '
             End If
             '
         Else
-            '
-            Dim shpNew As New T4N
-            '
-            shpNew.Text = txtShapeName.Text.ToUpper
-            shpNew.Value1 = Val(txtMinLat.Text)
-            shpNew.Value2 = Val(txtMaxLat.Text)
-            shpNew.Value3 = Val(txtMinLon.Text)
-            shpNew.Value4 = Val(txtMaxLon.Text)
-            shpNew.ItemData = Val(cboNumEvents.SelectedItem.ToString)
-            shpNew.FlagStatus = chkIEBOnly.Checked
             '
             If MGeneral.Config().SaveAShape(shpNew, True) = False Then
                 MessageBox.Show("Failed to save the new shape.", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

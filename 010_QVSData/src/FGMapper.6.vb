@@ -300,15 +300,7 @@ Partial Public Class FGMapper
                         dblMaxLatitude = t4n1.Value2
                         dblMinLongitude = t4n1.Value3
                         dblMaxLongitude = t4n1.Value4
-                        If dblMinLongitude < 0 And dblMaxLongitude > 0 Then
-                            If dblMaxLongitude >= 120 Then
-                                strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
-                            Else
-                                strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
-                            End If
-                        Else
-                            strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
-                        End If
+                        strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
                     End If
                 Case 2
                     '' Edit boxes with min/max values
@@ -352,15 +344,7 @@ Partial Public Class FGMapper
                             dblMaxLongitude = CDec(txtLonMax.Text.Trim)
                         End If
 
-                        If dblMinLongitude < 0 And dblMaxLongitude > 0 Then
-                            If dblMaxLongitude >= 120 Then
-                                strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
-                            Else
-                                strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
-                            End If
-                        Else
-                            strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
-                        End If
+                        strSQL.Append("AND (([Latitude] >= " & dblMinLatitude.ToString & " AND [Latitude] <= " & dblMaxLatitude.ToString & ") AND ([Longitude] >= " & dblMinLongitude.ToString & " AND [Longitude] <= " & dblMaxLongitude.ToString & "))")
                     End If
                 Case 3
             End Select

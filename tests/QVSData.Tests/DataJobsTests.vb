@@ -99,66 +99,55 @@ Public Class DataJobsTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub AChileanDayBecomesACsvLineAndTheFormClosesOnCompletion()
-        Dim page As String = "<table><tr><th>Fecha Local</th></tr>" & vbLf &
-            "<tr><td><a href=/events/sensibles/2014/05/1399007772410.html>2014-05-01 23:49:32 </a></td><td>2014-05-02 03:49:32</td><td>-19.72</td><td>-70.00</td><td>82</td><td>2.9 Mw GUC</td><td>9 km al NE de Pozo Almonte</td></tr>" & vbLf &
-            "</tbody></table>" & vbLf
-        Dim csv As String = MGeneral.DownloadFolderLocation() & "\Chile_20140502-20140502.csv"
-        Using server As New Pages(New Dictionary(Of String, String) From {{"20140502.html", page}}), dated As New FDatedRecordset
-            dated.DataMode = 2
-            dated.Show()
-            dated.dtpFirst.Value = New Date(2014, 5, 2)
-            dated.dtpLast.Value = New Date(2014, 5, 2)
-            dated.chkOpenFolder.Checked = False
-            dated.chkCloseForm.Checked = True
-            dated.tsbtnGetData.PerformClick()
-            Assert.False(dated.Visible)
-        End Using
-        ' Under the header's nine columns: the magnitude cell gives Mag, MagType and Agency, the last cell the Place.
-        Assert.Equal("2014-05-01T23:49:32.000Z,2014-05-02T03:49:32.000Z,-19.72,-70.00,82,2.9,Mw,GUC,9 km al NE de Pozo Almonte", File.ReadAllLines(csv.Replace("\"c, "/"c))(1))
-    End Sub
+    ''' <summary>A row of the Chilean day page, and the CSV line it becomes.</summary>
+    Private Const ChileRow As String = "<tr><td><a href=/events/sensibles/2014/05/1399007772410.html>2014-05-01 23:49:32 </a></td><td>2014-05-02 03:49:32</td><td>-19.72</td><td>-70.00</td><td>82</td><td>2.9 Mw GUC</td><td>9 km al NE de Pozo Almonte</td></tr>"
+    Private Const ChileCsvLine As String = "2014-05-01T23:49:32.000Z,2014-05-02T03:49:32.000Z,-19.72,-70.00,82,2.9,Mw,GUC,9 km al NE de Pozo Almonte"
 
-    <Fact>
-    Public Sub AChileanRowWithoutItsMagnitudeAndPlaceIsPassedOver()
-        Dim page As String = "<table><tr><th>Fecha Local</th></tr>" & vbLf &
-            "<tr><td><a href=/events/sensibles/2014/05/1399010000000.html>2014-05-02 01:00:00 </a></td><td>2014-05-02 05:00:00</td><td>-20.10</td><td>-69.50</td><td>90</td></tr>" & vbLf &
-            "<tr><td><a href=/events/sensibles/2014/05/1399007772410.html>2014-05-01 23:49:32 </a></td><td>2014-05-02 03:49:32</td><td>-19.72</td><td>-70.00</td><td>82</td><td>2.9 Mw GUC</td><td>9 km al NE de Pozo Almonte</td></tr>" & vbLf &
-            "</tbody></table>" & vbLf
-        Dim csv As String = MGeneral.DownloadFolderLocation() & "\Chile_20140502-20140502.csv"
+    ''' <summary>
+    ''' Runs the dated Chile download from First to 2 May 2014, the server holding a page of Rows for
+    ''' 2 May only, and answers OK to its messages; Check sees the form before it is disposed.
+    ''' </summary>
+    Private Shared Sub RunChileDays(Rows As String, First As Date, CloseForm As Boolean, Check As Action(Of FDatedRecordset))
+        Dim page As String = "<table><tr><th>Fecha Local</th></tr>" & vbLf & Rows & vbLf & "</tbody></table>" & vbLf
         Using server As New Pages(New Dictionary(Of String, String) From {{"20140502.html", page}}), dated As New FDatedRecordset
             dated.DataMode = 2
             dated.Show()
-            dated.dtpFirst.Value = New Date(2014, 5, 2)
+            dated.dtpFirst.Value = First
             dated.dtpLast.Value = New Date(2014, 5, 2)
             dated.chkOpenFolder.Checked = False
-            dated.chkCloseForm.Checked = False
-            dated.tsbtnGetData.PerformClick()
-            Assert.Equal("Completed. Result = OK", dated.lblResult.Text)
-        End Using
-        Assert.Equal({"2014-05-01T23:49:32.000Z,2014-05-02T03:49:32.000Z,-19.72,-70.00,82,2.9,Mw,GUC,9 km al NE de Pozo Almonte"}, File.ReadAllLines(csv.Replace("\"c, "/"c)).Skip(1))
-    End Sub
-
-    <Fact>
-    Public Sub AChileanRunWithAMissingEarlierDayIsReportedAsFailed()
-        Dim page As String = "<table><tr><th>Fecha Local</th></tr>" & vbLf &
-            "<tr><td><a href=/events/sensibles/2014/05/1399007772410.html>2014-05-01 23:49:32 </a></td><td>2014-05-02 03:49:32</td><td>-19.72</td><td>-70.00</td><td>82</td><td>2.9 Mw GUC</td><td>9 km al NE de Pozo Almonte</td></tr>" & vbLf &
-            "</tbody></table>" & vbLf
-        ' 1 May is not on the server; 2 May, the last day, is.
-        Using server As New Pages(New Dictionary(Of String, String) From {{"20140502.html", page}}), dated As New FDatedRecordset
-            dated.DataMode = 2
-            dated.Show()
-            dated.dtpFirst.Value = New Date(2014, 5, 1)
-            dated.dtpLast.Value = New Date(2014, 5, 2)
-            dated.chkOpenFolder.Checked = False
-            dated.chkCloseForm.Checked = True
+            dated.chkCloseForm.Checked = CloseForm
             ToolJobsTests.Answering("OK", Function()
                                               dated.tsbtnGetData.PerformClick()
                                               Return Nothing
                                           End Function)
-            Assert.True(dated.Visible)
-            Assert.Equal("Completed. Result = FAILED", dated.lblResult.Text)
+            Check(dated)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AChileanDayBecomesACsvLineAndTheFormClosesOnCompletion()
+        Dim csv As String = MGeneral.DownloadFolderLocation() & "\Chile_20140502-20140502.csv"
+        RunChileDays(ChileRow, New Date(2014, 5, 2), True, Sub(dated) Assert.False(dated.Visible))
+        ' Under the header's nine columns: the magnitude cell gives Mag, MagType and Agency, the last cell the Place.
+        Assert.Equal(ChileCsvLine, File.ReadAllLines(csv.Replace("\"c, "/"c))(1))
+    End Sub
+
+    <Fact>
+    Public Sub AChileanRowWithoutItsMagnitudeAndPlaceIsPassedOver()
+        Dim csv As String = MGeneral.DownloadFolderLocation() & "\Chile_20140502-20140502.csv"
+        RunChileDays("<tr><td><a href=/events/sensibles/2014/05/1399010000000.html>2014-05-02 01:00:00 </a></td><td>2014-05-02 05:00:00</td><td>-20.10</td><td>-69.50</td><td>90</td></tr>" & vbLf & ChileRow,
+                     New Date(2014, 5, 2), False, Sub(dated) Assert.Equal("Completed. Result = OK", dated.lblResult.Text))
+        Assert.Equal({ChileCsvLine}, File.ReadAllLines(csv.Replace("\"c, "/"c)).Skip(1))
+    End Sub
+
+    <Fact>
+    Public Sub AChileanRunWithAMissingEarlierDayIsReportedAsFailed()
+        ' 1 May is not on the server; 2 May, the last day, is.
+        RunChileDays(ChileRow, New Date(2014, 5, 1), True,
+                     Sub(dated)
+                         Assert.True(dated.Visible)
+                         Assert.Equal("Completed. Result = FAILED", dated.lblResult.Text)
+                     End Sub)
     End Sub
 
     <Fact>

@@ -563,27 +563,22 @@ Public Class ToolJobsTests
     Public Sub AreaShapeIsAddedAndListed()
         Using f As New FAreaShapesMaintain
             f.Show()
-            f.tsbtnAdd.PerformClick()
-            f.txtShapeName.Text = "Test Box"
-            f.txtMinLat.Text = "-10"
-            f.txtMaxLat.Text = "10"
-            f.txtMinLon.Text = "20"
-            f.txtMaxLon.Text = "40"
-            Answering("OK", Function()
-                                f.cmdSaveShape.PerformClick()
-                                Return Nothing
-                            End Function)
+            Dim add As Action(Of String, String, String) =
+                Sub(Name, MinLat, MaxLat)
+                    f.tsbtnAdd.PerformClick()
+                    f.txtShapeName.Text = Name
+                    f.txtMinLat.Text = MinLat
+                    f.txtMaxLat.Text = MaxLat
+                    f.txtMinLon.Text = "20"
+                    f.txtMaxLon.Text = "40"
+                    Answering("OK", Function()
+                                        f.cmdSaveShape.PerformClick()
+                                        Return Nothing
+                                    End Function)
+                End Sub
+            add("Test Box", "-10", "10")
             ' A minimum latitude past the pole is refused, not swapped in as the maximum.
-            f.tsbtnAdd.PerformClick()
-            f.txtShapeName.Text = "Pole Box"
-            f.txtMinLat.Text = "95"
-            f.txtMaxLat.Text = "60"
-            f.txtMinLon.Text = "20"
-            f.txtMaxLon.Text = "40"
-            Answering("OK", Function()
-                                f.cmdSaveShape.PerformClick()
-                                Return Nothing
-                            End Function)
+            add("Pole Box", "95", "60")
         End Using
         Using f As New FAreaShapesMaintain
             f.Show()
