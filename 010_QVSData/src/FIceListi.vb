@@ -49,6 +49,12 @@ Public Class FIceListi
                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
+        If cboStartYear.SelectedItem Is Nothing Then
+            lstProgress.Items.Insert(0, "Please select a start year")
+            MessageBox.Show("Please select a start year", MGeneral.AppTitle, _
+                MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         ' Setup the folder dialog 
         If chkSaveDatedCopy.Checked Then
