@@ -61,6 +61,9 @@ Public Class FImgJobMaint
         ' The entries carry no names, so position is the only key. Inserting, removing or
         ' reordering an Add shifts the meaning of every later entry.
         JobParamList = New List(Of String)
+        If lstJobs.SelectedItem Is Nothing Then
+            Exit Sub
+        End If
         strImageName = lstJobs.SelectedItem.ToString
 
         bSaved = False
@@ -178,6 +181,10 @@ Public Class FImgJobMaint
             End If
 
         End While
+        If bCreate AndAlso lstJobs.Items.Contains(strJobName) Then
+            MessageBox.Show("This item already exists in the list!", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            bCreate = False
+        End If
         If bCreate Then
             ' Set before the Add so that selecting the new name does not try to load it from
             ' Config.
@@ -187,8 +194,8 @@ Public Class FImgJobMaint
             lstJobs.Items.Add(strJobName)
             lstJobs.SelectedIndex = lstJobs.Items.Count - 1
             m_bLoading = False
-            ' Set last. Until this is True, any change to the suspended checkbox is written to
-            ' Config for the selected job.
+            ' Set last. Until this is True, any change to the suspended checkbox made while
+            ' m_bLoading is False is written to Config for the selected job.
             m_bNewListEntry = True
         End If
 
@@ -328,7 +335,11 @@ Public Class FImgJobMaint
         ' The spec file must sit beside the executable. A missing file throws out of this handler.
         fstrm = New System.IO.FileStream(strXMlFile, IO.FileMode.Open, IO.FileAccess.Read)
         bFound = False
-        xDoc.Load(fstrm)
+        Try
+            xDoc.Load(fstrm)
+        Finally
+            fstrm.Close()
+        End Try
 
 
         Dim nList As System.Xml.XmlNodeList = xDoc.GetElementsByTagName("job")
@@ -347,10 +358,10 @@ Public Class FImgJobMaint
             strSelected = fout.SelectedListItem
 
             For iLoop = 0 To jobList.Count - 1
-                ' Matches on Contains, so the first entry whose text includes the selection wins.
+                ' Matches the exact text, so the first entry equal to the selection wins.
                 ' iLoop is left at that index and reused for nList, which has the same order as
                 ' jobList.
-                If jobList(iLoop).Contains(strSelected) Then
+                If jobList(iLoop) = strSelected Then
                     bFound = True
                     Exit For
                 End If
@@ -464,6 +475,8 @@ Public Class FImgJobMaint
         nudScrapeImages.Value = 0
         txtScrapeSeek1.Text = ""
         txtScrapeSeek2.Text = ""
+        txtScrapeSeek3.Text = ""
+        txtScrapeSeek4.Text = ""
         txtPrefix1.Text = ""
         txtPrefix2.Text = ""
         txtOutFolder.Text = ""
@@ -541,8 +554,8 @@ Public Class FImgJobMaint
         Dim strJobName As String = ""
 
         ' Existing jobs are updated immediately, without waiting for Save. Setting Checked from
-        ' code raises this handler too, so loading a job writes the same value back.
-        If m_bNewListEntry = False Then
+        ' code raises this handler too, so nothing is written while m_bLoading is True.
+        If m_bNewListEntry = False AndAlso m_bLoading = False Then
 
             strJobName = lstJobs.SelectedItem.ToString()
             If chkSuspended.Checked Then
@@ -576,6 +589,7 @@ Public Class FImgJobMaint
         If m_bLoading = False Then
             If lstJobs.SelectedIndex >= 0 Then
 
+                m_bLoading = True
                 Try
                     ClearForm()
                     txtBaseURL.Text = Config.ImageBaseURL(strJobName)
@@ -637,6 +651,7 @@ Public Class FImgJobMaint
 
                     MessageBox.Show(strError, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End Try
+                m_bLoading = False
 
             End If
         End If
