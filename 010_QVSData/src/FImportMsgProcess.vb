@@ -169,6 +169,14 @@ Public Class FImportMsgProcess
                                     .NQuake.Depth = CDec(ItemData)
                                 Case 14
                                     .NQuake.Location = ItemData
+                                Case 15
+                                    .NQuake.SeismicRegion = CInt(ItemData)
+                                Case 16
+                                    .NQuake.SeismicArea = CInt(ItemData)
+                                Case 17
+                                    .NQuake.SeismicSubArea = CInt(ItemData)
+                                Case 18
+                                    .NQuake.SeismicLocality = ItemData
                             End Select
 
                             itemsCB += 1
@@ -533,8 +541,6 @@ Public Class FImportMsgProcess
                 If .EQuake.Location.ToLower <> .NQuake.Location.ToLower Then
                     UpdateSQL.Append("[Location]='" & QuoteSql(.NQuake.Location) & "',")
                 End If
-                ' The seismic fields of NQuake are not filled by the loader, so these comparisons
-                ' use CEquake's starting values.
                 If .EQuake.SeismicRegion <> .NQuake.SeismicRegion Then
                     UpdateSQL.Append("[SeismicRegion]=" & .NQuake.SeismicRegion.ToString & ",")
                 End If

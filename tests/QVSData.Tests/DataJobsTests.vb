@@ -327,6 +327,8 @@ Public Class DataJobsTests
         End Using
         Dim stored As DataRow = db.Rows("SELECT Latitude, Location FROM tbl_JMADataQVS").Rows.Cast(Of DataRow).Single()
         Assert.Equal({"35.50000", "Tokyo Bay"}, {CDec(stored("Latitude")).ToString(Globalization.CultureInfo.InvariantCulture), stored("Location").ToString()})
+        ' The region, area and sub-area written are the new record's, not unfilled zeros.
+        Assert.Equal({19, 230, 230}, db.Rows("SELECT SeismicRegion, SeismicArea, SeismicSubArea FROM tbl_JMADataQVS").Rows(0).ItemArray.Select(Function(v) CInt(v)))
         Assert.Equal(35.56D, CDec(db.Rows("SELECT Latitude FROM tbl_QDFormerValues WHERE QuakeID = 'JQ1'").Rows(0)(0)))
         Assert.Equal(0, db.Rows("SELECT AutoID FROM tbl_WaitReview").Rows.Count)
     End Sub
