@@ -21,8 +21,8 @@ Public Class FImportType
             cboType.Items.Add(New CfgLists.TT(MGeneral.Config().ProviderNameFromJobConst(strJob), strJob))
         Next
 
-        ' Throws when no jobs are configured, since index 0 must exist.
-        cboType.SelectedIndex = 0
+        ' Index 0 exists only when at least one job is configured.
+        If cboType.Items.Count > 0 Then cboType.SelectedIndex = 0
 
     End Sub
 
