@@ -43,14 +43,14 @@ Public Class FPlaceNames
         ' folder.
         strSavedAs = My.Computer.FileSystem.SpecialDirectories.Temp + "\getnameloc.XML"
         blnOK = DownloadDataFile(strURL, strSavedAs)
+        ' These are cleared before parsing so a failed lookup shows no coordinates left
+        ' over from an earlier one.
+        Me.lblNrLat.Text = ""
+        Me.lblNrLon.Text = ""
+        Me.lblDistTo.Text = ""
         If blnOK Then
 
             Try
-                ' These are cleared before parsing so a failed lookup shows no coordinates left
-                ' over from an earlier one.
-                Me.lblNrLat.Text = ""
-                Me.lblNrLon.Text = ""
-                Me.lblDistTo.Text = ""
 
                 Dim ds As New DataSet
                 ds.ReadXml(strSavedAs, XmlReadMode.InferSchema)
@@ -99,7 +99,9 @@ Public Class FPlaceNames
     Private Sub copyPlaceName(ByVal sender As Object, ByVal e As EventArgs) _
         Handles txtPlaceName.DoubleClick, cmdCopyToClipboard.Click
         Clipboard.Clear()
-        Clipboard.SetText(Me.txtPlaceName.Text)
+        If Me.txtPlaceName.Text <> "" Then
+            Clipboard.SetText(Me.txtPlaceName.Text)
+        End If
     End Sub
 
     Private Sub antipodesValues(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAntipodes.Click
@@ -166,13 +168,13 @@ Public Class FPlaceNames
         Me.Cursor = Cursors.WaitCursor
 
         If Me.lblNrLat.Text.Trim > "" Then
-            ' The label text comes straight from the service and is parsed with the current
+            ' The label text comes straight from the service and is parsed with the invariant
             ' culture.
-            oFly.Latitude = CType(Me.lblNrLat.Text, Decimal)
+            oFly.Latitude = Decimal.Parse(Me.lblNrLat.Text, System.Globalization.CultureInfo.InvariantCulture)
         End If
 
         If Me.lblNrLon.Text.Trim > "" Then
-            oFly.Longitude = CType(Me.lblNrLon.Text, Decimal)
+            oFly.Longitude = Decimal.Parse(Me.lblNrLon.Text, System.Globalization.CultureInfo.InvariantCulture)
         End If
 
         If Me.txtPlaceName.Text.Trim > "" Then
@@ -189,12 +191,13 @@ Public Class FPlaceNames
         Dim oFly As New CFlyTo()
         Me.Cursor = Cursors.WaitCursor
 
+        Dim decValue As Decimal
         If Me.txtLatitude.Text.Trim > "" Then
-            oFly.Latitude = CType(Me.txtLatitude.Text, Decimal)
+            If Decimal.TryParse(Me.txtLatitude.Text, decValue) Then oFly.Latitude = decValue
         End If
 
         If Me.txtLongitude.Text.Trim > "" Then
-            oFly.Longitude = CType(Me.txtLongitude.Text, Decimal)
+            If Decimal.TryParse(Me.txtLongitude.Text, decValue) Then oFly.Longitude = decValue
         End If
 
         If Me.txtPlaceName.Text.Trim > "" Then
