@@ -375,7 +375,7 @@ Partial Class FQDMain
             Else
                 'there is a preferred one set
                 Try
-                    Process.Start(BrowserSelection.SecondEntry, SiteAddress)
+                    Process.Start(PrefBrowser, SiteAddress)
                 Catch ex As Exception
                     LaunchUrlOrDocument(SiteAddress)
                 End Try
@@ -465,6 +465,10 @@ Partial Class FQDMain
             End If
         Catch ex As Exception
             MessageBox.Show("An error occurred: " & ex.Message & " [Source: " & ex.Source & "]", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If MyData IsNot Nothing Then
+                MyData.Close()
+            End If
         End Try
 
     End Sub
