@@ -170,6 +170,7 @@ Partial Public Class FQDMain
 
         frmTSPlot = New FTSPlot
         frmTSPlot.ShowDialog()
+        frmTSPlot.Dispose()
     End Sub
 
     Private Sub mnuCamSnatch_Click(ByVal sender As Object, e As System.Windows.Forms.MouseEventArgs) _
@@ -461,7 +462,7 @@ Partial Public Class FQDMain
                     lsLine.Append(lsRedMagType.PadRight(4, " "c) & " - ")
                     ' The converted time is expected as date, "T", time and fractional seconds;
                     ' the part after "." is dropped. If a value has no "T", laParts(1) throws, the
-                    ' whole poll is abandoned and the list keeps its previous contents.
+                    ' whole poll is abandoned and the list shows an error line instead.
                     laParts = lsRedDate.Split("T")
                     lsLine.Append(laParts(0) & " ")
                     laCoords = laParts(1).Split(".")
@@ -474,6 +475,7 @@ Partial Public Class FQDMain
         Catch ex As Exception
             lsFileData.Clear()
             lsFileData.Add("* error *")
+            LoadREDData(lsFileData)
         Finally
             ' Runs after success or failure so the status label never stays on a download or read
             ' message.
@@ -550,6 +552,7 @@ Partial Public Class FQDMain
             ' An empty or blank selection means the dialog was cancelled and nothing is opened.
             If .SelectedFile.Trim > "" Then lSelected = .SelectedFile
         End With
+        lSelectFile.Dispose()
         If lSelected.Trim > "" Then
             Try
                 viewer.ViewFile(lSelected)
@@ -564,6 +567,7 @@ Partial Public Class FQDMain
                 End Try
             End Try
         End If
+        viewer.Dispose()
     End Sub
 
 #End Region
