@@ -142,10 +142,10 @@ Partial Public Class FQDMain
                     mnuItem = TryCast(mnuOther.DropDownItems(row.FirstText), ToolStripMenuItem)
                 End If
 
-                ' A configured name that is not in the matching submenu leaves mnuItem as Nothing.
-                ' The next line then throws, the outer handler logs it, and the remaining rows are
-                ' left unapplied.
-                If Not row.SecondFlag Then
+                ' A configured name that is not in the matching submenu leaves mnuItem as Nothing,
+                ' and that row is skipped.
+                If mnuItem Is Nothing Then
+                ElseIf Not row.SecondFlag Then
                     mnuItem.Tag = row.SecondText     'the website 
 
                     If row.FirstFlag Then
@@ -293,14 +293,15 @@ Partial Public Class FQDMain
             mnuTags = MGeneral.Config().GetVolcanoWebMenuTags()
             For Each row As CfgLists.T3B2 In mnuTags
                 ' VW1 names are looked up under mnuVolcanoWebs itself and all others under
-                ' mnuOtherVWebs. A missing name stops the remaining rows, as in CheckQWebTagsList.
+                ' mnuOtherVWebs. A missing name is skipped, as in CheckQWebTagsList.
                 If row.FirstText.StartsWith("VW1") Then
                     mnuItem = TryCast(mnuTop0.DropDownItems(row.FirstText), ToolStripMenuItem)
                 Else
                     mnuItem = TryCast(mnuOther.DropDownItems(row.FirstText), ToolStripMenuItem)
                 End If
 
-                If Not row.SecondFlag Then
+                If mnuItem Is Nothing Then
+                ElseIf Not row.SecondFlag Then
                     mnuItem.Tag = row.SecondText     'the website 
 
                     If row.FirstFlag Then
@@ -369,8 +370,8 @@ Partial Public Class FQDMain
                 If row.FirstText.StartsWith("WCAFRI") Then
                     camItemFound = mnuAFRI.HasDropDownItems
                     If camItemFound Then
-                        ' TryCast of a missing name gives Nothing, so such a row is skipped below
-                        ' rather than stopping the loop as in the flat lists.
+                        ' TryCast of a missing name gives Nothing, so such a row is skipped below,
+                        ' as in the flat lists.
                         camMnuItem = TryCast(mnuAFRI.DropDownItems(row.FirstText), ToolStripMenuItem)
                     Else
                         ' A region with no entries of its own is greyed out, but only once some
@@ -557,7 +558,8 @@ Partial Public Class FQDMain
                     mnuItem = TryCast(mnuOther.DropDownItems(row.FirstText), ToolStripMenuItem)
                 End If
 
-                If Not row.SecondFlag Then
+                If mnuItem Is Nothing Then
+                ElseIf Not row.SecondFlag Then
                     mnuItem.Tag = row.SecondText     'the website 
 
                     If row.FirstFlag Then
