@@ -134,11 +134,11 @@ Partial Public Class FQDMain
                             End If
                         End If
 
-                        ' A stop takes effect only after the current QuakeID's deletes have been
-                        ' applied.
-                        If m_bBreakOP Then Exit For
                     End If
                 End If
+                ' A stop takes effect only after the current QuakeID's deletes have been
+                ' applied.
+                If m_bBreakOP Then Exit For
             Next
             ' The Tag and text are reset on every way out of the loop, stop or finish, so the next
             ' click starts a new run.
@@ -309,7 +309,7 @@ Partial Public Class FQDMain
                                                     End If
                                                 End If
                                             End If
-                                        Else
+                                        ElseIf drowOriginal("Version").ToString > "" Then
                                             'presently set by latest ID
                                             If Val(Asc(drowOriginal("Version").ToString)) < lv.Item(lv.Count - 1) Then
                                                 'The version for deleting is around the wrong way
@@ -380,6 +380,12 @@ Partial Public Class FQDMain
                                     ' main version should be its version + 1, so a former 7 with a
                                     ' main 9 gives 8.
                                     drw = dtbOriginal.Rows(0)
+                                    lv.Clear()
+                                    If IsNumeric(drw("Version")) Then
+                                        lv.Add(CInt(Val(drw("Version"))))
+                                    ElseIf drw("Version").ToString > "" Then
+                                        lv.Add(Asc(drw("Version").ToString.ToUpper))
+                                    End If
                                     If IsNumeric(drowOriginal("Version")) Then
                                         If Val(drowOriginal("Version").ToString) <> Val(drw("Version").ToString) + 1 Then
                                             If Val(drowOriginal("Version").ToString) > 6 Then
@@ -408,7 +414,7 @@ Partial Public Class FQDMain
                                                 ls.Add(sSQL)
                                             End If
                                         End If
-                                    Else
+                                    ElseIf lv.Count > 0 AndAlso drowOriginal("Version").ToString > "" Then
                                         If Val(Asc(drowOriginal("Version").ToString)) < lv.Item(lv.Count - 1) Then
                                             'The version for deleting is around the wrong way
                                             'correct here
