@@ -423,9 +423,9 @@ Partial Public Class FQDMain
                                 sb.Append("'" & sStation.Replace("'", "''") & "',")
                                 sb.Append("'" & sNetwork.Replace("'", "''") & "',")
                                 sb.Append("'" & sStation2.Replace("'", "''") & "',")
-                                sb.Append(dLat.ToString & ",")
-                                sb.Append(dLon.ToString & ",")
-                                sb.Append(dElev.ToString & ")")
+                                sb.Append(dLat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",")
+                                sb.Append(dLon.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",")
+                                sb.Append(dElev.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")")
                                 If GList2.Count > 0 Then
                                     ' The whole INSERT text is the duplicate key. Channels are
                                     ' generated only the first time a statement appears, so a
