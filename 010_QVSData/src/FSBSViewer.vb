@@ -43,7 +43,10 @@ Public Class FSBSViewer
             y = Me.flpPlotSpace.Controls.Count
             ' Removes from the last index down so the indices still to be removed stay valid.
             Do While y >= 1
+                Dim oldPlot As Control = Me.flpPlotSpace.Controls(y - 1)
                 Me.flpPlotSpace.Controls.RemoveAt(y - 1)
+                If oldPlot.BackgroundImage IsNot Nothing AndAlso oldPlot.BackgroundImage IsNot CurrentImage() Then oldPlot.BackgroundImage.Dispose()
+                oldPlot.Dispose()
                 y -= 1
             Loop
         End If
@@ -57,7 +60,7 @@ Public Class FSBSViewer
                 ' Lets pending messages run so the new thumbnails paint before returning.
                 Application.DoEvents()
 
-            Catch Ex As InsufficientMemoryException
+            Catch Ex As OutOfMemoryException
                 ' Thumbnails added before the failure are discarded when the form closes.
                 MessageBox.Show("Out of memory. Try loading fewer files. This form must now close. Sorry.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Close()
@@ -114,5 +117,13 @@ Public Class FSBSViewer
 
         LoadPlotThumbs()
 
+    End Sub
+
+    Private Sub FSBSViewer_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        For Each ctl As Control In flpPlotSpace.Controls
+            Dim img As Image = ctl.BackgroundImage
+            ctl.BackgroundImage = Nothing
+            If img IsNot Nothing AndAlso img IsNot CurrentImage() Then img.Dispose()
+        Next
     End Sub
 End Class
