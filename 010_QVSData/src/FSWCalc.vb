@@ -21,7 +21,7 @@ Public Class FSWCalc
         nMin = 0
         secore = 0
 
-        If txtAxisSecs.Text.Trim = "" Then
+        If Not IsNumeric(txtAxisSecs.Text.Trim) Then
             bOK = False
         End If
 
