@@ -166,7 +166,7 @@ Public Class FSlideViewer
             m_intCurrentImage = 0
 
 
-            Me.picSlides.BackgroundImage = MGeneral.GetPlotPic(listImages(m_intCurrentImage))
+            ReplaceBackgroundImage(MGeneral.GetPlotPic(listImages(m_intCurrentImage)))
             Me.tsbtnStartShow.Enabled = True
             cmdBack.Enabled = True
             cmdForward.Enabled = True
@@ -254,6 +254,7 @@ Public Class FSlideViewer
             Application.DoEvents()
 
         Catch ex As Exception
+            tmrSlide.Enabled = False
             MessageBox.Show("Oops! A problem. Please pass this gobbledygook back to the developer - " & ex.Message, FORM_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' Stopping through the button returns the toolbar and flags to their idle state.
             Me.tsbtnStopShow.PerformClick()
@@ -271,7 +272,7 @@ Public Class FSlideViewer
         ' Without reset-to-zero, the current image stays on screen.
         If m_bResetToZero Then
             m_intCurrentImage = 0
-            Me.picSlides.BackgroundImage = MGeneral.GetPlotPic(listImages(m_intCurrentImage))
+            ReplaceBackgroundImage(MGeneral.GetPlotPic(listImages(m_intCurrentImage)))
         End If
         Me.sslblStatus.Text = "Displaying Image " & m_intCurrentImage + 1 & " of " & listImages.Count
         sslblImage.Text = MGeneral.NameFromPathAndFilename(listImages(m_intCurrentImage), False)
@@ -290,7 +291,7 @@ Public Class FSlideViewer
             ' Stepping back from the first image wraps to the last one.
             m_intCurrentImage = listImages.Count - 1
         End If
-        Me.picSlides.BackgroundImage = MGeneral.GetPlotPic(listImages(m_intCurrentImage))
+        ReplaceBackgroundImage(MGeneral.GetPlotPic(listImages(m_intCurrentImage)))
         Me.sslblStatus.Text = "Displaying Image " & m_intCurrentImage + 1 & " of " & listImages.Count
         sslblImage.Text = MGeneral.NameFromPathAndFilename(listImages(m_intCurrentImage), False)
         Application.DoEvents()
@@ -307,7 +308,7 @@ Public Class FSlideViewer
             ' Stepping forward from the last image wraps to the first one.
             m_intCurrentImage = 0
         End If
-        Me.picSlides.BackgroundImage = MGeneral.GetPlotPic(listImages(m_intCurrentImage))
+        ReplaceBackgroundImage(MGeneral.GetPlotPic(listImages(m_intCurrentImage)))
         Me.sslblStatus.Text = "Displaying Image " & m_intCurrentImage + 1 & " of " & listImages.Count
         sslblImage.Text = MGeneral.NameFromPathAndFilename(listImages(m_intCurrentImage), False)
         Application.DoEvents()
@@ -422,6 +423,12 @@ Public Class FSlideViewer
         ' For example, 1500 ms shows as "1.5 seconds".
         sslblTime.Text = dblTime.ToString("0.0") & " seconds"
 
+    End Sub
+
+    Private Sub ReplaceBackgroundImage(ByVal imgNew As Image)
+        Dim imgOld As Image = Me.picSlides.BackgroundImage
+        Me.picSlides.BackgroundImage = imgNew
+        If imgOld IsNot Nothing Then imgOld.Dispose()
     End Sub
 
     Private Sub ViewerHelp(sender As Object, e As EventArgs) Handles tsbtnViewerHelp.Click
