@@ -287,8 +287,10 @@ Public Class FSpaceWeather
                     SelectedImage.Save(IO.Path.Combine(.SelectedPath, sFileName.ToString & "_" & datatime.ToString("yyyyMMdd-HHmmss") & "." & sslblType.Text.ToLower), imgType)
                 End If
             End With
+            dialog.Dispose()
 
         End If
+        frmViewLarge.Dispose()
     End Sub
 
 End Class
