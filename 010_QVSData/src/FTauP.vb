@@ -351,7 +351,7 @@ Public Class FTauP
             If time.Trim = "" Then
                 Exit Sub
             End If
-            ' Only the length is tested here. The digits are read by CDate in cmdDoIt.
+            ' Only the length is tested here. The digits are checked in cmdDoIt.
             If time.Length = 6 Then
                 Exit Do
             Else
@@ -413,6 +413,7 @@ Public Class FTauP
             End If
         End If
 
+        Try
         If cancel = False Then
 
             ' A disabled combo means the station load failed, so the temporary text boxes supply
@@ -428,9 +429,12 @@ Public Class FTauP
                 net = StaNet.Row(1).ToString
                 sta = StaNet.Row(2).ToString
             End If
-            ' lblEvtTime must hold at least six characters as HHMMSS. CDate gets only a time, so
+            ' lblEvtTime must hold at least six characters as HHMMSS. Only a time is parsed, so
             ' dtTime carries no real date.
-            dtTime = CDate(Me.lblEvtTime.Text.Substring(0, 2) & ":" & Me.lblEvtTime.Text.Substring(2, 2) & ":" & Me.lblEvtTime.Text.Substring(4, 2))
+            If Not Date.TryParse(Me.lblEvtTime.Text.Substring(0, 2) & ":" & Me.lblEvtTime.Text.Substring(2, 2) & ":" & Me.lblEvtTime.Text.Substring(4, 2), dtTime) Then
+                MessageBox.Show("Invalid event time. Must be in the format HHMMSS", "Input error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
 
             ' Only the drive letter is taken from TAUP, because cd alone does not change drives in
             ' a batch file. For example, D:\Data\TauP gives "D:" followed by "cd \Data\TauP". TAUP
@@ -461,10 +465,11 @@ Public Class FTauP
             ' Off Windows the batch file can't run: mono runs the stand-in taup_time.exe from the
             ' program folder, in the TauP folder, with the batch file's arguments (slashes for
             ' backslashes, which mono's argument parsing drops).
+            Dim proc As Process
             If Environment.OSVersion.Platform = PlatformID.Unix Then
-                System.Diagnostics.Process.Start(New ProcessStartInfo("mono", """" & FilePathTauP & "/taup_time.exe"" " & str.ToString.Substring(str.ToString.IndexOf("-evt")).Trim.Replace("\", "/")) With {.WorkingDirectory = TAUP.Replace("\", "/"), .UseShellExecute = False})
+                proc = System.Diagnostics.Process.Start(New ProcessStartInfo("mono", """" & FilePathTauP & "/taup_time.exe"" " & str.ToString.Substring(str.ToString.IndexOf("-evt")).Trim.Replace("\", "/")) With {.WorkingDirectory = TAUP.Replace("\", "/"), .UseShellExecute = False})
             Else
-                System.Diagnostics.Process.Start(TAUP & "\atc.bat")
+                proc = System.Diagnostics.Process.Start(TAUP & "\atc.bat")
             End If
             ' wait until the file exists
             ' input file, means the program executed properly.
@@ -474,15 +479,15 @@ Public Class FTauP
             For loop1 = 0 To 3
                 ' There are four waits of 5 seconds, so up to 20 seconds, on the UI thread. The
                 ' form does not respond while it waits. The loop stops at the first check that
-                ' finds the file.
+                ' finds the batch finished and the file present.
                 Threading.Thread.Sleep(5000)
-                If My.Computer.FileSystem.FileExists(TAUP & "\atcout.txt") Then
+                If proc.HasExited AndAlso My.Computer.FileSystem.FileExists(TAUP & "\atcout.txt") Then
                     Exit For
                 End If
             Next
             ' now file does exist we can start on it.
 
-            If My.Computer.FileSystem.FileExists(TAUP & "\atcout.txt") Then
+            If proc.HasExited AndAlso My.Computer.FileSystem.FileExists(TAUP & "\atcout.txt") Then
 
                 ' read the file
                 ' step 1, record every line
@@ -547,6 +552,9 @@ Public Class FTauP
             MessageBox.Show("One of more parameters were incorrect.", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End If
+        Finally
+            writer.Close()
+        End Try
 
     End Sub
 
