@@ -72,7 +72,9 @@ Public Class FVAACReader
             ' download-failure message is shown.
             DownloadStatus = MGeneral.DownloadDataFile(BADARWINSource, BADARWINTarget)
         Catch ex As Exception
-            Debugger.Break()
+            If Debugger.IsAttached Then
+                Debugger.Break()
+            End If
         End Try
         If DownloadStatus Then
             Try
@@ -273,6 +275,9 @@ Public Class FVAACReader
                                             ' ObservationDateTime below. A following "OBS VA CLD:"
                                             ' line is still handled by the main loop.
                                             Do
+                                                If RowPointer > remarksArray.Length - 1 Then
+                                                    Exit Do
+                                                End If
                                                 rowData = remarksArray(RowPointer)
                                                 RowPointer += 1
                                                 If rowData > "" Then
@@ -287,10 +292,12 @@ Public Class FVAACReader
                                             VAACCollection.Item(VAACKey).Volcanoes.Item(VolcanoKey).Advisories.Item(AdvisoryNr).EruptionDetails = ReadStringBuilder.ToString.Trim
 
 
-                                            sourceArray = rowData.Split(CChar(":"))
-                                            VolcanoName = sourceArray(1).Trim
+                                            If rowData.StartsWith("OBS VA") Then
+                                                sourceArray = rowData.Split(CChar(":"))
+                                                VolcanoName = sourceArray(1).Trim
 
-                                            VAACCollection.Item(VAACKey).Volcanoes.Item(VolcanoKey).Advisories.Item(AdvisoryNr).ObservationDateTime = VolcanoName
+                                                VAACCollection.Item(VAACKey).Volcanoes.Item(VolcanoKey).Advisories.Item(AdvisoryNr).ObservationDateTime = VolcanoName
+                                            End If
                                         ElseIf rowData.ToUpper.StartsWith("OBS VA CLD:") Then
 
                                             sourceArray = rowData.Split(CChar(":"))
@@ -303,6 +310,9 @@ Public Class FVAACReader
                                             ' its content is never stored. Later lines that match
                                             ' no prefix fall through every branch and are ignored.
                                             Do
+                                                If RowPointer > remarksArray.Length - 1 Then
+                                                    Exit Do
+                                                End If
                                                 rowData = remarksArray(RowPointer)
                                                 RowPointer += 1
                                                 If rowData > "" Then
