@@ -18,6 +18,7 @@ Partial Public Class FWebicorderViewer
         ' In selection mode a double-click must not load settings or download a plot.
         If m_bFavsListInSelectionMode Then Exit Sub
 
+        If lstFavsSpecial.SelectedItem Is Nothing Then Exit Sub
         strPlotCode = lstFavsSpecial.SelectedItem.ToString
         ' List entries read "plot code {...}". Only the trimmed text before the first "{" is
         ' matched against the special plots.
@@ -206,7 +207,7 @@ Partial Public Class FWebicorderViewer
                     ' This is Sunday of third week
                     If blnAMFlag = False Then
                         ' 08:00 UTC is 02:00 at UTC-6, the local changeover hour.
-                        If Hour(dtCeriNow) < 8 Then
+                        If dtCeriNow.Day < i OrElse (dtCeriNow.Day = i AndAlso Hour(dtCeriNow) < 8) Then
                             dtCeri = dtCeriNow.AddHours(-6)
                         Else
                             dtCeri = dtCeriNow.AddHours(-5)
@@ -221,7 +222,7 @@ Partial Public Class FWebicorderViewer
             ' This is the first Sunday in November so we are still in SDT till the appropriate hour
             For i As Integer = 1 To 8
                 If Weekday(DateSerial(Year(dtCeriNow), 11, i)) = vbSunday Then
-                    If Hour(dtCeriNow) < 8 Then
+                    If dtCeriNow.Day < i OrElse (dtCeriNow.Day = i AndAlso Hour(dtCeriNow) < 8) Then
                         dtCeri = dtCeriNow.AddHours(-5)
                     Else
                         dtCeri = dtCeriNow.AddHours(-6)
@@ -398,7 +399,7 @@ Partial Public Class FWebicorderViewer
         strarr = PlotCode.Split("."c)
         ' Today in UTC or the row's last date uses the live ".active.gif" image. Any other date
         ' reads the archive by year, month and yyyyMMdd date.
-        If DateValue(CStr(dtpBBNet.Value)) = Today.ToUniversalTime OrElse DateValue(CStr(dtpBBNet.Value)) = dtpBBNet.MaxDate Then
+        If DateValue(CStr(dtpBBNet.Value)) = DateTime.UtcNow.Date OrElse DateValue(CStr(dtpBBNet.Value)) = dtpBBNet.MaxDate Then
             strWebFile = "http://bbnet.gein.noa.gr/qplot/" & strarr(0).ToUpper & ".active.gif"
         Else
             strWebFile = "http://bbnet.gein.noa.gr/qplot_all/" & Format(Year(dtpBBNet.Value), "0000") & "/" & _
