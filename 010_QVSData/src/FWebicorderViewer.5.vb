@@ -573,7 +573,7 @@ Partial Public Class FWebicorderViewer
         blnLoaded = True
         blnHeader = True
         intBad = 0
-        Dim tfpReader As FileIO.TextFieldParser
+        Dim tfpReader As FileIO.TextFieldParser = Nothing
         Dim tpPage As TabPage
 
         Try
@@ -629,6 +629,11 @@ Partial Public Class FWebicorderViewer
                 cboSlot.SelectedIndex = 0
             End If
         Catch ex As Exception
+            blnLoaded = False
+            If tfpReader IsNot Nothing Then
+                tfpReader.Close()
+                tfpReader.Dispose()
+            End If
             MessageBox.Show("Failed to load the helicorder data. CERI not available for this session. [" & ex.Message & "]", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
