@@ -64,6 +64,7 @@ Partial Public Class FWebicorderViewer
                 ' parse header
                 ' now parse file
                 firstRead = True
+                Try
                 While Not parser.EndOfData
                     Try
                         aRecord = parser.ReadFields()
@@ -85,8 +86,10 @@ Partial Public Class FWebicorderViewer
 
                     End Try
                 End While
+                Finally
                 parser.Close()
                 parser.Dispose()
+                End Try
 
                 ' For example, one failure shows "FYI: 1 bad record was found." and three show
                 ' "FYI: 3 bad records were found."
@@ -155,6 +158,7 @@ Partial Public Class FWebicorderViewer
                 ' parse header
                 ' now parse file
                 firstRead = True
+                Try
                 While Not parser.EndOfData
                     Try
                         aRecord = parser.ReadFields()
@@ -172,8 +176,10 @@ Partial Public Class FWebicorderViewer
 
                     End Try
                 End While
+                Finally
                 parser.Close()
                 parser.Dispose()
+                End Try
 
                 If countFailures > 0 Then MessageBox.Show("FYI: " & countFailures & IIf(countFailures = 1, " bad record was found.", " bad records were found."), MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 cboSlot.SelectedIndex = 0
