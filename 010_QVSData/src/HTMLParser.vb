@@ -275,11 +275,14 @@ Public Class HTMLTableReader
                                 bInTag = True
                                 strBuild = ""
 
-                            Case Else
-                                ' Other elements, such as caption or span, also collect their
-                                ' text, but only a caption's text is kept.
+                            Case "caption"
+                                ' A caption collects its text until "</caption>".
                                 bInTag = True
                                 strBuild = ""
+
+                            Case Else
+                                ' Other elements, such as span, are skipped, so their text
+                                ' outside a cell is dropped.
                         End Select
 
                     ElseIf bIsEndTag Then
@@ -384,8 +387,13 @@ Public Class WebTables
         ' build unique ID
         On Error Resume Next
         With classWebTable
-            ' The 12th table gets "T00012". TableNumber is its 1-based position when it was added.
-            strID = "T" & Format((colRecords.Count + 1), "00000")
+            ' The 12th table gets "T00012" unless that key is already taken. TableNumber is its
+            ' 1-based position when it was added.
+            Dim intNext As Integer = colRecords.Count + 1
+            Do While colRecords.Contains("T" & Format(intNext, "00000"))
+                intNext += 1
+            Loop
+            strID = "T" & Format(intNext, "00000")
             .ID = strID
             colRecords.Add(classWebTable, .ID)
             .TableNumber = colRecords.Count
