@@ -4,8 +4,8 @@ Partial Public Class IEBUrlBuilder
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Shows a label for each axis whose entered bounds sit exactly on a limit, and hides all three
-    ''' labels only when no bound does.
+    ''' Shows a label for each axis whose entered bounds sit exactly on a limit, and hides it when
+    ''' they don't. The general warning hides only when no bound does.
     ''' </summary>
     Private Sub RaiseDimsWarning(ByVal tabNumber As Integer)
 
@@ -18,12 +18,8 @@ Partial Public Class IEBUrlBuilder
             If tabNumber = 1 Then
                 Me.lblDimsWarning.Visible = True
             End If
-            If Val(Me.txtLonMin.Text) = -180.0 Or Val(Me.txtLonMax.Text) = 180.0 Then
-                Me.lblLonLimit.Visible = True
-            End If
-            If Val(Me.txtLatMin.Text) = -88.92 Or Val(Me.txtLatMax.Text) = 88.92 Then
-                Me.lblLatLimit.Visible = True
-            End If
+            Me.lblLonLimit.Visible = (Val(Me.txtLonMin.Text) = -180.0 Or Val(Me.txtLonMax.Text) = 180.0)
+            Me.lblLatLimit.Visible = (Val(Me.txtLatMin.Text) = -88.92 Or Val(Me.txtLatMax.Text) = 88.92)
         Else
             Me.lblDimsWarning.Visible = False
             Me.lblLatLimit.Visible = False
