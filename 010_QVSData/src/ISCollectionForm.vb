@@ -369,7 +369,7 @@ Public Class ISCollectionForm
             bAns = Config().ExecuteTextQuery(sInsertString.ToString)
             If bAns = False Then
                 'there was a problem
-
+                MessageBox.Show("The pair '" & sName & "' could not be saved to the database. It is available only until the program closes.", "Name for new pair", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
 
         End If
