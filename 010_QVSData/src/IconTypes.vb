@@ -122,7 +122,7 @@ Friend Class IconType
     ''' </summary>
     Friend Function GetHotSpotValues() As String
         Dim sbHotSpot As New System.Text.StringBuilder("<hotSpot x=""")
-        sbHotSpot.Append(m_ndecHotX.ToString & """ y=""" & m_ndecHotY & """")
+        sbHotSpot.Append(m_ndecHotX.ToString(System.Globalization.CultureInfo.InvariantCulture) & """ y=""" & m_ndecHotY.ToString(System.Globalization.CultureInfo.InvariantCulture) & """")
         sbHotSpot.Append(" xunits=""" + LookUpModeLetter(m_strHotXUnit) + """ yunits=""" + LookUpModeLetter(m_strHotYUnit) + """ />")
         Return sbHotSpot.ToString
     End Function
