@@ -217,8 +217,8 @@ Public Class ImageSeriesCollector
                         strYMDPreString = "yyyyMMdd"
                         strTargetYMDPreString = "yyyyMMdd"
                         ' In a .NET format string, '/' is the culture's date separator, so
-                        ' yyyy/MM/dd can produce dashes or dots under some cultures.
-                        strMidFolderString = "yyyy/MM/dd"
+                        ' the slashes are escaped to stay literal under every culture.
+                        strMidFolderString = "yyyy\/MM\/dd"
                         ' DateValue drops any time of day, so each name is built from the calendar
                         ' day alone.
                         dteTempDate = DateValue(CStr(m_dteStartDate))
@@ -309,7 +309,7 @@ Public Class ImageSeriesCollector
                         End If
 
                         '.File Loaded
-                        For lngI = 0 To CInt(DateDiff(DateInterval.Day, m_dteStartDate, m_dteEndDate))
+                        For lngI = 0 To CInt(DateDiff(DateInterval.Day, dteTempDate, dteEndTempDate))
                             'Clear out the string construct.
                             strBuild.Clear()
                             If Not bHasYMD Then
