@@ -319,7 +319,7 @@ Public Class LaymansSunspotReader
                                         intTempCount += 1
                                     End If
                                 Else
-                                    strOneCell = strOneCell & "|" & strBuild.ToString
+                                    strOneCell = If(intTempCount = 0, strBuild.ToString, strOneCell & "|" & strBuild.ToString)
                                     intTempCount += 1
                                 End If
                             End If
@@ -327,9 +327,9 @@ Public Class LaymansSunspotReader
                     End If
                 Next
             End If
-            ' A row is emitted only when exactly three pieces have gathered, so each cell is
+            ' A row is emitted once three or more pieces have gathered, so each cell is
             ' expected to add one piece. A partial row left at the end is dropped.
-            If intTempCount = 3 Then
+            If intTempCount >= 3 Then
                 listStringsReturn.Add(strOneCell)
                 strOneCell = ""
                 intTempCount = 0
