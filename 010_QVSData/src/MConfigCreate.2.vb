@@ -48,12 +48,14 @@ Partial Module MConfigCreate
 
 
             Try
-                Dim eng As New SqlCeEngine(m_strConnection)
-                ' A failure here shows no message. bSuccess becomes False and every later step is
-                ' skipped, so the user sees nothing. CreateDatabase throws if the file is already
-                ' present, which the check above normally rules out.
-                eng.CreateDatabase()
+                Using eng As New SqlCeEngine(m_strConnection)
+                    ' A failure here shows a message. bSuccess becomes False and every later step is
+                    ' skipped. CreateDatabase throws if the file is already
+                    ' present, which the check above normally rules out.
+                    eng.CreateDatabase()
+                End Using
             Catch ex As Exception
+                MessageBox.Show("An error occurred creating the database file . [" & ex.Message & "]" & vbCrLf & vbCrLf & "The file and location are: " & m_strServer, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 bSuccess = False
             End Try
 
