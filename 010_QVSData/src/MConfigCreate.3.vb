@@ -339,23 +339,23 @@ Partial Module MConfigCreate
         s.Add(sSQL & "5051,5,'BlogName05','','','',0,'The name of the number 5 blog')")
         s.Add(sSQL & "5052,5,'MailTo05','','','',0,'The number 5 mail to address for the send to blog email. Can be a list with semi colon seperators')")
         s.Add(sSQL & "5053,5,'MediaPrefix05','','','',0,'The prefix used when sending media only to blog 5. Used for WordPress blogs. If the normal address is not prefixed use another slot.')")
-        s.Add(sSQL & "5054,1,'Mail05Server','','','',0,'The number of the number 5 mail server - either 1 for primary or 2 for secondary. 0 = ask')")
+        s.Add(sSQL & "5054,1,'Mail05Server','1','1','2',1,'The number of the number 5 mail server - either 1 for primary or 2 for secondary. 0 = ask')")
 
         s.Add(sSQL & "5060,5,'MailFrom06','','','',0,'The number 6 mail from address for the send to blog email')")
         s.Add(sSQL & "5061,5,'BlogName06','','','',0,'The name of the number 6 blog')")
         s.Add(sSQL & "5062,5,'MailTo06','','','',0,'The number 6 mail to address for the send to blog email. Can be a list with semi colon seperators')")
-        s.Add(sSQL & "5063,5,'MediaPrefix01','','','',0,'The prefix used when sending media only to blog 6. Used for WordPress blogs. If the normal address is not prefixed use another slot.')")
+        s.Add(sSQL & "5063,5,'MediaPrefix06','','','',0,'The prefix used when sending media only to blog 6. Used for WordPress blogs. If the normal address is not prefixed use another slot.')")
         s.Add(sSQL & "5064,1,'Mail06Server','1','1','2',1,'The number of the number 6 mail server - either 1 for primary or 2 for secondary. 0 = ask')")
 
         s.Add(sSQL & "5070,5,'MailFrom07','','','',0,'The number 7 mail from address for the send to blog email')")
         s.Add(sSQL & "5071,5,'BlogName07','','','',0,'The name of the number 7 blog')")
         s.Add(sSQL & "5072,5,'MailTo07','','','',0,'The number 7 mail to address for the send to blog email. Can be a list with semi colon seperators')")
-        s.Add(sSQL & "5073,5,'MediaPrefix01','','','',0,'The prefix used when sending media only to blog 7. Used for WordPress blogs. If the normal address is not prefixed use another slot.')")
+        s.Add(sSQL & "5073,5,'MediaPrefix07','','','',0,'The prefix used when sending media only to blog 7. Used for WordPress blogs. If the normal address is not prefixed use another slot.')")
         s.Add(sSQL & "5074,1,'Mail07Server','1','1','2',1,'The number of the number 7 mail server - either 1 for primary or 2 for secondary. 0 = ask')")
 
         s.Add(sSQL & "5080,5,'MailFrom08','','','',0,'The number 8 mail from address for the send to blog email')")
         s.Add(sSQL & "5081,5,'BlogName08','','','',0,'The name of the number 8 blog')")
-        s.Add(sSQL & "5082,5,'MailTo08','1','1','2',1,'The number 8 mail to address for the send to blog email. Can be a list with semi colon seperators')")
+        s.Add(sSQL & "5082,5,'MailTo08','','','',0,'The number 8 mail to address for the send to blog email. Can be a list with semi colon seperators')")
         s.Add(sSQL & "5083,5,'MediaPrefix08','','','',0,'The prefix used when sending media only to blog 8. Used for WordPress blogs. If the normal address is not prefixed use another slot.')")
         s.Add(sSQL & "5084,1,'Mail08Server','1','1','2',1,'The number of the number 8 mail server - either 1 for primary or 2 for secondary. 0 = ask')")
 
@@ -412,7 +412,7 @@ Partial Module MConfigCreate
 
         s.Add(sSQL & "10050,2,'RevisionsLimiter','3.5','3','6',1,'The lower limit of revisions that get recorded. Decimal value >=')")
 
-        s.Add(sSQL & "10190,1,'StopOnErrorImporting','1','0','0',1,'Master switch for STOP processing - best left ON')")
+        s.Add(sSQL & "10190,1,'StopOnErrorImporting','1','0','1',1,'Master switch for STOP processing - best left ON')")
 
         ' By the stored descriptions, a difference inside the inner value counts as the same and
         ' one outside the outer value counts as different. With group 1 latitude, a 0.5 degree gap
