@@ -65,7 +65,7 @@ Partial Module MConfigCreate
         oList.Add(sTmp & "N'ICE',N'vedur',N'IMO Iceland',0,0,0,-90,90,-180,180,0,0,0,N'',1,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
         oList.Add(sTmp & "N'IRAN',N'iran',N'Iranian Seismic Data',0,0,0,-90,90,-180,180,0,0,0,N'',1,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
         oList.Add(sTmp & "N'JMA',N'jma',N'Japan Meterological Office',1,0,0,-90,90,-180,180,1,0,0,N'http://www.jma.go.jp/en/quake/quake_local_index.html',0,N'yyyy-MM-dd',N'jmaquakes.htm',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'http://www.jma.go.jp/en/quake/',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
-        oList.Add(sTmp & "N'LDEO',N'ldeo',N'LDEO Seismology Research',0,0,0,-90,90,-180,80,0,0,0,N'http://www.ldeo.columbia.edu/~ekstrom/Research/SWD/current/RADB_SWD_grd.html',0,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
+        oList.Add(sTmp & "N'LDEO',N'ldeo',N'LDEO Seismology Research',0,0,0,-90,90,-180,180,0,0,0,N'http://www.ldeo.columbia.edu/~ekstrom/Research/SWD/current/RADB_SWD_grd.html',0,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
         oList.Add(sTmp & "N'NEWZ',N'newz',N'GeoNet',1,1,3,-90,90,-180,180,1,0,0,N'http://wfs.geonet.org.nz/geonet/ows?service=WFS&version=1.0.0&request=GetFeature&typeName=geonet:quake_search_v1&outputFormat=csv&cql_filter=origintime>=',1,N'yyyy-MM-dd',N'nzquakes.csv',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'http://beta.geonet.org.nz/quakes/services/felt.json',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
         oList.Add(sTmp & "N'NRCAN',N'nrcan',N'Natural Resources Canada',1,1,0,-90,90,-180,180,1,0,0,N'http://www.earthquakescanada.nrcan.gc.ca/data/eq_location/?format=json',0,N'yyyy-MM-dd',N'canada.json',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
         oList.Add(sTmp & "N'OKLA',N'ogs',N'Oklahoma Geological Survey',0,0,0,-90,90,-180,180,0,0,0,N'',0,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
@@ -194,7 +194,7 @@ Partial Module MConfigCreate
         oList.Add(sCmd & "'sysData|sysImportData', 'Import Quake Data', '', 0, 'LG', 0, 0, 1)")
         oList.Add(sCmd & "'sysData|sysReviewDups', 'Review Duplicates', '', 0, 'LG', 0, 0, 2)")
         oList.Add(sCmd & "'sysData|sysExportData', 'Export Data', '', 0, 'LG', 0, 0, 3)")
-        oList.Add(sCmd & "'sysData|sepSep3', '---------------', '', 0, 'LG', 1, 0, 4)")
+        oList.Add(sCmd & "'sysData|sepSep3', '---------------', '', 0, 'LG', 0, 0, 4)")
 
         oList.Add(sCmd & "'sysTools|sysImageViewer', 'Image Viewer', '', 0, 'LG', 0, 0, 1)")
         oList.Add(sCmd & "'sysTools|sysAudio', 'Audio', '', 0, 'LG', 0, 0, 2)")
