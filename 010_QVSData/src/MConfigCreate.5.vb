@@ -289,7 +289,7 @@ Partial Module MConfigCreate
         colItems.Add(strTable & "('alaska')")
         colItems.Add(strTable & "('alaskan peninsula')")
         colItems.Add(strTable & "('algeria')")
-        colItems.Add(strTable & "('altantic')")
+        colItems.Add(strTable & "('atlantic')")
         colItems.Add(strTable & "('andreanof')")
         colItems.Add(strTable & "('antarctic')")
         colItems.Add(strTable & "('arizona')")
@@ -430,7 +430,7 @@ Partial Module MConfigCreate
         colItems.Add(strTable & "'ALGIERS',29,37,-1,8,0,0)")
         colItems.Add(strTable & "'AMERICAN30S',30,39.99,-125,-75,0,0)")
         colItems.Add(strTable & "'BAJA CALIFORNIA',31,34.5,-118,-114.5,0,0)")
-        colItems.Add(strTable & "'CAMPI FLEGRI',40.85,40.79,14.03,14.12,0,0)")
+        colItems.Add(strTable & "'CAMPI FLEGRI',40.79,40.85,14.03,14.12,0,0)")
         ' Rows named with (IEB) carry NumEvents 1000. Most other rows carry 0.
         colItems.Add(strTable & "'CASCADIA(IEB)',38.0000,51.0000,-128.0000,-118.0000,1000,0)")
         colItems.Add(strTable & "'CENTRAL AMERICA(IEB)',4.9200,28.7700,-118.4800,-53.4400,1000,0)")
@@ -468,7 +468,7 @@ Partial Module MConfigCreate
         colItems.Add(strTable & "'TIP OF AFRICA',-40.0000,-15.0000,5.0000,40.0000,1000,0)")
         colItems.Add(strTable & "'TOBA AREA',1,3.5,94,100,0,0)")
         colItems.Add(strTable & "'TOBA CALDERA',2.0000,3.0000,98.2500,99.2500,0,0)")
-        colItems.Add(strTable & "'VALPARAISO AREA',-32,-32.9,-73,-71,0,0)")
+        colItems.Add(strTable & "'VALPARAISO AREA',-32.9,-32,-73,-71,0,0)")
         colItems.Add(strTable & "'WIDER CA AREA',27,40,-123,-114,0,0)")
         colItems.Add(strTable & "'YELLOWSTONE PARK',44.1023,45.1085,-111.1074,-109.98,0,0)")
 
