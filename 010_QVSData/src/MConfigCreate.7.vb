@@ -39,7 +39,7 @@ Partial Module MConfigCreate
         strCmds.Add(strSQL & "'Ruatahuna (RTZ.10.HHZ)','" & strUrl & "rtz" & strPic & "')")
         strCmds.Add(strSQL & "'Kokohu (KNZ.10.HHZ)','" & strUrl & "knz" & strPic & "')")
         strCmds.Add(strSQL & "'Vera Road (VRZ.10.HHZ)','" & strUrl & "vrz" & strPic & "')")
-        strCmds.Add(strSQL & "'Black Stump Farm (BKZ.10.HHZ)','" & strUrl & "bkx" & strPic & "')")
+        strCmds.Add(strSQL & "'Black Stump Farm (BKZ.10.HHZ)','" & strUrl & "bkz" & strPic & "')")
         strCmds.Add(strSQL & "'Wanganui (WAZ.10.HHZ)','" & strUrl & "waz" & strPic & "')")
         strCmds.Add(strSQL & "'Pawanui (PXZ.10.HHZ)','" & strUrl & "pxz" & strPic & "')")
         strCmds.Add(strSQL & "'Takapari Road (TSZ.10.HHZ)','" & strUrl & "tsz" & strPic & "')")
