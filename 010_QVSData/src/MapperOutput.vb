@@ -154,9 +154,9 @@ Public Class MapperOutput
 #Region "Create File"
 
     ''' <summary>
-    ''' Entry point. Returns False only when the field mapping checks fail. In that case no KML is
-    ''' written and fielderrors.txt is replaced with the current messages. Failures while writing or
-    ''' zipping do not change the return value.
+    ''' Entry point. Returns False when the field mapping checks fail or the output file could not
+    ''' be created. In the first case no KML is written and fielderrors.txt is replaced with the
+    ''' current messages. Failures while zipping do not change the return value.
     ''' </summary>
     Friend Function CreateMapperFile() As Boolean
 
@@ -187,6 +187,8 @@ Public Class MapperOutput
             Case Else
                 Call CreateGoogleMapsFile()
         End Select
+        ' OpenOutput clears MMOutputKMLZFile when the output file could not be created.
+        If MMapper.MMOutputKMLZFile = "" Then bRetVal = False
 
         Return bRetVal
     End Function
@@ -335,8 +337,9 @@ Public Class MapperOutput
                         Me.CurrentRecord = sLine.Split(",")
                         ' Val reads the leading number, ignores the rest, and gives 0 for blank or
                         ' non-numeric text. For example, "4.7" and "4.7Mw" both floor to 4, and ""
-                        ' gives 0. There is one band per distinct floored value.
+                        ' gives 0. There is one band per distinct floored value, with 0 and below counted as 1.
                         intMagVal = Math.Floor(Val(Me.CurrentRecord(m_intMagnitude1Col)))
+                        If intMagVal < 1 Then intMagVal = 1
                         If Not listTaskMags.Contains(intMagVal) Then
                             listTaskMags.Add(intMagVal)
                         End If
@@ -391,9 +394,12 @@ Public Class MapperOutput
             'Check the location parse mode
             If m_intMagnitude1Col = -1 Then
                 ' MAG1 is looked up here for date and single-folder output too. The record loop
-                ' reads it for every record, so it must be mapped in every mode, although only the
-                ' magnitude case reports it as a field error.
+                ' reads it for every record, so it must be mapped in every mode.
                 m_intMagnitude1Col = MMapper.MapCols.FindElementFieldOrdinal("{MAG1}")
+                If m_intMagnitude1Col < 0 Then
+                    listFieldErrs.Add("The field mapping for the primary magnitude was not detected.")
+                    m_bAnlayseOK = False
+                End If
             End If
 
             ' These mirror the flags WritePlacemark evaluates later, so the combinations counted
@@ -503,17 +509,20 @@ Public Class MapperOutput
                             geo = classGeoDat.LookUpAll(CurrentRecord(m_intLatitudeCol), CurrentRecord(m_intLongitudeCol), MMapper.MMData.UseGabbitasLoringNames)
                             Me.CurrentRecord(m_intPlaceCol) = geo.SubAreaName
 
-                            sNewRecord = ""
+                            sNewRecord = Nothing
 
                             For Each s As String In Me.CurrentRecord
-                                If sNewRecord.Trim > "" Then
+                                If sNewRecord IsNot Nothing Then
                                     sNewRecord = sNewRecord & ","
                                 End If
                                 sNewRecord = sNewRecord & s
                             Next
 
                             listNewRecords.Add(sNewRecord)
+                            sLine = sNewRecord
 
+                        Else
+                            listNewRecords.Add(sLine)
                         End If
 
                     ElseIf MMapper.MMData.LocationParseMode = 2 Then
@@ -521,16 +530,17 @@ Public Class MapperOutput
                         geo = classGeoDat.LookUpAll(CurrentRecord(m_intLatitudeCol), CurrentRecord(m_intLongitudeCol), MMapper.MMData.UseGabbitasLoringNames)
                         Me.CurrentRecord(m_intPlaceCol) = geo.SubAreaName
 
-                        sNewRecord = ""
+                        sNewRecord = Nothing
 
                         For Each s As String In Me.CurrentRecord
-                            If sNewRecord.Trim > "" Then
+                            If sNewRecord IsNot Nothing Then
                                 sNewRecord = sNewRecord & ","
                             End If
                             sNewRecord = sNewRecord & s
                         Next
 
                         listNewRecords.Add(sNewRecord)
+                        sLine = sNewRecord
 
                     End If
 
@@ -776,6 +786,7 @@ Public Class MapperOutput
                             Me.CurrentRecord = strLine.Split(",")
                             'Analyse for magnitude and color the line if necessary
                             intMagVal = Math.Floor(Val(Me.CurrentRecord(m_intMagnitude1Col)))
+                            If intMagVal < 1 Then intMagVal = 1
                             ' The floored magnitude selects the icon set, so it must be in the
                             ' range 1 to 9.
                             WritePlacemark(intMagVal)
@@ -865,7 +876,7 @@ Public Class MapperOutput
         End If
 
         ' Packs the file named in MMOutputKMLZFile, which OpenOutput set to the .kml path.
-        If MMapper.MMOutputKMZ Then
+        If MMapper.MMOutputKMZ AndAlso MMapper.MMOutputKMLZFile > "" Then
             bRetVal = MakeKMZ()
         Else
             bRetVal = True
@@ -939,6 +950,7 @@ Public Class MapperOutput
                             Me.CurrentRecord = strLine.Split(",")
                             'Analyse for magnitude and color the line if necessary
                             intMagVal = Math.Floor(Val(Me.CurrentRecord(m_intMagnitude1Col)))
+                            If intMagVal < 1 Then intMagVal = 1
                             WritePlacemark(intMagVal)
 
                         Next
@@ -1022,7 +1034,7 @@ Public Class MapperOutput
 
         End If
 
-        If MMapper.MMOutputKMZ Then
+        If MMapper.MMOutputKMZ AndAlso MMapper.MMOutputKMLZFile > "" Then
             bRetVal = MakeKMZ()
         Else
             bRetVal = True
@@ -1072,6 +1084,8 @@ Public Class MapperOutput
             bRetVal = False
             m_bswOutIsOpen = False
             MMapper.MMOutputKMLZFile = ""
+            MessageBox.Show("Sorry, the output file could not be created: " & exErr.Message, _
+                MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -1226,7 +1240,7 @@ Public Class MapperOutput
             ' Scales are written with ToString, so they follow the current culture's number
             ' format.
             strStyles.Append("<scale>" & thisSet.NormalIconScale.ToString & "</scale>")
-            strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF & "</href></Icon>")
+            strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF.Replace("$WebDir", CStr(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.pppIconPublicSide, ""))) & "</href></Icon>")
 
             strStyles.Append(thisSet.Marker(strTypeUC).GetHotSpotValues)
 
@@ -1240,7 +1254,7 @@ Public Class MapperOutput
             strStyles.Append("<Style id=" & Chr(34) & "m" & thisSet.Magnitude.ToString & "icon_" & strTypeLC & "high" & Chr(34) & "><IconStyle>")
             strStyles.Append("<scale>" & thisSet.HighlightIconScale.ToString & "</scale>")
             If thisSet.Marker(strTypeUC).IconHREF.Contains("$WebDir") Then
-                strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF & "</href></Icon>")
+                strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF.Replace("$WebDir", CStr(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.pppIconPublicSide, ""))) & "</href></Icon>")
 
             Else
                 strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF & "</href></Icon>")
@@ -1275,7 +1289,7 @@ Public Class MapperOutput
             strStyles.Append("<scale>" & thisSet.NormalIconScale.ToString & "</scale>")
 
             If thisSet.Marker(strTypeUC).IconHREF.Contains("$WebDir") Then
-                strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF & "</href></Icon>")
+                strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF.Replace("$WebDir", CStr(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.pppIconPublicSide, ""))) & "</href></Icon>")
 
             Else
                 strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF & "</href></Icon>")
@@ -2314,10 +2328,9 @@ Public Class MapperOutput
             End If
 
 
-            ' FastZip packs every file under strPath whose name matches strExt & ".kml". Recursion
-            ' is on, so matching files in subfolders are packed too. The filter is a regular
-            ' expression, so a dot in the name matches any character.
-            classFZip.CreateZip(strTempPath & "\" & strExt & ".zip", strPath, True, strExt & ".kml")
+            ' FastZip packs the file in strPath named strExt & ".kml". Recursion is off, and the
+            ' filter is an escaped regular expression anchored to the whole file name.
+            classFZip.CreateZip(strTempPath & "\" & strExt & ".zip", strPath, False, System.Text.RegularExpressions.Regex.Escape(Path.DirectorySeparatorChar & strExt & ".kml") & "$")
 
             bZipSuccess = True
 
@@ -2363,7 +2376,7 @@ Public Class MapperOutput
 
         Catch ex As Exception
 
-            ' Failures after the rename attempt return False without a message.
+            ' Failures after the rename attempt show a message and return False.
             If bZipSuccess = False Then
                 MessageBox.Show("Sorry, the zip file was not created as something did not work out: " & ex.Message, _
                 MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -2371,7 +2384,8 @@ Public Class MapperOutput
                 MessageBox.Show("Sorry, the zip file was created but could not be renamed to KMZ: " & ex.Message, _
                 MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
-
+                MessageBox.Show("Sorry, the KMZ file could not be copied to the output folder: " & ex.Message, _
+                MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
         End Try
