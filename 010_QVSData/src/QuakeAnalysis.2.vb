@@ -331,7 +331,7 @@ Partial Public Class QuakeAnalysis
             With atitle
                 .ForeColor = Color.Black
                 .Font = New Font("Times New Roman", 14, FontStyle.Bold)
-                .Font = New Font("Times New Roman", 14, FontStyle.Underline)
+                .Font = New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Underline)
                 .BorderColor = Color.Black
                 .BorderDashStyle = ChartDashStyle.NotSet
             End With
@@ -496,8 +496,10 @@ Partial Public Class QuakeAnalysis
 
                 'save 
                 bm_Save.Save(.FileName, SaveFormat)
+                bm_Save.Dispose()
             End If
         End With
+        SaveFileDialog1.Dispose()
     End Sub
 
     ''' <summary>
