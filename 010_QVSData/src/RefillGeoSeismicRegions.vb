@@ -115,7 +115,7 @@ Public Class RefillGeoSeismicRegions
         For Each tRow In dt.Rows
             SQL.Clear()
             If (chkUpdateLocations.Checked) Then
-                sLocation = CStr(tRow("Location"))
+                sLocation = tRow("Location").ToString
             Else
                 sLocation = ""
             End If
@@ -136,7 +136,7 @@ Public Class RefillGeoSeismicRegions
             End If
             SQL.Append(" WHERE autoID = " & tRow("autoID").ToString)
             If (MGeneral.cCommon().ExecuteNonQueryFromText(SQL.ToString, bErr) <> 1) Then
-                Stop
+                lstMsgs.Items.Insert(0, "Update failed for autoID " & tRow("autoID").ToString & ".")
             End If
             'allow pause and end processing
             Application.DoEvents()
@@ -153,6 +153,7 @@ Public Class RefillGeoSeismicRegions
                     iPauseCount -= 1
                     If (iPauseCount = 0) Then
                         m_bPause = False
+                        Me.cmdPause.Text = "&Pause Processing"
                     End If
                     lblUnpausing.Text = (iPauseCount * 10).ToString() & " secs remain"
                     Application.DoEvents()
@@ -163,11 +164,11 @@ Public Class RefillGeoSeismicRegions
                     End If
                 Loop
             End If
+            lngNumRows += 1
             ' Checked only after the current row's update has run, so that row is written before
             ' the run stops.
             If (m_bEnd) Then Exit For
 
-            lngNumRows += 1
             ' Progress is reported every 1000 rows, with the newest message at the top.
             If ((lngNumRows Mod 1000) = 0) Then
                 lstMsgs.Items.Insert(0, "Processed " & (lngNumRows).ToString & " records.")
@@ -190,6 +191,9 @@ Public Class RefillGeoSeismicRegions
                 MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No) Then
 
                 e.Cancel = True
+            Else
+                m_bEnd = True
+                m_bPause = False
             End If
         End If
 
