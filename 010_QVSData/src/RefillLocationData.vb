@@ -22,7 +22,7 @@ Public Class RefillLocationData
         Dim strTargetError As String = ""
         GeoLookup = New MireZa.GeoDat
 
-        If chkBlankOnly.Checked AndAlso chkUseDates.Checked = False AndAlso
+        If chkBlankOnly.Checked = False AndAlso chkUseDates.Checked = False AndAlso
             MessageBox.Show("Warning! Selecting ALL locations and no date parameters could place considerable stress on your system and take a " & _
                             "very long time. Continue?", AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
             Exit Sub
@@ -178,5 +178,8 @@ Public Class RefillLocationData
         cmdStart.Enabled = False
         cmdHelp.Enabled = False
         ProcessLocationData(m_strTableCode)
+        m_bRunning = False
+        cmdStart.Enabled = True
+        cmdHelp.Enabled = True
     End Sub
 End Class
