@@ -18,7 +18,7 @@ Public Class USGSHolding
     Private USGSQuakes As QVSDataClass.EQJob
 
     Public Sub ClearStore()
-        USGSQuakes.Quakes().Clear()
+        If USGSQuakes IsNot Nothing Then USGSQuakes.Quakes().Clear()
     End Sub
 
     Public Property USGSQuakeStore() As QVSDataClass.EQJob
