@@ -16,11 +16,10 @@ Public Class dsDateSorter
             wrk = DateTime.SpecifyKind(CDate(DateText), KindOfDate)
             DateValue = wrk.ToOADate
         Catch ex As Exception
-            DateValue = -99999
+            DateValue = Double.NaN
         End Try
-        ' -99999 marks a failed parse, so any date whose number is at or below it, before about
-        ' 1626, is also left out.
-        If DateValue > -99999 Then
+        ' NaN marks a failed parse, so only text that could not be read is left out.
+        If Not Double.IsNaN(DateValue) Then
             listCollection.Add(DateValue)
         End If
     End Sub
@@ -33,9 +32,9 @@ Public Class dsDateSorter
             wrk = DateTime.SpecifyKind(CDate(DateText), KindOfDate)
             DateValue = wrk.ToOADate
         Catch ex As Exception
-            DateValue = -99999
+            DateValue = Double.NaN
         End Try
-        If DateValue > -99999 Then
+        If Not Double.IsNaN(DateValue) Then
             ' Equality is exact, so two texts for the same day but different times are both kept,
             ' though the formats below print them alike. Contains scans the whole list on each
             ' call.
