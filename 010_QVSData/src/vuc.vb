@@ -52,19 +52,17 @@ Public Class vuc
         Dim bNeedUpgrade As Boolean = False
         Dim strDotsCur() As String
         Dim strDotsNew() As String
-        Dim versionnumber As String = ""
         Dim lngCurrentVersion As Long = 0
         Dim lngNewVersion As Long = 0
         Dim theReader As System.IO.StreamReader = Nothing
 
         lngCurrentVersion = 0
         lngNewVersion = 0
-        versionnumber = ""
 
         m_listMessages.Clear()
 
         'Upgrading version number checking is simple, i'm sure you will have some better ideas. Here is the code used here.
-        'We know that the version number formatting will be 1.0.0.0 and it will always follow this formatting. So below code will extract part of string between two dots and then join it. Like for version 2.5.47.786 code will take value 47 and then combine with other similar parts i.e. 2547786. This will ensure easier comparison of version numbers.
+        'We know that the version number formatting will be 1.0.0.0 and it will always follow this formatting. So below code will extract each part of string between two dots and compare the parts in order. Like for version 2.5.47.786 code will compare 2, then 5, then 47, then 786.
         strDotsCur = m_strCurrentVersion.Trim().Split("."c)
         If m_strCurrentVersion.Trim() = "" Then
             m_listMessages.Add("Current version is blank. Nothng to compare.")
@@ -86,19 +84,21 @@ Public Class vuc
                 theReader.Close()
                 theReader.Dispose()
                 If strDotsCur.Length = 4 AndAlso strDotsNew.Length = 4 Then
-                    versionnumber = strDotsCur(0) & strDotsCur(1) & strDotsCur(2) & strDotsCur(3)
-                    lngCurrentVersion = CLng(Val(versionnumber))
-                    versionnumber = ""
-                    versionnumber = strDotsNew(0) & strDotsNew(1) & strDotsNew(2) & strDotsNew(3)
-                    lngNewVersion = CLng(Val(versionnumber))
-                    If lngNewVersion > lngCurrentVersion Then
-                        bNeedUpgrade = True
-                    End If
+                    For i As Integer = 0 To 3
+                        lngCurrentVersion = CLng(Val(strDotsCur(i)))
+                        lngNewVersion = CLng(Val(strDotsNew(i)))
+                        If lngNewVersion <> lngCurrentVersion Then
+                            bNeedUpgrade = (lngNewVersion > lngCurrentVersion)
+                            Exit For
+                        End If
+                    Next
                 Else
                     m_listMessages.Add("Version format error: Dot values count different.")
                 End If
             Catch exVUC As Exception
                 m_listMessages.Add("General error: " & exVUC.Message)
+            Finally
+                If theReader IsNot Nothing Then theReader.Dispose()
             End Try
         End If
 
