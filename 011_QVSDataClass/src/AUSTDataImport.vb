@@ -108,6 +108,8 @@ Public Class AUSTDataImport
                         If JSONPiece.ToLower.StartsWith("id=") Then
 
                             blnNew = False
+                            blnFelt = False
+                            strDescription = ""
                             strUTCDate = ""
                             strTime = ""
                             strDate = ""
@@ -313,10 +315,6 @@ Public Class AUSTDataImport
 
                             Next
 
-                            If blnFelt = True Then
-                                NQuakes.Quakes.Item(strEventID).Original.Location &= "{F}"
-                            End If
-
                             ' This is the fallback when utcdate or a usable utctime is missing.
                             ' quakedatetime holds both, split on a comma, or else on a dot, into
                             ' date and time.
@@ -421,6 +419,9 @@ Public Class AUSTDataImport
                             ' Location held before.
                             objNewEnergyList = FEGL.ApplyStyleReturnAll(NQuakes.Quakes.Item(strEventID).Original.Latitude, NQuakes.Quakes.Item(strEventID).Original.Longitude, strDescription, flStartLocation, blnNewPlaceCharStyle, "AUST")
                             NQuakes.Quakes.Item(strEventID).Original.Location = CStr(objNewEnergyList(0))
+                            If blnFelt = True Then
+                                NQuakes.Quakes.Item(strEventID).Original.Location &= "{F}"
+                            End If
                             NQuakes.Quakes.Item(strEventID).Original.SeismicRegion = CInt(objNewEnergyList(1))
                             NQuakes.Quakes.Item(strEventID).Original.SeismicArea = CInt(objNewEnergyList(2))
                             NQuakes.Quakes.Item(strEventID).Original.SeismicSubArea = CInt(objNewEnergyList(3))
