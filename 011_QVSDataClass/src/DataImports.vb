@@ -560,17 +560,17 @@ Public Class TAIWDataImport
 
                                         NQuakes.Quakes()(strID).Original.DateTimeIn = strEventDate
 
-                                        ' The first data row sets EarliestFileDate through
+                                        ' The first data row sets LatestFileDate through
                                         ' CheckDateOfFirstEvent. Each later row overwrites
-                                        ' LatestFileDate, so the last row read ends as the
-                                        ' latest.
+                                        ' EarliestFileDate, so the last row read ends as the
+                                        ' earliest.
                                         If Not blnFirstDate Then
-                                            NQuakes.EarliestFileDate = CheckDateOfFirstEvent(NQuakes.Quakes()(strID).EventID, "taiw", strEventDate)
-                                            NQuakes.LatestFileDate = strEventDate
+                                            NQuakes.LatestFileDate = CheckDateOfFirstEvent(NQuakes.Quakes()(strID).EventID, "taiw", strEventDate)
+                                            NQuakes.EarliestFileDate = strEventDate
                                             blnFirstDate = True
-                                            MDIGeneral.WriteDiagnostic("Earliest date: " + strEventDate, "00D3BE001FC4A5C495")
+                                            MDIGeneral.WriteDiagnostic("Latest date: " + strEventDate, "00D3BE001FC4A5C495")
                                         Else
-                                            NQuakes.LatestFileDate = strEventDate
+                                            NQuakes.EarliestFileDate = strEventDate
                                         End If
 
                                     Case 3
