@@ -209,7 +209,7 @@ Public Class EMSCDataImport
                                         End If
                                         strTextData.Append(dBreak(1))
                                         strTextData.Replace("Z", "")
-                                        strEventDateTime = dBreak(0) & "." & Val(dBreak(1)).ToString().PadRight(3, "0"c) & "Z"
+                                        strEventDateTime = dBreak(0) & "." & strTextData.ToString().Trim().PadRight(3, "0"c) & "Z"
                                     Else
                                         strEventDateTime = cBreak(1).Trim()
                                     End If
