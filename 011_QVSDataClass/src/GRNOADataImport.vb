@@ -135,7 +135,7 @@ Public Class GRNOADataImport
                                             fullParam.Replace("/", "-")
                                             fullParam.Append("T" + strParse(1) + ".000Z")
                                             If (NQuakes.Quakes.Item(strMyQHD).Original.EventDateAsString <> fullParam.ToString()) Then
-                                                Debugger.Break()
+                                                If Debugger.IsAttached Then Debugger.Break()
                                             End If
                                         Case "quake_id"
                                             ' The event is added with source "bbnet" and found
@@ -252,6 +252,9 @@ Public Class GRNOADataImport
                     WriteDiagnostic("[2]Warning in Import NOA XML data.", "D06BBEE1C184471B3F62")
                     WriteDiagnostic(ex.Message, "D06BBEE1C184471B3F62")
                     WriteDiagnostic(ex.StackTrace, "D06BBEE1C184471B3F62")
+                    If reader IsNot Nothing Then
+                        reader.Close()
+                    End If
                     bSuccess = False
                     IncrementWarningCount()
 
