@@ -265,7 +265,7 @@ Public Class JMADataImport
                                                 If strRowData <> "</tr>" Then
                                                     sbEntry.Append(strRowData)
                                                 End If
-                                            Loop Until strRowData = "</tr>"
+                                            Loop Until strRowData Is Nothing OrElse strRowData = "</tr>"
 
                                             'Set this switch so we can read the list of 
                                             'stations from the data file;
