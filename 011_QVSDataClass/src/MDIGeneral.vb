@@ -336,7 +336,7 @@ Module MDIGeneral
                         End If
 
                     End If
-                    DDJVars.StoreFileName = strStoreFile
+                    If Not bIsGZ OrElse File.Exists(strStoreFile) Then DDJVars.StoreFileName = strStoreFile
                     If strSecondaryURL.Trim > "" Then
                         ' For NEWZ the SeekAreas parameter holds a second file URL. That file
                         ' is downloaded into the import folder under the last "/" segment of
@@ -365,7 +365,7 @@ Module MDIGeneral
                         DDJVars.SecondaryURL = ""
                     End If
 
-                    DDJVars.FileParseSuccess = True
+                    DDJVars.FileParseSuccess = (DDJVars.StoreFileName <> "")
                     For Each strSearch In jobLines
                         DDJVars.SeekString = strSearch
                     Next
@@ -491,7 +491,7 @@ Module MDIGeneral
                         End If
 
                     End If
-                    DDJVars.StoreFileName = strStoreFile
+                    If Not bIsGZ OrElse File.Exists(strStoreFile) Then DDJVars.StoreFileName = strStoreFile
                     If strSecondaryURL.Trim > "" Then
                         If jobKEY = "NEWZ" Then
                             'Special case for New Zealand
@@ -515,7 +515,7 @@ Module MDIGeneral
                         DDJVars.SecondaryURL = ""
                     End If
 
-                    DDJVars.FileParseSuccess = True
+                    DDJVars.FileParseSuccess = (DDJVars.StoreFileName <> "")
                     For Each strSearch In jobLines
                         DDJVars.SeekString = strSearch
                     Next
@@ -666,7 +666,7 @@ Module MDIGeneral
                     DDJVars.SecondaryURL = ""
                 End If
 
-                DDJVars.FileParseSuccess = True
+                DDJVars.FileParseSuccess = bOK
                 For Each strSearch In jobLines
                     DDJVars.SeekString = strSearch
                 Next
@@ -843,7 +843,7 @@ Escape:
                             DDJVars.SecondaryURL = ""
                         End If
 
-                        DDJVars.FileParseSuccess = True
+                        DDJVars.FileParseSuccess = bOK
                         For Each strSearch In jobLines
                             DDJVars.SeekString = strSearch
                         Next
@@ -1025,6 +1025,8 @@ Escape:
 
             strTab = "====================================================================================="
 
+            Try
+
             Fout.WriteLine(strTab)
             Fout.WriteLine("Diagnostics and / or processing errors for run dated " & Now.ToString)
             Fout.WriteLine(strTab)
@@ -1079,7 +1081,9 @@ Escape:
                 Fout.WriteLine("State of success flag: TRUE")
             End If
             Fout.WriteLine("++ End of Run ++")
-            Fout.Close()
+            Finally
+                Fout.Close()
+            End Try
             ' A warning text is returned only in program mode (modeQVSProg) when errors or warnings were
             ' counted. In every other case the result is "".
             If OperationMode = QVSOperationalMode.modeQVSProg Then
