@@ -80,6 +80,10 @@ Public Class NEWZDataImport
             If NQuakes.StoreFileName.Trim > "" Then
                 'Create and read the csv file
                 Rows = ProcessCSVFile(NQuakes.StoreFileName, True, ErrorsFound)
+                If ErrorsFound Then
+                    Call WriteDiagnostic("[3]Warning: malformed lines were skipped in " & NQuakes.StoreFileName, "D06BBEE1C184471B3F62")
+                    Call IncrementWarningCount()
+                End If
 
                 'Process the rows in the CVS file
                 For Each Row In Rows
@@ -98,7 +102,7 @@ Public Class NEWZDataImport
                     Origin.Version = Hex(1)
 
                     'Parse and save EventTime if it is first event
-                    strEventTime = Row(2)
+                    strEventTime = Row(2).TrimEnd("Z"c)
                     ' Times are normalised to 23 characters before "Z" is added. A
                     ' 19-character time without fraction gets ".000", and a shorter fraction
                     ' such as "…:ss.5" is padded to "…:ss.500".
@@ -107,8 +111,10 @@ Public Class NEWZDataImport
                         If IgnoreReports = 0 Then
                             If strEventTime.Length = 19 Then 'The exact length of the string when the milliseconds are missing.
                                 strEventTime = strEventTime & ".000"
+                            ElseIf strEventTime.Length = 16 Then 'The seconds are missing as well.
+                                strEventTime = strEventTime & ":00.000"
                             Else
-                                Stop 'Should never get here
+                                Throw New FormatException("Unexpected event time format: " & Row(2))
                             End If
                         Else
                             strEventTime = strEventTime.PadRight(23, "0"c)
