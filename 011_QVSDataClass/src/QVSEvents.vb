@@ -61,7 +61,7 @@ Public Class EQEvent
             Return m_bDumped
         End Get
         Set(ByVal Value As Boolean)
-            m_bDumped = True
+            m_bDumped = Value
         End Set
     End Property
 
@@ -391,6 +391,7 @@ Public Class EQJob
     Private m_bInitialised As Boolean = False
     Private m_strTerminatorString As String = ""
     Private m_strID As String = ""
+    Private m_bIDSet As Boolean = False
     Private m_colQuakes As New QVSDataClass.EQEvents
 
     ''' <summary>
@@ -399,6 +400,7 @@ Public Class EQJob
     Public Sub ResetEQJob()
         m_colQuakes.Clear()
         m_strID = ""
+        m_bIDSet = False
         m_intIncoming = 0
         m_bProcessed = False
         m_strStoreFilename = ""
@@ -491,7 +493,7 @@ Public Class EQJob
             Return m_bEMSCExceeds
         End Get
         Set(value As Boolean)
-            m_bEMSCExceeds = True
+            m_bEMSCExceeds = value
         End Set
     End Property
 
@@ -531,7 +533,8 @@ Public Class EQJob
     End Property
 
     Public Function CountOfSeekStrings() As Integer
-        Return m_intSeekCounter + 1
+        If Not String.IsNullOrEmpty(m_strSeek(9)) Then Return 10
+        Return m_intSeekCounter
     End Function
 
     ''' <summary>
@@ -562,10 +565,9 @@ Public Class EQJob
             ID = m_strID
         End Get
         Set(Value As String)
-            Static blnIDSet As Boolean
-            'The ID may be set once and once only.
-            If Not blnIDSet Then
-                blnIDSet = True
+            'The ID may be set once only until ResetEQJob is called.
+            If Not m_bIDSet Then
+                m_bIDSet = True
                 m_strID = Value
             End If
         End Set
