@@ -8,7 +8,7 @@ Public Class srvcQVSData
     Dim workerThread As Thread = Nothing
     Private classEventLog As New QVSEventsHandler.QVSEventsHandler
     ''' <summary>
-    ''' Shared and created unsignalled; OnPause and OnStop reset it, and OnContinue sets it.
+    ''' Shared and created unsignalled; OnStart and OnContinue set it, and OnPause and OnStop reset it.
     ''' </summary>
     Private Shared pause As New ManualResetEvent(False)
 
@@ -28,6 +28,7 @@ Public Class srvcQVSData
                 ' Create a new thread. This will allow us to control its
                 '   state independent of the main thread (see Pause/Continue)
                 workerThread = New Thread(AddressOf Me.ServiceWorkerMethod)
+                pause.Set()
                 workerThread.Start()
                 WriteLogEntry("OnStart completed. Activated jobs are running.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1002)
             Else
@@ -74,8 +75,8 @@ Public Class srvcQVSData
         If workerThread IsNot Nothing Then
             If workerThread.IsAlive Then
                 If (workerThread.ThreadState And _
-                    Threading.ThreadState.Suspended Or _
-                    Threading.ThreadState.SuspendRequested) = 0 Then
+                    (Threading.ThreadState.Suspended Or _
+                    Threading.ThreadState.SuspendRequested)) = 0 Then
                     ' Pause NOT already requested
                     pause.Reset()
                     Thread.Sleep(5000)
@@ -111,6 +112,7 @@ Public Class srvcQVSData
         Dim iTicks As Integer = 0
         Dim iNowTicks As Integer = 0
         Dim bVerboseDiagnostics As Boolean = False
+        Dim dLastSlot As Date = Date.MinValue
 
         Try
             ' The ImmediateDataLaunch parameter; when False the worker waits one full lapse before its
@@ -130,8 +132,8 @@ Public Class srvcQVSData
             If iMilliseconds > 7200000 Then
                 iMilliseconds = 7200000
             End If
-            ' The loop checks the clock ten times per lapse, e.g. every 30000 ms for a 5 minute
-            ' lapse.
+            ' A tenth of the lapse, e.g. 30000 ms for a 5 minute lapse; the loop sleeps this long,
+            ' but never more than 10 seconds, between clock checks.
             iInterlapse = (iMilliseconds \ 10)
             If bVerboseDiagnostics Then
                 WriteLogEntry("The lapse milliseconds value is: " & iMilliseconds.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1101)
@@ -142,6 +144,7 @@ Public Class srvcQVSData
             ' A failed configuration read falls back to a 5 minute lapse with no initial wait.
             iMinutes = 5
             iMilliseconds = 300000
+            iInterlapse = iMilliseconds \ 10
             iVerboseHolder = False
         Finally
             ' Configuration is read only here, so changed values need a service restart.
@@ -183,11 +186,13 @@ Public Class srvcQVSData
             Try
                 Do
                     Try
+                        pause.WaitOne()
                         iTicks = (Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)
                         If bVerboseDiagnostics Then
                             WriteLogEntry("Current ticks: " & iTicks.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1101)
                         End If
-                        If iTicks Mod iMinutes = 0 Then
+                        If iTicks Mod iMinutes = 0 AndAlso Now.ToUniversalTime.Date.AddMinutes(iTicks) <> dLastSlot Then
+                            dLastSlot = Now.ToUniversalTime.Date.AddMinutes(iTicks)
                             If bVerboseDiagnostics Then
                                 ' Milliseconds since UTC midnight at whole-second precision, e.g.
                                 ' 14:35:07 gives 52507000. The largest value, 86399000, fits in an
@@ -222,7 +227,7 @@ Public Class srvcQVSData
                             End If
                         End If
 
-                        Thread.Sleep(iInterlapse)
+                        Thread.Sleep(Math.Min(iInterlapse, 10000))
                     Catch ex1 As Exception
                         ' Any exception sets the flag, so after this entry the loop and the worker
                         ' thread end.
