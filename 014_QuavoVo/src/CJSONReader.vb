@@ -189,7 +189,9 @@ Public Class CJSONReader
 
                   'agency
                   contents.Length = 0
-                  contents.Append(strChildArray(7))
+                  For Each strField In strChildArray
+                     If strField.StartsWith("agency:") Then contents.Append(strField)
+                  Next strField
                   contents.Replace("agency:", "")
                   ' Anything other than exactly three characters left after removing agency: falls
                   ' back to wel.
@@ -515,7 +517,13 @@ Public Class CJSONReader
                            bInName = True
                            bLookingForName = False
                         Case 2
-                           strObjectID = jsonData.Item(objArrayIDs(0)).Pairs.Item(objJSONGroupIDs(objJSONGroupIDs.Count - 1)).ValueObjects.Item(strObjectID).Pairs.Item(strPairID).ValueObjects.Add
+                           strIDs = objArrayIDs(1).Split("|"c)
+                           strObjectID = jsonData.Item(strIDs(0)).Pairs.Item(strIDs(1)).ValueObjects.Item(strIDs(2)).Pairs.Item(strPairID).ValueObjects.Add
+                           If objArrayIDs.Count = 3 Then
+                              objArrayIDs(2) = strIDs(0) & "|" & strPairID & "|" & strObjectID
+                           Else
+                              objArrayIDs.Add(strIDs(0) & "|" & strPairID & "|" & strObjectID)
+                           End If
                         Case Else
                            ' only handle one deep of array levels
                            System.Diagnostics.Debugger.Break()
