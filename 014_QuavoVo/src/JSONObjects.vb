@@ -21,9 +21,13 @@ Public Class JSONObjects
 
                 '  Get number of items, increment and format key
                 nItems = colRecords.Count + 1
-                ' Keys come from the count, e.g. the third object gets O00003, so they stay unique
-                ' only while nothing has been deleted.
+                ' Keys come from the count, e.g. the third object gets O00003; if that key is already
+                ' taken after a delete, the number is raised until a free key is found.
                 strItemID = "O" & Format(nItems, "00000")
+                Do While colRecords.Contains(strItemID)
+                    nItems = nItems + 1
+                    strItemID = "O" & Format(nItems, "00000")
+                Loop
 
                 ' Set the item ID as the key in the collection
                 .ID = strItemID
