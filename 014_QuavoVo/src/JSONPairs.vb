@@ -20,9 +20,13 @@ Public Class JSONPairs
 
                 '  Get number of items, increment and format key
                 nItems = colRecords.Count + 1
-                ' Same count-based keys as JSONObjects.Add, so a key stays unique only while no
-                ' pair has been deleted.
+                ' Same count-based keys as JSONObjects.Add; after a delete the number is stepped
+                ' past any key still in use.
                 strItemID = "P" & Format(nItems, "00000")
+                Do While colRecords.Contains(strItemID)
+                    nItems = nItems + 1
+                    strItemID = "P" & Format(nItems, "00000")
+                Loop
 
                 ' Set the item ID as the key in the collection
                 .ID = strItemID
