@@ -728,6 +728,7 @@ Partial Public Class FWebicorderViewer
     Private Sub FreeListClick(ByVal sender As Object, ByVal e As EventArgs) Handles lstFreeList.DoubleClick
 
         Dim objTT As New CfgLists.TT 'this object is used to make following code easier to write, read
+        If lstFreeList.SelectedIndex < 0 Then Exit Sub
         objTT = lstFreeList.SelectedItem
         DisplayWebicorderPlot(objTT.SecondEntry, "FREE")
     End Sub
@@ -893,7 +894,7 @@ Partial Public Class FWebicorderViewer
 
             lstBox = TryCast(sender, ListBox)
 
-            If Not lstBox Is Nothing Then
+            If Not lstBox Is Nothing AndAlso lstBox.SelectedIndex > -1 Then
                 Select Case lstBox.Name
 
                     Case "lstFavs01"

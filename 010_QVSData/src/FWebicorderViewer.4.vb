@@ -317,6 +317,7 @@ Partial Public Class FWebicorderViewer
 
         Dim ttemp As New QVSConfiguration.CfgLists.TT
 
+        If lstLISS.SelectedIndex < 0 Then Exit Sub
         ttemp = CType(lstLISS.SelectedItem, QVSConfiguration.CfgLists.TT)
         ' Pass the whole download url to the general routine
         DisplayWebicorderPlot(ttemp.SecondEntry, "LISS")
