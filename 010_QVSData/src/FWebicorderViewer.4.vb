@@ -103,7 +103,7 @@ Partial Public Class FWebicorderViewer
     Private Sub dgvBBNet_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvBBNet.RowEnter
         ' Need to intercept attempts to select dates outside the set range
 
-        Dim dtToday As Date = Today.ToUniversalTime
+        Dim dtToday As Date = DateTime.UtcNow.Date
 
         If e.RowIndex > -1 Then
             ' MinDate is first widened to a fixed early date so the new row's MaxDate cannot fall
