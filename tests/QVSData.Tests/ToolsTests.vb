@@ -139,6 +139,15 @@ Public Class ToolsTests
             f.cmdDoIt.PerformClick()
             Assert.Contains("Phase = P     Arrival time at station:   12:08:07", f.txtOutput.Text)
             Assert.Contains("Phase = S     Arrival time at station:   12:14:30", f.txtOutput.Text)
+            ' An event time that is no clock time (hour 25) is refused with a message.
+            f.EventData = New List(Of String) From {"0", "0", "0", "250000"}
+            Dim said As String = ""
+            f.TabControl1.SelectTab(0)
+            ListTests.RunAnswering(Sub() f.cmdDoIt.PerformClick(), Sub(dlg)
+                                                                       said = CStr(ToolJobsTests.Field(dlg, "msgbox_text"))
+                                                                       dlg.Close()
+                                                                   End Sub)
+            Assert.Equal("Invalid event time. Must be in the format HHMMSS", said)
         End Using
     End Sub
 
@@ -153,6 +162,14 @@ Public Class ToolsTests
             f.txtOrigHZ3.Text = "100" : f.txtSampleHZ3.Text = "100"
             f.cmdCalc3.PerformClick()
             Assert.Equal({"0", "7"}, {f.txtOutMin3.Text, f.txtOutSec3.Text})
+            ' Calc 1 with letters after the axis seconds says a parameter is invalid.
+            f.txtAxisSecs.Text = "20s" : f.txtOrigHZ1.Text = "100" : f.txtSampleHZ1.Text = "100"
+            Dim said As String = ""
+            ListTests.RunAnswering(Sub() f.cmdCalc1.PerformClick(), Sub(dlg)
+                                                                        said = CStr(ToolJobsTests.Field(dlg, "msgbox_text"))
+                                                                        dlg.Close()
+                                                                    End Sub)
+            Assert.Equal("One or more parameters were invalid. Please check and try again.", said)
         End Using
     End Sub
 
