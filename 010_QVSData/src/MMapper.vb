@@ -312,7 +312,7 @@ Module MMapper
                         sbMapCode.Append("t=p&amp;")
                     End If
                     sbMapCode.Append("ll=" & MMData.CentreLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.CentreLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
-                    sbMapCode.Append("spn=" & MMData.SpanLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.SpanLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
+                    sbMapCode.Append("spn=" & MMData.SpanLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.SpanLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
                     sbMapCode.Append("output=embed&amp;")
                     sbMapCode.Append("w=" & MMData.FrameWidth.ToString & "&amp;h=" & MMData.FrameHeight.ToString & "]")
 
@@ -334,7 +334,7 @@ Module MMapper
                     End If
                     sbMapCode.Append("source=embed&amp;")
                     sbMapCode.Append("ll=" & MMData.CentreLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.CentreLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
-                    sbMapCode.Append("spn=" & MMData.SpanLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.SpanLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
+                    sbMapCode.Append("spn=" & MMData.SpanLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.SpanLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
                     ' The frame is followed by a "View Larger Map" link that repeats the same
                     ' query, without output=embed.
                     sbMapCode.Append("output=embed&amp;""></iframe><br /><small><a href=""https://maps.google.com/maps?f=q&amp;geocode=&amp;")
@@ -351,7 +351,7 @@ Module MMapper
                     End If
                     sbMapCode.Append("source=embed&amp;")
                     sbMapCode.Append("ll=" & MMData.CentreLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.CentreLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "&amp;")
-                    sbMapCode.Append("spn=" & MMData.SpanLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.SpanLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & """")
+                    sbMapCode.Append("spn=" & MMData.SpanLatitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & MMData.SpanLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & """")
                     sbMapCode.Append(" style=""color:#0000FF;text-align:left"">View Larger Map</a></small>")
 
                 End If
@@ -382,8 +382,14 @@ Module MMapper
                         LaunchUrlOrDocument(strEmbeddingFile)
                     End If
                 Catch ex As Exception
-                    Clipboard.Clear()
-                    Clipboard.SetText(sbMapCode.ToString)
+                    Dim strClip As String = sbMapCode.ToString
+                    Dim tClip As New Thread(Sub()
+                                                Clipboard.Clear()
+                                                Clipboard.SetText(strClip)
+                                            End Sub)
+                    tClip.SetApartmentState(ApartmentState.STA)
+                    tClip.Start()
+                    tClip.Join()
                     strMessage = "The code may have been written to file in the output folder " & _
                         "if you have been advised of that, or something went wrong with launching " & _
                         "the file if you got as far as that stage? Just in case, a copy of the string " & _
