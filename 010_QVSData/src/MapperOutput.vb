@@ -544,10 +544,10 @@ Public Class MapperOutput
 
                     End If
 
-                    ' A floored result of 0 counts as 1, because icon sets exist only for M1 to
-                    ' M9. That covers values below 1 and blank or non-numeric text.
+                    ' A floored result of 0 or below counts as 1, because icon sets exist only for
+                    ' M1 to M9. That covers values below 1 and blank or non-numeric text.
                     intMagVal = Math.Floor(Val(Me.CurrentRecord(m_intMagnitude1Col)))
-                    If intMagVal = 0 Then intMagVal = 1
+                    If intMagVal < 1 Then intMagVal = 1
 
                     ' ResolveBoolean gets the same arguments as in WritePlacemark. If the two ever
                     ' disagree, a placemark asks for a style that was never counted and so never
@@ -847,7 +847,7 @@ Public Class MapperOutput
                         Me.CurrentRecord = strLine.Split(",")
                         intMagVal = Math.Floor(Val(Me.CurrentRecord(m_intMagnitude1Col)))
                         'Analyse for magnitude and color the line if necessary
-                        If intMagVal = 0 Then intMagVal = 1
+                        If intMagVal < 1 Then intMagVal = 1
                         ' Uses the value after the 0-to-1 adjustment, matching the counting in
                         ' AnalyseData.
                         WritePlacemark(intMagVal)
@@ -1003,7 +1003,7 @@ Public Class MapperOutput
                         Me.CurrentRecord = strLine.Split(",")
                         intMagVal = Math.Floor(Val(Me.CurrentRecord(m_intMagnitude1Col)))
                         'Analyse for magnitude and color the line if necessary
-                        If intMagVal = 0 Then intMagVal = 1
+                        If intMagVal < 1 Then intMagVal = 1
                         WritePlacemark(intMagVal)
 
                     Next
