@@ -649,8 +649,10 @@ Public Class ToolJobsTests
     ''' Job 41: a small CSV file of quakes is read by the Map Maker, its columns mapped, and a KML
     ''' document for Google Earth is written with a placemark per quake.
     ''' </summary>
-    <Fact>
-    Public Sub MapMakerWritesAKmlFileFromACsvFile()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub MapMakerWritesAKmlFileFromACsvFile(FillMissingPlaces As Boolean)
         Dim folder As String = Path.Combine(Path.GetTempPath(), "mapmaker")
         If Directory.Exists(folder) Then Directory.Delete(folder, True)
         Directory.CreateDirectory(folder)
@@ -658,7 +660,8 @@ Public Class ToolJobsTests
         Dim kml As String = Path.Combine(folder, "quakes.kml")
         File.WriteAllLines(csv, {"DateTime,Latitude,Longitude,Magnitude,MagType,Place",
                                  "2024-03-01T10:11:12Z,-41.3,174.8,5.1,mb,Wellington",
-                                 "2024-03-02T01:02:03Z,35.7,139.7,6.2,Mw,Tokyo"})
+                                 "2024-03-02T01:02:03Z,35.7,139.7,6.2,Mw,Tokyo",
+                                 "2024-03-03T04:05:06Z,38.3,142.4,5.5,Mw,"})
         Using f As New FGMapper
             f.Show()
             Application.DoEvents()
@@ -673,6 +676,8 @@ Public Class ToolJobsTests
             Next
             f.optGEOutput.Checked = True
             f.optKML.Checked = True
+            ' Filling missing places keeps the records that already have one.
+            f.optFillMissing.Checked = FillMissingPlaces
             f.lblOutputFolder.Text = folder
             f.txtOutFile.Text = "quakes"
             ' The map is made on another thread, which tells its result in a message box.
@@ -695,7 +700,7 @@ Public Class ToolJobsTests
                       End Sub)
         End Using
         Dim text As String = File.ReadAllText(kml)
-        Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(text, "<Placemark").Count)
+        Assert.Equal(3, System.Text.RegularExpressions.Regex.Matches(text, "<Placemark").Count)
         Assert.Contains("174.8", text)
     End Sub
 
