@@ -650,9 +650,10 @@ Public Class ToolJobsTests
     ''' document for Google Earth is written with a placemark per quake.
     ''' </summary>
     <Theory>
-    <InlineData(False)>
-    <InlineData(True)>
-    Public Sub MapMakerWritesAKmlFileFromACsvFile(FillMissingPlaces As Boolean)
+    <InlineData(False, "<Only one folder>")>
+    <InlineData(True, "<Only one folder>")>
+    <InlineData(False, "{MAGBAND}")>
+    Public Sub MapMakerWritesAKmlFileFromACsvFile(FillMissingPlaces As Boolean, Folders As String)
         Dim folder As String = Path.Combine(Path.GetTempPath(), "mapmaker")
         If Directory.Exists(folder) Then Directory.Delete(folder, True)
         Directory.CreateDirectory(folder)
@@ -661,7 +662,7 @@ Public Class ToolJobsTests
         File.WriteAllLines(csv, {"DateTime,Latitude,Longitude,Magnitude,MagType,Place",
                                  "2024-03-01T10:11:12Z,-41.3,174.8,5.1,mb,Wellington",
                                  "2024-03-02T01:02:03Z,35.7,139.7,6.2,Mw,Tokyo",
-                                 "2024-03-03T04:05:06Z,38.3,142.4,5.5,Mw,"})
+                                 "2024-03-03T04:05:06Z,38.3,142.4,0.8,ml,"})
         Using f As New FGMapper
             f.Show()
             Application.DoEvents()
@@ -678,6 +679,8 @@ Public Class ToolJobsTests
             f.optKML.Checked = True
             ' Filling missing places keeps the records that already have one.
             f.optFillMissing.Checked = FillMissingPlaces
+            ' A magnitude below 1 goes into the M1 folder.
+            f.cboFolderInstances.SelectedItem = Folders
             f.lblOutputFolder.Text = folder
             f.txtOutFile.Text = "quakes"
             ' The map is made on another thread, which tells its result in a message box.
