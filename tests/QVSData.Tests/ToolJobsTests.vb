@@ -406,8 +406,10 @@ Public Class ToolJobsTests
     End Sub
 
     ''' <summary>Job 43: a dated series of images is collected from a file:// URL pattern into a folder.</summary>
-    <Fact>
-    Public Sub ImageSeriesIsCollectedDayByDay()
+    <Theory>
+    <InlineData(0, 0)>
+    <InlineData(12, 8)>
+    Public Sub ImageSeriesIsCollectedDayByDay(StartHour As Integer, EndHour As Integer)
         Dim site As String = Path.Combine(Path.GetTempPath(), "series-site")
         Dim target As String = Path.Combine(Path.GetTempPath(), "series-target")
         Directory.CreateDirectory(site)
@@ -421,8 +423,9 @@ Public Class ToolJobsTests
             f.txtURLMask.Text = New Uri(site).AbsoluteUri & "/jet_{date:yyyyMMdd}.gif"
             f.txtTargetFileMask.Text = "js_{date:yyyyMMdd}.gif"
             f.txtTargetFolder.Text = target
-            f.dtpStartDate.Value = New Date(2024, 3, 1)
-            f.dtpEndDate.Value = New Date(2024, 3, 3)
+            ' Every day is collected whatever the times of day.
+            f.dtpStartDate.Value = New Date(2024, 3, 1, StartHour, 0, 0)
+            f.dtpEndDate.Value = New Date(2024, 3, 3, EndHour, 0, 0)
             f.cmdStart.PerformClick()
             Assert.Equal("Success!", f.lstMonitor.Items(0))
         End Using
