@@ -377,6 +377,9 @@ Public Class BGSUKDataImport
                     WriteDiagnostic("[2]Error in Import BGS UK XML data.", "453F49B13A70AC21138B")
                     WriteDiagnostic(ex.Message, "453F49B13A70AC21138B")
                     WriteDiagnostic(ex.StackTrace, "453F49B13A70AC21138B")
+                    If xmlData IsNot Nothing Then
+                        xmlData.Close()
+                    End If
                     blnOpStatus = False
                     ' A failure clears every event and counts as an error.
                     IncrementErrorCount()
