@@ -592,7 +592,7 @@ Public Class CJSONReader
                                  bLookingForName = False
 
                               Case 2
-                                 System.Diagnostics.Debugger.Break()
+                                 If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
                               Case Else
                                  ' only handle one deep of array levels
                                  System.Diagnostics.Debugger.Break()
