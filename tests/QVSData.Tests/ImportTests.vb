@@ -248,6 +248,15 @@ Partial Public Class ImportTests
         Assert.Equal("F", q.Original.Status)
         ' Stored under the network it is keyed by, so the next run finds it again.
         Assert.Equal("AUST", q.Original.NetworkSource)
+        ' A felt event keeps its felt marker after the place lookup; a later piece without
+        ' eComments or felt takes neither from the piece before it.
+        j = Job("australia2.html", "<html><script>" & vbLf &
+            "    var resultsJson = '{success:true,total:2,records:[{""id"":""ga2024abcd"",""depth"":""10"",""eComments"":""Near Perth"",""felt"":""1"",""lat"":""-31.9"",""lon"":""115.8"",""ml"":""3.4"",""utcDate"":""05/01/2024"",""utcTime"":""03:34:00.12""}," &
+            "{""id"":""ga2024abce"",""depth"":""5"",""lat"":""-33.9"",""lon"":""151.2"",""ml"":""2.8"",""utcDate"":""05/01/2024"",""utcTime"":""02:10:00.50""}]}';" & vbLf & "</script></html>" & vbLf)
+        import.ImportAustralianHTMLFile(j)
+        Assert.Equal("Near Perth{F}", j.Quakes("AUSTGA2024ABCD").Original.Location)
+        Assert.DoesNotContain("Perth", j.Quakes("AUSTGA2024ABCE").Original.Location)
+        Assert.DoesNotContain("{F}", j.Quakes("AUSTGA2024ABCE").Original.Location)
     End Sub
 
     <Fact>
@@ -340,6 +349,14 @@ Partial Public Class ImportTests
         Assert.True(j.FileParseSuccess)
         Assert.Equal(1, j.Quakes.Count)
         AssertQuake(j.Quakes("TAIWTW2024010511340012"), "2024-01-05T03:34:00.000Z", 24.1D, 121.55D, 4.8D, 15.2D)
+        ' The table lists the newest event first, so the last row read is the earliest.
+        j = Job("taiwan2.html", "<html><table><tr><th>No.</th><th>Time</th><th>Longitude</th><th>Latitude</th><th>Magnitude</th><th>Depth</th><th>Location</th></tr>" & vbLf &
+            "<tr><td><a href='?ItemId=51&loc=en&fileString=2024010511340012&gis=n'>113001</a></td><td class=""c"">2024-01-05 11:34:00</td><td class=""c"">121.55</td><td class=""c"">24.1</td><td class=""c"">4.8</td><td class=""c"">15.2</td><td class=""c"">Hualien County, 20 km E</td></tr>" & vbLf &
+            "<tr><td><a href='?ItemId=51&loc=en&fileString=2024010409120011&gis=n'>113002</a></td><td class=""c"">2024-01-04 09:12:00</td><td class=""c"">120.5</td><td class=""c"">23.2</td><td class=""c"">3.9</td><td class=""c"">8.0</td><td class=""c"">Chiayi County, 10 km N</td></tr>" & vbLf &
+            "</table></html>", ">Location</th>")
+        import.ImportTaiwanData(j)
+        Assert.Equal("2024-01-04T01:12:00.000Z", j.EarliestFileDate)
+        Assert.Equal("2024-01-05T03:34:00.000Z", j.LatestFileDate)
     End Sub
 
     <Fact>
@@ -358,6 +375,11 @@ Partial Public Class ImportTests
         Assert.Equal("C", q.Original.Status)
         Assert.Equal(25, q.Original.NumberOfStations)
         Assert.True(q.Original.Revised)
+        ' A time with its zone marker and a one-digit fraction.
+        j = Job("nzquakes2.csv", "publicid,eventtype,origintime,modificationtime,longitude,latitude,magnitude,depth,magnitudetype,depthtype,evaluationmethod,evaluationstatus,evaluationmode,earthmodel,usedphasecount,usedstationcount" & vbLf &
+            "2024p012346,earthquake,2024-01-05T04:10:00.5Z,2024-01-05T04:30:00.000Z,175.5,-39.2,3.3,120,MLv,,LOCSAT,confirmed,manual,iasp91,30,20" & vbLf)
+        import.ImportGeoNetCSVFile(j)
+        AssertQuake(j.Quakes("NEWZ2024P012346"), "2024-01-05T04:10:00.500Z", -39.2D, 175.5D, 3.3D, 120D)
     End Sub
 
 End Class

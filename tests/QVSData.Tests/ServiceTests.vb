@@ -17,6 +17,12 @@ Partial Public Class ImportTests
         Public Sub StopService()
             OnStop()
         End Sub
+        Public Sub PauseService()
+            OnPause()
+        End Sub
+        Public Sub ContinueService()
+            OnContinue()
+        End Sub
     End Class
 
     <Fact>
@@ -33,6 +39,14 @@ Partial Public Class ImportTests
 
         Dim service As New HostedService()
         service.StartService()
+        ' Paused, the worker launches no run (it checks the clock every 6 seconds here) until it
+        ' is continued.
+        service.PauseService()
+        Dim launches As Func(Of Integer) = Function() Text.RegularExpressions.Regex.Matches(File.ReadAllText(log), "Launch start").Count
+        Dim whilePaused As Integer = launches()
+        Thread.Sleep(8000)
+        whilePaused = launches() - whilePaused
+        service.ContinueService()
         Dim rows As DataTable = Nothing
         For i As Integer = 1 To 60
             Thread.Sleep(1000)
@@ -41,6 +55,7 @@ Partial Public Class ImportTests
         Next
         service.StopService()
 
+        Assert.Equal(0, whilePaused)
         Assert.Equal({"2001", "2002"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("QuakeID").ToString()))
         Dim lines As String = File.ReadAllText(log)
         Assert.Contains("Initialising with a lapse time of 1 minutes", lines)
