@@ -371,10 +371,10 @@ Public Class FImgJobMaint
 
                 ' Compared by exact name, so the same job cannot be added twice.
                 If Not (lstJobs.Items.Contains(nList(iLoop).ChildNodes.Item(1).InnerText)) Then
+                    m_bLoading = True
                     Call ClearForm()
                     Call EnableForm()
 
-                    m_bLoading = True
                     lstJobs.Items.Add(nList(iLoop).ChildNodes.Item(1).InnerText)
                     lstJobs.SelectedIndex = lstJobs.Items.Count - 1
                     tsbtnSaveChanges.Enabled = True
