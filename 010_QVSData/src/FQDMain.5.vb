@@ -174,6 +174,7 @@ Partial Public Class FQDMain
             mnuTags.AddRange(Config.GetDataWebMenuTags())
             For Each row As CfgLists.T3B2 In mnuTags
                 Dim mnuItem As ToolStripMenuItem = If(row.FirstText = CStr(mnuSearchArchives.Tag), mnuSearchArchives, CType(mnuAdditionalTools.DropDownItems(row.FirstText), ToolStripMenuItem))
+                If mnuItem Is Nothing Then Continue For
                 mnuItem.Tag = row.SecondText
                 mnuItem.Visible = Not row.SecondFlag
                 If row.FirstFlag Then mnuItem.Text = row.ThirdText
