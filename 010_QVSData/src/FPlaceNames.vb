@@ -107,16 +107,12 @@ Public Class FPlaceNames
     Private Sub antipodesValues(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAntipodes.Click
         Dim decLatitude As Decimal = 0
         Dim decLongitude As Decimal = 0
-        If txtLatitude.Text.Trim > "" Then
-            ' CType throws on text that is not a number, so this handler needs valid input in both
-            ' boxes.
-            decLatitude = CType(txtLatitude.Text.Trim, Decimal)
+        If Decimal.TryParse(txtLatitude.Text.Trim, decLatitude) Then
             decLatitude = decLatitude * (-1)
             txtLatitude.Text = decLatitude.ToString
         End If
 
-        If txtLongitude.Text.Trim > "" Then
-            decLongitude = CType(txtLongitude.Text.Trim, Decimal)
+        If Decimal.TryParse(txtLongitude.Text.Trim, decLongitude) Then
             ' The longitude moves 180 degrees to the other side, for example 17.33 becomes -162.67
             ' and -30 becomes 150. Sign of 0 is 0, so 0 becomes -180.
             If Math.Sign(decLongitude) = -1 Then
