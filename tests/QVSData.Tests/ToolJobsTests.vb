@@ -210,6 +210,13 @@ Public Class ToolJobsTests
             f.txtPlaceName.Text = "Wellington"
             f.cmdCopyToClipboard.PerformClick()
             Assert.Equal("Wellington", Clipboard.GetText())
+            ' An empty name copies nothing, and text that is no number is left as it is.
+            f.txtPlaceName.Text = ""
+            f.cmdCopyToClipboard.PerformClick()
+            Assert.Equal("", Clipboard.GetText())
+            f.txtLatitude.Text = "north"
+            f.cmdAntipodes.PerformClick()
+            Assert.Equal("north", f.txtLatitude.Text)
         End Using
     End Sub
 
@@ -504,8 +511,15 @@ Public Class ToolJobsTests
                                 f.tsbtnSaveChanges.PerformClick()
                                 Return Nothing
                             End Function)
+            ' Adding a job while the suspended ExampleCam is selected leaves ExampleCam suspended.
+            Answering("OK", Function()
+                                f.tsmnuManualImageJob.PerformClick()
+                                Return Nothing
+                            End Function, InputBoxAnswer("SecondCam"))
+            f.tsbtnCancelEdit.PerformClick()
         End Using
         Assert.Contains("ExampleCam", MGeneral.Config.GetImageJobsList(True, True))
+        Assert.True(New QVSConfiguration.QVSConfig().ImageSuspended("ExampleCam"))
     End Sub
 
     ''' <summary>Job 58: Refill The Stations Data reports a fill that failed (here its download).</summary>
