@@ -316,7 +316,7 @@ Public Class MagnitudesReport
                     With chartTitle
                         .ForeColor = Color.Black
                         .Font = New Font("Times New Roman", 14, FontStyle.Bold)
-                        .Font = New Font("Times New Roman", 14, FontStyle.Underline)
+                        .Font = New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Underline)
                         .BorderColor = Color.Black
                         .BorderDashStyle = DataVisualization.Charting.ChartDashStyle.NotSet
                     End With
@@ -457,8 +457,10 @@ Public Class MagnitudesReport
                 Dim rectToDraw As System.Drawing.Rectangle = New Drawing.Rectangle(0, 0, chartToDraw.Width, chartToDraw.Height)
                 chartToDraw.DrawToBitmap(bmpToSave, rectToDraw)
                 bmpToSave.Save(.FileName, SaveFormat)
+                bmpToSave.Dispose()
             End If
         End With
+        dlgSave.Dispose()
 
     End Sub
 
