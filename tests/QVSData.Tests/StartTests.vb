@@ -37,6 +37,17 @@ Public Class StartTests
         Next
     End Sub
 
+    ''' <summary>Job 66, the update check at start (vuc): 2.0.0.0 is newer than 1.10.0.0, the versions compared part by part.</summary>
+    <Fact>
+    Public Sub UpdateCheckComparesTheVersionsPartByPart()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "vuc") & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(folder)
+        Dim versionFile As String = Path.Combine(Path.GetTempPath(), "qvsprover.txt")
+        File.WriteAllLines(versionFile, {"2.0.0.0", "https://updates.example/QVSData%20Programs/QVSData_setup.exe"})
+        Dim check As New Global.QVSData.vuc With {.CurrentVersion = "1.10.0.0", .VersionWebFile = New Uri(versionFile).AbsoluteUri, .ApplicationFolder = folder}
+        Assert.True(check.NeedsUpgrade())
+    End Sub
+
     Private Shared Function Count(sdf As String, sql As String) As Integer
         Using cn As New SqlCeConnection("Data Source=" & sdf & ";")
             cn.Open()
