@@ -724,6 +724,15 @@ Public Class ToolJobsTests
         Assert.Contains("174.8", text)
     End Sub
 
+    ''' <summary>Job 41's date folders: the dates are sorted with dsDateSorter, which keeps a quake of 1600 too.</summary>
+    <Fact>
+    Public Sub MapMakerDateFoldersKeepAnEarlyDate()
+        Dim dates As New dsDateSorter
+        dates.AddUnique("2024-03-01", DateTimeKind.Utc)
+        dates.AddUnique("1600-02-19", DateTimeKind.Utc)
+        Assert.Equal({"1600-02-19", "2024-03-01"}, dates.ReturnSortedDates(DSDateFormatEnum.dfDashDateAsian))
+    End Sub
+
     ''' <summary>Job 41: a map scheme saved (Save As Scheme) is read back by its name, and a changed output style is kept.</summary>
     <Fact>
     Public Sub MapSchemeIsSavedAndReadBack()
