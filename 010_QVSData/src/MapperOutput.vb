@@ -1237,22 +1237,20 @@ Public Class MapperOutput
             'create the style for NORMAL
             '============================
             strStyles.Append("<Style id=" & Chr(34) & "m" & thisSet.Magnitude.ToString & "icon_" & strTypeLC & "norm" & Chr(34) & "><IconStyle>")
-            ' Scales are written with ToString, so they follow the current culture's number
-            ' format.
-            strStyles.Append("<scale>" & thisSet.NormalIconScale.ToString & "</scale>")
+            strStyles.Append("<scale>" & thisSet.NormalIconScale.ToString(Globalization.CultureInfo.InvariantCulture) & "</scale>")
             strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF.Replace("$WebDir", CStr(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.pppIconPublicSide, ""))) & "</href></Icon>")
 
             strStyles.Append(thisSet.Marker(strTypeUC).GetHotSpotValues)
 
             strStyles.Append("</IconStyle>")
-            strStyles.Append("<LabelStyle><scale>" & thisSet.NormalLabelScale.ToString & "</scale><visibility>" & _
+            strStyles.Append("<LabelStyle><scale>" & thisSet.NormalLabelScale.ToString(Globalization.CultureInfo.InvariantCulture) & "</scale><visibility>" & _
                 CStr(IIf(bLineColored = True, "1", "0")) & "</visibility></LabelStyle>")
             strStyles.Append("</Style>")
 
             'create the style for HIGHLIGHT
             '==============================
             strStyles.Append("<Style id=" & Chr(34) & "m" & thisSet.Magnitude.ToString & "icon_" & strTypeLC & "high" & Chr(34) & "><IconStyle>")
-            strStyles.Append("<scale>" & thisSet.HighlightIconScale.ToString & "</scale>")
+            strStyles.Append("<scale>" & thisSet.HighlightIconScale.ToString(Globalization.CultureInfo.InvariantCulture) & "</scale>")
             If thisSet.Marker(strTypeUC).IconHREF.Contains("$WebDir") Then
                 strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF.Replace("$WebDir", CStr(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.pppIconPublicSide, ""))) & "</href></Icon>")
 
@@ -1264,7 +1262,7 @@ Public Class MapperOutput
             strStyles.Append(thisSet.Marker(strTypeUC).GetHotSpotValues)
 
             strStyles.Append("</IconStyle>")
-            strStyles.Append("<LabelStyle><scale>" & thisSet.HighlightLabelScale.ToString & "</scale><visibility>" & _
+            strStyles.Append("<LabelStyle><scale>" & thisSet.HighlightLabelScale.ToString(Globalization.CultureInfo.InvariantCulture) & "</scale><visibility>" & _
                 CStr(IIf(bFeltTextFound = True, "1", "0")) & "</visibility></LabelStyle>")
 
 
@@ -1286,7 +1284,7 @@ Public Class MapperOutput
             'create the simple style for NORMAL
             '==================================
             strStyles.Append("<Style id=" & Chr(34) & "m" & thisSet.Magnitude.ToString & "icon_" & strTypeLC & Chr(34) & "><IconStyle>")
-            strStyles.Append("<scale>" & thisSet.NormalIconScale.ToString & "</scale>")
+            strStyles.Append("<scale>" & thisSet.NormalIconScale.ToString(Globalization.CultureInfo.InvariantCulture) & "</scale>")
 
             If thisSet.Marker(strTypeUC).IconHREF.Contains("$WebDir") Then
                 strStyles.Append("<Icon><href>" & thisSet.Marker(strTypeUC).IconHREF.Replace("$WebDir", CStr(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.pppIconPublicSide, ""))) & "</href></Icon>")
@@ -1300,7 +1298,7 @@ Public Class MapperOutput
             strStyles.Append(thisSet.Marker(strTypeUC).GetHotSpotValues)
 
             strStyles.Append("</IconStyle>")
-            strStyles.Append("<LabelStyle><scale>" & thisSet.NormalLabelScale.ToString & "</scale><visibility>" & _
+            strStyles.Append("<LabelStyle><scale>" & thisSet.NormalLabelScale.ToString(Globalization.CultureInfo.InvariantCulture) & "</scale><visibility>" & _
                 CStr(IIf(bLineColored = True, "1", "0")) & "</visibility></LabelStyle>")
             strStyles.Append("<BalloonStyle><text>" & MMapper.MMData.BalloonStyleText & "</text></BalloonStyle>")
             strStyles.Append("</Style>")
@@ -1486,26 +1484,26 @@ Public Class MapperOutput
             sBuilder.Append("<Icon>")
             sBuilder.Append("<href>" & iSets.OverlayIconFile & "</href>")
             sBuilder.Append("</Icon>")
-            sBuilder.Append("<overlayXY x=" & Chr(34) & iSets.OverlayX.ToString & Chr(34) & _
-                " y=" & Chr(34) & iSets.OverlayY.ToString & Chr(34) & _
+            sBuilder.Append("<overlayXY x=" & Chr(34) & iSets.OverlayX.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(34) & _
+                " y=" & Chr(34) & iSets.OverlayY.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(34) & _
                 " xunits=" & Chr(34) & iSets.OverlayXUnits.ToString & Chr(34) & _
                 " yunits=" & Chr(34) & iSets.OverlayYUnits.ToString & Chr(34) & _
                 " />")
 
-            sBuilder.Append("<screenXY x=" & Chr(34) & iSets.ScreenX.ToString & Chr(34) & _
-                " y=" & Chr(34) & iSets.ScreenY.ToString & Chr(34) & _
+            sBuilder.Append("<screenXY x=" & Chr(34) & iSets.ScreenX.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(34) & _
+                " y=" & Chr(34) & iSets.ScreenY.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(34) & _
                 " xunits=" & Chr(34) & iSets.ScreenXUnits.ToString & Chr(34) & _
                 " yunits=" & Chr(34) & iSets.ScreenYUnits.ToString & Chr(34) & _
                 " />")
 
-            sBuilder.Append("<rotationXY x=" & Chr(34) & iSets.RotationX.ToString & Chr(34) & _
-                " y=" & Chr(34) & iSets.RotationY.ToString & Chr(34) & _
+            sBuilder.Append("<rotationXY x=" & Chr(34) & iSets.RotationX.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(34) & _
+                " y=" & Chr(34) & iSets.RotationY.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(34) & _
                 " xunits=" & Chr(34) & iSets.RotationXUnits.ToString & Chr(34) & _
                 " yunits=" & Chr(34) & iSets.RotationYUnits.ToString & Chr(34) & _
                 " />")
 
-            sBuilder.Append("<size x=" & Chr(34) & iSets.SizeX.ToString & Chr(34) & _
-                " y=" & Chr(34) & iSets.SizeY.ToString & Chr(34) & _
+            sBuilder.Append("<size x=" & Chr(34) & iSets.SizeX.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(34) & _
+                " y=" & Chr(34) & iSets.SizeY.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(34) & _
                 " xunits=" & Chr(34) & iSets.SizeXUnits.ToString & Chr(34) & _
                 " yunits=" & Chr(34) & iSets.SizeYUnits.ToString & Chr(34) & _
                 " />")
@@ -1698,8 +1696,8 @@ Public Class MapperOutput
                     m_intLatitudeCol = MMapper.MapCols.FindElementFieldOrdinal("{LAT}")
                 End If
                 ' Val normalises the number: " -33.450" becomes -33.45 and "12.5N" becomes 12.5.
-                ' The result is then formatted with the current culture.
-                sBuilder.Replace("{LAT}", Val(CurrentRecord(m_intLatitudeCol)).ToString)
+                ' The result is then written with a decimal point under any culture.
+                sBuilder.Replace("{LAT}", Val(CurrentRecord(m_intLatitudeCol)).ToString(Globalization.CultureInfo.InvariantCulture))
             End If
         End If
 
@@ -1708,7 +1706,7 @@ Public Class MapperOutput
                 If m_intLongitudeCol = -1 Then
                     m_intLongitudeCol = MMapper.MapCols.FindElementFieldOrdinal("{LON}")
                 End If
-                sBuilder.Replace("{LON}", Val(CurrentRecord(m_intLongitudeCol)).ToString)
+                sBuilder.Replace("{LON}", Val(CurrentRecord(m_intLongitudeCol)).ToString(Globalization.CultureInfo.InvariantCulture))
             End If
         End If
 
