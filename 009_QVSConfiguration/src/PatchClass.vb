@@ -215,7 +215,7 @@ Public Class PatchClass
 
             test = CInt(Val(Config.GetParameterForID(EnumSets.PValues.jobStopOnError, -10000))) '-10000 indicates does not exist
             If test = -10000 Then
-                lstPatch.Add(SQL & "10190,1,'StopOnErrorImporting','1','0','0',1,'Master switch for STOP processing - best left ON')")
+                lstPatch.Add(SQL & "10190,1,'StopOnErrorImporting','1','0','1',1,'Master switch for STOP processing - best left ON')")
             End If
 
             ' The DELETE is queued only when the job exists, so an absent CHILE row does not add a
@@ -644,7 +644,7 @@ Public Class PatchClass
                     lstPatch.Add(SQL & "N'ICE',N'vedur',N'IMO Iceland',0,0,0,-90,90,-180,180,0,0,0,N'',1,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
                     lstPatch.Add(SQL & "N'IRAN',N'iran',N'Iranian Seismic Data',0,0,0,-90,90,-180,180,0,0,0,N'',1,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
                     lstPatch.Add(SQL & "N'JMA',N'jma',N'Japan Meterological Office',1,0,0,-90,90,-180,180,1,0,0,N'http://www.jma.go.jp/en/quake/quake_local_index.html',0,N'yyyy-MM-dd',N'jmaquakes.htm',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'http://www.jma.go.jp/en/quake/',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
-                    lstPatch.Add(SQL & "N'LDEO',N'ldeo',N'LDEO Seismology Research',0,0,0,-90,90,-180,80,0,0,0,N'http://www.ldeo.columbia.edu/~ekstrom/Research/SWD/current/RADB_SWD_grd.html',0,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
+                    lstPatch.Add(SQL & "N'LDEO',N'ldeo',N'LDEO Seismology Research',0,0,0,-90,90,-180,180,0,0,0,N'http://www.ldeo.columbia.edu/~ekstrom/Research/SWD/current/RADB_SWD_grd.html',0,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
                     lstPatch.Add(SQL & "N'NEWZ',N'newz',N'GeoNet',1,1,3,-90,90,-180,180,1,0,0,N'http://wfs.geonet.org.nz/geonet/ows?service=WFS&version=1.0.0&request=GetFeature&typeName=geonet:quake_search_v1&outputFormat=csv&cql_filter=origintime>=',1,N'yyyy-MM-dd',N'nzquakes.csv',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'http://beta.geonet.org.nz/quakes/services/felt.json',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
                     lstPatch.Add(SQL & "N'NRCAN',N'nrcan',N'Natural Resources Canada',1,1,0,-90,90,-180,180,1,0,0,N'http://www.earthquakescanada.nrcan.gc.ca/data/eq_location/?format=json',0,N'yyyy-MM-dd',N'canada.json',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
                     lstPatch.Add(SQL & "N'OKLA',N'ogs',N'Oklahoma Geological Survey',0,0,0,-90,90,-180,180,0,0,0,N'',0,N'yyyy-MM-dd',N'',N'',N'',N'',N'',N'',N'$AppImportFolder',0,N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',N'',0,0)")
