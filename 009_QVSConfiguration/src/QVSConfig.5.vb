@@ -4,7 +4,6 @@ Imports System.Runtime.InteropServices
 Imports System.Drawing
 Imports System.Data.SqlServerCe
 Imports System.Text
-Imports System.Globalization
 
 Imports MireZa
 

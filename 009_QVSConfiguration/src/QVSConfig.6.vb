@@ -1,5 +1,4 @@
 Imports System.Text
-Imports System.Globalization
 Imports MireZa
 
 Partial Public Class QVSConfig

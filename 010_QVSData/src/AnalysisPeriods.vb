@@ -48,11 +48,7 @@ Class AnalysisPeriods
             .PeriodValue = colRecords.Count + 1 'add one because index starts at one
             ' The third period gets "P003"; numbers above 999 grow past three digits. After a
             ' Delete the number is moved on until it no longer matches an existing key.
-            Dim intNext As Integer = colRecords.Count + 1
-            Do While colRecords.Contains("P" & Format(intNext, "000"))
-                intNext = intNext + 1
-            Loop
-            .ID = "P" & Format(intNext, "000")
+            .ID = NextFreeKey(colRecords, "P", "000")
             'set the properties passed into the method
             colRecords.Add(objNewMember, .ID) 'Use Keys
 

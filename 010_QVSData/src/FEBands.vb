@@ -75,11 +75,7 @@ Public Class FEBands
         Dim strID As String = ""
 
         ' build unique ID
-        Dim nNext As Long = colRecords.Count
-        Do
-            nNext += 1
-            strID = "BAND" & Format(nNext, "000")
-        Loop While colRecords.Contains(strID)
+        strID = NextFreeKey(colRecords, "BAND", "000")
 
         'ignore duplicates
         On Error Resume Next

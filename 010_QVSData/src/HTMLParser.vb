@@ -389,11 +389,7 @@ Public Class WebTables
         With classWebTable
             ' The 12th table gets "T00012" unless that key is already taken. TableNumber is its
             ' 1-based position when it was added.
-            Dim intNext As Integer = colRecords.Count + 1
-            Do While colRecords.Contains("T" & Format(intNext, "00000"))
-                intNext += 1
-            Loop
-            strID = "T" & Format(intNext, "00000")
+            strID = NextFreeKey(colRecords, "T", "00000")
             .ID = strID
             colRecords.Add(classWebTable, .ID)
             .TableNumber = colRecords.Count

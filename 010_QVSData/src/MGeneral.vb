@@ -2839,6 +2839,16 @@ Module MGeneral
 
     End Function
 
+    ' The key Prefix & Format(n, Digits) for the first n from Records.Count + 1 that no record
+    ' holds yet. A key built from the count alone repeats one still in use after a delete.
+    Friend Function NextFreeKey(ByVal Records As Collection, ByVal Prefix As String, ByVal Digits As String) As String
+        Dim n As Integer = Records.Count
+        Do
+            n += 1
+        Loop While Records.Contains(Prefix & Format(n, Digits))
+        Return Prefix & Format(n, Digits)
+    End Function
+
     ' Separates a filename from a path.String. Supply a string 
     ' containing the path and filename, and specify whether you want to extract
     ' the path (True) or filename (False). Code ensures it handles UNC

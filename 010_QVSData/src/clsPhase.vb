@@ -216,12 +216,8 @@ Public Class Phases
         Dim strID As String = ""
 
         On Error Resume Next
-        Dim n As Integer = colRecords.Count + 1
-        Do While colRecords.Contains("P" & Format(n, "0000"))
-            n += 1
-        Loop
         With p
-            .ID = "P" & Format(n, "0000")
+            .ID = NextFreeKey(colRecords, "P", "0000")
             colRecords.Add(p, .ID)
             strID = .ID
         End With

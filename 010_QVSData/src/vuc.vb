@@ -81,8 +81,6 @@ Public Class vuc
                 Catch exS As Exception
                     m_strSetupWebFile = ""
                 End Try
-                theReader.Close()
-                theReader.Dispose()
                 If strDotsCur.Length = 4 AndAlso strDotsNew.Length = 4 Then
                     For i As Integer = 0 To 3
                         lngCurrentVersion = CLng(Val(strDotsCur(i)))
