@@ -1,4 +1,0 @@
-Partial Class FGMapper
-    Inherits System.Windows.Forms.Form
-
-End Class
