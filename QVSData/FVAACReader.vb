@@ -363,7 +363,7 @@ Public Class FVAACReader
                     Next
 
                     Dim VAACCentreEnumerator As IEnumerator = VAACCollection.GetEnumerator
-                    Dim volcanoneTEnumeratOr As IEnumerator = Nothing
+                    Dim volcanoEnumerator As IEnumerator = Nothing
                     Dim volcano As VAVolcano = Nothing
                     Dim advisoriesEnumerator As IEnumerator = Nothing
                     Dim advisory As VAAdvisory = Nothing
@@ -379,11 +379,11 @@ Public Class FVAACReader
                         sourceArray = New String() {VAACCentre.VAACName, "", "", "", "", ""}
                         dgvData.Rows.Add(CType(sourceArray, Object()))
 
-                        volcanoneTEnumeratOr = VAACCentre.Volcanoes.GetEnumerator
+                        volcanoEnumerator = VAACCentre.Volcanoes.GetEnumerator
 
-                        volcanoneTEnumeratOr.Reset()
-                        While volcanoneTEnumeratOr.MoveNext
-                            volcano = CType(volcanoneTEnumeratOr.Current, VAVolcano)
+                        volcanoEnumerator.Reset()
+                        While volcanoEnumerator.MoveNext
+                            volcano = CType(volcanoEnumerator.Current, VAVolcano)
 
                             sourceArray = New String() {"", volcano.VolcanoName, volcano.VolcanoLocation, "Lat/Lon: " & volcano.Latitude.ToString & ", " & volcano.Longitude.ToString, "", ""}
                             dgvData.Rows.Add(CType(sourceArray, Object()))
