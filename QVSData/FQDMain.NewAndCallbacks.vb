@@ -3,7 +3,6 @@ Imports System.ComponentModel
 Imports System.Data.SqlClient
 Imports ImageDownloadClass.CImageDownload
 Imports System.Data.SqlServerCe
-Imports System.Diagnostics
 Imports System.IO
 Imports ICSharpCode.SharpZipLib
 Imports QVSConfiguration

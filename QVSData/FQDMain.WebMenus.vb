@@ -1,18 +1,13 @@
 #Region "Imports"
 
-Imports System
-Imports System.Collections.Generic
 Imports System.Data.Odbc
 Imports System.Data.SqlClient
-Imports System.Diagnostics
-Imports System.Drawing
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Math
 Imports System.Net.Mail
 Imports System.Runtime.InteropServices
-Imports System.Windows.Forms
 Imports System.Windows.Forms.DataVisualization
 
 Imports System.ServiceProcess

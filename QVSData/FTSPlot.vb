@@ -2,11 +2,8 @@ Option Explicit On
 Option Infer On
 
 Imports System.IO
-Imports System.Windows.Forms
-Imports System.Drawing
 Imports System.ComponentModel
 Imports System.Text
-Imports System.Diagnostics
 
 
 Public Class FTSPlot
