@@ -13,7 +13,7 @@ Partial Public Class FGMapper
                 MessageBox.Show("Because the data was imported from the display the last data row settings has no effect.", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 ' When several cells are selected, only the first selected cell's row is used.
-                i = CInt(dgvInputRows.SelectedCells(0).RowIndex)
+                i = dgvInputRows.SelectedCells(0).RowIndex
                 If i < 1 Then
                     MessageBox.Show("You cannot select the first row as the last row to use.", MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub

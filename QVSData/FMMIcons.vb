@@ -337,7 +337,7 @@ Public Class FMMIcons
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' m_strLocalFolder is what AddIconToPool copies into.
                 m_strLocalFolder = .SelectedPath
-                If Config.SetParameterForID(EnumSets.PValues.pppIconPrivateSide, CStr(m_strLocalFolder)) Then
+                If Config.SetParameterForID(EnumSets.PValues.pppIconPrivateSide, m_strLocalFolder) Then
                     MessageBox.Show("Icon Local address was updated", AppTitle, MessageBoxButtons.OK)
                 Else
                     MessageBox.Show("Icon Local address update failed", AppTitle, MessageBoxButtons.OK)
@@ -352,7 +352,7 @@ Public Class FMMIcons
         ' InputBox returns an empty string on Cancel, so Cancel leaves the setting alone.
         strFolder = InputBox("Paste (or type) the dropbox or web folder here. Do not include trailing / or filenames.", "Icon Web location", m_strWebFolder)
         If strFolder.Trim > "" Then
-            If Config.SetParameterForID(EnumSets.PValues.pppIconPublicSide, CStr(strFolder)) Then
+            If Config.SetParameterForID(EnumSets.PValues.pppIconPublicSide, strFolder) Then
                 MessageBox.Show("Icon Web address was updated", AppTitle, MessageBoxButtons.OK)
                 ' The in-memory folder changes only after the store accepts it.
                 m_strWebFolder = strFolder
