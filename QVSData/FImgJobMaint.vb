@@ -703,7 +703,7 @@ Public Class FImgJobMaint
 
     End Sub
 
-    Private Sub FJobMaintenance_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FImgJobMaint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         MGeneral.CreateColourValue(BackColor, ForeColor)

@@ -13,7 +13,7 @@ Public Class FSlideOptions
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
-    Private Sub FOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FSlideOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim mcolours As System.Drawing.Color
         mcolours = Me.BackColor
         Dim mfontcolour As System.Drawing.Color

@@ -343,7 +343,7 @@ Public Class FSlideViewer
 
     End Sub
 
-    Private Sub FMain_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FSlideViewer_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim intMenuCount As Integer = 0
         Dim strCurrentMenu As String = ""
         Dim strKey As String
