@@ -326,7 +326,7 @@ Public Class FImportMsgProcess
         Me.Close()
     End Sub
 
-    Private Sub cmdProcessHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
+    Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
     End Sub
 
     ''' <summary>

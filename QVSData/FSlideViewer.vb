@@ -45,7 +45,7 @@ Public Class FSlideViewer
 
         ' Add any initialization after the InitializeComponent() call.
         m_intTimerInterval = Val(MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.slideTimerInterval)) * 1000
-        ' These flags are saved as "1" or "0" by tsbtnOptions_Click and convert to Boolean here.
+        ' These flags are saved as "1" or "0" by tsbtnViewerOptions_Click and convert to Boolean here.
         m_bResize = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.slideResizeToPic)
         m_bResetToZero = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.slideResetToZero)
         m_bLoopShows = MGeneral.Config.GetParameterForID(QVSConfiguration.EnumSets.PValues.slideLoopShows)
@@ -191,7 +191,7 @@ Public Class FSlideViewer
         End Try
     End Sub
 
-    Private Sub tsbtnGO_Click(sender As Object, e As EventArgs) Handles tsbtnStartShow.Click
+    Private Sub tsbtnStartShow_Click(sender As Object, e As EventArgs) Handles tsbtnStartShow.Click
         'Show loaded images
         If listImages.Count > 0 Then
             tmrSlide.Interval = m_intTimerInterval
@@ -262,7 +262,7 @@ Public Class FSlideViewer
 
     End Sub
 
-    Private Sub tsbtnStop_Click(sender As Object, e As EventArgs) Handles tsbtnStopShow.Click
+    Private Sub tsbtnStopShow_Click(sender As Object, e As EventArgs) Handles tsbtnStopShow.Click
         tmrSlide.Enabled = False
         m_bShowRunning = False
         tsbtnStartShow.Enabled = True
@@ -314,7 +314,7 @@ Public Class FSlideViewer
         Application.DoEvents()
     End Sub
 
-    Private Sub tsbtnOptions_Click(sender As Object, e As EventArgs) Handles tsbtnViewerOptions.Click
+    Private Sub tsbtnViewerOptions_Click(sender As Object, e As EventArgs) Handles tsbtnViewerOptions.Click
         Dim frm As New FSlideOptions
 
         ' The options form receives and returns the interval in milliseconds, and it is saved in

@@ -500,7 +500,7 @@ Public Class FWebSounds
         Me.Close()
     End Sub
 
-    Private Sub tsbtClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnClose.Click
+    Private Sub tsbtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnClose.Click
         m_bNoSaveSettings = False
 
         ' We do not need to do anything else as it is via the FormClosing routine - DOES save

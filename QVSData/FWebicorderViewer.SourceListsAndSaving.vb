@@ -227,7 +227,7 @@ Partial Public Class FWebicorderViewer
 
     '##################################################################################################################
 
-    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles tsbtnExitViewer.Click
+    Private Sub tsbtnExitViewer_Click(sender As Object, e As EventArgs) Handles tsbtnExitViewer.Click
         Close()
     End Sub
 

@@ -219,7 +219,7 @@ Partial Public Class FWebicorderViewer
         Application.DoEvents()
     End Sub
 
-    Private Sub cmdSDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSDwn.Click
+    Private Sub cmdSDwn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSDwn.Click
         Dim valueS As Integer = 0
 
         Select Case m_intTab
@@ -297,7 +297,7 @@ Partial Public Class FWebicorderViewer
 
 #Region " ... Pic 2 and thumb stuff"
 
-    Private Sub tabSources_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabctrlMain.SelectedIndexChanged
+    Private Sub tabctrlMain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabctrlMain.SelectedIndexChanged
         ZapImageBits()
     End Sub
 
