@@ -54,8 +54,6 @@ Public Class FDynamicMenuMaint
         '***************************************************************************************
         'Routine to open a dialog to allow the user to select an icon, used and/or created by the
         'user.
-        '
-        '21/08/2013 - Bug fixes for ticket #35 et al
         '***************************************************************************************
         Dim opFile As New OpenFileDialog
         Dim SizeOK As Boolean
@@ -95,8 +93,6 @@ Public Class FDynamicMenuMaint
     Private Sub SaveChanges(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSaveChanges.Click
         '*************************************************************************************
         'Simply store the content of the edit fields.
-        '
-        '24/09/2013 - Bug fixes for ticket #35 et al
         '*************************************************************************************
         Dim CollectionData As String                                        'Used to choose the collection to update
         Dim Chunks() As String                                              'For separating the request key
@@ -443,7 +439,6 @@ Public Class FDynamicMenuMaint
         'The user has chosen "Add Menu" from the drop down list.
         '22/10/2013 - Check that the menu name contains only allowable characters (uppercase A-Z and 0-9)
         '        :  - Force a maximum of 40 to be added.
-        'Refs: Tickets 53, 158
         '************************************************************************************
         Dim MenuText As String = ""                                         'The text to be displayed for the sub Menu
         Dim Message As String = ""
@@ -649,8 +644,6 @@ Public Class FDynamicMenuMaint
         '26/08/2013 - Sorted out "add from unattached" to give reasonably safe regression and 
         'current release level.
         '27/09/2013 - Bug fixes and magic
-        '01/10/2013 - Fix for ticket 45.
-        '10/10/2013 - Fix for ticket 132.
         '******************************************************************************************
         Dim Chunks() As String
         Dim newkey As String = ""
@@ -1324,8 +1317,7 @@ Public Class FDynamicMenuMaint
         'of menu options for the systems. These are also dependant on the need to be available
         'or not. They should in most cases cascade from the top - unavailable to available in 
         'groups.
-        '01/10/2013 - Fix for ticket 45.
-        '16/10/2013 - Fix for ticket 50. BOTH levels of menus.
+        '16/10/2013 - BOTH levels of menus.
         '************************************************************************************
         Dim chunks() As String
         Dim dtSystemMenus As DataTable = New DataTable
@@ -1413,7 +1405,6 @@ Public Class FDynamicMenuMaint
         'System Menus.
         'Render this down to a standard format of the collection for both keying, building and
         'assembling the menus.
-        '01/10/2013 - Fix for ticket 45.
         '************************************************************************************
         Dim boolTest As Boolean
         Dim tvwMenuNodes() As TreeNode
@@ -1577,8 +1568,7 @@ Public Class FDynamicMenuMaint
         'Assume that the table has been properly sorted but the data values have no pre-defined
         'meaning.
         'Note also that the "nodeName" of the parent must be TRUSTED for the collection Key 
-        '01/10/2013 - Fix for ticket 45.
-        '18/11/2013 - Ticket 80. Extra safety when accessing menu(s) located under separators
+        '18/11/2013 - Extra safety when accessing menu(s) located under separators
         '************************************************************************************
         Dim dtSecond As DataTable = New DataTable
         Dim intLvl As Integer = 0
@@ -1884,8 +1874,6 @@ Public Class FDynamicMenuMaint
         'With the new code to "get everything" this will reorganise the entire menu stuff in
         'preparation for saving to the database.
         '
-        '/11/2013 - Fix for ticket 124.
-        '
         'Flow:
         '1. Walk the current collection
         '2. Set up the class to do the delete/insert/updates against the DB
@@ -1991,8 +1979,7 @@ Public Class FDynamicMenuMaint
         'UPDATES: 
         'NOTE - code to delete a level is beyond the scope of this project
         'NOTE - LIMITED AMENDMENTS, ie the order of insertion to be the toolbar
-        '20/10/2013 - Bug fixes for ticket 45 et al
-        '21/10/2013 - Small refix for ticket 45. It seems that - possibly on an insert - the ID is
+        '21/10/2013 - It seems that - possibly on an insert - the ID is
         'being returned as the TopLevel which is the table name. Very not good!!
         '30/10/2013 - Recoding other bits to fix the "second level ads/updates" problems.
         '************************************************************************************
