@@ -83,7 +83,7 @@ Public Class FConfigDB
                     End If
                 Next
                 ' Only changes the selection when a matching type entry was found.
-                If CurrentType.Trim() > "" Then cboParamType.SelectedIndex = CInt(Me.cboParamType.FindStringExact(CurrentType))
+                If CurrentType.Trim() > "" Then cboParamType.SelectedIndex = Me.cboParamType.FindStringExact(CurrentType)
                 txtParamName.Text = CheckDT("ParameterName").ToString()
                 txtParamValue.Text = CheckDT("ParameterValue").ToString()
                 If paramID = 300 Or paramID = 310 Then
@@ -413,7 +413,7 @@ Public Class FConfigDB
             Case Else
                 ' All other parameters save the text box as it stands. The combo, slider, colour
                 ' and file handlers all feed their choice into it.
-                If classConfig.SetParameterForID(CType(paramID, PValues), CStr(txtParamValue.Text)) = False Then
+                If classConfig.SetParameterForID(CType(paramID, PValues), txtParamValue.Text) = False Then
                     MessageBox.Show(classConfig.ConfigErrors(0).Message(), MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                     MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, paramID, "E3D664CDFF43DD429B47")
                 End If
@@ -445,7 +445,7 @@ Public Class FConfigDB
                 ' keeps only the number before the first '-'.
                 txtParamValue.Text = tmpCfg.ItemData.ToString() & " - " & tmpCfg.FirstEntry
             Case 810, 820, 830
-                txtParamValue.Text = CStr(cboParameterValue.SelectedItem.ToString())
+                txtParamValue.Text = cboParameterValue.SelectedItem.ToString()
             Case 840, 841
                 ' The index order must match the sample list and the format chain in NodeClick.
                 ' The three places are kept in step by hand.
@@ -475,7 +475,7 @@ Public Class FConfigDB
                 tmpSTTT = New TTTI
                 tmpSTTT = CType(cboParameterValue.SelectedItem, TTTI)
                 ' Saves the browser's name, not its slot ID.
-                txtParamValue.Text = CStr(tmpSTTT.FirstEntry)
+                txtParamValue.Text = tmpSTTT.FirstEntry
 
         End Select
     End Sub
@@ -505,7 +505,7 @@ Public Class FConfigDB
                 .Filter = "Permitted Files (.bmp, .jpg, .png)|*.bmp;*.jpg;*.jpeg;*.png"
                 .Multiselect = False
                 If .ShowDialog() = DialogResult.OK Then
-                    txtParamValue.Text = CStr(.FileName)
+                    txtParamValue.Text = .FileName
                 Else
                     ' A cancelled image pick puts "{system}" in the text box. It reaches the store
                     ' only on Save Change.
@@ -519,7 +519,7 @@ Public Class FConfigDB
                 .Filter = "Browser Programs (.exe)|*.exe"
                 .Multiselect = False
                 If .ShowDialog() = DialogResult.OK Then
-                    txtParamValue.Text = MGeneral.NameFromPathAndFilename(CStr(.FileName), False)
+                    txtParamValue.Text = MGeneral.NameFromPathAndFilename(.FileName, False)
                 Else
                     ' A cancelled pick empties the slot text. Once saved, the empty slot is
                     ' skipped by the 3010 list in NodeClick.
@@ -554,52 +554,52 @@ Public Class FConfigDB
                     ' 904-909.
                     Select Case Val(ActiveNode.Tag.ToString())
                         Case QVSConfiguration.EnumSets.PValues.userMag4
-                            lblMagColour4.BackColor = CType(.Color, Color)
+                            lblMagColour4.BackColor = .Color
                             ' Stored as decimal "R,G,B", so orange gives "255,128,0". This is the
                             ' format LoadDisplayValues splits on commas.
-                            strRetVal = CStr(lblMagColour4.BackColor.R.ToString()) & _
+                            strRetVal = lblMagColour4.BackColor.R.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour4.BackColor.G.ToString) & _
+                                        lblMagColour4.BackColor.G.ToString & _
                                         "," & _
-                                        CStr(lblMagColour4.BackColor.B.ToString())
+                                        lblMagColour4.BackColor.B.ToString()
                         Case QVSConfiguration.EnumSets.PValues.userMag5
-                            lblMagColour5.BackColor = CType(.Color, Color)
-                            strRetVal = CStr(lblMagColour5.BackColor.R.ToString()) & _
+                            lblMagColour5.BackColor = .Color
+                            strRetVal = lblMagColour5.BackColor.R.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour5.BackColor.G.ToString()) & _
+                                        lblMagColour5.BackColor.G.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour5.BackColor.B.ToString())
+                                        lblMagColour5.BackColor.B.ToString()
                         Case QVSConfiguration.EnumSets.PValues.userMag6
-                            lblMagColour6.BackColor = CType(.Color, Color)
-                            strRetVal = CStr(lblMagColour6.BackColor.R.ToString()) & _
+                            lblMagColour6.BackColor = .Color
+                            strRetVal = lblMagColour6.BackColor.R.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour6.BackColor.G.ToString()) & _
+                                        lblMagColour6.BackColor.G.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour6.BackColor.B.ToString())
+                                        lblMagColour6.BackColor.B.ToString()
                         Case QVSConfiguration.EnumSets.PValues.userMag7
-                            lblMagColour7.BackColor = CType(.Color, Color)
-                            strRetVal = CStr(lblMagColour7.BackColor.R.ToString()) & _
+                            lblMagColour7.BackColor = .Color
+                            strRetVal = lblMagColour7.BackColor.R.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour7.BackColor.G.ToString()) & _
+                                        lblMagColour7.BackColor.G.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour7.BackColor.B.ToString())
+                                        lblMagColour7.BackColor.B.ToString()
                         Case QVSConfiguration.EnumSets.PValues.userMag8
-                            lblMagColour8.BackColor = CType(.Color, Color)
-                            strRetVal = CStr(lblMagColour8.BackColor.R.ToString()) & _
+                            lblMagColour8.BackColor = .Color
+                            strRetVal = lblMagColour8.BackColor.R.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour8.BackColor.G.ToString()) & _
+                                        lblMagColour8.BackColor.G.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour8.BackColor.B.ToString())
+                                        lblMagColour8.BackColor.B.ToString()
                         Case QVSConfiguration.EnumSets.PValues.userMag9
-                            lblMagColour9.BackColor = CType(.Color, Color)
-                            strRetVal = CStr(lblMagColour9.BackColor.R.ToString()) & _
+                            lblMagColour9.BackColor = .Color
+                            strRetVal = lblMagColour9.BackColor.R.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour9.BackColor.G.ToString()) & _
+                                        lblMagColour9.BackColor.G.ToString() & _
                                         "," & _
-                                        CStr(lblMagColour9.BackColor.B.ToString())
+                                        lblMagColour9.BackColor.B.ToString()
                     End Select
                     ' A cancelled dialog skips this and leaves the text box as it was.
-                    txtParamValue.Text = CStr(strRetVal)
+                    txtParamValue.Text = strRetVal
                 End If
             End With
         Catch ex As Exception

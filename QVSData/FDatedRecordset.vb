@@ -121,7 +121,7 @@ Public Class FDatedRecordset
                 lstErrorFiles.Add(Me.lblResult.Text)
             End If
             dteFileDate = dteFileDate.AddDays(1)
-        Loop Until CDate(DateValue(CStr(dteFileDate))) > CDate(DateValue(CStr(dtpLast.Value)))
+        Loop Until DateValue(CStr(dteFileDate)) > DateValue(CStr(dtpLast.Value))
 
         'Sort the list with oldest first
         AllCSVLines.Sort()
