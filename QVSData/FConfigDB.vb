@@ -828,17 +828,17 @@ Public Class FConfigDB
         ' of Add calls belongs to the next ProcessNodes call that follows it.
         Dim tmpCfg As New System.Collections.Generic.List(Of QVSConfiguration.CfgLists.TTTI)
         Dim tvSplit As TreeNode = Nothing
-        Dim NMODL As New TreeNode("General Items")
+        Dim nodeGeneral As New TreeNode("General Items")
         Dim BRGroup As TreeNode
         Dim DSKGroup As TreeNode
         Dim FSGroup As TreeNode
         Dim BMG As TreeNode
 
-        NMODL.Name = "tnrootGeneral"
+        nodeGeneral.Name = "tnrootGeneral"
         ' "*" is the group marker. NodeClick reads Val of it as 0 and treats the node as a
         ' heading.
-        NMODL.Tag = "*"
-        Me.TreeView1.Nodes.Add(NMODL)
+        nodeGeneral.Tag = "*"
+        Me.TreeView1.Nodes.Add(nodeGeneral)
 
         tmpCfg.Add(New TTTI("AutoRefreshDisplay", "600", 0))
         tmpCfg.Add(New TTTI("Default Magnitude Decimal Places", "615", 0))
@@ -854,7 +854,7 @@ Public Class FConfigDB
         tmpCfg.Add(New TTTI("Rename/Move Action", "690", 0))
         tmpCfg.Add(New TTTI("Show ATS Image Tool Item", "499", "Turns ON|OFF the ATS Image Tool", 0))
         tmpCfg.Add(New TTTI("Show NIED Convert menu", "2999", 0))
-        ProcessNodes(NMODL, tmpCfg)
+        ProcessNodes(nodeGeneral, tmpCfg)
 
         Dim objGroup As TreeNode
         objGroup = New TreeNode("User Display Formats")

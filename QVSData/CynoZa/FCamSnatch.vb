@@ -437,16 +437,16 @@ Public Class FCamSnatch
             Try
                 dt = Config.GetCamSnapsNameOnly
                 If Config.ActionSucceeded Then
-                    Dim foo As New FGenSelectList
+                    Dim FGSLForm As New FGenSelectList
                     Dim strItems As New List(Of String)
                     For Each ro As DataRow In dt.Rows
                         strItems.Add(CStr(ro("SnapName")))
                     Next
 
-                    foo.ItemsList = strItems
-                    foo.InitialiseValues(False)
-                    If foo.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                        dt = Config.GetCamSnapsAllData(foo.SelectedListItem)
+                    FGSLForm.ItemsList = strItems
+                    FGSLForm.InitialiseValues(False)
+                    If FGSLForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                        dt = Config.GetCamSnapsAllData(FGSLForm.SelectedListItem)
                         If Config.ActionSucceeded Then
                             ' The click handlers skip their work while this is set. chkFileInURL
                             ' reacts to CheckedChanged, which programmatic assignment raises, so
@@ -495,7 +495,7 @@ Public Class FCamSnatch
                             ' this assignment throw.
                             TrackBar1.Value = CInt(Val(ro("TimeOffset").ToString))
                             lblOffset.Text = TrackBar1.Value.ToString
-                            m_strCurrentRegistryProfile = foo.SelectedListItem
+                            m_strCurrentRegistryProfile = FGSLForm.SelectedListItem
                             Me.Text = "Web Image Snagger - " & m_strCurrentRegistryProfile
                             m_bLoading = False
                             AllReady()
@@ -503,7 +503,7 @@ Public Class FCamSnatch
                             MessageBox.Show("Failed to retrieve the selected camera/image information.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                     End If
-                    foo.Close()
+                    FGSLForm.Close()
                 Else
                     MessageBox.Show("No settings were found to load for selection. You need to add one.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If

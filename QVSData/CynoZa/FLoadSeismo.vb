@@ -1114,7 +1114,7 @@ Public Class FLoadSeismo
 
     Private Sub CreateWave(ByVal BatchFileNumber As Integer)
         Dim split() As String
-        Dim WarnAndProceme As Boolean
+        Dim DeleteTempFiles As Boolean
         Dim BinW As BinaryWriter
         Dim waveval As Single = 0
         Dim sacDate As DateTime
@@ -1141,7 +1141,7 @@ Public Class FLoadSeismo
         Dim infoFileName As String = ""
         Dim SampleRateAdjust As Integer = 0
 
-        WarnAndProceme = MGeneral.Config.GetParameterForID(EnumSets.PValues.audioDeleteTempFiles)
+        DeleteTempFiles = MGeneral.Config.GetParameterForID(EnumSets.PValues.audioDeleteTempFiles)
         'Establish which file number we are reading and only update if batchfilenumber = 0. Otherwise we're in a loop!
         If BatchFileNumber = 0 Then
             If lblNeedsRefresh.Visible Then
@@ -1426,7 +1426,7 @@ Public Class FLoadSeismo
                     If BatchFileNumber = 0 Then
                         ' When temp files are removed, the form is cleared and creation is
                         ' disabled, since nothing is left to write from.
-                        If WarnAndProceme Then
+                        If DeleteTempFiles Then
                             My.Computer.FileSystem.DeleteFile(FileAudioTempName)
                             ClearForm()
                             messageout = "Audio file completed. Temp files have been removed. [Use settings to change this behaviour.]"
