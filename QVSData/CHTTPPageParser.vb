@@ -10,21 +10,15 @@ Imports System.Text
 Friend Class CHTTPPageParser
 
     Friend Function GetHTMLTableValues(ByVal HTTPAddress As String) As List(Of String)
-        Dim lstProduced As List(Of String)
-        lstProduced = GHTV(HTTPAddress, "", False)
-        Return lstProduced
+        Return GHTV(HTTPAddress, "", False)
     End Function
 
     Friend Function GetHTMLTableValues(ByVal HTTPAddress As String, ByVal SearchExpression As String) As List(Of String)
-        Dim lstProduced As List(Of String)
-        lstProduced = GHTV(HTTPAddress, SearchExpression, False)
-        Return lstProduced
+        Return GHTV(HTTPAddress, SearchExpression, False)
     End Function
 
     Friend Function GetHTMLTableValues(ByVal HTTPAddress As String, ByVal SearchExpression As String, ByVal ReturnRowsNotColumns As Boolean) As List(Of String)
-        Dim lstProduced As List(Of String)
-        lstProduced = GHTV(HTTPAddress, SearchExpression, ReturnRowsNotColumns)
-        Return lstProduced
+        Return GHTV(HTTPAddress, SearchExpression, ReturnRowsNotColumns)
     End Function
 
     Private Function GHTV(ByVal WebAddress As String, ByVal SearchFor As String, ByVal ReturnRow As Boolean) As List(Of String)

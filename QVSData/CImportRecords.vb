@@ -133,9 +133,7 @@ Public Class CImportRecords
     ''' Items come back in insertion order, typed as Object.
     ''' </summary>
     Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
-        Dim enumerator As IEnumerator
-        enumerator = colRecords.GetEnumerator()
-        Return enumerator
+        Return colRecords.GetEnumerator()
     End Function
 
 

@@ -41,14 +41,8 @@ Public Class CThirtyDayCheck
     ''' </summary>
     Public Function Perform30DayChecks() As Boolean
 
-        Dim bAnyChange As Boolean = False ' assume no changes!
-        Dim bImportOK As Boolean = False ' did importing succeed?
-
         ' Create a data extractor class and obtain the data for the feed.
-        bImportOK = SilentImportUSGS30DayFeed()
-        bAnyChange = bImportOK
-
-        Return bAnyChange
+        Return SilentImportUSGS30DayFeed()
     End Function
 
     ''' <summary>

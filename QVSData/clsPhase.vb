@@ -427,9 +427,7 @@ Public Class Phases
     End Function
 
     Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-        Dim ie As IEnumerator
-        ie = colRecords.GetEnumerator()
-        Return ie
+        Return colRecords.GetEnumerator()
     End Function
 
 End Class
