@@ -839,8 +839,8 @@ Public Class FLoadSeismo
         'Reload the file and change the wave by the appropriate amount
         Dim success As Boolean
         Dim waveval As Single
-        Dim waveMin As Single = 0
-        Dim waveMax As Single = 100000
+        Dim waveMax As Single = 0
+        Dim waveMin As Single = 100000
         Dim deltatime As Single
         Dim pointrecord As Single
         Dim counterpos As Single
@@ -852,8 +852,8 @@ Public Class FLoadSeismo
         outfilestring = TempFileName
         'Init variables
         waveval = 0
-        waveMax = 100000
-        waveMin = 0
+        waveMin = 100000
+        waveMax = 0
         deltatime = 0
         pointrecord = 0
         counterpos = 0
@@ -871,13 +871,11 @@ Public Class FLoadSeismo
             Do
                 waveval = bReader.ReadSingle
                 deltatime = bReader.ReadSingle
-                ' The names are swapped here: waveMin collects the largest value, rising from 0,
-                ' and waveMax collects the smallest, falling from 100000.
-                If waveval > waveMin Then
-                    waveMin = waveval
-                End If
-                If waveval < waveMax Then
+                If waveval > waveMax Then
                     waveMax = waveval
+                End If
+                If waveval < waveMin Then
+                    waveMin = waveval
                 End If
                 Filesize = Filesize - 8
             Loop Until Filesize < 4
@@ -887,7 +885,7 @@ Public Class FLoadSeismo
             'Ignore sign of figure!
             Dim SetMax As Single
             'If the absolute of the minimum is greater than the absolute of the maximum then set it to the absolute of the minimum
-            If Abs(waveMax) > Abs(waveMin) Then SetMax = Abs(waveMax) Else SetMax = Abs(waveMin)
+            If Abs(waveMin) > Abs(waveMax) Then SetMax = Abs(waveMin) Else SetMax = Abs(waveMax)
             Application.DoEvents()
             tWrongfile = SwapFiles(TempFileName) 'Put this here cos this is the point at which the disaster could occur
             Try
@@ -897,8 +895,8 @@ Public Class FLoadSeismo
                 RedOutStream = New FileStream(outfilestring, FileMode.Create)
                 Dim RedbWriter As BinaryWriter = New BinaryWriter(RedOutStream)
 
-                waveMax = 100000
-                waveMin = 0
+                waveMin = 100000
+                waveMax = 0
 
                 'Full Evaluation
                 Do
@@ -910,11 +908,11 @@ Public Class FLoadSeismo
                     ' SetMax 3000 and an output range of -1 to 0.5.
                     waveval = waveval / SetMax
 
-                    If waveval > waveMin Then
-                        waveMin = waveval
-                    End If
-                    If waveval < waveMax Then
+                    If waveval > waveMax Then
                         waveMax = waveval
+                    End If
+                    If waveval < waveMin Then
+                        waveMin = waveval
                     End If
                     RedbWriter.Write(waveval)
                     RedbWriter.Write(deltatime)
