@@ -391,12 +391,12 @@ Public Class FConfigDB
             Case 300
                 ' The slider works in thousands, so 250 on the slider is stored as "250000". The
                 ' text box is not used for 300 and 310.
-                If classConfig.SetParameterForID(CType(PValues.geTargetHeight, PValues), CStr(tbarSlider.Value * 1000)) = False Then
+                If classConfig.SetParameterForID(PValues.geTargetHeight, CStr(tbarSlider.Value * 1000)) = False Then
                     MessageBox.Show(classConfig.ConfigErrors(0).Message(), MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                     MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, paramID, "E3D664CDFF43DD429B47")
                 End If
             Case 310
-                If classConfig.SetParameterForID(CType(PValues.geTargetHeightTilted, PValues), CStr(tbarSlider.Value * 1000)) = False Then
+                If classConfig.SetParameterForID(PValues.geTargetHeightTilted, CStr(tbarSlider.Value * 1000)) = False Then
                     MessageBox.Show(classConfig.ConfigErrors(0).Message(), MGeneral.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                     MGeneral.QVSEventsLog.WriteLogEntry(classConfig.ConfigErrors(0).Message(), QVSLogEntryType.qetOperationalError, paramID, "E3D664CDFF43DD429B47")
                 End If

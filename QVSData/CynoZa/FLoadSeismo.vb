@@ -1273,9 +1273,9 @@ Public Class FLoadSeismo
                 If BatchFileNumber = 0 Then
                     ' Written as the data bytes plus 36, with one 2-byte Short per counted value.
                     ' For example, 1000 samples give 2036.
-                    trackbegin = CInt((SingleData.CountedValues * dosw) + 36)
+                    trackbegin = (SingleData.CountedValues * dosw) + 36
                 Else
-                    trackbegin = CInt((BatchData(BatchFileNumber).CountedValues * dosw) + 36)
+                    trackbegin = (BatchData(BatchFileNumber).CountedValues * dosw) + 36
                 End If
                 BinW.Write(trackbegin)      'CHUNK_SIZE (the total datalength above plus 36)
 
@@ -1300,18 +1300,18 @@ Public Class FLoadSeismo
                 BinW.Write(tonet)       'NumChannels
 
                 'SAMPLE_RATE
-                BinW.Write(CType(SampleRateAdjust, Integer))       'SampleRate
+                BinW.Write(SampleRateAdjust)       'SampleRate
 
                 'BYTE_RATE
-                trackbegin = CInt(SampleRateAdjust * (CType(dosw, Integer)))    'ByteRate  == SampleRate * NumChannels * BitsPerSample / 8              
+                trackbegin = SampleRateAdjust * dosw    'ByteRate  == SampleRate * NumChannels * BitsPerSample / 8              
                 ' For 2000 Hz mono with 2-byte samples, 2000 * 2 = 4000 bytes per second.
                 BinW.Write(trackbegin)
 
                 'BLOCK_ALIGN
-                BinW.Write(CType(dosw, Short))      'BlockAlign
+                BinW.Write(dosw)      'BlockAlign
 
                 'BITS_PER_SAMPLE (bitsw) 
-                tonet = CType(16, Short)                       '16 bit sound
+                tonet = 16                       '16 bit sound
                 ' Bits per sample is written as 16 whatever cboBits holds.
                 BinW.Write(tonet)                   'BIT_PER_SAMPLE
 
@@ -1322,9 +1322,9 @@ Public Class FLoadSeismo
                 'SUBCHUNK_2_SIZE
                 'size_data = (NrOfSamples * numchnnls * bits/8)
                 If BatchFileNumber = 0 Then
-                    trackbegin = CInt(SingleData.CountedValues * dosw)
+                    trackbegin = SingleData.CountedValues * dosw
                 Else
-                    trackbegin = CInt(BatchData(BatchFileNumber).CountedValues * dosw)
+                    trackbegin = BatchData(BatchFileNumber).CountedValues * dosw
                 End If
 
                 BinW.Write(trackbegin)      'Subchunk2Size
@@ -1707,7 +1707,7 @@ Public Class FLoadSeismo
         ReturnArray(0) = ReturnArray(0) / ExistingArray(0)
 
         For counter = 1 To n
-            ReturnArray(counter) = CDbl(ReturnArray(counter) / alpha * ReturnArray(counter - 1) + alpha * (ExistingArray(counter) - ExistingArray(counter - 1)))
+            ReturnArray(counter) = ReturnArray(counter) / alpha * ReturnArray(counter - 1) + alpha * (ExistingArray(counter) - ExistingArray(counter - 1))
         Next
     End Sub
 
