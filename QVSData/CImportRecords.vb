@@ -25,9 +25,7 @@ Public Class CImportRecords
     End Sub
 
     Public Function Count() As Integer
-        Dim iCount As Integer
-        iCount = colRecords.Count
-        Count = iCount
+        Count = colRecords.Count
     End Function
 
     Public Function ActionedCount() As Integer

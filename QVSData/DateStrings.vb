@@ -136,21 +136,17 @@ Public Class DateStrings
 	Public Function QVSDAddDays(ByVal IncomingDate As String,
 								ByVal NumOfDays As Double) As String
 
-		Dim TempDate As String = ""
 		Dim IncomingTimeStr As String = ""
 		Dim WorkingDate As Date
 
 		QVSDAddDays = ""
-		TempDate = ""
 
 		IncomingTimeStr = IncomingDate.Substring(11)
 
 		WorkingDate = DateValue(IncomingDate.Substring(0, 10))
 		WorkingDate = WorkingDate.AddDays(NumOfDays)
 
-		TempDate = WorkingDate.ToString("yyyy-MM-dd") & "T" & IncomingTimeStr
-
-		QVSDAddDays = TempDate
+		QVSDAddDays = WorkingDate.ToString("yyyy-MM-dd") & "T" & IncomingTimeStr
 
 	End Function
 

@@ -225,8 +225,7 @@ Public Class Phases
     End Function
 
     Public Function Count() As Long
-        Dim numItems As Long = colRecords.Count
-        Return numItems
+        Return colRecords.Count
     End Function
 
     Public Sub Delete(Index As Object)
