@@ -1125,10 +1125,10 @@ Public Class FLoadSeismo
         Dim loopertxt As String = ""
         Dim tWaveFileName As String = ""
         Dim counter As Integer = 1
-        Dim bitsw As Short = 0
-        Dim dosw As Short = 0
-        Dim trackbegin As Integer = 0
-        Dim tonet As Short = 0
+        Dim BitsPerSample As Short = 0
+        Dim BytesPerSample As Short = 0
+        Dim HeaderInteger As Integer = 0
+        Dim HeaderShort As Short = 0
         Dim outofreach As Integer = 0
         Dim moved As Boolean = False
         Dim ErrorCount As Integer = 0
@@ -1253,11 +1253,11 @@ Public Class FLoadSeismo
         If tWaveFileName.Trim > "" Then
 
             Me.Cursor = Cursors.WaitCursor
-            ' The Load handler fixes cboBits at "16", which gives dosw = 2. BlockAlign, ByteRate
-            ' and the data size all use dosw, while each sample is written as a 2-byte Short, so
-            ' dosw must stay 2 for the header to match the data.
-            bitsw = CType(Me.cboBits.SelectedItem, Short)
-            dosw = CType((bitsw / 8) * 1, Short)
+            ' The Load handler fixes cboBits at "16", which gives BytesPerSample = 2. BlockAlign,
+            ' ByteRate and the data size all use BytesPerSample, while each sample is written as a
+            ' 2-byte Short, so BytesPerSample must stay 2 for the header to match the data.
+            BitsPerSample = CType(Me.cboBits.SelectedItem, Short)
+            BytesPerSample = CType((BitsPerSample / 8) * 1, Short)
             ' BinaryWriter writes integers little-endian, the byte order the RIFF fields use.
             BinW = New BinaryWriter(System.IO.File.Open(tWaveFileName, FileMode.Create))
             'We are wanting to write out this as a wave file not raw.
@@ -1273,11 +1273,11 @@ Public Class FLoadSeismo
                 If BatchFileNumber = 0 Then
                     ' Written as the data bytes plus 36, with one 2-byte Short per counted value.
                     ' For example, 1000 samples give 2036.
-                    trackbegin = (SingleData.CountedValues * dosw) + 36
+                    HeaderInteger = (SingleData.CountedValues * BytesPerSample) + 36
                 Else
-                    trackbegin = (BatchData(BatchFileNumber).CountedValues * dosw) + 36
+                    HeaderInteger = (BatchData(BatchFileNumber).CountedValues * BytesPerSample) + 36
                 End If
-                BinW.Write(trackbegin)      'CHUNK_SIZE (the total datalength above plus 36)
+                BinW.Write(HeaderInteger)      'CHUNK_SIZE (the total datalength above plus 36)
 
                 'FORMAT
                 WAVE_ID = New Byte() {87, 65, 86, 69}       'WAVE
@@ -1286,34 +1286,34 @@ Public Class FLoadSeismo
                 BinW.Write(WAVE_ID)                 'Subchunk1ID   "fmt "
 
                 'SUBCHUNK_1_SIZE
-                trackbegin = 16             'Subchunk1Size
-                BinW.Write(trackbegin)      'Subchunk1Size
+                HeaderInteger = 16             'Subchunk1Size
+                BinW.Write(HeaderInteger)      'Subchunk1Size
 
                 'AUDIO_FORMAT
-                tonet = 1                   'AudioFormat - PCM = 1 (Linear quantization. Values other than 1 = compression)
-                BinW.Write(tonet)           'AudioFormat
+                HeaderShort = 1                   'AudioFormat - PCM = 1 (Linear quantization. Values other than 1 = compression)
+                BinW.Write(HeaderShort)           'AudioFormat
 
                 'NRO_OF_CHANNELS
-                tonet = 1                   'NumChannels  (Mono = 1, Stereo = 2, etc.)
+                HeaderShort = 1                   'NumChannels  (Mono = 1, Stereo = 2, etc.)
                 ' This is fixed at one channel, matching cboChannels locked on Mono in the Load
                 ' handler. One Short is written per sample.
-                BinW.Write(tonet)       'NumChannels
+                BinW.Write(HeaderShort)       'NumChannels
 
                 'SAMPLE_RATE
                 BinW.Write(SampleRateAdjust)       'SampleRate
 
                 'BYTE_RATE
-                trackbegin = SampleRateAdjust * dosw    'ByteRate  == SampleRate * NumChannels * BitsPerSample / 8              
+                HeaderInteger = SampleRateAdjust * BytesPerSample    'ByteRate  == SampleRate * NumChannels * BitsPerSample / 8              
                 ' For 2000 Hz mono with 2-byte samples, 2000 * 2 = 4000 bytes per second.
-                BinW.Write(trackbegin)
+                BinW.Write(HeaderInteger)
 
                 'BLOCK_ALIGN
-                BinW.Write(dosw)      'BlockAlign
+                BinW.Write(BytesPerSample)      'BlockAlign
 
-                'BITS_PER_SAMPLE (bitsw) 
-                tonet = 16                       '16 bit sound
+                'BITS_PER_SAMPLE (BitsPerSample) 
+                HeaderShort = 16                       '16 bit sound
                 ' Bits per sample is written as 16 whatever cboBits holds.
-                BinW.Write(tonet)                   'BIT_PER_SAMPLE
+                BinW.Write(HeaderShort)                   'BIT_PER_SAMPLE
 
                 'SUBCHUNK_2_ID
                 WAVE_ID = New Byte() {100, 97, 116, 97}     'DATA
@@ -1322,12 +1322,12 @@ Public Class FLoadSeismo
                 'SUBCHUNK_2_SIZE
                 'size_data = (NrOfSamples * numchnnls * bits/8)
                 If BatchFileNumber = 0 Then
-                    trackbegin = SingleData.CountedValues * dosw
+                    HeaderInteger = SingleData.CountedValues * BytesPerSample
                 Else
-                    trackbegin = BatchData(BatchFileNumber).CountedValues * dosw
+                    HeaderInteger = BatchData(BatchFileNumber).CountedValues * BytesPerSample
                 End If
 
-                BinW.Write(trackbegin)      'Subchunk2Size
+                BinW.Write(HeaderInteger)      'Subchunk2Size
 
 
                 'DATA
