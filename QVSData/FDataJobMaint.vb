@@ -405,7 +405,7 @@ goodtoenable:
 #End Region
 
 #Region " Form Settings "
-    Private Sub FJobMaintenance_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FDataJobMaint_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim BackCol As Color = Me.BackColor
         Dim ForeCol As Color = Me.ForeColor
 
