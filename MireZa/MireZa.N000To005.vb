@@ -1,10 +1,10 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Latitude is not an argument, so nothing here checks that the point lies in this band. When
-    ''' glr is False, the result uses three-digit codes with GeoAreaCode equal to SubAreaCode. When
-    ''' glr is True, it uses the longer form.
+    ''' GLRegions is False, the result uses three-digit codes with GeoAreaCode equal to SubAreaCode. When
+    ''' GLRegions is True, it uses the longer form.
     ''' </summary>
-    Private Function N000To005(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N000To005(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If no case matches, for example when Lon is below -180, this is returned as constructed.
         ' Its fields then hold whatever the RSRV constructor sets.
         Dim i As New RSRV
@@ -12,7 +12,7 @@ Partial Public Class MireZa
         ' Both branches must keep the same ranges and the same SeismicRegion for each range; only
         ' the codes differ. If a range is changed in one branch and not the other, the short and
         ' long forms disagree for the same longitude.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Ranges run in ascending order, and each one ends 0.00001 below where the next
                 ' one starts. This covers Lon given to five decimal places: -165.00001 is the last

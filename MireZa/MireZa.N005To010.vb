@@ -1,16 +1,16 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to seismic region, geographic area and sub-area codes by fixed
-    ''' longitude bands. With glr False it returns the short codes; otherwise it returns the
+    ''' longitude bands. With GLRegions False it returns the short codes; otherwise it returns the
     ''' extended codes. Both branches share the same boundaries and SeismicRegion values, so a
     ''' boundary change must be made in both tables.
     ''' </summary>
-    Private Function N005To010(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N005To010(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RTN As New RSRV
         ' Longitudes finer than 0.00001 are floored to that step, so a value just under a whole
         ' degree lands in the band below it in both tables.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Select Case ranges include both ends, so each upper bound stops 0.00001 short of
                 ' the next band's start. This puts a whole-degree boundary in the eastern band:

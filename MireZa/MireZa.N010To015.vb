@@ -7,18 +7,18 @@ Partial Public Class MireZa
 #Region "HelperModels"
 #Region "HelperModels - RSRV"
     ''' <summary>
-    ''' Maps a longitude to a seismic region plus geographic area and sub-area codes. When glr is
+    ''' Maps a longitude to a seismic region plus geographic area and sub-area codes. When GLRegions is
     ''' False the standard codes are used; when True the extended codes are used. Both branches
     ''' share the same longitude breakpoints and the same SeismicRegion values, so a boundary or
     ''' region change has to be made in both branches.
     ''' </summary>
-    Private Function N010To015(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N010To015(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim tempRSRV As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' The standard branch sets GeoAreaCode and SubAreaCode to the same number. The extended
         ' branch below derives its codes from these numbers.
-        If Not glr Then
+        If Not GLRegions Then
 
             ' Each range covers [n, next breakpoint - 0.00001], so a whole-degree value belongs to
             ' the range that starts at it. For example, Lon = -165 gives 620 and Lon = -165.5

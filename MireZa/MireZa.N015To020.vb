@@ -7,11 +7,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude in
-    ''' degrees. When glr is False the basic numbering is used. When it is True the detailed
+    ''' degrees. When GLRegions is False the basic numbering is used. When it is True the detailed
     ''' numbering is used. Both tables use the same band edges and give the same SeismicRegion for
     ''' each band. Any change to a band edge or region must therefore be made in both branches.
     ''' </summary>
-    Private Function N015To020(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N015To020(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A longitude below -180 matches no case in either table. In that case this object is
         ' returned as constructed, with none of its three fields assigned here.
@@ -19,7 +19,7 @@ Partial Public Class MireZa
 
         ' In the basic numbering, GeoAreaCode and SubAreaCode always hold the same three-digit
         ' value.
-        If Not glr Then
+        If Not GLRegions Then
 
             ' Lon is Decimal and every bound carries the D suffix. The range tests therefore
             ' compare exact decimal values, with no binary rounding at the band edges. The bands

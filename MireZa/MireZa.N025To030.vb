@@ -2,18 +2,18 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Looks up the seismic region and the area codes for a longitude in degrees, with negative
-    ''' values to the west, within the latitude band this function covers. When glr is False the
+    ''' values to the west, within the latitude band this function covers. When GLRegions is False the
     ''' standard codes are returned; otherwise the extended ones are. Both branches use the same
     ''' band edges and the same SeismicRegion for each band, so a change to an edge or a region has
     ''' to be made in both.
     ''' </summary>
-    Private Function N025To030(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N025To030(Lon As Decimal, GLRegions As Boolean) As RSRV
 
         ' A new RSRV is built on every call. If no Case matches, for example a longitude below
         ' -180, it is returned with none of its three fields assigned.
         Dim rsrvReturn As New RSRV
         ' In the standard set, SubAreaCode always equals GeoAreaCode.
-        If glr = False Then
+        If GLRegions = False Then
             ' Cases are tested top to bottom and the first match wins. Bands run west to east.
             ' Each starts on a whole degree and ends five decimal places short of the next start,
             ' so a whole-degree longitude falls in the band that begins there: -165 gives 620, not

@@ -6,10 +6,10 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area and sub-area codes for a point between 30 and 35
-    ''' degrees north, found from the longitude alone. Lon is in degrees, with west negative. glr
+    ''' degrees north, found from the longitude alone. Lon is in degrees, with west negative. GLRegions
     ''' picks the scheme: False gives short codes, True gives long codes.
     ''' </summary>
-    Private Function N030To035(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N030To035(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A fresh result is built on each call, so no values are shared between calls. A longitude
         ' that matches no case returns only what the RSRV constructor sets.
@@ -20,7 +20,7 @@ Partial Public Class MireZa
         ' Lon is cut down to five decimals so that a value just below a boundary falls in the
         ' band west of it instead of between two bands.
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             ' Each band runs from its lower whole degree up to 0.00001 below the next band's
             ' start. A longitude exactly on a boundary therefore belongs to the band east of it.
             ' For example, -165 gives area 620, not 611.

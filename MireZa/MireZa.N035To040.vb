@@ -9,13 +9,13 @@ Partial Public Class MireZa
     ''' ranges run in ascending order without overlapping. If Lon matches no range, Rsrv is returned
     ''' exactly as it was constructed. This happens for values below -180.0.
     ''' </summary>
-    Private Function N035To040(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N035To040(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim Rsrv As New RSRV
         Dim z As Decimal
 
-        ' When glr is False, the standard codes are used, and SubAreaCode repeats GeoAreaCode.
-        ' When glr is True, the extended codes are used.
-        If glr = False Then
+        ' When GLRegions is False, the standard codes are used, and SubAreaCode repeats GeoAreaCode.
+        ' When GLRegions is True, the extended codes are used.
+        If GLRegions = False Then
             z = Decimal.Floor(Lon * 100000D) / 100000D
             ' West of zero, each range ends 0.00001 below the next range's start, for example at
             ' -165.00001 before -165.0. Lon is rounded down to five decimals first, so a value such

@@ -1,16 +1,16 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in this band to a seismic region, a geographic area code and a sub-area
-    ''' code. glr picks the code form: False gives the short codes and True gives the long codes.
+    ''' code. GLRegions picks the code form: False gives the short codes and True gives the long codes.
     ''' Both forms use the same longitude bounds and the same seismic region for each range, so a
     ''' bound must be changed in both Select blocks or the two forms will disagree.
     ''' </summary>
-    Private Function N040To045(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N040To045(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         'Determine the Seismic Region, Geographical Code and Sub-Area Codes
         Dim MyRSRV As New RSRV
         ' Round down to five decimal places so a value just below a whole degree lands in the case west of it.
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             ' Each case runs from a whole degree, inclusive, up to 0.00001 below the next case's
             ' start. A whole-degree boundary therefore belongs to the range east of it: -165 falls
             ' in the Gulf of Alaska case, not the one before. The D suffix makes the bounds

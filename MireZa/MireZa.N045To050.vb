@@ -7,14 +7,14 @@ Partial Public Class MireZa
     ''' = -165 falls in the -165 To -161.00001D case (area 620), while -165.00001 still falls in the
     ''' first case (area 611).
     ''' </summary>
-    Private Function N045To050(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N045To050(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A longitude below -180 matches no case in either branch. In that case this object is
         ' returned as constructed, and none of the three fields is assigned here.
         Dim RetVal As New RSRV()
         ' Both branches use the same breakpoints and seismic regions and differ only in the form
         ' of the codes. A breakpoint moved in one branch must be moved in the other, or the two
         ' schemes will classify the same point differently.
-        If Not glr Then
+        If Not GLRegions Then
             ' Select Case takes the first matching case. The ranges ascend and do not overlap, so
             ' reordering would not change results. Keeping them ascending makes an overlap easy to
             ' spot when a breakpoint is edited.

@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Looks up one longitude within this latitude band. The result is RSRV with SeismicRegion,
-    ''' GeoAreaCode and SubAreaCode set from a fixed table. The glr flag picks the code form: False
+    ''' GeoAreaCode and SubAreaCode set from a fixed table. The GLRegions flag picks the code form: False
     ''' gives the short codes, True gives the extended codes. Both branches use the same longitude
     ''' boundaries and the same SeismicRegion values, so any boundary change must be made in both
     ''' Select blocks.
     ''' </summary>
-    Private Function N050To055(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N050To055(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Every matched case sets all three fields. If Lon falls in no case, Result is returned
         ' exactly as New RSRV left it.
         Dim Result As New RSRV
         ' In this branch GeoAreaCode and SubAreaCode are always the same short code.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each range runs from a whole degree up to just below the next one, so the cases
             ' never overlap. Values that fall between two cases match nothing. For example,
             ' -165.000005 lies between -165.00001 and -165 and leaves Result unset, as does
@@ -419,7 +419,7 @@ Partial Public Class MireZa
                     Result.GeoAreaCode = 2610
                     Result.SubAreaCode = 26101
                 ' Worked case: Lon = 120.5 gives SeismicRegion 22, GeoAreaCode 2580 and
-                ' SubAreaCode 25801. With glr False the same input gives 258/258.
+                ' SubAreaCode 25801. With GLRegions False the same input gives 258/258.
                 Case 119 To 120.99999D
                     Result.SeismicRegion = 22
                     Result.GeoAreaCode = 2580

@@ -2,18 +2,18 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, area code and sub-area code for a longitude in the latitude band
-    ''' this method serves. Only Lon selects the row, and glr only chooses which code table fills
+    ''' this method serves. Only Lon selects the row, and GLRegions only chooses which code table fills
     ''' the result.
     ''' </summary>
-    Private Function N055To060(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N055To060(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' The result is created before either table is searched. When no case matches, as for a
         ' longitude below -180, it is returned without any field being assigned here.
         Dim rtn As New RSRV
 
-        ' With glr False, GeoAreaCode and SubAreaCode always get the same value. With glr True,
+        ' With GLRegions False, GeoAreaCode and SubAreaCode always get the same value. With GLRegions True,
         ' both get the longer detailed codes.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each To range includes both ends. Every upper bound is written 0.00001 below the
             ' next range's start, so neighbouring cases never share a value. Lon is Decimal, so
             ' these bounds compare exactly, without binary rounding.

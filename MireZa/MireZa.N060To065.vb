@@ -1,18 +1,18 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Looks up one longitude in two tables that share the same boundaries. When glr is False it
+    ''' Looks up one longitude in two tables that share the same boundaries. When GLRegions is False it
     ''' uses the short codes, and when True the extended codes. If a boundary moves, change it in
     ''' both Select blocks, or the two schemes will put the same point in different areas.
     ''' </summary>
-    Private Function N060To065(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N060To065(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Fields are assigned only inside a matching case. A longitude below -180 matches no case,
         ' so the fields keep whatever New RSRV() gave them.
         Dim Result As New RSRV()
 
         ' In the short scheme, GeoAreaCode and SubAreaCode always get the same value.
-        If Not glr Then
+        If Not GLRegions Then
 
             Select Case Lon 'This will be a number   -180 <-> +180
                 ' Each upper bound ends 0.00001 below the lower bound of the next case, so

@@ -10,11 +10,11 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, a geo area code and a sub-area code for one
     ''' latitude band. Latitude is not an input, so the caller must already have picked this
-    ''' function for the band. When glr is False the standard codes are returned; otherwise the
+    ''' function for the band. When GLRegions is False the standard codes are returned; otherwise the
     ''' finer-grained codes from the second table are returned. For a given longitude the region is
     ''' the same in both tables.
     ''' </summary>
-    Private Function N065To070(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N065To070(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' RR is created before any case is tested. A longitude that matches no case, such as
         ' anything below -180, comes back as constructed, with none of its three fields assigned.
         Dim RR As New RSRV
@@ -22,7 +22,7 @@ Partial Public Class MireZa
         ' The two Select blocks must keep the same breakpoints and regions. Editing a range or a
         ' region in one table without the other makes the two code sets disagree for the same
         ' location.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each range includes both of its ends, and every break falls on a whole degree. The
             ' whole degree belongs to the band on its east side, so -165 gives 620 rather than
             ' 611, and 1 gives 753 rather than 752. Western upper bounds end in .00001 and eastern

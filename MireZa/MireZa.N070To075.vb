@@ -6,7 +6,7 @@ Partial Public Class MireZa
     ''' SeismicRegion values and differ only in how the area codes are written. Every case that
     ''' matches sets all three fields.
     ''' </summary>
-    Private Function N070To075(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N070To075(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A longitude that matches no case, which only happens below -180, is returned exactly as
         ' New RSRV created it. Callers cannot tell that apart from a match by any flag.
         Dim data As New RSRV
@@ -14,9 +14,9 @@ Partial Public Class MireZa
         ' Round down to five decimals so every value lands in the range its whole-degree bounds imply.
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
-        ' When glr is False, the short scheme applies and SubAreaCode always equals GeoAreaCode,
+        ' When GLRegions is False, the short scheme applies and SubAreaCode always equals GeoAreaCode,
         ' for example 611 and 611.
-        If Not glr Then
+        If Not GLRegions Then
             ' Select Case takes the first matching case. The ranges do not overlap, so their order
             ' only matters for the open-ended Is >= 162 case, which must stay last.
             Select Case Lon
@@ -238,7 +238,7 @@ Partial Public Class MireZa
                     data.SubAreaCode = 615
             End Select
         Else
-            ' When glr is True, the long scheme applies. GeoAreaCode is the short code times 10,
+            ' When GLRegions is True, the long scheme applies. GeoAreaCode is the short code times 10,
             ' and SubAreaCode is that value times 10 plus 1. For example, 611 becomes 6110 and
             ' 61101, and 63 becomes 630 and 6301. The breakpoints and SeismicRegion values must
             ' match the short branch case for case.

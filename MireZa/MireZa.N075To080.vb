@@ -10,14 +10,14 @@ Partial Public Class MireZa
     '# DESC: North 75 to North 80
     '#---------------------------------------------------------------------------
     Private Function N075To080(ByVal Lon As Decimal, _
-                               ByVal glr As Boolean) As RSRV
+                               ByVal GLRegions As Boolean) As RSRV
         ' Returned as constructed when Lon matches no case, for example a value below -180. Every
         ' case that matches sets all three fields.
         Dim rsrv As New RSRV
 
         ' False selects the standard code set, where SubAreaCode always equals GeoAreaCode. True
         ' selects the extended set in the Else branch.
-        If (glr = False) Then
+        If (GLRegions = False) Then
             ' Each range starts on a whole degree and ends 0.00001 short of the next one, so a
             ' boundary degree belongs to the range east of it. For example, -165 gives area 620,
             ' not 611. This list of ranges must stay the same as the one in the extended branch,

@@ -2,8 +2,8 @@ Partial Public Class MireZa
 #Region "Longitude"
 #Region "Longitude 080 to 085"
     'Sect. 3.4.2.1
-    Private Function N080To085(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
-        ' Maps Lon to one set of region codes. When glr is False the short codes are returned;
+    Private Function N080To085(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+        ' Maps Lon to one set of region codes. When GLRegions is False the short codes are returned;
         ' when it is True the extended codes are returned. The result is created before any test
         ' so that a Lon matching no case still comes back as this instance, holding whatever New
         ' RSRV gives it.
@@ -12,7 +12,7 @@ Partial Public Class MireZa
         ' In the short form SubAreaCode always equals GeoAreaCode. Both branches carry the same
         ' breakpoints and the same SeismicRegion values in the same order. A change to a range in
         ' one branch needs the matching change in the other.
-        If glr = False Then
+        If GLRegions = False Then
             ' Cases are tried top to bottom and the first match wins. Each case starts at a whole
             ' degree and stops 0.00001 short of the next, so a whole degree always falls to the
             ' case east of it. For example, Lon = -165 gives 620, while Lon = -165.00001 gives

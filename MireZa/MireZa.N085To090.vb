@@ -3,17 +3,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region and area codes by checking fixed longitude
-    ''' bands in ascending order. With glr False, GeoAreaCode and SubAreaCode get the same short
-    ''' code; with glr True they get the detailed form. The bands never overlap, so reordering the
+    ''' bands in ascending order. With GLRegions False, GeoAreaCode and SubAreaCode get the same short
+    ''' code; with GLRegions True they get the detailed form. The bands never overlap, so reordering the
     ''' ElseIf arms changes nothing.
     ''' </summary>
-    Private Function N085To090(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N085To090(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim V As Decimal
         Dim RetV As New RSRV
         ' Both arms repeat the same band table with the same edges and region numbers. A change to
         ' an edge or a region in one arm must also be made in the other, or the two modes will
         ' give different regions for the same point.
-        If glr = False Then
+        If GLRegions = False Then
             ' Lon is a Decimal and the edges are Decimal literals, so comparisons such as V <=
             ' -165.00001D are exact, with no binary floating-point rounding at the edges.
             V = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D

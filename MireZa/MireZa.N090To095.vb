@@ -7,17 +7,17 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude to a seismic region plus a geographic area code and sub-area code. The
     ''' longitude axis is split into fixed bands, and the first band that contains Lon decides all
-    ''' three values. The glr flag picks between two tables that share the same bands and the same
+    ''' three values. The GLRegions flag picks between two tables that share the same bands and the same
     ''' regions, differing only in the form of the codes.
     ''' </summary>
-    Private Function N090To095(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N090To095(Lon As Decimal, GLRegions As Boolean) As RSRV
         ' The result is created before any matching. A Lon that falls in no band returns this
         ' object with its fields as the constructor left them, not with an error.
         N090To095 = New RSRV
-        ' Option Strict Off lets the Boolean glr be compared with the literal 0. False equals 0
+        ' Option Strict Off lets the Boolean GLRegions be compared with the literal 0. False equals 0
         ' and takes the basic table below. True matches no Case and falls to Case Else, the
         ' detailed table.
-        Select Case glr
+        Select Case GLRegions
             Case 0
                 ' Each band runs from a whole-degree lower bound up to five decimal places short
                 ' of the next bound, so the bands do not overlap. Their order in the list

@@ -1,16 +1,16 @@
 Partial Public Class MireZa
     ''' <summary>
-    ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code. glr picks
+    ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code. GLRegions picks
     ''' the coding: False gives the plain codes and True gives the extended ones. The longitude
     ''' breakpoints and the seismic regions are the same in both branches, so a change to one table
     ''' must be copied into the other.
     ''' </summary>
-    Private Function N095To100(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N095To100(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim aRsrv As New RSRV
         ' The longitude is cut to five decimals toward the west, so that it lands in one range.
         Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         ' In the plain coding GeoAreaCode and SubAreaCode always hold the same number.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each range runs from a whole degree up to just under the next breakpoint. A
             ' breakpoint therefore belongs to the range on its east side. For example, -120 gives
             ' 693, not 611, and 3 gives 755, not 753.

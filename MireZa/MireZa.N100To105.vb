@@ -3,12 +3,12 @@ Partial Public Class MireZa
 #Region "New EGL 100-110 & 1000-1050"
 
     ''' <summary>
-    ''' Maps a longitude in degrees to a seismic region plus an area and sub-area code. glr False
-    ''' gives the short codes and glr True the long codes. The bands do not overlap, so the order of
+    ''' Maps a longitude in degrees to a seismic region plus an area and sub-area code. GLRegions False
+    ''' gives the short codes and GLRegions True the long codes. The bands do not overlap, so the order of
     ''' the cases only matters for reading. Each band starts on a whole degree and ends just under
     ''' the start of the next one.
     ''' </summary>
-    Private Function N100To105(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N100To105(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Both branches hold the same longitude bands with the same SeismicRegion values; only the
@@ -17,7 +17,7 @@ Partial Public Class MireZa
         ' and 61101, and 63 becomes 630 and 6301. A band boundary or code changed in one branch
         ' has to be changed the same way in the other, or the two schemes will disagree for that
         ' longitude.
-        If Not glr Then
+        If Not GLRegions Then
             ' In the short scheme GeoAreaCode and SubAreaCode are always set to the same value, so
             ' a caller cannot tell sub-areas apart with these codes.
             Select Case Lon

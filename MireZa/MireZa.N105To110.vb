@@ -3,11 +3,11 @@ Partial Public Class MireZa
 #Region "Private Methods"
   ''' <summary>
   ''' Maps a longitude in one latitude band to a seismic region, geographic area code and sub-area
-  ''' code. When glr is False it returns the standard codes, and when True the detailed codes.
+  ''' code. When GLRegions is False it returns the standard codes, and when True the detailed codes.
   ''' Both tables use the same band edges and the same SeismicRegion for each band, so a change to
   ''' a band in one table must be made in the other too.
   ''' </summary>
-  Private Function N105To110(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+  Private Function N105To110(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
     ' Fields that no Case sets keep the values New gives them. The result stays that way when
     ' Lon fits no band.
     Dim RSRV As New RSRV
@@ -15,7 +15,7 @@ Partial Public Class MireZa
     ' Negative bands end at .00001 under it, as in -120D To -110.00001D, and positive bands end
     ' at .99999, as in 0D To 3.99999D. A Lon that falls inside that last hundred-thousandth,
     ' such as -110.000005 or 3.999995, matches no Case.
-    If glr = False Then
+    If GLRegions = False Then
       ' The D suffix keeps every bound a Decimal, so each comparison with the Decimal Lon is
       ' exact. For example, Lon -110 matches -110D To -106.00001D and gives region 5, code 63.
       ' Lon 0 matches 0D To 3.99999D and gives region 37, code 753.
@@ -515,7 +515,7 @@ Partial Public Class MireZa
           RSRV.SubAreaCode = 61501
       End Select
     End If
-    ' Only one table is used per call, chosen by glr, and the returned object carries just that
+    ' Only one table is used per call, chosen by GLRegions, and the returned object carries just that
     ' table's codes.
     Return RSRV
 

@@ -4,10 +4,10 @@ Imports System.Math
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a Decimal longitude to a seismic region, a geographic area code and a sub-area code.
-    ''' When glr is False the standard codes are returned. When glr is True the extended codes are
+    ''' When GLRegions is False the standard codes are returned. When GLRegions is True the extended codes are
     ''' returned. Both sets use the same longitude intervals and the same seismic regions.
     ''' </summary>
-    Private Function N110To115(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N110To115(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If Lon matches no case, this object is returned with its fields as the constructor left
         ' them. That happens for any value below -180.
         Dim RSRV As New RSRV
@@ -15,7 +15,7 @@ Partial Public Class MireZa
         ' lands in the case it lies in.
         Dim LonKey As Decimal = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         ' In the standard set SubAreaCode always equals GeoAreaCode.
-        If Not glr Then
+        If Not GLRegions Then
             ' Lon is Decimal and every bound carries the D suffix, so comparisons are exact
             ' decimal comparisons. A bound such as -120.00001 is not rounded through Double.
             Select Case LonKey

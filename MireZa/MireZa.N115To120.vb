@@ -1,11 +1,11 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Looks up one longitude in decimal degrees and returns its seismic region plus geographic
-    ''' area and sub-area codes. When glr is True the detailed scheme is used, and otherwise the
+    ''' area and sub-area codes. When GLRegions is True the detailed scheme is used, and otherwise the
     ''' short scheme. Both VB "To" bounds are inclusive. Each Case runs from a whole degree up to
     ''' just below the next boundary, so a boundary value falls in the range to its east.
     ''' </summary>
-    Private Function N115To120(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N115To120(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If no Case matches, rsrv1 is returned exactly as New RSRV built it. This happens for Lon
         ' below -180. It also happens for a value with more than five decimal places lying between
         ' an upper bound and the next whole degree, such as -120.000005 or 1.999995.
@@ -13,7 +13,7 @@ Partial Public Class MireZa
         ' Both branches must keep the same boundaries and the same SeismicRegion per range,
         ' because only the codes differ. Detailed SubAreaCode is GeoAreaCode * 10 + 1, and the
         ' short code is the detailed GeoAreaCode / 10. For example, 6930 gives 69301 and 693.
-        If glr Then
+        If GLRegions Then
             Select Case Lon
                 ' Example: -120.00001 lands here with region 39 and area 6110, while -120 itself
                 ' goes to the next Case with region 44 and area 6930.
@@ -278,7 +278,7 @@ Partial Public Class MireZa
                     rsrv1.SubAreaCode = 76
                 ' The short code here is 74. The short code at 57 to 58 is 740, the same number as
                 ' the detailed GeoAreaCode for this range. A code alone therefore cannot be mapped
-                ' back to a longitude without knowing glr.
+                ' back to a longitude without knowing GLRegions.
                 Case -88D To -86.00001D
                     rsrv1.SeismicRegion = 6
                     rsrv1.GeoAreaCode = 74

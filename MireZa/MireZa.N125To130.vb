@@ -1,11 +1,11 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for one longitude in
-    ''' this latitude band. When glr is False the short codes are returned; when glr is True the
+    ''' this latitude band. When GLRegions is False the short codes are returned; when GLRegions is True the
     ''' extended codes are returned. A new record is built on every call, so callers never share
     ''' one instance.
     ''' </summary>
-    Private Function N125To130(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N125To130(Lon As Decimal, GLRegions As Boolean) As RSRV
         ' Fields are set only by a matching Case. A longitude below -180 matches no Case in
         ' either branch, so the record comes back as constructed, with no field assigned here.
         Dim RsrvRec As New RSRV
@@ -13,7 +13,7 @@ Partial Public Class MireZa
         ' Both branches must keep the same longitude bounds and the same SeismicRegion for
         ' each range. Only the two area codes differ between them. A bound changed in one
         ' branch alone would give different regions for the same point, depending on the flag.
-        If Not glr Then
+        If Not GLRegions Then
             ' The cases are tested in order, and the first match wins. Each range ends 0.00001
             ' below the start of the next, so no two ranges overlap and their order does not
             ' change the result. For longitudes with at most five decimal places, every value

@@ -14,16 +14,16 @@ Partial Public Class MireZa
     ''' SeismicRegion for each range; only the code numbers differ. A breakpoint moved in one branch
     ''' must be moved in the other, or the two code sets will disagree about where an area starts.
     ''' </summary>
-    Private Function N130To135(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N130To135(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A new RSRV is built on every call, so the caller can keep or change the result without
         ' affecting other lookups. A longitude that matches no Case comes back with the fields
         ' exactly as New RSRV left them.
         Dim MyRSRV As New RSRV
 
-        ' With glr False the plain set is used, and GeoAreaCode and SubAreaCode are always the
+        ' With GLRegions False the plain set is used, and GeoAreaCode and SubAreaCode are always the
         ' same number.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Cases are tested in order and the first match wins, but no two ranges overlap, so
             ' reordering them changes no result. No Case covers longitudes below -180, so such a
@@ -254,7 +254,7 @@ Partial Public Class MireZa
                     MyRSRV.SubAreaCode = 615
             End Select
 
-        Else 'glr = True
+        Else 'GLRegions = True
 
             ' In the extended set each GeoAreaCode is the plain code times ten, and each
             ' SubAreaCode is the plain code times one hundred plus one. For example, plain 611
@@ -297,7 +297,7 @@ Partial Public Class MireZa
                     MyRSRV.SeismicRegion = 6 '0.6_Blair
                     ' Extended 730 here comes from plain 73. It equals the plain GeoAreaCode 730
                     ' returned for -106 to -104, so a code can only be read correctly together
-                    ' with the glr value that produced it.
+                    ' with the GLRegions value that produced it.
                     MyRSRV.GeoAreaCode = 730
                     MyRSRV.SubAreaCode = 7301
                 Case -88 To -87.00001D

@@ -8,13 +8,13 @@ Partial Public Class MireZa
     ''' boundaries and the same SeismicRegion values. Changing a boundary in one table and not the
     ''' other makes the two code sets disagree about where an event lies.
     ''' </summary>
-    Private Function N135To140(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N135To140(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim R As New RSRV
 
-        ' When glr is False the basic code set is used, and GeoAreaCode and SubAreaCode always
+        ' When GLRegions is False the basic code set is used, and GeoAreaCode and SubAreaCode always
         ' hold the same value.
-        If Not glr Then
+        If Not GLRegions Then
 
             ' Each case starts at a whole degree and runs to just below the next whole degree. For
             ' example, -120 To -113.00001 takes -120 and -113.5 but leaves -113 to the next case.
@@ -401,7 +401,7 @@ Partial Public Class MireZa
 
                 ' Extended GeoAreaCode 730 here stands for the -90 to -88 span in region 6. Basic
                 ' code 730 stands for the -106 to -104 span in region 5. Codes from the two sets
-                ' cannot be compared without knowing glr.
+                ' cannot be compared without knowing GLRegions.
                 Case -90 To -88.00001D
 
                     R.SeismicRegion = 6

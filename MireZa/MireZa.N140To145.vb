@@ -3,10 +3,10 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude in
     ''' degrees. The latitude band is fixed by whichever caller picks this function, so only
-    ''' longitude is examined here. glr False gives the short codes and glr True gives the detailed
+    ''' longitude is examined here. GLRegions False gives the short codes and GLRegions True gives the detailed
     ''' ones. The seismic region is the same in both modes for every range.
     ''' </summary>
-    Private Function N140To145(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N140To145(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Assigning to the function name sets the return value, so each call returns a fresh RSRV.
         ' A longitude below -180 matches no case and comes back with the fields as New RSRV leaves
@@ -20,7 +20,7 @@ Partial Public Class MireZa
         ' The two Select blocks must keep the same range boundaries and the same region numbers.
         ' Any change to one range has to be made in both branches, or the two modes will disagree
         ' for the same longitude.
-        If Not glr Then
+        If Not GLRegions Then
 
             ' Ranges run from west to east and do not overlap, so at most one case matches. Each
             ' range begins at a whole degree, and that degree belongs to the range it begins.

@@ -14,14 +14,14 @@ Partial Public Class MireZa
     ''' moved in one table must move in the other, or the two modes will classify the same point
     ''' differently.
     ''' </summary>
-    Private Function N145To150(ByVal Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N145To150(ByVal Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim objRsrv As New RSRV
 
-        ' When glr is False, the short area code is written to both GeoAreaCode and SubAreaCode.
-        ' When glr is True, GeoAreaCode is the short code times 10 and SubAreaCode is the short
+        ' When GLRegions is False, the short area code is written to both GeoAreaCode and SubAreaCode.
+        ' When GLRegions is True, GeoAreaCode is the short code times 10 and SubAreaCode is the short
         ' code times 100 plus 1. For example, 611 becomes 6110 and 61101, and 63 becomes 630 and
         ' 6301.
-        If (glr = False) Then
+        If (GLRegions = False) Then
             Select Case Lon
                 ' Each upper bound stops 0.00001 below the next whole degree, so the ranges never
                 ' overlap. A longitude with finer precision that lies between a bound and the next

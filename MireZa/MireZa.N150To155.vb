@@ -7,10 +7,10 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps one longitude to a seismic region, geographic area code and sub-area code. Latitude is
-    ''' not an input, so the caller must already have chosen this band. When glr is False the base
+    ''' not an input, so the caller must already have chosen this band. When GLRegions is False the base
     ''' codes are returned; when True the extended codes are returned.
     ''' </summary>
-    Private Function N150To155(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N150To155(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A new result is built on every call, so callers never share one object. If no case below
         ' matches, it is returned without these three fields having been set here.
@@ -22,7 +22,7 @@ Partial Public Class MireZa
         ' Both branches must keep the same longitude cuts and the same SeismicRegion values; only
         ' the two codes differ. Any range added, moved or removed in one branch has to be made in
         ' the other as well.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each case begins on a whole degree and stops just short of the next one, so a whole
             ' degree always belongs to the band on its east side. For example, -172 gives American
             ' Samoa, not the band before it, and 3 gives GAC 754, not 745. The @ suffix makes
@@ -565,7 +565,7 @@ Partial Public Class MireZa
         End If
 
         ' On a matched longitude all three fields are set, and they come from the branch selected
-        ' by glr.
+        ' by GLRegions.
         Return ret
 
     End Function

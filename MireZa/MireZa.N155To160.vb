@@ -2,11 +2,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees, within one northern latitude band, to a seismic region and area
-    ''' codes. With glr False the standard area code is returned and SubAreaCode repeats it. With
-    ''' glr True the extended codes are returned. Both branches use the same band edges and the same
+    ''' codes. With GLRegions False the standard area code is returned and SubAreaCode repeats it. With
+    ''' GLRegions True the extended codes are returned. Both branches use the same band edges and the same
     ''' SeismicRegion for each band, so a change to an edge or a region has to be made in both.
     ''' </summary>
-    Private Function N155To160(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N155To160(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         '----------------------------------------------------------
         ' N155To160
         '----------------------------------------------------------
@@ -15,7 +15,7 @@ Partial Public Class MireZa
         Dim x As Decimal
         ' Standard codes: GeoAreaCode and SubAreaCode are always given the same value in this
         ' branch.
-        If Not glr Then
+        If Not GLRegions Then
             x = Lon
             ' Bands are tested from west to east, and each one starts at a whole degree. Each
             ' upper bound stops 0.00001 short of the next band's start, so a longitude must have

@@ -9,9 +9,9 @@ Partial Public Class MireZa
     ''' Gets Seismic Region & Ground Motion Area & Sub-Area Codes based on Longitude
     ''' </summary>
     ''' <param name="Lon">The Longitude</param>
-    ''' <param name="glr">Flag - GLR (True), non-GLR (False)</param>
+    ''' <param name="GLRegions">Flag - GLR (True), non-GLR (False)</param>
     ''' <returns>Seismic Region - GeoAreaCode - SubAreaCode</returns>
-    Private Function N160To165(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N160To165(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' If Lon matches no Case, for example a value below -180, this instance is returned as
         ' constructed, and none of its three fields is assigned here.
@@ -24,7 +24,7 @@ Partial Public Class MireZa
         ' Both Select blocks use the same band edges and the same SeismicRegion per band, and only
         ' the code values differ. Any change to a band edge or region has to be made in both
         ' blocks, or the two codings will disagree for the same Lon.
-        If (glr = False) Then
+        If (GLRegions = False) Then
 
             ' Each "A To B" Case includes both ends. Negative bands stop at .00001 below the next
             ' edge and positive bands stop at .99999 below it, so each band begins exactly on its
@@ -877,7 +877,7 @@ Partial Public Class MireZa
         End If
 
         ' The same instance is returned for either coding, with values taken from the branch that
-        ' glr selected.
+        ' GLRegions selected.
         Return result
 
     End Function

@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for longitude Lon within
-    ''' this latitude band. glr picks the code format: False gives short codes and True gives
+    ''' this latitude band. GLRegions picks the code format: False gives short codes and True gives
     ''' extended codes. Lon is expected in -180 to 180 with west negative. A Lon below -180 matches
     ''' no case and comes back with none of the three codes assigned.
     ''' </summary>
-    Private Function N165To170(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N165To170(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         'Must convert Lon so that Western Longitude is negative.
         Dim RS As New RSRV
         ' Both branches list the same longitude bounds in the same order with the same seismic
         ' regions, and only the code format differs. A boundary moved in one block must be moved
         ' in the other, or the two formats will disagree on the area.
-        Select Case glr
+        Select Case GLRegions
             Case False
                 Select Case Lon
                     ' Each range ends 0.00001 below the start of the next one, so a whole-degree

@@ -4,10 +4,10 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees, from -180 up, to a seismic region, a geographic area code and a
-    ''' sub-area code. glr switches to the extended code set; SeismicRegion comes out the same in
+    ''' sub-area code. GLRegions switches to the extended code set; SeismicRegion comes out the same in
     ''' both sets.
     ''' </summary>
-    Private Function N170To175(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N170To175(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If no Case matches, o is returned exactly as New RSRV left it, so out-of-band input
         ' gives no error and no set fields.
         Dim o As New RSRV
@@ -15,7 +15,7 @@ Partial Public Class MireZa
         ' Both branches list the same longitude bands in the same order. If a band edge moves in
         ' one branch, move it in the other too, or the plain and extended lookups will give
         ' different regions for the same point.
-        If Not glr Then
+        If Not GLRegions Then
 
             ' Lon is Decimal and the bounds are D literals, so the edge tests are exact. Both ends
             ' of each To range are inclusive, and each band stops 0.00001 below where the next one

@@ -9,10 +9,10 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps one longitude to a region, geographic area and sub-area code for a single latitude
-    ''' band. The glr flag picks the extended code set. The seismic region and the longitude bands
+    ''' band. The GLRegions flag picks the extended code set. The seismic region and the longitude bands
     ''' are the same in both sets.
     ''' </summary>
-    Private Function N175To180(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N175To180(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new RSRV is always returned. If Lon matches no case below, this function sets none of
         ' its fields.
         Dim RSRV As New RSRV
@@ -20,7 +20,7 @@ Partial Public Class MireZa
         ' Both branches below must list the same bands in the same way. A change to a bound or a
         ' region in one branch has to be copied to the other, or the two code sets will disagree
         ' for the same point.
-        If Not glr Then
+        If Not GLRegions Then
 
             ' Each Case range includes both of its ends. Each upper bound sits 0.00001 below the
             ' next band's lower bound, so a whole-degree boundary belongs to the band east of it.
@@ -252,7 +252,7 @@ Partial Public Class MireZa
                     RSRV.SubAreaCode = 611
             End Select
 
-        Else ' glr
+        Else ' GLRegions
 
             ' In the extended set, the area code is the plain area code times ten. The sub-area
             ' code is that value times ten plus one. For example, plain 612 becomes area 6120 and

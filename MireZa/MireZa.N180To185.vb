@@ -1,16 +1,16 @@
 Partial Public Class MireZa
 
      ''' <summary>
-     ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code. glr False
-     ''' selects the basic code set and glr True selects the extended set. Both branches use the
+     ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code. GLRegions False
+     ''' selects the basic code set and GLRegions True selects the extended set. Both branches use the
      ''' same longitude boundaries and the same SeismicRegion value for each range, so a change to a
      ''' boundary or region must be made in both Select blocks to keep the two code sets in step.
      ''' </summary>
-     Private Function N180To185(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+     Private Function N180To185(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim retVal As New RSRV
 
         ' Basic code set. In every range here, SubAreaCode holds the same value as GeoAreaCode.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Each lower bound is inclusive, and each upper bound stops just short of the next
                 ' range's lower bound. A whole-degree boundary such as -150 therefore falls in the

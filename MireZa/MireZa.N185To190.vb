@@ -3,22 +3,22 @@ Imports System.Math
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to a SeismicRegion, GeoAreaCode and SubAreaCode using a fixed
-    ''' table of bands from -180 eastward. Only longitude is tested. glr chooses between the short
+    ''' table of bands from -180 eastward. Only longitude is tested. GLRegions chooses between the short
     ''' and the extended code set. The bands do not overlap, so at most one branch can match.
     ''' </summary>
-    Private Function N185To190(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N185To190(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         'This routine gives CFEGL/INSETS Longitude Seismic Region Zone Subzone given the longitude for CelticSea and regions outside the UKCS
         'So it gives Seismic Region Zones Subzones 185 to 190
         Dim Result As RSRV
         ' Result is created before the chain, so every path returns an object, never Nothing. When
         ' no band matches, its fields keep whatever the RSRV constructor gives them.
         Result = New RSRV()
-        ' When glr is False the short codes are used, and GeoAreaCode equals SubAreaCode. When it
+        ' When GLRegions is False the short codes are used, and GeoAreaCode equals SubAreaCode. When it
         ' is True the extended codes in the Else part are used. Both parts list the same bands in
         ' the same order with the same SeismicRegion. A band edited in one part must be edited the
         ' same way in the other, or the two schemes will give different areas for the same
         ' longitude.
-        If (glr = False) Then
+        If (GLRegions = False) Then
             If Lon >= -180 And Lon <= -150.00001D Then                          'Atlantic June 08
                 ' Each band starts at a whole degree and stops just short of the next band's
                 ' start. The west side writes the top as the next bound minus 0.00001 and the east

@@ -1,17 +1,17 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in this latitude band to its seismic region, geographic area and sub-area.
-    ''' When glr is False the standard codes are returned, with SubAreaCode equal to GeoAreaCode.
-    ''' When glr is True the extended codes are returned. Ranges are checked from -180 eastward and
+    ''' When GLRegions is False the standard codes are returned, with SubAreaCode equal to GeoAreaCode.
+    ''' When GLRegions is True the extended codes are returned. Ranges are checked from -180 eastward and
     ''' do not overlap.
     ''' </summary>
-    Private Function N190To195(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N190To195(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         'N190-N195
         Dim result As New RSRV
         ' Both Select blocks use the same longitude breaks and the same SeismicRegion for each
         ' break. A break moved or added in one block has to be mirrored in the other, or the two
         ' code sets will describe different areas for the same point.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each upper bound sits 0.00001 below the next lower bound, so a whole-degree
                 ' break belongs to the range that starts there. For example, -150 gives area 611

@@ -1,12 +1,12 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude to a seismic region, geographic area code and sub-area code. glr False
+    ''' Maps a longitude to a seismic region, geographic area code and sub-area code. GLRegions False
     ''' gives the short codes and True gives the long codes. Both branches use the same band bounds
     ''' and the same seismic regions. A value that matches no band returns temp with its fields as
     ''' RSRV's constructor leaves them.
     ''' </summary>
-    Private Function N195To200(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N195To200(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Every exit goes through the single Return below, so an unmatched longitude returns this
         ' instance with no fields assigned.
         Dim temp As New RSRV
@@ -15,7 +15,7 @@ Partial Public Class MireZa
         ' only one of them makes the short and long results disagree for the same longitude.
         ' Lon is floored to five decimals so that every value inside the range lands in a band.
         If Lon >= -180D AndAlso Lon < 150D Then Lon = Math.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             ' Select Case takes the first Case that matches, and "a To b" includes both ends. The
             ' bands do not overlap now. If an edit makes two bands overlap, the earlier Case wins
             ' without any error.

@@ -4,11 +4,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps Lon, in degrees within the single latitude band this method serves, to a seismic region
-    ''' and two area codes. When glr is False the basic codes are returned, when True the extended
+    ''' and two area codes. When GLRegions is False the basic codes are returned, when True the extended
     ''' ones. For any longitude SeismicRegion is the same in both schemes; only the area codes
     ''' differ.
     ''' </summary>
-    Private Function N200To205(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N200To205(Lon As Decimal, GLRegions As Boolean) As RSRV
         ' A new RSRV is built on every call. A Lon that matches no arm is returned with its fields
         ' as New RSRV leaves them. That happens for Lon below -180. Lon is first cut down to five
         ' decimal places, so a value such as -175.000005 or 0.999995 lands in the arm whose
@@ -21,7 +21,7 @@ Partial Public Class MireZa
         ' start, so every arm covers [a, b) to five decimal places; for example -175 opens the
         ' second arm, not the first. The arms do not overlap, so their order does not change the
         ' result.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Both this arm and the open-ended arm for 150 and above give region 39 with code
                 ' 611, so the band wraps across the ±180 meridian. The -150 to -120 arm yields the

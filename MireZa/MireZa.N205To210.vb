@@ -2,18 +2,18 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to one band and fills an RSRV with that band's seismic region, geo area
-    ''' code and sub area code. The glr flag picks between two code schemes that share the same band
+    ''' code and sub area code. The GLRegions flag picks between two code schemes that share the same band
     ''' edges and the same seismic regions. Only the width of the area codes differs, so any change
     ''' to a band edge or a region must be made in both Select blocks.
     ''' </summary>
-    Private Function N205To210(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N205To210(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' The RSRV is created before any Case is tested. If no Case matches, it is returned as the
         ' constructor left it, with none of the three fields set here.
         Dim RSRV As New RSRV
 
         ' In this scheme GeoAreaCode and SubAreaCode always get the same three-digit-or-shorter
         ' value, e.g. 611 and 611.
-        If glr = False Then
+        If GLRegions = False Then
             ' Bands are tested in order and do not overlap, so the first match is the only match.
             ' Lon is floored to whole degrees before testing, so a value just short of an edge,
             ' such as -175.000005 or 7.999995, falls in the band below that edge. Anything below
@@ -366,7 +366,7 @@ Partial Public Class MireZa
                     RSRV.SubAreaCode = 611
             End Select
         Else
-            ' In the glr scheme, each geo area code is the short code times 10, and each sub area
+            ' In the GLRegions scheme, each geo area code is the short code times 10, and each sub area
             ' code is that geo code times 10 plus 1. For example, 611 gives 6110 and then 61101,
             ' and 53 gives 530 and then 5301. The seismic region for every band matches the one in
             ' the first block.

@@ -5,17 +5,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Picks the seismic region and area codes for a longitude within this one latitude band. Lon
-    ''' is in degrees, with -180 to 180 expected. When glr is False the short code set is used; when
+    ''' is in degrees, with -180 to 180 expected. When GLRegions is False the short code set is used; when
     ''' True the extended set is used. Both branches use the same longitude boundaries and the same
     ''' seismic regions, so a boundary moved in one list must be moved in the other.
     ''' </summary>
-    Private Function N210To215(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N210To215(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new result is built on every call. If Lon matches no case, for example a value below
         ' -180, it is returned exactly as constructed by New, with no field set here.
         Dim rtn As New RSRV
         ' In the short code set the sub-area code always equals the geo area code, for example 611
         ' and 611.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Ranges are closed at both ends. Each upper bound sits 0.00001 below the next
                 ' band's lower bound, so a whole-degree boundary such as -175 belongs to the band

@@ -7,12 +7,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude in this
-    ''' latitude band. With glr False both codes hold the short form and are always equal. With glr
+    ''' latitude band. With GLRegions False both codes hold the short form and are always equal. With GLRegions
     ''' True the area code is the short code times 10, and the sub-area code is that times 10 plus
     ''' 1: 611 becomes 6110 and 61101, and 53 becomes 530 and 5301. SeismicRegion is the same in
     ''' both branches for every band.
     ''' </summary>
-    Private Function N215To220(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N215To220(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A new RSRV is returned on every call, never Nothing. A longitude that matches no case
         ' comes back with the fields as New RSRV left them.
@@ -23,7 +23,7 @@ Partial Public Class MireZa
         ' The two Select blocks list the same bands in the same order. A boundary or region
         ' changed in one must be changed in the other, so the short and long codes keep describing
         ' the same band.
-        If (glr = False) Then
+        If (GLRegions = False) Then
 
 
             ' Cases are tested top to bottom and the first match wins. Each upper bound sits
@@ -341,7 +341,7 @@ Partial Public Class MireZa
             ' code = area code times 10 plus 1. For example, 402 gives 4020 and 40201.
             Select Case Lon
 
-                ' Bounds here must match the short table case for case. Otherwise the glr flag
+                ' Bounds here must match the short table case for case. Otherwise the GLRegions flag
                 ' would change which band a longitude lands in, not just the code length.
                 Case -180 To -175.00001D
 

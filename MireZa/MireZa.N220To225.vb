@@ -3,11 +3,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code, and
-    ''' returns all three in one new RSRV. When glr is False the basic area and sub-area codes are
+    ''' returns all three in one new RSRV. When GLRegions is False the basic area and sub-area codes are
     ''' set; otherwise the longer detailed form is set. The seismic region is the same in both
     ''' branches for every longitude range.
     ''' </summary>
-    Private Function N220To225(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N220To225(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A fresh RSRV is made on each call, so a field that no case below assigns keeps the value
         ' a new RSRV starts with.
         Dim RSRVPartyData As New RSRV
@@ -16,7 +16,7 @@ Partial Public Class MireZa
         ' Both branches test the same breakpoints in the same order. Moving a boundary in one
         ' select means moving it in all six, or the region, area and sub-area for one longitude
         ' will disagree.
-        If glr = False Then
+        If GLRegions = False Then
             'Region 
             Select Case Lon
                 ' Each range ends 0.00001 below the whole degree where the next one begins, so a
@@ -345,7 +345,7 @@ Partial Public Class MireZa
         Else
             'Region 
             Select Case Lon
-                ' These region values repeat the basic branch range for range; glr changes only
+                ' These region values repeat the basic branch range for range; GLRegions changes only
                 ' the two area codes.
                 Case -180 To -178 - 0.00001
                     RSRVPartyData.SeismicRegion = 39

@@ -5,22 +5,22 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Looks up one longitude in the fixed table for this latitude band. It returns a seismic
-    ''' region with a geographic area code and a sub-area code. glr picks the code scheme, but the
+    ''' region with a geographic area code and a sub-area code. GLRegions picks the code scheme, but the
     ''' longitude bands and the seismic regions are the same in both schemes. The chains below are
     ''' disjoint ranges tested in ascending order, so at most one branch sets the result.
     ''' </summary>
-    Private Function N225To230(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N225To230(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A new RSRV is made on every call, so callers never share a result. A longitude that
         ' matches no branch, such as anything below -180, comes back with whatever defaults New
         ' RSRV gives and raises no error.
         Dim RSRVToReturn As New RSRV
         Dim RsrvLong As Decimal
-        ' glr False gives the short scheme, where GeoAreaCode and SubAreaCode are always equal.
+        ' GLRegions False gives the short scheme, where GeoAreaCode and SubAreaCode are always equal.
         ' The Else chain repeats every band with detailed codes. Any change to a band edge or a
         ' seismic region must be made in both chains, or the two schemes will disagree for the
         ' same longitude.
-        If Not glr Then
+        If Not GLRegions Then
             ' Lon and the limits are Decimal literals, so a boundary such as -178.00001D compares
             ' exactly with no floating-point rounding.
             RsrvLong = Lon

@@ -5,17 +5,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the region and area codes for a longitude within this latitude band. Lon is in
-    ''' degrees and expected from -180 upward. glr selects the detailed code set instead of the
+    ''' degrees and expected from -180 upward. GLRegions selects the detailed code set instead of the
     ''' basic one. Both Select blocks use identical band boundaries and give the same SeismicRegion
     ''' for each band, so any boundary change has to be made in both.
     ''' </summary>
-    Private Function N230To235(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N230To235(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' res is returned even when no case matches. A Lon below -180, or one lying between two
         ' bands, comes back with none of the three fields assigned here.
         Dim res As RSRV = New RSRV
         ' In the basic set, GeoAreaCode and SubAreaCode are always the same number.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each band starts at a whole degree, inclusive, and ends 0.00001 below the next
             ' band's start. A longitude with at most five decimal places therefore lands in
             ' exactly one band; for example, -178 goes to the second case, not the first.

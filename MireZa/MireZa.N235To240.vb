@@ -2,16 +2,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the region and area codes for longitude Lon, in degrees, counted from -180 upward.
-    ''' glr selects the extended code form; otherwise the short form is used. For any given Lon,
+    ''' GLRegions selects the extended code form; otherwise the short form is used. For any given Lon,
     ''' SeismicRegion is the same in both forms.
     ''' </summary>
-    Private Function N235To240(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N235To240(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Every Case sets all three fields. A Lon that matches no Case comes back with whatever
         ' values New RSRV starts with: anything below -180, or a value falling in one of the gaps
         ' between bands.
         Dim mReturnValue As New RSRV
 
-        If Not glr Then
+        If Not GLRegions Then
             ' Select Case takes the first matching range, and the To bounds are inclusive at both
             ' ends. The ranges here do not overlap, so their order changes nothing now. A new or
             ' widened range that overlaps an existing one would hide whichever Case comes later.

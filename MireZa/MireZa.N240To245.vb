@@ -5,16 +5,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' This function covers a single latitude band, so only longitude decides the result. The cases
-    ''' do not overlap, so their order never changes which one matches. glr chooses the code scheme
+    ''' do not overlap, so their order never changes which one matches. GLRegions chooses the code scheme
     ''' but never changes the seismic region.
     ''' </summary>
-    Private Function N240To245(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N240To245(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If Lon matches no case, for example any value below -180, RC is returned as constructed,
         ' with none of its fields assigned here.
         Dim RC As New RSRV()
         ' False selects the short scheme, in which GeoAreaCode and SubAreaCode always hold the
         ' same value.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each case runs from a whole degree up to 0.00001 below the next boundary. A
                 ' value exactly on a boundary, such as -150, therefore belongs to the range to its

@@ -2,16 +2,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in decimal degrees to seismic region and area codes for this function's
-    ''' band only. Latitude is not an input, so the caller has already picked this function. glr
+    ''' band only. Latitude is not an input, so the caller has already picked this function. GLRegions
     ''' chooses standard or finer-grid area codes, and SeismicRegion is the same either way.
     ''' </summary>
-    Private Function N245To250(ByVal Lon As Decimal, ByVal glr As Boolean _
+    Private Function N245To250(ByVal Lon As Decimal, ByVal GLRegions As Boolean _
             ) As RSRV
         ' R is created before the Select and always returned. A Lon below -180 matches no Case and
         ' comes back with whatever fields RSRV has on construction.
         Dim R As New RSRV
         ' In the standard branch, GeoAreaCode and SubAreaCode always hold the same number.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each band includes its lower integer degree and stops 0.00001 short of the next
                 ' one, so a boundary such as -150 belongs to the band to its east. Lon is Decimal,

@@ -10,7 +10,7 @@ Partial Public Class MireZa
     ''' whole degree. A value below -180 matches no case, and the RSRV is returned without any of
     ''' its three fields set here.
     ''' </summary>
-    Private Function N250To255(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N250To255(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A new RSRV is created on every call and returned as is when no case matches. Callers get
         ' back whatever RSRV holds before any field is assigned, with no separate not-found
@@ -22,7 +22,7 @@ Partial Public Class MireZa
         ' Both branches list the same bands and seismic regions in the same order. A change to a
         ' band edge or a region must be made in both branches, or the two code sets will disagree
         ' for the same longitude.
-        Select Case glr
+        Select Case GLRegions
             Case False
                 Select Case Lon
                     ' Each upper limit is the next band's start minus 0.00001, so a whole-degree

@@ -5,12 +5,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area and sub-area codes for a longitude in the
-    ''' latitude band this function covers. When glr is False it uses the standard coding, and when
+    ''' latitude band this function covers. When GLRegions is False it uses the standard coding, and when
     ''' it is True it uses the alternate, more detailed coding. Both branches use the same longitude
     ''' boundaries and the same SeismicRegion values. Only the area and sub-area codes differ, so a
     ''' boundary change must be made in both Select blocks.
     ''' </summary>
-    Private Function N255To260(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N255To260(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim retVal As RSRV
 
@@ -19,7 +19,7 @@ Partial Public Class MireZa
         retVal = New RSRV
 
         ' Standard coding: GeoAreaCode and SubAreaCode are always equal.
-        If (Not glr) Then
+        If (Not GLRegions) Then
             ' Select Case ranges include both ends. Each upper bound therefore stops 0.00001 below
             ' the next lower bound, so a whole-degree boundary belongs to exactly one case. For
             ' example, -150 falls in the second case, not the first. Lon is Decimal, so the

@@ -3,17 +3,17 @@ Partial Public Class MireZa
     ''' Maps a longitude in degrees to the seismic region, area code and sub-area code for this
     ''' band. Each case starts on a whole degree and ends 0.00001 short of where the next case
     ''' starts. A value exactly on a boundary therefore belongs to the higher case: Lon = -150 falls
-    ''' in the -150 case and gets area 611, not 612. glr = False gives the basic codes; any other
+    ''' in the -150 case and gets area 611, not 612. GLRegions = False gives the basic codes; any other
     ''' value gives the extended set, which uses the same boundaries and seismic regions.
     ''' </summary>
-    Private Function N260To265(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N260To265(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' At most one case fills this object in. A longitude below -180 matches no case in either
         ' branch, so it comes back with whatever values New gave it. There is no error or default
         ' region for that input.
         Dim TmpRSRV As New RSRV
         ' Both branches list the same boundaries in the same order. A range changed in one branch
         ' and not the other makes the basic and extended codes disagree for the same longitude.
-        If glr = False Then
+        If GLRegions = False Then
             ' Lon is Decimal, so bounds such as -150.00001D compare exactly, with no binary
             ' rounding at the edges of a range.
             Select Case Math.Floor(Lon)

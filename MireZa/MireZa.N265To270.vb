@@ -9,12 +9,12 @@ Partial Public Class MireZa
     ''' is returned as New RSRV left it, with no code assigned. Lon is first floored to five decimal
     ''' places, so it cannot fall in the sliver between a band's upper bound and the next band's start.
     ''' </summary>
-    Private Function N265To270(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N265To270(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim Result As New RSRV
         Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
-        ' With glr False the original codes are returned, and GeoAreaCode and SubAreaCode always
+        ' With GLRegions False the original codes are returned, and GeoAreaCode and SubAreaCode always
         ' hold the same value.
-        If glr = False Then 'using the old GeoAreas 
+        If GLRegions = False Then 'using the old GeoAreas 
             Select Case Lon
                 ' The bands do not overlap, and each upper bound sits 0.00001 below the next lower
                 ' bound. Lon has already been floored to five decimal places, so it cannot fall

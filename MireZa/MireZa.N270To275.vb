@@ -3,12 +3,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to region codes for this one latitude band. Only Lon is
-    ''' examined, so the caller must already have picked this band. The glr flag chooses the
+    ''' examined, so the caller must already have picked this band. The GLRegions flag chooses the
     ''' numbering scheme. Both Select blocks use the same longitude breaks in the same order, so a
     ''' break moved in one block must be moved in the other, or the two schemes will label the same
     ''' point as different places.
     ''' </summary>
-    Private Function N270To275(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N270To275(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' The result is created before any test. A Lon that matches no Case, such as any value
         ' below -180, comes back in this fresh state with none of its three fields assigned here.
         Dim thisRSRV As New RSRV
@@ -16,7 +16,7 @@ Partial Public Class MireZa
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' In the old scheme SubAreaCode is always set equal to GeoAreaCode, so the old scheme has
         ' no finer split than the area itself.
-        If Not glr Then 'old
+        If Not GLRegions Then 'old
             ' Lon is a Decimal, so these comparisons are exact with no floating-point rounding.
             ' Each upper bound stops just short of the next whole degree, so a whole-degree value
             ' belongs to the range it starts. For example, -160 gives 611 rather than 612, and 10
@@ -254,7 +254,7 @@ Partial Public Class MireZa
                     thisRSRV.GeoAreaCode = 612
                     thisRSRV.SubAreaCode = 612
             End Select
-        Else 'glr
+        Else 'GLRegions
             ' The new scheme keeps the same regions and breaks. GeoAreaCode is the old code times
             ' 10, and SubAreaCode is the old code times 100 plus 1. For example, old 612 becomes
             ' 6120 and 61201, and old 47 becomes 470 and 4701. Every range in this band takes

@@ -5,17 +5,17 @@ Imports System.Math
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude to a seismic region and area codes. The glr flag picks between the base
+    ''' Maps a longitude to a seismic region and area codes. The GLRegions flag picks between the base
     ''' coding and the extended coding. A longitude that matches no Case returns the RSRV exactly as
     ''' New created it, with no fields assigned.
     ''' </summary>
-    Private Function N275To280(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N275To280(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim Geo As RSRV = New RSRV
         ' Lon is floored to five decimal places so a value between two ranges lands in the lower one.
         Lon = Floor(Lon * 100000D) / 100000D
         ' Base coding: GeoAreaCode and SubAreaCode always hold the same value in this branch.
-        If Not glr Then
+        If Not GLRegions Then
 
             ' Each Case runs from a whole degree up to 0.00001 short of the next boundary. On the
             ' negative side the upper bound is written as -160.00001, and on the positive side as

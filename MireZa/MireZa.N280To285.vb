@@ -10,17 +10,17 @@ Partial Public Class MireZa
     '*
     '*====================================================================================================
 
-    Private Function N280To285(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N280To285(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Every path returns this one instance. When no case matches, its fields stay as New RSRV
         ' leaves them. That happens for Lon below -180, and for a value that falls between two
         ' bands as described below.
         Dim tSeismicRegionValues As New RSRV
 
-        ' With glr False the short code set is used, in which the area code and the sub-area code
-        ' are always equal. With glr True the detailed set is used. Both branches use the same
+        ' With GLRegions False the short code set is used, in which the area code and the sub-area code
+        ' are always equal. With GLRegions True the detailed set is used. Both branches use the same
         ' band edges and the same seismic regions, so an edge moved in one branch must be moved in
         ' the other.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each band runs from a whole degree up to 0.00001 below the next whole degree, so a
             ' whole-degree boundary belongs to the band east of it. For example, -160 gives 611
             ' and -160.00001 gives 612. The bands only meet for Lon values held to five decimal

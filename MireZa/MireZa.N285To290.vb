@@ -8,17 +8,17 @@ Partial Public Class MireZa
     ''' latitude band. Only the longitude is examined here. The band is split into whole-degree
     ''' intervals that run west to east.
     ''' </summary>
-    Private Function N285To290(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N285To290(Lon As Decimal, GLRegions As Boolean) As RSRV
         ' Every matching Case sets fields on this new object. When no Case matches, the object is
         ' still returned with the values New RSRV() gave it, so the result is never Nothing.
         N285To290 = New RSRV()
         ' Cut the longitude to five decimal places so that every value falls on a Case bound grid.
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        ' When glr is False, the basic codes are used and GeoAreaCode equals SubAreaCode. When glr
+        ' When GLRegions is False, the basic codes are used and GeoAreaCode equals SubAreaCode. When GLRegions
         ' is True, the finer table in the Else branch is used. Both tables must keep the same
         ' interval bounds in the same order, or the two modes will disagree on which area a point
         ' falls in.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each interval includes the whole degree it starts at and ends five decimal
                 ' places short of the next one. So -160 falls in the next band, not this one. A

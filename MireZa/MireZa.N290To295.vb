@@ -4,11 +4,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Picks a seismic region, an area code and a sub-area code for a longitude in degrees, from
-    ''' -180 upward. glr selects the code scheme. Both branches list the same longitude bands in the
+    ''' -180 upward. GLRegions selects the code scheme. Both branches list the same longitude bands in the
     ''' same order and with the same region numbers, so a bound changed in one branch must be
     ''' changed in the other.
     ''' </summary>
-    Private Function N290To295(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N290To295(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' If no Case matches, this instance is returned with whatever values New gave it. That
         ' happens for longitudes below -180, and for values that fall between a band's upper end
@@ -16,7 +16,7 @@ Partial Public Class MireZa
         Dim value As New RSRV
 
         ' Basic scheme. Here SubAreaCode always equals GeoAreaCode.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Each band includes its lower bound and ends five decimal places below the next
             ' bound, so -165 itself falls in the 611 band. A Decimal with more places, such as

@@ -1,18 +1,18 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude in the
-    ''' N295 - N300 band. When glr is False the basic codes are returned; when it is True the
+    ''' N295 - N300 band. When GLRegions is False the basic codes are returned; when it is True the
     ''' extended codes are returned. The seismic region is the same in both modes for any given
     ''' longitude.
     ''' </summary>
-    Private Function N295To300(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N295To300(Lon As Decimal, GLRegions As Boolean) As RSRV
         'N295 - N300
 
         Dim result As RSRV = New RSRV()
 
         ' In basic mode SubAreaCode always equals GeoAreaCode, so only the extended branch carries
         ' a separate sub-area.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each range starts on a whole degree and ends five decimal places below the next one,
             ' so the ranges never overlap and the order of the Case arms does not change the
             ' result. A Lon with finer precision between two arms, such as -165.000005, matches no

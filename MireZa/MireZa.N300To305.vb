@@ -1,17 +1,17 @@
 Partial Public Class MireZa
     ''' <summary>
-    ''' Picks one of two coding schemes for a longitude in degrees. When glr is False it returns the
+    ''' Picks one of two coding schemes for a longitude in degrees. When GLRegions is False it returns the
     ''' standard codes, and when True the detailed codes. Both schemes use the same band edges and
     ''' the same SeismicRegion for each band. Only the area codes differ.
     ''' </summary>
-    Private Function N300To305(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N300To305(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If Lon matches no band, this instance is returned without this method setting any of its
         ' fields.
         Dim RSRVOut As New RSRV
         ' Lon is floored to five decimal places so that it always lands on or below a band's upper bound.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         '-------------- NFIP Criteria ----------------
-        If Not glr Then
+        If Not GLRegions Then
             ' Select Case tests the bands top to bottom and stops at the first match. The bands
             ' don't overlap, so only the open-ended last case depends on its position. Every bound
             ' is a Decimal, so comparisons against Lon are exact and have no binary rounding at

@@ -14,7 +14,7 @@ Partial Public Class MireZa
     ''' formats. The band edges and region numbers are the same in both formats; only the area and
     ''' sub-area codes differ. A new RSRV is built on every call, so callers never share a result.
     ''' </summary>
-    Private Function N305To310(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N305To310(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Fields keep whatever New RSRV gives them when Lon matches no case, for example any value
         ' below -180. Callers get an object back in that case, not an error.
@@ -26,14 +26,14 @@ Partial Public Class MireZa
         Lon -= lonStep
         If lonStep < 0D Then Lon -= 0.00001D
 
-        ' When glr is False, GeoAreaCode and SubAreaCode are always set to the same short code.
-        If glr = False Then
+        ' When GLRegions is False, GeoAreaCode and SubAreaCode are always set to the same short code.
+        If GLRegions = False Then
             ' Each band includes its lower whole-degree edge and ends at the fifth decimal below
             ' the next edge. That puts every whole-degree boundary in the band to its east. For
             ' example, -117 gives region 4, area 48, while -117.5 gives region 4, area 47. Select
             ' Case takes the first band that matches. The bands do not overlap, so their order
             ' does not change the result, but any edge moved here must be moved the same way in
-            ' the glr branch.
+            ' the GLRegions branch.
             Select Case Lon
                 ' This band and the Is >= 177 band at the end give the same codes. The area wraps
                 ' across the antimeridian from 177 east to 165 west.
@@ -442,7 +442,7 @@ Partial Public Class MireZa
         End If
 
 
-        ' With glr False, the result is fully set only for Lon from -180 upward that lands inside
+        ' With GLRegions False, the result is fully set only for Lon from -180 upward that lands inside
         ' one of the bands.
         Return rsrvOut
 

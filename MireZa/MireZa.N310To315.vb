@@ -5,10 +5,10 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Looks up one latitude band by Lon and returns the seismic region, geographic area code and
-    ''' sub-area code of the matching Case. glr picks which code table is used; SeismicRegion and
+    ''' sub-area code of the matching Case. GLRegions picks which code table is used; SeismicRegion and
     ''' the longitude bounds are the same in both tables.
     ''' </summary>
-    Private Function N310To315(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N310To315(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' If Lon is below -180 it matches no Case, and the caller gets result back without any of
         ' its three fields set here.
@@ -16,7 +16,7 @@ Partial Public Class MireZa
         ' In the plain table, SubAreaCode always repeats GeoAreaCode. Both branches must list the
         ' same bounds in the same order. Move a boundary in one branch and it must move in the
         ' other too, or the two tables will give different regions for the same Lon.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each Case starts at a whole degree and ends 0.00001 below where the next Case
                 ' starts. So a whole-degree Lon such as -170 belongs to the row to its east. Lon
@@ -544,7 +544,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' The Case that ran decides every field of result. glr does not change which Case matches
+        ' The Case that ran decides every field of result. GLRegions does not change which Case matches
         ' a given Lon.
         Return result
 

@@ -5,18 +5,18 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Picks region and area codes for one longitude in this latitude band. Only Lon is tested.
-    ''' When glr is False, the short codes are returned. When glr is True, the long codes are
+    ''' When GLRegions is False, the short codes are returned. When GLRegions is True, the long codes are
     ''' returned. SeismicRegion is the same either way. Both Select blocks use identical band edges,
     ''' so a change to one band must be made in both.
     ''' </summary>
-    Private Function N315To320(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N315To320(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A field stays as New left it when Lon matches no Case, for example when Lon is below
         ' -180.
         Dim result As New RSRV
 
         ' In the short form, GeoAreaCode and SubAreaCode always carry the same number.
-        If (Not glr) Then
+        If (Not GLRegions) Then
 
             Select Case Lon
                 ' Each Case is a closed range that stops 0.00001 below where the next band starts.

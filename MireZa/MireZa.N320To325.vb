@@ -6,14 +6,14 @@ Partial Public Class MireZa
     ''' Any boundary change must be made in both branches, or the two code sets will stop describing
     ''' the same slices.
     ''' </summary>
-    Private Function N320To325(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N320To325(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim rsrv As New RSRV
         ' Lon is cut to five decimals toward minus infinity, so a value just below a slice edge
         ' falls in the slice below that edge.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
-        ' With glr False, GeoAreaCode and SubAreaCode are always equal. With glr True, both come
+        ' With GLRegions False, GeoAreaCode and SubAreaCode are always equal. With GLRegions True, both come
         ' from the extended code set.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' West of zero each slice ends 0.00001 short of the next whole degree. A Decimal
                 ' between the two, such as -125.000005, is cut to -125.00001 above and so falls in
@@ -237,7 +237,7 @@ Partial Public Class MireZa
             ' becomes 6110 and 61101, and 38 becomes 380 and 3801. Only the first sub-area of each
             ' area is ever returned.
             Select Case Lon
-                ' Same edges as the glr False branch. A value just below -125 falls in the lower
+                ' Same edges as the GLRegions False branch. A value just below -125 falls in the lower
                 ' slice here as well.
                 Case -180D To -125.00001D
                     rsrv.SeismicRegion = 39

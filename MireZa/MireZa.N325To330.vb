@@ -2,16 +2,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude within this latitude band to a seismic region, a geographic area code
-    ''' and a sub-area code. When glr is False the basic scheme is used; otherwise the detailed
+    ''' and a sub-area code. When GLRegions is False the basic scheme is used; otherwise the detailed
     ''' scheme is used. Both branches use the same longitude breakpoints and the same
     ''' SeismicRegion values, so a change to one table must be copied to the other.
     ''' </summary>
-    Private Function N325To330(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N325To330(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim Region As New RSRV
         ' Only the area codes differ between the two schemes. The breakpoints and
         ' SeismicRegion values are identical, so the detailed codes can be derived from the
         ' basic ones as shown in the Else branch.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each range's lower bound is inclusive and its upper bound stops 0.00001 short of
             ' the next whole degree. An exact boundary such as -125 therefore belongs to the
             ' eastern range. Lon is rounded down to five decimal places before matching, so a

@@ -2,12 +2,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude, given as a Decimal in degrees, to seismic region and area codes for one
-    ''' latitude band. When glr is False it returns the short codes, and GeoAreaCode equals
-    ''' SubAreaCode. When glr is True the same bands give the detailed codes. SeismicRegion is the
+    ''' latitude band. When GLRegions is False it returns the short codes, and GeoAreaCode equals
+    ''' SubAreaCode. When GLRegions is True the same bands give the detailed codes. SeismicRegion is the
     ''' same in both modes for any given longitude.
     ''' </summary>
     Private Function N330To335(ByVal Lon As Decimal, _
-                           ByVal glr As Boolean) As RSRV
+                           ByVal GLRegions As Boolean) As RSRV
         ' A new RSRV is made on every call. A longitude that matches no Case below is returned
         ' with the fields as the constructor left them.
         Dim Reserve As New RSRV
@@ -17,7 +17,7 @@ Partial Public Class MireZa
         ' Both Select blocks below use the same bounds in the same order. A band changed in one
         ' must be changed the same way in the other, or the two modes will give different regions
         ' for the same longitude.
-        If glr = False Then
+        If GLRegions = False Then
             ' Lon is a Decimal, so each literal bound is compared exactly, with no binary
             ' rounding. Each band starts at a whole degree and ends 0.00001 below the start of the
             ' next band, so no two bands overlap. Select Case takes only the first Case that

@@ -2,10 +2,10 @@ Partial Public Class MireZa
 
 	''' <summary>
 	''' Returns the seismic region, geographic-area code and sub-area code for longitude Lon
-	''' within this latitude band. glr selects the numbering: False gives the plain codes, True
+	''' within this latitude band. GLRegions selects the numbering: False gives the plain codes, True
 	''' the extended ones. The seismic region is the same either way.
 	''' </summary>
-	Private Function N335To340(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function N335To340(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		' A new RSRV is made on every call. If no case below matches, it is returned with its
 		' fields left as constructed.
@@ -13,7 +13,7 @@ Partial Public Class MireZa
 
 		' Any change to an interval or code in one branch must be repeated in the other,
 		' because the two tables share the same boundaries and must stay in step.
-		If glr = False Then
+		If GLRegions = False Then
 			' Each interval starts at a whole degree, inclusive, and ends 0.00001 below the
 			' next start. For example, -127 falls in the -127 case and -127.00001 in the one
 			' before it. The intervals join without a gap only for longitudes with at most

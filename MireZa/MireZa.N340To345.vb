@@ -1,17 +1,17 @@
 Partial Public Class MireZa
     ''' <summary>
-    ''' Returns the seismic region and area codes for a longitude in this band. With glr False the
-    ''' basic area codes are used; with glr True the finer regional codes are used. Both schemes
+    ''' Returns the seismic region and area codes for a longitude in this band. With GLRegions False the
+    ''' basic area codes are used; with GLRegions True the finer regional codes are used. Both schemes
     ''' split the band at the same longitude breakpoints and give the same SeismicRegion for each
     ''' range.
     ''' </summary>
-    Private Function N340To345(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N340To345(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new result is created on every call. If no Case matches, such as a longitude below
         ' -180, the fields are never assigned and keep whatever RSRV starts with.
         Dim RSRV As New RSRV
         ' In the basic scheme SubAreaCode always repeats GeoAreaCode, so callers get one code in
         ' both fields.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Each range includes its whole-degree lower bound and stops just below the next whole
             ' degree. An integer longitude therefore belongs to the range on its east side. For
@@ -216,7 +216,7 @@ Partial Public Class MireZa
                     RSRV.SubAreaCode = 233
                 ' This range repeats the code from 130 to 132.99999. The 133 to 135.99999 range
                 ' with code 233 sits between two ranges that share 232, so changing 232 means
-                ' editing both cases, in this branch and in the glr branch.
+                ' editing both cases, in this branch and in the GLRegions branch.
                 Case 136 To 136.99999 '20,0,32,232
                     RSRV.SeismicRegion = 20
                     RSRV.GeoAreaCode = 232
@@ -479,7 +479,7 @@ Partial Public Class MireZa
             End Select
 
         End If
-        ' One object is returned in both modes, so callers must know which glr value was passed to
+        ' One object is returned in both modes, so callers must know which GLRegions value was passed to
         ' read the codes correctly. For example, 611 and 6110 mean the same area in the two
         ' schemes.
         Return RSRV

@@ -2,17 +2,17 @@ Partial Public Class MireZa
 #Region "Lookups"
     ''' <summary>
     ''' Returns the seismic region and area codes for a longitude in degrees, read from a
-    ''' hand-written table of longitude bands. When glr is False the basic codes are returned. When
+    ''' hand-written table of longitude bands. When GLRegions is False the basic codes are returned. When
     ''' it is True the extended set is returned, where each GeoAreaCode is the basic code times ten
     ''' and each SubAreaCode is the basic code times one hundred plus one. For example, basic 611
     ''' becomes 6110 and 61101, and basic 38 becomes 380 and 3801. Both tables carry the same bands
     ''' and regions, so any band edit has to be made in both branches.
     ''' </summary>
-    Private Function N345To350(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N345To350(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If no case matches, P is returned as constructed. A longitude below -180 therefore
         ' leaves all three fields unset by this function.
         Dim P As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             ' Case ranges in Visual Basic include both ends, so each band owns its lower whole
             ' degree. The upper bound is written just under the next band's start (for example
             ' -127.00001 or 7.99999) so neighbouring bands do not overlap. Lon is Decimal, so
@@ -462,7 +462,7 @@ Partial Public Class MireZa
                     P.SubAreaCode = 61101
             End Select
         End If
-        ' Only one Select Case runs, chosen by glr, so P never mixes basic and extended codes.
+        ' Only one Select Case runs, chosen by GLRegions, so P never mixes basic and extended codes.
         Return P
     End Function
 #End Region

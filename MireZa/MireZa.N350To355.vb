@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' band, so a boundary change must be made in both. Only the code values differ between the two
     ''' branches.
     ''' </summary>
-    Private Function N350To355(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N350To355(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         '******************************************************************************************************************************************************************************
-        'NAME:			RSRV N350To355(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+        'NAME:			RSRV N350To355(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         'DESCRIPTION:	Returns the Seismic Region, GeoArea Code and SubArea Code Values for the Lon
 
@@ -22,7 +22,7 @@ Partial Public Class MireZa
 
         ' The standard branch always returns the same number for GeoAreaCode and SubAreaCode. For
         ' example, -125 gives region 3 with 38 and 38.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each band runs inclusively from a whole degree up to five decimal places below the
             ' next band's start. So -130 belongs to the second band, and -130.00001 belongs to the
             ' first. An input with five or fewer decimal places falls in exactly one band. The

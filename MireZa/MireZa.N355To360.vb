@@ -7,17 +7,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region and geographic area codes for a longitude in this function's
-    ''' latitude band. When glr is False the area and sub-area codes are equal. When glr is True
+    ''' latitude band. When GLRegions is False the area and sub-area codes are equal. When GLRegions is True
     ''' each area code is ten times its standard value and the sub-area code is that times ten plus
     ''' one (standard 38 becomes 380 and 3801). A new RSRV is built on every call. If Lon matches no
     ''' Case, that object is returned as New RSRV() made it, with none of its three fields set here.
     ''' </summary>
-    Private Function N355To360(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N355To360(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RSRV As New RSRV()
         ' Both branches must keep the same longitude bounds in the same order. Only the codes
         ' differ, so a bound moved in one branch has to be moved in the other or the two
         ' numberings will disagree for the same point.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Lon is a Decimal compared with Double bounds, so it is converted to Double for each
             ' test. Cases are tried top to bottom and the first match wins. Each bound is

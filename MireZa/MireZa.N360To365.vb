@@ -7,15 +7,15 @@ Partial Public Class MireZa
     ''' only in how the area codes are written. Keep them in step: a band edge moved in one branch
     ''' and not the other will give different regions for the same longitude.
     ''' </summary>
-    Private Function N360To365(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N360To365(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Any Lon that no Case below matches, such as one below -180, comes back in this freshly
         ' constructed rc with no field set here.
         Dim rc As New RSRV
         ' Cut Lon down to five decimals, toward negative infinity, so it always lands in a Case.
         Lon = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
-        ' With glr False, SubAreaCode is always set equal to GeoAreaCode, so callers reading
+        ' With GLRegions False, SubAreaCode is always set equal to GeoAreaCode, so callers reading
         ' either field get the same number.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Case ranges in Select Case include both ends. Each upper bound therefore stops
                 ' 0.00001 short of the next whole degree, so that degree opens the next band. For
@@ -277,12 +277,12 @@ Partial Public Class MireZa
                     rc.SubAreaCode = 611
             End Select
         Else
-            ' With glr True, each area code is the glr-False code with a zero appended, and
+            ' With GLRegions True, each area code is the GLRegions-False code with a zero appended, and
             ' SubAreaCode is that value with a 1 appended. For example, 611 becomes GeoAreaCode
             ' 6110 and SubAreaCode 61101, and 38 becomes 380 and 3801. SeismicRegion matches the
             ' other branch band for band.
             Select Case Lon
-                ' Every band edge here must match the Not glr branch exactly. Only the code values
+                ' Every band edge here must match the Not GLRegions branch exactly. Only the code values
                 ' differ.
                 Case -180 To -132.00001D '-180 deg -132 deg
                     rc.SeismicRegion = 39

@@ -4,18 +4,18 @@ Imports Microsoft.VisualBasic
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude to its seismic region, geographic area code and sub-area code. When glr is
+    ''' Maps a longitude to its seismic region, geographic area code and sub-area code. When GLRegions is
     ''' False the basic codes are returned; when True the extended codes are returned. Both branches
     ''' use the same longitude bounds and the same SeismicRegion values, so a boundary change must
     ''' be made in both Select blocks or the two schemes will disagree for the same point.
     ''' </summary>
-    Private Function N365To370(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N365To370(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Each field is assigned only when a Case matches. A longitude that matches no Case comes
         ' back with the RSRV exactly as New RSRV built it.
         Dim lRet As RSRV = New RSRV
 
         ' In the basic scheme GeoAreaCode and SubAreaCode are always equal.
-        If (Not glr) Then
+        If (Not GLRegions) Then
             ' Each Case is an inclusive range whose upper bound sits 0.00001 below the next lower
             ' bound, so the bands tile the axis only for inputs with at most five decimal places.
             ' For example, -132.000005 falls between -132.00001 and -132 and matches nothing.

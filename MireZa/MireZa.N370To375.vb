@@ -2,13 +2,13 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to a seismic region, a geo-area code and a subarea code using a fixed table
-    ''' of adjacent bands that starts at -180. The glr flag picks the code scheme: False gives
+    ''' of adjacent bands that starts at -180. The GLRegions flag picks the code scheme: False gives
     ''' standard codes, where GeoAreaCode and SubAreaCode are always equal, and True gives the
     ''' extended codes. Both Select blocks use the same band edges and the same SeismicRegion
     ''' values. Any change to a band in one block must be repeated in the other, or the two schemes
     ''' will disagree for the same longitude.
     ''' </summary>
-    Private Function N370To375(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N370To375(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new RSRV is built on every call. If Lon matches no Case, no field is assigned here and
         ' the result comes back exactly as New RSRV left it. Any Lon below -180 is such a case,
         ' because no band reaches under -180.
@@ -17,7 +17,7 @@ Partial Public Class MireZa
         If Lon - Math.Floor(Lon) > 0.99999D Then Lon = Math.Floor(Lon) + 0.99999D
         ' False takes the standard scheme. True takes the extended scheme further down, which
         ' applies a fixed arithmetic pattern to the same standard codes.
-        If Not glr Then
+        If Not GLRegions Then
             ' VB Case ranges include both ends. Each band starts on a whole degree and stops
             ' 0.00001 below the start of the next band, so a whole-degree edge always belongs to
             ' the band it opens. Lon is Decimal, so values such as -132D - 0.00001D are exact and

@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' area code and a sub-area code. Each call returns a new RSRV. A Lon below -180 matches no
     ''' case, so the caller gets Ret exactly as constructed, with none of its three fields set here.
     ''' </summary>
-    Private Function N375To380(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N375To380(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim Ret As New RSRV
         ' False selects the basic scheme, in which GeoAreaCode and SubAreaCode always hold the
         ' same number.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each upper bound stops 0.00001 short of the next band's lower bound. That puts a
             ' whole-degree boundary in the band that starts there, so -132 gives 38 rather than
             ' 611. The bounds are Decimal literals, so the comparisons against the Decimal Lon are

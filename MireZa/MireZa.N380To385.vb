@@ -6,22 +6,22 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region and the area and sub-area codes for a longitude within the single
-    ''' latitude band this function serves. glr chooses between the basic code set (False) and the
+    ''' latitude band this function serves. GLRegions chooses between the basic code set (False) and the
     ''' extended code set (True). Both sets split longitude at the same boundaries and give the same
     ''' SeismicRegion for each slice.
     ''' </summary>
-    Private Function N380To385(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N380To385(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A Lon below -180 matches no case in either branch, so Result comes back with its fields
         ' left as New RSRV sets them.
         Dim Result As New RSRV
         ' In the basic set, SubAreaCode always equals GeoAreaCode.
-        If Not glr Then
+        If Not GLRegions Then
             ' Cases are tested top to bottom, and the first match wins. Each slice includes its
             ' lower bound and stops 0.00001 short of the next slice's lower bound, so a
             ' whole-degree boundary belongs to the eastern slice. For example, Lon = -132 gives
             ' region 3 with codes 34/34, while Lon = -132.5 gives region 39 with 611/611. If you
             ' move a boundary, change both the lower bound here and the upper bound of the slice
-            ' before it, in this branch and in the glr branch.
+            ' before it, in this branch and in the GLRegions branch.
             Select Case Lon
                 ' Region 39 with code 611 appears again in the open-ended last case. The same area
                 ' therefore covers both the western end of the band and the eastern end from 148

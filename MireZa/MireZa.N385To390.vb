@@ -1,18 +1,18 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps Lon to a seismic region and area codes. Only Lon is examined. When glr is False the
+    ''' Maps Lon to a seismic region and area codes. Only Lon is examined. When GLRegions is False the
     ''' standard codes are returned; otherwise the extended set is returned. Both sets use the same
     ''' longitude ranges and the same SeismicRegion for each range.
     ''' </summary>
-    Private Function N385To390(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N385To390(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' This object is returned unchanged when Lon matches no Case. That happens below -180, and
         ' in the small gaps between ranges described below. Callers then get whatever defaults New
         ' RSRV gives, not a region.
         Dim lrsrv As New RSRV
 
         ' In the standard set, GeoAreaCode and SubAreaCode are always equal.
-        If glr = False Then
+        If GLRegions = False Then
             ' Ranges are closed Decimal intervals compared exactly, with no float rounding. Each
             ' whole degree starts the range to its east. For example, Lon = -124 gives region 3
             ' and code 35, and Lon = 1 gives code 386. A value strictly inside a gap matches

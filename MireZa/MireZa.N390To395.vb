@@ -6,17 +6,17 @@ Imports CommonLibrary
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps Lon to a seismic region and area codes for this band. It returns a new RSRV each call,
-    ''' and Lon is not modified. glr chooses between the two code tables below. Both tables cover
+    ''' and Lon is not modified. GLRegions chooses between the two code tables below. Both tables cover
     ''' the same longitude ranges and give the same SeismicRegion for each range.
     ''' </summary>
-    Private Function N390To395(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N390To395(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' ret starts with the fields New RSRV gives it. A Lon below -180 matches no Case, so it
         ' comes back with those values unchanged.
         Dim ret As New RSRV
 
-        ' With glr False, SubAreaCode is always set equal to GeoAreaCode. Callers that read either
+        ' With GLRegions False, SubAreaCode is always set equal to GeoAreaCode. Callers that read either
         ' field get the same number.
-        If Not glr Then
+        If Not GLRegions Then
             ' Every range includes its whole-degree lower bound and stops 0.00001 short of the
             ' next range's lower bound. A longitude that falls exactly on a whole degree therefore
             ' belongs to the range it opens. For example, -132 maps to region 3, code 34, not to
@@ -267,13 +267,13 @@ Partial Public Class MireZa
                     ret.SubAreaCode = 611
             End Select
         Else
-            ' The glr table keeps the same range boundaries and the same SeismicRegion values as
+            ' The GLRegions table keeps the same range boundaries and the same SeismicRegion values as
             ' the table above. GeoAreaCode is the standard code times 10. SubAreaCode is that
             ' value times 10 plus 1. For example, standard 611 becomes 6110 and 61101, and
             ' standard 34 becomes 340 and 3401. A boundary or region change made in one table must
             ' be repeated in the other.
             Select Case Lon
-                ' This is the glr counterpart of the wrapping range. It must still match the final
+                ' This is the GLRegions counterpart of the wrapping range. It must still match the final
                 ' Case Is >= 148 in this table, which also returns 6110 and 61101.
                 Case -180 To -132.00001D
                     ret.SeismicRegion = 39

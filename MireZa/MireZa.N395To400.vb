@@ -5,11 +5,11 @@ Option Explicit On
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, a geographic area code and a sub-area code.
-    ''' With glr False it gives the short codes; with glr True it gives the extended codes. Both
+    ''' With GLRegions False it gives the short codes; with GLRegions True it gives the extended codes. Both
     ''' branches use the same longitude boundaries and the same SeismicRegion values, so a boundary
     ''' changed in one Select must be changed in the other.
     ''' </summary>
-    Private Function N395To400(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N395To400(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' R is returned as constructed whenever Lon matches no Case. That happens for Lon below
         ' -180.
         Dim R As New RSRV
@@ -19,7 +19,7 @@ Partial Public Class MireZa
         If Rem5 < 0D Then Rem5 += 0.00001D
         Lon -= Rem5
         ' In the short-code branch GeoAreaCode and SubAreaCode always hold the same number.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each Case is an inclusive range that ends 0.00001 below the next range's start. For
             ' example, -132D To -125.00001D is followed by -125D To -123.00001D. A Lon such as
             ' -125.000005 is rounded down to -125.00001 and matches the first. Lon is Decimal, so these

@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' same SeismicRegion for each. Only the two area codes differ between them, so a change to a
     ''' boundary or region must be made in both branches.
     ''' </summary>
-    Private Function N400To405(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N400To405(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim tmpRSRV As New RSRV
-        ' With glr False, GeoAreaCode and SubAreaCode are set to the same standard code in every
+        ' With GLRegions False, GeoAreaCode and SubAreaCode are set to the same standard code in every
         ' case.
-        If glr = False Then
+        If GLRegions = False Then
             ' Lon is Decimal, so bounds such as 0.99999D and -132.00001D compare exactly, with no
             ' binary rounding at the edges. The cases do not overlap, so at most one can match.
             Select Case Lon
@@ -246,8 +246,8 @@ Partial Public Class MireZa
                     tmpRSRV.SubAreaCode = 611
             End Select
         Else
-            ' With glr True, the detailed codes are derived from the standard code in the matching
-            ' glr False case. GeoAreaCode is the standard code times 10, and SubAreaCode is the
+            ' With GLRegions True, the detailed codes are derived from the standard code in the matching
+            ' GLRegions False case. GeoAreaCode is the standard code times 10, and SubAreaCode is the
             ' standard code times 100 plus 1. For example, standard 611 gives 6110 and 61101, and
             ' standard 34 gives 340 and 3401. Adding a case here without following this pattern
             ' would make the two branches disagree for the same longitude.

@@ -1,17 +1,17 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region and area codes for a longitude in this latitude band. Lon is in
-    ''' decimal degrees. glr False selects the basic codes and True selects the extended codes. Each
+    ''' decimal degrees. GLRegions False selects the basic codes and True selects the extended codes. Each
     ''' case's upper limit stops 0.00001 short of the next case's lower limit, so a whole-degree
     ''' boundary belongs to the range on its east side. A longitude inside one of those gaps, such
     ''' as -132.000005 or 3.999995, matches no case. So does a value below -180. Either way the
     ''' result keeps whatever New RSRV() put in its fields.
     ''' </summary>
-    Private Function N410To415(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N410To415(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RSRVData As New RSRV()
         ' Basic scheme. SubAreaCode always equals GeoAreaCode here, because this band has no finer
         ' split.
-        If glr = False Then
+        If GLRegions = False Then
             ' Select Case takes the first matching case. The ranges do not overlap, so reordering
             ' them does not change any result. If an edit makes two ranges overlap, the earlier
             ' case wins silently.

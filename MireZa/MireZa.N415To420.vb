@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' overlap, so a matching longitude hits exactly one case. A longitude below -180 matches no
     ''' case, and the RSRV is returned without any field assigned here.
     ''' </summary>
-    Private Function N415To420(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N415To420(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim sr As New RSRV
         ' In the basic scheme the sub-area code always equals the area code.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each band runs from a whole degree up to 0.00001 short of the next band's start.
                 ' The upper bound is written as an exact Decimal quotient, for example -13200001D

@@ -5,16 +5,16 @@ Partial Public Class MireZa
 #Region "Tax"
     ''' <summary>
     ''' Maps a longitude in degrees, within this latitude band, to a seismic region and area codes.
-    ''' glr picks the finer coding. The seismic region is the same under both schemes. Any Lon of
+    ''' GLRegions picks the finer coding. The seismic region is the same under both schemes. Any Lon of
     ''' 150 or more, including values past 180, takes the last case.
     ''' </summary>
-    Private Function N420To425(Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N420To425(Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new RSRV is built on every call. If no case matches, as for a Lon below -180, it is
         ' returned without any of the three codes being set here.
         Dim rtrn As New RSRV
         ' Both branches must keep the same band bounds and regions. If a bound changes in only one
-        ' branch, turning glr on or off would move that longitude into a different area.
-        If Not glr Then
+        ' branch, turning GLRegions on or off would move that longitude into a different area.
+        If Not GLRegions Then
             ' In Select Case, "To" includes both ends. Each band starts on a whole degree, and its
             ' upper bound is 0.00001 below the start of the next band. So a whole degree always
             ' begins the band to its east. For example, -125 gives code 31, not 30, and 4 gives

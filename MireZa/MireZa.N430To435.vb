@@ -7,17 +7,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the region and area codes for a longitude within this method's latitude band. When
-    ''' glr is False it gives the standard codes, and when True the extended area and sub-area
+    ''' GLRegions is False it gives the standard codes, and when True the extended area and sub-area
     ''' codes. Both branches split longitude at the same boundaries, so a boundary moved in one
     ''' Select must be moved in the other.
     ''' </summary>
-    Private Function N430To435(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N430To435(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Every case below sets all three fields. A longitude below -180 matches no case, so the
         ' caller gets this RSRV exactly as its constructor left it.
         Dim RSRV As New RSRV
         ' In standard mode SubAreaCode is always set equal to GeoAreaCode, so the standard codes
         ' carry no sub-area detail.
-        If Not glr Then
+        If Not GLRegions Then
             ' Cases are checked in order and the first match wins. Each range stops 0.00001 below
             ' where the next one starts, so a whole-degree boundary belongs to the band that
             ' begins at it. For example, -132 gives region 3 and area 30, not region 39 and area

@@ -5,12 +5,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Classifies one longitude, Lon, into a seismic region, a geographic area code and a sub-area
-    ''' code. Lon is the only coordinate this function looks at. When glr is False it gives the
-    ''' short codes; when glr is True it gives the detailed codes. The two Select blocks must keep
+    ''' code. Lon is the only coordinate this function looks at. When GLRegions is False it gives the
+    ''' short codes; when GLRegions is True it gives the detailed codes. The two Select blocks must keep
     ''' exactly the same bands in the same places. If a band is added, moved or split in one block,
     ''' the other must change the same way, or the two forms will disagree for the same longitude.
     ''' </summary>
-    Private Function N435To440(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N435To440(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 
         ' Every branch writes into this one instance, and it is returned because the function ends
@@ -24,7 +24,7 @@ Partial Public Class MireZa
         'Seismic Region
         'Seismic Sub-region
 
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Each band runs from its whole-number start up to the next start less 0.00001, and
             ' both ends are inclusive. So a longitude that sits exactly on a boundary goes to the

@@ -3,14 +3,14 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude on a
     ''' point between latitudes 44.0° and 44.5°. No latitude is passed in, so the caller must
-    ''' already have placed the point in this band; any longitude gets this band's codes. glr False
+    ''' already have placed the point in this band; any longitude gets this band's codes. GLRegions False
     ''' selects the short code table and True the extended one.
     ''' </summary>
-    Private Function N440To445(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N440To445(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RS As New RSRV
         ' In the short table, GeoAreaCode and SubAreaCode are always set to the same number. Only
         ' the extended table gives them different values.
-        If glr = False Then
+        If GLRegions = False Then
             ' Lon is a Decimal and every fractional bound carries the D suffix, so the comparisons
             ' are exact with no binary rounding. Each band starts at a whole degree and ends
             ' 0.00001 below the next one. For example, -132 To -125.00001 takes -132 and -125.5

@@ -4,20 +4,20 @@ Partial Public Class MireZa
     ''' Maps a longitude in degrees to a seismic region, an area code and a sub-area code. Each band
     ''' starts at a whole degree and ends at five decimal places short of the next one, so -132
     ''' itself falls in the B1 band, not B. Both branches use the same bounds and seismic regions.
-    ''' Only the format of the codes depends on glr.
+    ''' Only the format of the codes depends on GLRegions.
     ''' </summary>
-    Private Function N445To450(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N445To450(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim RSRV As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
 
-        ' When glr is False, each band writes a single short code into both GeoAreaCode and
+        ' When GLRegions is False, each band writes a single short code into both GeoAreaCode and
         ' SubAreaCode.
-        If glr = False Then    'changes based on glr or fcr usage
+        If GLRegions = False Then    'changes based on GLRegions or fcr usage
 
-            'glr = false - 445
-            'glr = true - 450
+            'GLRegions = false - 445
+            'GLRegions = true - 450
 
             Select Case Lon
                 ' No case in either branch matches a value below -180. Such input gets the RSRV

@@ -5,12 +5,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to region codes for one latitude band. The caller chooses the
-    ''' band, and only Lon is examined here. glr False gives the basic codes and any other value
+    ''' band, and only Lon is examined here. GLRegions False gives the basic codes and any other value
     ''' gives the extended codes. Both tables use the same longitude bands in the same order. A band
     ''' edited in one table must be edited the same way in the other, or the two modes will disagree
     ''' for the same point.
     ''' </summary>
-    Private Function N450To455(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N450To455(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Lon below -180 matches no case in either table, so the caller gets this object as New
         ' RSRV constructed it.
@@ -21,7 +21,7 @@ Partial Public Class MireZa
 
         ' In the basic table, GeoAreaCode and SubAreaCode are set to the same number in every
         ' case.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Each band runs from a whole degree up to 0.00001 short of the next band's start. A
             ' boundary value such as -165 therefore falls in the band to its east. The ranges do

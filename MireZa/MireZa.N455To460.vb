@@ -9,17 +9,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, a geographic area code and a sub-area code.
-    ''' When glr is False it returns the plain code set, and when it is True it returns the detailed
+    ''' When GLRegions is False it returns the plain code set, and when it is True it returns the detailed
     ''' set. Both sets use the same longitude bands in the same west-to-east order.
     ''' </summary>
     Private Function N455To460(ByVal Lon As Decimal,
-                           ByVal glr As Boolean) As RSRV
+                           ByVal GLRegions As Boolean) As RSRV
 
         ' A fresh instance is built on every call. The Select blocks only assign fields; they
         ' never read them.
         Dim RSRV As New RSRV
-        ' With glr False, SubAreaCode always equals GeoAreaCode in every band.
-        If glr = False Then
+        ' With GLRegions False, SubAreaCode always equals GeoAreaCode in every band.
+        If GLRegions = False Then
             ' Each band runs from a whole degree up to 0.00001 short of the next band's start. A
             ' whole-degree boundary therefore belongs to the band to its east. For example, -165
             ' falls in the -165 band, not the -180 band. Bands must not overlap, because Select

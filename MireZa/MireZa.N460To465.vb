@@ -3,17 +3,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees, within this latitude band, to a seismic region, area code and
-    ''' sub-area code. With glr False the first scheme is used. With glr True the second scheme is
+    ''' sub-area code. With GLRegions False the first scheme is used. With GLRegions True the second scheme is
     ''' used: each GeoAreaCode is the first scheme's code times 10, each SubAreaCode is that code
     ''' times 100 plus 1, and SeismicRegion is unchanged. Example: the band from -114 to just under
     ''' -104 gives 456/456 in the first scheme and 4560/45601 in the second.
     ''' </summary>
-    Private Function N460To465(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N460To465(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A longitude that matches no case comes back with the fields as New RSRV leaves them, and
         ' no exception is raised.
         Dim ret As New RSRV
         '#PLNC.1120070123.664=New 12/16/04
-        If glr = False Then 'GLR1
+        If GLRegions = False Then 'GLR1
             ' Each case covers a band of whole degrees. On the western side a band stops 0.00001
             ' below the next band's start, and on the eastern side it stops at X.99999. A value
             ' with more digits that lands between two bands, such as -165.000005 or 5.999995,

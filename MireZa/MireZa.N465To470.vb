@@ -1,18 +1,18 @@
 Imports System.io
 Partial Public Class MireZa
     ''' <summary>
-    ''' Maps a longitude in degrees to a seismic region, an area code and a sub-area code. When glr
+    ''' Maps a longitude in degrees to a seismic region, an area code and a sub-area code. When GLRegions
     ''' is False, both codes hold the same short value. When it is True, the long codes are used.
     ''' Both tables split the longitude at the same whole degrees and give each band the same
     ''' SeismicRegion, so a band added or moved in one branch must be matched in the other.
     ''' </summary>
-    Private Function N465To470(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N465To470(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new RSRV is built on every call, and its fields are only set when a Case matches. A
         ' Lon below -180 comes back with the field
         ' values the RSRV was created with.
         Dim RSRV As New RSRV
         Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each band runs from a whole degree up to five decimal places short of the next
                 ' one. So a whole-degree boundary always belongs to the band that starts there:

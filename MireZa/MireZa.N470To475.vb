@@ -4,11 +4,11 @@ Partial Public Class MireZa
     ''' geographic area code and a sub-area code. Both branches share the same longitude breakpoints
     ''' and seismic regions; only the form of the two codes differs.
     ''' </summary>
-    Private Function N470To475(ByVal Lon As [Decimal], ByVal glr As Boolean) As RSRV
+    Private Function N470To475(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
         Dim rtv As New RSRV
-        ' When glr is False, the short form is used: GeoAreaCode and SubAreaCode hold the same
+        ' When GLRegions is False, the short form is used: GeoAreaCode and SubAreaCode hold the same
         ' value. Any other value takes the long-form branch below.
-        If glr = False Then
+        If GLRegions = False Then
             ' The first matching Case wins. Here the ranges do not overlap, so their order does
             ' not change the result. If a breakpoint moves, move it in both branches so the short
             ' and long tables describe the same strips.

@@ -6,16 +6,16 @@ Imports System
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude to region, area and sub-area codes, where glr selects the scheme. Both
+    ''' Maps a longitude to region, area and sub-area codes, where GLRegions selects the scheme. Both
     ''' branches use the same longitude boundaries, so a boundary moved in one branch must be moved
     ''' in the other as well.
     ''' </summary>
-    Private Function N475To480(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N475To480(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' The result is created before any case is tested. A longitude that no case matches, such
         ' as one below -180, returns this object with its fields left as created.
         N475To480 = New RSRV
         ' Standard scheme: GeoAreaCode and SubAreaCode are always equal in this branch.
-        If Not glr Then
+        If Not GLRegions Then
             ' Lon is Decimal, so bounds such as -165.00001D and 6.99999D compare exactly, with no
             ' floating-point rounding. Each whole-degree boundary belongs to the range to its
             ' east. For example, -165 falls in the second case (area 17), not the first (area 16),

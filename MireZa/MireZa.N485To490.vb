@@ -4,18 +4,18 @@ Option Explicit On
 Partial Public Class MireZa
 
 	''' <summary>
-	''' Maps a longitude in this latitude band to region, area and sub-area codes; glr picks the
+	''' Maps a longitude in this latitude band to region, area and sub-area codes; GLRegions picks the
 	''' extended scheme. Cases are tried top to bottom with inclusive bounds. Each upper bound stops
 	''' 0.00001 below the next lower bound, so a value with up to five decimal places matches
 	''' exactly one case.
 	''' </summary>
-	Private Function N485To490(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function N485To490(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		' Returned unchanged when Lon is below -180 or falls between two case bounds.
 		Dim rsrv As New RSRV
 
 		' In the standard scheme, the area code and the sub-area code are always equal.
-		If Not glr Then
+		If Not GLRegions Then
 			Select Case Lon
 				Case -180 To -165.00001 : rsrv.SeismicRegion = 1 : rsrv.GeoAreaCode = 16 : rsrv.SubAreaCode = 16
 				Case -165 To -142.00001 : rsrv.SeismicRegion = 1 : rsrv.GeoAreaCode = 17 : rsrv.SubAreaCode = 17

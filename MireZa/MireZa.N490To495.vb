@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude in
-    ''' degrees. Both branches use the same band edges, and glr only picks which code scheme is
+    ''' degrees. Both branches use the same band edges, and GLRegions only picks which code scheme is
     ''' written. A boundary moved in one branch must be moved in the other.
     ''' </summary>
-    Private Function N490To495(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N490To495(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A new result is built on every call. When no case matches, it is returned with none of
         ' its fields set here.
         Dim oRSRV As New RSRV
 
         ' In the basic scheme, GeoAreaCode and SubAreaCode are always equal.
-        If glr = False Then
+        If GLRegions = False Then
             ' Bands run west to east from -180. Each upper bound stops 0.00001 short of the next
             ' band's start, so a whole-degree boundary belongs to the band that begins there. For
             ' example, -165 falls in area 17, not 16, and 6 falls in area 543, not 538. The D

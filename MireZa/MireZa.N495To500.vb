@@ -3,18 +3,18 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code for one
-    ''' latitude band. glr picks the table: False gives the older codes and True the newer ones.
+    ''' latitude band. GLRegions picks the table: False gives the older codes and True the newer ones.
     ''' Both branches use the same band edges and the same SeismicRegion for each band, so any
     ''' change to an edge or a region must be made in both.
     ''' </summary>
-    Private Function N495To500(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N495To500(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A longitude below -180 matches no case, so this object comes back holding only the
         ' values New RSRV gives it.
         Dim Result As New RSRV
 
 
         ' In the older table, GeoAreaCode and SubAreaCode are always equal.
-        If glr = False Then
+        If GLRegions = False Then
 
         Select Case Lon
             ' Each band runs from its start to 0.00001 short of the next band's start. A

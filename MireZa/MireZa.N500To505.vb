@@ -8,11 +8,11 @@ Partial Public Class MireZa
     ''' be moved in the other. Ranges are inclusive at both ends and never overlap, so the order of
     ''' the Case lines does not change the result.
     ''' </summary>
-    Private Function N500To505(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV 'Validation for RSTN 10.7.1.12/10.7.2.14
+    Private Function N500To505(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV 'Validation for RSTN 10.7.1.12/10.7.2.14
         Dim RetVal As New RSRV
-        ' With glr False the standard codes are returned, and GeoAreaCode always equals
+        ' With GLRegions False the standard codes are returned, and GeoAreaCode always equals
         ' SubAreaCode.
-        If (glr = False) Then
+        If (GLRegions = False) Then
             Select Case Math.Floor(Lon)
                 ' Each lower bound is inclusive and each upper bound stops 0.00001 short of the
                 ' next whole degree, so a whole-degree longitude such as -172 belongs to the strip

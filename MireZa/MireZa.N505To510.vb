@@ -1,18 +1,18 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Picks the region and area codes for a longitude in this latitude band. When glr is False it
+    ''' Picks the region and area codes for a longitude in this latitude band. When GLRegions is False it
     ''' returns the short codes; otherwise it returns the detailed codes. Both branches must list
     ''' the same bands with the same SeismicRegion values.
     ''' </summary>
-    Private Function N505To510(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N505To510(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' The result is returned as constructed when no case matches. That happens for any Lon
         ' below -180.
         Dim result As New RSRV
 
         ' The two Select blocks are parallel tables, so a band boundary changed in one must be
         ' changed in the other.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each upper bound sits 0.00001 below the next whole degree. That makes every boundary
             ' belong to the band that starts there, on its east side. For example, Lon = -172
             ' matches the second case (area 16), while Lon = -172.5 matches the first (area 7).

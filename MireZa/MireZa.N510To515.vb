@@ -2,11 +2,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps one longitude in degrees to a seismic region, geographic area and sub-area by fixed
-    ''' bands. glr picks the plain table or the extended table, and latitude plays no part. Both
+    ''' bands. GLRegions picks the plain table or the extended table, and latitude plays no part. Both
     ''' tables share the same band edges and the same SeismicRegion for each band, so moving an edge
     ''' or adding a band means editing both tables in step.
     ''' </summary>
-    Private Function N510To515(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N510To515(Lon As Decimal, GLRegions As Boolean) As RSRV
         '   This function used to translate the Google longitude into Seismic Region,
         '   Geographic Area and Sub Area based on longitude
 
@@ -15,9 +15,9 @@ Partial Public Class MireZa
         ' Bring Lon down to five decimals so a value between two band limits lands in the lower band.
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
-        ' With glr False, GeoAreaCode and SubAreaCode are always equal. For example, the band from
+        ' With GLRegions False, GeoAreaCode and SubAreaCode are always equal. For example, the band from
         ' -110 up to -102 gives region 34, area 438 and sub-area 438.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each band starts at a whole degree and ends just short of the next one: negative
             ' bands stop .00001 below the next edge, positive bands at .99999. Bands do not
             ' overlap, so the order of the Case lines does not change the result. Lon is floored to

@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' SeismicRegion for a given longitude. When a breakpoint moves in one branch, it must move in
     ''' the other as well.
     ''' </summary>
-    Private Function N515To520(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N515To520(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim rsv As New RSRV
-        ' When glr is False, GeoAreaCode and SubAreaCode both carry the same standard code.
-        If glr = False Then
+        ' When GLRegions is False, GeoAreaCode and SubAreaCode both carry the same standard code.
+        If GLRegions = False Then
             ' Each case runs from a whole degree up to the next breakpoint minus 0.00001. A
             ' longitude that lands exactly on a breakpoint therefore belongs to the band that
             ' starts there. For example, -172 gives code 9, not 7. The cases do not overlap, so

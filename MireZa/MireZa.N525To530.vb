@@ -3,11 +3,11 @@ Imports System
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code. It assigns
-    ''' all three fields per band. When glr is False it gives the standard codes, and when True it
+    ''' all three fields per band. When GLRegions is False it gives the standard codes, and when True it
     ''' gives the extended codes. Both branches use the same band limits and the same seismic
     ''' regions, and only the code values differ.
     ''' </summary>
-    Private Function N525To530(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N525To530(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' If Lon matches no band, eR is returned exactly as constructed. That happens for anything
         ' below -180, since no case covers that range.
@@ -67,7 +67,7 @@ Partial Public Class MireZa
         '170E to 175W  01 05 05 (43,43)
         '176W to 180W 01 06 06 
 
-        If Not glr Then
+        If Not GLRegions Then
             ' Bands run in ascending longitude from -180. Each upper limit sits 0.00001 below the
             ' next band's start, so a whole-degree boundary belongs to the band that starts there.
             ' For example, -172 gives area 9, not 7. In this branch the sub-area code always

@@ -4,10 +4,10 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area and sub-area for a longitude in degrees,
-    ''' where west is negative. glr chooses the finer code set. Each band has the same region
-    ''' number in both sets, so only the area codes depend on glr.
+    ''' where west is negative. GLRegions chooses the finer code set. Each band has the same region
+    ''' number in both sets, so only the area codes depend on GLRegions.
     ''' </summary>
-    Private Function N530To535(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N530To535(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         'Based on table 11 of the Name and Numbering Rules pg21
         Dim LastRSRV As New RSRV
 
@@ -15,7 +15,7 @@ Partial Public Class MireZa
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         ' In the base set, GeoAreaCode and SubAreaCode are always equal for every band.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each Case ends 0.00001 below the start of the next one, and Lon has been
                 ' rounded down to five decimal places, so the bands meet. For example,

@@ -6,19 +6,19 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Looks up one longitude in fixed bands and returns its seismic region, geo area code and
-    ''' sub-area code. When glr is False the plain scheme is used. Otherwise the extended scheme is
+    ''' sub-area code. When GLRegions is False the plain scheme is used. Otherwise the extended scheme is
     ''' used, with the same band edges and regions but wider codes. Example: a band coded 438 in the
     ''' plain scheme becomes 4380 and 43801.
     ''' </summary>
-    Private Function N535To540(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N535To540(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Any longitude that matches no Case is returned in the state New RSRV leaves it, because
         ' no field is assigned. This includes values below -180.
         Dim rv As New RSRV
 
         ' Both Select blocks must keep the same band edges and seismic regions in the same order.
-        ' A band changed in only one branch makes the result depend on glr beyond the code format.
-        If glr = False Then
+        ' A band changed in only one branch makes the result depend on GLRegions beyond the code format.
+        If GLRegions = False Then
             Select Case Math.Floor(Lon * 100000D) / 100000D
 
                 ' Each band runs from a whole-degree start up to just under the next band's start.

@@ -1,19 +1,19 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude in degrees to region, area and sub-area codes for this one band. glr False
+    ''' Maps a longitude in degrees to region, area and sub-area codes for this one band. GLRegions False
     ''' gives the standard numbering and True gives the extended one. Both branches use the same
     ''' longitude boundaries and the same seismic regions, so a boundary moved in one branch has to
     ''' be moved in the other as well.
     ''' </summary>
-    Private Function N540To545(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N540To545(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 
         ' Only the matching Case writes to temp. A longitude below -180 matches no Case and comes
         ' back as the RSRV the constructor made.
         Dim temp As New RSRV()
         ' In the standard numbering, GeoAreaCode and SubAreaCode are equal in every band.
-        If (Not glr) Then
+        If (Not GLRegions) Then
             ' Each band runs from a whole degree up to just below the next one, so a whole-degree
             ' value belongs to the band to its east. For example, -172 falls in -172 To -165.00001
             ' and 8 falls in 8 To 13.99999. The D suffix keeps each bound a Decimal, like Lon. The

@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in this latitude band to a seismic region, a geographic area code and a
-    ''' sub-area code. glr False gives the basic codes and glr True the detailed ones. Both branches
+    ''' sub-area code. GLRegions False gives the basic codes and GLRegions True the detailed ones. Both branches
     ''' use the same longitude bounds and the same seismic regions, so a change to a bound or a
     ''' region must be made in both Select blocks.
     ''' </summary>
-    Private Function N545To550(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N545To550(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' This instance is returned unchanged when no Case matches. That happens for any Lon below
         ' -180, since no Case covers it.
         Dim lRSRV As New RSRV
         ' Round down to the five-place step of the bounds, so every value lands in a band.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each band starts at a whole degree and ends 0.00001 below the next band's start.
                 ' Lon is Decimal and the bounds are Decimal literals, so these edges compare

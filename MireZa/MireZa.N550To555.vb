@@ -1,15 +1,15 @@
 Partial Public Class MireZa
     ''' <summary>
-    ''' Maps a longitude in degrees to the seismic region and area codes for this band. glr False
+    ''' Maps a longitude in degrees to the seismic region and area codes for this band. GLRegions False
     ''' selects the standard scheme and True the extended one. Both Select blocks use the same
     ''' longitude boundaries and the same seismic regions, so a boundary moved in one block must be
     ''' moved in the other.
     ''' </summary>
-    Private Function N550To555(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N550To555(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new result is made on every call. A longitude that matches no case, such as a value
         ' below -180, comes back with none of its fields assigned here.
         Dim rv As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             ' Case ranges include both ends and are tested from top to bottom, so the first match
             ' wins. Each upper bound sits 0.00001 below the next range's lower bound, so a whole
             ' degree belongs only to the range it starts. For example, Lon = -169 gets area 9, not

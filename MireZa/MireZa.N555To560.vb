@@ -4,18 +4,18 @@ Public Partial Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code using fixed
-    ''' bands. Lon is read on a -180 to 180 scale, and glr chooses between the short and the
+    ''' bands. Lon is read on a -180 to 180 scale, and GLRegions chooses between the short and the
     ''' detailed code form. Exactly one branch runs, and at most one case in it matches because the
     ''' bands do not overlap.
     ''' </summary>
-    Private Function N555To560(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N555To560(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A Lon below -180 matches no case. RS is then returned without any of its three fields
         ' set by this function.
         Dim RS As New RSRV
-        ' When glr is False the short codes are filled in, with GeoAreaCode and SubAreaCode always
+        ' When GLRegions is False the short codes are filled in, with GeoAreaCode and SubAreaCode always
         ' equal. Otherwise the detailed branch below is used.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Both Select blocks use the same bands in the same order. A change to a boundary or a
             ' region here must be repeated in the detailed branch, with its codes recomputed by

@@ -1,16 +1,16 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude in
-    ''' degrees within one latitude band. When glr is False the standard codes are used; otherwise
+    ''' degrees within one latitude band. When GLRegions is False the standard codes are used; otherwise
     ''' the extended codes are used. Both tables use identical longitude boundaries and seismic
     ''' regions, so a boundary change must be made in both branches.
     ''' </summary>
-    Private Function N560To565(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N560To565(Lon As Decimal, GLRegions As Boolean) As RSRV
         ' A longitude below -180 matches no case, so this object is returned without any codes
         ' assigned here. Callers should expect that for out-of-range input.
         Dim RSRV As New RSRV
         Lon = Math.Floor(Lon)
-        If glr = False Then
+        If GLRegions = False Then
             ' Each range is inclusive at both ends, and each band stops 0.00001 short of the next
             ' whole degree. A whole-degree value such as -172 therefore belongs to the band that
             ' starts there, not the one that ends there. Lon is Decimal, so these comparisons are

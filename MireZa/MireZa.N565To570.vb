@@ -1,12 +1,12 @@
 Partial Public Class MireZa
 #Region "LORRAZO Common Functions"
     ''' <summary>
-    ''' Returns one RSRV per call from a single longitude band lookup. glr picks the scheme: False
+    ''' Returns one RSRV per call from a single longitude band lookup. GLRegions picks the scheme: False
     ''' gives the original codes, True gives the revised ones. Both schemes use the same band edges
     ''' and the same SeismicRegion for each band, so a band edge or region changed in one branch has
     ''' to be changed in the other.
     ''' </summary>
-    Private Function N565To570(ByVal Lon As [Decimal], ByVal glr As Boolean) As RSRV
+    Private Function N565To570(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
 
         ' If Lon matches no Case (any value below -180 in either branch), this object is returned
         ' with its fields as RSRV's constructor leaves them.
@@ -16,7 +16,7 @@ Partial Public Class MireZa
         If Lon >= -180D AndAlso Lon < 170D Then Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' In this branch GeoAreaCode and SubAreaCode are always equal for every band.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each band includes its lower integer bound and ends 0.00001 short of the next band's
             ' start. For example, -172 falls in the band that starts at -172, not the one before
             ' it.

@@ -2,16 +2,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to its seismic region, area code and sub-area code within this one latitude
-    ''' band. When glr is False the area and sub-area codes are equal. When glr is True each uses
+    ''' band. When GLRegions is False the area and sub-area codes are equal. When GLRegions is True each uses
     ''' the extended form of the same base code. Both branches split longitude at the same
     ''' boundaries, so a change to one boundary must be made in both Select blocks.
     ''' </summary>
-    Private Function N570To575(ByVal Lon As System.Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N570To575(ByVal Lon As System.Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If Lon matches no case, this object is returned without any field being set here. That
         ' happens for Lon below -180, and for a value lying between a band's upper bound and the
         ' next band's start.
         Dim RSRV1 As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each upper bound is written 1E-5 below the next band's start, so a whole-degree
                 ' boundary such as -172 falls in the band to its east. A Lon with more than five

@@ -1,19 +1,19 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' The band bounds here must stay identical to the bounds in the glr table below, since glr
+    ''' The band bounds here must stay identical to the bounds in the GLRegions table below, since GLRegions
     ''' only changes which codes are returned. Adding or moving a band means editing both Select
     ''' blocks.
     ''' </summary>
-    Private Function N575To580(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV ' Seismic Region from EGL Code 49 Seismic Region Table
+    Private Function N575To580(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV ' Seismic Region from EGL Code 49 Seismic Region Table
 
         Dim rs As New RSRV
 
         ' Bands are listed to 5 decimals, so Lon is floored to that step before matching.
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
-        If Not glr Then
-            ' In the coarse set, SubAreaCode always equals GeoAreaCode. Only the glr set gives a
+        If Not GLRegions Then
+            ' In the coarse set, SubAreaCode always equals GeoAreaCode. Only the GLRegions set gives a
             ' distinct sub-area code.
             Select Case Lon
                 ' Each band starts on a whole degree and ends 0.00001 below the next band's start,

@@ -3,16 +3,16 @@ Imports nec = NBDLookup.NBDCodes
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Returns the seismic region and area codes for a longitude in this one latitude band. glr
+    ''' Returns the seismic region and area codes for a longitude in this one latitude band. GLRegions
     ''' False selects the basic codes and True selects the detailed scheme. Both branches must keep
     ''' the same longitude breakpoints and seismic regions, so a boundary change has to be made in
     ''' both.
     ''' </summary>
     Private Function N580To585(ByVal Lon As Decimal _
-                               , ByVal glr As Boolean) As RSRV
+                               , ByVal GLRegions As Boolean) As RSRV
         Dim nfj As New RSRV
         ' In the basic scheme GeoAreaCode and SubAreaCode are always equal.
-        If glr = False Then
+        If GLRegions = False Then
             ' Select Case runs only the first matching Case. Each upper bound sits 0.00001 below
             ' the next lower bound, so an exact whole-degree boundary belongs to the band east of
             ' it. For example, Lon = -163 falls in the -163 band and gives code 11, not 3.

@@ -3,15 +3,15 @@ Partial Public Class MireZa
 #Region "PrivateMethods"
     ''' <summary>
     ''' Maps one longitude to a seismic region, geographic area code and sub-area code. The detailed
-    ''' scheme is chosen when glr is True and the simple scheme otherwise. Both schemes use the same
+    ''' scheme is chosen when GLRegions is True and the simple scheme otherwise. Both schemes use the same
     ''' longitude bands and the same SeismicRegion per band.
     ''' </summary>
-    Private Function N585To590(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N585To590(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim output As New RSRV
         ' The two Select blocks must keep identical band edges and SeismicRegion values. Only the
         ' area and sub-area numbering differs, so a band edge changed in one block has to be
         ' changed in the other.
-        If Not glr Then
+        If Not GLRegions Then
             ' Select Case takes the first matching Case. A longitude below -180 matches nothing,
             ' so the RSRV is returned exactly as New created it, with no code assigned here.
             Select Case Lon

@@ -1,16 +1,16 @@
 Partial Public Class MireZa
     ''' <summary>
-    ''' Returns the seismic region and area codes for a longitude in degrees. When glr is False,
-    ''' both codes are the standard area code. When glr is True, the finer codes are used. Both
+    ''' Returns the seismic region and area codes for a longitude in degrees. When GLRegions is False,
+    ''' both codes are the standard area code. When GLRegions is True, the finer codes are used. Both
     ''' branches use the same longitude breakpoints and the same SeismicRegion values, so a change
     ''' to a range or region must be made in both.
     ''' </summary>
-    Private Function N595To600(Lon As [Decimal], glr As Boolean) As RSRV
+    Private Function N595To600(Lon As [Decimal], GLRegions As Boolean) As RSRV
 
         ' A longitude that matches no case, such as one below -180, returns R with its fields as
         ' New RSRV leaves them.
         Dim R As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each range ends 0.00001 before the next one starts, so bounds are exact to five
                 ' decimal places. Because Select Case stops at the first match, the order of cases

@@ -4,13 +4,13 @@ Imports System.Math
 Partial Public Class MireZa
 
     'This is called for lat and lon locations defined in "l182.gsp" where the county if coded 600-pacific, trust ter, 605-offshore atlantic
-    Private Function N600To605(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N600To605(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Both tables use the same longitude band edges and seismic regions, so a band edge moved
         ' in one must be moved in the other. A Lon below -180 matches no case and returns the RSRV
         ' exactly as its constructor left it.
         Dim RSRV As New RSRV
-        ' Without glr, each band's area and sub-area codes are equal.
-        If Not glr Then
+        ' Without GLRegions, each band's area and sub-area codes are equal.
+        If Not GLRegions Then
             Select Case Lon
                 ' Case ranges include both ends, so each band stops 0.00001 short of the next
                 ' band's start. For example, -168 itself falls in the next band, not this one.
@@ -255,7 +255,7 @@ Partial Public Class MireZa
                     RSRV.SubAreaCode = 301
             End Select
         End If
-        ' Each call sets values from only one table, chosen by glr.
+        ' Each call sets values from only one table, chosen by GLRegions.
         Return RSRV
     End Function
 

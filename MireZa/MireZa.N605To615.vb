@@ -2,15 +2,15 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees (-180 west to 180 east) to a seismic region, geographic area
     ''' code and sub-area code. Latitude is not read here, so the caller must choose this function
-    ''' for the right band. glr True selects the detailed coding scheme and False the basic one.
+    ''' for the right band. GLRegions True selects the detailed coding scheme and False the basic one.
     ''' </summary>
-    Private Function N605To610(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N605To610(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Fields are set only inside a matching Case. A Lon below -180 matches none, so this RSRV
         ' is returned as constructed.
         Dim RSRV As New RSRV()
 
         ' In the basic scheme GeoAreaCode and SubAreaCode are always the same number.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each range starts on a whole degree and ends 0.00001 below the next one, so a
                 ' whole-degree boundary belongs to the range to its east. For example, -168 gives
@@ -265,12 +265,12 @@ Partial Public Class MireZa
     ''' rather than 173, and -30 to 3.99999 is seismic region 40 rather than regions 32 and 36. A
     ''' Lon below -180 again matches no case and returns the RSRV as constructed.
     ''' </summary>
-    Private Function N610To615(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N610To615(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RSRV As New RSRV()
 
-        ' Basic codes again equal each other. glr True gives the derived codes in the branch
+        ' Basic codes again equal each other. GLRegions True gives the derived codes in the branch
         ' below.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180 To -167.00001D
                     RSRV.SeismicRegion = 1

@@ -2,15 +2,15 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Looks up the region codes for a longitude within this function's latitude band. The ranges
-    ''' run west to east from -180. With glr False, GeoAreaCode and SubAreaCode always carry the
-    ''' same value. With glr True they carry finer codes derived from that value.
+    ''' run west to east from -180. With GLRegions False, GeoAreaCode and SubAreaCode always carry the
+    ''' same value. With GLRegions True they carry finer codes derived from that value.
     ''' </summary>
-    Private Function N625To630(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N625To630(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Any Lon below -180 matches no Case, so the caller gets this object exactly as New RSRV()
         ' left it.
         Dim retVal As RSRV = New RSRV()
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each upper bound is the next whole-degree boundary minus 0.00001, so a boundary
                 ' value belongs to the range east of it. For example, -170 returns region 42 /
@@ -253,10 +253,10 @@ Partial Public Class MireZa
     ''' codes match. For example, the 42 / 679 span here is -130 to -80.00001, but there it is -129
     ''' to -91.00001. The two tables cannot be merged without changing results.
     ''' </summary>
-    Private Function N630To635(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N630To635(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim retVal As RSRV = New RSRV()
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Upper bounds follow the same convention as in N625To630: a whole-degree boundary
                 ' belongs to the range east of it, so -172 returns 42 / 674.
@@ -371,7 +371,7 @@ Partial Public Class MireZa
                     retVal.SubAreaCode = 671
             End Select
         Else
-            ' These cases mirror the glr False cases one to one. GeoAreaCode is the plain code
+            ' These cases mirror the GLRegions False cases one to one. GeoAreaCode is the plain code
             ' times 10 and SubAreaCode is the plain code times 100 plus 1, so 638 gives 6380 and
             ' 63801. Bounds and seismic regions must stay identical to the branch above.
             Select Case Lon

@@ -3,16 +3,16 @@ Partial Public Class MireZa
     ''' Look up the Reference Station Probability Values by longitude
     ''' </summary>
     ''' <param name="Lon">Longitude value.</param>
-    ''' <param name="glr">true if US version GLR is given else false</param>
+    ''' <param name="GLRegions">true if US version GLR is given else false</param>
     ''' <returns>Returns a RSRV object containing the Seismic Region, Geographic Area Code and Sub Area Code.</returns>
     ''' <remarks>Version 4.0: If a value is not found for a given range of longitude, it won't be populated in the object,
     ''' and each property in the object returned keeps its default value.</remarks>
-    Private Function N635To640(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N635To640(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Every Case below sets all three properties together, so a caller gets either a complete
         ' set of codes or an RSRV left exactly as it was constructed.
         Dim result As New RSRV
         'Retrieve the corresponding Seismic Region and Geographic Area Code
-        If glr = False Then
+        If GLRegions = False Then
             ' A VB Case range includes both ends. Each band therefore runs from a whole-degree
             ' lower bound up to five decimal places short of the next bound. A Lon that falls in
             ' that last sliver matches no Case, so the result stays unset; -172.000005 and
@@ -244,14 +244,14 @@ Partial Public Class MireZa
     ''' Look up the Reference Station Probability Values by longitude
     ''' </summary>
     ''' <param name="Lon">Longitude value.</param>
-    ''' <param name="glr">true if US version GLR is given else false</param>
+    ''' <param name="GLRegions">true if US version GLR is given else false</param>
     ''' <returns>Returns a RSRV object containing the Seismic Region, Geographic Area Code and Sub Area Code.</returns>
     ''' <remarks>Version 4.0: If a value is not found for a given range of longitude, it won't be populated in the object,
     ''' and each property in the object returned keeps its default value.</remarks>
-    Private Function N640To645(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N640To645(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV
         'Retrieve the corresponding Seismic Region and Geographic Area Code
-        If glr = False Then
+        If GLRegions = False Then
             ' From -171 onward the bounds differ from N635To640. A change to one table's bands
             ' does not carry over to the other.
             Select Case Lon

@@ -1,15 +1,15 @@
 Partial Public Class MireZa
     ''' <summary>
-    ''' Maps a longitude to a seismic region, geo area and sub-area for this method's band. When glr
-    ''' is False it returns the basic codes, and when glr is True it returns the alternate codes.
+    ''' Maps a longitude to a seismic region, geo area and sub-area for this method's band. When GLRegions
+    ''' is False it returns the basic codes, and when GLRegions is True it returns the alternate codes.
     ''' Both branches use the same longitude cut points, so a boundary changed in one branch has to
     ''' be changed in the other, or the two code sets stop describing the same bands.
     ''' </summary>
-    Private Function N645To650(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N645To650(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim path As New RSRV
         ' SeismicRegion is the same in both branches for every band; only GeoAreaCode and
         ' SubAreaCode differ.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each To range includes both ends, and each upper bound stops 0.00001 short of
                 ' the next lower bound. A whole-degree boundary therefore belongs to the band that
@@ -223,9 +223,9 @@ Partial Public Class MireZa
     ''' the same times-10 and times-100-plus-1 rule, and the same rule about whole-degree boundaries
     ''' applies.
     ''' </summary>
-    Private Function N650To655(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N650To655(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim path As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180D To -169.00001D                  'East Wing - GL
                     path.SeismicRegion = 42

@@ -3,15 +3,15 @@ Imports Microsoft.VisualBasic
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude to a region and codes for this band. Lon is compared with Decimal
-    ''' literals, so boundary tests are exact and have no floating-point rounding. glr picks the
+    ''' literals, so boundary tests are exact and have no floating-point rounding. GLRegions picks the
     ''' code form: False gives three-digit codes and True gives the longer ones.
     ''' </summary>
-    Private Function N655To660(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N655To660(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' This is created before the Select, so the result is never Nothing, even when no Case
         ' matches.
         Dim toReturn As New RSRV()
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each upper bound sits 0.00001 below the next whole degree, so bands never
                 ' overlap and a whole-degree value belongs to the band it starts. A longitude
@@ -119,7 +119,7 @@ Partial Public Class MireZa
                     toReturn.SubAreaCode = 671
             End Select
         Else
-            ' These are the same bands as the glr = False branch with longer codes.
+            ' These are the same bands as the GLRegions = False branch with longer codes.
             ' GeoAreaCode is the three-digit code times ten, and SubAreaCode is that times a
             ' hundred plus one, so 671 becomes 6710 and 67101. SeismicRegion does not change.
             ' A bound moved in one branch must be moved in the other.
@@ -227,9 +227,9 @@ Partial Public Class MireZa
     ''' to 16, and 723 is a single degree. For example, Lon = -167.5 gives 676 in N655To660 and
     ''' 673 here, so the two functions cannot share one table.
     ''' </summary>
-    Private Function N660To665(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N660To665(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim toReturn As New RSRV()
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180 To -169.00001D
                     toReturn.SeismicRegion = 42

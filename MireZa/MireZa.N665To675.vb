@@ -4,16 +4,16 @@ Partial Public Class MireZa
 
 
     ''' <summary>
-    ''' Maps a longitude to a seismic region and area codes for this latitude band. The glr flag
+    ''' Maps a longitude to a seismic region and area codes for this latitude band. The GLRegions flag
     ''' selects the output form: false gives the plain area code in both code fields, true gives the
     ''' finer local codes.
     ''' </summary>
-    Private Function N665To670(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N665To670(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim tmp As New RSRV()
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Both branches must keep the same longitude boundaries and the same seismic regions. Only
         ' the code values differ, so a boundary change has to be made in both Select blocks.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' "To" ranges include both ends. Each band starts on a whole degree and stops at
                 ' 0.00001 below the next one, so a whole-degree longitude such as -169 belongs to
@@ -124,10 +124,10 @@ Partial Public Class MireZa
     ''' Longitudes from -172 to just below -170 get code 672, and longitudes east of 178 wrap to
     ''' code 670.
     ''' </summary>
-    Private Function N670To675(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N670To675(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim tmp As New RSRV()
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Longitudes below -180 match nothing here either, and tmp comes back unset.
                 Case CDec(-180) To -172.00001D

@@ -4,15 +4,15 @@ Partial Public Class MireZa
 #Region "RSRV"
 
     ''' <summary>
-    ''' Returns the codes for one longitude in the band this function covers. With glr False the
-    ''' three-digit codes are set; with glr True the extended codes are set. SeismicRegion is the
+    ''' Returns the codes for one longitude in the band this function covers. With GLRegions False the
+    ''' three-digit codes are set; with GLRegions True the extended codes are set. SeismicRegion is the
     ''' same in both modes. Both Select blocks use the same longitude bounds, so a bound moved in
     ''' one must be moved in the other or the two modes will disagree.
     ''' </summary>
-    Private Function N675To680(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N675To680(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim r As New RSRV
         ' In standard mode GeoAreaCode and SubAreaCode are always equal.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each Case starts at a whole degree, inclusive, and ends five decimal places
                 ' below the next start. Lon and the D-suffixed bounds are Decimal, so comparisons
@@ -214,13 +214,13 @@ Partial Public Class MireZa
     End Function
 
     ''' <summary>
-    ''' Same layout and rules as N675To680, but with different bounds. glr True selects the extended
-    ''' codes, SeismicRegion does not depend on glr, and both Select blocks must keep identical
+    ''' Same layout and rules as N675To680, but with different bounds. GLRegions True selects the extended
+    ''' codes, SeismicRegion does not depend on GLRegions, and both Select blocks must keep identical
     ''' bounds.
     ''' </summary>
-    Private Function N680To685(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N680To685(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim r As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -176.00001D
                     r.SeismicRegion = 42

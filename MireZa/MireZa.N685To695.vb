@@ -17,10 +17,10 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region and area codes for a longitude in degrees, checked against fixed
-    ''' bands running west to east. Only Lon and glr are read. SeismicRegion is the same whichever
-    ''' way glr is set; only the form of the two code fields changes.
+    ''' bands running west to east. Only Lon and GLRegions are read. SeismicRegion is the same whichever
+    ''' way GLRegions is set; only the form of the two code fields changes.
     ''' </summary>
-    Private Function N685To690(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N685To690(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Sub Region: 42 Off Coast Of Region B
         ' Geo Area Code: 670 Offshore West Aleutian
@@ -120,9 +120,9 @@ Partial Public Class MireZa
         ' still lands in the band west of the next whole-degree border.
         Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
 
-        ' With glr False, GeoAreaCode and SubAreaCode are always equal and are the three-digit
+        ' With GLRegions False, GeoAreaCode and SubAreaCode are always equal and are the three-digit
         ' codes listed above.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Each band starts at a whole degree and ends 0.00001 short of the next, so a value
             ' exactly on a whole-degree border goes to the band east of it: -176 gives 672, not
@@ -346,7 +346,7 @@ Partial Public Class MireZa
     ''' 639 replaces 637, and code 722 covers 29 to 32. Border handling and out-of-range behaviour
     ''' are the same as there.
     ''' </summary>
-    Private Function N690To695(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N690To695(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Sub Region: 42 Off Coast Of Region B
         ' Geo Area Code: 670 Offshore West Aleutian
@@ -438,8 +438,8 @@ Partial Public Class MireZa
 
         Dim g As New RSRV
 
-        ' With glr False, GeoAreaCode and SubAreaCode are always equal three-digit codes.
-        If glr = False Then
+        ' With GLRegions False, GeoAreaCode and SubAreaCode are always equal three-digit codes.
+        If GLRegions = False Then
 
             ' Bands are tried top to bottom, and each whole-degree border belongs to the band east
             ' of it. A Lon below -180 matches no Case and leaves g unset.

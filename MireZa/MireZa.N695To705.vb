@@ -2,14 +2,14 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Looks up the seismic region and area codes for a longitude within this method's latitude
     ''' band. The bands run east from -180, and the seismic region follows from the band, not from
-    ''' the area code. When glr is False both codes hold the plain three-digit area; otherwise they
+    ''' the area code. When GLRegions is False both codes hold the plain three-digit area; otherwise they
     ''' hold the extended forms.
     ''' </summary>
-    Private Function N695To700(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N695To700(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim geo As New RSRV
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
         ' Plain lookup: GeoAreaCode and SubAreaCode always get the same three-digit value.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case (Lon)
                 ' Each band includes its lower whole degree and ends 0.00001 below the next one,
                 ' so a whole-degree longitude belongs to the band it starts. For example, -178
@@ -222,9 +222,9 @@ Partial Public Class MireZa
     ''' same rules apply: each band includes its lower whole degree, and the extended codes are the
     ''' plain code times 10 and times 100 plus 1.
     ''' </summary>
-    Private Function N700To705(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N700To705(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim geo As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             Select Case (Lon)
                 Case -180 To -177 - 0.00001
                     geo.SeismicRegion = 42

@@ -7,15 +7,15 @@ Partial Public Class MireZa
     ''' boundary belongs to the band that starts there. For example, -177 yields 672, not 670, and
     ''' 18 yields 646.
     ''' </summary>
-    Private Function N705To710(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N705To710(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' If Lon matches no case, this object is returned unchanged and its fields keep what New
         ' RSRV gives them. That happens below -180, and for a value with more than five decimal
         ' places that falls between one band's top and the next band's start.
         Dim rsrv As New RSRV
 
-        ' When glr is False, GeoAreaCode and SubAreaCode are the same three-digit value.
-        If glr = False Then
+        ' When GLRegions is False, GeoAreaCode and SubAreaCode are the same three-digit value.
+        If GLRegions = False Then
 
             ' The D suffix makes each bound a Decimal, so Lon is compared in exact decimal and
             ' never converted to Double.
@@ -234,15 +234,15 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Same layout and code scheme as N705To710, but with different band edges. There is no 724
-    ''' band here, so 59 to 65.99999 gives 649 in region 40. When glr is True the codes follow the
+    ''' band here, so 59 to 65.99999 gives 649 in region 40. When GLRegions is True the codes follow the
     ''' same rule: times ten, and times one hundred plus one.
     ''' </summary>
-    Private Function N710To715(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N710To715(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim rsrv As New RSRV
 
-        ' When glr is False, GeoAreaCode and SubAreaCode are the same three-digit value.
-        If glr = False Then
+        ' When GLRegions is False, GeoAreaCode and SubAreaCode are the same three-digit value.
+        If GLRegions = False Then
 
             Select Case Lon
 
@@ -346,7 +346,7 @@ Partial Public Class MireZa
 
         Else
 
-            ' Must keep the same bounds and seismic regions as the glr False branch of this
+            ' Must keep the same bounds and seismic regions as the GLRegions False branch of this
             ' method. For example, the split of 675 and 676 here gives 6750/67501 and 6760/67601.
             Select Case Lon
 

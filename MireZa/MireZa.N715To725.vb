@@ -17,13 +17,13 @@ Partial Public Class MireZa
     ''' latitude band. The caller chooses the band. Each branch holds a table of consecutive
     ''' longitude ranges.
     ''' </summary>
-    Private Function N715To720(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N715To720(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RS As New RSRV
         Dim DecTmp7 As Decimal
 
-        ' When glr is False, the three-digit codes are returned and GeoAreaCode always equals
-        ' SubAreaCode. When glr is True, the extended codes are returned for the same ranges.
-        If glr = False Then
+        ' When GLRegions is False, the three-digit codes are returned and GeoAreaCode always equals
+        ' SubAreaCode. When GLRegions is True, the extended codes are returned for the same ranges.
+        If GLRegions = False Then
 
             DecTmp7 = Lon
             ' Each upper bound is 0.00001 below the next lower bound, so the ranges meet only at
@@ -123,7 +123,7 @@ Partial Public Class MireZa
 
             ' Each extended code is built from the coarse code. GeoAreaCode is the coarse code
             ' times 10, and SubAreaCode is the coarse code times 100 plus 1. For example, 670
-            ' gives 6700 and 67001. The bounds must match the glr = False table line for line, or
+            ' gives 6700 and 67001. The bounds must match the GLRegions = False table line for line, or
             ' the two modes will disagree for the same longitude.
             DecTmp7 = Lon
             If DecTmp7 >= -180.0@ And DecTmp7 <= -177.00001@ Then
@@ -227,11 +227,11 @@ Partial Public Class MireZa
     ''' boundaries differ, for example -74/-57 instead of -71/-56, so the two tables cannot be
     ''' merged.
     ''' </summary>
-    Private Function N720To725(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N720To725(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RS As New RSRV
         Dim DecTmp8 As Decimal
 
-        If glr = False Then
+        If GLRegions = False Then
 
             DecTmp8 = Lon
             ' Area 669 is used both here, up to -166.00001, and in the open-ended range from 151.
@@ -309,7 +309,7 @@ Partial Public Class MireZa
 
             ' Extended codes follow the same rule as the coarse ones: the coarse code times 10,
             ' and the coarse code times 100 plus 1. For example, 669 gives 6690 and 66901. The
-            ' bounds must match the glr = False table above.
+            ' bounds must match the GLRegions = False table above.
             DecTmp8 = Lon
             If DecTmp8 >= -180.0@ And DecTmp8 <= -166.00001@ Then
                 RS.SeismicRegion = 42

@@ -4,15 +4,15 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, an area code and a sub-area code. Each band
     ''' starts at a whole degree and ends 0.00001 below the next band's start, so the bands never
-    ''' overlap and the order of the cases does not change the result. glr picks between three-digit
+    ''' overlap and the order of the cases does not change the result. GLRegions picks between three-digit
     ''' codes and the longer format, and both branches must keep the same band edges.
     ''' </summary>
-    Private Function N725To730(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N725To730(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim r As RSRV = New RSRV
         ' Lon is floored to five decimals so that every value lands in exactly one band.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
         ' In this branch GeoAreaCode and SubAreaCode are always the same number.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -166.00001
                     r.SeismicRegion = 42
@@ -174,14 +174,14 @@ Partial Public Class MireZa
         Return r
     End Function
     ''' <summary>
-    ''' This has the same shape and glr handling as N725To730, with different band edges. The -74
+    ''' This has the same shape and GLRegions handling as N725To730, with different band edges. The -74
     ''' edge moves to -76, and one band from -20 to just under 10 (area 640) replaces the split at
     ''' 0. Region 49 now ends at 110, a new band from 110 to just under 130 takes area 653, and the
     ''' codes of the -180 band now start again at 145 instead of 151.
     ''' </summary>
-    Private Function N730To735(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N730To735(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim r As RSRV = New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -166.00001
                     r.SeismicRegion = 42
@@ -354,9 +354,9 @@ Partial Public Class MireZa
     ''' Both branches of this case table match N730To735 value for value. The two functions are
     ''' separate copies, so a change to a band edge or a code in one does not reach the other.
     ''' </summary>
-    Private Function N735To740(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N735To740(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim r As RSRV = New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -166.00001
                     r.SeismicRegion = 42

@@ -2,15 +2,15 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, geographic area code and sub-area code for
-    ''' one latitude band. When glr is False it returns the standard codes, and when True the
+    ''' one latitude band. When GLRegions is False it returns the standard codes, and when True the
     ''' extended codes. Each call builds a new RSRV, so callers do not share one instance.
     ''' </summary>
-    Private Function N740To745(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N740To745(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim aRSRV As New RSRV
         ' Round Lon down to five decimal places so that no value lies between a case's upper
         ' bound and the next case's lower bound. This never moves Lon across a whole degree.
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Case ranges include both ends. Each upper bound sits 0.00001 below the next
                 ' lower bound, so a whole-degree limit falls in the band that starts there. For
@@ -193,12 +193,12 @@ Partial Public Class MireZa
     End Function
 
     ''' <summary>
-    ''' Every band limit and code here is identical to N740To745, in both glr branches.
+    ''' Every band limit and code here is identical to N740To745, in both GLRegions branches.
     ''' </summary>
-    Private Function N745To750(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N745To750(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim aRSRV As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -166.00001D
                     aRSRV.SeismicRegion = 42
@@ -368,10 +368,10 @@ Partial Public Class MireZa
     ''' This table differs from N740To745 and N745To750. It drops code 679 and region 49 and moves
     ''' several limits, so it cannot be served by either of those tables.
     ''' </summary>
-    Private Function N750To755(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N750To755(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim aRSRV As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -166.00001D
                     aRSRV.SeismicRegion = 42

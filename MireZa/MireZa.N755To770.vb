@@ -6,9 +6,9 @@ Partial Public Class MireZa
     ''' Get the region codes for a longitude
     ''' </summary>
     ''' <param name="Lon">Longitude, +ve for east, -ve for west</param>
-    ''' <param name="glr">True if wells in region require GLR data</param>
+    ''' <param name="GLRegions">True if wells in region require GLR data</param>
     ''' <returns>Seismic region, area code and subarea code</returns>
-    Private Function N755To760(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N755To760(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Fields are set only inside a matching Case. A longitude below -180 matches nothing, so
         ' the caller gets retval exactly as New RSRV left it.
@@ -21,13 +21,13 @@ Partial Public Class MireZa
         ' Both branches must keep the same band bounds and the same SeismicRegion for each band;
         ' only the codes differ. A three-digit code c becomes GeoAreaCode c*10 and SubAreaCode
         ' c*100+1, so 669 gives 6690 and 66901.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each range includes both ends, and each upper bound sits 0.00001 below the start of
             ' the next band. A whole-degree boundary therefore belongs to the band east of it:
             ' -166 gives 675, while -166.00001 gives 669.
             Select Case Lon
                 ' The D suffix keeps the bounds as Decimal, the same type as Lon, so each bound is
-                ' compared exactly as written. When glr is False, GeoAreaCode and SubAreaCode are
+                ' compared exactly as written. When GLRegions is False, GeoAreaCode and SubAreaCode are
                 ' always equal.
                 Case -180 To -166.00001D
                     retval.SeismicRegion = 42
@@ -174,17 +174,17 @@ Partial Public Class MireZa
 
 
     ''' <summary>
-    ''' Same contract as N755To760: glr False gives the three-digit codes, glr True gives the
-    ''' expanded codes, and SeismicRegion does not depend on glr. Compared with N755To760, the
+    ''' Same contract as N755To760: GLRegions False gives the three-digit codes, GLRegions True gives the
+    ''' expanded codes, and SeismicRegion does not depend on GLRegions. Compared with N755To760, the
     ''' boundaries move to -78, -71, 5, 58, 70, 88 and 161, and there is no band for code 650.
     ''' </summary>
-    Private Function N760To765(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N760To765(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim retval As RSRV = New RSRV
 
-        ' The bands in this branch and the glr branch must stay in step; moving a boundary in one
+        ' The bands in this branch and the GLRegions branch must stay in step; moving a boundary in one
         ' without the other gives different regions for the same longitude.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180 To -166.00001D
                     retval.SeismicRegion = 42
@@ -254,7 +254,7 @@ Partial Public Class MireZa
                     retval.GeoAreaCode = 669
                     retval.SubAreaCode = 669
             End Select
-        Else ' glr data is required
+        Else ' GLRegions data is required
             ' The expanded codes follow c*10 and c*100+1 from the branch above, so 634 gives 6340
             ' and 63401.
             Select Case Lon
@@ -328,13 +328,13 @@ Partial Public Class MireZa
     ''' Bounds and codes match N760To765 band for band, in both branches. The two tables are
     ''' separate copies, so an edit to one is not reflected in the other.
     ''' </summary>
-    Private Function N765To770(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N765To770(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim retval As RSRV = New RSRV
 
         ' As in the other tables, a longitude below -180 matches no Case in either branch, and
         ' retval is returned as constructed.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180 To -166.00001D
                     retval.SeismicRegion = 42

@@ -13,13 +13,13 @@ Partial Public Class MireZa
     ''' five decimal places. A longitude that falls between two bounds, or below -180, matches no
     ''' Case and the RSRV is returned as constructed.
     ''' </summary>
-    Private Function N770To775(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N770To775(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A field keeps the value New RSRV gave it unless a Case assigns it.
         Dim myResult As New RSRV
 
-        ' With glr False all three fields take the short code, and GeoAreaCode always equals
+        ' With GLRegions False all three fields take the short code, and GeoAreaCode always equals
         ' SubAreaCode.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' This range and the Is >= 161 case give the same codes, so area 634 spans the
                 ' antimeridian from 161 east through 180 to -125.00001.
@@ -111,7 +111,7 @@ Partial Public Class MireZa
         Else
             ' Extended codes derive from the short ones. GeoAreaCode is the short code times 10
             ' and SubAreaCode is the short code times 100 plus 1; for example 634 gives 6340 and
-            ' 63401. The ranges here must match the short branch so both settings of glr agree on
+            ' 63401. The ranges here must match the short branch so both settings of GLRegions agree on
             ' the area.
             Select Case Lon
                 Case -180D To -125.00001D
@@ -207,10 +207,10 @@ Partial Public Class MireZa
     ''' Same boundaries and codes as N770To775, kept as a separate table. An edit to one band does
     ''' not carry over to the other.
     ''' </summary>
-    Private Function N775To780(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N775To780(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim myResult As New RSRV
 
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180D To -125.00001D
                     myResult.SeismicRegion = 40
@@ -390,10 +390,10 @@ Partial Public Class MireZa
     ''' 653, 655 and 668 do not occur. 647 runs to 69.99999, 649 to 92.99999, 652 covers 93 to
     ''' 109.99999, 654 covers 110 to 134.99999 and 667 runs to 160.99999.
     ''' </summary>
-    Private Function N780To785(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N780To785(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim myResult As New RSRV
 
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Longitudes from -125 to -120.00001 map to 634 here but to 678 in N770To775 and
                 ' N775To780.

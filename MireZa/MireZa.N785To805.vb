@@ -6,15 +6,15 @@ Partial Public Class MireZa
     ''' holds it. A longitude below -180 matches no case, and the RSRV comes back as New RSRV built
     ''' it, with none of the three fields set here.
     ''' </summary>
-    Private Function N785To790(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N785To790(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim myRSRV As New RSRV
         ' Longitudes finer than the 0.00001 step of the case bounds are floored onto that step.
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
-        ' With glr False the standard codes are returned, and SubAreaCode always equals
+        ' With GLRegions False the standard codes are returned, and SubAreaCode always equals
         ' GeoAreaCode. The detailed branch below holds the same ranges and seismic regions in the
         ' same order, so a boundary or region changed in one branch must be changed in the other.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each range includes both ends. Upper bounds stop 0.00001 below the next range's
                 ' start. A longitude exactly on a boundary, such as -120.0, belongs to the case
@@ -139,13 +139,13 @@ Partial Public Class MireZa
     ''' instead of -120 and -73. Area 645 replaces 647 from 35 to 70. The split between 649 and 652
     ''' falls at 85 instead of 93.
     ''' </summary>
-    Private Function N790To795(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N790To795(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim myRSRV As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' As in the band above, the standard branch repeats GeoAreaCode in SubAreaCode, and the
         ' detailed branch must keep the same ranges and regions.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180.0D To -110.00001D
                     myRSRV.SeismicRegion = 40
@@ -258,12 +258,12 @@ Partial Public Class MireZa
     ''' The ranges and codes here match N790To795 case for case. The two tables are separate copies,
     ''' so an edit to one is not picked up by the other.
     ''' </summary>
-    Private Function N795To800(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N795To800(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim myRSRV As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' Standard branch; SubAreaCode always equals GeoAreaCode.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180.0D To -110.00001D
                     myRSRV.SeismicRegion = 40
@@ -376,13 +376,13 @@ Partial Public Class MireZa
     ''' to -55 and -30 to -15, with 680 and 636 between them. Area 641 replaces 640, area 633 covers
     ''' 135 to 155 in region 40, and the wrap back to 634 starts at 155 rather than 161.
     ''' </summary>
-    Private Function N800To805(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function N800To805(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim myRSRV As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' Standard branch; SubAreaCode always equals GeoAreaCode. The detailed branch below must
         ' keep these fourteen ranges and regions in step.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180.0D To -100.00001D
                     myRSRV.SeismicRegion = 40

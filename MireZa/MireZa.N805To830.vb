@@ -2,15 +2,15 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to seismic region, area and sub-area codes for this latitude
-    ''' strip. When glr is False the codes are the standard three-digit ones, and SubAreaCode
+    ''' strip. When GLRegions is False the codes are the standard three-digit ones, and SubAreaCode
     ''' repeats GeoAreaCode. Otherwise GeoAreaCode is the standard code times ten and SubAreaCode is
     ''' that times ten plus one, so 634 becomes 6340 and 63401. SeismicRegion is the same in both
     ''' branches.
     ''' </summary>
-    Private Function N805To810(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N805To810(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim tRSRV As RSRV
         tRSRV = New RSRV
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Lon is Decimal, so every bound is compared exactly, with no rounding. Each Case's
             ' upper bound sits 0.00001 below the next Case's lower bound, so a whole-degree edge
@@ -212,10 +212,10 @@ Partial Public Class MireZa
     ''' covers -95 to -65, and a single 635 band runs from -65 to -10, taking in what were the 680
     ''' and 636 bands. Area 641 now starts at -10 instead of -15.
     ''' </summary>
-    Private Function N810To815(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N810To815(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim tRSRV As RSRV
         tRSRV = New RSRV
-        If glr = False Then
+        If GLRegions = False Then
 
             Select Case Lon
 
@@ -369,10 +369,10 @@ Partial Public Class MireZa
     ''' This table is identical to N810To815 in both branches. The two are separate copies, so a
     ''' change to one does not reach the other.
     ''' </summary>
-    Private Function N815To820(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N815To820(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim tRSRV As RSRV
         tRSRV = New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
 
                 Case -180D To -95.00001D
@@ -523,10 +523,10 @@ Partial Public Class MireZa
     ''' -60. Area 641 reaches up to 35, so the 643 band is gone. One area, 651, covers 70 through
     ''' 135 in place of 649, 652 and 654.
     ''' </summary>
-    Private Function N820To825(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N820To825(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim tRSRV As RSRV
         tRSRV = New RSRV
-        If glr = False Then
+        If GLRegions = False Then
 
             Select Case Lon
 
@@ -641,10 +641,10 @@ Partial Public Class MireZa
     ''' This table is identical to N820To825 in both branches. The two are separate copies, so an
     ''' edit to one has to be repeated in the other.
     ''' </summary>
-    Private Function N825To830(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function N825To830(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim tRSRV As RSRV
         tRSRV = New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
 
                 Case -180D To -90.00001D

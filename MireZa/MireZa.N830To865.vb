@@ -4,10 +4,10 @@ Imports System.Math
 Partial Public Class MireZa
 
 	''' <summary>
-	''' Maps a longitude in decimal degrees to seismic and geographic area codes, with glr choosing
+	''' Maps a longitude in decimal degrees to seismic and geographic area codes, with GLRegions choosing
 	''' the extended form. Each call builds and returns its own new RSRV.
 	''' </summary>
-	Private Function N830To835(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function N830To835(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		' A longitude below -180 matches no case below, so this object comes back with whatever
 		' values New RSRV gives its fields.
@@ -16,7 +16,7 @@ Partial Public Class MireZa
 		' the next lower bound.
 		Lon = Floor(Lon * 100000D) / 100000D
 
-		If Not glr Then
+		If Not GLRegions Then
 			' Each upper bound stops 0.00001 short of the next lower bound, so an exact boundary
 			' belongs to the range above it. For example, -80 gives region 42 and 35 gives 644,
 			' not 641. Decimal keeps these literals exact, which Double would not.
@@ -107,12 +107,12 @@ Partial Public Class MireZa
 	''' <summary>
 	''' This has the same ranges and codes as N830To835.
 	''' </summary>
-	Private Function N835To840(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function N835To840(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
 		Lon = Floor(Lon * 100000D) / 100000D
 
-		If Not glr Then
+		If Not GLRegions Then
 			Select Case Lon
 				Case -180D To -80.00001D
 					RSRV.SeismicRegion = 40
@@ -191,12 +191,12 @@ Partial Public Class MireZa
 	''' The -80 to -60 range is folded into the 634 range here. The 651/633 boundary moves from 135
 	''' to 130, and the 633/634 boundary moves from 155 to 160.
 	''' </summary>
-	Private Function N840To845(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function N840To845(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
 		Lon = Floor(Lon * 100000D) / 100000D
 
-		If Not glr Then
+		If Not GLRegions Then
 			Select Case Lon
 				Case -180D To -60.00001D
 					RSRV.SeismicRegion = 40
@@ -266,12 +266,12 @@ Partial Public Class MireZa
 	''' <summary>
 	''' This has the same ranges and codes as N840To845.
 	''' </summary>
-	Private Function N845To850(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function N845To850(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
 		Lon = Floor(Lon * 100000D) / 100000D
 
-		If Not glr Then
+		If Not GLRegions Then
 			Select Case Lon
 				Case -180D To -60.00001D
 					RSRV.SeismicRegion = 40
@@ -342,12 +342,12 @@ Partial Public Class MireZa
 	''' The 651/633 boundary moves to 120 and the 633/634 boundary moves to 170. The -60 to -10
 	''' range now gives 633 instead of 635, the same code as 120 to 170.
 	''' </summary>
-	Private Function N850To855(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function N850To855(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
 		Lon = Floor(Lon * 100000D) / 100000D
 
-		If Not glr Then
+		If Not GLRegions Then
 			Select Case Lon
 				Case -180D To -60.00001D
 					RSRV.SeismicRegion = 40
@@ -417,12 +417,12 @@ Partial Public Class MireZa
 	''' <summary>
 	''' This has the same ranges and codes as N850To855.
 	''' </summary>
-	Private Function N855To860(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function N855To860(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
 		Lon = Floor(Lon * 100000D) / 100000D
 
-		If Not glr Then
+		If Not GLRegions Then
 			Select Case Lon
 				Case -180D To -60.00001D
 					RSRV.SeismicRegion = 40
@@ -492,12 +492,12 @@ Partial Public Class MireZa
 	''' <summary>
 	''' This matches N850To855 except that the western 634/633 boundary moves from -60 to -75.
 	''' </summary>
-	Private Function N860To865(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function N860To865(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		Dim RSRV As New RSRV
 		Lon = Floor(Lon * 100000D) / 100000D
 
-		If Not glr Then
+		If Not GLRegions Then
 			Select Case Lon
 				' Everything from -180 up to -75.00001 now gives 634, so -70 gives 633 here but
 				' 634 in N850To855.

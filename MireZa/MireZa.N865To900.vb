@@ -9,14 +9,14 @@ Partial Public Class MireZa
   ''' Maps a longitude to the region and codes for this band. SeismicRegion is 40 in every case. A
   ''' longitude below -180 matches no case, so the RSRV is returned as constructed.
   ''' </summary>
-  Private Function N865To870(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+  Private Function N865To870(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
     Dim _return As RSRV = New RSRV
 
-    ' When glr is False the short codes are used. Otherwise the extended form is used: GeoAreaCode
+    ' When GLRegions is False the short codes are used. Otherwise the extended form is used: GeoAreaCode
     ' is the short code times 10 and SubAreaCode is that times 10 plus 1, so 634 becomes 6340 and
     ' 63401.
-    If glr = False Then
+    If GLRegions = False Then
 
       Select Case Lon
         ' 0 - 180 evaluates to -180. Each upper bound stops just below the next case's start, such
@@ -102,11 +102,11 @@ Partial Public Class MireZa
   ''' This has the same bounds as the band before it up to 70. From 100 eastward everything maps to
   ''' 633, with no 634 case at the eastern end.
   ''' </summary>
-  Private Function N870To875(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+  Private Function N870To875(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
     Dim _return As RSRV = New RSRV
 
-    If glr = False Then
+    If GLRegions = False Then
 
       Select Case Lon
         Case 0 - 180 To -75.00001D
@@ -181,11 +181,11 @@ Partial Public Class MireZa
   ''' This has the same cases and codes as N870To875, so any change to one needs matching in the
   ''' other.
   ''' </summary>
-  Private Function N875To880(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+  Private Function N875To880(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
     Dim _return As RSRV = New RSRV
 
-    If glr = False Then
+    If GLRegions = False Then
 
       Select Case Lon
         Case 0 - 180 To -75.00001D
@@ -258,11 +258,11 @@ Partial Public Class MireZa
   ''' A single case covers this band, so every longitude from -180 upward maps to 633, or to 6330
   ''' and 63301 in the extended form.
   ''' </summary>
-  Private Function N880To900(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+  Private Function N880To900(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
     Dim _return As RSRV = New RSRV
 
-    If glr = False Then
+    If GLRegions = False Then
 
       Select Case Lon
         Case Is >= 0 - 180

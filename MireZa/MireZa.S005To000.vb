@@ -4,16 +4,16 @@ Partial Public Class MireZa
     ''' Gets the Seismic Region (SRGN) by Longitude only.
     ''' </summary>
     ''' <param name="Lon">Longitude value.</param>
-    Private Function S005To000(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function S005To000(Lon As Decimal, GLRegions As Boolean) As RSRV
         ' Both branches share the same longitude breakpoints and the same SeismicRegion for each
-        ' band. glr only switches between the three-digit codes and the finer code set, so any
+        ' band. GLRegions only switches between the three-digit codes and the finer code set, so any
         ' breakpoint edit has to be made in both Select blocks.
         Dim r As New RSRV
         ' Lon is floored to five decimals so every value lands in exactly one band below.
         Dim lonKey As Decimal = Decimal.Floor(Lon * 100000D) / 100000D
 
-        ' With glr False, GeoAreaCode and SubAreaCode are always the same three-digit value.
-        If glr = False Then
+        ' With GLRegions False, GeoAreaCode and SubAreaCode are always the same three-digit value.
+        If GLRegions = False Then
             Select Case lonKey
                 ' Each lower bound is inclusive and each upper bound sits 0.00001 below the next
                 ' band's start, so bands meet at whole degrees. For example, -176 falls in the
@@ -273,11 +273,11 @@ Partial Public Class MireZa
                 Case Else
             End Select
         Else
-            ' With glr True, GeoAreaCode is the three-digit code times 10, and SubAreaCode is that
+            ' With GLRegions True, GeoAreaCode is the three-digit code times 10, and SubAreaCode is that
             ' value times 10 plus 1. For example, 632 becomes 6320 and then 63201. Each band here
-            ' mirrors the band with the same bounds in the glr False block.
+            ' mirrors the band with the same bounds in the GLRegions False block.
             Select Case lonKey
-                ' Bounds are identical to the glr False table: inclusive whole-degree starts, with
+                ' Bounds are identical to the GLRegions False table: inclusive whole-degree starts, with
                 ' ends 0.00001 short of the next start.
                 Case -180 To -176.00001D
                     r.SeismicRegion = 39

@@ -2,12 +2,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees, within one latitude band, to a seismic region, a geographic
-    ''' area code and a sub-area code. When glr is False, both codes are the same three-digit
-    ''' number. When glr is True, the area code is that number times 10 and the sub-area code is
+    ''' area code and a sub-area code. When GLRegions is False, both codes are the same three-digit
+    ''' number. When GLRegions is True, the area code is that number times 10 and the sub-area code is
     ''' that number times 100 plus 1, so 632 becomes 6320 and 63201. The seismic region is the same
     ''' under both codings.
     ''' </summary>
-    Private Function S010To005(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S010To005(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Fields are set only when a case matches. A longitude below -180 matches no case, and
         ' result comes back holding whatever values New RSRV gives it.
@@ -16,7 +16,7 @@ Partial Public Class MireZa
         ' Both branches must list the same longitude ranges with the same seismic regions. If a
         ' boundary moves in one branch but not the other, the two codings give different regions
         ' for the same longitude.
-        If Not glr Then
+        If Not GLRegions Then
 
             'WW-1294 changed to switch  
             Select Case Lon

@@ -1,12 +1,12 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Looks up the region and area codes for a longitude in degrees. glr False gives the short
+    ''' Looks up the region and area codes for a longitude in degrees. GLRegions False gives the short
     ''' codes and True the extended ones. Both branches use the same band limits and region numbers,
     ''' so a band change must be made in both. Example: Lon 10.5 falls in 9 To 13.99999 and gives
-    ''' region 37 with codes 565/565, or 5650/56501 when glr is True.
+    ''' region 37 with codes 565/565, or 5650/56501 when GLRegions is True.
     ''' </summary>
-    Private Function S015To010(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S015To010(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Returned as created when no band matches, for example when Lon is below -180. The caller
         ' then gets whatever New RSRV sets, not an error.
         Dim RetVal As RSRV = New RSRV
@@ -17,7 +17,7 @@ Partial Public Class MireZa
 
 
         ' In the short codes, GeoAreaCode and SubAreaCode always hold the same value.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each band starts at a whole degree, inclusive, and its upper limit is 0.00001 below
             ' the next band's start. The D suffix keeps those limits Decimal, so they compare
             ' exactly with Lon. No two bands overlap, so the first-match rule of Select Case never
@@ -242,7 +242,7 @@ Partial Public Class MireZa
             ' short branch.
             Select Case Lon
                 ' The band limits must match the short branch case for case, or one longitude
-                ' would get codes from different bands depending on glr.
+                ' would get codes from different bands depending on GLRegions.
                 Case -180 To -176.00001D
                     RetVal.SeismicRegion = 39
                     RetVal.GeoAreaCode = 6320

@@ -5,14 +5,14 @@ Partial Public Class MireZa
     ''' band. Each band includes its starting whole degree and stops 0.00001 short of the next, so
     ''' that whole degree starts the next band. The result is always a new instance, never Nothing.
     ''' </summary>
-    Private Function S020To015(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S020To015(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A longitude below -180 matches no case, so the caller gets this object with whatever
         ' values New RSRV sets.
         Dim thisResult As New RSRV
         ' Both branches must keep the same band bounds and the same seismic region per band; only
         ' the area code format differs. Changing a boundary in one Select means changing it in the
         ' other.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Decimal.Floor(Lon * 100000D) / 100000D
                 ' A Decimal Select Case range is inclusive at both ends, and cases are tested top
                 ' to bottom. With upper bounds ending in .00001 or .99999, -176.00001 stays here

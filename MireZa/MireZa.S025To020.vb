@@ -3,18 +3,18 @@ Option Explicit On
 
 Partial Public Class MireZa
     ''' <summary>
-    ''' Maps a longitude in degrees to a seismic region plus area and sub-area codes. The glr flag
+    ''' Maps a longitude in degrees to a seismic region plus area and sub-area codes. The GLRegions flag
     ''' only picks the code format; both branches use the same longitude bands and the same seismic
     ''' regions. Any band edit must be made in both Select blocks, or the two formats will disagree
     ''' for the same location.
     ''' </summary>
-    Private Function S025To020(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S025To020(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim defaultRSRV As New RSRV
         ' Round down to five decimals so every value lands in the band that contains it.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Basic format: GeoAreaCode and SubAreaCode are the same three-digit value in every band,
         ' so a caller cannot tell sub-areas apart here.
-        If glr = False Then
+        If GLRegions = False Then
             ' The cases do not overlap, so the order of the Case lines does not affect which one
             ' matches. It is kept west to east so the two blocks can be compared line by line.
             Select Case Lon

@@ -4,7 +4,7 @@ Partial Public Class MireZa
     ''' Used to determine the appropriate Seismic Region, Geo Area Code and Sub Area Code.
     ''' </summary>
     ''' <param name="Lon">Longitude</param>
-    Private Function S030To025(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S030To025(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Build a new RSRV for each call. When no Case matches, it is returned with none of
         ' SeismicRegion, GeoAreaCode or SubAreaCode assigned. This happens for any Lon below
         ' -180.
@@ -14,11 +14,11 @@ Partial Public Class MireZa
         ' into the band before it.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
-        ' When glr is False, three-digit area codes are used and SubAreaCode always equals
-        ' GeoAreaCode. When glr is True, the finer scheme in the Else branch is used. Both
+        ' When GLRegions is False, three-digit area codes are used and SubAreaCode always equals
+        ' GeoAreaCode. When GLRegions is True, the finer scheme in the Else branch is used. Both
         ' branches have the same band edges and the same SeismicRegion per band, so a change
         ' to any band must be made in both to keep them in step.
-        If Not glr Then
+        If Not GLRegions Then
             ' Select Case True runs only the first Case whose condition is True. The bands do
             ' not overlap, so their order does not change the result. A new or widened band
             ' must keep them disjoint, or the earlier Case will take the shared values.

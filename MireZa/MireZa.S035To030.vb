@@ -1,14 +1,14 @@
 Partial Public Class MireZa
     ''' <summary>
-    ''' Returns the seismic region and area codes for Lon. glr changes only the form of the area
+    ''' Returns the seismic region and area codes for Lon. GLRegions changes only the form of the area
     ''' codes. The longitude ranges and the SeismicRegion values are the same in both branches.
     ''' </summary>
-    Private Function S035To030(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S035To030(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If no case matches, rs is returned as created, so the caller gets the fields as New RSRV
         ' left them rather than an error.
         Dim rs As New RSRV
-        ' When glr is False, GeoAreaCode and SubAreaCode always hold the same three-digit code.
-        If glr = False Then    'Start If_1
+        ' When GLRegions is False, GeoAreaCode and SubAreaCode always hold the same three-digit code.
+        If GLRegions = False Then    'Start If_1
             ' The ranges run upward from -180 without overlapping. A Lon below -180 falls through
             ' every case and comes back unchanged. The D suffix makes each bound a Decimal, so it
             ' is compared with Lon, floored to five decimal places, in exact decimal arithmetic:

@@ -3,17 +3,17 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to the seismic region, geo area and sub-area codes for this one
     ''' band only. Latitude is not an argument, so the caller must already have picked this band.
-    ''' When glr is True the detailed codes are returned, otherwise the short ones; the seismic
+    ''' When GLRegions is True the detailed codes are returned, otherwise the short ones; the seismic
     ''' region number is the same in both schemes for every band.
     ''' </summary>
-    Private Function S040To035(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S040To035(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Any field not set below keeps whatever New RSRV gives it, and that is what comes back
         ' when Lon matches no case.
         Dim rsRegions As New RSRV
         ' Both branches list the same longitude bands in the same order. A boundary moved in one
         ' must be moved in the other, or the two schemes will place the same point in different
         ' areas.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each band runs from a whole degree up to five decimals short of the next whole
             ' degree, so a whole-degree value such as -176 or 10 always falls in the band it
             ' starts. Lon is Decimal and the bounds carry the D suffix, so every comparison is

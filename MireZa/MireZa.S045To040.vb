@@ -10,7 +10,7 @@ Partial Public Class MireZa
     ''' branches use the same band edges and the same region numbers, so a change to an edge or a
     ''' region has to be made in both branches.
     ''' </summary>
-    Private Function S045To040(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S045To040(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' The result is created before any band is tested. A longitude that matches no case,
         ' meaning anything below -180, comes back with none of the three fields set by this
         ' function.
@@ -18,10 +18,10 @@ Partial Public Class MireZa
         ' Lon is cut down to five decimals, toward minus infinity, so that it lands on the same
         ' 0.00001 grid as the band bounds and no value falls between two bands.
         Lon = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
-        ' When glr is False the function gives the plain codes, and GeoAreaCode and SubAreaCode
-        ' are always equal. When glr is True it gives the detailed codes built from those plain
+        ' When GLRegions is False the function gives the plain codes, and GeoAreaCode and SubAreaCode
+        ' are always equal. When GLRegions is True it gives the detailed codes built from those plain
         ' codes, as described at the second Select.
-        If Not glr Then
+        If Not GLRegions Then
 
 
             ' Select Case takes the first case that matches, and the bands are listed in ascending

@@ -6,11 +6,11 @@ Partial Public Class MireZa
 
      ''' <summary>
      ''' Maps a longitude in degrees to a seismic region, a geographic area code and a sub-area
-     ''' code. With glr False, both codes are the same three-digit number. With glr True, the Else
+     ''' code. With GLRegions False, both codes are the same three-digit number. With GLRegions True, the Else
      ''' branch returns the extended form. A longitude below -180 matches no case, so the returned
      ''' RSRV keeps whatever values New RSRV gave it.
      ''' </summary>
-     Private Function S050To045(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+     Private Function S050To045(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         
         ' Each call builds its own RSRV, so callers never share a result object.
         Dim rsrv As New RSRV
@@ -18,7 +18,7 @@ Partial Public Class MireZa
         ' Both branches must list the same longitude ranges in the same order and return the same
         ' SeismicRegion for each range. If a range or region is changed in one branch and not the
         ' other, the two modes disagree for the same point.
-        If glr = False Then
+        If GLRegions = False Then
             ' The ranges ascend from -180 and never overlap, so the first matching case is the
             ' only match. Each upper bound sits 0.00001 below the next lower bound. Decimal
             ' compares exactly, so -176.00001 falls in the first case and -176 falls in the

@@ -7,13 +7,13 @@ Imports CFEGL2
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude to the seismic region, geographic area code and sub-area code for this
-    ''' band. Glr False gives the short codes and True gives the detailed codes. Both Select blocks
+    ''' band. GLRegions False gives the short codes and True gives the detailed codes. Both Select blocks
     ''' use the same boundaries in the same order, so a boundary moved in one must be moved in the
     ''' other or the two code sets will disagree for the same longitude.
     ''' </summary>
-    Private Function S055To050(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S055To050(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim answer As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             ' Each Case is a closed range that starts on a whole degree and ends 0.00001 below the
             ' next boundary. A value exactly on a boundary therefore belongs to the interval to
             ' its east. For example, Lon = -176 falls in "-176 To -168.00001D" and gets 624, not

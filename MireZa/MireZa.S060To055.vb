@@ -4,17 +4,17 @@ Partial Public Class MireZa
     ''' Picks the region and area codes for one longitude. Latitude is never tested here, so the
     ''' result only means something for a point already known to lie in the 55°S to 60°S band.
     ''' SeismicRegion is the same in both code forms; only GeoAreaCode and SubAreaCode change with
-    ''' glr.
+    ''' GLRegions.
     ''' </summary>
-    Private Function S060To055(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S060To055(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' The object is created before the Select so the field assignments have an instance to
         ' write to. A longitude that matches no Case still returns this object with only its
         ' starting values.
         S060To055 = New RSRV
 
-        ' When glr is False, the short form is used and SubAreaCode is just a copy of GeoAreaCode.
-        If Not glr Then
+        ' When GLRegions is False, the short form is used and SubAreaCode is just a copy of GeoAreaCode.
+        If Not GLRegions Then
             ' Nothing below -180 matches any Case. Such a longitude returns the RSRV created
             ' above, with none of the three fields set here.
             Select Case Lon

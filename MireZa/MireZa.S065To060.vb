@@ -10,7 +10,7 @@ Partial Public Class MireZa
     ''' 11.99999D compare exactly, without binary floating-point rounding.
     ''' </summary>
     Private Function S065To060(ByVal Lon As Decimal,
-                              ByVal glr As Boolean) As RSRV
+                              ByVal GLRegions As Boolean) As RSRV
 
         ' A new result is built on every call. Any field no branch assigns keeps the value New
         ' RSRV gave it. That is what a longitude below -180 gets, because no branch accepts it.
@@ -25,7 +25,7 @@ Partial Public Class MireZa
         ' code widths differ. In the finer scheme GeoAreaCode is the standard code times 10, and
         ' SubAreaCode is the standard code times 100 plus 1. For example, 632 becomes 6320 and
         ' 63201. A boundary or region change made in one half must be repeated in the other.
-        If Not glr Then
+        If Not GLRegions Then
 
             '120
             If Lon >= -180D AndAlso Lon <= -176.00001D Then

@@ -3,13 +3,13 @@ Partial Public Class MireZa
     ''' 960-S-070-฿฿฿฿  Determine Seismic Region - CONUS ONLY, 6 or 7 Factor Request
     ''' </summary>
     ''' <param name="Lon">Longitude using ͟L͟o͟n͟_͟I͟r͟v͟D͟e͟g͟r͟e͟e͟+͟L͟o͟n͟_͟I͟r͟v͟M͟i͟n͟u͟t͟e͟/͟6͟0͟.͟0͟+͟L͟o͟n͟_͟I͟r͟v͟S͟e͟c͟o͟n͟d͟/͟3͟6͟0͟0͟.͟0͟</param>
-    ''' <param name="glr">Geoarea Length Request Boolean</param>
+    ''' <param name="GLRegions">Geoarea Length Request Boolean</param>
     ''' <returns>PL_Seismic_region, PL_Geoarea, PL_Subarea Values</returns>
     ''' <remarks>The object of this subroutine is to select the correct Geographical Identification based on the longitude 
     ''' of the location. Unless otherwise specified in the appropriate program documentation, a request will be serviced using a 
     ''' Longitude Range corresponding to the first occurrence of a qualified state to contain the 
     ''' Location being searched starting from the East-most point of the United States.</remarks>
-    Private Function S070To065(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S070To065(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new RSRV is built on each call and returned even when no band matches, so the caller
         ' always receives an object rather than Nothing.
         Dim Temp As New RSRV
@@ -17,7 +17,7 @@ Partial Public Class MireZa
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' In the short form, GeoAreaCode and SubAreaCode are the same three-digit value for every
         ' band.
-        If glr = False Then
+        If GLRegions = False Then
             ' Select Case tests the bands top to bottom and takes the first match. The bands do
             ' not overlap and run west to east from -180, so an edited or inserted band must keep
             ' its edges clear of its neighbours. Otherwise the earlier Case silently wins.
@@ -227,8 +227,8 @@ Partial Public Class MireZa
                     Temp.GeoAreaCode = 623
                     Temp.SubAreaCode = 623
             End Select
-        ElseIf glr = True Then
-            ' This branch runs for glr True. It uses the same band edges with four-digit area
+        ElseIf GLRegions = True Then
+            ' This branch runs for GLRegions True. It uses the same band edges with four-digit area
             ' codes and five-digit subarea codes.
             Select Case Lon
                 ' The long-form codes follow from the short form. GeoAreaCode is the short code

@@ -5,23 +5,23 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees within one latitude band to a seismic region, an area code and a
-    ''' sub-area code. When glr is False the standard codes are returned; otherwise the extended
+    ''' sub-area code. When GLRegions is False the standard codes are returned; otherwise the extended
     ''' codes are returned. Longitudes below -180 match no case in either table. Any longitude of
     ''' 176 or more, including values above 180, falls into the last case.
     ''' </summary>
     Private Function S075To070(ByVal Lon As Decimal, _
-                                ByVal glr As Boolean) As RSRV
+                                ByVal GLRegions As Boolean) As RSRV
         ' rtn is created before the lookup, so a longitude that matches no case still returns an
         ' object, not Nothing.
         Dim rtn As New RSRV
         ' Lon is cut down to five decimal places, rounding toward minus infinity, so that a value
         ' just below a whole degree falls into the range below that degree.
         Lon = Floor(Lon) + Floor((Lon - Floor(Lon)) * 100000D) / 100000D
-        ' The standard table returns here, and the extended table below runs only when glr is
+        ' The standard table returns here, and the extended table below runs only when GLRegions is
         ' True. Both tables use the same boundaries and the same region numbers. A change to one
         ' range must be made in both, or the two forms will give different regions for the same
         ' longitude.
-        If (glr = False) Then
+        If (GLRegions = False) Then
             Select Case (Lon)
                 ' Each upper bound stops 0.00001 short of the next whole degree. CDec makes the
                 ' bound a Decimal like Lon rather than a Double literal, so the comparison is

@@ -10,7 +10,7 @@ Partial Public Class MireZa
         ''' </summary>
         ''' <param name="Lon">The longitude of the aircraft</param>
         ''' <returns>A RSRV that contains the GeoArea and SubArea codes that were found based on the lon that was passed in</returns>
-        Private Function S080To075(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+        Private Function S080To075(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
             ' Maps one longitude to a seismic region, geo area and sub area. Each case is
             ' inclusive at both ends, and every upper bound stops 0.00001 short of the next whole
             ' degree. A whole-degree boundary therefore belongs to the band that starts there:
@@ -18,7 +18,7 @@ Partial Public Class MireZa
             Dim rsrv As New RSRV
 
             ' Short coding. Geo area and sub area carry the same three-digit value in every band.
-            If Not glr Then
+            If Not GLRegions Then
                 Select Case Lon
                     ' Region 39 covers -180 up to -120 in nine bands, and 173 upward in two more.
                     ' Area 632 recurs in non-adjacent bands, so the same code can come back for

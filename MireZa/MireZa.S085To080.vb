@@ -10,14 +10,14 @@ Partial Public Class MireZa
     ''' for the one latitude band this function covers. Only longitude is examined. A new RSRV
     ''' is built on every call, so callers never share a result.
     ''' </summary>
-    Private Function S085To080(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function S085To080(Lon As Decimal, GLRegions As Boolean) As RSRV
 
         'Variables
         Dim rsrv As New RSRV
         ' False selects the legacy table, where SubAreaCode always equals GeoAreaCode. True
         ' selects the extended table. Both tables use identical longitude ranges and seismic
         ' regions, so an edge moved in one must be moved in the other.
-        If glr = False Then
+        If GLRegions = False Then
             '------------------------------------------------------------------------------------------------------------
             Select Case Lon
                 ' This is the lowest bound in the table. Any Lon below -180 matches no Case,

@@ -5,16 +5,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a Decimal longitude in degrees to a seismic region, a geographic area code and a
-    ''' sub-area code for one latitude band. Each call returns a new RSRV. glr picks between the
+    ''' sub-area code for one latitude band. Each call returns a new RSRV. GLRegions picks between the
     ''' short codes and the detailed codes, and both modes use the same band edges. For example, Lon
-    ''' 100.5 with glr False gives region 24 and code 273. With glr True it gives 2730 and 27301.
+    ''' 100.5 with GLRegions False gives region 24 and code 273. With GLRegions True it gives 2730 and 27301.
     ''' </summary>
-    Private Function S090To085(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S090To085(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim R As New RSRV
-        ' When glr is False, the three-digit codes are returned, and GeoAreaCode always equals
-        ' SubAreaCode. When glr is True, the detailed four- and five-digit codes in the Else
+        ' When GLRegions is False, the three-digit codes are returned, and GeoAreaCode always equals
+        ' SubAreaCode. When GLRegions is True, the detailed four- and five-digit codes in the Else
         ' branch are returned.
-        If glr = False Then
+        If GLRegions = False Then
 
 
 

@@ -1,17 +1,17 @@
 Partial Public Class MireZa
 
 	' returns geo info from lat / lon given
-	' glr is true for 4xxx data
-	Private Function S095To090(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	' GLRegions is true for 4xxx data
+	Private Function S095To090(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 		' Holds the result for one longitude. If Lon matches no Case below, it is returned exactly
 		' as New built it, with none of the three fields set here. Both Select blocks cover the
-		' same bands, so Lon below -180 gets no codes whichever table glr picks.
+		' same bands, so Lon below -180 gets no codes whichever table GLRegions picks.
 		Dim ret As New RSRV
 
 		' The standard table gives three-digit codes. In it, GeoAreaCode and SubAreaCode are
 		' always equal.
-		If Not glr Then
+		If Not GLRegions Then
 			Select Case Lon
 				' Each Case covers one whole-degree band, from its lower bound up to just under
 				' the next one. A whole degree belongs to the band that starts there, so Lon =
@@ -96,7 +96,7 @@ Partial Public Class MireZa
 					ret.GeoAreaCode = 113
 					ret.SubAreaCode = 113
 				' -62 to -34 is one wide band under a single code. Splitting it needs a matching
-				' split in the glr table.
+				' split in the GLRegions table.
 				Case -62 To -34.00001D '30W
 					ret.SeismicRegion = 35
 					ret.GeoAreaCode = 528

@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region and area codes for one longitude within this latitude band. When
-    ''' glr is False, the area and sub-area codes are equal. When glr is True, the finer codes are
+    ''' GLRegions is False, the area and sub-area codes are equal. When GLRegions is True, the finer codes are
     ''' returned instead. A longitude below -180 matches no case, so O is returned with no field set
     ''' here. Every value from 176 upward, including values above 180, takes the last case.
     ''' </summary>
-    Private Function S100To095(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function S100To095(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim O As New RSRV
         ' Comparisons run in Decimal, so five-place bounds such as 11.99999D are exact values
         ' rather than binary approximations.
         Dim D As Decimal = Decimal.Floor(Lon * 100000D) / 100000D
 
-        If glr = False Then
+        If GLRegions = False Then
             ' Each Case ends 0.00001 below the next range's lower bound, so it behaves as a
             ' half-open span at five-place resolution. A whole-degree longitude such as -178
             ' belongs to the range that starts there, not the one that ends just before it. Ranges

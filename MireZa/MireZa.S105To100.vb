@@ -3,16 +3,16 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude to a seismic region plus area codes. Latitude is not a parameter, so the
     ''' result is only meaningful for longitudes the caller has already placed in the band this
-    ''' table covers. glr picks between the basic numbers and the detailed code set.
+    ''' table covers. GLRegions picks between the basic numbers and the detailed code set.
     ''' </summary>
-    Private Function S105To100(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S105To100(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Returned as-is if no case matches, for example any Lon below -180, which no case
         ' catches. The three fields are then whatever New RSRV leaves them as.
         Dim rsrvRec As New RSRV
 
         ' Both branches must keep the same breakpoints and the same SeismicRegion per row. Only
         ' the two area codes differ, so adding or moving a band means editing both Select blocks.
-        If (glr = False) Then
+        If (GLRegions = False) Then
             ' VB "Case a To b" is inclusive at both ends. Each band starts on a whole degree and
             ' ends 0.00001 below the next, so a whole-degree boundary belongs to the band east of
             ' it: -176 gives 12/169, not 13/180. Decimal keeps these five-place bounds exact.

@@ -8,17 +8,17 @@ Partial Public Class MireZa
 	''' <summary>
 	''' Returns the region and area codes for the whole-degree longitude band that contains Lon.
 	''' Each boundary degree belongs to the band that starts at it, so -176 gets region 12 and 22
-	''' gets code 567. When glr is False the two codes are always equal. When it is True they come
+	''' gets code 567. When GLRegions is False the two codes are always equal. When it is True they come
 	''' from the extended set below.
 	''' </summary>
-	Private Function S110To105(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function S110To105(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 		' Every matching Case sets all three fields, so a matched band never mixes its values with
 		' defaults. Only the Case Else paths leave the fields as New RSRV made them.
 		Dim output As New RSRV
         ' Both branches use the same band edges and the same SeismicRegion for each band, and only
         ' the codes differ. An edge or region changed in one table has to be changed in the other
         ' too, or the two schemes will disagree for the same longitude.
-        If Not glr Then
+        If Not GLRegions Then
             ' Cases are tried from the top and the first match wins. The ranges do not overlap, so
             ' order only matters if an inserted band overlaps an existing one. Each upper end is
             ' written 0.00001 below the start of the next band, as in -176.00001 and 21.99999.

@@ -8,12 +8,12 @@ Partial Public Class MireZa
     ''' band get the same result. Both schemes use the same bands and regions and differ only in the
     ''' codes.
     ''' </summary>
-    Private Function S115To110(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S115To110(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         'Area Lookups for Lon
         Dim myr As New RSRV
         ' False gives the standard codes, where GeoAreaCode and SubAreaCode are always equal. True
         ' gives the finer codes in the Else branch.
-        If glr = False Then
+        If GLRegions = False Then
             ' A Case range written with To includes both ends, and the first matching Case wins.
             ' Each band starts at a whole degree and ends 0.00001 below the start of the next
             ' band. A whole-degree value therefore belongs to the band to its east: -176 falls in

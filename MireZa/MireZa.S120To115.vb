@@ -2,18 +2,18 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to seismic region, area and sub-area codes for this band. When
-    ''' glr is False it returns the standard codes, and when True the extended codes. Both branches
+    ''' GLRegions is False it returns the standard codes, and when True the extended codes. Both branches
     ''' use the same longitude bounds and the same SeismicRegion values, so any change to a bound or
     ''' region must be made in both Select blocks.
     ''' </summary>
-    Private Function S120To115(ByVal Lon As Decimal, glr As Boolean) As RSRV
+    Private Function S120To115(ByVal Lon As Decimal, GLRegions As Boolean) As RSRV
 
         ' RESULT and result are the same local, because Visual Basic names are case-insensitive.
         Dim RESULT As New RSRV
 
         ' The standard branch sets SubAreaCode equal to GeoAreaCode. The extended branch below
         ' derives its codes from the standard ones.
-        If Not glr Then
+        If Not GLRegions Then
 
             Select Case Lon
 

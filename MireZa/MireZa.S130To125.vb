@@ -7,19 +7,19 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region, area code and sub-area code for a longitude in degrees east
     ''' (negative is west) within this latitude band. Lon is Decimal, so cut-offs such as 11.99999
-    ''' compare exactly, with no binary floating-point rounding. glr chooses between two code sets
+    ''' compare exactly, with no binary floating-point rounding. GLRegions chooses between two code sets
     ''' that split the longitudes at the same points.
     ''' </summary>
-    Private Function S130To125(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S130To125(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' The result object is created before any case is tested, so the function never returns
         ' Nothing. A longitude below -180 matches no case and comes back with whatever values New
         ' RSRV gives it.
         S130To125 = New RSRV
 
-        ' With glr False, GeoAreaCode and SubAreaCode always hold the same number. With glr True,
+        ' With GLRegions False, GeoAreaCode and SubAreaCode always hold the same number. With GLRegions True,
         ' both come from the finer set in the Else branch. Both branches use the same ranges and
         ' the same SeismicRegion values, so any change to one range must be made in both.
-        If glr = False Then
+        If GLRegions = False Then
             ' VB "To" ranges include both ends, and the first matching Case wins. Each upper limit
             ' stops just short of the next whole degree, so a whole-degree longitude starts the
             ' band to its east. For example, -176 falls in -176 To -165.00001, not the band before
@@ -234,7 +234,7 @@ Partial Public Class MireZa
             ' and SubAreaCode = c * 100 + 1. For example, coarse 626 gives GeoAreaCode 6260 and
             ' SubAreaCode 62601. Every row here uses only the first sub-area of its area.
             Select Case Lon
-                ' This block mirrors the glr False branch row for row. Keep the ranges and order
+                ' This block mirrors the GLRegions False branch row for row. Keep the ranges and order
                 ' identical so that both code sets assign a given longitude to the same area.
                 Case -180 To -176.00001D
                     S130To125.SeismicRegion = 13

@@ -12,15 +12,15 @@ Partial Public Class MireZa
     ''' for each range. Only the code numbering differs, so a bound moved in one table must also be
     ''' moved in the other.
     ''' </summary>
-    Private Function S135To130(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S135To130(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If Lon matches no case, for example any value below -180, this object is returned as
         ' constructed. None of the three fields are assigned here in that case.
         Dim rsrv As New RSRV
         ' Round down to five decimal places so that every value lands in one of the cases below.
         Lon = Floor(Lon * 100000D) / 100000D
-        ' When glr is False the basic codes are returned, and SubAreaCode always equals
+        ' When GLRegions is False the basic codes are returned, and SubAreaCode always equals
         ' GeoAreaCode.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each Case range is inclusive at both ends, and the next range starts 0.00001 above
             ' the previous upper bound. So any longitude from -180 upward with at most five
             ' decimal places lands in exactly one case. The ranges do not overlap, so reordering

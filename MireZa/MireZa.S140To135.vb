@@ -4,18 +4,18 @@ Option Explicit On
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude within this latitude band to its seismic region and area codes. When glr is
+    ''' Maps a longitude within this latitude band to its seismic region and area codes. When GLRegions is
     ''' False it returns the short codes; when True it returns the detailed ones. Both branches use
     ''' the same longitude boundaries and the same SeismicRegion values.
     ''' </summary>
-    Private Function S140To135(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S140To135(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' If Lon matches no case, this object is returned with no field set by this function.
         Dim rrq As New RSRV
 
         ' The two Select blocks must keep identical boundaries. Editing a band in only one branch
         ' makes the short and detailed results disagree about where that band lies.
-        If glr = False Then
+        If GLRegions = False Then
 
 
             ' Each Case range includes both ends. The upper end sits 0.00001 below the next band's

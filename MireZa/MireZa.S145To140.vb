@@ -4,11 +4,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the region, geographic area and sub-area codes for one longitude in this latitude
-    ''' band. When glr is False the standard codes are returned, and when it is True the extended
+    ''' band. When GLRegions is False the standard codes are returned, and when it is True the extended
     ''' codes are. SeismicRegion is the same either way. Each band below sets all three fields in
     ''' both branches.
     ''' </summary>
-    Private Function S145To140(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S145To140(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim TempRSRV As New RSRV
         ' Select Case tests the cases from top to bottom and uses the first one that matches. The
         ' ranges do not overlap, so each longitude lands in at most one band. A new range that
@@ -20,7 +20,7 @@ Partial Public Class MireZa
             ' against Lon are exact and have no binary rounding. Longitudes below -180 match no
             ' Case, and TempRSRV is returned exactly as New created it.
             Case -180 To -176.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 13
                     TempRSRV.GeoAreaCode = 181
                     TempRSRV.SubAreaCode = 181
@@ -34,7 +34,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 18101
                 End If
             Case -176 To -173.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 12
                     TempRSRV.GeoAreaCode = 169
                     TempRSRV.SubAreaCode = 169
@@ -44,7 +44,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 16901
                 End If
             Case -173 To -168.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 12
                     TempRSRV.GeoAreaCode = 170
                     TempRSRV.SubAreaCode = 170
@@ -57,7 +57,7 @@ Partial Public Class MireZa
             ' code can cover bands that are not next to each other, so each occurrence has to be
             ' edited separately.
             Case -168 To -165.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 12
                     TempRSRV.GeoAreaCode = 169
                     TempRSRV.SubAreaCode = 169
@@ -70,7 +70,7 @@ Partial Public Class MireZa
             ' Several area codes share one region number, and both fields have to be kept
             ' consistent when a band is split.
             Case -165 To -157.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 39
                     TempRSRV.GeoAreaCode = 626
                     TempRSRV.SubAreaCode = 626
@@ -80,7 +80,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 62601
                 End If
             Case -157 To -149.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 39
                     TempRSRV.GeoAreaCode = 628
                     TempRSRV.SubAreaCode = 628
@@ -90,7 +90,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 62801
                 End If
             Case -149 To -133.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 39
                     TempRSRV.GeoAreaCode = 631
                     TempRSRV.SubAreaCode = 631
@@ -100,7 +100,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 63101
                 End If
             Case -133 To -120.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 39
                     TempRSRV.GeoAreaCode = 632
                     TempRSRV.SubAreaCode = 632
@@ -110,7 +110,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 63201
                 End If
             Case -120 To -119.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 44
                     TempRSRV.GeoAreaCode = 693
                     TempRSRV.SubAreaCode = 693
@@ -120,7 +120,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 69301
                 End If
             Case -119 To -107.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 44
                     TempRSRV.GeoAreaCode = 694
                     TempRSRV.SubAreaCode = 694
@@ -132,7 +132,7 @@ Partial Public Class MireZa
 
 
             Case -107 To -92.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 44
                     TempRSRV.GeoAreaCode = 698
                     TempRSRV.SubAreaCode = 698
@@ -142,7 +142,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 69801
                 End If
             Case -92 To -81.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 44
                     TempRSRV.GeoAreaCode = 699
                     TempRSRV.SubAreaCode = 699
@@ -155,7 +155,7 @@ Partial Public Class MireZa
             ' The region changes from 44 to 8 at -81. Area codes 114 to 120 skip 117 and 119, so
             ' the area codes are not consecutive within a region.
             Case -81 To -77.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 8
                     TempRSRV.GeoAreaCode = 114
                     TempRSRV.SubAreaCode = 114
@@ -165,7 +165,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 11401
                 End If
             Case -77 To -75.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 8
                     TempRSRV.GeoAreaCode = 115
                     TempRSRV.SubAreaCode = 115
@@ -175,7 +175,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 11501
                 End If
             Case -75 To -70.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 8
                     TempRSRV.GeoAreaCode = 116
                     TempRSRV.SubAreaCode = 116
@@ -185,7 +185,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 11601
                 End If
             Case -70 To -68.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 8
                     TempRSRV.GeoAreaCode = 118
                     TempRSRV.SubAreaCode = 118
@@ -195,7 +195,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 11801
                 End If
             Case -68 To -60.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 8
                     TempRSRV.GeoAreaCode = 120
                     TempRSRV.SubAreaCode = 120
@@ -205,7 +205,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 12001
                 End If
             Case -60 To -38.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 35
                     TempRSRV.GeoAreaCode = 528
                     TempRSRV.SubAreaCode = 528
@@ -217,7 +217,7 @@ Partial Public Class MireZa
             ' Codes 409/4090/40901 appear again for -10 to 11.99999. Band 410 between them breaks
             ' region 32 into two stretches that share a code.
             Case -38 To -18.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 32
                     TempRSRV.GeoAreaCode = 409
                     TempRSRV.SubAreaCode = 409
@@ -227,7 +227,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 40901
                 End If
             Case -18 To -10.00001D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 32
                     TempRSRV.GeoAreaCode = 410
                     TempRSRV.SubAreaCode = 410
@@ -239,7 +239,7 @@ Partial Public Class MireZa
             ' This is the only band here that crosses longitude 0, running from -10 to just under
             ' 12.
             Case -10 To 11.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 32
                     TempRSRV.GeoAreaCode = 409
                     TempRSRV.SubAreaCode = 409
@@ -249,7 +249,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 40901
                 End If
             Case 12 To 21.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 37
                     TempRSRV.GeoAreaCode = 575
                     TempRSRV.SubAreaCode = 575
@@ -259,7 +259,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 57501
                 End If
             Case 22 To 31.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 37
                     TempRSRV.GeoAreaCode = 576
                     TempRSRV.SubAreaCode = 576
@@ -270,7 +270,7 @@ Partial Public Class MireZa
                 End If
             ' Codes 581/5810/58101 appear again for 36 to 40.99999, with 577 between them.
             Case 32 To 33.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 37
                     TempRSRV.GeoAreaCode = 581
                     TempRSRV.SubAreaCode = 581
@@ -280,7 +280,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 58101
                 End If
             Case 34 To 35.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 37
                     TempRSRV.GeoAreaCode = 577
                     TempRSRV.SubAreaCode = 577
@@ -290,7 +290,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 57701
                 End If
             Case 36 To 40.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 37
                     TempRSRV.GeoAreaCode = 581
                     TempRSRV.SubAreaCode = 581
@@ -300,7 +300,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 58101
                 End If
             Case 41 To 45.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 37
                     TempRSRV.GeoAreaCode = 582
                     TempRSRV.SubAreaCode = 582
@@ -310,7 +310,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 58201
                 End If
             Case 46 To 50.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 37
                     TempRSRV.GeoAreaCode = 583
                     TempRSRV.SubAreaCode = 583
@@ -321,7 +321,7 @@ Partial Public Class MireZa
                 End If
             ' Codes 425/4250/42501 appear again for 70 to 104.99999, with 429 between them.
             Case 51 To 63.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 33
                     TempRSRV.GeoAreaCode = 425
                     TempRSRV.SubAreaCode = 425
@@ -331,7 +331,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 42501
                 End If
             Case 64 To 69.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 33
                     TempRSRV.GeoAreaCode = 429
                     TempRSRV.SubAreaCode = 429
@@ -341,7 +341,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 42901
                 End If
             Case 70 To 104.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 33
                     TempRSRV.GeoAreaCode = 425
                     TempRSRV.SubAreaCode = 425
@@ -351,7 +351,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 42501
                 End If
             Case 105 To 123.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 38
                     TempRSRV.GeoAreaCode = 588
                     TempRSRV.SubAreaCode = 588
@@ -361,7 +361,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 58801
                 End If
             Case 124 To 128.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 38
                     TempRSRV.GeoAreaCode = 590
                     TempRSRV.SubAreaCode = 590
@@ -371,7 +371,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 59001
                 End If
             Case 129 To 136.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 38
                     TempRSRV.GeoAreaCode = 591
                     TempRSRV.SubAreaCode = 591
@@ -381,7 +381,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 59101
                 End If
             Case 137 To 140.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 38
                     TempRSRV.GeoAreaCode = 593
                     TempRSRV.SubAreaCode = 593
@@ -391,7 +391,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 59301
                 End If
             Case 141 To 146.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 38
                     TempRSRV.GeoAreaCode = 594
                     TempRSRV.SubAreaCode = 594
@@ -401,7 +401,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 59401
                 End If
             Case 147 To 155.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 38
                     TempRSRV.GeoAreaCode = 595
                     TempRSRV.SubAreaCode = 595
@@ -413,7 +413,7 @@ Partial Public Class MireZa
             ' Regions 15 and then 14 begin here. The region numbers are not ordered by longitude,
             ' so a region cannot be inferred from its position in this list.
             Case 156 To 161.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 15
                     TempRSRV.GeoAreaCode = 195
                     TempRSRV.SubAreaCode = 195
@@ -424,7 +424,7 @@ Partial Public Class MireZa
                 End If
             ' Codes 185/1850/18501 appear again for 170 to 172.99999, with 186 between them.
             Case 162 To 164.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 14
                     TempRSRV.GeoAreaCode = 185
                     TempRSRV.SubAreaCode = 185
@@ -434,7 +434,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 18501
                 End If
             Case 165 To 169.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 14
                     TempRSRV.GeoAreaCode = 186
                     TempRSRV.SubAreaCode = 186
@@ -444,7 +444,7 @@ Partial Public Class MireZa
                     TempRSRV.SubAreaCode = 18601
                 End If
             Case 170 To 172.99999D
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 14
                     TempRSRV.GeoAreaCode = 185
                     TempRSRV.SubAreaCode = 185
@@ -458,7 +458,7 @@ Partial Public Class MireZa
             ' and covers both ends of the list. Moving it or narrowing its range would split that
             ' region.
             Case Is >= 173
-                If Not glr Then
+                If Not GLRegions Then
                     TempRSRV.SeismicRegion = 13
                     TempRSRV.GeoAreaCode = 181
                     TempRSRV.SubAreaCode = 181

@@ -5,15 +5,15 @@ Partial Public Class MireZa
     ''' codes they write. A Lon below -180 matches no case. A Lon above 180 falls into the last,
     ''' open-ended case.
     ''' </summary>
-    Private Function S150To145(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S150To145(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Created before the Select so a Lon that matches no case still returns an object, with
         ' its fields left as the RSRV constructor sets them.
         Dim RSRV As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        ' With glr False each band's sub-area code equals its area code. With glr True both come
+        ' With GLRegions False each band's sub-area code equals its area code. With GLRegions True both come
         ' from the same basic code: area code is basic times 10, sub-area code is basic times 100
         ' plus 1. For example, 181 becomes 1810 and 18101.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each band's upper bound stops 0.00001 short of the next band's start, so a
                 ' whole-degree edge belongs to the higher band. For example, -176 takes region 12,
@@ -322,7 +322,7 @@ Partial Public Class MireZa
             End Select
         Else
             ' This branch must mirror the bounds and regions of the basic branch line for line. A
-            ' band edited in one branch alone would give a different region depending on glr.
+            ' band edited in one branch alone would give a different region depending on GLRegions.
             Select Case Lon
                 Case -180 To -176.00001D
                     'Anaktuvuk Pass/Seward Pen

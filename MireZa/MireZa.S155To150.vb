@@ -8,16 +8,16 @@ Partial Public Class MireZa
     ''' Lon is Decimal and every bound carries the D suffix, so edges compare exactly with no binary
     ''' rounding.
     ''' </summary>
-    Private Function S155To150(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S155To150(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A longitude below -180 matches no case, so this object is returned without any code
         ' assigned by this function.
         Dim SubArea As New RSRV()
         ' Lon is taken down to five decimals so that a value between a band's upper bound and the
         ' next band's start falls in the band to the west of the edge.
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        ' When glr is False, the area and sub-area codes are the plain three-digit codes and are
+        ' When GLRegions is False, the area and sub-area codes are the plain three-digit codes and are
         ' always equal to each other.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Case ranges include both ends. Each upper bound sits 0.00001 below the next
                 ' band's start, so a longitude exactly on a whole-degree edge goes to the band

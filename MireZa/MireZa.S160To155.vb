@@ -10,13 +10,13 @@ Partial Public Class MireZa
     ''' code set differs. A band edge or region changed in one branch must be changed the same way
     ''' in the other.
     ''' </summary>
-    Private Function S160To155(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S160To155(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Every matching Case sets all three fields. A Lon that matches no Case, such as any value
         ' below -180, is returned as New left it, and no error is raised.
         Dim ReturnValue As New RSRV
 
-        ' glr False gives the short code set, where GeoAreaCode and SubAreaCode are always equal.
-        If glr = False Then
+        ' GLRegions False gives the short code set, where GeoAreaCode and SubAreaCode are always equal.
+        If GLRegions = False Then
             ' Each band runs from its lower whole degree to five decimal places short of the next
             ' one. So 22 starts a new band after 21.99999, and -176 starts one after -176.00001.
             ' The bands never overlap, so the Case order does not change the result; they are

@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' only in the codes, so a bound changed in one Select must be changed in the other. A new RSRV
     ''' is always returned, even when no case matches.
     ''' </summary>
-    Private Function S165To160(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S165To160(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim theResult As RSRV = New RSRV
         ' In the standard set the area code and the sub-area code are always equal.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each range includes its integer lower bound and stops 0.00001 short of the next
                 ' one, so -176 itself goes to the next case. A Decimal strictly between the two,

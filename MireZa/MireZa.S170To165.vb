@@ -2,16 +2,16 @@ Partial Public Class MireZa
 
 
     ''' <summary>
-    ''' Maps Lon to a seismic region and area codes for this band. With glr False it returns the
-    ''' plain codes. With glr True the same bands give the same SeismicRegion but extended
+    ''' Maps Lon to a seismic region and area codes for this band. With GLRegions False it returns the
+    ''' plain codes. With GLRegions True the same bands give the same SeismicRegion but extended
     ''' GeoAreaCode and SubAreaCode. Lon is compared as Decimal, so the bounds below are exact and
     ''' not subject to binary rounding.
     ''' </summary>
-    Private Function S170To165(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S170To165(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Fields that no case sets keep the values New RSRV gives them. This is the whole result
         ' for any Lon below -180, which no case matches.
         Dim ret As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             ' Cases are tried in order and the first match wins. Each Case a To b includes both
             ' ends, and each upper bound stops 0.00001 short of the next band's start. A
             ' whole-degree boundary therefore belongs to the band it starts: -176 gives region 12

@@ -3,15 +3,15 @@ Partial Public Class MireZa
 #Region "Methods"
     ''' <summary>
     ''' Maps a longitude within one latitude band to a seismic region, an area code and a sub-area
-    ''' code. glr picks the code set: False gives the standard codes and True gives the extended
+    ''' code. GLRegions picks the code set: False gives the standard codes and True gives the extended
     ''' ones. The longitude bounds and the SeismicRegion values are the same in both branches, so a
     ''' bound moved in one branch must be moved the same way in the other.
     ''' </summary>
-    Private Function S175To170(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S175To170(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim r As New RSRV
         ' In the standard set SubAreaCode always equals GeoAreaCode, so callers get one code
         ' repeated in both fields.
-        If Not glr Then
+        If Not GLRegions Then
             ' Select Case takes the first matching case, so the cases must stay in ascending
             ' longitude order. Lon is Decimal, so bounds such as -176.00001 compare exactly, with
             ' no binary rounding. A Lon below -180 matches no case, and r comes back with its

@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' sub-area code. Each case boundary must stay the same in both branches so that the two modes
     ''' always give the same SeismicRegion for the same longitude.
     ''' </summary>
-    Private Function S180To175(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function S180To175(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim RI As New RSRV
-        ' When glr is False the short three-digit codes are returned. GeoAreaCode and SubAreaCode
+        ' When GLRegions is False the short three-digit codes are returned. GeoAreaCode and SubAreaCode
         ' are always equal in this mode.
-        If glr = False Then
+        If GLRegions = False Then
             ' Select Case takes the first case that matches. The ranges here do not overlap, so
             ' each longitude that matches gets exactly one result, whatever order the cases are
             ' in.

@@ -2,15 +2,15 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees within this latitude band to a seismic region and area
-    ''' codes. glr False gives the standard codes; True gives the extended ones. Every span is a
+    ''' codes. GLRegions False gives the standard codes; True gives the extended ones. Every span is a
     ''' whole number of degrees, and the two branches must keep identical bounds so both flag
     ''' values agree on the region.
     ''' </summary>
-    Private Function S185To180(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S185To180(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV
         ' The standard branch sets SubAreaCode equal to GeoAreaCode, so callers can read
         ' either field without checking the flag.
-        If glr = False Then
+        If GLRegions = False Then
             ' Lon is Decimal, so bounds such as -176.00001 compare exactly. A Double would
             ' carry representation error right at the edges.
             Select Case Lon

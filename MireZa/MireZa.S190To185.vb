@@ -1,21 +1,21 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, a geo area code and a sub-area code. Each
-    ''' band runs from a whole degree up to just below the next band's start. When glr is False it
-    ''' returns three-digit codes, where area and sub-area are equal. When glr is True it returns
+    ''' band runs from a whole degree up to just below the next band's start. When GLRegions is False it
+    ''' returns three-digit codes, where area and sub-area are equal. When GLRegions is True it returns
     ''' the longer codes. Both schemes use the same bands and the same seismic regions.
     ''' </summary>
-    Private Function S190To185(Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S190To185(Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A fresh instance is built on every call. If no Case matches, the caller gets this object
         ' with none of its fields set by this method.
         Dim s As New RSRV
         ' The two branches must be kept in step. Moving a band edge or changing a region in one
         ' branch without the other would give different regions for the same longitude depending
         ' on the flag.
-        If glr = False Then
+        If GLRegions = False Then
             'pre GLR 
 
-            'pre glr
+            'pre GLRegions
             Select Case Lon
                 ' The D suffix makes every bound a Decimal, so comparisons with the Decimal Lon
                 ' are exact. A longitude below -180 matches no Case here.

@@ -11,7 +11,7 @@ Partial Public Class MireZa
     ''' decimal places: a value such as -176.000005 lies between -176.00001 and -176 and matches no
     ''' case.
     ''' </summary>
-    Private Function S195To190(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S195To190(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Any Lon that matches no case, including every value below -180, is returned as built
         ' here, with none of the three fields set by this function.
@@ -20,7 +20,7 @@ Partial Public Class MireZa
         ' Both branches must keep the same band limits and the same SeismicRegion for each band;
         ' only the form of the two codes differs. A limit changed in one branch has to be changed
         ' in the other.
-        If Not glr Then
+        If Not GLRegions Then
             ' Select Case takes the first case that matches. The bands do not overlap, so their
             ' order does not change the result. A new or widened band must not overlap its
             ' neighbours, or whichever comes first would take the shared values.

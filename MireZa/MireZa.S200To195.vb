@@ -1,16 +1,16 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in one latitude band to a seismic region, a geographic area and a sub-area
-    ''' code. When glr is False it uses the basic numbering; when glr is True it uses the extended
+    ''' code. When GLRegions is False it uses the basic numbering; when GLRegions is True it uses the extended
     ''' numbering. Every call builds and returns a new RSRV.
     ''' </summary>
-    Private Function S200To195(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S200To195(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If Lon matches no case, R comes back with whatever defaults RSRV gives. That happens for
         ' any value below -180.
         Dim R As New RSRV
         ' Both branches must list the same longitude bands and seismic regions, so change them
         ' together.
-        If Not glr Then
+        If Not GLRegions Then
 
             ' Bounds are Decimal, so they compare exactly. Each whole degree falls in the band
             ' that runs east from it: -176 goes to the -176 band, and 12 goes to the 12 band.

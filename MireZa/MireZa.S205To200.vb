@@ -6,7 +6,7 @@ Partial Public Class MireZa
     ''' counted from -180 upward in consecutive bands. Both branches use the same band edges and
     ''' regions, so any change to a band must be made in both tables.
     ''' </summary>
-    Private Function S205To200(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S205To200(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Every field keeps whatever New RSRV gives it when Lon matches no Case. That happens for
         ' Lon below -180. It also happens for a value in the gap between a band's upper bound and
@@ -16,7 +16,7 @@ Partial Public Class MireZa
 
         ' False gives the three-digit codes. True gives the four-digit area and five-digit
         ' sub-area codes.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Each band includes its lower whole degree and ends just below the next one. So a
             ' whole-degree longitude such as -176 falls in the band that starts there (region 12,

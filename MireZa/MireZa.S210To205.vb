@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for the longitude band
-    ''' that holds Lon. glr = False picks the standard code set and True the extended one. Both
+    ''' that holds Lon. GLRegions = False picks the standard code set and True the extended one. Both
     ''' branches use the same band limits and the same SeismicRegion per band, so a band edited in
     ''' one Select must be edited the same way in the other.
     ''' </summary>
-    Private Function S210To205(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S210To205(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' LS is returned as constructed when no Case matches, which is the empty result for
         ' longitudes outside every band.
         Dim LS As New RSRV
 
-        If glr = False Then
+        If GLRegions = False Then
             ' Bands run west to east with an inclusive start on a whole degree and an inclusive
             ' end five decimal places below the next start. A Decimal with more precision than
             ' that can fall between two bands and match nothing. For example, -176.000005 and

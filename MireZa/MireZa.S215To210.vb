@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in this band to seismic region, geographic area and sub-area codes. With
-    ''' glr False the standard codes are returned and the sub-area always equals the area. With glr
+    ''' GLRegions False the standard codes are returned and the sub-area always equals the area. With GLRegions
     ''' True the extended codes are returned. Lon is a Decimal, so band edges such as -176.00001D
     ''' are compared exactly, without binary floating-point rounding.
     ''' </summary>
-    Private Function S215To210(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S215To210(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim RSRV As New RSRV
 
-        ' Only the numbering changes with glr; the band edges and seismic regions are the same in
+        ' Only the numbering changes with GLRegions; the band edges and seismic regions are the same in
         ' both branches.
-        If glr = False Then
+        If GLRegions = False Then
 
             Select Case Lon
 

@@ -1,14 +1,14 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for the longitude band
-    ''' that contains Lon. Lon is in degrees, checked from -180 upward. glr picks the code table:
+    ''' that contains Lon. Lon is in degrees, checked from -180 upward. GLRegions picks the code table:
     ''' False gives the three-digit codes, True gives the longer codes of the second table. Both
     ''' branches use the same band limits and seismic regions, so a change to any band must be made
     ''' in both.
     ''' </summary>
-    Private Function S220To215(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S220To215(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             ' Select Case takes the first matching Case, but the bands do not overlap, so their
             ' order here only aids reading. Each band runs from a whole degree up to 0.00001 below
             ' the next whole degree.

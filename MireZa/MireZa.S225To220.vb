@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' Both branches use the same longitude bounds and the same SeismicRegion values, so a boundary
     ''' changed in one Select must be changed in the other.
     ''' </summary>
-    Private Function S225To220(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S225To220(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim x As New RSRV
 
         ' In the short form, GeoAreaCode and SubAreaCode always hold the same value.
-        If glr = False Then
+        If GLRegions = False Then
             ' VB Case ranges include both ends and the first matching Case wins. The cases run in
             ' ascending, non-overlapping order, so each listed range maps to exactly one result.
             Select Case Lon

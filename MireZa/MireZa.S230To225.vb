@@ -2,15 +2,15 @@ Imports System.Data.OleDb
 Partial Public Class MireZa
     'white out boundaries are arbitrary now, -b/c too difficult to establish where geo areas start and end
     'start at full degree lines, -and end w/small buffer, -pending update, available if this becomes available
-    Private Function S230To225(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S230To225(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Builds one RSRV from a longitude alone. No latitude is taken, so every point in a
         ' whole-degree strip gets the same seismic region and codes.
         Dim lRSRV As New RSRV
 
-        ' When glr is False the short three-digit codes are used, and GeoAreaCode and SubAreaCode
-        ' are always equal. When glr is True the extended scheme is used for the same bands and
+        ' When GLRegions is False the short three-digit codes are used, and GeoAreaCode and SubAreaCode
+        ' are always equal. When GLRegions is True the extended scheme is used for the same bands and
         ' regions.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each band runs from its lower whole degree, inclusive, to 0.00001 below the next
             ' whole degree. So -176 falls in the second band and 14 starts the 578 band. Decimal
             ' keeps finer values, such as -176.000005 or 19.999995, and these match no case.
@@ -353,7 +353,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' For example, Lon 25.5 falls in 20 To 28.99999 and gives region 37 with 579/579 when glr
+        ' For example, Lon 25.5 falls in 20 To 28.99999 and gives region 37 with 579/579 when GLRegions
         ' is False, or 5790/57901 when it is True.
         Return lRSRV
     End Function

@@ -6,7 +6,7 @@ Partial Public Class MireZa
     ''' before the Select Case, so a longitude that matches no Case comes back with the fields
     ''' exactly as New RSRV leaves them.
     ''' </summary>
-    Private Function S235To230(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S235To230(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         'LongonCrit - Main Program - To Determine Seismic Region
         S235To230 = New RSRV
         'Geo Area 171 Sub Area 171
@@ -49,7 +49,7 @@ Partial Public Class MireZa
         'Geo Area 171 Sub Area 171
         ' Round Lon down to five places so that every value falls inside one of the Cases below.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             ' Each Case starts at a whole degree and stops 0.00001 below the next start. The bands
             ' never overlap, so reordering the Cases does not change the result. Lon has already
             ' been rounded down to five places, so a value such as -176.000005 or 13.999995 lands

@@ -2,12 +2,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to a seismic region and to area and sub-area codes using fixed longitude
-    ''' ranges. When glr is False it returns the short codes, where the area and sub-area codes are
+    ''' ranges. When GLRegions is False it returns the short codes, where the area and sub-area codes are
     ''' equal. Otherwise it returns the extended codes. Each call builds a new result.
     ''' </summary>
-    Private Function S240To235(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S240To235(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             ' Each range ends 0.00001 below the next range's whole-degree start. A longitude
             ' inside that sliver, such as -166.000005 or 13.999995, matches no Case. The result is
             ' then returned with none of its fields set. A longitude below -180 also matches

@@ -6,14 +6,14 @@ Partial Public Class MireZa
     '*******************************************************************************
     ' NAME:		   S250To245
     ' PURPOSE:	   to return the seismic region, geo area and sub area given a longitude
-    ' PARAMETERS:  Longitude and glr indicator
+    ' PARAMETERS:  Longitude and GLRegions indicator
     '
     ' RETURNS:	   The seismic region, geo area and subarea
     '
     ' REVISIONS:   DATE        DESCRIPTION
     '			   04/02/2014  Created
     '*******************************************************************************
-    Private Function S250To245(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S250To245(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Created before the Select so the caller always gets an object back. A longitude
         ' below -180 matches no Case and returns with its fields as New RSRV leaves them.
         S250To245 = New RSRV
@@ -21,7 +21,7 @@ Partial Public Class MireZa
         ' Both branches use the same longitude bands and the same seismic regions; only the
         ' area codes differ. A change to a band boundary or region has to be made in both
         ' branches.
-        If (Not glr) Then 'old matrix
+        If (Not GLRegions) Then 'old matrix
             ' Each band runs from its whole-degree start up to five decimals short of the next
             ' band's start, so -176 falls in the second band and not the first. Bands are
             ' listed west to east and do not overlap. Select Case takes the first match, so an

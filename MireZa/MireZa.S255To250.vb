@@ -1,14 +1,14 @@
 Partial Public Class MireZa
 	''' <summary>
-	''' Returns the seismic region, area code and sub-area code for Lon. When glr is True the
+	''' Returns the seismic region, area code and sub-area code for Lon. When GLRegions is True the
 	''' extended code scheme is used instead of the short one.
 	''' </summary>
-	Private Function S255To250(Lon As Decimal, glr As Boolean) As RSRV
+	Private Function S255To250(Lon As Decimal, GLRegions As Boolean) As RSRV
 		' Fields are set only by a matching Case, and the single Return below hands back this one
 		' instance.
 		Dim Answers As New RSRV
 		' In the short scheme SubAreaCode always equals GeoAreaCode.
-		If Not glr Then
+		If Not GLRegions Then
 			' Lon is Decimal, so the five-place boundary literals compare exactly, with no binary
 			' rounding.
 			Select Case Lon

@@ -2,18 +2,18 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, a geo-area code and a sub-area code, using
-    ''' bands that run east from -180. When glr is False the short codes are returned, and
-    ''' GeoAreaCode and SubAreaCode are always equal. When glr is True the extended codes are
+    ''' bands that run east from -180. When GLRegions is False the short codes are returned, and
+    ''' GeoAreaCode and SubAreaCode are always equal. When GLRegions is True the extended codes are
     ''' returned instead. Both branches use the same band boundaries and regions, so a band added or
     ''' moved in one branch must be mirrored in the other.
     ''' </summary>
-    Private Function S260To255(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S260To255(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new RSRV is built on every call, and fields are assigned only inside a matching Case.
         ' A longitude that matches no band comes back with whatever values RSRV starts with.
         Dim objS255 As New RSRV
         ' Longitude is cut down to five decimal places so that it always lands on a band boundary grid.
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             ' Select Case runs only the first Case that matches. The bands here do not overlap, so
             ' their order does not change the result. A new band that overlapped a neighbour would
             ' quietly lose to whichever Case comes first.

@@ -6,14 +6,14 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude within this one latitude band to its region, area and sub-area codes. When
-    ''' glr is False it gives the standard codes; when True, the extended set. Both Select blocks
+    ''' GLRegions is False it gives the standard codes; when True, the extended set. Both Select blocks
     ''' use the same band edges in the same order, so a change to one edge must be made in both.
     ''' </summary>
-    Private Function S265To260(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S265To260(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim retSEGL As New RSRV
         ' In the standard set GeoAreaCode and SubAreaCode are always equal, because this band has
         ' no finer split of any area.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Cases run top to bottom and the first match wins. Each band ends 0.00001 below
                 ' where the next one starts, so the edges fit longitudes given to at most five

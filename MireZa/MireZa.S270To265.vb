@@ -1,16 +1,16 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Returns the codes for a longitude in degrees, from -180 upward. When glr is False, the plain
-    ''' codes are used. When glr is True, the extended set is used. In the extended set, each
+    ''' Returns the codes for a longitude in degrees, from -180 upward. When GLRegions is False, the plain
+    ''' codes are used. When GLRegions is True, the extended set is used. In the extended set, each
     ''' GeoAreaCode is the plain code times ten and each SubAreaCode is the plain code times one
     ''' hundred plus one, so plain 632 becomes 6320 and 63201. SeismicRegion is the same in both
     ''' sets.
     ''' </summary>
-    Private Function S270To265(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S270To265(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' This is returned as constructed when no band matches. That happens only below -180.
         Dim result As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             ' Bands are listed in ascending order and never overlap, so at most one Case can
             ' match. VB Select Case takes the first matching Case and never falls through to the
             ' next.

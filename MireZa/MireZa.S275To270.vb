@@ -3,8 +3,8 @@ Partial Public Class MireZa
 #Region "SeismicPage 4.31 (RSRV)"
 
     ' ***** [S275_To_S270] *****
-    Private Function S275To270(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
-        ' Looks up a fixed band of longitude and returns its codes. glr picks the table: False
+    Private Function S275To270(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+        ' Looks up a fixed band of longitude and returns its codes. GLRegions picks the table: False
         ' gives the onshore table, True gives the finer Great Lakes table. Bands are tested in
         ' order with If/ElseIf and do not overlap, so exactly one band's codes are written or none
         ' are. The tables are hand-aligned, so moving one boundary means editing both neighbouring
@@ -15,7 +15,7 @@ Partial Public Class MireZa
         ' The two tables share the SeismicRegion values but not their boundaries. For example,
         ' onshore -118 falls in -124..-115.00001 (region 43, area 684), while in the Great Lakes
         ' table it starts -118..-115.00001 (region 43, area 6840).
-        If Not glr Then
+        If Not GLRegions Then
             '------longitude for an onshore state
             c = Lon
             ' Each negative band runs from its whole-degree lower bound up to 0.00001 below the
@@ -215,19 +215,19 @@ Partial Public Class MireZa
                 rtn.SeismicRegion = 8
                 rtn.GeoAreaCode = 1340
                 rtn.SubAreaCode = 13401
-            ElseIf c >= -73 AndAlso c <= -71.00001D Then '-------canadian atantic glr
+            ElseIf c >= -73 AndAlso c <= -71.00001D Then '-------canadian atantic GLRegions
                 rtn.SeismicRegion = 8
                 rtn.GeoAreaCode = 1350
                 rtn.SubAreaCode = 13501
-            ElseIf c >= -71 AndAlso c <= -70.00001D Then '-------canadian atantic glr
+            ElseIf c >= -71 AndAlso c <= -70.00001D Then '-------canadian atantic GLRegions
                 rtn.SeismicRegion = 8
                 rtn.GeoAreaCode = 1270
                 rtn.SubAreaCode = 12701
-            ElseIf c >= -70 AndAlso c <= -67.00001D Then '-------canadian atantic glr
+            ElseIf c >= -70 AndAlso c <= -67.00001D Then '-------canadian atantic GLRegions
                 rtn.SeismicRegion = 8
                 rtn.GeoAreaCode = 1370
                 rtn.SubAreaCode = 13701
-            ElseIf c >= -67 AndAlso c <= -66.00001D Then '-------canadian atantic glr
+            ElseIf c >= -67 AndAlso c <= -66.00001D Then '-------canadian atantic GLRegions
                 rtn.SeismicRegion = 8
                 rtn.GeoAreaCode = 1380
                 rtn.SubAreaCode = 13801
@@ -235,15 +235,15 @@ Partial Public Class MireZa
                 rtn.SeismicRegion = 8
                 rtn.GeoAreaCode = 1410
                 rtn.SubAreaCode = 14101
-            ElseIf c >= -62 AndAlso c <= -58.00001D Then '-------canadian atanic and alaskan powel glr
+            ElseIf c >= -62 AndAlso c <= -58.00001D Then '-------canadian atanic and alaskan powel GLRegions
                 rtn.SeismicRegion = 8
                 rtn.GeoAreaCode = 1330
                 rtn.SubAreaCode = 13301
-            ElseIf c >= -58 AndAlso c <= -55.00001D Then '-------jan mayn glr
+            ElseIf c >= -58 AndAlso c <= -55.00001D Then '-------jan mayn GLRegions
                 rtn.SeismicRegion = 8
                 rtn.GeoAreaCode = 1420
                 rtn.SubAreaCode = 14201
-            ElseIf c >= -55 AndAlso c <= -50.00001D Then '-------jan mayn glr
+            ElseIf c >= -55 AndAlso c <= -50.00001D Then '-------jan mayn GLRegions
                 rtn.SeismicRegion = 35
                 rtn.GeoAreaCode = 5280
                 rtn.SubAreaCode = 52801

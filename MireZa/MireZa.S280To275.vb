@@ -5,14 +5,14 @@ Partial Public Class MireZa
   ''' <summary>
   ''' Looks up the seismic region, geographic area code and sub-area code for a longitude in
   ''' degrees. The two schemes use different cut points, so a longitude near a boundary can get
-  ''' different areas depending on glr.
+  ''' different areas depending on GLRegions.
   ''' </summary>
   Private Function S280To275(ByVal Lon As Decimal, _
-                             ByVal glr As Boolean) As RSRV
+                             ByVal GLRegions As Boolean) As RSRV
     ' A longitude that matches no case below, such as one under -180, is returned with no field
     ' set here.
     Dim res As New RSRV
-    If Not glr Then
+    If Not GLRegions Then
       ' Each range starts on a whole degree and ends just below the next one, so a whole-degree
       ' boundary belongs to the range east of it. For example, -170 maps to region 39, not 12. Lon
       ' is rounded down to a whole degree before matching, so a value just below a bound still

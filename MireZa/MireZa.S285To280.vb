@@ -1,19 +1,19 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Returns the seismic region and area codes for a longitude in this latitude band. With glr
-    ''' False the three-digit codes are used and GeoAreaCode always equals SubAreaCode. With glr
+    ''' Returns the seismic region and area codes for a longitude in this latitude band. With GLRegions
+    ''' False the three-digit codes are used and GeoAreaCode always equals SubAreaCode. With GLRegions
     ''' True a four-digit GeoAreaCode is paired with a SubAreaCode that is always that code times
     ''' ten plus one, e.g. 6320 gives 63201.
     ''' </summary>
-    Private Function S285To280(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S285To280(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim RSRV As New RSRV
 
         ' Band edges differ between the two numberings, so the same longitude can land in a
         ' different region. For example, -120 gives region 43, area 684 here, but region 39, area
         ' 6320 in the other branch.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each Case is inclusive and starts on a whole degree. Its upper end sits 0.00001
             ' below the next start (-170.00001, 14.99999), so a whole-degree value belongs to the
             ' band that begins there: -170 gives region 39, not 12. The D suffix keeps these
@@ -247,7 +247,7 @@ Partial Public Class MireZa
                     RSRV.GeoAreaCode = 4090
                     RSRV.SubAreaCode = 40901
                 ' This 4100 band ends at -9, one degree short of the matching 410 band, so -9 to
-                ' -8 gives 4090 here but 410 with glr False.
+                ' -8 gives 4090 here but 410 with GLRegions False.
                 Case -18 To -9.00001D
                     RSRV.SeismicRegion = 32
                     RSRV.GeoAreaCode = 4100
@@ -265,7 +265,7 @@ Partial Public Class MireZa
                     RSRV.SeismicRegion = 37
                     RSRV.GeoAreaCode = 5840
                     RSRV.SubAreaCode = 58401
-                ' Area 5870 reappears after 5840, while with glr False 587 covers only 33 to 35.
+                ' Area 5870 reappears after 5840, while with GLRegions False 587 covers only 33 to 35.
                 Case 31 To 34.99999D
                     RSRV.SeismicRegion = 37
                     RSRV.GeoAreaCode = 5870

@@ -4,16 +4,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps one longitude to a seismic region, a geographic area code and a sub-area code; latitude
-    ''' is not an input. When glr is False the standard codes are returned, otherwise the extended
+    ''' is not an input. When GLRegions is False the standard codes are returned, otherwise the extended
     ''' set. The band edges differ between the two tables, so each table must be edited on its own.
     ''' </summary>
-    Private Function S290To285(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S290To285(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A longitude below -180 matches no Case, so this RSRV is returned as New created it, with
         ' none of the three fields assigned here.
         Dim retRSRV As New RSRV
 
         'Conditional Logic for S290
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Math.Floor(Lon)
                 ' Each band runs from a whole degree up to five decimal places short of the next
                 ' edge, e.g. -180 through -170.00001. The next band starts exactly at -170, so no

@@ -1,16 +1,16 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps one longitude in this latitude band to a seismic region, geographic area code and
-    ''' sub-area code. The flag glr picks between two code schemes, and the two schemes also
+    ''' sub-area code. The flag GLRegions picks between two code schemes, and the two schemes also
     ''' draw their band edges differently, so the same longitude can land in different areas.
     ''' </summary>
-    Private Function S295To290(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S295To290(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Each matching case sets all three fields. A longitude that matches no case gets this
         ' object back untouched, which callers see as the empty codes.
         Dim RetVal As New RSRV
 
         ' In this scheme, GeoAreaCode and SubAreaCode are always set to the same value.
-        If Not glr Then
+        If Not GLRegions Then
             ' Lon is Decimal, so bounds such as -179.00001 are held exactly and no binary
             ' rounding moves a value across an edge. Each band runs from a whole degree up to
             ' 0.00001 below the next one. For example, -179 falls in the 178 band and

@@ -2,15 +2,15 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, area code and sub-area code for a longitude in degrees, using
-    ''' the numbering scheme picked by glr. The two branches use different longitude breakpoints, so
+    ''' the numbering scheme picked by GLRegions. The two branches use different longitude breakpoints, so
     ''' neither table can be derived from the other.
     ''' </summary>
-    Private Function S300To295(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S300To295(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Fields that no Case assigns keep whatever New RSRV gives them. That is what callers
         ' receive for a longitude that matches no case.
         Dim L_RSRV As New RSRV
         ' False selects the three-digit codes, where GeoAreaCode and SubAreaCode are always equal.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each Case is a closed range whose upper bound sits 0.00001 below the next
                 ' integer. A longitude such as -179.000005 therefore matches neither neighbour,

@@ -5,17 +5,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to seismic region, geographic area and sub-area codes for one latitude
-    ''' band. When glr is False the basic set is returned, with the area and sub-area codes always
+    ''' band. When GLRegions is False the basic set is returned, with the area and sub-area codes always
     ''' equal. When True the detailed set is returned, whose sub-area code is the area code times
     ''' ten plus one. For example, Lon = 20 gives 37/584/584, or 37/5840/58401 when detailed.
     ''' </summary>
-    Private Function S305To300(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S305To300(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' The Case arms fill this and return it at once; it comes back unfilled only when no arm
         ' matches.
         Dim rsg As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each band runs from its whole-degree start to 0.00001 short of the next start,
                 ' and Case ranges include both ends, so bands never overlap. Lon is floored to

@@ -5,18 +5,18 @@ Imports System.Math
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude in degrees to a seismic region, area and sub-area code. When glr is False
+    ''' Maps a longitude in degrees to a seismic region, area and sub-area code. When GLRegions is False
     ''' it returns the standard codes; when True it returns the extended codes for the same
     ''' longitude ranges. Longitudes below -180 match no Case, so the result keeps whatever values
     ''' New RSRV gives it.
     ''' </summary>
-    Private Function S310To305(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S310To305(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A fresh RSRV is built on every call, so no case can carry values over from an earlier
         ' call.
         Dim RV As New RSRV
 
-        If Not glr Then
+        If Not GLRegions Then
 
             Select Case Lon
                 ' Each upper bound stops 0.00001 below where the next case starts. This puts every

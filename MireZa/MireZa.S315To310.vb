@@ -2,18 +2,18 @@ Partial Public Class MireZa
 
 #Region "scrty31/scrty32"
     ''' <summary>
-    ''' Returns a new RSRV for longitude Lon in degrees. glr picks the coding scheme: False gives
+    ''' Returns a new RSRV for longitude Lon in degrees. GLRegions picks the coding scheme: False gives
     ''' three-digit area codes, and True gives four-digit area codes with five-digit sub-area codes.
     ''' Most bands share their seismic region across both schemes, but a few bounds differ, so the
     ''' two tables cannot be edited in lockstep.
     ''' </summary>
-    Private Function S315To310(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S315To310(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim t As New RSRV
         ' The comparisons are done in Decimal, so the 0.00001D offsets are exact and no binary
         ' rounding moves a point across a bound.
         Dim lng As Decimal = Decimal.Floor(Lon * 100000D) / 100000D '46 wf arrived dateline
-        ' With glr False the area and sub-area codes are always the same three-digit value.
-        If glr = False Then
+        ' With GLRegions False the area and sub-area codes are always the same three-digit value.
+        If GLRegions = False Then
             Select Case lng
                 ' Each band runs from its lower bound up to 0.00001 below the next bound, so an
                 ' exact bound such as -170 belongs to the band that starts there. lng is floored to
@@ -189,7 +189,7 @@ Partial Public Class MireZa
                     t.GeoAreaCode = 1792
                     t.SubAreaCode = 17921
                 ' This band ends at -118 here but at -119 in the other scheme. So -118.5 gives
-                ' region 39 here but region 43 with glr False.
+                ' region 39 here but region 43 with GLRegions False.
                 Case -170 To -118 - 0.00001D
                     t.SeismicRegion = 39
                     t.GeoAreaCode = 6320
@@ -215,7 +215,7 @@ Partial Public Class MireZa
                     t.GeoAreaCode = 6870
                     t.SubAreaCode = 68701
                 ' This band ends at -73 here but at -72 in the other scheme. So -72.5 gives 1350
-                ' here but 134 with glr False.
+                ' here but 134 with GLRegions False.
                 Case -77 To -73 - 0.00001D
                     t.SeismicRegion = 8
                     t.GeoAreaCode = 1340

@@ -7,9 +7,9 @@ Partial Public Class MireZa
     ''' based on the Longitude
     ''' </summary>
     ''' <param name="Lon">Decimal</param>
-    ''' <param name="glr">Boolean, geographic or legal region</param>
+    ''' <param name="GLRegions">Boolean, geographic or legal region</param>
     ''' <returns>Region_Sub_Area_Codes</returns>
-    Private Function S320To315(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S320To315(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' When no Case matches, the fields keep whatever New RSRV sets. This happens for any
         ' longitude below -180, since no band starts lower.
@@ -18,7 +18,7 @@ Partial Public Class MireZa
 
         ' False selects the short code scheme, where GeoAreaCode and SubAreaCode always get the
         ' same three-digit value. True selects the extended scheme in the Else branch.
-        If (glr = False) Then
+        If (GLRegions = False) Then
             'Validate the Longitude
             Lon1 = Lon
 

@@ -2,12 +2,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude in
-    ''' degrees. When glr is False, the standard table is used and both codes are always equal. When
-    ''' glr is True, the finer table returns four-digit area codes and five-digit sub-area codes.
+    ''' degrees. When GLRegions is False, the standard table is used and both codes are always equal. When
+    ''' GLRegions is True, the finer table returns four-digit area codes and five-digit sub-area codes.
     ''' </summary>
-    Private Function S325To320(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S325To320(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim returnVal As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             ' Each case runs from a whole degree up to 0.00001 below the next one. A whole-degree
             ' longitude therefore belongs to the span that starts there: -170 gives region 39, not
             ' 12. The bounds are Decimal literals, and Lon is first floored to five decimals, so

@@ -1,16 +1,16 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Returns one RSRV for Lon in this method's latitude band. glr False gives three-digit area
+    ''' Returns one RSRV for Lon in this method's latitude band. GLRegions False gives three-digit area
     ''' codes and True gives the finer codes. Lon below -180 matches no case, so the RSRV is
     ''' returned exactly as constructed.
     ''' </summary>
-    Private Function S330To325(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S330To325(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RSRVLookup As New RSRV
 
         ' In this scheme SubAreaCode always equals GeoAreaCode, because there are no sub-areas to
         ' tell apart.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each upper bound sits 0.00001 below the next band's start, so a whole-degree
                 ' value like -170 falls in the band that begins there. The D suffix keeps the
@@ -24,7 +24,7 @@ Partial Public Class MireZa
                     RSRVLookup.GeoAreaCode = 632
                     RSRVLookup.SubAreaCode = 632
                 ' The band edges here are not all the same as in the finer scheme. For example,
-                ' -118.5 gives 684 here but 6320 when glr is True, so a mapping change must be
+                ' -118.5 gives 684 here but 6320 when GLRegions is True, so a mapping change must be
                 ' made in both branches.
                 Case -119 To -105.00001D
                     RSRVLookup.SeismicRegion = 43

@@ -4,17 +4,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, a geographic area code and a sub-area code.
-    ''' Only Lon is consulted. When glr is False the basic codes are returned, with SubAreaCode
-    ''' always equal to GeoAreaCode. When glr is True the extended codes of the alternative rule set
+    ''' Only Lon is consulted. When GLRegions is False the basic codes are returned, with SubAreaCode
+    ''' always equal to GeoAreaCode. When GLRegions is True the extended codes of the alternative rule set
     ''' are returned.
     ''' </summary>
-    Private Function S335To330(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S335To330(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A Lon below -180 matches no Case in either branch, so this object is returned as
         ' constructed, with whatever default codes RSRV gives it.
         Dim RetVal As New RSRV
 
-        If Not glr Then
+        If Not GLRegions Then
 
             ' Each band runs from a whole degree up to just under the next boundary, e.g. -170 To
             ' -118.00001. A longitude lying exactly on a whole degree therefore falls in the band

@@ -4,13 +4,13 @@ Option Explicit On
 Partial Public Class MireZa
 	
 	''' <summary>
-	''' Returns the seismic region and area codes for a longitude in degrees. glr selects the older
+	''' Returns the seismic region and area codes for a longitude in degrees. GLRegions selects the older
 	''' coding scheme. SeismicRegion is the same in both schemes for a given range, but some range
 	''' boundaries differ between the two tables, so each table must be edited separately.
 	''' </summary>
-	Private Function S340To335(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+	Private Function S340To335(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 		Dim rsrv As New RSRV
-		If Not glr Then
+		If Not GLRegions Then
 
 			' Each range runs from a whole degree up to just below the next one, so a whole-degree
 			' boundary always belongs to the range on its east side. For example, -170 maps to
@@ -173,7 +173,7 @@ Partial Public Class MireZa
 					rsrv.GeoAreaCode = 179
 					rsrv.SubAreaCode = 179
 			End Select
-		Else 'old 335 glr
+		Else 'old 335 GLRegions
 
 
 			' Here GeoAreaCode is the current code times ten, and SubAreaCode is that value times

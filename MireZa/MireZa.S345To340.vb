@@ -2,11 +2,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude (degrees, expected from -180) to the seismic region and area codes for this
-    ''' latitude band. glr selects the extended code set over the standard one. Cases are tested in
+    ''' latitude band. GLRegions selects the extended code set over the standard one. Cases are tested in
     ''' order and the first match wins. The ranges do not overlap, so order only matters if a new
     ''' range is added that overlaps an old one.
     ''' </summary>
-    Private Function S345To340(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S345To340(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Any longitude that matches no case returns this object with its fields as constructed.
         ' That covers values below -180.
         Dim result As New RSRV
@@ -15,7 +15,7 @@ Partial Public Class MireZa
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' In the standard set, SubAreaCode always equals GeoAreaCode.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each upper bound stops 0.00001 short of the next lower bound. A longitude with
                 ' more than five decimal places, such as -170.000005, is rounded down above and

@@ -1,11 +1,11 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Looks up codes from longitude alone. Glr picks the code set. SeismicRegion is the same in
+    ''' Looks up codes from longitude alone. GLRegions picks the code set. SeismicRegion is the same in
     ''' both sets for every longitude; only the two area codes differ. Each Case is tested top to
     ''' bottom and the ranges do not overlap, so their order here does not change the result.
     ''' </summary>
-    Private Function S350To345(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S350To345(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim rsrv As New RSRV
 
         ' Round down to five decimals so every Lon lands on the grid the Case bounds use.
@@ -13,7 +13,7 @@ Partial Public Class MireZa
 
         ' Standard set. GeoAreaCode and SubAreaCode are equal in every branch here, so changing
         ' one means changing the other to match.
-        If glr = False Then
+        If GLRegions = False Then
 
             Select Case Lon
 

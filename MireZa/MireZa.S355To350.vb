@@ -1,15 +1,15 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude to a seismic region, geo area code and sub-area code. glr picks one of two
+    ''' Maps a longitude to a seismic region, geo area code and sub-area code. GLRegions picks one of two
     ''' band tables. The bands in each table never overlap, so any value matches at most one Case.
     ''' </summary>
-    Private Function S355To350(Lon As [Decimal], glr As Boolean) As RSRV
+    Private Function S355To350(Lon As [Decimal], GLRegions As Boolean) As RSRV
         ' This instance is returned even when no band matches. In that case its fields stay as New
         ' RSRV() leaves them, so callers cannot assume the codes were set.
         Dim result As New RSRV()
         ' FYI Big thing to realize here is that we are moving FROM SEA001 TO CFS - so seismic lookups will be same geo code but different Seis regions in many cases - expecially AK Seis to AK continental 
-        If Not glr Then
+        If Not GLRegions Then
             ' Each band includes the whole degree on its west edge and stops 0.00001 short of the
             ' next whole degree. So a whole degree always belongs to the band east of it: -117
             ' gives 684, not 632. A value with more than five decimals inside that 0.00001 step,
@@ -176,14 +176,14 @@ Partial Public Class MireZa
                 Case Else
             End Select
         Else
-            ' This table's band edges differ from the non-glr table, e.g. 35 to 43.99999 here
+            ' This table's band edges differ from the non-GLRegions table, e.g. 35 to 43.99999 here
             ' versus 35 to 46.99999 there. Codes cannot be converted between the two tables by
             ' band position alone.
             Select Case Lon
                 ' WRITTEN WAYS SO LOOK UPS MATCH
                 Case -180 To -178.00001
                     ' In this table the western end from -180 gets region 11, the same region as
-                    ' the bands from 172 eastward. The non-glr table gives this span region 43
+                    ' the bands from 172 eastward. The non-GLRegions table gives this span region 43
                     ' instead.
                     result.SeismicRegion = 11
                     result.GeoAreaCode = 1603
@@ -219,7 +219,7 @@ Partial Public Class MireZa
                     result.GeoAreaCode = 6830
                     result.SubAreaCode = 68301
                 Case -80 To -74.00001
-                    ' The boundaries near here differ from the non-glr table: a -74 edge here
+                    ' The boundaries near here differ from the non-GLRegions table: a -74 edge here
                     ' versus -73 there.
                     result.SeismicRegion = 8
                     result.GeoAreaCode = 1340
@@ -233,7 +233,7 @@ Partial Public Class MireZa
                     result.GeoAreaCode = 1360
                     result.SubAreaCode = 13601
                 Case -72 To -71.00001
-                    ' This band and the next use region 9. The non-glr table uses region 9 only
+                    ' This band and the next use region 9. The non-GLRegions table uses region 9 only
                     ' for -65 to -62.00001.
                     result.SeismicRegion = 9
                     result.GeoAreaCode = 1450
@@ -294,7 +294,7 @@ Partial Public Class MireZa
                     result.SeismicRegion = 38
                     result.GeoAreaCode = 5980
                     result.SubAreaCode = 59801
-                ' One band here covers what the non-glr table splits into 590, 599 and part of
+                ' One band here covers what the non-GLRegions table splits into 590, 599 and part of
                 ' 600.
                 Case 114 To 138.99999
                     result.SeismicRegion = 38
@@ -320,7 +320,7 @@ Partial Public Class MireZa
                     result.SeismicRegion = 11
                     result.GeoAreaCode = 1580
                     result.SubAreaCode = 15801
-                ' The open band starts at 173 here but at 175 in the non-glr table. It uses suffix
+                ' The open band starts at 173 here but at 175 in the non-GLRegions table. It uses suffix
                 ' digit 2 (1601 gives 16012), while the -180 band uses 1603 and 16031.
                 Case Is >= 173
                     result.SeismicRegion = 11

@@ -2,11 +2,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, a geographic area code and a sub-area code
-    ''' for this latitude band. When glr is True the finer table is used. Its boundaries and codes
+    ''' for this latitude band. When GLRegions is True the finer table is used. Its boundaries and codes
     ''' differ from the coarse table, so the two branches cannot be merged by scaling the codes
     ''' alone.
     ''' </summary>
-    Private Function S360To355(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function S360To355(Lon As Decimal, GLRegions As Boolean) As RSRV
 
         ' A new instance is built on every call. If Lon matches no case, it is returned with the
         ' values RSRV starts with. This happens for any Lon below -180, because neither table has
@@ -14,7 +14,7 @@ Partial Public Class MireZa
         Dim returnValue As New RSRV
 
         ' Coarse table: the geographic area code and the sub-area code are always equal here.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Each upper limit sits 1/100000 below the next range's lower limit, so a value
                 ' exactly on a boundary, such as -174, matches only the higher range. Keep this

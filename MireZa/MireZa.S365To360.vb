@@ -5,18 +5,18 @@ Imports System
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude in degrees to a seismic region, area code and sub-area code. When glr is
+    ''' Maps a longitude in degrees to a seismic region, area code and sub-area code. When GLRegions is
     ''' False it uses the short three-digit set, and when True the extended set. The two sets have
     ''' different band edges, so one longitude can get a different region in each. For example,
     ''' -71.5 gives region 8 and codes 136/136 in the short set, but region 9 and codes 1450/14501
     ''' in the extended set.
     ''' </summary>
-    Private Function S365To360(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S365To360(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' The result is created before either Select runs, so a longitude that matches no Case
         ' still returns an object. Its fields are whatever New RSRV() leaves them as.
         S365To360 = New RSRV()
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
-        If Not (glr) Then
+        If Not (GLRegions) Then
             ' Each Case runs from a whole degree up to 0.00001 below the next band's start. A
             ' whole-degree longitude therefore always lands in the band that starts there; for
             ' example, -174 falls in 'Mon, not 'MAP. Only the first matching Case runs, and the

@@ -5,16 +5,16 @@ Partial Public Class MireZa
 #Region " 3.70 To 3.65 Geo Table Lookups "
 
   ''' <summary>
-  ''' Maps a longitude in degrees to the 3.65 seismic region, area code and sub-area code. glr
+  ''' Maps a longitude in degrees to the 3.65 seismic region, area code and sub-area code. GLRegions
   ''' False uses the plain code table and True uses the detailed one. Both ends of each Case range
   ''' are inclusive. A longitude with at most five decimals always falls in a range from -180 up.
   ''' Anything below -180 matches no Case and is returned as New RSRV built it.
   ''' </summary>
-  Private Function S370To365(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+  Private Function S370To365(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
     Dim ar365 As New RSRV
     ' The two tables have different band edges, so the same longitude can land in different
     ' areas. For example, -99 gives 756 here but 6920 in the detailed table.
-    If Not glr Then
+    If Not GLRegions Then
 
       '//////////////////////////////////////////////////////////////////////////////////
       '// GARCON: Geo File SubArea Conversion                                          //

@@ -4,12 +4,12 @@ Partial Public Class MireZa
 
 
     ''' <summary>
-    ''' Maps a longitude in degrees to a seismic region, an area code and a sub-area code. When glr
+    ''' Maps a longitude in degrees to a seismic region, an area code and a sub-area code. When GLRegions
     ''' is False the standard codes are returned, and when it is True the extended codes are
     ''' returned. Lon is Decimal, so band edges such as -174.00001 compare exactly, with no binary
     ''' rounding.
     ''' </summary>
-    Private Function S375To370(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S375To370(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
 
         ' Any field the Select does not set keeps the value New RSRV gives it, which is the result
@@ -21,7 +21,7 @@ Partial Public Class MireZa
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
         'Standard GL Format
-        If glr = False Then
+        If GLRegions = False Then
             ' Each band starts at a whole degree and ends 0.00001 below the next start, so a
             ' boundary value goes to the higher band: -174 gives region 39, not 43. Cases are
             ' checked top to bottom and the first match wins.

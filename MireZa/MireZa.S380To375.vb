@@ -4,13 +4,13 @@ Partial Public Class MireZa
     ''' Longitudes below -180 match no Case in either scheme, so the RSRV comes back with only what
     ''' its constructor sets. Callers must expect those default fields for such input.
     ''' </summary>
-    Private Function S380To375(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S380To375(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new RSRV is built on every call, so callers never share one result instance.
         Dim retVal As New RSRV
         ' False selects the older scheme, where SubAreaCode always equals GeoAreaCode. True
         ' selects the newer scheme, where SubAreaCode is GeoAreaCode times ten plus one digit. For
         ' example, 6880 gives 68801 and 1591 gives 15912.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each band is a closed range whose upper bound sits 0.00001 below the next band's
                 ' start. Bands do not overlap, so their order does not change the result. Keep

@@ -2,18 +2,18 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the region and area codes for longitude Lon in degrees, in the range -180 to 180.
-    ''' When glr is False it uses the plain codes; when glr is True it uses the detailed codes. Both
+    ''' When GLRegions is False it uses the plain codes; when GLRegions is True it uses the detailed codes. Both
     ''' tables split the band at the same integer longitudes, except at the two ends near the 180
     ''' meridian.
     ''' </summary>
-    Private Function S385To380(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S385To380(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Lon below -180 matches no Case in either table, so this object is returned just as New
         ' created it, with no code fields set.
         Dim ReturnValue As New RSRV
 
         ' In the plain table GeoAreaCode and SubAreaCode are always equal. Callers that only read
         ' one of them still get the area.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each Case runs from one integer boundary up to 0.00001 below the next, so a
                 ' whole-degree value belongs to the range that starts there. Lon is Decimal and

@@ -2,16 +2,16 @@
 Partial Public Class MireZa
 	
 	''' <summary>
-	''' Maps a longitude to a seismic region plus area codes. glr picks the table: False gives
+	''' Maps a longitude to a seismic region plus area codes. GLRegions picks the table: False gives
 	''' the basic codes and True gives the detailed codes. A longitude that matches no case
 	''' comes back as a fresh RSRV with no field set.
 	''' </summary>
-	Private Function S390To385(Lon As Decimal, glr As Boolean) As RSRV
+	Private Function S390To385(Lon As Decimal, GLRegions As Boolean) As RSRV
 		Dim results As New RSRV
 
 		' Both branches share the same range edges from -180 up to 172. Change an edge in both
 		' tables, or the basic and detailed results will disagree for the same longitude.
-		If glr = False Then
+		If GLRegions = False Then
 			' Every case runs from a whole degree up to just below the next start, e.g. -174
 			' To -117.00001. Lon is Decimal, so the comparisons are exact. A value in the thin
 			' gap above an upper bound, or below -180, matches no case.

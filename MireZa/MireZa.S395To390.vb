@@ -2,12 +2,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps one longitude in this latitude band to a seismic region and two area codes. Each Case
-    ''' sets all three fields together. glr False selects the standard codes, and any other value
+    ''' sets all three fields together. GLRegions False selects the standard codes, and any other value
     ''' selects the extended set.
     ''' </summary>
-    Private Function S395To390(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S395To390(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim oRSRV As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each range is closed at both ends, and its upper bound sits 0.00001 below the
                 ' next lower bound, so a longitude with at most five decimal places matches

@@ -3,16 +3,16 @@ Imports System.Math
 
 Partial Public Class MireZa
     ''' <summary>
-    ''' Maps Lon to a seismic region, a geographic area code and a sub-area code. With glr False the
-    ''' standard table is used and SubAreaCode always equals GeoAreaCode. With glr True the extended
+    ''' Maps Lon to a seismic region, a geographic area code and a sub-area code. With GLRegions False the
+    ''' standard table is used and SubAreaCode always equals GeoAreaCode. With GLRegions True the extended
     ''' table is used. Lon and all bounds are Decimal, so the D-suffixed limits compare exactly.
     ''' </summary>
-    Private Function S400To395(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S400To395(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' This is returned unchanged when Lon matches no case, so its fields then hold whatever
         ' New RSRV gives them.
         Dim res As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
 
                 ' Each range includes its lower bound and ends 0.00001 below the start of the next

@@ -5,7 +5,7 @@ Partial Public Class MireZa
     ''' Lon. Lon is in degrees, with bands running from -180 eastward. Nothing is shared between
     ''' calls.
     ''' </summary>
-    Private Function S405To400(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S405To400(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         '''  * * * * * * * * * * * * * * * * * * * * * * * * * * * * * *
         '''   Function Name:      S405To400
         '''
@@ -20,7 +20,7 @@ Partial Public Class MireZa
 
         '''                       These are attributes of the RF Seismic Subject Region
 
-        '''                       The 'glr' boolean variable serves as a flag. The glr flag shows if
+        '''                       The 'GLRegions' boolean variable serves as a flag. The GLRegions flag shows if
         '''                       the original area or expanded areas are to be used.
 
         '''                       The function returns an RSRV object a Class used to store the
@@ -30,7 +30,7 @@ Partial Public Class MireZa
 
         '''                       Parameters:
         '''                       Lon -> The longitude which has been used to lookup the values.
-        '''                       glr -> flag for checking if the original of the extended areas are
+        '''                       GLRegions -> flag for checking if the original of the extended areas are
         '''                              to be looked up.
 
         '''   Date created:       10-25-2013
@@ -42,9 +42,9 @@ Partial Public Class MireZa
         ' Bands are listed to five decimals, so Lon is first cut down to five decimals.
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
-        ' With glr False the original table is used, in which SubAreaCode always equals
-        ' GeoAreaCode. With glr True the extended table below is used.
-        If (Not glr) Then
+        ' With GLRegions False the original table is used, in which SubAreaCode always equals
+        ' GeoAreaCode. With GLRegions True the extended table below is used.
+        If (Not GLRegions) Then
 
             '''                  *** longitude in degrees ***
             '''              [Color -> Blue]     RF Geographic Area

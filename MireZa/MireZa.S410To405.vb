@@ -1,12 +1,12 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Classifies a longitude within this latitude band. With glr False it returns the three-digit
-    ''' area codes; with glr True it returns the finer codes.
+    ''' Classifies a longitude within this latitude band. With GLRegions False it returns the three-digit
+    ''' area codes; with GLRegions True it returns the finer codes.
     ''' </summary>
-    Private Function S410To405(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S410To405(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim ret As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each band runs from its whole-degree start to 0.00001 below the next band's
                 ' start. This assumes Lon has at most five decimal places. A value such as

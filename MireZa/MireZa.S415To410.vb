@@ -3,15 +3,15 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude within
-    ''' one latitude band. glr selects the extended coding scheme over the standard one. A longitude
+    ''' one latitude band. GLRegions selects the extended coding scheme over the standard one. A longitude
     ''' that matches no band gets back the RSRV exactly as New left it.
     ''' </summary>
-    Private Function S415To410(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S415To410(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim retVal As New RSRV
 
         ' In the standard scheme, SubAreaCode always equals GeoAreaCode, so callers get no finer
         ' split here.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each band runs from its own start up to 0.00001 below the next band's start.
                 ' Because of this, an exact boundary value such as -174 falls only in the band
@@ -244,7 +244,7 @@ Partial Public Class MireZa
                     retVal.GeoAreaCode = 6090
                     retVal.SubAreaCode = 60901
                 ' This band ends at 161 here, but at 160 in the standard scheme. As a result, 160
-                ' to 161 maps to area 610 under glr and to 161 otherwise.
+                ' to 161 maps to area 610 under GLRegions and to 161 otherwise.
                 Case 150 To 161 - (1 / 10 ^ 5)
                     retVal.SeismicRegion = 38
                     retVal.GeoAreaCode = 6100

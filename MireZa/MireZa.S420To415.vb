@@ -1,14 +1,14 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in this latitude band to seismic region, area and subarea codes. When
-    ''' glr is False it uses the basic three-digit scheme, otherwise the extended four- and
+    ''' GLRegions is False it uses the basic three-digit scheme, otherwise the extended four- and
     ''' five-digit scheme. The two branches must be kept in step when a band boundary moves. A
     ''' longitude that matches no case comes back as a newly constructed RSRV.
     ''' </summary>
-    Private Function S420To415(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function S420To415(Lon As Decimal, GLRegions As Boolean) As RSRV
         Dim A As New RSRV()
         ' In the basic scheme SubAreaCode always equals GeoAreaCode.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each band runs from a whole or half degree up to the next boundary less
                 ' 0.00001. Bounds are exact Decimal values, so longitudes are assumed to carry

@@ -3,10 +3,10 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps one longitude in degrees to a seismic region, geographic area code and sub-area code
-    ''' within a single latitude band. When glr is False the basic scheme is used; when True, the
+    ''' within a single latitude band. When GLRegions is False the basic scheme is used; when True, the
     ''' finer scheme with its own band limits.
     ''' </summary>
-    Private Function S425To420(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S425To420(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Lon below -180 matches no case in either scheme, so this New RSRV is returned with
         ' whatever its constructor set.
@@ -14,7 +14,7 @@ Partial Public Class MireZa
 
         ' The two schemes share most band edges but not all. Changing a limit in one branch does
         ' not change it in the other.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each Case range is inclusive at both ends, and Select Case takes the first range
                 ' that matches. Bands start on whole degrees, and each upper bound sits just below

@@ -1,15 +1,15 @@
 Partial Public Class MireZa
     ''' <summary>
-    ''' Maps a longitude to its seismic region, area code and sub-area code. glr picks which table
+    ''' Maps a longitude to its seismic region, area code and sub-area code. GLRegions picks which table
     ''' is used, and each table is a Select Case whose ranges are tried top to bottom.
     ''' </summary>
-    Private Function S435To430(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S435To430(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         'RSRV is the Search Result for Seismic Region Code, 
         'Geographical Area Code & Sub Area Code 
         Dim s As New RSRV
         ' In the standard table SubAreaCode always equals GeoAreaCode, because this set of codes
         ' has no sub-area detail.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each To range includes both ends. The upper bounds stop just short of the next whole
             ' degree, at .00001 below it on the west side and .99999 above the last degree on the
             ' east side, so each whole-degree boundary falls into the range that starts there. For
@@ -256,14 +256,14 @@ Partial Public Class MireZa
     ''' Same layout and rules as S435To430, but with its own boundaries and two extra areas: 756
     ''' (7560) between -94 and -89, and 411 (4110) between -16 and -6.
     ''' </summary>
-    Private Function S430To425(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S430To425(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         'RSRV is the Search Result for Seismic Region Code, 
         'Geographical Area Code & Sub Area Code 
 
         Dim s As New RSRV
         ' The standard table again sets SubAreaCode equal to GeoAreaCode. A Lon below -180 leaves
         ' s unset.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180 To -170.00001D
                     s.SeismicRegion = 43

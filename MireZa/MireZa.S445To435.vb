@@ -1,13 +1,13 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps Lon to a seismic region, an area code and a sub-area code for this latitude band. With
-    ''' glr False the codes have three digits and GeoAreaCode equals SubAreaCode. With glr True the
+    ''' GLRegions False the codes have three digits and GeoAreaCode equals SubAreaCode. With GLRegions True the
     ''' longer codes are used, and the two tables split at partly different longitudes, so an
     ''' extended code cannot be derived from the basic one.
     ''' </summary>
-    Private Function S445To440(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S445To440(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim rc As New RSRV
-        If (glr = False) Then
+        If (GLRegions = False) Then
             Select Case Lon
                 ' Lon is Decimal, so five-decimal bounds like -170.00001D compare exactly. Select
                 ' Case ranges include both ends, and each upper bound sits 0.00001 below the next
@@ -128,7 +128,7 @@ Partial Public Class MireZa
             ' 6890 gets 68902 west of -168 and 68901 from 176 upward.
             Select Case Lon
                 ' This table starts at -168 rather than -170. Lon -169 therefore gives 6890 in
-                ' region 43 here but 632 in region 39 with glr False.
+                ' region 43 here but 632 in region 39 with GLRegions False.
                 Case -180D To -168.00001D
                     rc.SeismicRegion = 43
                     rc.GeoAreaCode = 6890
@@ -218,7 +218,7 @@ Partial Public Class MireZa
                     rc.GeoAreaCode = 6090
                     rc.SubAreaCode = 60901
                 ' This range runs to 160.99999, where the basic table stops at 159.99999. Lon
-                ' 160.5 falls in region 38 here but region 11 (161) with glr False.
+                ' 160.5 falls in region 38 here but region 11 (161) with GLRegions False.
                 Case 150D To 160.99999D
                     rc.SeismicRegion = 38
                     rc.GeoAreaCode = 6100
@@ -242,7 +242,7 @@ Partial Public Class MireZa
                     rc.SeismicRegion = 11
                     rc.GeoAreaCode = 1640
                     rc.SubAreaCode = 16401
-                ' With glr False, Lon 172 and above stays in region 11. Here, longitudes from 176
+                ' With GLRegions False, Lon 172 and above stays in region 11. Here, longitudes from 176
                 ' join area 6890 from the other side of the 180 meridian, with sub-area 68901
                 ' instead of 68902.
                 Case Is >= 176D
@@ -262,9 +262,9 @@ Partial Public Class MireZa
     ''' up to 160.99999; beyond those points the two functions differ. An edit to a shared range has
     ''' to be made in both functions.
     ''' </summary>
-    Private Function S440To435(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S440To435(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim rc As New RSRV
-        If (glr = False) Then
+        If (GLRegions = False) Then
             Select Case Lon
                 Case -180D To -170.00001D
                     rc.SeismicRegion = 43

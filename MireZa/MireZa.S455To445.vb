@@ -7,17 +7,17 @@ Partial Public Class MireZa
     ''' Returns the seismic region and area codes for a longitude in degrees within one latitude
     ''' band. West longitudes are negative. Each Select Case runs from west to east. A case starts
     ''' on a whole degree and stops 0.00001 short of the next case, so cases never overlap and the
-    ''' first match is the only match. Example: Lon -169 gives region 39 and area 632 when glr is
+    ''' first match is the only match. Example: Lon -169 gives region 39 and area 632 when GLRegions is
     ''' False, but region 43, area 6890 and sub-area 68902 when True, because the two sets put that
     ''' edge at -170 and -168.
     ''' </summary>
-    Private Function S455To450(Lon As Decimal, glr As [Boolean]) As RSRV
+    Private Function S455To450(Lon As Decimal, GLRegions As [Boolean]) As RSRV
         ' A Lon below -180 matches no case in either branch, so the caller gets this RSRV exactly
         ' as its constructor left it.
         Dim boundary As New RSRV()
         ' In the basic set SubAreaCode always repeats GeoAreaCode, so a caller reading only the
         ' sub-area still gets the basic code.
-        If glr = False Then
+        If GLRegions = False Then
             ' Lon is Decimal, so a bound such as 8.99999 is compared exactly, with no binary
             ' floating-point rounding.
             Select Case Lon
@@ -293,9 +293,9 @@ Partial Public Class MireZa
     ''' area 162 runs to 171.99999 and area 164 is open-ended from 172, so basic code 168 never
     ''' occurs here.
     ''' </summary>
-    Private Function S450To445(Lon As Decimal, glr As [Boolean]) As RSRV
+    Private Function S450To445(Lon As Decimal, GLRegions As [Boolean]) As RSRV
         Dim boundary As New RSRV()
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180 To -170.00001D
                     boundary.SeismicRegion = 43

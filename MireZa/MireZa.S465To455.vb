@@ -4,17 +4,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for one latitude band,
-    ''' chosen by longitude in degrees. With glr False the basic numbering is used and SubAreaCode
-    ''' always equals GeoAreaCode. With glr True the extended numbering is used, with a four-digit
+    ''' chosen by longitude in degrees. With GLRegions False the basic numbering is used and SubAreaCode
+    ''' always equals GeoAreaCode. With GLRegions True the extended numbering is used, with a four-digit
     ''' area and a five-digit sub-area. A new RSRV is built on every call.
     ''' </summary>
-    Private Function S465To460(Lon As [Decimal], glr As Boolean) As RSRV
+    Private Function S465To460(Lon As [Decimal], GLRegions As Boolean) As RSRV
         Dim rsrv As New RSRV()
 
         ' Cut Lon down to five decimals, so that every value below a range's next start matches it.
         Lon = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
 
-        If Not glr Then
+        If Not GLRegions Then
             ' Lon is Decimal, so the integer bounds and the D-suffixed bounds compare exactly,
             ' with no floating-point rounding at the edges.
             Select Case Lon
@@ -307,10 +307,10 @@ Partial Public Class MireZa
     ''' table can be derived from the other. For example, the western basic range gives 689 here and
     ''' 690 there. The same boundary, no-upper-bound and below -180 behaviour applies.
     ''' </summary>
-    Private Function S460To455(Lon As [Decimal], glr As Boolean) As RSRV
+    Private Function S460To455(Lon As [Decimal], GLRegions As Boolean) As RSRV
         Dim rsrv As New RSRV()
 
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -170.00001D
                     rsrv.SeismicRegion = 43

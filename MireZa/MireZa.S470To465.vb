@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
 #Region "Methods"
     ''' <summary>
-    ''' Maps a longitude to its seismic region and area codes. When glr is False the plain codes are
+    ''' Maps a longitude to its seismic region and area codes. When GLRegions is False the plain codes are
     ''' used; otherwise the extended ones are. A longitude that matches no band, such as anything
     ''' below -180, returns the object with its defaults.
     ''' </summary>
-    Private Function S470To465(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S470To465(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Fields are only set inside a matching Case, so an unmatched longitude keeps whatever
         ' defaults RSRV gives.
         Dim US As New RSRV
         ' Bounds are given to five decimals, so round down to that step before matching.
         Lon = Math.Floor(Lon * 100000D) / 100000D
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon '2.15.54
                 ' Both ends of a Case range are inclusive. Each upper bound sits just below where
                 ' the next band starts, so a boundary value like -170 goes to the band that starts

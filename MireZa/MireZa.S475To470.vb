@@ -5,12 +5,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Returns the seismic region, area code and sub-area code for one longitude, using only this
-    ''' latitude band's table. When glr is True, the finer codes are used: a four-digit area code
+    ''' latitude band's table. When GLRegions is True, the finer codes are used: a four-digit area code
     ''' and a five-digit sub-area code. Otherwise both codes carry the same three-digit value.
     ''' </summary>
-    Private Function S475To470(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S475To470(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RSRVOut As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             ' Cases are tried in order and the first match wins. The ranges do not overlap, so
             ' each longitude has one answer. Each range stops 0.00001 below the next one's start.
             ' A Decimal between those two values, such as -170.000005, matches no case, and every
@@ -127,8 +127,8 @@ Partial Public Class MireZa
             End Select
         Else
             ' Some boundaries sit in different places from the coarse table above, so switching
-            ' glr can change the area as well as the code format. For example, Lon = -72.5 gives
-            ' area 144 when glr is False, but 1450 / 14501 when glr is True.
+            ' GLRegions can change the area as well as the code format. For example, Lon = -72.5 gives
+            ' area 144 when GLRegions is False, but 1450 / 14501 when GLRegions is True.
             Select Case Lon
                 Case -180 To -170.00001D
                     RSRVOut.SeismicRegion = 43

@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
 
     ''' <summary>
-    ''' Maps a longitude in degrees to a seismic region, an area code and a sub-area code. With glr
-    ''' False the standard codes are used and SubAreaCode always equals GeoAreaCode. With glr True
+    ''' Maps a longitude in degrees to a seismic region, an area code and a sub-area code. With GLRegions
+    ''' False the standard codes are used and SubAreaCode always equals GeoAreaCode. With GLRegions True
     ''' the detailed codes are used.
     ''' </summary>
-    Private Function S485To480(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S485To480(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim rv As New RSRV
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Both branches must cover the same longitudes. A band added to one and not the other
-        ' leaves that range unmatched for one value of glr.
-        If Not glr Then
+        ' leaves that range unmatched for one value of GLRegions.
+        If Not GLRegions Then
 
             Select Case Lon
                 ' Each band runs from its start to five decimals below the next band's start, so
@@ -263,9 +263,9 @@ Partial Public Class MireZa
     ''' -72 instead of -73, and the 409/152 split is at -26 instead of -28. The 410/409 split is at
     ''' -4 instead of -2, and the 164/168 split is at 177 instead of 173.
     ''' </summary>
-    Private Function S480To475(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S480To475(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim rv As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -170.00001D
                     rv.SeismicRegion = 43

@@ -1,13 +1,13 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude in degrees to the ordinary or extended codes for one latitude band. glr =
+    ''' Maps a longitude in degrees to the ordinary or extended codes for one latitude band. GLRegions =
     ''' True selects the extended table. In both tables each longitude span gives the same
     ''' SeismicRegion; only the area codes differ.
     ''' </summary>
-    Private Function S495To490(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S495To490(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim ret As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             ' Lower bounds are whole degrees and each upper bound is the next bound less 0.00001.
             ' The cases therefore assume longitudes carry at most five decimal places. A value
             ' below -180 matches no case, and ret is returned as New RSRV made it.
@@ -269,9 +269,9 @@ Partial Public Class MireZa
     ''' -28 and -22 replace several bounds. East of 162, this ordinary table splits differently from
     ''' both its own extended table and S495To490.
     ''' </summary>
-    Private Function S490To485(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S490To485(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim ret As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -170.00001D
                     ret.SeismicRegion = 43

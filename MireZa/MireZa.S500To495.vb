@@ -2,13 +2,13 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Looks up one longitude in this latitude band and returns a new RSRV holding the seismic
-    ''' region and the area and sub-area codes. glr selects the extended numbering instead of the
+    ''' region and the area and sub-area codes. GLRegions selects the extended numbering instead of the
     ''' standard one.
     ''' </summary>
-    Private Function S500To495(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S500To495(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         '-- Returns structure with working record values
         Dim R As RSRV = New RSRV
-        If (Not glr) Then
+        If (Not GLRegions) Then
             '-- part A3 working record
             Select Case Lon
                 ' Each range ends 0.00001 below the next one's start, so the ranges only meet when
@@ -131,7 +131,7 @@ Partial Public Class MireZa
                     R.SubAreaCode = 168
             End Select
         Else
-            '-- part A3 glr working record
+            '-- part A3 GLRegions working record
             Select Case Lon
                 ' The extended codes are derived from the standard ones. GeoAreaCode is the
                 ' standard code times 10, and SubAreaCode is the standard code times 100 plus 1.
@@ -257,7 +257,7 @@ Partial Public Class MireZa
                     R.SubAreaCode = 16801
             End Select
         End If
-        ' Only the table selected by glr has been applied, so the codes in R always come from a
+        ' Only the table selected by GLRegions has been applied, so the codes in R always come from a
         ' single numbering.
         Return R
     End Function

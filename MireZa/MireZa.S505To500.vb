@@ -13,14 +13,14 @@ Partial Public Class MireZa
     '#########################################################################################
     '#########################################################################################
     '#########################################################################################
-    Private Function S505To500(Lon As Decimal, glr As Boolean) As RSRV
+    Private Function S505To500(Lon As Decimal, GLRegions As Boolean) As RSRV
         ' Returns the codes of the first band in the chosen table that contains Lon. A Lon below
         ' -180 matches no band, and p is returned with its fields as New RSRV left them.
         Dim p As New RSRV
-        ' When glr is False, sub-area equals geo area. When True, geo area is ten times the False
+        ' When GLRegions is False, sub-area equals geo area. When True, geo area is ten times the False
         ' code and sub-area is geo area times ten plus one (690 becomes 6900 and 69001). Some band
         ' edges also differ between the tables.
-        If glr = False Then
+        If GLRegions = False Then
             ' Each band includes its integer lower edge and stops 0.00001 short of the next edge,
             ' so -170 falls in the second band. The edges assume at most five decimal places: a
             ' value such as -170.000005 lies between two bands and matches none.

@@ -1,13 +1,13 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to region, area and sub-area codes for one latitude band. When
-    ''' glr is False the older three-digit codes are used; when it is True the revised four-digit
+    ''' GLRegions is False the older three-digit codes are used; when it is True the revised four-digit
     ''' area and five-digit sub-area codes are used. A Lon below -180 matches no row in either
     ''' table.
     ''' </summary>
-    Private Function S515To510(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S515To510(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim return_RSRV As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             ' Each Case A To B includes both ends, so each upper bound is written as the next
             ' boundary minus 0.00001 to leave that boundary to the following row. A Lon strictly
             ' between such a bound and the next boundary, e.g. -170.000005, matches no row.

@@ -6,16 +6,16 @@ Partial Public Class MireZa
     ''' </summary>
     ''' <param name="Lon">Longitude</param>
     ''' <returns cref="RSRV">Returns the region in .SeismicRegion and the area codes in .GeoAreaCode and .SubAreaCode</returns>
-    Private Function S520To515(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
-        ' glr picks the table: False gives the short codes, True the extended codes. Region
+    Private Function S520To515(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+        ' GLRegions picks the table: False gives the short codes, True the extended codes. Region
         ' numbers match between the tables except in some bands. Each extended GeoAreaCode is
         ' the short code times ten, and each SubAreaCode is the short code times one hundred
         ' plus one. For example, short 690 becomes 6900 and 69001.
         Dim retVal As New RSRV
         ' The two Select blocks below use the same band boundaries up to 150. Changing a
         ' boundary in one table without the other gives different answers for the same
-        ' longitude depending on glr.
-        If glr = False Then
+        ' longitude depending on GLRegions.
+        If GLRegions = False Then
 
             ' Each Case range includes both ends, and only the first matching Case runs. Each
             ' upper bound sits just below the start of the next band, so a whole-degree value
@@ -114,7 +114,7 @@ Partial Public Class MireZa
                     retVal.GeoAreaCode = 412
                     retVal.SubAreaCode = 412
 
-                ' Lon = 15.5 falls here and gives region 32 with codes 413 and 413. With glr
+                ' Lon = 15.5 falls here and gives region 32 with codes 413 and 413. With GLRegions
                 ' True the same value gives 4130 and 41301.
                 Case 9 To 19.99999D
 

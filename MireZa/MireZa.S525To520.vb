@@ -4,16 +4,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude within this latitude band to its seismic region, area code and sub-area
-    ''' code. When glr is False the classic three-digit numbering is used; when True the extended
+    ''' code. When GLRegions is False the classic three-digit numbering is used; when True the extended
     ''' numbering is used. Both branches must keep identical longitude boundaries and seismic
     ''' regions, so a change to one band must be made in both.
     ''' </summary>
-    Private Function S525To520(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S525To520(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new RSRV is built on each call, so the caller gets its own result. When no case
         ' matches, it comes back without any of its fields assigned here.
         Dim ret_rsrv As New RSRV
 
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each band includes its whole-degree lower bound and ends five decimal places
                 ' short of the next boundary. Input is expected to have at most five decimal

@@ -1,17 +1,17 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, an area code and a sub-area code using
-    ''' fixed bands. When glr is True, the same bands give the codes in the extended numbering
+    ''' fixed bands. When GLRegions is True, the same bands give the codes in the extended numbering
     ''' instead. Lon is Decimal, so band edges such as -170.00001 compare exactly, with no binary
     ''' rounding.
     ''' </summary>
-    Private Function S535To530(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S535To530(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim r As New RSRV
 
         ' The False and True branches must keep the same band edges and the same SeismicRegion for
         ' each band. Only the two code fields differ, so an edge moved in one branch has to be
         ' moved in the other.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Math.Floor(Lon * 100000D) / 100000D
                 ' Each band runs from its whole-degree start to just below the next band's start,
                 ' so a whole-degree boundary always belongs to the band east of it. For example,
@@ -262,9 +262,9 @@ Partial Public Class MireZa
     ''' codes match. A change to a shared band must therefore be made in both functions and in both
     ''' branches of each.
     ''' </summary>
-    Private Function S530To525(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S530To525(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim r As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Math.Floor(Lon * 100000D) / 100000D
                 Case -180 To -170.00001D
                     r.SeismicRegion = 43

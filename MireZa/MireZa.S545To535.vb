@@ -7,13 +7,13 @@ Partial Public Class MireZa
     'Date Published: January 06, 1994
     'Table Name: SEISMIC ZONE BY LATITUDE/LONGITUDE
 
-    Private Function S545To540(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S545To540(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If Lon matches no case (for example below -180), R is returned as New RSRV built it,
         ' with none of the three codes set.
         Dim R As New RSRV
-        ' With glr False the short codes are returned: GeoAreaCode and SubAreaCode are the same
+        ' With GLRegions False the short codes are returned: GeoAreaCode and SubAreaCode are the same
         ' three-digit number.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each band runs from a whole degree up to 0.00001 below the next whole degree, so a
             ' boundary longitude belongs to the band that starts there. For example, -170 gives
             ' 632, not 690.
@@ -248,11 +248,11 @@ Partial Public Class MireZa
     'Date Published: January 06, 1994
     'Table Name: SEISMIC ZONE BY LATITUDE/LONGITUDE
 
-    Private Function S540To535(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S540To535(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' If Lon matches no case (for example below -180), R is returned as New RSRV built it.
         Dim R As New RSRV
-        ' With glr False, GeoAreaCode and SubAreaCode are the same three-digit short code.
-        If Not glr Then
+        ' With GLRegions False, GeoAreaCode and SubAreaCode are the same three-digit short code.
+        If Not GLRegions Then
             ' The bands use the same whole-degree start and 0.00001-below-next-degree end as
             ' S545To540, but several boundaries differ, so the two tables cannot be merged.
             Select Case Lon

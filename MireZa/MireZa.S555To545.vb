@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to seismic region, geographic area and sub-area codes for one fixed
-    ''' latitude band. With glr False the codes are three digits and the area and sub-area codes are
-    ''' equal. With glr True the same bands give a four-digit area code (the three-digit code times
+    ''' latitude band. With GLRegions False the codes are three digits and the area and sub-area codes are
+    ''' equal. With GLRegions True the same bands give a four-digit area code (the three-digit code times
     ''' 10) and a five-digit sub-area code (that times 10 plus 1). For example, 692 becomes 6920 and
     ''' 69201.
     ''' </summary>
-    Private Function S555To550(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S555To550(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A new result is returned even when no band matches, so callers get an object whose codes
         ' were never assigned rather than Nothing.
         Dim result As New RSRV
 
-        If Not glr Then
+        If Not GLRegions Then
             ' Cases are tested top to bottom and the first match wins, but no two bands overlap,
             ' so their order does not change the outcome. Each band ends at the next band's start
             ' minus 0.00001, for example -170.00001 before -170 and 8.99999 before 9. A longitude
@@ -118,7 +118,7 @@ Partial Public Class MireZa
                     result.SubAreaCode = 168
             End Select
         Else
-            ' This lists the same bands as the glr False branch and only the codes differ,
+            ' This lists the same bands as the GLRegions False branch and only the codes differ,
             ' following the times-10 and times-10-plus-1 pattern. A band edge changed in one
             ' branch has to be changed in the other as well.
             Select Case Lon
@@ -221,14 +221,14 @@ Partial Public Class MireZa
     End Function
 
     ''' <summary>
-    ''' This does the same lookup as S555To550 for a different latitude band, with the same glr code
+    ''' This does the same lookup as S555To550 for a different latitude band, with the same GLRegions code
     ''' scheme. Several band edges and areas differ, so the two tables cannot be merged. For
     ''' example, -110 gives area 692 in S555To550 but 684 here, because the split between 684 and
     ''' 692 is at -105 instead of -113.
     ''' </summary>
-    Private Function S550To545(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S550To545(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180 To -170.00001D
                     result.SeismicRegion = 43
@@ -343,7 +343,7 @@ Partial Public Class MireZa
                     result.SubAreaCode = 168
             End Select
         Else
-            ' This mirrors the glr False table above with scaled codes. Keep both branches' edges
+            ' This mirrors the GLRegions False table above with scaled codes. Keep both branches' edges
             ' identical, because a mismatch would make the two code schemes give different bands
             ' for the same longitude.
             Select Case Lon

@@ -11,7 +11,7 @@ Partial Public Class MireZa
     ''' from an integer western edge to just below the next edge, so the edge value belongs to the
     ''' band on its east. For example, -170 gives seismic region 39, not 43.
     ''' </summary>
-    Private Function S565To560(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S565To560(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' If no Case matches, the result is returned as constructed and gets no codes here. That
         ' happens for a longitude below -180, or one that falls between one upper bound and the
@@ -21,7 +21,7 @@ Partial Public Class MireZa
         ' False selects the basic three-digit area codes and True the extended ones. The seismic
         ' region is the same in both tables for every longitude band, so only the area codes
         ' differ.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Bounds step by 0.00001 degrees. A longitude with more decimal places that lies
             ' strictly between two bounds, such as -170.000005, matches no Case and leaves the
@@ -317,13 +317,13 @@ Partial Public Class MireZa
     ''' -73. The interval from -83 to -59 is split into 143, 147 and 149, and 156 extends to -8.
     ''' There is no 732 band, and 410 starts at -8.
     ''' </summary>
-    Private Function S560To555(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S560To555(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' As above, the result is returned with no codes assigned when Lon is below -180 or falls
         ' between two bounds.
         Dim result As New RSRV
 
-        If glr = False Then
+        If GLRegions = False Then
 
             Select Case Lon
 

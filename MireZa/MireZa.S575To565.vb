@@ -6,13 +6,13 @@ Partial Public Class MireZa
     ''' below -180 matches no case, so ds comes back as New RSRV built it, with none of its fields
     ''' set here.
     ''' </summary>
-    Private Function S575To570(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S575To570(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim ds As New RSRV
 
-        ' glr False picks the standard codes, where GeoAreaCode and SubAreaCode are equal. glr
+        ' GLRegions False picks the standard codes, where GeoAreaCode and SubAreaCode are equal. GLRegions
         ' True picks the extended table, whose ranges must stay identical to this one.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Each range is inclusive at its lower whole degree and ends just below the next
             ' start. A whole-degree boundary therefore belongs to the range to its east: -170
@@ -217,11 +217,11 @@ Partial Public Class MireZa
     ''' code 150 is split at -40 with 151 taking -40 to -31, and the 436/425 boundary is at 83
     ''' rather than 86. A Lon below -180 again returns ds with no field set here.
     ''' </summary>
-    Private Function S570To565(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S570To565(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim ds As New RSRV
 
-        If glr = False Then
+        If GLRegions = False Then
 
             Select Case Lon
                 Case -180 To -170.00001D

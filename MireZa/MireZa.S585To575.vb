@@ -9,16 +9,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude within this latitude strip to seismic region, area and sub-area codes. When
-    ''' glr is True it returns extended codes, and when False it returns short codes. Both branches
+    ''' GLRegions is True it returns extended codes, and when False it returns short codes. Both branches
     ''' use the same band edges and seismic regions, so any change to a band must be made in both.
     ''' </summary>
-    Private Function S585To580(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S585To580(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim retVal As New RSRV
 
         ' Each extended code is derived from its short code. The area code is the short code times
         ' 10, and the sub-area code is that value times 10 plus 1. For example, 690 gives 6900 and
         ' 69001.
-        If glr Then
+        If GLRegions Then
 
             ' Lon is Decimal, so comparisons against these Decimal literals are exact, with no
             ' binary rounding at the band edges.
@@ -209,9 +209,9 @@ Partial Public Class MireZa
     ''' east to -157 instead of -160. The range -22 to -18 is split out as area 1560 (short 156)
     ''' ahead of area 7320 (short 732). All other bands and codes match that table.
     ''' </summary>
-    Private Function S580To575(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S580To575(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim retVal As New RSRV
-        If glr Then
+        If GLRegions Then
             Select Case Lon
                 Case -180 To -170.00001D
                     retVal.SeismicRegion = 43

@@ -3,16 +3,16 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to fixed region codes for the S595To590 band. Ranges are tested in order
-    ''' and the first match wins. Both bounds of each Case are inclusive. When glr is True it
+    ''' and the first match wins. Both bounds of each Case are inclusive. When GLRegions is True it
     ''' returns the extended codes with a sub-area; otherwise it returns the plain codes.
     ''' </summary>
-    Private Function S595To590(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S595To590(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A longitude that matches no Case returns this object as New RSRV left it. That happens
         ' below -180, or in a gap between ranges.
         Dim ret As New RSRV
 
         ' Plain codes: GeoAreaCode and SubAreaCode always hold the same value.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Each upper bound stops 0.00001 short of the next lower bound. A value finer than
                 ' five decimal places, such as -170.000005, lies between two ranges and matches no
@@ -206,11 +206,11 @@ Partial Public Class MireZa
     ''' inclusive at both ends. A value below -180, or one falling in a gap between ranges, returns
     ''' New RSRV unchanged.
     ''' </summary>
-    Private Function S590To585(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S590To585(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim ret As New RSRV
 
         ' Plain codes: GeoAreaCode and SubAreaCode are set to the same value.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' Upper bounds end 0.00001 below the next range's lower bound. Values with more
                 ' than five decimal places can fall between ranges and match nothing.

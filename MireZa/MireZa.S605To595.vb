@@ -2,17 +2,17 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude in this latitude band to a seismic region, an area code and a sub-area
-    ''' code. When glr is False, GeoAreaCode and SubAreaCode are the same three-digit code. When glr
+    ''' code. When GLRegions is False, GeoAreaCode and SubAreaCode are the same three-digit code. When GLRegions
     ''' is True, the same band gives GeoAreaCode as that code times ten and SubAreaCode as the code
     ''' times one hundred plus one. For example, 690 becomes 6900 and 69001. SeismicRegion is the
     ''' same under both schemes.
     ''' </summary>
-    Private Function S605To600(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S605To600(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' A Lon below -180 matches no Case, so the fields stay as this freshly created RSRV holds
         ' them.
         Dim RRSRV As New RSRV
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             ' Each Case includes its lower bound and stops 0.00001 short of the next band. A
             ' whole-degree boundary therefore belongs to the band it starts. For example, -170
             ' gives 691 and -170.5 gives 690. Lon is Decimal and the bounds carry the D suffix, so
@@ -175,10 +175,10 @@ Partial Public Class MireZa
     ''' 20 is cut into 410, 412 and 413. The range 20 to 32 gives 430 instead of 425. Codes 154 and
     ''' 156 do not occur here.
     ''' </summary>
-    Private Function S600To595(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S600To595(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         Dim RRSRV As New RSRV
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180 To -170.00001D
                     RRSRV.SeismicRegion = 43

@@ -6,17 +6,17 @@ Partial Public Class MireZa
 #Region "Private Functions"
 
     ''' <summary>
-    ''' Returns region and area codes for a longitude in this band. The glr flag picks the plain or
+    ''' Returns region and area codes for a longitude in this band. The GLRegions flag picks the plain or
     ''' the extended codes. Both branches must keep the same boundaries, in the same order.
     ''' </summary>
-    Private Function S620To615(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S620To615(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim rsrv As New RSRV
 
         ' In the plain scheme SubAreaCode repeats GeoAreaCode. In the extended scheme GeoAreaCode
         ' is the plain code times ten and SubAreaCode is the plain code times one hundred plus
         ' one. For example, 691 becomes 6910 and 69101.
-        If glr = False Then
+        If GLRegions = False Then
 
             ' Select Case runs only the first Case that matches, so row order decides the result
             ' where ranges meet. Each upper bound ends just below the next whole degree, so each
@@ -80,13 +80,13 @@ Partial Public Class MireZa
     ''' Returns region and area codes for a longitude in this band. Its boundaries and codes match
     ''' those of S620To615, so a change to either table should be checked against the other.
     ''' </summary>
-    Private Function S615To610(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S615To610(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim rsrv As New RSRV
 
         ' SubAreaCode repeats GeoAreaCode in the plain scheme. The extended branch below uses the
         ' same times ten and times one hundred plus one pattern.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180 To -148.00001D : rsrv.SeismicRegion = 43 : rsrv.GeoAreaCode = 691 : rsrv.SubAreaCode = 691
                 Case -148 To -73.00001D : rsrv.SeismicRegion = 43 : rsrv.GeoAreaCode = 692 : rsrv.SubAreaCode = 692
@@ -133,11 +133,11 @@ Partial Public Class MireZa
     ''' above: it adds area 690 west of -170, moves the 149/154 boundary to -59, stops 437 at 135,
     ''' and adds areas 701, 167 and 168 in the east.
     ''' </summary>
-    Private Function S610To605(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S610To605(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim rsrv As New RSRV
 
-        If glr = False Then
+        If GLRegions = False Then
 
             Select Case Lon
                 ' Below -180 no Case matches, and the RSRV comes back with no field set here.

@@ -14,16 +14,16 @@ Partial Public Class MireZa
     '''  This function returns the REVERSE distribution table path and ID for a state longitude/latitude, and segmentation area code
     ''' </summary>
     ''' <param name="Lon">Longitude</param>
-    ''' <param name="glr">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
+    ''' <param name="GLRegions">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
     ''' <returns>Reverse Distribution Table Path(s)</returns>
-    Private Function S640To635(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S640To635(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' A new RSRV is built on every call, so callers never share one result, and fields no Case
         ' sets stay as constructed.
         Dim _RSRV As New RSRV
         ' False gives the short three-digit codes, where GeoAreaCode and SubAreaCode are always
         ' equal. True gives the long codes in the Else branch.
-        If glr = False Then
+        If GLRegions = False Then
             ' Case ranges include both ends and are tested top to bottom, so the first match wins.
             ' Each upper bound stops 0.00001 below the next lower bound. A longitude inside that
             ' sliver, such as -149.000005, matches no Case, and with no Case Else the returned
@@ -141,14 +141,14 @@ Partial Public Class MireZa
     '''  This function returns the REVERSE distribution table path and ID for a state longitude/latitude, and segmentation area code
     ''' </summary>
     ''' <param name="Lon">Longitude</param>
-    ''' <param name="glr">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
+    ''' <param name="GLRegions">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
     ''' <returns>Reverse Distribution Table Path(s)</returns>
-    Private Function S635To630(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S635To630(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Every band edge and code here is the same as in S640To635. Check both functions when one
         ' changes.
         Dim _RSRV As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180D To -149.00001D
                     _RSRV.SeismicRegion = 43
@@ -254,12 +254,12 @@ Partial Public Class MireZa
     '''  This function returns the REVERSE distribution table path and ID for a state longitude/latitude, and segmentation area code
     ''' </summary>
     ''' <param name="Lon">Longitude</param>
-    ''' <param name="glr">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
+    ''' <param name="GLRegions">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
     ''' <returns>Reverse Distribution Table Path(s)</returns>
-    Private Function S630To625(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S630To625(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim _RSRV As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180D To -149.00001D
                     _RSRV.SeismicRegion = 43
@@ -361,14 +361,14 @@ Partial Public Class MireZa
     '''  This function returns the REVERSE distribution table path and ID for a state longitude/latitude, and segmentation area code
     ''' </summary>
     ''' <param name="Lon">Longitude</param>
-    ''' <param name="glr">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
+    ''' <param name="GLRegions">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
     ''' <returns>Reverse Distribution Table Path(s)</returns>
-    Private Function S625To620(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S625To620(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Every band edge and code here is the same as in S630To625, including the merged 154 band
         ' that ends at -56.00001.
         Dim _RSRV As New RSRV
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180D To -149.00001D
                     _RSRV.SeismicRegion = 43

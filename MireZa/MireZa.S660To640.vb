@@ -7,15 +7,15 @@ Partial Public Class MireZa
     'Alberta uses a custom geoAreaCode and subAreaCode divided into "ranges"
 
     'Convert Section Starting and/or Legal Sub division number to Range
-    Private Function S660to655(ByVal Lon As Decimal, ByVal glr As Boolean) As EGL.RSRV
+    Private Function S660to655(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RSRV
         ' Maps Lon to a seismic region, geoAreaCode and subAreaCode. The bands are inclusive at
         ' both ends and never overlap, so Case order does not change the result. Only the last
         ' band is open-ended. A Lon below -180 matches no Case, and the RSRV is returned as New
         ' left it.
         Dim reserved As New EGL.RSRV
-        ' glr False gives the standard three-digit codes. True gives the alternate scheme in the
+        ' GLRegions False gives the standard three-digit codes. True gives the alternate scheme in the
         ' Else branch, which uses the same seismicRegion values.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Each band ends 0.00001 below the next one's start, so the table works to five
                 ' decimal places. For example, 1.99999 maps to 414 and 2.00000 maps to 425. A Lon
@@ -162,11 +162,11 @@ Partial Public Class MireZa
     End Function
 
     'Convert Township Vertical Offset and/or Subtownship Number to Range
-    Private Function S655to650(ByVal Lon As Decimal, ByVal glr As Boolean) As EGL.RSRV
+    Private Function S655to650(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RSRV
         ' Same bands and codes as S660to655, row for row in both schemes. Editing one table leaves
         ' the other unchanged, so the two must be kept in step by hand.
         Dim reserved As New EGL.RSRV
-        If glr = False Then
+        If GLRegions = False Then
             ' As in S660to655, the bounds are inclusive and do not overlap, so Case order decides
             ' nothing. A Lon below -180 leaves the RSRV as New set it.
             Select Case Lon
@@ -304,11 +304,11 @@ Partial Public Class MireZa
     End Function
 
     'Convert Legal Townships to Range
-    Private Function S650To645(ByVal Lon As Decimal, ByVal glr As Boolean) As EGL.RSRV
+    Private Function S650To645(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RSRV
         ' This is a coarser table than S660to655. Code 729 never appears, so the strips around
         ' 5.1, 9.5 and 11.1 all resolve to 425. The western breaks sit at -150, -65 and -56.
         Dim reserved As New EGL.RSRV
-        If glr = False Then
+        If GLRegions = False Then
             ' Bounds are inclusive and do not overlap. A Lon below -180, or one that falls between
             ' two five-decimal bounds, matches no Case.
             Select Case Lon
@@ -410,11 +410,11 @@ Partial Public Class MireZa
     End Function
 
     'Convert Year to Range
-    Private Function S645To640(ByVal Lon As Decimal, ByVal glr As Boolean) As EGL.RSRV
+    Private Function S645To640(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RSRV
         ' Same bands and codes as S650To645 in both schemes. A change to one table is not
         ' reflected in the other.
         Dim reserved As New EGL.RSRV
-        If glr = False Then
+        If GLRegions = False Then
             ' Lon = -60 falls in the -65 to -56.00001 band here and gives 155. In S660to655 the
             ' same value falls between -67 and -59.00001 and also gives 155. Lon = -57, however,
             ' gives 155 here and 156 there.

@@ -5,15 +5,15 @@ Partial Public Class MireZa
     ''' Maps a longitude in this latitude band to a seismic region plus area and sub-area codes.
     ''' Cases are tried top to bottom, and the first whose inclusive range holds Lon is used.
     ''' </summary>
-    Private Function S680to675(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S680to675(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         ' Only the matching Case sets fields, so a longitude below -180 returns r exactly as New
         ' RSRV left it.
         Dim r As RSRV = New RSRV
         Lon = Floor(Lon * 100000D) / 100000D
-        ' When glr is False the standard codes are returned, with GeoAreaCode and SubAreaCode
+        ' When GLRegions is False the standard codes are returned, with GeoAreaCode and SubAreaCode
         ' always equal.
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' Upper bounds stop at five decimals below the next band's start. Lon is floored to
                 ' five decimals first, so a value such as -162.000005 falls in the band below
@@ -141,11 +141,11 @@ Partial Public Class MireZa
     ''' The bands and codes are identical to S680to675 in both branches. A change to either table is
     ''' only mirrored if made in both.
     ''' </summary>
-    Private Function S675to670(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S675to670(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim r As RSRV = New RSRV
         Lon = Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 Case -180 To -162.00001
                     r.SeismicRegion = 43
@@ -259,11 +259,11 @@ Partial Public Class MireZa
     ''' Unlike the two tables above, the band edges here shift: -159 instead of -162, -59 instead of
     ''' -60, and 48, 71 and 81 as split points. An extra band at 145 to 147.99999 is also added.
     ''' </summary>
-    Private Function S670to665(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S670to665(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim r As RSRV = New RSRV
         Lon = Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             Select Case Lon
                 ' As above, Lon is floored to five decimals first, so a value just below -159 or
                 ' any other band start falls in the band below it.
@@ -405,11 +405,11 @@ Partial Public Class MireZa
     ''' The bands and codes are identical to S670to665 in both branches, so edits to one table need
     ''' to be repeated in the other.
     ''' </summary>
-    Private Function S665to660(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S665to660(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
 
         Dim r As RSRV = New RSRV
         Lon = Floor(Lon * 100000D) / 100000D
-        If glr = False Then
+        If GLRegions = False Then
             ' The Case order matters only for readability, since the ranges do not overlap. Even
             ' so, Is >= 148 has to stay last or it would have to be bounded.
             Select Case Lon

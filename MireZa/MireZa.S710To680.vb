@@ -1,15 +1,15 @@
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to seismic region, area code and sub-area code for this band.
-    ''' Only Lon and glr are read, so equal inputs always give equal results. The same SeismicRegion
-    ''' is returned whether glr is set or not; only the two area codes change.
+    ''' Only Lon and GLRegions are read, so equal inputs always give equal results. The same SeismicRegion
+    ''' is returned whether GLRegions is set or not; only the two area codes change.
     ''' </summary>
-    Private Function S710to705(ByVal Lon As [Decimal], ByVal glr As Boolean) As RSRV
+    Private Function S710to705(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
         ' Fields are only assigned when a Case matches. A longitude below -180 matches no case and
         ' is returned exactly as New RSRV() left it.
         Dim result As New RSRV()
-        ' With glr off, GeoAreaCode and SubAreaCode are always equal three-digit codes.
-        If Not glr Then
+        ' With GLRegions off, GeoAreaCode and SubAreaCode are always equal three-digit codes.
+        If Not GLRegions Then
             Select Case Lon
                 ' Each lower bound is a whole degree and inclusive. Each upper bound stops 0.00001
                 ' below the next case's start, so -141 lands in the second case and -141.00001 in
@@ -63,7 +63,7 @@ Partial Public Class MireZa
             ' The detailed codes come from the basic ones. GeoAreaCode is the basic code times 10
             ' and SubAreaCode is the basic code times 100 plus 1; for example, 728 gives 7280 and
             ' 72801. Every case below follows this rule, so keep it when adding or moving a
-            ' boundary. The boundaries must match the glr-off branch case for case.
+            ' boundary. The boundaries must match the GLRegions-off branch case for case.
             Select Case Lon
                 Case -180D To -141.00001D
                     result.SeismicRegion = 50
@@ -115,11 +115,11 @@ Partial Public Class MireZa
     ''' This table is identical to S710to705, boundary for boundary and code for code. Each band
     ''' keeps its own copy, so a change made to one is not carried to the other.
     ''' </summary>
-    Private Function S705to700(ByVal Lon As [Decimal], ByVal glr As Boolean) As RSRV
+    Private Function S705to700(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV()
 
         ' Same basic table as S710to705; geo and sub codes are equal.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180D To -141.00001D
                     result.SeismicRegion = 50
@@ -215,10 +215,10 @@ Partial Public Class MireZa
     ''' Compared with the two bands above, the west end splits at -162 into 691 and 692, and
     ''' everything from 162 east merges into 702. There is no separate 727 or 728 area here.
     ''' </summary>
-    Private Function S700to695(ByVal Lon As [Decimal], ByVal glr As Boolean) As RSRV
+    Private Function S700to695(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV()
 
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 ' The first case covers -180 through -162.00001 as 691, and -162 itself starts
                 ' 692.
@@ -298,11 +298,11 @@ Partial Public Class MireZa
     ''' This table is identical to S700to695. Each band keeps its own copy, so an edit to one does
     ''' not carry over to the other.
     ''' </summary>
-    Private Function S695to690(ByVal Lon As [Decimal], ByVal glr As Boolean) As RSRV
+    Private Function S695to690(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV()
 
         ' Same basic table as S700to695.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180D To -162.00001D
                     result.SeismicRegion = 43
@@ -377,9 +377,9 @@ Partial Public Class MireZa
     ''' From this band on, the -60 case ends at -5.00001 instead of -11.00001. The span from -5 to
     ''' 39 is split among regions 32, 33 and 50.
     ''' </summary>
-    Private Function S690to685(ByVal Lon As [Decimal], ByVal glr As Boolean) As RSRV
+    Private Function S690to685(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV()
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180D To -162.00001D
                     result.SeismicRegion = 43
@@ -501,11 +501,11 @@ Partial Public Class MireZa
     ''' This table is identical to S690to685. Each band keeps its own copy, so a change to one has
     ''' to be made separately in the other.
     ''' </summary>
-    Private Function S685to680(ByVal Lon As [Decimal], ByVal glr As Boolean) As RSRV
+    Private Function S685to680(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
         Dim result As New RSRV()
         ' Same basic table as S690to685, including the split of 425 around the 33–35.99999
         ' region-50 case.
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180D To -162.00001D
                     result.SeismicRegion = 43

@@ -5,13 +5,13 @@ Partial Public Class MireZa
     ''' Classifies a longitude in degrees for this band and returns a new RSRV. Its tables match
     ''' those of S735to730 exactly, so an edit here usually belongs in both.
     ''' </summary>
-    Private Function S740to735(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S740to735(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         ' Created before the Select so that a longitude that matches no case still returns an
         ' RSRV, with its fields at their defaults.
         S740to735 = New RSRV
         ' Both branches use the same breakpoints and differ only in their codes. A boundary moved
         ' in one branch has to be moved in the other as well.
-        If Not glr Then
+        If Not GLRegions Then
             ' Each range ends 0.00001 below where the next one starts. A longitude with more than
             ' five decimal places, such as -141.000005, falls between two cases and matches none.
             ' A value below -180 also matches none.
@@ -56,9 +56,9 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Same breakpoints and codes as S740to735 in both branches.
     ''' </summary>
-    Private Function S735to730(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S735to730(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         S735to730 = New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180D To -141.00001D : S735to730.SeismicRegion = 50 : S735to730.GeoAreaCode = 728 : S735to730.SubAreaCode = 728
                 Case -141D To -129.00001D : S735to730.SeismicRegion = 43 : S735to730.GeoAreaCode = 692 : S735to730.SubAreaCode = 692
@@ -91,9 +91,9 @@ Partial Public Class MireZa
     ''' In this band, 692 spans -141 to -103 and again -95 to -76, with 729 between. Area 155 now
     ''' starts at -76 instead of -71, and 157 ends at -19.
     ''' </summary>
-    Private Function S730to725(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S730to725(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         S730to725 = New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180D To -141.00001D : S730to725.SeismicRegion = 50 : S730to725.GeoAreaCode = 728 : S730to725.SubAreaCode = 728
                 Case -141D To -103.00001D : S730to725.SeismicRegion = 43 : S730to725.GeoAreaCode = 692 : S730to725.SubAreaCode = 692
@@ -127,9 +127,9 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Same breakpoints and codes as S730to725 in both branches, so the two tables change together.
     ''' </summary>
-    Private Function S725to720(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S725to720(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         S725to720 = New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180D To -141.00001D : S725to720.SeismicRegion = 50 : S725to720.GeoAreaCode = 728 : S725to720.SubAreaCode = 728
                 Case -141D To -103.00001D : S725to720.SeismicRegion = 43 : S725to720.GeoAreaCode = 692 : S725to720.SubAreaCode = 692
@@ -160,9 +160,9 @@ Partial Public Class MireZa
     ''' Here 692 is one span from -141 to -76, the 157/729 boundary moves to -14, and 727 starts at
     ''' 162 instead of 159.
     ''' </summary>
-    Private Function S720to715(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S720to715(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         S720to715 = New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             ' The ranges have the same 0.00001 gaps as the other tables, and a longitude below
             ' -180 matches no case.
             Select Case Lon
@@ -190,9 +190,9 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Same breakpoints and codes as S720to715 in both branches.
     ''' </summary>
-    Private Function S715to710(ByVal Lon As Decimal, ByVal glr As Boolean) As RSRV
+    Private Function S715to710(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
         S715to710 = New RSRV
-        If Not glr Then
+        If Not GLRegions Then
             Select Case Lon
                 Case -180D To -141.00001D : S715to710.SeismicRegion = 50 : S715to710.GeoAreaCode = 728 : S715to710.SubAreaCode = 728
                 Case -141D To -76.00001D : S715to710.SeismicRegion = 43 : S715to710.GeoAreaCode = 692 : S715to710.SubAreaCode = 692
