@@ -14,12 +14,12 @@ Partial Public Class MireZa
     ''' -12.5 up to -12 and S125to120 is called. Likewise 37.25 * 2 = 74.5, which floors to 74, so
     ''' 37.25 lands in 37.0 up to 37.5 and N370To375 is called.
     ''' </summary>
-    Private Function Lookup(ByVal Latitude As Decimal, ByVal Longitude As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function Lookup(ByVal Latitude As Decimal, ByVal Longitude As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' This value is returned only when no branch below matches. As long as every band's upper
         ' edge is the next band's lower edge, no Decimal latitude falls through. If bands are
         ' edited and a hole opens between two edges, a latitude in that hole quietly comes back as
-        ' this newly created RSRV and raises no error.
-        Dim RSR As New RSRV
+        ' this newly created RegionCodes and raises no error.
+        Dim RSR As New RegionCodes
         Longitude = Decimal.Floor(Longitude * 100000D) / 100000D
 
         ' Latitudes below -90 are not rejected. They get the same table as the -90 to -79 band, so

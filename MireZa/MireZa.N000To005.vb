@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' GLRegions is False, the result uses three-digit codes with GeoAreaCode equal to SubAreaCode. When
     ''' GLRegions is True, it uses the longer form.
     ''' </summary>
-    Private Function N000To005(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N000To005(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' If no case matches, for example when Lon is below -180, this is returned as constructed.
-        ' Its fields then hold whatever the RSRV constructor sets.
-        Dim i As New RSRV
+        ' Its fields then hold whatever the RegionCodes constructor sets.
+        Dim i As New RegionCodes
 
         ' Both branches must keep the same ranges and the same SeismicRegion for each range; only
         ' the codes differ. If a range is changed in one branch and not the other, the short and

@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' extended codes. Both branches share the same boundaries and SeismicRegion values, so a
     ''' boundary change must be made in both tables.
     ''' </summary>
-    Private Function N005To010(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RTN As New RSRV
+    Private Function N005To010(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RTN As New RegionCodes
         ' Longitudes finer than 0.00001 are floored to that step, so a value just under a whole
         ' degree lands in the band below it in both tables.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
@@ -109,7 +109,7 @@ Partial Public Class MireZa
                     RTN.SeismicRegion = 39 : RTN.GeoAreaCode = 618 : RTN.SubAreaCode = 618
             End Select
             ' A longitude below -180 matches no case, as does any value that lies between a band's
-            ' upper bound and the next whole degree. In those cases RTN comes back as New RSRV
+            ' upper bound and the next whole degree. In those cases RTN comes back as New RegionCodes
             ' left it. In this branch SubAreaCode always equals GeoAreaCode.
             Return RTN
         Else

@@ -5,15 +5,15 @@ Partial Public Class MireZa
 
 #Region "NativeLookupProcessModels"
 #Region "HelperModels"
-#Region "HelperModels - RSRV"
+#Region "HelperModels - RegionCodes"
     ''' <summary>
     ''' Maps a longitude to a seismic region plus geographic area and sub-area codes. When GLRegions is
     ''' False the standard codes are used; when True the extended codes are used. Both branches
     ''' share the same longitude breakpoints and the same SeismicRegion values, so a boundary or
     ''' region change has to be made in both branches.
     ''' </summary>
-    Private Function N010To015(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim tempRSRV As New RSRV
+    Private Function N010To015(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim tempRSRV As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' The standard branch sets GeoAreaCode and SubAreaCode to the same number. The extended
@@ -26,7 +26,7 @@ Partial Public Class MireZa
             ' -165.000005 is treated as -165.00001 and falls in the range below the breakpoint.
             Select Case Lon
                 ' There is no Case below -180, so a longitude under -180 matches nothing. In that
-                ' case the RSRV is returned without any of these fields set.
+                ' case the RegionCodes is returned without any of these fields set.
                 Case -180 To -165.00001D
                     tempRSRV.SeismicRegion = 39
 
@@ -647,7 +647,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' If no Case matched (below -180), the RSRV is returned exactly
+        ' If no Case matched (below -180), the RegionCodes is returned exactly
         ' as constructed.
         Return tempRSRV
     End Function

@@ -11,11 +11,11 @@ Partial Public Class MireZa
     ''' numbering is used. Both tables use the same band edges and give the same SeismicRegion for
     ''' each band. Any change to a band edge or region must therefore be made in both branches.
     ''' </summary>
-    Private Function N015To020(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N015To020(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' A longitude below -180 matches no case in either table. In that case this object is
         ' returned as constructed, with none of its three fields assigned here.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
 
         ' In the basic numbering, GeoAreaCode and SubAreaCode always hold the same three-digit
         ' value.

@@ -7,11 +7,11 @@ Partial Public Class MireZa
     ''' The band edges and SeismicRegion values are the same in both branches, so an edit to one
     ''' branch needs the same edit in the other.
     ''' </summary>
-    Private Function N020To025(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N020To025(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Lon must be at least -180. A smaller value matches no case, so r is returned exactly as
-        ' New RSRV left it.
-        Dim r As New RSRV
+        ' New RegionCodes left it.
+        Dim r As New RegionCodes
         If Not GLRegions Then
             ' In this branch every GeoAreaCode equals its SubAreaCode. The ranges are listed west
             ' to east and never overlap, so the order of the cases does not change which case is

@@ -7,11 +7,11 @@ Partial Public Class MireZa
     ''' band edges and the same SeismicRegion for each band, so a change to an edge or a region has
     ''' to be made in both.
     ''' </summary>
-    Private Function N025To030(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function N025To030(Lon As Decimal, GLRegions As Boolean) As RegionCodes
 
-        ' A new RSRV is built on every call. If no Case matches, for example a longitude below
+        ' A new RegionCodes is built on every call. If no Case matches, for example a longitude below
         ' -180, it is returned with none of its three fields assigned.
-        Dim rsrvReturn As New RSRV
+        Dim rsrvReturn As New RegionCodes
         ' In the standard set, SubAreaCode always equals GeoAreaCode.
         If GLRegions = False Then
             ' Cases are tested top to bottom and the first match wins. Bands run west to east.

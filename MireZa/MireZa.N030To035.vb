@@ -9,11 +9,11 @@ Partial Public Class MireZa
     ''' degrees north, found from the longitude alone. Lon is in degrees, with west negative. GLRegions
     ''' picks the scheme: False gives short codes, True gives long codes.
     ''' </summary>
-    Private Function N030To035(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N030To035(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' A fresh result is built on each call, so no values are shared between calls. A longitude
-        ' that matches no case returns only what the RSRV constructor sets.
-        N030To035 = New RSRV
+        ' that matches no case returns only what the RegionCodes constructor sets.
+        N030To035 = New RegionCodes
         ' Both branches use the same longitude bands and the same seismic regions. Only the code
         ' values differ. A boundary moved in one branch must be moved in the other, or the two
         ' schemes will disagree for the same point.

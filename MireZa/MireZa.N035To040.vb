@@ -9,8 +9,8 @@ Partial Public Class MireZa
     ''' ranges run in ascending order without overlapping. If Lon matches no range, Rsrv is returned
     ''' exactly as it was constructed. This happens for values below -180.0.
     ''' </summary>
-    Private Function N035To040(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim Rsrv As New RSRV
+    Private Function N035To040(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim Rsrv As New RegionCodes
         Dim z As Decimal
 
         ' When GLRegions is False, the standard codes are used, and SubAreaCode repeats GeoAreaCode.

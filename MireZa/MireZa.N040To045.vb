@@ -5,9 +5,9 @@ Partial Public Class MireZa
     ''' Both forms use the same longitude bounds and the same seismic region for each range, so a
     ''' bound must be changed in both Select blocks or the two forms will disagree.
     ''' </summary>
-    Private Function N040To045(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N040To045(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'Determine the Seismic Region, Geographical Code and Sub-Area Codes
-        Dim MyRSRV As New RSRV
+        Dim MyRSRV As New RegionCodes
         ' Round down to five decimal places so a value just below a whole degree lands in the case west of it.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not GLRegions Then

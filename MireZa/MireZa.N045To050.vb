@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' = -165 falls in the -165 To -161.00001D case (area 620), while -165.00001 still falls in the
     ''' first case (area 611).
     ''' </summary>
-    Private Function N045To050(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N045To050(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A longitude below -180 matches no case in either branch. In that case this object is
         ' returned as constructed, and none of the three fields is assigned here.
-        Dim RetVal As New RSRV()
+        Dim RetVal As New RegionCodes()
         ' Both branches use the same breakpoints and seismic regions and differ only in the form
         ' of the codes. A breakpoint moved in one branch must be moved in the other, or the two
         ' schemes will classify the same point differently.

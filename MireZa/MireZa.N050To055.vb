@@ -1,16 +1,16 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Looks up one longitude within this latitude band. The result is RSRV with SeismicRegion,
+    ''' Looks up one longitude within this latitude band. The result is RegionCodes with SeismicRegion,
     ''' GeoAreaCode and SubAreaCode set from a fixed table. The GLRegions flag picks the code form: False
     ''' gives the short codes, True gives the extended codes. Both branches use the same longitude
     ''' boundaries and the same SeismicRegion values, so any boundary change must be made in both
     ''' Select blocks.
     ''' </summary>
-    Private Function N050To055(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N050To055(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Every matched case sets all three fields. If Lon falls in no case, Result is returned
-        ' exactly as New RSRV left it.
-        Dim Result As New RSRV
+        ' exactly as New RegionCodes left it.
+        Dim Result As New RegionCodes
         ' In this branch GeoAreaCode and SubAreaCode are always the same short code.
         If GLRegions = False Then
             ' Each range runs from a whole degree up to just below the next one, so the cases
@@ -457,7 +457,7 @@ Partial Public Class MireZa
             End Select
         End If
         ' A single exit for both branches. Lon values that matched no case return the untouched
-        ' default RSRV.
+        ' default RegionCodes.
         Return Result
     End Function
 End Class

@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' this method serves. Only Lon selects the row, and GLRegions only chooses which code table fills
     ''' the result.
     ''' </summary>
-    Private Function N055To060(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N055To060(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' The result is created before either table is searched. When no case matches, as for a
         ' longitude below -180, it is returned without any field being assigned here.
-        Dim rtn As New RSRV
+        Dim rtn As New RegionCodes
 
         ' With GLRegions False, GeoAreaCode and SubAreaCode always get the same value. With GLRegions True,
         ' both get the longer detailed codes.

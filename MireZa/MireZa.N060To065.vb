@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' uses the short codes, and when True the extended codes. If a boundary moves, change it in
     ''' both Select blocks, or the two schemes will put the same point in different areas.
     ''' </summary>
-    Private Function N060To065(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N060To065(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Fields are assigned only inside a matching case. A longitude below -180 matches no case,
-        ' so the fields keep whatever New RSRV() gave them.
-        Dim Result As New RSRV()
+        ' so the fields keep whatever New RegionCodes() gave them.
+        Dim Result As New RegionCodes()
 
         ' In the short scheme, GeoAreaCode and SubAreaCode always get the same value.
         If Not GLRegions Then
@@ -465,7 +465,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' A new RSRV is built on every call and no state is kept between lookups, so results from
+        ' A new RegionCodes is built on every call and no state is kept between lookups, so results from
         ' earlier calls cannot leak into later ones.
         Return Result
 

@@ -14,10 +14,10 @@ Partial Public Class MireZa
     ''' finer-grained codes from the second table are returned. For a given longitude the region is
     ''' the same in both tables.
     ''' </summary>
-    Private Function N065To070(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N065To070(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' RR is created before any case is tested. A longitude that matches no case, such as
         ' anything below -180, comes back as constructed, with none of its three fields assigned.
-        Dim RR As New RSRV
+        Dim RR As New RegionCodes
         Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         ' The two Select blocks must keep the same breakpoints and regions. Editing a range or a
         ' region in one table without the other makes the two code sets disagree for the same

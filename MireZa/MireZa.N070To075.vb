@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' SeismicRegion values and differ only in how the area codes are written. Every case that
     ''' matches sets all three fields.
     ''' </summary>
-    Private Function N070To075(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N070To075(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A longitude that matches no case, which only happens below -180, is returned exactly as
-        ' New RSRV created it. Callers cannot tell that apart from a match by any flag.
-        Dim data As New RSRV
+        ' New RegionCodes created it. Callers cannot tell that apart from a match by any flag.
+        Dim data As New RegionCodes
 
         ' Round down to five decimals so every value lands in the range its whole-degree bounds imply.
         Lon = Math.Floor(Lon * 100000D) / 100000D
@@ -454,7 +454,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' A new RSRV is built on each call, so callers never share one result instance between
+        ' A new RegionCodes is built on each call, so callers never share one result instance between
         ' calls.
         Return data
     End Function

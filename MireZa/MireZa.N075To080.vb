@@ -10,10 +10,10 @@ Partial Public Class MireZa
     '# DESC: North 75 to North 80
     '#---------------------------------------------------------------------------
     Private Function N075To080(ByVal Lon As Decimal, _
-                               ByVal GLRegions As Boolean) As RSRV
+                               ByVal GLRegions As Boolean) As RegionCodes
         ' Returned as constructed when Lon matches no case, for example a value below -180. Every
         ' case that matches sets all three fields.
-        Dim rsrv As New RSRV
+        Dim rsrv As New RegionCodes
 
         ' False selects the standard code set, where SubAreaCode always equals GeoAreaCode. True
         ' selects the extended set in the Else branch.

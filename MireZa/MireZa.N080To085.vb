@@ -2,12 +2,12 @@ Partial Public Class MireZa
 #Region "Longitude"
 #Region "Longitude 080 to 085"
     'Sect. 3.4.2.1
-    Private Function N080To085(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N080To085(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Maps Lon to one set of region codes. When GLRegions is False the short codes are returned;
         ' when it is True the extended codes are returned. The result is created before any test
         ' so that a Lon matching no case still comes back as this instance, holding whatever New
-        ' RSRV gives it.
-        N080To085 = New RSRV
+        ' RegionCodes gives it.
+        N080To085 = New RegionCodes
         If Lon >= -180 AndAlso Lon < 160 Then Lon = Math.Floor(Lon * 100000D) / 100000D
         ' In the short form SubAreaCode always equals GeoAreaCode. Both branches carry the same
         ' breakpoints and the same SeismicRegion values in the same order. A change to a range in

@@ -7,9 +7,9 @@ Partial Public Class MireZa
     ''' code; with GLRegions True they get the detailed form. The bands never overlap, so reordering the
     ''' ElseIf arms changes nothing.
     ''' </summary>
-    Private Function N085To090(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N085To090(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         Dim V As Decimal
-        Dim RetV As New RSRV
+        Dim RetV As New RegionCodes
         ' Both arms repeat the same band table with the same edges and region numbers. A change to
         ' an edge or a region in one arm must also be made in the other, or the two modes will
         ' give different regions for the same point.
@@ -465,7 +465,7 @@ Partial Public Class MireZa
                 RetV.SubAreaCode = 61501
             End If
         End If
-        ' Every call builds its own RSRV, and no result is kept or shared between calls.
+        ' Every call builds its own RegionCodes, and no result is kept or shared between calls.
         Return RetV
     End Function
 

@@ -10,10 +10,10 @@ Partial Public Class MireZa
     ''' three values. The GLRegions flag picks between two tables that share the same bands and the same
     ''' regions, differing only in the form of the codes.
     ''' </summary>
-    Private Function N090To095(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function N090To095(Lon As Decimal, GLRegions As Boolean) As RegionCodes
         ' The result is created before any matching. A Lon that falls in no band returns this
         ' object with its fields as the constructor left them, not with an error.
-        N090To095 = New RSRV
+        N090To095 = New RegionCodes
         ' Option Strict Off lets the Boolean GLRegions be compared with the literal 0. False equals 0
         ' and takes the basic table below. True matches no Case and falls to Case Else, the
         ' detailed table.

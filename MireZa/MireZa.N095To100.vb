@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' breakpoints and the seismic regions are the same in both branches, so a change to one table
     ''' must be copied into the other.
     ''' </summary>
-    Private Function N095To100(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim aRsrv As New RSRV
+    Private Function N095To100(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim aRsrv As New RegionCodes
         ' The longitude is cut to five decimals toward the west, so that it lands in one range.
         Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         ' In the plain coding GeoAreaCode and SubAreaCode always hold the same number.
@@ -16,7 +16,7 @@ Partial Public Class MireZa
             ' 693, not 611, and 3 gives 755, not 753.
             Select Case Lon
                 ' Nothing matches a longitude below -180. The fields are then left unset by this
-                ' method, and the caller gets back an RSRV holding only what New RSRV put there.
+                ' method, and the caller gets back an RegionCodes holding only what New RegionCodes put there.
                 Case -180D To -120.00001D
                     aRsrv.SeismicRegion = 39
                     aRsrv.GeoAreaCode = 611
@@ -490,7 +490,7 @@ Partial Public Class MireZa
                     aRsrv.SubAreaCode = 61501
             End Select
         End If
-        ' A new RSRV is returned on every call. When no case matched, its fields were never
+        ' A new RegionCodes is returned on every call. When no case matched, its fields were never
         ' assigned here.
         Return aRsrv
     End Function

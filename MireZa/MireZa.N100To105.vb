@@ -8,8 +8,8 @@ Partial Public Class MireZa
     ''' the cases only matters for reading. Each band starts on a whole degree and ends just under
     ''' the start of the next one.
     ''' </summary>
-    Private Function N100To105(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV
+    Private Function N100To105(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Both branches hold the same longitude bands with the same SeismicRegion values; only the
         ' area codes differ. In the long scheme GeoAreaCode is the short code times ten, and
@@ -559,7 +559,7 @@ Partial Public Class MireZa
                     result.SubAreaCode = 61501
             End Select
         End If
-        ' A longitude that matched no case comes back with RSRV's fields left as the constructor
+        ' A longitude that matched no case comes back with RegionCodes's fields left as the constructor
         ' set them, because no branch assigns anything outside a matching case.
         Return result
     End Function

@@ -7,10 +7,10 @@ Partial Public Class MireZa
   ''' Both tables use the same band edges and the same SeismicRegion for each band, so a change to
   ''' a band in one table must be made in the other too.
   ''' </summary>
-  Private Function N105To110(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+  Private Function N105To110(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
     ' Fields that no Case sets keep the values New gives them. The result stays that way when
     ' Lon fits no band.
-    Dim RSRV As New RSRV
+    Dim RSRV As New RegionCodes
     ' Each band starts at a whole degree, inclusive, and stops just below the next band's start.
     ' Negative bands end at .00001 under it, as in -120D To -110.00001D, and positive bands end
     ' at .99999, as in 0D To 3.99999D. A Lon that falls inside that last hundred-thousandth,

@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' When GLRegions is False the standard codes are returned. When GLRegions is True the extended codes are
     ''' returned. Both sets use the same longitude intervals and the same seismic regions.
     ''' </summary>
-    Private Function N110To115(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N110To115(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' If Lon matches no case, this object is returned with its fields as the constructor left
         ' them. That happens for any value below -180.
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
         ' Lon rounded down to five decimals, so a value between a bound and the next case's start
         ' lands in the case it lies in.
         Dim LonKey As Decimal = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D

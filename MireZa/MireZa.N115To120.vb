@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' short scheme. Both VB "To" bounds are inclusive. Each Case runs from a whole degree up to
     ''' just below the next boundary, so a boundary value falls in the range to its east.
     ''' </summary>
-    Private Function N115To120(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' If no Case matches, rsrv1 is returned exactly as New RSRV built it. This happens for Lon
+    Private Function N115To120(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' If no Case matches, rsrv1 is returned exactly as New RegionCodes built it. This happens for Lon
         ' below -180. It also happens for a value with more than five decimal places lying between
         ' an upper bound and the next whole degree, such as -120.000005 or 1.999995.
-        Dim rsrv1 As New RSRV
+        Dim rsrv1 As New RegionCodes
         ' Both branches must keep the same boundaries and the same SeismicRegion per range,
         ' because only the codes differ. Detailed SubAreaCode is GeoAreaCode * 10 + 1, and the
         ' short code is the detailed GeoAreaCode / 10. For example, 6930 gives 69301 and 693.

@@ -6,11 +6,11 @@ Partial Public Class MireZa
     ''' bound, so a value exactly on a boundary belongs to the case that starts there. For example,
     ''' Lon = -120 gives region 44, not 39, and Lon = 2 gives area 754, not 751.
     ''' </summary>
-    Private Function N120To125(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is built on every call, so each caller gets its own result. A Lon that
-        ' matches no case, such as one below -180, comes back with only the values RSRV has when
+    Private Function N120To125(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is built on every call, so each caller gets its own result. A Lon that
+        ' matches no case, such as one below -180, comes back with only the values RegionCodes has when
         ' constructed.
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
 
         ' When GLRegions is False the basic codes are used. When it is True the extended form with finer
         ' area and sub-area numbers is used. Both blocks must keep the same boundaries and the

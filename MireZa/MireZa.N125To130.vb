@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' extended codes are returned. A new record is built on every call, so callers never share
     ''' one instance.
     ''' </summary>
-    Private Function N125To130(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function N125To130(Lon As Decimal, GLRegions As Boolean) As RegionCodes
         ' Fields are set only by a matching Case. A longitude below -180 matches no Case in
         ' either branch, so the record comes back as constructed, with no field assigned here.
-        Dim RsrvRec As New RSRV
+        Dim RsrvRec As New RegionCodes
 
         ' Both branches must keep the same longitude bounds and the same SeismicRegion for
         ' each range. Only the two area codes differ between them. A bound changed in one

@@ -14,12 +14,12 @@ Partial Public Class MireZa
     ''' SeismicRegion for each range; only the code numbers differ. A breakpoint moved in one branch
     ''' must be moved in the other, or the two code sets will disagree about where an area starts.
     ''' </summary>
-    Private Function N130To135(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N130To135(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' A new RSRV is built on every call, so the caller can keep or change the result without
+        ' A new RegionCodes is built on every call, so the caller can keep or change the result without
         ' affecting other lookups. A longitude that matches no Case comes back with the fields
-        ' exactly as New RSRV left them.
-        Dim MyRSRV As New RSRV
+        ' exactly as New RegionCodes left them.
+        Dim MyRSRV As New RegionCodes
 
         ' With GLRegions False the plain set is used, and GeoAreaCode and SubAreaCode are always the
         ' same number.

@@ -8,9 +8,9 @@ Partial Public Class MireZa
     ''' boundaries and the same SeismicRegion values. Changing a boundary in one table and not the
     ''' other makes the two code sets disagree about where an event lies.
     ''' </summary>
-    Private Function N135To140(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N135To140(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim R As New RSRV
+        Dim R As New RegionCodes
 
         ' When GLRegions is False the basic code set is used, and GeoAreaCode and SubAreaCode always
         ' hold the same value.

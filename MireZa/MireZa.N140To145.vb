@@ -6,12 +6,12 @@ Partial Public Class MireZa
     ''' longitude is examined here. GLRegions False gives the short codes and GLRegions True gives the detailed
     ''' ones. The seismic region is the same in both modes for every range.
     ''' </summary>
-    Private Function N140To145(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N140To145(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' Assigning to the function name sets the return value, so each call returns a fresh RSRV.
-        ' A longitude below -180 matches no case and comes back with the fields as New RSRV leaves
+        ' Assigning to the function name sets the return value, so each call returns a fresh RegionCodes.
+        ' A longitude below -180 matches no case and comes back with the fields as New RegionCodes leaves
         ' them.
-        N140To145 = New RSRV
+        N140To145 = New RegionCodes
 
         ' Lon is cut down to five decimal places, rounding toward negative infinity, so that a
         ' value just below a whole degree stays in the range that ends before that degree.

@@ -14,8 +14,8 @@ Partial Public Class MireZa
     ''' moved in one table must move in the other, or the two modes will classify the same point
     ''' differently.
     ''' </summary>
-    Private Function N145To150(ByVal Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim objRsrv As New RSRV
+    Private Function N145To150(ByVal Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim objRsrv As New RegionCodes
 
         ' When GLRegions is False, the short area code is written to both GeoAreaCode and SubAreaCode.
         ' When GLRegions is True, GeoAreaCode is the short code times 10 and SubAreaCode is the short
@@ -228,7 +228,7 @@ Partial Public Class MireZa
                     objRsrv.GeoAreaCode = 615
                     objRsrv.SubAreaCode = 615
                 ' An unmatched longitude falls through here and leaves objRsrv untouched. The
-                ' caller then receives the fields exactly as RSRV sets them on construction.
+                ' caller then receives the fields exactly as RegionCodes sets them on construction.
                 Case Else
             End Select
         Else

@@ -10,11 +10,11 @@ Partial Public Class MireZa
     ''' not an input, so the caller must already have chosen this band. When GLRegions is False the base
     ''' codes are returned; when True the extended codes are returned.
     ''' </summary>
-    Private Function N150To155(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N150To155(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' A new result is built on every call, so callers never share one object. If no case below
         ' matches, it is returned without these three fields having been set here.
-        Dim ret As New RSRV
+        Dim ret As New RegionCodes
 
         ' Only the whole degree decides the band, so Lon is rounded down to it first.
         Lon = Decimal.Floor(Lon)

@@ -6,11 +6,11 @@ Partial Public Class MireZa
     ''' GLRegions True the extended codes are returned. Both branches use the same band edges and the same
     ''' SeismicRegion for each band, so a change to an edge or a region has to be made in both.
     ''' </summary>
-    Private Function N155To160(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N155To160(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         '----------------------------------------------------------
         ' N155To160
         '----------------------------------------------------------
-        Dim ret As New RSRV
+        Dim ret As New RegionCodes
         ' x holds Lon unchanged, and every test below compares against it.
         Dim x As Decimal
         ' Standard codes: GeoAreaCode and SubAreaCode are always given the same value in this

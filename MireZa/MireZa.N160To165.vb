@@ -11,11 +11,11 @@ Partial Public Class MireZa
     ''' <param name="Lon">The Longitude</param>
     ''' <param name="GLRegions">Flag - GLR (True), non-GLR (False)</param>
     ''' <returns>Seismic Region - GeoAreaCode - SubAreaCode</returns>
-    Private Function N160To165(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N160To165(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' If Lon matches no Case, for example a value below -180, this instance is returned as
         ' constructed, and none of its three fields is assigned here.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
 
         ' Lon is cut down to five decimals, toward negative infinity, so that it lies on the same
         ' grid as the Case bounds below.

@@ -6,9 +6,9 @@ Partial Public Class MireZa
     ''' extended codes. Lon is expected in -180 to 180 with west negative. A Lon below -180 matches
     ''' no case and comes back with none of the three codes assigned.
     ''' </summary>
-    Private Function N165To170(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N165To170(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'Must convert Lon so that Western Longitude is negative.
-        Dim RS As New RSRV
+        Dim RS As New RegionCodes
         ' Both branches list the same longitude bounds in the same order with the same seismic
         ' regions, and only the code format differs. A boundary moved in one block must be moved
         ' in the other, or the two formats will disagree on the area.
@@ -449,7 +449,7 @@ Partial Public Class MireZa
         End Select
 
         ' For a matched Lon, RS carries the three codes set by that range. For an unmatched Lon,
-        ' it carries only the values a new RSRV starts with.
+        ' it carries only the values a new RegionCodes starts with.
         Return RS
     End Function
 End Class

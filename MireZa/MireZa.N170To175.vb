@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' sub-area code. GLRegions switches to the extended code set; SeismicRegion comes out the same in
     ''' both sets.
     ''' </summary>
-    Private Function N170To175(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' If no Case matches, o is returned exactly as New RSRV left it, so out-of-band input
+    Private Function N170To175(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' If no Case matches, o is returned exactly as New RegionCodes left it, so out-of-band input
         ' gives no error and no set fields.
-        Dim o As New RSRV
+        Dim o As New RegionCodes
 
         ' Both branches list the same longitude bands in the same order. If a band edge moves in
         ' one branch, move it in the other too, or the plain and extended lookups will give
@@ -579,7 +579,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' A new RSRV is built on every call, so a caller that changes the result does not affect
+        ' A new RegionCodes is built on every call, so a caller that changes the result does not affect
         ' later lookups.
         Return o
     End Function

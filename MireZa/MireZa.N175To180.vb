@@ -12,10 +12,10 @@ Partial Public Class MireZa
     ''' band. The GLRegions flag picks the extended code set. The seismic region and the longitude bands
     ''' are the same in both sets.
     ''' </summary>
-    Private Function N175To180(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is always returned. If Lon matches no case below, this function sets none of
+    Private Function N175To180(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is always returned. If Lon matches no case below, this function sets none of
         ' its fields.
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
 
         ' Both branches below must list the same bands in the same way. A change to a bound or a
         ' region in one branch has to be copied to the other, or the two code sets will disagree
@@ -29,7 +29,7 @@ Partial Public Class MireZa
             ' the result.
             Select Case Lon
                 ' -180 is the lowest value handled. Anything west of it matches no case and gets
-                ' an RSRV with no fields set here.
+                ' an RegionCodes with no fields set here.
                 Case -180D To -150.00001D
                     RSRV.SeismicRegion = 39
                     RSRV.GeoAreaCode = 612

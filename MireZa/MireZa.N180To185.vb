@@ -6,8 +6,8 @@ Partial Public Class MireZa
      ''' same longitude boundaries and the same SeismicRegion value for each range, so a change to a
      ''' boundary or region must be made in both Select blocks to keep the two code sets in step.
      ''' </summary>
-     Private Function N180To185(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim retVal As New RSRV
+     Private Function N180To185(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim retVal As New RegionCodes
 
         ' Basic code set. In every range here, SubAreaCode holds the same value as GeoAreaCode.
         If Not GLRegions Then
@@ -578,7 +578,7 @@ Partial Public Class MireZa
             End Select
         End If
         ' When Lon matches no case, for example below -180, no field is assigned. retVal is then
-        ' returned exactly as New RSRV left it, in either code set.
+        ' returned exactly as New RegionCodes left it, in either code set.
         Return retVal
     End Function
 

@@ -6,13 +6,13 @@ Partial Public Class MireZa
     ''' table of bands from -180 eastward. Only longitude is tested. GLRegions chooses between the short
     ''' and the extended code set. The bands do not overlap, so at most one branch can match.
     ''' </summary>
-    Private Function N185To190(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N185To190(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'This routine gives CFEGL/INSETS Longitude Seismic Region Zone Subzone given the longitude for CelticSea and regions outside the UKCS
         'So it gives Seismic Region Zones Subzones 185 to 190
-        Dim Result As RSRV
+        Dim Result As RegionCodes
         ' Result is created before the chain, so every path returns an object, never Nothing. When
-        ' no band matches, its fields keep whatever the RSRV constructor gives them.
-        Result = New RSRV()
+        ' no band matches, its fields keep whatever the RegionCodes constructor gives them.
+        Result = New RegionCodes()
         ' When GLRegions is False the short codes are used, and GeoAreaCode equals SubAreaCode. When it
         ' is True the extended codes in the Else part are used. Both parts list the same bands in
         ' the same order with the same SeismicRegion. A band edited in one part must be edited the
@@ -483,7 +483,7 @@ Partial Public Class MireZa
             End If
         End If
 
-        ' A new RSRV is made on every call, so changing the returned value does not affect any
+        ' A new RegionCodes is made on every call, so changing the returned value does not affect any
         ' other call.
         Return Result
 

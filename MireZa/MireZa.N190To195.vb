@@ -5,9 +5,9 @@ Partial Public Class MireZa
     ''' When GLRegions is True the extended codes are returned. Ranges are checked from -180 eastward and
     ''' do not overlap.
     ''' </summary>
-    Private Function N190To195(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N190To195(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'N190-N195
-        Dim result As New RSRV
+        Dim result As New RegionCodes
         ' Both Select blocks use the same longitude breaks and the same SeismicRegion for each
         ' break. A break moved or added in one block has to be mirrored in the other, or the two
         ' code sets will describe different areas for the same point.
@@ -244,7 +244,7 @@ Partial Public Class MireZa
                     result.SeismicRegion = 39 : result.GeoAreaCode = 6110 : result.SubAreaCode = 61101
             End Select
         End If
-        ' A longitude below -180 matches no case. The RSRV then comes back as constructed, with
+        ' A longitude below -180 matches no case. The RegionCodes then comes back as constructed, with
         ' none of its fields set by this method.
         Return result
     End Function

@@ -4,12 +4,12 @@ Partial Public Class MireZa
     ''' Maps a longitude to a seismic region, geographic area code and sub-area code. GLRegions False
     ''' gives the short codes and True gives the long codes. Both branches use the same band bounds
     ''' and the same seismic regions. A value that matches no band returns temp with its fields as
-    ''' RSRV's constructor leaves them.
+    ''' RegionCodes's constructor leaves them.
     ''' </summary>
-    Private Function N195To200(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N195To200(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Every exit goes through the single Return below, so an unmatched longitude returns this
         ' instance with no fields assigned.
-        Dim temp As New RSRV
+        Dim temp As New RegionCodes
 
         ' The two Select blocks must keep identical bounds in identical order. A bound changed in
         ' only one of them makes the short and long results disagree for the same longitude.

@@ -8,13 +8,13 @@ Partial Public Class MireZa
     ''' ones. For any longitude SeismicRegion is the same in both schemes; only the area codes
     ''' differ.
     ''' </summary>
-    Private Function N200To205(Lon As Decimal, GLRegions As Boolean) As RSRV
-        ' A new RSRV is built on every call. A Lon that matches no arm is returned with its fields
-        ' as New RSRV leaves them. That happens for Lon below -180. Lon is first cut down to five
+    Private Function N200To205(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is built on every call. A Lon that matches no arm is returned with its fields
+        ' as New RegionCodes leaves them. That happens for Lon below -180. Lon is first cut down to five
         ' decimal places, so a value such as -175.000005 or 0.999995 lands in the arm whose
         ' [a, b) range holds it.
-        Dim myRSRV As RSRV
-        myRSRV = New RSRV
+        Dim myRSRV As RegionCodes
+        myRSRV = New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' A VB "To" range includes both ends. Each upper bound sits 0.00001 below the next arm's
@@ -425,7 +425,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' Either branch returns the one RSRV; only the fields set by the matching arm differ from
+        ' Either branch returns the one RegionCodes; only the fields set by the matching arm differ from
         ' their initial values.
         Return myRSRV
     End Function

@@ -1,15 +1,15 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude to one band and fills an RSRV with that band's seismic region, geo area
+    ''' Maps a longitude to one band and fills an RegionCodes with that band's seismic region, geo area
     ''' code and sub area code. The GLRegions flag picks between two code schemes that share the same band
     ''' edges and the same seismic regions. Only the width of the area codes differs, so any change
     ''' to a band edge or a region must be made in both Select blocks.
     ''' </summary>
-    Private Function N205To210(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' The RSRV is created before any Case is tested. If no Case matches, it is returned as the
+    Private Function N205To210(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' The RegionCodes is created before any Case is tested. If no Case matches, it is returned as the
         ' constructor left it, with none of the three fields set here.
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
 
         ' In this scheme GeoAreaCode and SubAreaCode always get the same three-digit-or-shorter
         ' value, e.g. 611 and 611.
@@ -715,7 +715,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' A new RSRV is built on every call, so callers never share one instance through this
+        ' A new RegionCodes is built on every call, so callers never share one instance through this
         ' method.
         Return RSRV
     End Function

@@ -9,10 +9,10 @@ Partial Public Class MireZa
     ''' True the extended set is used. Both branches use the same longitude boundaries and the same
     ''' seismic regions, so a boundary moved in one list must be moved in the other.
     ''' </summary>
-    Private Function N210To215(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N210To215(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A new result is built on every call. If Lon matches no case, for example a value below
         ' -180, it is returned exactly as constructed by New, with no field set here.
-        Dim rtn As New RSRV
+        Dim rtn As New RegionCodes
         ' In the short code set the sub-area code always equals the geo area code, for example 611
         ' and 611.
         If Not GLRegions Then

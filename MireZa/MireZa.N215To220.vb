@@ -12,11 +12,11 @@ Partial Public Class MireZa
     ''' 1: 611 becomes 6110 and 61101, and 53 becomes 530 and 5301. SeismicRegion is the same in
     ''' both branches for every band.
     ''' </summary>
-    Private Function N215To220(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N215To220(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' A new RSRV is returned on every call, never Nothing. A longitude that matches no case
-        ' comes back with the fields as New RSRV left them.
-        Dim rsrv As New RSRV
+        ' A new RegionCodes is returned on every call, never Nothing. A longitude that matches no case
+        ' comes back with the fields as New RegionCodes left them.
+        Dim rsrv As New RegionCodes
 
         Lon = Math.Floor(Lon * 100000D) / 100000D
 

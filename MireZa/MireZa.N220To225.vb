@@ -3,14 +3,14 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code, and
-    ''' returns all three in one new RSRV. When GLRegions is False the basic area and sub-area codes are
+    ''' returns all three in one new RegionCodes. When GLRegions is False the basic area and sub-area codes are
     ''' set; otherwise the longer detailed form is set. The seismic region is the same in both
     ''' branches for every longitude range.
     ''' </summary>
-    Private Function N220To225(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A fresh RSRV is made on each call, so a field that no case below assigns keeps the value
-        ' a new RSRV starts with.
-        Dim RSRVPartyData As New RSRV
+    Private Function N220To225(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A fresh RegionCodes is made on each call, so a field that no case below assigns keeps the value
+        ' a new RegionCodes starts with.
+        Dim RSRVPartyData As New RegionCodes
         Lon = Decimal.Floor(Lon)
 
         ' Both branches test the same breakpoints in the same order. Moving a boundary in one

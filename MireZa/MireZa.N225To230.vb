@@ -9,12 +9,12 @@ Partial Public Class MireZa
     ''' longitude bands and the seismic regions are the same in both schemes. The chains below are
     ''' disjoint ranges tested in ascending order, so at most one branch sets the result.
     ''' </summary>
-    Private Function N225To230(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N225To230(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' A new RSRV is made on every call, so callers never share a result. A longitude that
+        ' A new RegionCodes is made on every call, so callers never share a result. A longitude that
         ' matches no branch, such as anything below -180, comes back with whatever defaults New
-        ' RSRV gives and raises no error.
-        Dim RSRVToReturn As New RSRV
+        ' RegionCodes gives and raises no error.
+        Dim RSRVToReturn As New RegionCodes
         Dim RsrvLong As Decimal
         ' GLRegions False gives the short scheme, where GeoAreaCode and SubAreaCode are always equal.
         ' The Else chain repeats every band with detailed codes. Any change to a band edge or a
@@ -428,7 +428,7 @@ Partial Public Class MireZa
         End If
 
         ' The result is returned whether or not a branch matched. A caller that needs to tell a
-        ' matched band from an unmatched one has to check the fields against RSRV's defaults.
+        ' matched band from an unmatched one has to check the fields against RegionCodes's defaults.
         N225To230 = RSRVToReturn
 
     End Function

@@ -9,11 +9,11 @@ Partial Public Class MireZa
     ''' basic one. Both Select blocks use identical band boundaries and give the same SeismicRegion
     ''' for each band, so any boundary change has to be made in both.
     ''' </summary>
-    Private Function N230To235(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N230To235(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' res is returned even when no case matches. A Lon below -180, or one lying between two
         ' bands, comes back with none of the three fields assigned here.
-        Dim res As RSRV = New RSRV
+        Dim res As RegionCodes = New RegionCodes
         ' In the basic set, GeoAreaCode and SubAreaCode are always the same number.
         If Not GLRegions Then
             ' Each band starts at a whole degree, inclusive, and ends 0.00001 below the next

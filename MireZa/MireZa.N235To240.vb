@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' GLRegions selects the extended code form; otherwise the short form is used. For any given Lon,
     ''' SeismicRegion is the same in both forms.
     ''' </summary>
-    Private Function N235To240(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N235To240(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Every Case sets all three fields. A Lon that matches no Case comes back with whatever
-        ' values New RSRV starts with: anything below -180, or a value falling in one of the gaps
+        ' values New RegionCodes starts with: anything below -180, or a value falling in one of the gaps
         ' between bands.
-        Dim mReturnValue As New RSRV
+        Dim mReturnValue As New RegionCodes
 
         If Not GLRegions Then
             ' Select Case takes the first matching range, and the To bounds are inclusive at both
@@ -414,7 +414,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' When no Case matched, the RSRV created at the start is returned unchanged rather than
+        ' When no Case matched, the RegionCodes created at the start is returned unchanged rather than
         ' raising an error.
         Return mReturnValue
 

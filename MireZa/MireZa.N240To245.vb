@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' do not overlap, so their order never changes which one matches. GLRegions chooses the code scheme
     ''' but never changes the seismic region.
     ''' </summary>
-    Private Function N240To245(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N240To245(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' If Lon matches no case, for example any value below -180, RC is returned as constructed,
         ' with none of its fields assigned here.
-        Dim RC As New RSRV()
+        Dim RC As New RegionCodes()
         ' False selects the short scheme, in which GeoAreaCode and SubAreaCode always hold the
         ' same value.
         If GLRegions = False Then

@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' chooses standard or finer-grid area codes, and SeismicRegion is the same either way.
     ''' </summary>
     Private Function N245To250(ByVal Lon As Decimal, ByVal GLRegions As Boolean _
-            ) As RSRV
+            ) As RegionCodes
         ' R is created before the Select and always returned. A Lon below -180 matches no Case and
-        ' comes back with whatever fields RSRV has on construction.
-        Dim R As New RSRV
+        ' comes back with whatever fields RegionCodes has on construction.
+        Dim R As New RegionCodes
         ' In the standard branch, GeoAreaCode and SubAreaCode always hold the same number.
         If GLRegions = False Then
             Select Case Lon

@@ -7,15 +7,15 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Looks up the seismic region, area code and sub-area code for a longitude in degrees, with
     ''' west negative and east positive as the band comments show. Each band includes its western
-    ''' whole degree. A value below -180 matches no case, and the RSRV is returned without any of
+    ''' whole degree. A value below -180 matches no case, and the RegionCodes is returned without any of
     ''' its three fields set here.
     ''' </summary>
-    Private Function N250To255(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N250To255(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' A new RSRV is created on every call and returned as is when no case matches. Callers get
-        ' back whatever RSRV holds before any field is assigned, with no separate not-found
+        ' A new RegionCodes is created on every call and returned as is when no case matches. Callers get
+        ' back whatever RegionCodes holds before any field is assigned, with no separate not-found
         ' signal.
-        Dim rtnRsv As New RSRV
+        Dim rtnRsv As New RegionCodes
         ' Lon is rounded down to five decimals so that it cannot fall between a band's upper limit
         ' and the next band's start.
         Lon = Floor(Lon * 100000D) / 100000D

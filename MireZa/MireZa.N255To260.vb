@@ -10,13 +10,13 @@ Partial Public Class MireZa
     ''' boundaries and the same SeismicRegion values. Only the area and sub-area codes differ, so a
     ''' boundary change must be made in both Select blocks.
     ''' </summary>
-    Private Function N255To260(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N255To260(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim retVal As RSRV
+        Dim retVal As RegionCodes
 
         ' If Lon matches no case, this object is returned with its fields as the constructor
         ' leaves them. That happens for any longitude below -180.
-        retVal = New RSRV
+        retVal = New RegionCodes
 
         ' Standard coding: GeoAreaCode and SubAreaCode are always equal.
         If (Not GLRegions) Then

@@ -6,11 +6,11 @@ Partial Public Class MireZa
     ''' in the -150 case and gets area 611, not 612. GLRegions = False gives the basic codes; any other
     ''' value gives the extended set, which uses the same boundaries and seismic regions.
     ''' </summary>
-    Private Function N260To265(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N260To265(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' At most one case fills this object in. A longitude below -180 matches no case in either
         ' branch, so it comes back with whatever values New gave it. There is no error or default
         ' region for that input.
-        Dim TmpRSRV As New RSRV
+        Dim TmpRSRV As New RegionCodes
         ' Both branches list the same boundaries in the same order. A range changed in one branch
         ' and not the other makes the basic and extended codes disagree for the same longitude.
         If GLRegions = False Then

@@ -3,14 +3,14 @@ Partial Public Class MireZa
 #Region "Calculations Macro"
 
     ''' <summary>
-    ''' Maps one longitude in degrees to an RSRV holding a seismic region, a geo area code and a
+    ''' Maps one longitude in degrees to an RegionCodes holding a seismic region, a geo area code and a
     ''' sub-area code. Both branches use the same longitude bands and the same seismic regions; only
-    ''' the format of the two codes differs. A longitude below -180 matches no case, and the RSRV
-    ''' is returned as New RSRV left it, with no code assigned. Lon is first floored to five decimal
+    ''' the format of the two codes differs. A longitude below -180 matches no case, and the RegionCodes
+    ''' is returned as New RegionCodes left it, with no code assigned. Lon is first floored to five decimal
     ''' places, so it cannot fall in the sliver between a band's upper bound and the next band's start.
     ''' </summary>
-    Private Function N265To270(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim Result As New RSRV
+    Private Function N265To270(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim Result As New RegionCodes
         Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         ' With GLRegions False the original codes are returned, and GeoAreaCode and SubAreaCode always
         ' hold the same value.
@@ -438,7 +438,7 @@ Partial Public Class MireZa
                     Result.SubAreaCode = 61201
             End Select
         End If
-        ' Result is returned even when no case matched, so callers get an RSRV in every case.
+        ' Result is returned even when no case matched, so callers get an RegionCodes in every case.
         Return Result
     End Function
 

@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' break moved in one block must be moved in the other, or the two schemes will label the same
     ''' point as different places.
     ''' </summary>
-    Private Function N270To275(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N270To275(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' The result is created before any test. A Lon that matches no Case, such as any value
         ' below -180, comes back in this fresh state with none of its three fields assigned here.
-        Dim thisRSRV As New RSRV
+        Dim thisRSRV As New RegionCodes
         ' Case bounds have five decimal places, so Lon is floored to five places to fall in one.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' In the old scheme SubAreaCode is always set equal to GeoAreaCode, so the old scheme has
@@ -480,7 +480,7 @@ Partial Public Class MireZa
             End Select
         End If
         ' This is always a new object, never Nothing, even when no Case matched. Callers cannot
-        ' tell an unmatched longitude by a missing result, only by the field values left as RSRV
+        ' tell an unmatched longitude by a missing result, only by the field values left as RegionCodes
         ' sets them.
         Return thisRSRV
     End Function

@@ -6,12 +6,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a longitude to a seismic region and area codes. The GLRegions flag picks between the base
-    ''' coding and the extended coding. A longitude that matches no Case returns the RSRV exactly as
+    ''' coding and the extended coding. A longitude that matches no Case returns the RegionCodes exactly as
     ''' New created it, with no fields assigned.
     ''' </summary>
-    Private Function N275To280(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N275To280(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim Geo As RSRV = New RSRV
+        Dim Geo As RegionCodes = New RegionCodes
         ' Lon is floored to five decimal places so a value between two ranges lands in the lower one.
         Lon = Floor(Lon * 100000D) / 100000D
         ' Base coding: GeoAreaCode and SubAreaCode always hold the same value in this branch.

@@ -10,11 +10,11 @@ Partial Public Class MireZa
     '*
     '*====================================================================================================
 
-    Private Function N280To285(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' Every path returns this one instance. When no case matches, its fields stay as New RSRV
+    Private Function N280To285(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' Every path returns this one instance. When no case matches, its fields stay as New RegionCodes
         ' leaves them. That happens for Lon below -180, and for a value that falls between two
         ' bands as described below.
-        Dim tSeismicRegionValues As New RSRV
+        Dim tSeismicRegionValues As New RegionCodes
 
         ' With GLRegions False the short code set is used, in which the area code and the sub-area code
         ' are always equal. With GLRegions True the detailed set is used. Both branches use the same

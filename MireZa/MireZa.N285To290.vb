@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' latitude band. Only the longitude is examined here. The band is split into whole-degree
     ''' intervals that run west to east.
     ''' </summary>
-    Private Function N285To290(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function N285To290(Lon As Decimal, GLRegions As Boolean) As RegionCodes
         ' Every matching Case sets fields on this new object. When no Case matches, the object is
-        ' still returned with the values New RSRV() gave it, so the result is never Nothing.
-        N285To290 = New RSRV()
+        ' still returned with the values New RegionCodes() gave it, so the result is never Nothing.
+        N285To290 = New RegionCodes()
         ' Cut the longitude to five decimal places so that every value falls on a Case bound grid.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' When GLRegions is False, the basic codes are used and GeoAreaCode equals SubAreaCode. When GLRegions

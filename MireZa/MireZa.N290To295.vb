@@ -8,12 +8,12 @@ Partial Public Class MireZa
     ''' same order and with the same region numbers, so a bound changed in one branch must be
     ''' changed in the other.
     ''' </summary>
-    Private Function N290To295(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N290To295(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' If no Case matches, this instance is returned with whatever values New gave it. That
         ' happens for longitudes below -180, and for values that fall between a band's upper end
         ' and the next band's lower bound.
-        Dim value As New RSRV
+        Dim value As New RegionCodes
 
         ' Basic scheme. Here SubAreaCode always equals GeoAreaCode.
         If GLRegions = False Then

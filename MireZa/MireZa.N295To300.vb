@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' extended codes are returned. The seismic region is the same in both modes for any given
     ''' longitude.
     ''' </summary>
-    Private Function N295To300(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function N295To300(Lon As Decimal, GLRegions As Boolean) As RegionCodes
         'N295 - N300
 
-        Dim result As RSRV = New RSRV()
+        Dim result As RegionCodes = New RegionCodes()
 
         ' In basic mode SubAreaCode always equals GeoAreaCode, so only the extended branch carries
         ' a separate sub-area.
@@ -422,7 +422,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' When no arm matched, the result is returned with every field as New RSRV() left it. A
+        ' When no arm matched, the result is returned with every field as New RegionCodes() left it. A
         ' caller cannot distinguish this from a real match unless those defaults differ from every
         ' code assigned above.
         Return result

@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' standard codes, and when True the detailed codes. Both schemes use the same band edges and
     ''' the same SeismicRegion for each band. Only the area codes differ.
     ''' </summary>
-    Private Function N300To305(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N300To305(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' If Lon matches no band, this instance is returned without this method setting any of its
         ' fields.
-        Dim RSRVOut As New RSRV
+        Dim RSRVOut As New RegionCodes
         ' Lon is floored to five decimal places so that it always lands on or below a band's upper bound.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         '-------------- NFIP Criteria ----------------
@@ -525,7 +525,7 @@ Partial Public Class MireZa
             End Select
         End If
         ' Lon reaches this return whether or not any band matched. A caller cannot tell a matched
-        ' band from a miss unless the RSRV defaults differ from every code set here.
+        ' band from a miss unless the RegionCodes defaults differ from every code set here.
         Return RSRVOut
     End Function
 

@@ -12,13 +12,13 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region and area codes for a longitude in degrees, in one of two code
     ''' formats. The band edges and region numbers are the same in both formats; only the area and
-    ''' sub-area codes differ. A new RSRV is built on every call, so callers never share a result.
+    ''' sub-area codes differ. A new RegionCodes is built on every call, so callers never share a result.
     ''' </summary>
-    Private Function N305To310(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N305To310(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' Fields keep whatever New RSRV gives them when Lon matches no case, for example any value
+        ' Fields keep whatever New RegionCodes gives them when Lon matches no case, for example any value
         ' below -180. Callers get an object back in that case, not an error.
-        Dim rsrvOut As New RSRV
+        Dim rsrvOut As New RegionCodes
 
         ' Lon is cut down to five decimals first, so a value between a band's last step and the
         ' next edge stays in that band.

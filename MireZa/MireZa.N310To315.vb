@@ -8,11 +8,11 @@ Partial Public Class MireZa
     ''' sub-area code of the matching Case. GLRegions picks which code table is used; SeismicRegion and
     ''' the longitude bounds are the same in both tables.
     ''' </summary>
-    Private Function N310To315(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N310To315(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' If Lon is below -180 it matches no Case, and the caller gets result back without any of
         ' its three fields set here.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
         ' In the plain table, SubAreaCode always repeats GeoAreaCode. Both branches must list the
         ' same bounds in the same order. Move a boundary in one branch and it must move in the
         ' other too, or the two tables will give different regions for the same Lon.

@@ -9,11 +9,11 @@ Partial Public Class MireZa
     ''' returned. SeismicRegion is the same either way. Both Select blocks use identical band edges,
     ''' so a change to one band must be made in both.
     ''' </summary>
-    Private Function N315To320(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N315To320(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' A field stays as New left it when Lon matches no Case, for example when Lon is below
         ' -180.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
 
         ' In the short form, GeoAreaCode and SubAreaCode always carry the same number.
         If (Not GLRegions) Then
@@ -458,7 +458,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' A new RSRV is built on each call, so the caller gets its own result. No state is kept
+        ' A new RegionCodes is built on each call, so the caller gets its own result. No state is kept
         ' between calls.
         Return result
 

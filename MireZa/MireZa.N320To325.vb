@@ -1,13 +1,13 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Maps a longitude to one RSRV for this band. The two branches use the same longitude
+    ''' Maps a longitude to one RegionCodes for this band. The two branches use the same longitude
     ''' boundaries and the same SeismicRegion values. Only the two area codes differ between them.
     ''' Any boundary change must be made in both branches, or the two code sets will stop describing
     ''' the same slices.
     ''' </summary>
-    Private Function N320To325(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim rsrv As New RSRV
+    Private Function N320To325(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim rsrv As New RegionCodes
         ' Lon is cut to five decimals toward minus infinity, so a value just below a slice edge
         ' falls in the slice below that edge.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
@@ -17,7 +17,7 @@ Partial Public Class MireZa
             Select Case Lon
                 ' West of zero each slice ends 0.00001 short of the next whole degree. A Decimal
                 ' between the two, such as -125.000005, is cut to -125.00001 above and so falls in
-                ' the lower slice. Lon below -180 matches no Case, and the RSRV is returned with no
+                ' the lower slice. Lon below -180 matches no Case, and the RegionCodes is returned with no
                 ' field assigned here.
                 Case -180D To -125.00001D
                     rsrv.SeismicRegion = 39
@@ -451,7 +451,7 @@ Partial Public Class MireZa
 
         End If
         ' Exactly one Case can match, because the ranges in each branch do not overlap. The order
-        ' of the Cases therefore does not change the result. Unmatched input returns the RSRV as
+        ' of the Cases therefore does not change the result. Unmatched input returns the RegionCodes as
         ' the constructor left it.
         Return rsrv
     End Function

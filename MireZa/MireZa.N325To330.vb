@@ -6,8 +6,8 @@ Partial Public Class MireZa
     ''' scheme is used. Both branches use the same longitude breakpoints and the same
     ''' SeismicRegion values, so a change to one table must be copied to the other.
     ''' </summary>
-    Private Function N325To330(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim Region As New RSRV
+    Private Function N325To330(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim Region As New RegionCodes
         ' Only the area codes differ between the two schemes. The breakpoints and
         ' SeismicRegion values are identical, so the detailed codes can be derived from the
         ' basic ones as shown in the Else branch.

@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' same in both modes for any given longitude.
     ''' </summary>
     Private Function N330To335(ByVal Lon As Decimal, _
-                           ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is made on every call. A longitude that matches no Case below is returned
+                           ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is made on every call. A longitude that matches no Case below is returned
         ' with the fields as the constructor left them.
-        Dim Reserve As New RSRV
+        Dim Reserve As New RegionCodes
         ' Lon is taken down to five decimals, so a value between one band's upper bound and the
         ' next band's start falls in the lower band.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D

@@ -5,11 +5,11 @@ Partial Public Class MireZa
 	''' within this latitude band. GLRegions selects the numbering: False gives the plain codes, True
 	''' the extended ones. The seismic region is the same either way.
 	''' </summary>
-	Private Function N335To340(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function N335To340(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-		' A new RSRV is made on every call. If no case below matches, it is returned with its
+		' A new RegionCodes is made on every call. If no case below matches, it is returned with its
 		' fields left as constructed.
-		Dim rsrv As New RSRV
+		Dim rsrv As New RegionCodes
 
 		' Any change to an interval or code in one branch must be repeated in the other,
 		' because the two tables share the same boundaries and must stay in step.

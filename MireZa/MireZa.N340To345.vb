@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' split the band at the same longitude breakpoints and give the same SeismicRegion for each
     ''' range.
     ''' </summary>
-    Private Function N340To345(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N340To345(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A new result is created on every call. If no Case matches, such as a longitude below
-        ' -180, the fields are never assigned and keep whatever RSRV starts with.
-        Dim RSRV As New RSRV
+        ' -180, the fields are never assigned and keep whatever RegionCodes starts with.
+        Dim RSRV As New RegionCodes
         ' In the basic scheme SubAreaCode always repeats GeoAreaCode, so callers get one code in
         ' both fields.
         If GLRegions = False Then

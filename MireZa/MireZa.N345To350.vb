@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' becomes 6110 and 61101, and basic 38 becomes 380 and 3801. Both tables carry the same bands
     ''' and regions, so any band edit has to be made in both branches.
     ''' </summary>
-    Private Function N345To350(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N345To350(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' If no case matches, P is returned as constructed. A longitude below -180 therefore
         ' leaves all three fields unset by this function.
-        Dim P As New RSRV
+        Dim P As New RegionCodes
         If GLRegions = False Then
             ' Case ranges in Visual Basic include both ends, so each band owns its lower whole
             ' degree. The upper bound is written just under the next band's start (for example

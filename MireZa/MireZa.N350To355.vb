@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' band, so a boundary change must be made in both. Only the code values differ between the two
     ''' branches.
     ''' </summary>
-    Private Function N350To355(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N350To355(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         '******************************************************************************************************************************************************************************
-        'NAME:			RSRV N350To355(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+        'NAME:			RegionCodes N350To355(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         'DESCRIPTION:	Returns the Seismic Region, GeoArea Code and SubArea Code Values for the Lon
 
@@ -18,7 +18,7 @@ Partial Public Class MireZa
 
         '******************************************************************************************************************************************************************************
 
-        Dim g_N350To355 As New RSRV
+        Dim g_N350To355 As New RegionCodes
 
         ' The standard branch always returns the same number for GeoAreaCode and SubAreaCode. For
         ' example, -125 gives region 3 with 38 and 38.
@@ -591,7 +591,7 @@ Partial Public Class MireZa
 
         ' This is reached only when no Case matches. That happens for a value below -180, or for a
         ' value with more than five decimal places that lies between a band's upper bound and the
-        ' next whole degree, such as 7.999995. The RSRV is then returned as created, with none of
+        ' next whole degree, such as 7.999995. The RegionCodes is then returned as created, with none of
         ' its three fields set by this function.
         Return g_N350To355
 

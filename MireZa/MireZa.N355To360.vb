@@ -9,11 +9,11 @@ Partial Public Class MireZa
     ''' Returns the seismic region and geographic area codes for a longitude in this function's
     ''' latitude band. When GLRegions is False the area and sub-area codes are equal. When GLRegions is True
     ''' each area code is ten times its standard value and the sub-area code is that times ten plus
-    ''' one (standard 38 becomes 380 and 3801). A new RSRV is built on every call. If Lon matches no
-    ''' Case, that object is returned as New RSRV() made it, with none of its three fields set here.
+    ''' one (standard 38 becomes 380 and 3801). A new RegionCodes is built on every call. If Lon matches no
+    ''' Case, that object is returned as New RegionCodes() made it, with none of its three fields set here.
     ''' </summary>
-    Private Function N355To360(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RSRV As New RSRV()
+    Private Function N355To360(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RSRV As New RegionCodes()
         ' Both branches must keep the same longitude bounds in the same order. Only the codes
         ' differ, so a bound moved in one branch has to be moved in the other or the two
         ' numberings will disagree for the same point.
@@ -804,7 +804,7 @@ Partial Public Class MireZa
         End If
         ' If no Case matched, the object comes back with none of SeismicRegion, GeoAreaCode or
         ' SubAreaCode set by this function. A caller cannot tell that case apart from a match
-        ' without knowing how RSRV initialises those fields.
+        ' without knowing how RegionCodes initialises those fields.
         Return RSRV
     End Function
 

@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' only in how the area codes are written. Keep them in step: a band edge moved in one branch
     ''' and not the other will give different regions for the same longitude.
     ''' </summary>
-    Private Function N360To365(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N360To365(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Any Lon that no Case below matches, such as one below -180, comes back in this freshly
         ' constructed rc with no field set here.
-        Dim rc As New RSRV
+        Dim rc As New RegionCodes
         ' Cut Lon down to five decimals, toward negative infinity, so it always lands in a Case.
         Lon = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
         ' With GLRegions False, SubAreaCode is always set equal to GeoAreaCode, so callers reading

@@ -9,10 +9,10 @@ Partial Public Class MireZa
     ''' use the same longitude bounds and the same SeismicRegion values, so a boundary change must
     ''' be made in both Select blocks or the two schemes will disagree for the same point.
     ''' </summary>
-    Private Function N365To370(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N365To370(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Each field is assigned only when a Case matches. A longitude that matches no Case comes
-        ' back with the RSRV exactly as New RSRV built it.
-        Dim lRet As RSRV = New RSRV
+        ' back with the RegionCodes exactly as New RegionCodes built it.
+        Dim lRet As RegionCodes = New RegionCodes
 
         ' In the basic scheme GeoAreaCode and SubAreaCode are always equal.
         If (Not GLRegions) Then

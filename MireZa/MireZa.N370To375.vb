@@ -8,11 +8,11 @@ Partial Public Class MireZa
     ''' values. Any change to a band in one block must be repeated in the other, or the two schemes
     ''' will disagree for the same longitude.
     ''' </summary>
-    Private Function N370To375(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is built on every call. If Lon matches no Case, no field is assigned here and
-        ' the result comes back exactly as New RSRV left it. Any Lon below -180 is such a case,
+    Private Function N370To375(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is built on every call. If Lon matches no Case, no field is assigned here and
+        ' the result comes back exactly as New RegionCodes left it. Any Lon below -180 is such a case,
         ' because no band reaches under -180.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
         ' A value between a band's upper bound and the next whole degree is placed on that bound.
         If Lon - Math.Floor(Lon) > 0.99999D Then Lon = Math.Floor(Lon) + 0.99999D
         ' False takes the standard scheme. True takes the extended scheme further down, which

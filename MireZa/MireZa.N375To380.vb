@@ -2,11 +2,11 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' For this one latitude band, maps a longitude in degrees to a seismic region, a geographic
-    ''' area code and a sub-area code. Each call returns a new RSRV. A Lon below -180 matches no
+    ''' area code and a sub-area code. Each call returns a new RegionCodes. A Lon below -180 matches no
     ''' case, so the caller gets Ret exactly as constructed, with none of its three fields set here.
     ''' </summary>
-    Private Function N375To380(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim Ret As New RSRV
+    Private Function N375To380(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim Ret As New RegionCodes
         ' False selects the basic scheme, in which GeoAreaCode and SubAreaCode always hold the
         ' same number.
         If GLRegions = False Then

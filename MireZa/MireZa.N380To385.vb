@@ -10,10 +10,10 @@ Partial Public Class MireZa
     ''' extended code set (True). Both sets split longitude at the same boundaries and give the same
     ''' SeismicRegion for each slice.
     ''' </summary>
-    Private Function N380To385(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N380To385(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A Lon below -180 matches no case in either branch, so Result comes back with its fields
-        ' left as New RSRV sets them.
-        Dim Result As New RSRV
+        ' left as New RegionCodes sets them.
+        Dim Result As New RegionCodes
         ' In the basic set, SubAreaCode always equals GeoAreaCode.
         If Not GLRegions Then
             ' Cases are tested top to bottom, and the first match wins. Each slice includes its

@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' standard codes are returned; otherwise the extended set is returned. Both sets use the same
     ''' longitude ranges and the same SeismicRegion for each range.
     ''' </summary>
-    Private Function N385To390(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N385To390(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' This object is returned unchanged when Lon matches no Case. That happens below -180, and
         ' in the small gaps between ranges described below. Callers then get whatever defaults New
-        ' RSRV gives, not a region.
-        Dim lrsrv As New RSRV
+        ' RegionCodes gives, not a region.
+        Dim lrsrv As New RegionCodes
 
         ' In the standard set, GeoAreaCode and SubAreaCode are always equal.
         If GLRegions = False Then
@@ -535,7 +535,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' A single RSRV is built per call and returned; nothing is cached or shared between calls.
+        ' A single RegionCodes is built per call and returned; nothing is cached or shared between calls.
         Return lrsrv
     End Function
 

@@ -5,14 +5,14 @@ Imports CommonLibrary
 
 Partial Public Class MireZa
     ''' <summary>
-    ''' Maps Lon to a seismic region and area codes for this band. It returns a new RSRV each call,
+    ''' Maps Lon to a seismic region and area codes for this band. It returns a new RegionCodes each call,
     ''' and Lon is not modified. GLRegions chooses between the two code tables below. Both tables cover
     ''' the same longitude ranges and give the same SeismicRegion for each range.
     ''' </summary>
-    Private Function N390To395(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' ret starts with the fields New RSRV gives it. A Lon below -180 matches no Case, so it
+    Private Function N390To395(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' ret starts with the fields New RegionCodes gives it. A Lon below -180 matches no Case, so it
         ' comes back with those values unchanged.
-        Dim ret As New RSRV
+        Dim ret As New RegionCodes
 
         ' With GLRegions False, SubAreaCode is always set equal to GeoAreaCode. Callers that read either
         ' field get the same number.
@@ -510,7 +510,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' ret is always returned. Unmatched input gives an RSRV that was never assigned, not an
+        ' ret is always returned. Unmatched input gives an RegionCodes that was never assigned, not an
         ' exception, so callers need to check for that case themselves.
         Return ret
     End Function

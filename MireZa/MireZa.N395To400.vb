@@ -9,10 +9,10 @@ Partial Public Class MireZa
     ''' branches use the same longitude boundaries and the same SeismicRegion values, so a boundary
     ''' changed in one Select must be changed in the other.
     ''' </summary>
-    Private Function N395To400(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N395To400(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' R is returned as constructed whenever Lon matches no Case. That happens for Lon below
         ' -180.
-        Dim R As New RSRV
+        Dim R As New RegionCodes
         ' Lon is first rounded down to a multiple of 0.00001, so a value lying between one
         ' range's upper bound and the next range's start falls into the lower range.
         Dim Rem5 As Decimal = Lon Mod 0.00001D
@@ -480,7 +480,7 @@ Partial Public Class MireZa
             End Select
         End If
         ' R is always returned and never Nothing. When no Case matched, its fields are left
-        ' exactly as New RSRV set them.
+        ' exactly as New RegionCodes set them.
         Return R
     End Function
 End Class

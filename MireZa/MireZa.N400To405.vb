@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' same SeismicRegion for each. Only the two area codes differ between them, so a change to a
     ''' boundary or region must be made in both branches.
     ''' </summary>
-    Private Function N400To405(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim tmpRSRV As New RSRV
+    Private Function N400To405(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim tmpRSRV As New RegionCodes
         ' With GLRegions False, GeoAreaCode and SubAreaCode are set to the same standard code in every
         ' case.
         If GLRegions = False Then
@@ -17,7 +17,7 @@ Partial Public Class MireZa
                 ' places. For example, -132.00001 falls in this case and -132 falls in the next. A
                 ' value with more places that lies between two bounds, such as -132.000005,
                 ' matches no case. Anything below -180 also matches nothing. In those cases the
-                ' result keeps whatever a new RSRV holds.
+                ' result keeps whatever a new RegionCodes holds.
                 Case -180 To -132.00001D
                     tmpRSRV.SeismicRegion = 39
                     tmpRSRV.GeoAreaCode = 611
@@ -479,7 +479,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' A new RSRV is built on every call, so callers do not share results. If no case matched,
+        ' A new RegionCodes is built on every call, so callers do not share results. If no case matched,
         ' it is returned unchanged from how New left it.
         Return tmpRSRV
     End Function

@@ -10,11 +10,11 @@ Partial Public Class MireZa
     ''' -125 or 1 falls in the band to its east. Lon is Decimal, so these five-place bounds compare
     ''' exactly, with no binary rounding.
     ''' </summary>
-    Private Function N405To410(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N405To410(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Fields are set only when a Case matches. A Lon that matches no Case comes back in this
-        ' object with whatever values RSRV starts with. That covers anything below -180 and
+        ' object with whatever values RegionCodes starts with. That covers anything below -180 and
         ' anything in the slivers between bands, such as -132.000005 or 0.999995.
-        Dim ret As New RSRV
+        Dim ret As New RegionCodes
         ' Both branches list the same bands with the same seismic regions in the same order. Only
         ' the area and sub-area codes differ, so a band added or moved in one branch needs the
         ' matching row in the other.

@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' case's upper limit stops 0.00001 short of the next case's lower limit, so a whole-degree
     ''' boundary belongs to the range on its east side. A longitude inside one of those gaps, such
     ''' as -132.000005 or 3.999995, matches no case. So does a value below -180. Either way the
-    ''' result keeps whatever New RSRV() put in its fields.
+    ''' result keeps whatever New RegionCodes() put in its fields.
     ''' </summary>
-    Private Function N410To415(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RSRVData As New RSRV()
+    Private Function N410To415(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RSRVData As New RegionCodes()
         ' Basic scheme. SubAreaCode always equals GeoAreaCode here, because this band has no finer
         ' split.
         If GLRegions = False Then

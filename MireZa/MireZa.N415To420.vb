@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' Maps a longitude in degrees, within one latitude band, to a seismic region, a geographic
     ''' area code and a sub-area code. The Case ranges are listed in ascending longitude and never
     ''' overlap, so a matching longitude hits exactly one case. A longitude below -180 matches no
-    ''' case, and the RSRV is returned without any field assigned here.
+    ''' case, and the RegionCodes is returned without any field assigned here.
     ''' </summary>
-    Private Function N415To420(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim sr As New RSRV
+    Private Function N415To420(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim sr As New RegionCodes
         ' In the basic scheme the sub-area code always equals the area code.
         If GLRegions = False Then
             Select Case Lon

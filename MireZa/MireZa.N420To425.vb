@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' GLRegions picks the finer coding. The seismic region is the same under both schemes. Any Lon of
     ''' 150 or more, including values past 180, takes the last case.
     ''' </summary>
-    Private Function N420To425(Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is built on every call. If no case matches, as for a Lon below -180, it is
+    Private Function N420To425(Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is built on every call. If no case matches, as for a Lon below -180, it is
         ' returned without any of the three codes being set here.
-        Dim rtrn As New RSRV
+        Dim rtrn As New RegionCodes
         ' Both branches must keep the same band bounds and regions. If a bound changes in only one
         ' branch, turning GLRegions on or off would move that longitude into a different area.
         If Not GLRegions Then

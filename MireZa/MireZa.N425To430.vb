@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' standard codes, and with GLRegions True the extended ones. Both Select blocks must keep identical
     ''' ranges in the same order so that the two numberings describe the same zones.
     ''' </summary>
-    Private Function N425To430(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N425To430(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' This is returned unchanged when no Case matches, for example when Lon is below -180. The
         ' caller then gets fields this method never set.
-        Dim to30 As New RSRV
+        Dim to30 As New RegionCodes
         If GLRegions = False Then
             ' In the standard numbering SubAreaCode always equals GeoAreaCode, and the region is
             ' shared by neighbouring rows.

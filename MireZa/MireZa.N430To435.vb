@@ -11,10 +11,10 @@ Partial Public Class MireZa
     ''' codes. Both branches split longitude at the same boundaries, so a boundary moved in one
     ''' Select must be moved in the other.
     ''' </summary>
-    Private Function N430To435(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N430To435(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Every case below sets all three fields. A longitude below -180 matches no case, so the
-        ' caller gets this RSRV exactly as its constructor left it.
-        Dim RSRV As New RSRV
+        ' caller gets this RegionCodes exactly as its constructor left it.
+        Dim RSRV As New RegionCodes
         ' In standard mode SubAreaCode is always set equal to GeoAreaCode, so the standard codes
         ' carry no sub-area detail.
         If Not GLRegions Then
@@ -451,8 +451,8 @@ Partial Public Class MireZa
                     RSRV.SubAreaCode = 61101
             End Select
         End If
-        ' Exactly one RSRV is returned per call, and no case throws. A longitude that falls in no
-        ' case still comes back as an RSRV.
+        ' Exactly one RegionCodes is returned per call, and no case throws. A longitude that falls in no
+        ' case still comes back as an RegionCodes.
         Return RSRV
     End Function
 

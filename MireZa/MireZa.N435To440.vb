@@ -10,13 +10,13 @@ Partial Public Class MireZa
     ''' exactly the same bands in the same places. If a band is added, moved or split in one block,
     ''' the other must change the same way, or the two forms will disagree for the same longitude.
     ''' </summary>
-    Private Function N435To440(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N435To440(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
 
         ' Every branch writes into this one instance, and it is returned because the function ends
-        ' here. If no Case matches, it comes back with only the values RSRV gives on construction.
+        ' here. If no Case matches, it comes back with only the values RegionCodes gives on construction.
         ' That happens for any Lon below -180, because the first band starts at -180.
-        N435To440 = New RSRV
+        N435To440 = New RegionCodes
 
         ' Lon is cut down toward the west to five decimals, so it always lies inside one band.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D

@@ -6,8 +6,8 @@ Partial Public Class MireZa
     ''' already have placed the point in this band; any longitude gets this band's codes. GLRegions False
     ''' selects the short code table and True the extended one.
     ''' </summary>
-    Private Function N440To445(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RS As New RSRV
+    Private Function N440To445(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RS As New RegionCodes
         ' In the short table, GeoAreaCode and SubAreaCode are always set to the same number. Only
         ' the extended table gives them different values.
         If GLRegions = False Then
@@ -426,7 +426,7 @@ Partial Public Class MireZa
             End Select
         End If
         ' If Lon is below -180, no Case in either branch matches. RS then comes back with whatever
-        ' values New RSRV gave it. Those values are not set anywhere in this function.
+        ' values New RegionCodes gave it. Those values are not set anywhere in this function.
         Return RS
     End Function
 

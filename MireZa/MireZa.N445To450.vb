@@ -6,9 +6,9 @@ Partial Public Class MireZa
     ''' itself falls in the B1 band, not B. Both branches use the same bounds and seismic regions.
     ''' Only the format of the codes depends on GLRegions.
     ''' </summary>
-    Private Function N445To450(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N445To450(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
 
@@ -20,7 +20,7 @@ Partial Public Class MireZa
             'GLRegions = true - 450
 
             Select Case Lon
-                ' No case in either branch matches a value below -180. Such input gets the RSRV
+                ' No case in either branch matches a value below -180. Such input gets the RegionCodes
                 ' back with the values it had when it was created at the top of the function.
                 Case -180 To -132.00001D  'B West
                     RSRV.SeismicRegion = 39
@@ -539,7 +539,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' A new RSRV is built on every call, so a caller that changes the result does not affect
+        ' A new RegionCodes is built on every call, so a caller that changes the result does not affect
         ' later lookups.
         Return RSRV
 

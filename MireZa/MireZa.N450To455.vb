@@ -10,11 +10,11 @@ Partial Public Class MireZa
     ''' edited in one table must be edited the same way in the other, or the two modes will disagree
     ''' for the same point.
     ''' </summary>
-    Private Function N450To455(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N450To455(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Lon below -180 matches no case in either table, so the caller gets this object as New
-        ' RSRV constructed it.
-        Dim RSRVReturn As New RSRV
+        ' RegionCodes constructed it.
+        Dim RSRVReturn As New RegionCodes
 
         ' Round Lon down to five decimals so that every value falls inside one of the bands below.
         Lon = Math.Floor(Lon * 100000D) / 100000D

@@ -13,11 +13,11 @@ Partial Public Class MireZa
     ''' set. Both sets use the same longitude bands in the same west-to-east order.
     ''' </summary>
     Private Function N455To460(ByVal Lon As Decimal,
-                           ByVal GLRegions As Boolean) As RSRV
+                           ByVal GLRegions As Boolean) As RegionCodes
 
         ' A fresh instance is built on every call. The Select blocks only assign fields; they
         ' never read them.
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
         ' With GLRegions False, SubAreaCode always equals GeoAreaCode in every band.
         If GLRegions = False Then
             ' Each band runs from a whole degree up to 0.00001 short of the next band's start. A

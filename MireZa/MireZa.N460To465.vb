@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' times 100 plus 1, and SeismicRegion is unchanged. Example: the band from -114 to just under
     ''' -104 gives 456/456 in the first scheme and 4560/45601 in the second.
     ''' </summary>
-    Private Function N460To465(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A longitude that matches no case comes back with the fields as New RSRV leaves them, and
+    Private Function N460To465(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A longitude that matches no case comes back with the fields as New RegionCodes leaves them, and
         ' no exception is raised.
-        Dim ret As New RSRV
+        Dim ret As New RegionCodes
         '#PLNC.1120070123.664=New 12/16/04
         If GLRegions = False Then 'GLR1
             ' Each case covers a band of whole degrees. On the western side a band stops 0.00001
@@ -492,7 +492,7 @@ Partial Public Class MireZa
                     'badness
             End Select
         End If
-        ' A new RSRV is returned on every call, whether or not a case matched.
+        ' A new RegionCodes is returned on every call, whether or not a case matched.
         Return ret
     End Function
 

@@ -6,11 +6,11 @@ Partial Public Class MireZa
     ''' Both tables split the longitude at the same whole degrees and give each band the same
     ''' SeismicRegion, so a band added or moved in one branch must be matched in the other.
     ''' </summary>
-    Private Function N465To470(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is built on every call, and its fields are only set when a Case matches. A
+    Private Function N465To470(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is built on every call, and its fields are only set when a Case matches. A
         ' Lon below -180 comes back with the field
-        ' values the RSRV was created with.
-        Dim RSRV As New RSRV
+        ' values the RegionCodes was created with.
+        Dim RSRV As New RegionCodes
         Lon = Decimal.Floor(Lon) + Decimal.Floor((Lon - Decimal.Floor(Lon)) * 100000D) / 100000D
         If GLRegions = False Then
             Select Case Lon
@@ -442,7 +442,7 @@ Partial Public Class MireZa
                     RSRV.SubAreaCode = 1601
             End Select
         End If
-        ' Assigning to the function name sets the return value. The RSRV is returned whether or
+        ' Assigning to the function name sets the return value. The RegionCodes is returned whether or
         ' not any Case matched.
         N465To470 = RSRV
     End Function

@@ -4,8 +4,8 @@ Partial Public Class MireZa
     ''' geographic area code and a sub-area code. Both branches share the same longitude breakpoints
     ''' and seismic regions; only the form of the two codes differs.
     ''' </summary>
-    Private Function N470To475(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
-        Dim rtv As New RSRV
+    Private Function N470To475(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RegionCodes
+        Dim rtv As New RegionCodes
         ' When GLRegions is False, the short form is used: GeoAreaCode and SubAreaCode hold the same
         ' value. Any other value takes the long-form branch below.
         If GLRegions = False Then
@@ -373,7 +373,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' Exactly one Select Case arm, or none, has filled rtv. The caller gets a new RSRV on
+        ' Exactly one Select Case arm, or none, has filled rtv. The caller gets a new RegionCodes on
         ' every call.
         Return rtv
     End Function

@@ -10,10 +10,10 @@ Partial Public Class MireZa
     ''' branches use the same longitude boundaries, so a boundary moved in one branch must be moved
     ''' in the other as well.
     ''' </summary>
-    Private Function N475To480(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N475To480(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' The result is created before any case is tested. A longitude that no case matches, such
         ' as one below -180, returns this object with its fields left as created.
-        N475To480 = New RSRV
+        N475To480 = New RegionCodes
         ' Standard scheme: GeoAreaCode and SubAreaCode are always equal in this branch.
         If Not GLRegions Then
             ' Lon is Decimal, so bounds such as -165.00001D and 6.99999D compare exactly, with no

@@ -4,13 +4,13 @@ Partial Public Class MireZa
     ''' <summary>
     ''' *COBOL Spec Reference CFCDSLRU.cbl Lines 8704 to 9007   
     ''' </summary>
-    Private Function N480To485(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N480To485(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Maps a longitude in degrees to a seismic region, a geographic area code and a
         ' sub-area code, using whole-degree bands. The existing band comments mark west as
         ' negative and east as positive. A new response is built on every call. A longitude
         ' below -180 matches no band, so it comes back without any of the three codes set
         ' here.
-        Dim response As New RSRV
+        Dim response As New RegionCodes
         ' The GLRegions flag only picks which code set is returned. Both branches use the same band
         ' edges and the same seismic regions; only the area codes differ. A change to a band
         ' edge or a region therefore has to be made in both Select blocks.

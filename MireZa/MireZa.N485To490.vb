@@ -9,10 +9,10 @@ Partial Public Class MireZa
 	''' 0.00001 below the next lower bound, so a value with up to five decimal places matches
 	''' exactly one case.
 	''' </summary>
-	Private Function N485To490(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function N485To490(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
 		' Returned unchanged when Lon is below -180 or falls between two case bounds.
-		Dim rsrv As New RSRV
+		Dim rsrv As New RegionCodes
 
 		' In the standard scheme, the area code and the sub-area code are always equal.
 		If Not GLRegions Then

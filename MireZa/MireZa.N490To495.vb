@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' degrees. Both branches use the same band edges, and GLRegions only picks which code scheme is
     ''' written. A boundary moved in one branch must be moved in the other.
     ''' </summary>
-    Private Function N490To495(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N490To495(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' A new result is built on every call. When no case matches, it is returned with none of
         ' its fields set here.
-        Dim oRSRV As New RSRV
+        Dim oRSRV As New RegionCodes
 
         ' In the basic scheme, GeoAreaCode and SubAreaCode are always equal.
         If GLRegions = False Then

@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' Both branches use the same band edges and the same SeismicRegion for each band, so any
     ''' change to an edge or a region must be made in both.
     ''' </summary>
-    Private Function N495To500(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N495To500(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A longitude below -180 matches no case, so this object comes back holding only the
-        ' values New RSRV gives it.
-        Dim Result As New RSRV
+        ' values New RegionCodes gives it.
+        Dim Result As New RegionCodes
 
 
         ' In the older table, GeoAreaCode and SubAreaCode are always equal.

@@ -8,8 +8,8 @@ Partial Public Class MireZa
     ''' be moved in the other. Ranges are inclusive at both ends and never overlap, so the order of
     ''' the Case lines does not change the result.
     ''' </summary>
-    Private Function N500To505(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV 'Validation for RSTN 10.7.1.12/10.7.2.14
-        Dim RetVal As New RSRV
+    Private Function N500To505(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes 'Validation for RSTN 10.7.1.12/10.7.2.14
+        Dim RetVal As New RegionCodes
         ' With GLRegions False the standard codes are returned, and GeoAreaCode always equals
         ' SubAreaCode.
         If (GLRegions = False) Then
@@ -19,7 +19,7 @@ Partial Public Class MireZa
                 ' east of it. Lon is floored before matching, so a value inside that last 0.00001,
                 ' such as -172.000005 or 0.999995, falls in the strip below the boundary. Anything
                 ' below -180 matches no Case, and RetVal then comes back as
-                ' New RSRV made it, with none of the three fields set here.
+                ' New RegionCodes made it, with none of the three fields set here.
                 Case -180D To -172.00001D
                     RetVal.SeismicRegion = 1
                     RetVal.GeoAreaCode = 7

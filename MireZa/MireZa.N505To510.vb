@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' returns the short codes; otherwise it returns the detailed codes. Both branches must list
     ''' the same bands with the same SeismicRegion values.
     ''' </summary>
-    Private Function N505To510(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N505To510(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' The result is returned as constructed when no case matches. That happens for any Lon
         ' below -180.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
 
         ' The two Select blocks are parallel tables, so a band boundary changed in one must be
         ' changed in the other.
@@ -417,7 +417,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' One RSRV is returned for either flag value. Callers cannot tell short codes from
+        ' One RegionCodes is returned for either flag value. Callers cannot tell short codes from
         ' detailed ones by the type alone, only by the size of the numbers.
         Return result
     End Function

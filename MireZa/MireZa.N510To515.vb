@@ -6,11 +6,11 @@ Partial Public Class MireZa
     ''' tables share the same band edges and the same SeismicRegion for each band, so moving an edge
     ''' or adding a band means editing both tables in step.
     ''' </summary>
-    Private Function N510To515(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function N510To515(Lon As Decimal, GLRegions As Boolean) As RegionCodes
         '   This function used to translate the Google longitude into Seismic Region,
         '   Geographic Area and Sub Area based on longitude
 
-        Dim tmpRSRV As New RSRV
+        Dim tmpRSRV As New RegionCodes
 
         ' Bring Lon down to five decimals so a value between two band limits lands in the lower band.
         Lon = Math.Floor(Lon * 100000D) / 100000D
@@ -25,7 +25,7 @@ Partial Public Class MireZa
             ' just below the next edge.
             Select Case Lon
                 ' No band reaches below -180, so a smaller Lon matches nothing and the returned
-                ' RSRV keeps whatever New RSRV gave it.
+                ' RegionCodes keeps whatever New RegionCodes gave it.
                 Case -180 To -172.00001
                     ' Leading zeros, as in 01 and 007, are only padding. Visual Basic reads them
                     ' as plain decimal 1 and 7, because an octal literal needs the &O prefix.
@@ -451,7 +451,7 @@ Partial Public Class MireZa
                     tmpRSRV.SubAreaCode = 601
             End Select
         End If
-        ' A new RSRV is built on every call. When no band matches, it comes back with no field set
+        ' A new RegionCodes is built on every call. When no band matches, it comes back with no field set
         ' by this function.
         Return tmpRSRV
 

@@ -8,8 +8,8 @@ Partial Public Class MireZa
     ''' SeismicRegion for a given longitude. When a breakpoint moves in one branch, it must move in
     ''' the other as well.
     ''' </summary>
-    Private Function N515To520(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim rsv As New RSRV
+    Private Function N515To520(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim rsv As New RegionCodes
         ' When GLRegions is False, GeoAreaCode and SubAreaCode both carry the same standard code.
         If GLRegions = False Then
             ' Each case runs from a whole degree up to the next breakpoint minus 0.00001. A
@@ -449,7 +449,7 @@ Partial Public Class MireZa
                     rsv.SubAreaCode = 601
             End Select
         End If
-        ' The result is always a new RSRV. No input causes an exception here. An input that
+        ' The result is always a new RegionCodes. No input causes an exception here. An input that
         ' matches no case returns the object as constructed.
         Return rsv
     End Function

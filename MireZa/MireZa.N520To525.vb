@@ -4,13 +4,13 @@ Partial Public Class MireZa
     ''' Places given geo coordinates in a Region of the world (from 520-525)
     ''' </summary>
     ''' <param name="Lon">Longitude</param>
-    Private Function N520To525(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
+    Private Function N520To525(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RegionCodes
 
         ' Every branch below sets all three codes, so a Lon that matches no case returns temp
-        ' exactly as New RSRV left it. That happens only for Lon below -180; Lon is floored to
+        ' exactly as New RegionCodes left it. That happens only for Lon below -180; Lon is floored to
         ' a whole degree before matching, so a value such as -172.000005 lands in the range
         ' that ends just below -172.
-        Dim temp As New RSRV
+        Dim temp As New RegionCodes
         ' GLRegions selects the code scheme. In the standard branch GeoAreaCode and SubAreaCode
         ' always hold the same number. SeismicRegion is the same in both branches for every
         ' range, so a change to a range has to be made in both Select blocks to keep them in

@@ -7,11 +7,11 @@ Partial Public Class MireZa
     ''' gives the extended codes. Both branches use the same band limits and the same seismic
     ''' regions, and only the code values differ.
     ''' </summary>
-    Private Function N525To530(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N525To530(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' If Lon matches no band, eR is returned exactly as constructed. That happens for anything
         ' below -180, since no case covers that range.
-        Dim eR As New RSRV
+        Dim eR As New RegionCodes
 
         ' Lon is rounded down to five decimal places, the precision of the band limits below.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D

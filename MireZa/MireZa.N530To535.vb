@@ -7,9 +7,9 @@ Partial Public Class MireZa
     ''' where west is negative. GLRegions chooses the finer code set. Each band has the same region
     ''' number in both sets, so only the area codes depend on GLRegions.
     ''' </summary>
-    Private Function N530To535(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N530To535(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'Based on table 11 of the Name and Numbering Rules pg21
-        Dim LastRSRV As New RSRV
+        Dim LastRSRV As New RegionCodes
 
         ' Round down to five decimal places so every value falls on a band edge grid.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
@@ -495,7 +495,7 @@ Partial Public Class MireZa
 
             End Select
         End If
-        ' A new RSRV is returned on every path, including when Lon matched no band. A miss
+        ' A new RegionCodes is returned on every path, including when Lon matched no band. A miss
         ' therefore comes back as a result with no fields assigned, not as Nothing.
         Return LastRSRV
 

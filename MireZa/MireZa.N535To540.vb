@@ -10,11 +10,11 @@ Partial Public Class MireZa
     ''' used, with the same band edges and regions but wider codes. Example: a band coded 438 in the
     ''' plain scheme becomes 4380 and 43801.
     ''' </summary>
-    Private Function N535To540(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N535To540(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' Any longitude that matches no Case is returned in the state New RSRV leaves it, because
+        ' Any longitude that matches no Case is returned in the state New RegionCodes leaves it, because
         ' no field is assigned. This includes values below -180.
-        Dim rv As New RSRV
+        Dim rv As New RegionCodes
 
         ' Both Select blocks must keep the same band edges and seismic regions in the same order.
         ' A band changed in only one branch makes the result depend on GLRegions beyond the code format.

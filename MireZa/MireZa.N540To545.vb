@@ -6,12 +6,12 @@ Partial Public Class MireZa
     ''' longitude boundaries and the same seismic regions, so a boundary moved in one branch has to
     ''' be moved in the other as well.
     ''' </summary>
-    Private Function N540To545(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N540To545(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
 
         ' Only the matching Case writes to temp. A longitude below -180 matches no Case and comes
-        ' back as the RSRV the constructor made.
-        Dim temp As New RSRV()
+        ' back as the RegionCodes the constructor made.
+        Dim temp As New RegionCodes()
         ' In the standard numbering, GeoAreaCode and SubAreaCode are equal in every band.
         If (Not GLRegions) Then
             ' Each band runs from a whole degree up to just below the next one, so a whole-degree

@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' use the same longitude bounds and the same seismic regions, so a change to a bound or a
     ''' region must be made in both Select blocks.
     ''' </summary>
-    Private Function N545To550(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N545To550(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' This instance is returned unchanged when no Case matches. That happens for any Lon below
         ' -180, since no Case covers it.
-        Dim lRSRV As New RSRV
+        Dim lRSRV As New RegionCodes
         ' Round down to the five-place step of the bounds, so every value lands in a band.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If GLRegions = False Then
@@ -456,7 +456,7 @@ Partial Public Class MireZa
 
 
         End If
-        ' The RSRV is returned whether or not a Case matched. Callers cannot tell a miss from a
+        ' The RegionCodes is returned whether or not a Case matched. Callers cannot tell a miss from a
         ' hit except by the field values.
         Return lRSRV
     End Function

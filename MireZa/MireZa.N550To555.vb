@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' longitude boundaries and the same seismic regions, so a boundary moved in one block must be
     ''' moved in the other.
     ''' </summary>
-    Private Function N550To555(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N550To555(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A new result is made on every call. A longitude that matches no case, such as a value
         ' below -180, comes back with none of its fields assigned here.
-        Dim rv As New RSRV
+        Dim rv As New RegionCodes
         If GLRegions = False Then
             ' Case ranges include both ends and are tested from top to bottom, so the first match
             ' wins. Each upper bound sits 0.00001 below the next range's lower bound, so a whole

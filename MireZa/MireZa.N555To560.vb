@@ -8,11 +8,11 @@ Public Partial Class MireZa
     ''' detailed code form. Exactly one branch runs, and at most one case in it matches because the
     ''' bands do not overlap.
     ''' </summary>
-    Private Function N555To560(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N555To560(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' A Lon below -180 matches no case. RS is then returned without any of its three fields
         ' set by this function.
-        Dim RS As New RSRV
+        Dim RS As New RegionCodes
         ' When GLRegions is False the short codes are filled in, with GeoAreaCode and SubAreaCode always
         ' equal. Otherwise the detailed branch below is used.
         If GLRegions = False Then

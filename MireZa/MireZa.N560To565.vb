@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' the extended codes are used. Both tables use identical longitude boundaries and seismic
     ''' regions, so a boundary change must be made in both branches.
     ''' </summary>
-    Private Function N560To565(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function N560To565(Lon As Decimal, GLRegions As Boolean) As RegionCodes
         ' A longitude below -180 matches no case, so this object is returned without any codes
         ' assigned here. Callers should expect that for out-of-range input.
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
         Lon = Math.Floor(Lon)
         If GLRegions = False Then
             ' Each range is inclusive at both ends, and each band stops 0.00001 short of the next

@@ -1,16 +1,16 @@
 Partial Public Class MireZa
 #Region "LORRAZO Common Functions"
     ''' <summary>
-    ''' Returns one RSRV per call from a single longitude band lookup. GLRegions picks the scheme: False
+    ''' Returns one RegionCodes per call from a single longitude band lookup. GLRegions picks the scheme: False
     ''' gives the original codes, True gives the revised ones. Both schemes use the same band edges
     ''' and the same SeismicRegion for each band, so a band edge or region changed in one branch has
     ''' to be changed in the other.
     ''' </summary>
-    Private Function N565To570(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
+    Private Function N565To570(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RegionCodes
 
         ' If Lon matches no Case (any value below -180 in either branch), this object is returned
-        ' with its fields as RSRV's constructor leaves them.
-        Dim rsrv As New RSRV
+        ' with its fields as RegionCodes's constructor leaves them.
+        Dim rsrv As New RegionCodes
 
         ' Round Lon down to five decimals so that every value from -180 up to 170 lands in a band.
         If Lon >= -180D AndAlso Lon < 170D Then Lon = Math.Floor(Lon * 100000D) / 100000D

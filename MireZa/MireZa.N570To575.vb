@@ -6,11 +6,11 @@ Partial Public Class MireZa
     ''' the extended form of the same base code. Both branches split longitude at the same
     ''' boundaries, so a change to one boundary must be made in both Select blocks.
     ''' </summary>
-    Private Function N570To575(ByVal Lon As System.Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N570To575(ByVal Lon As System.Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' If Lon matches no case, this object is returned without any field being set here. That
         ' happens for Lon below -180, and for a value lying between a band's upper bound and the
         ' next band's start.
-        Dim RSRV1 As New RSRV
+        Dim RSRV1 As New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 ' Each upper bound is written 1E-5 below the next band's start, so a whole-degree
@@ -393,7 +393,7 @@ Partial Public Class MireZa
                     RSRV1.SubAreaCode = 301
             End Select
         End If
-        ' A new RSRV is built on every call, so callers can change the returned object without
+        ' A new RegionCodes is built on every call, so callers can change the returned object without
         ' affecting later lookups.
         Return RSRV1
     End Function

@@ -5,9 +5,9 @@ Partial Public Class MireZa
     ''' only changes which codes are returned. Adding or moving a band means editing both Select
     ''' blocks.
     ''' </summary>
-    Private Function N575To580(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV ' Seismic Region from EGL Code 49 Seismic Region Table
+    Private Function N575To580(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes ' Seismic Region from EGL Code 49 Seismic Region Table
 
-        Dim rs As New RSRV
+        Dim rs As New RegionCodes
 
         ' Bands are listed to 5 decimals, so Lon is floored to that step before matching.
         Lon = Math.Floor(Lon * 100000D) / 100000D
@@ -105,7 +105,7 @@ Partial Public Class MireZa
                 Case Is >= 164 : rs.SeismicRegion = 1 : rs.GeoAreaCode = 30 : rs.SubAreaCode = 301  'Alaska-Aleutian Islands (Eastern), 164 E to 180
             End Select
         End If
-        ' A Lon below -180 matches no case, so rs is returned as New RSRV left it, with none of
+        ' A Lon below -180 matches no case, so rs is returned as New RegionCodes left it, with none of
         ' its codes set here.
         Return rs
 

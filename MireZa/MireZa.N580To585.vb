@@ -9,16 +9,16 @@ Partial Public Class MireZa
     ''' both.
     ''' </summary>
     Private Function N580To585(ByVal Lon As Decimal _
-                               , ByVal GLRegions As Boolean) As RSRV
-        Dim nfj As New RSRV
+                               , ByVal GLRegions As Boolean) As RegionCodes
+        Dim nfj As New RegionCodes
         ' In the basic scheme GeoAreaCode and SubAreaCode are always equal.
         If GLRegions = False Then
             ' Select Case runs only the first matching Case. Each upper bound sits 0.00001 below
             ' the next lower bound, so an exact whole-degree boundary belongs to the band east of
             ' it. For example, Lon = -163 falls in the -163 band and gives code 11, not 3.
             Select Case Lon
-                ' A Lon below -180 matches no Case. The returned RSRV then keeps whatever values
-                ' New RSRV gave it.
+                ' A Lon below -180 matches no Case. The returned RegionCodes then keeps whatever values
+                ' New RegionCodes gave it.
                 Case -180 To -163.00001
                     nfj.SeismicRegion = 1
                     nfj.GeoAreaCode = 3
@@ -290,7 +290,7 @@ Partial Public Class MireZa
                     nfj.SubAreaCode = 301
             End Select
         End If
-        ' A new RSRV is built on every call, so callers may change the result without affecting
+        ' A new RegionCodes is built on every call, so callers may change the result without affecting
         ' later lookups.
         Return nfj
     End Function

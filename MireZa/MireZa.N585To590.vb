@@ -6,14 +6,14 @@ Partial Public Class MireZa
     ''' scheme is chosen when GLRegions is True and the simple scheme otherwise. Both schemes use the same
     ''' longitude bands and the same SeismicRegion per band.
     ''' </summary>
-    Private Function N585To590(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim output As New RSRV
+    Private Function N585To590(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim output As New RegionCodes
         ' The two Select blocks must keep identical band edges and SeismicRegion values. Only the
         ' area and sub-area numbering differs, so a band edge changed in one block has to be
         ' changed in the other.
         If Not GLRegions Then
             ' Select Case takes the first matching Case. A longitude below -180 matches nothing,
-            ' so the RSRV is returned exactly as New created it, with no code assigned here.
+            ' so the RegionCodes is returned exactly as New created it, with no code assigned here.
             Select Case Lon
                 ' Each upper bound sits 0.00001 below the next band's start, so a whole-degree
                 ' edge always opens the next band. For example, -163 falls in the -163 band, not

@@ -6,11 +6,11 @@ Partial Public Class MireZa
     ''' band. With GLRegions False it gives the basic code set, and with True the extended one. Both
     ''' branches use the same longitude ranges and give the same SeismicRegion for each range.
     ''' </summary>
-    Private Function N590To595(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N590To595(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' A new result is built on every call. If Lon matches no case, for example a value below
         ' -180, it is returned with none of its fields set here.
-        Dim RSRV590390 As New RSRV
+        Dim RSRV590390 As New RegionCodes
         ' A change to any range boundary must be made in both branches, or the two code sets will
         ' disagree about where a band starts.
         If GLRegions = False Then

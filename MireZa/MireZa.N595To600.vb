@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' branches use the same longitude breakpoints and the same SeismicRegion values, so a change
     ''' to a range or region must be made in both.
     ''' </summary>
-    Private Function N595To600(Lon As [Decimal], GLRegions As Boolean) As RSRV
+    Private Function N595To600(Lon As [Decimal], GLRegions As Boolean) As RegionCodes
 
         ' A longitude that matches no case, such as one below -180, returns R with its fields as
-        ' New RSRV leaves them.
-        Dim R As New RSRV
+        ' New RegionCodes leaves them.
+        Dim R As New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 ' Each range ends 0.00001 before the next one starts, so bounds are exact to five

@@ -4,11 +4,11 @@ Imports System.Math
 Partial Public Class MireZa
 
     'This is called for lat and lon locations defined in "l182.gsp" where the county if coded 600-pacific, trust ter, 605-offshore atlantic
-    Private Function N600To605(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N600To605(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Both tables use the same longitude band edges and seismic regions, so a band edge moved
-        ' in one must be moved in the other. A Lon below -180 matches no case and returns the RSRV
+        ' in one must be moved in the other. A Lon below -180 matches no case and returns the RegionCodes
         ' exactly as its constructor left it.
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
         ' Without GLRegions, each band's area and sub-area codes are equal.
         If Not GLRegions Then
             Select Case Lon

@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' code and sub-area code. Latitude is not read here, so the caller must choose this function
     ''' for the right band. GLRegions True selects the detailed coding scheme and False the basic one.
     ''' </summary>
-    Private Function N605To610(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N605To610(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Fields are set only inside a matching Case. A Lon below -180 matches none, so this RSRV
         ' is returned as constructed.
-        Dim RSRV As New RSRV()
+        Dim RSRV As New RegionCodes()
 
         ' In the basic scheme GeoAreaCode and SubAreaCode are always the same number.
         If GLRegions = False Then
@@ -263,10 +263,10 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Same lookup and rules as N605To610, with its own boundaries. The wrap zone starts at 176
     ''' rather than 173, and -30 to 3.99999 is seismic region 40 rather than regions 32 and 36. A
-    ''' Lon below -180 again matches no case and returns the RSRV as constructed.
+    ''' Lon below -180 again matches no case and returns the RegionCodes as constructed.
     ''' </summary>
-    Private Function N610To615(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RSRV As New RSRV()
+    Private Function N610To615(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RSRV As New RegionCodes()
 
         ' Basic codes again equal each other. GLRegions True gives the derived codes in the branch
         ' below.

@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' bound minus 0.00001, so a whole-degree value belongs to the interval that starts at it. For
     ''' example, Lon = -167 falls in the second case and gives region 1, area 2, sub-area 2.
     ''' </summary>
-    Private Function N615To620(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N615To620(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Lon below -180 matches no case in either branch, so r is returned as constructed here,
-        ' with whatever values RSRV gives its fields by default.
-        Dim r As New RSRV
+        ' with whatever values RegionCodes gives its fields by default.
+        Dim r As New RegionCodes
 
         ' When GLRegions is False this branch gives the standard codes, and in it GeoAreaCode and
         ' SubAreaCode always carry the same value. When GLRegions is True the extended branch is used.
@@ -217,8 +217,8 @@ Partial Public Class MireZa
     ''' and there are more splits. An interval edge in one band says nothing about where the edges
     ''' fall in the other.
     ''' </summary>
-    Private Function N620To625(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim r As New RSRV
+    Private Function N620To625(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim r As New RegionCodes
 
         If GLRegions = False Then
 

@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' run west to east from -180. With GLRegions False, GeoAreaCode and SubAreaCode always carry the
     ''' same value. With GLRegions True they carry finer codes derived from that value.
     ''' </summary>
-    Private Function N625To630(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N625To630(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' Any Lon below -180 matches no Case, so the caller gets this object exactly as New RSRV()
+        ' Any Lon below -180 matches no Case, so the caller gets this object exactly as New RegionCodes()
         ' left it.
-        Dim retVal As RSRV = New RSRV()
+        Dim retVal As RegionCodes = New RegionCodes()
         If GLRegions = False Then
             Select Case Lon
                 ' Each upper bound is the next whole-degree boundary minus 0.00001, so a boundary
@@ -253,9 +253,9 @@ Partial Public Class MireZa
     ''' codes match. For example, the 42 / 679 span here is -130 to -80.00001, but there it is -129
     ''' to -91.00001. The two tables cannot be merged without changing results.
     ''' </summary>
-    Private Function N630To635(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N630To635(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim retVal As RSRV = New RSRV()
+        Dim retVal As RegionCodes = New RegionCodes()
         If GLRegions = False Then
             Select Case Lon
                 ' Upper bounds follow the same convention as in N625To630: a whole-degree boundary
@@ -479,7 +479,7 @@ Partial Public Class MireZa
         End If
 
         ' Lon below -180 falls through both Selects here as well, returning the unmodified New
-        ' RSRV().
+        ' RegionCodes().
         Return retVal
 
     End Function

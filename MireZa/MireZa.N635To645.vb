@@ -4,13 +4,13 @@ Partial Public Class MireZa
     ''' </summary>
     ''' <param name="Lon">Longitude value.</param>
     ''' <param name="GLRegions">true if US version GLR is given else false</param>
-    ''' <returns>Returns a RSRV object containing the Seismic Region, Geographic Area Code and Sub Area Code.</returns>
+    ''' <returns>Returns a RegionCodes object containing the Seismic Region, Geographic Area Code and Sub Area Code.</returns>
     ''' <remarks>Version 4.0: If a value is not found for a given range of longitude, it won't be populated in the object,
     ''' and each property in the object returned keeps its default value.</remarks>
-    Private Function N635To640(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N635To640(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Every Case below sets all three properties together, so a caller gets either a complete
-        ' set of codes or an RSRV left exactly as it was constructed.
-        Dim result As New RSRV
+        ' set of codes or an RegionCodes left exactly as it was constructed.
+        Dim result As New RegionCodes
         'Retrieve the corresponding Seismic Region and Geographic Area Code
         If GLRegions = False Then
             ' A VB Case range includes both ends. Each band therefore runs from a whole-degree
@@ -245,11 +245,11 @@ Partial Public Class MireZa
     ''' </summary>
     ''' <param name="Lon">Longitude value.</param>
     ''' <param name="GLRegions">true if US version GLR is given else false</param>
-    ''' <returns>Returns a RSRV object containing the Seismic Region, Geographic Area Code and Sub Area Code.</returns>
+    ''' <returns>Returns a RegionCodes object containing the Seismic Region, Geographic Area Code and Sub Area Code.</returns>
     ''' <remarks>Version 4.0: If a value is not found for a given range of longitude, it won't be populated in the object,
     ''' and each property in the object returned keeps its default value.</remarks>
-    Private Function N640To645(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV
+    Private Function N640To645(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes
         'Retrieve the corresponding Seismic Region and Geographic Area Code
         If GLRegions = False Then
             ' From -171 onward the bounds differ from N635To640. A change to one table's bands

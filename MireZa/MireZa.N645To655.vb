@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' Both branches use the same longitude cut points, so a boundary changed in one branch has to
     ''' be changed in the other, or the two code sets stop describing the same bands.
     ''' </summary>
-    Private Function N645To650(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim path As New RSRV
+    Private Function N645To650(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim path As New RegionCodes
         ' SeismicRegion is the same in both branches for every band; only GeoAreaCode and
         ' SubAreaCode differ.
         If GLRegions = False Then
@@ -223,8 +223,8 @@ Partial Public Class MireZa
     ''' the same times-10 and times-100-plus-1 rule, and the same rule about whole-degree boundaries
     ''' applies.
     ''' </summary>
-    Private Function N650To655(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim path As New RSRV
+    Private Function N650To655(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim path As New RegionCodes
         If GLRegions = False Then
             Select Case Lon
                 Case -180D To -169.00001D                  'East Wing - GL

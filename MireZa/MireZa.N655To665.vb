@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' literals, so boundary tests are exact and have no floating-point rounding. GLRegions picks the
     ''' code form: False gives three-digit codes and True gives the longer ones.
     ''' </summary>
-    Private Function N655To660(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N655To660(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' This is created before the Select, so the result is never Nothing, even when no Case
         ' matches.
-        Dim toReturn As New RSRV()
+        Dim toReturn As New RegionCodes()
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If GLRegions = False Then
             Select Case Lon
@@ -227,8 +227,8 @@ Partial Public Class MireZa
     ''' to 16, and 723 is a single degree. For example, Lon = -167.5 gives 676 in N655To660 and
     ''' 673 here, so the two functions cannot share one table.
     ''' </summary>
-    Private Function N660To665(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim toReturn As New RSRV()
+    Private Function N660To665(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim toReturn As New RegionCodes()
         If GLRegions = False Then
             Select Case Lon
                 Case -180 To -169.00001D

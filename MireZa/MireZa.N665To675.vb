@@ -8,8 +8,8 @@ Partial Public Class MireZa
     ''' selects the output form: false gives the plain area code in both code fields, true gives the
     ''' finer local codes.
     ''' </summary>
-    Private Function N665To670(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim tmp As New RSRV()
+    Private Function N665To670(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim tmp As New RegionCodes()
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Both branches must keep the same longitude boundaries and the same seismic regions. Only
         ' the code values differ, so a boundary change has to be made in both Select blocks.
@@ -124,8 +124,8 @@ Partial Public Class MireZa
     ''' Longitudes from -172 to just below -170 get code 672, and longitudes east of 178 wrap to
     ''' code 670.
     ''' </summary>
-    Private Function N670To675(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim tmp As New RSRV()
+    Private Function N670To675(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim tmp As New RegionCodes()
         Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not GLRegions Then
             Select Case Lon

@@ -1,7 +1,7 @@
 Imports System.Math
 Partial Public Class MireZa
 
-#Region "RSRV"
+#Region "RegionCodes"
 
     ''' <summary>
     ''' Returns the codes for one longitude in the band this function covers. With GLRegions False the
@@ -9,8 +9,8 @@ Partial Public Class MireZa
     ''' same in both modes. Both Select blocks use the same longitude bounds, so a bound moved in
     ''' one must be moved in the other or the two modes will disagree.
     ''' </summary>
-    Private Function N675To680(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim r As New RSRV
+    Private Function N675To680(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim r As New RegionCodes
         ' In standard mode GeoAreaCode and SubAreaCode are always equal.
         If Not GLRegions Then
             Select Case Lon
@@ -209,7 +209,7 @@ Partial Public Class MireZa
             End Select
         End If
         ' A Lon that matches no Case, such as one below -180, returns r with whatever values New
-        ' RSRV gave it.
+        ' RegionCodes gave it.
         Return r
     End Function
 
@@ -218,8 +218,8 @@ Partial Public Class MireZa
     ''' codes, SeismicRegion does not depend on GLRegions, and both Select blocks must keep identical
     ''' bounds.
     ''' </summary>
-    Private Function N680To685(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim r As New RSRV
+    Private Function N680To685(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim r As New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180 To -176.00001D

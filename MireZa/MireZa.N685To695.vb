@@ -20,7 +20,7 @@ Partial Public Class MireZa
     ''' bands running west to east. Only Lon and GLRegions are read. SeismicRegion is the same whichever
     ''' way GLRegions is set; only the form of the two code fields changes.
     ''' </summary>
-    Private Function N685To690(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N685To690(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Sub Region: 42 Off Coast Of Region B
         ' Geo Area Code: 670 Offshore West Aleutian
@@ -114,7 +114,7 @@ Partial Public Class MireZa
         ' Geo Area Code: 670 Offshore West Aleutian
         ' Sub Area Code: 670 Offshore West Aleutian
 
-        Dim g As New RSRV
+        Dim g As New RegionCodes
 
         ' Lon is cut down to five decimals, never rounded up, so a value between two band limits
         ' still lands in the band west of the next whole-degree border.
@@ -346,7 +346,7 @@ Partial Public Class MireZa
     ''' 639 replaces 637, and code 722 covers 29 to 32. Border handling and out-of-range behaviour
     ''' are the same as there.
     ''' </summary>
-    Private Function N690To695(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N690To695(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Sub Region: 42 Off Coast Of Region B
         ' Geo Area Code: 670 Offshore West Aleutian
@@ -436,7 +436,7 @@ Partial Public Class MireZa
         ' Geo Area Code: 670 Offshore West Aleutian
         ' Sub Area Code: 670 Offshore West Aleutian
 
-        Dim g As New RSRV
+        Dim g As New RegionCodes
 
         ' With GLRegions False, GeoAreaCode and SubAreaCode are always equal three-digit codes.
         If GLRegions = False Then

@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' the area code. When GLRegions is False both codes hold the plain three-digit area; otherwise they
     ''' hold the extended forms.
     ''' </summary>
-    Private Function N695To700(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim geo As New RSRV
+    Private Function N695To700(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim geo As New RegionCodes
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
         ' Plain lookup: GeoAreaCode and SubAreaCode always get the same three-digit value.
         If GLRegions = False Then
@@ -222,8 +222,8 @@ Partial Public Class MireZa
     ''' same rules apply: each band includes its lower whole degree, and the extended codes are the
     ''' plain code times 10 and times 100 plus 1.
     ''' </summary>
-    Private Function N700To705(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim geo As New RSRV
+    Private Function N700To705(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim geo As New RegionCodes
         If GLRegions = False Then
             Select Case (Lon)
                 Case -180 To -177 - 0.00001

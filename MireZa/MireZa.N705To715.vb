@@ -7,12 +7,12 @@ Partial Public Class MireZa
     ''' boundary belongs to the band that starts there. For example, -177 yields 672, not 670, and
     ''' 18 yields 646.
     ''' </summary>
-    Private Function N705To710(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N705To710(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' If Lon matches no case, this object is returned unchanged and its fields keep what New
-        ' RSRV gives them. That happens below -180, and for a value with more than five decimal
+        ' RegionCodes gives them. That happens below -180, and for a value with more than five decimal
         ' places that falls between one band's top and the next band's start.
-        Dim rsrv As New RSRV
+        Dim rsrv As New RegionCodes
 
         ' When GLRegions is False, GeoAreaCode and SubAreaCode are the same three-digit value.
         If GLRegions = False Then
@@ -237,9 +237,9 @@ Partial Public Class MireZa
     ''' band here, so 59 to 65.99999 gives 649 in region 40. When GLRegions is True the codes follow the
     ''' same rule: times ten, and times one hundred plus one.
     ''' </summary>
-    Private Function N710To715(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N710To715(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim rsrv As New RSRV
+        Dim rsrv As New RegionCodes
 
         ' When GLRegions is False, GeoAreaCode and SubAreaCode are the same three-digit value.
         If GLRegions = False Then

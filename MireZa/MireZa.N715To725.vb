@@ -17,8 +17,8 @@ Partial Public Class MireZa
     ''' latitude band. The caller chooses the band. Each branch holds a table of consecutive
     ''' longitude ranges.
     ''' </summary>
-    Private Function N715To720(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RS As New RSRV
+    Private Function N715To720(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RS As New RegionCodes
         Dim DecTmp7 As Decimal
 
         ' When GLRegions is False, the three-digit codes are returned and GeoAreaCode always equals
@@ -217,7 +217,7 @@ Partial Public Class MireZa
             End If
         End If
 
-        ' If no range matched, RS is returned exactly as New RSRV left it, with no field set here.
+        ' If no range matched, RS is returned exactly as New RegionCodes left it, with no field set here.
         Return (RS)
 
     End Function
@@ -227,8 +227,8 @@ Partial Public Class MireZa
     ''' boundaries differ, for example -74/-57 instead of -71/-56, so the two tables cannot be
     ''' merged.
     ''' </summary>
-    Private Function N720To725(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RS As New RSRV
+    Private Function N720To725(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RS As New RegionCodes
         Dim DecTmp8 As Decimal
 
         If GLRegions = False Then

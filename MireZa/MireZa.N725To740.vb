@@ -7,8 +7,8 @@ Partial Public Class MireZa
     ''' overlap and the order of the cases does not change the result. GLRegions picks between three-digit
     ''' codes and the longer format, and both branches must keep the same band edges.
     ''' </summary>
-    Private Function N725To730(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim r As RSRV = New RSRV
+    Private Function N725To730(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim r As RegionCodes = New RegionCodes
         ' Lon is floored to five decimals so that every value lands in exactly one band.
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
         ' In this branch GeoAreaCode and SubAreaCode are always the same number.
@@ -88,7 +88,7 @@ Partial Public Class MireZa
                     r.GeoAreaCode = 669
                     r.SubAreaCode = 669
                 ' Only a longitude below -180 reaches this point. Nothing is assigned, and r is
-                ' returned as New RSRV built it.
+                ' returned as New RegionCodes built it.
                 Case Else
 
             End Select
@@ -179,8 +179,8 @@ Partial Public Class MireZa
     ''' 0. Region 49 now ends at 110, a new band from 110 to just under 130 takes area 653, and the
     ''' codes of the -180 band now start again at 145 instead of 151.
     ''' </summary>
-    Private Function N730To735(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim r As RSRV = New RSRV
+    Private Function N730To735(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim r As RegionCodes = New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180 To -166.00001
@@ -354,8 +354,8 @@ Partial Public Class MireZa
     ''' Both branches of this case table match N730To735 value for value. The two functions are
     ''' separate copies, so a change to a band edge or a code in one does not reach the other.
     ''' </summary>
-    Private Function N735To740(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim r As RSRV = New RSRV
+    Private Function N735To740(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim r As RegionCodes = New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180 To -166.00001

@@ -3,10 +3,10 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, geographic area code and sub-area code for
     ''' one latitude band. When GLRegions is False it returns the standard codes, and when True the
-    ''' extended codes. Each call builds a new RSRV, so callers do not share one instance.
+    ''' extended codes. Each call builds a new RegionCodes, so callers do not share one instance.
     ''' </summary>
-    Private Function N740To745(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim aRSRV As New RSRV
+    Private Function N740To745(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim aRSRV As New RegionCodes
         ' Round Lon down to five decimal places so that no value lies between a case's upper
         ' bound and the next case's lower bound. This never moves Lon across a whole degree.
         Lon = Math.Floor(Lon * 100000D) / 100000D
@@ -187,7 +187,7 @@ Partial Public Class MireZa
                     aRSRV.SubAreaCode = 66901
             End Select
         End If
-        ' If Lon matches no case, no field is assigned and the RSRV is returned as its constructor
+        ' If Lon matches no case, no field is assigned and the RegionCodes is returned as its constructor
         ' left it.
         Return aRSRV
     End Function
@@ -195,8 +195,8 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Every band limit and code here is identical to N740To745, in both GLRegions branches.
     ''' </summary>
-    Private Function N745To750(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim aRSRV As New RSRV
+    Private Function N745To750(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim aRSRV As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not GLRegions Then
             Select Case Lon
@@ -368,8 +368,8 @@ Partial Public Class MireZa
     ''' This table differs from N740To745 and N745To750. It drops code 679 and region 49 and moves
     ''' several limits, so it cannot be served by either of those tables.
     ''' </summary>
-    Private Function N750To755(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim aRSRV As New RSRV
+    Private Function N750To755(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim aRSRV As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not GLRegions Then
             Select Case Lon

@@ -8,11 +8,11 @@ Partial Public Class MireZa
     ''' <param name="Lon">Longitude, +ve for east, -ve for west</param>
     ''' <param name="GLRegions">True if wells in region require GLR data</param>
     ''' <returns>Seismic region, area code and subarea code</returns>
-    Private Function N755To760(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N755To760(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Fields are set only inside a matching Case. A longitude below -180 matches nothing, so
-        ' the caller gets retval exactly as New RSRV left it.
-        Dim retval As RSRV = New RSRV
+        ' the caller gets retval exactly as New RegionCodes left it.
+        Dim retval As RegionCodes = New RegionCodes
 
         ' Digits past the fifth decimal place are dropped toward the west, so a value just below a
         ' band start stays in the band below it.
@@ -178,9 +178,9 @@ Partial Public Class MireZa
     ''' expanded codes, and SeismicRegion does not depend on GLRegions. Compared with N755To760, the
     ''' boundaries move to -78, -71, 5, 58, 70, 88 and 161, and there is no band for code 650.
     ''' </summary>
-    Private Function N760To765(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N760To765(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim retval As RSRV = New RSRV
+        Dim retval As RegionCodes = New RegionCodes
 
         ' The bands in this branch and the GLRegions branch must stay in step; moving a boundary in one
         ' without the other gives different regions for the same longitude.
@@ -328,9 +328,9 @@ Partial Public Class MireZa
     ''' Bounds and codes match N760To765 band for band, in both branches. The two tables are
     ''' separate copies, so an edit to one is not reflected in the other.
     ''' </summary>
-    Private Function N765To770(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function N765To770(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim retval As RSRV = New RSRV
+        Dim retval As RegionCodes = New RegionCodes
 
         ' As in the other tables, a longitude below -180 matches no Case in either branch, and
         ' retval is returned as constructed.

@@ -11,11 +11,11 @@ Partial Public Class MireZa
     ''' is tested against inclusive Decimal ranges in ascending order. Each upper bound sits 0.00001
     ''' below the next lower bound, so the ranges cover the axis only for longitudes with at most
     ''' five decimal places. A longitude that falls between two bounds, or below -180, matches no
-    ''' Case and the RSRV is returned as constructed.
+    ''' Case and the RegionCodes is returned as constructed.
     ''' </summary>
-    Private Function N770To775(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A field keeps the value New RSRV gave it unless a Case assigns it.
-        Dim myResult As New RSRV
+    Private Function N770To775(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A field keeps the value New RegionCodes gave it unless a Case assigns it.
+        Dim myResult As New RegionCodes
 
         ' With GLRegions False all three fields take the short code, and GeoAreaCode always equals
         ' SubAreaCode.
@@ -207,8 +207,8 @@ Partial Public Class MireZa
     ''' Same boundaries and codes as N770To775, kept as a separate table. An edit to one band does
     ''' not carry over to the other.
     ''' </summary>
-    Private Function N775To780(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim myResult As New RSRV
+    Private Function N775To780(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim myResult As New RegionCodes
 
         If Not GLRegions Then
             Select Case Lon
@@ -390,8 +390,8 @@ Partial Public Class MireZa
     ''' 653, 655 and 668 do not occur. 647 runs to 69.99999, 649 to 92.99999, 652 covers 93 to
     ''' 109.99999, 654 covers 110 to 134.99999 and 667 runs to 160.99999.
     ''' </summary>
-    Private Function N780To785(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim myResult As New RSRV
+    Private Function N780To785(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim myResult As New RegionCodes
 
         If Not GLRegions Then
             Select Case Lon

@@ -3,11 +3,11 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region and area codes for one longitude in this latitude band. Cases run
     ''' west to east from -180 and do not overlap, so a longitude takes the single row whose range
-    ''' holds it. A longitude below -180 matches no case, and the RSRV comes back as New RSRV built
+    ''' holds it. A longitude below -180 matches no case, and the RegionCodes comes back as New RegionCodes built
     ''' it, with none of the three fields set here.
     ''' </summary>
-    Private Function N785To790(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim myRSRV As New RSRV
+    Private Function N785To790(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim myRSRV As New RegionCodes
         ' Longitudes finer than the 0.00001 step of the case bounds are floored onto that step.
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
@@ -127,7 +127,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' A new RSRV is built on every call, and only the three fields set by the matched case are
+        ' A new RegionCodes is built on every call, and only the three fields set by the matched case are
         ' assigned.
         Return myRSRV
 
@@ -139,8 +139,8 @@ Partial Public Class MireZa
     ''' instead of -120 and -73. Area 645 replaces 647 from 35 to 70. The split between 649 and 652
     ''' falls at 85 instead of 93.
     ''' </summary>
-    Private Function N790To795(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim myRSRV As New RSRV
+    Private Function N790To795(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim myRSRV As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' As in the band above, the standard branch repeats GeoAreaCode in SubAreaCode, and the
@@ -258,8 +258,8 @@ Partial Public Class MireZa
     ''' The ranges and codes here match N790To795 case for case. The two tables are separate copies,
     ''' so an edit to one is not picked up by the other.
     ''' </summary>
-    Private Function N795To800(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim myRSRV As New RSRV
+    Private Function N795To800(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim myRSRV As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' Standard branch; SubAreaCode always equals GeoAreaCode.
@@ -376,8 +376,8 @@ Partial Public Class MireZa
     ''' to -55 and -30 to -15, with 680 and 636 between them. Area 641 replaces 640, area 633 covers
     ''' 135 to 155 in region 40, and the wrap back to 634 starts at 155 rather than 161.
     ''' </summary>
-    Private Function N800To805(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim myRSRV As New RSRV
+    Private Function N800To805(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim myRSRV As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
 
         ' Standard branch; SubAreaCode always equals GeoAreaCode. The detailed branch below must

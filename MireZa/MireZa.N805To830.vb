@@ -7,9 +7,9 @@ Partial Public Class MireZa
     ''' that times ten plus one, so 634 becomes 6340 and 63401. SeismicRegion is the same in both
     ''' branches.
     ''' </summary>
-    Private Function N805To810(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim tRSRV As RSRV
-        tRSRV = New RSRV
+    Private Function N805To810(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim tRSRV As RegionCodes
+        tRSRV = New RegionCodes
         If GLRegions = False Then
 
             ' Lon is Decimal, so every bound is compared exactly, with no rounding. Each Case's
@@ -18,7 +18,7 @@ Partial Public Class MireZa
             ' 634.
             Select Case Lon
 
-                ' A longitude below -180 matches no Case, and the RSRV is returned as New left it.
+                ' A longitude below -180 matches no Case, and the RegionCodes is returned as New left it.
                 Case -180D To -100.00001D
 
                     tRSRV.SeismicRegion = 40
@@ -202,7 +202,7 @@ Partial Public Class MireZa
 
             End Select
         End If
-        ' Every path returns the RSRV created at the top. Its fields are left as New set them only
+        ' Every path returns the RegionCodes created at the top. Its fields are left as New set them only
         ' when no Case matched.
         Return tRSRV
     End Function
@@ -212,9 +212,9 @@ Partial Public Class MireZa
     ''' covers -95 to -65, and a single 635 band runs from -65 to -10, taking in what were the 680
     ''' and 636 bands. Area 641 now starts at -10 instead of -15.
     ''' </summary>
-    Private Function N810To815(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim tRSRV As RSRV
-        tRSRV = New RSRV
+    Private Function N810To815(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim tRSRV As RegionCodes
+        tRSRV = New RegionCodes
         If GLRegions = False Then
 
             Select Case Lon
@@ -369,9 +369,9 @@ Partial Public Class MireZa
     ''' This table is identical to N810To815 in both branches. The two are separate copies, so a
     ''' change to one does not reach the other.
     ''' </summary>
-    Private Function N815To820(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim tRSRV As RSRV
-        tRSRV = New RSRV
+    Private Function N815To820(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim tRSRV As RegionCodes
+        tRSRV = New RegionCodes
         If GLRegions = False Then
             Select Case Lon
 
@@ -523,9 +523,9 @@ Partial Public Class MireZa
     ''' -60. Area 641 reaches up to 35, so the 643 band is gone. One area, 651, covers 70 through
     ''' 135 in place of 649, 652 and 654.
     ''' </summary>
-    Private Function N820To825(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim tRSRV As RSRV
-        tRSRV = New RSRV
+    Private Function N820To825(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim tRSRV As RegionCodes
+        tRSRV = New RegionCodes
         If GLRegions = False Then
 
             Select Case Lon
@@ -641,9 +641,9 @@ Partial Public Class MireZa
     ''' This table is identical to N820To825 in both branches. The two are separate copies, so an
     ''' edit to one has to be repeated in the other.
     ''' </summary>
-    Private Function N825To830(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim tRSRV As RSRV
-        tRSRV = New RSRV
+    Private Function N825To830(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim tRSRV As RegionCodes
+        tRSRV = New RegionCodes
         If GLRegions = False Then
             Select Case Lon
 

@@ -5,13 +5,13 @@ Partial Public Class MireZa
 
 	''' <summary>
 	''' Maps a longitude in decimal degrees to seismic and geographic area codes, with GLRegions choosing
-	''' the extended form. Each call builds and returns its own new RSRV.
+	''' the extended form. Each call builds and returns its own new RegionCodes.
 	''' </summary>
-	Private Function N830To835(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function N830To835(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
 		' A longitude below -180 matches no case below, so this object comes back with whatever
-		' values New RSRV gives its fields.
-		Dim RSRV As New RSRV
+		' values New RegionCodes gives its fields.
+		Dim RSRV As New RegionCodes
 		' Flooring to five decimal places keeps a value from landing between an upper bound and
 		' the next lower bound.
 		Lon = Floor(Lon * 100000D) / 100000D
@@ -107,9 +107,9 @@ Partial Public Class MireZa
 	''' <summary>
 	''' This has the same ranges and codes as N830To835.
 	''' </summary>
-	Private Function N835To840(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function N835To840(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-		Dim RSRV As New RSRV
+		Dim RSRV As New RegionCodes
 		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not GLRegions Then
@@ -191,9 +191,9 @@ Partial Public Class MireZa
 	''' The -80 to -60 range is folded into the 634 range here. The 651/633 boundary moves from 135
 	''' to 130, and the 633/634 boundary moves from 155 to 160.
 	''' </summary>
-	Private Function N840To845(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function N840To845(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-		Dim RSRV As New RSRV
+		Dim RSRV As New RegionCodes
 		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not GLRegions Then
@@ -266,9 +266,9 @@ Partial Public Class MireZa
 	''' <summary>
 	''' This has the same ranges and codes as N840To845.
 	''' </summary>
-	Private Function N845To850(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function N845To850(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-		Dim RSRV As New RSRV
+		Dim RSRV As New RegionCodes
 		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not GLRegions Then
@@ -342,9 +342,9 @@ Partial Public Class MireZa
 	''' The 651/633 boundary moves to 120 and the 633/634 boundary moves to 170. The -60 to -10
 	''' range now gives 633 instead of 635, the same code as 120 to 170.
 	''' </summary>
-	Private Function N850To855(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function N850To855(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-		Dim RSRV As New RSRV
+		Dim RSRV As New RegionCodes
 		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not GLRegions Then
@@ -417,9 +417,9 @@ Partial Public Class MireZa
 	''' <summary>
 	''' This has the same ranges and codes as N850To855.
 	''' </summary>
-	Private Function N855To860(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function N855To860(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-		Dim RSRV As New RSRV
+		Dim RSRV As New RegionCodes
 		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not GLRegions Then
@@ -492,9 +492,9 @@ Partial Public Class MireZa
 	''' <summary>
 	''' This matches N850To855 except that the western 634/633 boundary moves from -60 to -75.
 	''' </summary>
-	Private Function N860To865(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function N860To865(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-		Dim RSRV As New RSRV
+		Dim RSRV As New RegionCodes
 		Lon = Floor(Lon * 100000D) / 100000D
 
 		If Not GLRegions Then

@@ -7,11 +7,11 @@ Partial Public Class MireZa
 
   ''' <summary>
   ''' Maps a longitude to the region and codes for this band. SeismicRegion is 40 in every case. A
-  ''' longitude below -180 matches no case, so the RSRV is returned as constructed.
+  ''' longitude below -180 matches no case, so the RegionCodes is returned as constructed.
   ''' </summary>
-  Private Function N865To870(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+  Private Function N865To870(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-    Dim _return As RSRV = New RSRV
+    Dim _return As RegionCodes = New RegionCodes
 
     ' When GLRegions is False the short codes are used. Otherwise the extended form is used: GeoAreaCode
     ' is the short code times 10 and SubAreaCode is that times 10 plus 1, so 634 becomes 6340 and
@@ -102,9 +102,9 @@ Partial Public Class MireZa
   ''' This has the same bounds as the band before it up to 70. From 100 eastward everything maps to
   ''' 633, with no 634 case at the eastern end.
   ''' </summary>
-  Private Function N870To875(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+  Private Function N870To875(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-    Dim _return As RSRV = New RSRV
+    Dim _return As RegionCodes = New RegionCodes
 
     If GLRegions = False Then
 
@@ -181,9 +181,9 @@ Partial Public Class MireZa
   ''' This has the same cases and codes as N870To875, so any change to one needs matching in the
   ''' other.
   ''' </summary>
-  Private Function N875To880(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+  Private Function N875To880(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-    Dim _return As RSRV = New RSRV
+    Dim _return As RegionCodes = New RegionCodes
 
     If GLRegions = False Then
 
@@ -258,9 +258,9 @@ Partial Public Class MireZa
   ''' A single case covers this band, so every longitude from -180 upward maps to 633, or to 6330
   ''' and 63301 in the extended form.
   ''' </summary>
-  Private Function N880To900(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+  Private Function N880To900(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-    Dim _return As RSRV = New RSRV
+    Dim _return As RegionCodes = New RegionCodes
 
     If GLRegions = False Then
 

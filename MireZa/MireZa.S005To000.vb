@@ -4,11 +4,11 @@ Partial Public Class MireZa
     ''' Gets the Seismic Region (SRGN) by Longitude only.
     ''' </summary>
     ''' <param name="Lon">Longitude value.</param>
-    Private Function S005To000(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function S005To000(Lon As Decimal, GLRegions As Boolean) As RegionCodes
         ' Both branches share the same longitude breakpoints and the same SeismicRegion for each
         ' band. GLRegions only switches between the three-digit codes and the finer code set, so any
         ' breakpoint edit has to be made in both Select blocks.
-        Dim r As New RSRV
+        Dim r As New RegionCodes
         ' Lon is floored to five decimals so every value lands in exactly one band below.
         Dim lonKey As Decimal = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -526,7 +526,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' A new RSRV is built on every call, so callers never share a result instance.
+        ' A new RegionCodes is built on every call, so callers never share a result instance.
         Return r
     End Function
 End Class

@@ -7,11 +7,11 @@ Partial Public Class MireZa
     ''' that number times 100 plus 1, so 632 becomes 6320 and 63201. The seismic region is the same
     ''' under both codings.
     ''' </summary>
-    Private Function S010To005(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S010To005(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Fields are set only when a case matches. A longitude below -180 matches no case, and
-        ' result comes back holding whatever values New RSRV gives it.
-        Dim result As New RSRV
+        ' result comes back holding whatever values New RegionCodes gives it.
+        Dim result As New RegionCodes
 
         ' Both branches must list the same longitude ranges with the same seismic regions. If a
         ' boundary moves in one branch but not the other, the two codings give different regions

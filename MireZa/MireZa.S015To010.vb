@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' so a band change must be made in both. Example: Lon 10.5 falls in 9 To 13.99999 and gives
     ''' region 37 with codes 565/565, or 5650/56501 when GLRegions is True.
     ''' </summary>
-    Private Function S015To010(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S015To010(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Returned as created when no band matches, for example when Lon is below -180. The caller
-        ' then gets whatever New RSRV sets, not an error.
-        Dim RetVal As RSRV = New RSRV
+        ' then gets whatever New RegionCodes sets, not an error.
+        Dim RetVal As RegionCodes = New RegionCodes
 
         ' Lon is floored to five decimals so a value between one band's upper limit and the next
         ' band's start still falls in the lower band.

@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' band. Each band includes its starting whole degree and stops 0.00001 short of the next, so
     ''' that whole degree starts the next band. The result is always a new instance, never Nothing.
     ''' </summary>
-    Private Function S020To015(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S020To015(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A longitude below -180 matches no case, so the caller gets this object with whatever
-        ' values New RSRV sets.
-        Dim thisResult As New RSRV
+        ' values New RegionCodes sets.
+        Dim thisResult As New RegionCodes
         ' Both branches must keep the same band bounds and the same seismic region per band; only
         ' the area code format differs. Changing a boundary in one Select means changing it in the
         ' other.

@@ -8,8 +8,8 @@ Partial Public Class MireZa
     ''' regions. Any band edit must be made in both Select blocks, or the two formats will disagree
     ''' for the same location.
     ''' </summary>
-    Private Function S025To020(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim defaultRSRV As New RSRV
+    Private Function S025To020(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim defaultRSRV As New RegionCodes
         ' Round down to five decimals so every value lands in the band that contains it.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Basic format: GeoAreaCode and SubAreaCode are the same three-digit value in every band,
@@ -456,7 +456,7 @@ Partial Public Class MireZa
                     defaultRSRV.SubAreaCode = 61801
             End Select
         End If
-        ' If no case matched, the object is returned as created by New RSRV, and none of its three
+        ' If no case matched, the object is returned as created by New RegionCodes, and none of its three
         ' fields is assigned here. This happens for a longitude below -180 in either format.
         Return defaultRSRV
     End Function

@@ -4,11 +4,11 @@ Partial Public Class MireZa
     ''' Used to determine the appropriate Seismic Region, Geo Area Code and Sub Area Code.
     ''' </summary>
     ''' <param name="Lon">Longitude</param>
-    Private Function S030To025(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' Build a new RSRV for each call. When no Case matches, it is returned with none of
+    Private Function S030To025(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' Build a new RegionCodes for each call. When no Case matches, it is returned with none of
         ' SeismicRegion, GeoAreaCode or SubAreaCode assigned. This happens for any Lon below
         ' -180.
-        Dim RLev As New RSRV
+        Dim RLev As New RegionCodes
 
         ' Lon is floored to five decimal places, so a value just below a band's start falls
         ' into the band before it.
@@ -461,7 +461,7 @@ Partial Public Class MireZa
         End If
 
         ' Neither Select has a Case Else, so an unmatched Lon raises no error. The caller
-        ' receives the unfilled RSRV and must detect that case itself.
+        ' receives the unfilled RegionCodes and must detect that case itself.
         Return RLev
 
     End Function

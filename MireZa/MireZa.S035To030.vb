@@ -3,10 +3,10 @@ Partial Public Class MireZa
     ''' Returns the seismic region and area codes for Lon. GLRegions changes only the form of the area
     ''' codes. The longitude ranges and the SeismicRegion values are the same in both branches.
     ''' </summary>
-    Private Function S035To030(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' If no case matches, rs is returned as created, so the caller gets the fields as New RSRV
+    Private Function S035To030(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' If no case matches, rs is returned as created, so the caller gets the fields as New RegionCodes
         ' left them rather than an error.
-        Dim rs As New RSRV
+        Dim rs As New RegionCodes
         ' When GLRegions is False, GeoAreaCode and SubAreaCode always hold the same three-digit code.
         If GLRegions = False Then    'Start If_1
             ' The ranges run upward from -180 without overlapping. A Lon below -180 falls through

@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' When GLRegions is True the detailed codes are returned, otherwise the short ones; the seismic
     ''' region number is the same in both schemes for every band.
     ''' </summary>
-    Private Function S040To035(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' Any field not set below keeps whatever New RSRV gives it, and that is what comes back
+    Private Function S040To035(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' Any field not set below keeps whatever New RegionCodes gives it, and that is what comes back
         ' when Lon matches no case.
-        Dim rsRegions As New RSRV
+        Dim rsRegions As New RegionCodes
         ' Both branches list the same longitude bands in the same order. A boundary moved in one
         ' must be moved in the other, or the two schemes will place the same point in different
         ' areas.
@@ -438,7 +438,7 @@ Partial Public Class MireZa
                     rsRegions.SubAreaCode = 61801
             End Select
         End If
-        ' A new RSRV is built on every call, so callers never share one result object.
+        ' A new RegionCodes is built on every call, so callers never share one result object.
         Return rsRegions
     End Function
 

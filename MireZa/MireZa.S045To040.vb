@@ -10,11 +10,11 @@ Partial Public Class MireZa
     ''' branches use the same band edges and the same region numbers, so a change to an edge or a
     ''' region has to be made in both branches.
     ''' </summary>
-    Private Function S045To040(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S045To040(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' The result is created before any band is tested. A longitude that matches no case,
         ' meaning anything below -180, comes back with none of the three fields set by this
         ' function.
-        S045To040 = New RSRV
+        S045To040 = New RegionCodes
         ' Lon is cut down to five decimals, toward minus infinity, so that it lands on the same
         ' 0.00001 grid as the band bounds and no value falls between two bands.
         Lon = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D

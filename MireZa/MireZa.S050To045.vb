@@ -8,12 +8,12 @@ Partial Public Class MireZa
      ''' Maps a longitude in degrees to a seismic region, a geographic area code and a sub-area
      ''' code. With GLRegions False, both codes are the same three-digit number. With GLRegions True, the Else
      ''' branch returns the extended form. A longitude below -180 matches no case, so the returned
-     ''' RSRV keeps whatever values New RSRV gave it.
+     ''' RegionCodes keeps whatever values New RegionCodes gave it.
      ''' </summary>
-     Private Function S050To045(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+     Private Function S050To045(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         
-        ' Each call builds its own RSRV, so callers never share a result object.
-        Dim rsrv As New RSRV
+        ' Each call builds its own RegionCodes, so callers never share a result object.
+        Dim rsrv As New RegionCodes
 
         ' Both branches must list the same longitude ranges in the same order and return the same
         ' SeismicRegion for each range. If a range or region is changed in one branch and not the

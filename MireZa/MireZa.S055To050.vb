@@ -11,8 +11,8 @@ Partial Public Class MireZa
     ''' use the same boundaries in the same order, so a boundary moved in one must be moved in the
     ''' other or the two code sets will disagree for the same longitude.
     ''' </summary>
-    Private Function S055To050(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim answer As New RSRV
+    Private Function S055To050(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim answer As New RegionCodes
         If Not GLRegions Then
             ' Each Case is a closed range that starts on a whole degree and ends 0.00001 below the
             ' next boundary. A value exactly on a boundary therefore belongs to the interval to
@@ -21,7 +21,7 @@ Partial Public Class MireZa
             ' across a boundary.
             Select Case Lon
                 ' A Lon below -180 matches no case in either block. The fields are then left as
-                ' New RSRV sets them, and the caller gets no signal that the longitude was out of
+                ' New RegionCodes sets them, and the caller gets no signal that the longitude was out of
                 ' range.
                 Case -180 To -176.00001D
                     ' In the short-code block, GeoAreaCode and SubAreaCode always carry the same
@@ -433,8 +433,8 @@ Partial Public Class MireZa
                     answer.SubAreaCode = 62301
             End Select
         End If
-        ' Returns a new RSRV on every call. When no case matched, the three fields hold whatever
-        ' the RSRV constructor set.
+        ' Returns a new RegionCodes on every call. When no case matched, the three fields hold whatever
+        ' the RegionCodes constructor set.
         Return answer
     End Function
 

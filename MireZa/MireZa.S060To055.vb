@@ -6,16 +6,16 @@ Partial Public Class MireZa
     ''' SeismicRegion is the same in both code forms; only GeoAreaCode and SubAreaCode change with
     ''' GLRegions.
     ''' </summary>
-    Private Function S060To055(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S060To055(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' The object is created before the Select so the field assignments have an instance to
         ' write to. A longitude that matches no Case still returns this object with only its
         ' starting values.
-        S060To055 = New RSRV
+        S060To055 = New RegionCodes
 
         ' When GLRegions is False, the short form is used and SubAreaCode is just a copy of GeoAreaCode.
         If Not GLRegions Then
-            ' Nothing below -180 matches any Case. Such a longitude returns the RSRV created
+            ' Nothing below -180 matches any Case. Such a longitude returns the RegionCodes created
             ' above, with none of the three fields set here.
             Select Case Lon
                 ' "To" includes both ends. Each band starts exactly at its western whole degree

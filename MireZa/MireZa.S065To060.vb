@@ -10,11 +10,11 @@ Partial Public Class MireZa
     ''' 11.99999D compare exactly, without binary floating-point rounding.
     ''' </summary>
     Private Function S065To060(ByVal Lon As Decimal,
-                              ByVal GLRegions As Boolean) As RSRV
+                              ByVal GLRegions As Boolean) As RegionCodes
 
         ' A new result is built on every call. Any field no branch assigns keeps the value New
-        ' RSRV gave it. That is what a longitude below -180 gets, because no branch accepts it.
-        Dim SR As New RSRV
+        ' RegionCodes gave it. That is what a longitude below -180 gets, because no branch accepts it.
+        Dim SR As New RegionCodes
 
         ' Lon is taken down to five decimal places, the step the span bounds below are written in,
         ' so a value lying between one span's upper bound and the next lower bound stays in the

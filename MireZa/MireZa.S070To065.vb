@@ -9,10 +9,10 @@ Partial Public Class MireZa
     ''' of the location. Unless otherwise specified in the appropriate program documentation, a request will be serviced using a 
     ''' Longitude Range corresponding to the first occurrence of a qualified state to contain the 
     ''' Location being searched starting from the East-most point of the United States.</remarks>
-    Private Function S070To065(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is built on each call and returned even when no band matches, so the caller
+    Private Function S070To065(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is built on each call and returned even when no band matches, so the caller
         ' always receives an object rather than Nothing.
-        Dim Temp As New RSRV
+        Dim Temp As New RegionCodes
         ' Lon is floored to five decimal places so it always lands on the grid of the band edges.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' In the short form, GeoAreaCode and SubAreaCode are the same three-digit value for every

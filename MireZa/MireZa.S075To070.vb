@@ -10,10 +10,10 @@ Partial Public Class MireZa
     ''' 176 or more, including values above 180, falls into the last case.
     ''' </summary>
     Private Function S075To070(ByVal Lon As Decimal, _
-                                ByVal GLRegions As Boolean) As RSRV
+                                ByVal GLRegions As Boolean) As RegionCodes
         ' rtn is created before the lookup, so a longitude that matches no case still returns an
         ' object, not Nothing.
-        Dim rtn As New RSRV
+        Dim rtn As New RegionCodes
         ' Lon is cut down to five decimal places, rounding toward minus infinity, so that a value
         ' just below a whole degree falls into the range below that degree.
         Lon = Floor(Lon) + Floor((Lon - Floor(Lon)) * 100000D) / 100000D

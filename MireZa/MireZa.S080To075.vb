@@ -9,13 +9,13 @@ Partial Public Class MireZa
         ''' Gets the seismic region code based on the longitude
         ''' </summary>
         ''' <param name="Lon">The longitude of the aircraft</param>
-        ''' <returns>A RSRV that contains the GeoArea and SubArea codes that were found based on the lon that was passed in</returns>
-        Private Function S080To075(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+        ''' <returns>A RegionCodes that contains the GeoArea and SubArea codes that were found based on the lon that was passed in</returns>
+        Private Function S080To075(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
             ' Maps one longitude to a seismic region, geo area and sub area. Each case is
             ' inclusive at both ends, and every upper bound stops 0.00001 short of the next whole
             ' degree. A whole-degree boundary therefore belongs to the band that starts there:
             ' -178 gives 632, not 623, and 17 gives 567, not 575.
-            Dim rsrv As New RSRV
+            Dim rsrv As New RegionCodes
 
             ' Short coding. Geo area and sub area carry the same three-digit value in every band.
             If Not GLRegions Then
@@ -488,7 +488,7 @@ Partial Public Class MireZa
                 End Select
             End If
 
-            ' A Lon below -180 matches no case in either branch, so the RSRV comes back exactly as
+            ' A Lon below -180 matches no case in either branch, so the RegionCodes comes back exactly as
             ' constructed, with SeismicRegion, GeoAreaCode and SubAreaCode never assigned here.
             Return rsrv
         End Function

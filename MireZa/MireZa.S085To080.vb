@@ -7,13 +7,13 @@ Partial Public Class MireZa
 #Region "S085T080"
     ''' <summary>
     ''' Maps a longitude in degrees to a seismic region, geographic area code and sub-area code
-    ''' for the one latitude band this function covers. Only longitude is examined. A new RSRV
+    ''' for the one latitude band this function covers. Only longitude is examined. A new RegionCodes
     ''' is built on every call, so callers never share a result.
     ''' </summary>
-    Private Function S085To080(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function S085To080(Lon As Decimal, GLRegions As Boolean) As RegionCodes
 
         'Variables
-        Dim rsrv As New RSRV
+        Dim rsrv As New RegionCodes
         ' False selects the legacy table, where SubAreaCode always equals GeoAreaCode. True
         ' selects the extended table. Both tables use identical longitude ranges and seismic
         ' regions, so an edge moved in one must be moved in the other.

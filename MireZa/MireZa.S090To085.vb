@@ -5,12 +5,12 @@ Partial Public Class MireZa
 
     ''' <summary>
     ''' Maps a Decimal longitude in degrees to a seismic region, a geographic area code and a
-    ''' sub-area code for one latitude band. Each call returns a new RSRV. GLRegions picks between the
+    ''' sub-area code for one latitude band. Each call returns a new RegionCodes. GLRegions picks between the
     ''' short codes and the detailed codes, and both modes use the same band edges. For example, Lon
     ''' 100.5 with GLRegions False gives region 24 and code 273. With GLRegions True it gives 2730 and 27301.
     ''' </summary>
-    Private Function S090To085(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim R As New RSRV
+    Private Function S090To085(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim R As New RegionCodes
         ' When GLRegions is False, the three-digit codes are returned, and GeoAreaCode always equals
         ' SubAreaCode. When GLRegions is True, the detailed four- and five-digit codes in the Else
         ' branch are returned.
@@ -546,7 +546,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' When no Case matched, R is returned as New RSRV built it and none of the three fields is
+        ' When no Case matched, R is returned as New RegionCodes built it and none of the three fields is
         ' assigned here. That happens for any Lon below -180 and for any value that falls between
         ' two bands.
         Return R

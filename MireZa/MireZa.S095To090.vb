@@ -2,12 +2,12 @@ Partial Public Class MireZa
 
 	' returns geo info from lat / lon given
 	' GLRegions is true for 4xxx data
-	Private Function S095To090(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function S095To090(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
 		' Holds the result for one longitude. If Lon matches no Case below, it is returned exactly
 		' as New built it, with none of the three fields set here. Both Select blocks cover the
 		' same bands, so Lon below -180 gets no codes whichever table GLRegions picks.
-		Dim ret As New RSRV
+		Dim ret As New RegionCodes
 
 		' The standard table gives three-digit codes. In it, GeoAreaCode and SubAreaCode are
 		' always equal.

@@ -6,8 +6,8 @@ Partial Public Class MireZa
     ''' returned instead. A longitude below -180 matches no case, so O is returned with no field set
     ''' here. Every value from 176 upward, including values above 180, takes the last case.
     ''' </summary>
-    Private Function S100To095(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim O As New RSRV
+    Private Function S100To095(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim O As New RegionCodes
         ' Comparisons run in Decimal, so five-place bounds such as 11.99999D are exact values
         ' rather than binary approximations.
         Dim D As Decimal = Decimal.Floor(Lon * 100000D) / 100000D

@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' result is only meaningful for longitudes the caller has already placed in the band this
     ''' table covers. GLRegions picks between the basic numbers and the detailed code set.
     ''' </summary>
-    Private Function S105To100(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S105To100(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Returned as-is if no case matches, for example any Lon below -180, which no case
-        ' catches. The three fields are then whatever New RSRV leaves them as.
-        Dim rsrvRec As New RSRV
+        ' catches. The three fields are then whatever New RegionCodes leaves them as.
+        Dim rsrvRec As New RegionCodes
 
         ' Both branches must keep the same breakpoints and the same SeismicRegion per row. Only
         ' the two area codes differ, so adding or moving a band means editing both Select blocks.

@@ -11,10 +11,10 @@ Partial Public Class MireZa
 	''' gets code 567. When GLRegions is False the two codes are always equal. When it is True they come
 	''' from the extended set below.
 	''' </summary>
-	Private Function S110To105(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+	Private Function S110To105(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 		' Every matching Case sets all three fields, so a matched band never mixes its values with
-		' defaults. Only the Case Else paths leave the fields as New RSRV made them.
-		Dim output As New RSRV
+		' defaults. Only the Case Else paths leave the fields as New RegionCodes made them.
+		Dim output As New RegionCodes
         ' Both branches use the same band edges and the same SeismicRegion for each band, and only
         ' the codes differ. An edge or region changed in one table has to be changed in the other
         ' too, or the two schemes will disagree for the same longitude.

@@ -8,9 +8,9 @@ Partial Public Class MireZa
     ''' band get the same result. Both schemes use the same bands and regions and differ only in the
     ''' codes.
     ''' </summary>
-    Private Function S115To110(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S115To110(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'Area Lookups for Lon
-        Dim myr As New RSRV
+        Dim myr As New RegionCodes
         ' False gives the standard codes, where GeoAreaCode and SubAreaCode are always equal. True
         ' gives the finer codes in the Else branch.
         If GLRegions = False Then

@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' use the same longitude bounds and the same SeismicRegion values, so any change to a bound or
     ''' region must be made in both Select blocks.
     ''' </summary>
-    Private Function S120To115(ByVal Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function S120To115(ByVal Lon As Decimal, GLRegions As Boolean) As RegionCodes
 
         ' RESULT and result are the same local, because Visual Basic names are case-insensitive.
-        Dim RESULT As New RSRV
+        Dim RESULT As New RegionCodes
 
         ' The standard branch sets SubAreaCode equal to GeoAreaCode. The extended branch below
         ' derives its codes from the standard ones.
@@ -20,7 +20,7 @@ Partial Public Class MireZa
                 ' Each Case range is inclusive at both ends. The upper bound sits 0.00001 below
                 ' the next integer boundary, so a Decimal with more than five decimal places can
                 ' fall between two cases. For example, -176.000005 matches nothing. Values below
-                ' -180 also match nothing. In every unmatched case the method returns the RSRV
+                ' -180 also match nothing. In every unmatched case the method returns the RegionCodes
                 ' exactly as New created it.
                 Case -180 To -176.00001D
                     result.SeismicRegion = 13
@@ -255,7 +255,7 @@ Partial Public Class MireZa
 
                 ' This branch has the same inclusive bounds and the same five-decimal gaps as the
                 ' standard branch. Unmatched inputs, such as values below -180 or values between a
-                ' .00001 bound and the next integer, return the RSRV unchanged from New.
+                ' .00001 bound and the next integer, return the RegionCodes unchanged from New.
                 Case -180 To -176.00001D
                     result.SeismicRegion = 13
                     result.GeoAreaCode = 1800
@@ -481,7 +481,7 @@ Partial Public Class MireZa
         End If
 
         ' A value is always returned, even when no case matched. Callers cannot tell a miss from a
-        ' hit except by checking the fields against the values New RSRV gives them.
+        ' hit except by checking the fields against the values New RegionCodes gives them.
         Return result
 
     End Function

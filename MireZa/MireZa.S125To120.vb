@@ -2,13 +2,13 @@ Partial Public Class MireZa
 
 #Region "Strategic Reserve Calculations"
     '''<exclude />
-    Private Function S125To120(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S125To120(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Maps a longitude in degrees to a seismic region and two area codes. GLRegions picks the plain
         ' code set (False) or the detailed one (True). Both blocks use the same bands and the same
         ' seismic regions, so a band edited in one block must be edited the same way in the other.
         ' A Lon below -180 matches no case in either block, and the fields keep whatever New
-        ' RSRV() gives them.
-        Dim result As New RSRV()
+        ' RegionCodes() gives them.
+        Dim result As New RegionCodes()
         ' In the plain set GeoAreaCode and SubAreaCode are always equal.
         If Not GLRegions Then
             ' Each band starts at a whole degree and ends five decimal places short of where the

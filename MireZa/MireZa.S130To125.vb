@@ -10,11 +10,11 @@ Partial Public Class MireZa
     ''' compare exactly, with no binary floating-point rounding. GLRegions chooses between two code sets
     ''' that split the longitudes at the same points.
     ''' </summary>
-    Private Function S130To125(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S130To125(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' The result object is created before any case is tested, so the function never returns
         ' Nothing. A longitude below -180 matches no case and comes back with whatever values New
-        ' RSRV gives it.
-        S130To125 = New RSRV
+        ' RegionCodes gives it.
+        S130To125 = New RegionCodes
 
         ' With GLRegions False, GeoAreaCode and SubAreaCode always hold the same number. With GLRegions True,
         ' both come from the finer set in the Else branch. Both branches use the same ranges and

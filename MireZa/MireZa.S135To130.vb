@@ -12,10 +12,10 @@ Partial Public Class MireZa
     ''' for each range. Only the code numbering differs, so a bound moved in one table must also be
     ''' moved in the other.
     ''' </summary>
-    Private Function S135To130(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S135To130(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' If Lon matches no case, for example any value below -180, this object is returned as
         ' constructed. None of the three fields are assigned here in that case.
-        Dim rsrv As New RSRV
+        Dim rsrv As New RegionCodes
         ' Round down to five decimal places so that every value lands in one of the cases below.
         Lon = Floor(Lon * 100000D) / 100000D
         ' When GLRegions is False the basic codes are returned, and SubAreaCode always equals

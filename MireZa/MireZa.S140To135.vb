@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' False it returns the short codes; when True it returns the detailed ones. Both branches use
     ''' the same longitude boundaries and the same SeismicRegion values.
     ''' </summary>
-    Private Function S140To135(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S140To135(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' If Lon matches no case, this object is returned with no field set by this function.
-        Dim rrq As New RSRV
+        Dim rrq As New RegionCodes
 
         ' The two Select blocks must keep identical boundaries. Editing a band in only one branch
         ' makes the short and detailed results disagree about where that band lies.

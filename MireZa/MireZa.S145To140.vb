@@ -8,8 +8,8 @@ Partial Public Class MireZa
     ''' codes are. SeismicRegion is the same either way. Each band below sets all three fields in
     ''' both branches.
     ''' </summary>
-    Private Function S145To140(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim TempRSRV As New RSRV
+    Private Function S145To140(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim TempRSRV As New RegionCodes
         ' Select Case tests the cases from top to bottom and uses the first one that matches. The
         ' ranges do not overlap, so each longitude lands in at most one band. A new range that
         ' overlaps an existing one would silently take precedence over any case listed after it.

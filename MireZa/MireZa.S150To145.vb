@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' codes they write. A Lon below -180 matches no case. A Lon above 180 falls into the last,
     ''' open-ended case.
     ''' </summary>
-    Private Function S150To145(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S150To145(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Created before the Select so a Lon that matches no case still returns an object, with
-        ' its fields left as the RSRV constructor sets them.
-        Dim RSRV As New RSRV
+        ' its fields left as the RegionCodes constructor sets them.
+        Dim RSRV As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' With GLRegions False each band's sub-area code equals its area code. With GLRegions True both come
         ' from the same basic code: area code is basic times 10, sub-area code is basic times 100

@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' Lon is Decimal and every bound carries the D suffix, so edges compare exactly with no binary
     ''' rounding.
     ''' </summary>
-    Private Function S155To150(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S155To150(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A longitude below -180 matches no case, so this object is returned without any code
         ' assigned by this function.
-        Dim SubArea As New RSRV()
+        Dim SubArea As New RegionCodes()
         ' Lon is taken down to five decimals so that a value between a band's upper bound and the
         ' next band's start falls in the band to the west of the edge.
         Lon = Math.Floor(Lon * 100000D) / 100000D

@@ -10,10 +10,10 @@ Partial Public Class MireZa
     ''' code set differs. A band edge or region changed in one branch must be changed the same way
     ''' in the other.
     ''' </summary>
-    Private Function S160To155(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S160To155(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Every matching Case sets all three fields. A Lon that matches no Case, such as any value
         ' below -180, is returned as New left it, and no error is raised.
-        Dim ReturnValue As New RSRV
+        Dim ReturnValue As New RegionCodes
 
         ' GLRegions False gives the short code set, where GeoAreaCode and SubAreaCode are always equal.
         If GLRegions = False Then
@@ -366,7 +366,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' The same RSRV is returned whether or not a Case matched. A caller cannot tell an
+        ' The same RegionCodes is returned whether or not a Case matched. A caller cannot tell an
         ' unmatched Lon from a match unless the fields' initial values differ from every code
         ' above.
         Return ReturnValue

@@ -4,18 +4,18 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude to the seismic region, geographic area code and sub-area code for this
     ''' band. Both branches use the same longitude bounds and the same seismic regions and differ
-    ''' only in the codes, so a bound changed in one Select must be changed in the other. A new RSRV
+    ''' only in the codes, so a bound changed in one Select must be changed in the other. A new RegionCodes
     ''' is always returned, even when no case matches.
     ''' </summary>
-    Private Function S165To160(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim theResult As RSRV = New RSRV
+    Private Function S165To160(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim theResult As RegionCodes = New RegionCodes
         ' In the standard set the area code and the sub-area code are always equal.
         If Not GLRegions Then
             Select Case Lon
                 ' Each range includes its integer lower bound and stops 0.00001 short of the next
                 ' one, so -176 itself goes to the next case. A Decimal strictly between the two,
                 ' such as -176.000005, matches no case, and neither does anything below -180; the
-                ' fields then keep whatever New RSRV gave them.
+                ' fields then keep whatever New RegionCodes gave them.
                 Case -180 To -176.00001D
                     theResult.SeismicRegion = 13
                     theResult.GeoAreaCode = 181

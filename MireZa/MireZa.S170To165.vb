@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' GeoAreaCode and SubAreaCode. Lon is compared as Decimal, so the bounds below are exact and
     ''' not subject to binary rounding.
     ''' </summary>
-    Private Function S170To165(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' Fields that no case sets keep the values New RSRV gives them. This is the whole result
+    Private Function S170To165(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' Fields that no case sets keep the values New RegionCodes gives them. This is the whole result
         ' for any Lon below -180, which no case matches.
-        Dim ret As New RSRV
+        Dim ret As New RegionCodes
         If Not GLRegions Then
             ' Cases are tried in order and the first match wins. Each Case a To b includes both
             ' ends, and each upper bound stops 0.00001 short of the next band's start. A
@@ -366,7 +366,7 @@ Partial Public Class MireZa
             End Select
         End If
         ' The result is returned even when no case matched, so callers cannot tell that case from
-        ' its fields alone unless New RSRV leaves them distinguishable.
+        ' its fields alone unless New RegionCodes leaves them distinguishable.
         Return ret
     End Function
 

@@ -7,15 +7,15 @@ Partial Public Class MireZa
     ''' ones. The longitude bounds and the SeismicRegion values are the same in both branches, so a
     ''' bound moved in one branch must be moved the same way in the other.
     ''' </summary>
-    Private Function S175To170(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim r As New RSRV
+    Private Function S175To170(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim r As New RegionCodes
         ' In the standard set SubAreaCode always equals GeoAreaCode, so callers get one code
         ' repeated in both fields.
         If Not GLRegions Then
             ' Select Case takes the first matching case, so the cases must stay in ascending
             ' longitude order. Lon is Decimal, so bounds such as -176.00001 compare exactly, with
             ' no binary rounding. A Lon below -180 matches no case, and r comes back with its
-            ' fields as New RSRV left them.
+            ' fields as New RegionCodes left them.
             Select Case Lon
                 ' Each case starts inclusive at a whole degree and ends 0.00001 below the next
                 ' case's start, so every boundary degree belongs to the higher span. For example,

@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' sub-area code. Each case boundary must stay the same in both branches so that the two modes
     ''' always give the same SeismicRegion for the same longitude.
     ''' </summary>
-    Private Function S180To175(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim RI As New RSRV
+    Private Function S180To175(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim RI As New RegionCodes
         ' When GLRegions is False the short three-digit codes are returned. GeoAreaCode and SubAreaCode
         ' are always equal in this mode.
         If GLRegions = False Then

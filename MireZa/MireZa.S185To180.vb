@@ -6,8 +6,8 @@ Partial Public Class MireZa
     ''' whole number of degrees, and the two branches must keep identical bounds so both flag
     ''' values agree on the region.
     ''' </summary>
-    Private Function S185To180(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV
+    Private Function S185To180(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes
         ' The standard branch sets SubAreaCode equal to GeoAreaCode, so callers can read
         ' either field without checking the flag.
         If GLRegions = False Then
@@ -365,7 +365,7 @@ Partial Public Class MireZa
         End If
 
         ' When no case matched, such as a value in a gap between spans or below -180, result
-        ' comes back exactly as New RSRV created it.
+        ' comes back exactly as New RegionCodes created it.
         Return result
     End Function
 End Class

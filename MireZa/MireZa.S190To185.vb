@@ -5,10 +5,10 @@ Partial Public Class MireZa
     ''' returns three-digit codes, where area and sub-area are equal. When GLRegions is True it returns
     ''' the longer codes. Both schemes use the same bands and the same seismic regions.
     ''' </summary>
-    Private Function S190To185(Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S190To185(Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A fresh instance is built on every call. If no Case matches, the caller gets this object
         ' with none of its fields set by this method.
-        Dim s As New RSRV
+        Dim s As New RegionCodes
         ' The two branches must be kept in step. Moving a band edge or changing a region in one
         ' branch without the other would give different regions for the same longitude depending
         ' on the flag.

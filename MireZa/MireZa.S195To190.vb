@@ -11,11 +11,11 @@ Partial Public Class MireZa
     ''' decimal places: a value such as -176.000005 lies between -176.00001 and -176 and matches no
     ''' case.
     ''' </summary>
-    Private Function S195To190(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S195To190(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Any Lon that matches no case, including every value below -180, is returned as built
         ' here, with none of the three fields set by this function.
-        Dim Result As RSRV = New RSRV
+        Dim Result As RegionCodes = New RegionCodes
 
         ' Both branches must keep the same band limits and the same SeismicRegion for each band;
         ' only the form of the two codes differs. A limit changed in one branch has to be changed

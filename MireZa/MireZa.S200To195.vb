@@ -2,12 +2,12 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude in one latitude band to a seismic region, a geographic area and a sub-area
     ''' code. When GLRegions is False it uses the basic numbering; when GLRegions is True it uses the extended
-    ''' numbering. Every call builds and returns a new RSRV.
+    ''' numbering. Every call builds and returns a new RegionCodes.
     ''' </summary>
-    Private Function S200To195(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' If Lon matches no case, R comes back with whatever defaults RSRV gives. That happens for
+    Private Function S200To195(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' If Lon matches no case, R comes back with whatever defaults RegionCodes gives. That happens for
         ' any value below -180.
-        Dim R As New RSRV
+        Dim R As New RegionCodes
         ' Both branches must list the same longitude bands and seismic regions, so change them
         ' together.
         If Not GLRegions Then

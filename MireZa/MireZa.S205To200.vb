@@ -6,13 +6,13 @@ Partial Public Class MireZa
     ''' counted from -180 upward in consecutive bands. Both branches use the same band edges and
     ''' regions, so any change to a band must be made in both tables.
     ''' </summary>
-    Private Function S205To200(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S205To200(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' Every field keeps whatever New RSRV gives it when Lon matches no Case. That happens for
+        ' Every field keeps whatever New RegionCodes gives it when Lon matches no Case. That happens for
         ' Lon below -180. It also happens for a value in the gap between a band's upper bound and
         ' the next whole degree, e.g. -176.000005 or 12.999995, because each upper bound stops at
         ' five decimal places.
-        Dim rsrv As New RSRV
+        Dim rsrv As New RegionCodes
 
         ' False gives the three-digit codes. True gives the four-digit area and five-digit
         ' sub-area codes.
@@ -370,7 +370,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' A fresh RSRV is returned even when no Case matched, so the caller never gets Nothing
+        ' A fresh RegionCodes is returned even when no Case matched, so the caller never gets Nothing
         ' from here but may get unset fields.
         Return rsrv
 

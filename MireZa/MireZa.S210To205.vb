@@ -6,11 +6,11 @@ Partial Public Class MireZa
     ''' branches use the same band limits and the same SeismicRegion per band, so a band edited in
     ''' one Select must be edited the same way in the other.
     ''' </summary>
-    Private Function S210To205(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S210To205(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' LS is returned as constructed when no Case matches, which is the empty result for
         ' longitudes outside every band.
-        Dim LS As New RSRV
+        Dim LS As New RegionCodes
 
         If GLRegions = False Then
             ' Bands run west to east with an inclusive start on a whole degree and an inclusive
@@ -357,7 +357,7 @@ Partial Public Class MireZa
                     LS.SubAreaCode = 17101
             End Select
         End If
-        ' The same RSRV instance is returned whether or not a band matched. A caller cannot tell a
+        ' The same RegionCodes instance is returned whether or not a band matched. A caller cannot tell a
         ' match from no match by a flag, only by the field values.
         Return LS
 

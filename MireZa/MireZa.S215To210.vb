@@ -6,9 +6,9 @@ Partial Public Class MireZa
     ''' True the extended codes are returned. Lon is a Decimal, so band edges such as -176.00001D
     ''' are compared exactly, without binary floating-point rounding.
     ''' </summary>
-    Private Function S215To210(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S215To210(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
 
         ' Only the numbering changes with GLRegions; the band edges and seismic regions are the same in
         ' both branches.
@@ -533,7 +533,7 @@ Partial Public Class MireZa
 
 
         ' A longitude below -180 matches no case in either branch. The fields then keep whatever
-        ' New RSRV gave them, and that object is returned without an error.
+        ' New RegionCodes gave them, and that object is returned without an error.
         Return RSRV
 
     End Function

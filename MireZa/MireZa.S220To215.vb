@@ -6,8 +6,8 @@ Partial Public Class MireZa
     ''' branches use the same band limits and seismic regions, so a change to any band must be made
     ''' in both.
     ''' </summary>
-    Private Function S220To215(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV
+    Private Function S220To215(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes
         If GLRegions = False Then
             ' Select Case takes the first matching Case, but the bands do not overlap, so their
             ' order here only aids reading. Each band runs from a whole degree up to 0.00001 below

@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' Both branches use the same longitude bounds and the same SeismicRegion values, so a boundary
     ''' changed in one Select must be changed in the other.
     ''' </summary>
-    Private Function S225To220(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim x As New RSRV
+    Private Function S225To220(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim x As New RegionCodes
 
         ' In the short form, GeoAreaCode and SubAreaCode always hold the same value.
         If GLRegions = False Then
@@ -349,7 +349,7 @@ Partial Public Class MireZa
                     x.SubAreaCode = 17101
             End Select
         End If
-        ' When no Case matched, x still comes back as a new RSRV with no fields assigned by this
+        ' When no Case matched, x still comes back as a new RegionCodes with no fields assigned by this
         ' function.
         Return x
     End Function

@@ -2,10 +2,10 @@ Imports System.Data.OleDb
 Partial Public Class MireZa
     'white out boundaries are arbitrary now, -b/c too difficult to establish where geo areas start and end
     'start at full degree lines, -and end w/small buffer, -pending update, available if this becomes available
-    Private Function S230To225(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' Builds one RSRV from a longitude alone. No latitude is taken, so every point in a
+    Private Function S230To225(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' Builds one RegionCodes from a longitude alone. No latitude is taken, so every point in a
         ' whole-degree strip gets the same seismic region and codes.
-        Dim lRSRV As New RSRV
+        Dim lRSRV As New RegionCodes
 
         ' When GLRegions is False the short three-digit codes are used, and GeoAreaCode and SubAreaCode
         ' are always equal. When GLRegions is True the extended scheme is used for the same bands and
@@ -14,7 +14,7 @@ Partial Public Class MireZa
             ' Each band runs from its lower whole degree, inclusive, to 0.00001 below the next
             ' whole degree. So -176 falls in the second band and 14 starts the 578 band. Decimal
             ' keeps finer values, such as -176.000005 or 19.999995, and these match no case.
-            ' Nothing below -180 matches either. Those inputs come back as New RSRV left them,
+            ' Nothing below -180 matches either. Those inputs come back as New RegionCodes left them,
             ' with no region or codes assigned here.
             Select Case Lon
                 ' Bands are listed west to east and do not overlap, so reordering the cases

@@ -4,11 +4,11 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Covers one fixed latitude band and tests only longitude, in degrees. The result is created
     ''' before the Select Case, so a longitude that matches no Case comes back with the fields
-    ''' exactly as New RSRV leaves them.
+    ''' exactly as New RegionCodes leaves them.
     ''' </summary>
-    Private Function S235To230(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S235To230(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'LongonCrit - Main Program - To Determine Seismic Region
-        S235To230 = New RSRV
+        S235To230 = New RegionCodes
         'Geo Area 171 Sub Area 171
         'Geo Area 174 Sub Area 174
         'Geo Area 627 Sub Area 627

@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' ranges. When GLRegions is False it returns the short codes, where the area and sub-area codes are
     ''' equal. Otherwise it returns the extended codes. Each call builds a new result.
     ''' </summary>
-    Private Function S240To235(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV
+    Private Function S240To235(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes
         If GLRegions = False Then
             ' Each range ends 0.00001 below the next range's whole-degree start. A longitude
             ' inside that sliver, such as -166.000005 or 13.999995, matches no Case. The result is

@@ -13,10 +13,10 @@ Partial Public Class MireZa
     ' REVISIONS:   DATE        DESCRIPTION
     '			   04/02/2014  Created
     '*******************************************************************************
-    Private Function S250To245(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S250To245(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Created before the Select so the caller always gets an object back. A longitude
-        ' below -180 matches no Case and returns with its fields as New RSRV leaves them.
-        S250To245 = New RSRV
+        ' below -180 matches no Case and returns with its fields as New RegionCodes leaves them.
+        S250To245 = New RegionCodes
 
         ' Both branches use the same longitude bands and the same seismic regions; only the
         ' area codes differ. A change to a band boundary or region has to be made in both

@@ -3,10 +3,10 @@ Partial Public Class MireZa
 	''' Returns the seismic region, area code and sub-area code for Lon. When GLRegions is True the
 	''' extended code scheme is used instead of the short one.
 	''' </summary>
-	Private Function S255To250(Lon As Decimal, GLRegions As Boolean) As RSRV
+	Private Function S255To250(Lon As Decimal, GLRegions As Boolean) As RegionCodes
 		' Fields are set only by a matching Case, and the single Return below hands back this one
 		' instance.
-		Dim Answers As New RSRV
+		Dim Answers As New RegionCodes
 		' In the short scheme SubAreaCode always equals GeoAreaCode.
 		If Not GLRegions Then
 			' Lon is Decimal, so the five-place boundary literals compare exactly, with no binary
@@ -15,7 +15,7 @@ Partial Public Class MireZa
 				' Select Case ranges are inclusive at both ends and are tested in order. Each
 				' upper bound sits 0.00001 below the next band's whole-degree start, so a whole
 				' degree belongs to the band it opens: -176 gives 175, not 171. Below -180 no Case
-				' matches, and the new RSRV comes back with no field set.
+				' matches, and the new RegionCodes comes back with no field set.
 				Case -180D To -176.00001D
 					Answers.SeismicRegion = 12
 					Answers.GeoAreaCode = 171

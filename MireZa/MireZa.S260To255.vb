@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' returned instead. Both branches use the same band boundaries and regions, so a band added or
     ''' moved in one branch must be mirrored in the other.
     ''' </summary>
-    Private Function S260To255(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is built on every call, and fields are assigned only inside a matching Case.
-        ' A longitude that matches no band comes back with whatever values RSRV starts with.
-        Dim objS255 As New RSRV
+    Private Function S260To255(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is built on every call, and fields are assigned only inside a matching Case.
+        ' A longitude that matches no band comes back with whatever values RegionCodes starts with.
+        Dim objS255 As New RegionCodes
         ' Longitude is cut down to five decimal places so that it always lands on a band boundary grid.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         If GLRegions = False Then

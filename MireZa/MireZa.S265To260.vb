@@ -9,8 +9,8 @@ Partial Public Class MireZa
     ''' GLRegions is False it gives the standard codes; when True, the extended set. Both Select blocks
     ''' use the same band edges in the same order, so a change to one edge must be made in both.
     ''' </summary>
-    Private Function S265To260(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim retSEGL As New RSRV
+    Private Function S265To260(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim retSEGL As New RegionCodes
         ' In the standard set GeoAreaCode and SubAreaCode are always equal, because this band has
         ' no finer split of any area.
         If GLRegions = False Then
@@ -18,7 +18,7 @@ Partial Public Class MireZa
                 ' Cases run top to bottom and the first match wins. Each band ends 0.00001 below
                 ' where the next one starts, so the edges fit longitudes given to at most five
                 ' decimal places. A value such as -176.000005 matches no Case, and neither does
-                ' anything below -180. Such a value returns the RSRV as constructed, with no codes
+                ' anything below -180. Such a value returns the RegionCodes as constructed, with no codes
                 ' assigned.
                 Case -180D To -176.00001D
                     ' Leading zeros in 012, 008 and similar are plain decimal literals, since

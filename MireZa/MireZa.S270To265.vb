@@ -7,9 +7,9 @@ Partial Public Class MireZa
     ''' hundred plus one, so plain 632 becomes 6320 and 63201. SeismicRegion is the same in both
     ''' sets.
     ''' </summary>
-    Private Function S270To265(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S270To265(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' This is returned as constructed when no band matches. That happens only below -180.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
         If GLRegions = False Then
             ' Bands are listed in ascending order and never overlap, so at most one Case can
             ' match. VB Select Case takes the first matching Case and never falls through to the
@@ -451,7 +451,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' A caller can tell a miss from a match only by the fields still holding what a new RSRV
+        ' A caller can tell a miss from a match only by the fields still holding what a new RegionCodes
         ' holds.
         Return result
 

@@ -1,15 +1,15 @@
 Partial Public Class MireZa
 
-#Region "SeismicPage 4.31 (RSRV)"
+#Region "SeismicPage 4.31 (RegionCodes)"
 
     ' ***** [S275_To_S270] *****
-    Private Function S275To270(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S275To270(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Looks up a fixed band of longitude and returns its codes. GLRegions picks the table: False
         ' gives the onshore table, True gives the finer Great Lakes table. Bands are tested in
         ' order with If/ElseIf and do not overlap, so exactly one band's codes are written or none
         ' are. The tables are hand-aligned, so moving one boundary means editing both neighbouring
         ' bands and checking the other table.
-        Dim rtn As New RSRV
+        Dim rtn As New RegionCodes
         Dim c As Decimal
 
         ' The two tables share the SeismicRegion values but not their boundaries. For example,

@@ -8,10 +8,10 @@ Partial Public Class MireZa
   ''' different areas depending on GLRegions.
   ''' </summary>
   Private Function S280To275(ByVal Lon As Decimal, _
-                             ByVal GLRegions As Boolean) As RSRV
+                             ByVal GLRegions As Boolean) As RegionCodes
     ' A longitude that matches no case below, such as one under -180, is returned with no field
     ' set here.
-    Dim res As New RSRV
+    Dim res As New RegionCodes
     If Not GLRegions Then
       ' Each range starts on a whole degree and ends just below the next one, so a whole-degree
       ' boundary belongs to the range east of it. For example, -170 maps to region 39, not 12. Lon

@@ -6,9 +6,9 @@ Partial Public Class MireZa
     ''' True a four-digit GeoAreaCode is paired with a SubAreaCode that is always that code times
     ''' ten plus one, e.g. 6320 gives 63201.
     ''' </summary>
-    Private Function S285To280(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S285To280(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim RSRV As New RSRV
+        Dim RSRV As New RegionCodes
 
         ' Band edges differ between the two numberings, so the same longitude can land in a
         ' different region. For example, -120 gives region 43, area 684 here, but region 39, area
@@ -337,7 +337,7 @@ Partial Public Class MireZa
             End Select
         End If
 
-        ' Returned even when no Case matched, in which case the object is exactly as New RSRV left
+        ' Returned even when no Case matched, in which case the object is exactly as New RegionCodes left
         ' it.
         Return RSRV
 

@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' is not an input. When GLRegions is False the standard codes are returned, otherwise the extended
     ''' set. The band edges differ between the two tables, so each table must be edited on its own.
     ''' </summary>
-    Private Function S290To285(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A longitude below -180 matches no Case, so this RSRV is returned as New created it, with
+    Private Function S290To285(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A longitude below -180 matches no Case, so this RegionCodes is returned as New created it, with
         ' none of the three fields assigned here.
-        Dim retRSRV As New RSRV
+        Dim retRSRV As New RegionCodes
 
         'Conditional Logic for S290
         If GLRegions = False Then

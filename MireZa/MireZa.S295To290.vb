@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' sub-area code. The flag GLRegions picks between two code schemes, and the two schemes also
     ''' draw their band edges differently, so the same longitude can land in different areas.
     ''' </summary>
-    Private Function S295To290(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S295To290(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Each matching case sets all three fields. A longitude that matches no case gets this
         ' object back untouched, which callers see as the empty codes.
-        Dim RetVal As New RSRV
+        Dim RetVal As New RegionCodes
 
         ' In this scheme, GeoAreaCode and SubAreaCode are always set to the same value.
         If Not GLRegions Then

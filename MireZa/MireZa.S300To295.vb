@@ -5,16 +5,16 @@ Partial Public Class MireZa
     ''' the numbering scheme picked by GLRegions. The two branches use different longitude breakpoints, so
     ''' neither table can be derived from the other.
     ''' </summary>
-    Private Function S300To295(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' Fields that no Case assigns keep whatever New RSRV gives them. That is what callers
+    Private Function S300To295(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' Fields that no Case assigns keep whatever New RegionCodes gives them. That is what callers
         ' receive for a longitude that matches no case.
-        Dim L_RSRV As New RSRV
+        Dim L_RSRV As New RegionCodes
         ' False selects the three-digit codes, where GeoAreaCode and SubAreaCode are always equal.
         If GLRegions = False Then
             Select Case Lon
                 ' Each Case is a closed range whose upper bound sits 0.00001 below the next
                 ' integer. A longitude such as -179.000005 therefore matches neither neighbour,
-                ' and anything below -180 matches nothing. Both come back as the unset RSRV
+                ' and anything below -180 matches nothing. Both come back as the unset RegionCodes
                 ' created above. The D suffix keeps the bounds as Decimal, so they compare exactly
                 ' against Lon.
                 Case -180 To -179.00001D

@@ -9,11 +9,11 @@ Partial Public Class MireZa
     ''' equal. When True the detailed set is returned, whose sub-area code is the area code times
     ''' ten plus one. For example, Lon = 20 gives 37/584/584, or 37/5840/58401 when detailed.
     ''' </summary>
-    Private Function S305To300(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S305To300(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' The Case arms fill this and return it at once; it comes back unfilled only when no arm
         ' matches.
-        Dim rsg As New RSRV
+        Dim rsg As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not GLRegions Then
             Select Case Lon
@@ -191,7 +191,7 @@ Partial Public Class MireZa
         End If
 
         ' Reached only when Lon matched no arm, such as values below -180. The caller then gets
-        ' an RSRV whose fields this method never set.
+        ' an RegionCodes whose fields this method never set.
         Return rsg
 
     End Function

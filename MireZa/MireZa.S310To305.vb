@@ -8,13 +8,13 @@ Partial Public Class MireZa
     ''' Maps a longitude in degrees to a seismic region, area and sub-area code. When GLRegions is False
     ''' it returns the standard codes; when True it returns the extended codes for the same
     ''' longitude ranges. Longitudes below -180 match no Case, so the result keeps whatever values
-    ''' New RSRV gives it.
+    ''' New RegionCodes gives it.
     ''' </summary>
-    Private Function S310To305(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S310To305(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' A fresh RSRV is built on every call, so no case can carry values over from an earlier
+        ' A fresh RegionCodes is built on every call, so no case can carry values over from an earlier
         ' call.
-        Dim RV As New RSRV
+        Dim RV As New RegionCodes
 
         If Not GLRegions Then
 

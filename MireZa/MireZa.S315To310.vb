@@ -2,13 +2,13 @@ Partial Public Class MireZa
 
 #Region "scrty31/scrty32"
     ''' <summary>
-    ''' Returns a new RSRV for longitude Lon in degrees. GLRegions picks the coding scheme: False gives
+    ''' Returns a new RegionCodes for longitude Lon in degrees. GLRegions picks the coding scheme: False gives
     ''' three-digit area codes, and True gives four-digit area codes with five-digit sub-area codes.
     ''' Most bands share their seismic region across both schemes, but a few bounds differ, so the
     ''' two tables cannot be edited in lockstep.
     ''' </summary>
-    Private Function S315To310(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim t As New RSRV
+    Private Function S315To310(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim t As New RegionCodes
         ' The comparisons are done in Decimal, so the 0.00001D offsets are exact and no binary
         ' rounding moves a point across a bound.
         Dim lng As Decimal = Decimal.Floor(Lon * 100000D) / 100000D '46 wf arrived dateline
@@ -172,7 +172,7 @@ Partial Public Class MireZa
                     t.SeismicRegion = 12
                     t.GeoAreaCode = 177
                     t.SubAreaCode = 177
-                ' This branch is reached below -180. It assigns nothing, so the returned RSRV is
+                ' This branch is reached below -180. It assigns nothing, so the returned RegionCodes is
                 ' exactly as New created it.
                 Case Else
             End Select
@@ -338,11 +338,11 @@ Partial Public Class MireZa
                     t.SeismicRegion = 12
                     t.GeoAreaCode = 1791
                     t.SubAreaCode = 17911
-                ' As in the other scheme, an unmatched longitude returns the RSRV untouched.
+                ' As in the other scheme, an unmatched longitude returns the RegionCodes untouched.
                 Case Else
             End Select
         End If
-        ' Both branches fill the same RSRV created at the top, and each call gets its own
+        ' Both branches fill the same RegionCodes created at the top, and each call gets its own
         ' instance.
         Return t
     End Function

@@ -9,11 +9,11 @@ Partial Public Class MireZa
     ''' <param name="Lon">Decimal</param>
     ''' <param name="GLRegions">Boolean, geographic or legal region</param>
     ''' <returns>Region_Sub_Area_Codes</returns>
-    Private Function S320To315(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S320To315(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' When no Case matches, the fields keep whatever New RSRV sets. This happens for any
+        ' When no Case matches, the fields keep whatever New RegionCodes sets. This happens for any
         ' longitude below -180, since no band starts lower.
-        Dim returnValue As New RSRV
+        Dim returnValue As New RegionCodes
         Dim Lon1 As Decimal
 
         ' False selects the short code scheme, where GeoAreaCode and SubAreaCode always get the

@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' degrees. When GLRegions is False, the standard table is used and both codes are always equal. When
     ''' GLRegions is True, the finer table returns four-digit area codes and five-digit sub-area codes.
     ''' </summary>
-    Private Function S325To320(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim returnVal As New RSRV
+    Private Function S325To320(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim returnVal As New RegionCodes
         If Not GLRegions Then
             ' Each case runs from a whole degree up to 0.00001 below the next one. A whole-degree
             ' longitude therefore belongs to the span that starts there: -170 gives region 39, not
@@ -14,7 +14,7 @@ Partial Public Class MireZa
             ' no value falls between one span and the next.
             Select Case Decimal.Floor(Lon * 100000D) / 100000D
                 ' A Lon below -180 matches no case in either table. No field is assigned here, so
-                ' the result keeps whatever New RSRV gave it.
+                ' the result keeps whatever New RegionCodes gave it.
                 Case -180 To -170.00001D
                     returnVal.SeismicRegion = 12
                     returnVal.GeoAreaCode = 179

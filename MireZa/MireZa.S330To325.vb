@@ -1,12 +1,12 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Returns one RSRV for Lon in this method's latitude band. GLRegions False gives three-digit area
-    ''' codes and True gives the finer codes. Lon below -180 matches no case, so the RSRV is
+    ''' Returns one RegionCodes for Lon in this method's latitude band. GLRegions False gives three-digit area
+    ''' codes and True gives the finer codes. Lon below -180 matches no case, so the RegionCodes is
     ''' returned exactly as constructed.
     ''' </summary>
-    Private Function S330To325(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RSRVLookup As New RSRV
+    Private Function S330To325(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RSRVLookup As New RegionCodes
 
         ' In this scheme SubAreaCode always equals GeoAreaCode, because there are no sub-areas to
         ' tell apart.

@@ -8,11 +8,11 @@ Partial Public Class MireZa
     ''' always equal to GeoAreaCode. When GLRegions is True the extended codes of the alternative rule set
     ''' are returned.
     ''' </summary>
-    Private Function S335To330(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S335To330(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' A Lon below -180 matches no Case in either branch, so this object is returned as
-        ' constructed, with whatever default codes RSRV gives it.
-        Dim RetVal As New RSRV
+        ' constructed, with whatever default codes RegionCodes gives it.
+        Dim RetVal As New RegionCodes
 
         If Not GLRegions Then
 

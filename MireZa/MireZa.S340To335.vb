@@ -8,8 +8,8 @@ Partial Public Class MireZa
 	''' coding scheme. SeismicRegion is the same in both schemes for a given range, but some range
 	''' boundaries differ between the two tables, so each table must be edited separately.
 	''' </summary>
-	Private Function S340To335(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-		Dim rsrv As New RSRV
+	Private Function S340To335(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+		Dim rsrv As New RegionCodes
 		If Not GLRegions Then
 
 			' Each range runs from a whole degree up to just below the next one, so a whole-degree
@@ -347,7 +347,7 @@ Partial Public Class MireZa
 		End If
 
 		' If Lon is below -180 or falls in a gap between ranges, no case matches and rsrv is
-		' returned as New RSRV created it.
+		' returned as New RegionCodes created it.
 		Return rsrv
 	End Function
 	

@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' order and the first match wins. The ranges do not overlap, so order only matters if a new
     ''' range is added that overlaps an old one.
     ''' </summary>
-    Private Function S345To340(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S345To340(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Any longitude that matches no case returns this object with its fields as constructed.
         ' That covers values below -180.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
 
         ' Round down to five decimal places so that every longitude lands inside a range.
         Lon = Math.Floor(Lon * 100000D) / 100000D

@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' both sets for every longitude; only the two area codes differ. Each Case is tested top to
     ''' bottom and the ranges do not overlap, so their order here does not change the result.
     ''' </summary>
-    Private Function S350To345(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim rsrv As New RSRV
+    Private Function S350To345(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim rsrv As New RegionCodes
 
         ' Round down to five decimals so every Lon lands on the grid the Case bounds use.
         Lon = Math.Floor(Lon * 100000D) / 100000D
@@ -228,7 +228,7 @@ Partial Public Class MireZa
 
                 ' Open-ended, so any Lon above 180 also lands here. The codes match the -180 to
                 ' -170 range, which joins 178 east across 180 to -170 as one area. A Lon below
-                ' -180 matches no Case and is returned as New RSRV left it.
+                ' -180 matches no Case and is returned as New RegionCodes left it.
                 Case Is >= CDec(178)
                     rsrv.SeismicRegion = 12
                     rsrv.GeoAreaCode = 179
@@ -467,8 +467,8 @@ Partial Public Class MireZa
         End If
 
 
-        ' The returned RSRV is only filled when some Case matched. Callers get the values from New
-        ' RSRV for a Lon below -180.
+        ' The returned RegionCodes is only filled when some Case matched. Callers get the values from New
+        ' RegionCodes for a Lon below -180.
         Return rsrv
     End Function
 

@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' Maps a longitude to a seismic region, geo area code and sub-area code. GLRegions picks one of two
     ''' band tables. The bands in each table never overlap, so any value matches at most one Case.
     ''' </summary>
-    Private Function S355To350(Lon As [Decimal], GLRegions As Boolean) As RSRV
+    Private Function S355To350(Lon As [Decimal], GLRegions As Boolean) As RegionCodes
         ' This instance is returned even when no band matches. In that case its fields stay as New
-        ' RSRV() leaves them, so callers cannot assume the codes were set.
-        Dim result As New RSRV()
+        ' RegionCodes() leaves them, so callers cannot assume the codes were set.
+        Dim result As New RegionCodes()
         ' FYI Big thing to realize here is that we are moving FROM SEA001 TO CFS - so seismic lookups will be same geo code but different Seis regions in many cases - expecially AK Seis to AK continental 
         If Not GLRegions Then
             ' Each band includes the whole degree on its west edge and stops 0.00001 short of the

@@ -6,12 +6,12 @@ Partial Public Class MireZa
     ''' differ from the coarse table, so the two branches cannot be merged by scaling the codes
     ''' alone.
     ''' </summary>
-    Private Function S360To355(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function S360To355(Lon As Decimal, GLRegions As Boolean) As RegionCodes
 
         ' A new instance is built on every call. If Lon matches no case, it is returned with the
-        ' values RSRV starts with. This happens for any Lon below -180, because neither table has
+        ' values RegionCodes starts with. This happens for any Lon below -180, because neither table has
         ' a case reaching below that.
-        Dim returnValue As New RSRV
+        Dim returnValue As New RegionCodes
 
         ' Coarse table: the geographic area code and the sub-area code are always equal here.
         If Not GLRegions Then

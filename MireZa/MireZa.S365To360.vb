@@ -11,10 +11,10 @@ Partial Public Class MireZa
     ''' -71.5 gives region 8 and codes 136/136 in the short set, but region 9 and codes 1450/14501
     ''' in the extended set.
     ''' </summary>
-    Private Function S365To360(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S365To360(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' The result is created before either Select runs, so a longitude that matches no Case
-        ' still returns an object. Its fields are whatever New RSRV() leaves them as.
-        S365To360 = New RSRV()
+        ' still returns an object. Its fields are whatever New RegionCodes() leaves them as.
+        S365To360 = New RegionCodes()
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If Not (GLRegions) Then
             ' Each Case runs from a whole degree up to 0.00001 below the next band's start. A

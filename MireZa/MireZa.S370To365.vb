@@ -8,10 +8,10 @@ Partial Public Class MireZa
   ''' Maps a longitude in degrees to the 3.65 seismic region, area code and sub-area code. GLRegions
   ''' False uses the plain code table and True uses the detailed one. Both ends of each Case range
   ''' are inclusive. A longitude with at most five decimals always falls in a range from -180 up.
-  ''' Anything below -180 matches no Case and is returned as New RSRV built it.
+  ''' Anything below -180 matches no Case and is returned as New RegionCodes built it.
   ''' </summary>
-  Private Function S370To365(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-    Dim ar365 As New RSRV
+  Private Function S370To365(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+    Dim ar365 As New RegionCodes
     ' The two tables have different band edges, so the same longitude can land in different
     ' areas. For example, -99 gives 756 here but 6920 in the detailed table.
     If Not GLRegions Then
@@ -321,7 +321,7 @@ Partial Public Class MireZa
           ar365.SubAreaCode = 16031
       End Select
     End If
-    ' When no Case matches, the fields still hold whatever New RSRV set.
+    ' When no Case matches, the fields still hold whatever New RegionCodes set.
     Return ar365
   End Function
 #End Region

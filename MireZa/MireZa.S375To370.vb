@@ -9,12 +9,12 @@ Partial Public Class MireZa
     ''' returned. Lon is Decimal, so band edges such as -174.00001 compare exactly, with no binary
     ''' rounding.
     ''' </summary>
-    Private Function S375To370(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S375To370(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
 
-        ' Any field the Select does not set keeps the value New RSRV gives it, which is the result
+        ' Any field the Select does not set keeps the value New RegionCodes gives it, which is the result
         ' for a Lon below -180, since no case covers that.
-        Dim val As New RSRV
+        Dim val As New RegionCodes
 
         ' Lon is cut down to five decimals toward the lower value, so a value between a band end
         ' and the next whole-degree start falls into the lower band.

@@ -1,12 +1,12 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Longitudes below -180 match no Case in either scheme, so the RSRV comes back with only what
+    ''' Longitudes below -180 match no Case in either scheme, so the RegionCodes comes back with only what
     ''' its constructor sets. Callers must expect those default fields for such input.
     ''' </summary>
-    Private Function S380To375(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is built on every call, so callers never share one result instance.
-        Dim retVal As New RSRV
+    Private Function S380To375(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is built on every call, so callers never share one result instance.
+        Dim retVal As New RegionCodes
         ' False selects the older scheme, where SubAreaCode always equals GeoAreaCode. True
         ' selects the newer scheme, where SubAreaCode is GeoAreaCode times ten plus one digit. For
         ' example, 6880 gives 68801 and 1591 gives 15912.

@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' tables split the band at the same integer longitudes, except at the two ends near the 180
     ''' meridian.
     ''' </summary>
-    Private Function S385To380(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S385To380(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Lon below -180 matches no Case in either table, so this object is returned just as New
         ' created it, with no code fields set.
-        Dim ReturnValue As New RSRV
+        Dim ReturnValue As New RegionCodes
 
         ' In the plain table GeoAreaCode and SubAreaCode are always equal. Callers that only read
         ' one of them still get the area.

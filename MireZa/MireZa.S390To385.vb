@@ -4,10 +4,10 @@ Partial Public Class MireZa
 	''' <summary>
 	''' Maps a longitude to a seismic region plus area codes. GLRegions picks the table: False gives
 	''' the basic codes and True gives the detailed codes. A longitude that matches no case
-	''' comes back as a fresh RSRV with no field set.
+	''' comes back as a fresh RegionCodes with no field set.
 	''' </summary>
-	Private Function S390To385(Lon As Decimal, GLRegions As Boolean) As RSRV
-		Dim results As New RSRV
+	Private Function S390To385(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+		Dim results As New RegionCodes
 
 		' Both branches share the same range edges from -180 up to 172. Change an edge in both
 		' tables, or the basic and detailed results will disagree for the same longitude.

@@ -5,13 +5,13 @@ Partial Public Class MireZa
     ''' sets all three fields together. GLRegions False selects the standard codes, and any other value
     ''' selects the extended set.
     ''' </summary>
-    Private Function S395To390(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim oRSRV As New RSRV
+    Private Function S395To390(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim oRSRV As New RegionCodes
         If GLRegions = False Then
             Select Case Lon
                 ' Each range is closed at both ends, and its upper bound sits 0.00001 below the
                 ' next lower bound, so a longitude with at most five decimal places matches
-                ' exactly one Case. A Lon below -180 matches no Case, and the new RSRV is returned
+                ' exactly one Case. A Lon below -180 matches no Case, and the new RegionCodes is returned
                 ' with only what its constructor set.
                 Case -180 To -174.00001D
                     oRSRV.SeismicRegion = 43

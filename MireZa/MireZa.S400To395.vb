@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' standard table is used and SubAreaCode always equals GeoAreaCode. With GLRegions True the extended
     ''' table is used. Lon and all bounds are Decimal, so the D-suffixed limits compare exactly.
     ''' </summary>
-    Private Function S400To395(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S400To395(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' This is returned unchanged when Lon matches no case, so its fields then hold whatever
-        ' New RSRV gives them.
-        Dim res As New RSRV
+        ' New RegionCodes gives them.
+        Dim res As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
         If GLRegions = False Then
             Select Case Lon

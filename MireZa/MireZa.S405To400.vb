@@ -1,11 +1,11 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Each call builds a new RSRV and returns it with the three codes set for the band containing
+    ''' Each call builds a new RegionCodes and returns it with the three codes set for the band containing
     ''' Lon. Lon is in degrees, with bands running from -180 eastward. Nothing is shared between
     ''' calls.
     ''' </summary>
-    Private Function S405To400(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S405To400(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         '''  * * * * * * * * * * * * * * * * * * * * * * * * * * * * * *
         '''   Function Name:      S405To400
         '''
@@ -23,7 +23,7 @@ Partial Public Class MireZa
         '''                       The 'GLRegions' boolean variable serves as a flag. The GLRegions flag shows if
         '''                       the original area or expanded areas are to be used.
 
-        '''                       The function returns an RSRV object a Class used to store the
+        '''                       The function returns an RegionCodes object a Class used to store the
         '''                       Seismic Subject Region, Geographic Area and Subarea in a vector
         '''                       class. It consists of three integer Codes, each representing a
         '''                       seismic region, major geographic area and geographic subarea.
@@ -37,7 +37,7 @@ Partial Public Class MireZa
         '''  * * * * * * * * * * * * * * * * * * * * * * * * * * * * * *
 
 
-        Dim RSpot As New RSRV
+        Dim RSpot As New RegionCodes
 
         ' Bands are listed to five decimals, so Lon is first cut down to five decimals.
         Lon = Math.Floor(Lon * 100000D) / 100000D
@@ -361,7 +361,7 @@ Partial Public Class MireZa
 
         End If
         ' If Lon matches no case in the chosen table, for example a value below -180, none of the
-        ' three codes is set here. RSpot is then returned exactly as New RSRV left it.
+        ' three codes is set here. RSpot is then returned exactly as New RegionCodes left it.
         Return RSpot
     End Function
 

@@ -4,8 +4,8 @@ Partial Public Class MireZa
     ''' Classifies a longitude within this latitude band. With GLRegions False it returns the three-digit
     ''' area codes; with GLRegions True it returns the finer codes.
     ''' </summary>
-    Private Function S410To405(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim ret As New RSRV
+    Private Function S410To405(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim ret As New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 ' Each band runs from its whole-degree start to 0.00001 below the next band's

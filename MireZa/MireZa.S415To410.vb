@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Returns the seismic region, geographic area code and sub-area code for a longitude within
     ''' one latitude band. GLRegions selects the extended coding scheme over the standard one. A longitude
-    ''' that matches no band gets back the RSRV exactly as New left it.
+    ''' that matches no band gets back the RegionCodes exactly as New left it.
     ''' </summary>
-    Private Function S415To410(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim retVal As New RSRV
+    Private Function S415To410(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim retVal As New RegionCodes
 
         ' In the standard scheme, SubAreaCode always equals GeoAreaCode, so callers get no finer
         ' split here.
@@ -286,7 +286,7 @@ Partial Public Class MireZa
 
 
         ' The fields are set only inside a matching case, so the caller must handle an unmatched
-        ' longitude using whatever defaults RSRV provides.
+        ' longitude using whatever defaults RegionCodes provides.
         Return retVal
     End Function
 

@@ -3,10 +3,10 @@ Partial Public Class MireZa
     ''' Maps a longitude in this latitude band to seismic region, area and subarea codes. When
     ''' GLRegions is False it uses the basic three-digit scheme, otherwise the extended four- and
     ''' five-digit scheme. The two branches must be kept in step when a band boundary moves. A
-    ''' longitude that matches no case comes back as a newly constructed RSRV.
+    ''' longitude that matches no case comes back as a newly constructed RegionCodes.
     ''' </summary>
-    Private Function S420To415(Lon As Decimal, GLRegions As Boolean) As RSRV
-        Dim A As New RSRV()
+    Private Function S420To415(Lon As Decimal, GLRegions As Boolean) As RegionCodes
+        Dim A As New RegionCodes()
         ' In the basic scheme SubAreaCode always equals GeoAreaCode.
         If GLRegions = False Then
             Select Case Lon

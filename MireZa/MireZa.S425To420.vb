@@ -6,11 +6,11 @@ Partial Public Class MireZa
     ''' within a single latitude band. When GLRegions is False the basic scheme is used; when True, the
     ''' finer scheme with its own band limits.
     ''' </summary>
-    Private Function S425To420(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S425To420(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' Lon below -180 matches no case in either scheme, so this New RSRV is returned with
+        ' Lon below -180 matches no case in either scheme, so this New RegionCodes is returned with
         ' whatever its constructor set.
-        Dim OutRsrv As New RSRV
+        Dim OutRsrv As New RegionCodes
 
         ' The two schemes share most band edges but not all. Changing a limit in one branch does
         ' not change it in the other.

@@ -3,10 +3,10 @@ Partial Public Class MireZa
     ''' Maps a longitude to its seismic region, area code and sub-area code. GLRegions picks which table
     ''' is used, and each table is a Select Case whose ranges are tried top to bottom.
     ''' </summary>
-    Private Function S435To430(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        'RSRV is the Search Result for Seismic Region Code, 
+    Private Function S435To430(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        'RegionCodes is the Search Result for Seismic Region Code, 
         'Geographical Area Code & Sub Area Code 
-        Dim s As New RSRV
+        Dim s As New RegionCodes
         ' In the standard table SubAreaCode always equals GeoAreaCode, because this set of codes
         ' has no sub-area detail.
         If GLRegions = False Then
@@ -248,7 +248,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' The caller gets a new RSRV on every call, so changing it does not affect later lookups.
+        ' The caller gets a new RegionCodes on every call, so changing it does not affect later lookups.
         Return s
     End Function
 
@@ -256,11 +256,11 @@ Partial Public Class MireZa
     ''' Same layout and rules as S435To430, but with its own boundaries and two extra areas: 756
     ''' (7560) between -94 and -89, and 411 (4110) between -16 and -6.
     ''' </summary>
-    Private Function S430To425(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        'RSRV is the Search Result for Seismic Region Code, 
+    Private Function S430To425(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        'RegionCodes is the Search Result for Seismic Region Code, 
         'Geographical Area Code & Sub Area Code 
 
-        Dim s As New RSRV
+        Dim s As New RegionCodes
         ' The standard table again sets SubAreaCode equal to GeoAreaCode. A Lon below -180 leaves
         ' s unset.
         If GLRegions = False Then

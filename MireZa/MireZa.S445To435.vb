@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' longer codes are used, and the two tables split at partly different longitudes, so an
     ''' extended code cannot be derived from the basic one.
     ''' </summary>
-    Private Function S445To440(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim rc As New RSRV
+    Private Function S445To440(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim rc As New RegionCodes
         If (GLRegions = False) Then
             Select Case Lon
                 ' Lon is Decimal, so five-decimal bounds like -170.00001D compare exactly. Select
@@ -253,7 +253,7 @@ Partial Public Class MireZa
         End If
         ' A Lon below -180 matches no case, and so does one that falls between a case's upper
         ' bound and the next case's lower bound, such as -170.000005. In both cases rc comes back
-        ' exactly as New RSRV built it.
+        ' exactly as New RegionCodes built it.
         Return rc
     End Function
 
@@ -262,8 +262,8 @@ Partial Public Class MireZa
     ''' up to 160.99999; beyond those points the two functions differ. An edit to a shared range has
     ''' to be made in both functions.
     ''' </summary>
-    Private Function S440To435(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim rc As New RSRV
+    Private Function S440To435(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim rc As New RegionCodes
         If (GLRegions = False) Then
             Select Case Lon
                 Case -180D To -170.00001D

@@ -11,10 +11,10 @@ Partial Public Class MireZa
     ''' False, but region 43, area 6890 and sub-area 68902 when True, because the two sets put that
     ''' edge at -170 and -168.
     ''' </summary>
-    Private Function S455To450(Lon As Decimal, GLRegions As [Boolean]) As RSRV
-        ' A Lon below -180 matches no case in either branch, so the caller gets this RSRV exactly
+    Private Function S455To450(Lon As Decimal, GLRegions As [Boolean]) As RegionCodes
+        ' A Lon below -180 matches no case in either branch, so the caller gets this RegionCodes exactly
         ' as its constructor left it.
-        Dim boundary As New RSRV()
+        Dim boundary As New RegionCodes()
         ' In the basic set SubAreaCode always repeats GeoAreaCode, so a caller reading only the
         ' sub-area still gets the basic code.
         If GLRegions = False Then
@@ -282,7 +282,7 @@ Partial Public Class MireZa
 
             End Select
         End If
-        ' Every path returns a new RSRV, so callers never share one instance between calls.
+        ' Every path returns a new RegionCodes, so callers never share one instance between calls.
         Return boundary
     End Function
 
@@ -293,8 +293,8 @@ Partial Public Class MireZa
     ''' area 162 runs to 171.99999 and area 164 is open-ended from 172, so basic code 168 never
     ''' occurs here.
     ''' </summary>
-    Private Function S450To445(Lon As Decimal, GLRegions As [Boolean]) As RSRV
-        Dim boundary As New RSRV()
+    Private Function S450To445(Lon As Decimal, GLRegions As [Boolean]) As RegionCodes
+        Dim boundary As New RegionCodes()
         If GLRegions = False Then
             Select Case Lon
                 Case -180 To -170.00001D

@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' Returns the seismic region, geographic area code and sub-area code for one latitude band,
     ''' chosen by longitude in degrees. With GLRegions False the basic numbering is used and SubAreaCode
     ''' always equals GeoAreaCode. With GLRegions True the extended numbering is used, with a four-digit
-    ''' area and a five-digit sub-area. A new RSRV is built on every call.
+    ''' area and a five-digit sub-area. A new RegionCodes is built on every call.
     ''' </summary>
-    Private Function S465To460(Lon As [Decimal], GLRegions As Boolean) As RSRV
-        Dim rsrv As New RSRV()
+    Private Function S465To460(Lon As [Decimal], GLRegions As Boolean) As RegionCodes
+        Dim rsrv As New RegionCodes()
 
         ' Cut Lon down to five decimals, so that every value below a range's next start matches it.
         Lon = Math.Floor(Lon) + Math.Floor((Lon - Math.Floor(Lon)) * 100000D) / 100000D
@@ -21,8 +21,8 @@ Partial Public Class MireZa
                 ' Each range runs from its whole-degree start up to 0.00001 below the next start.
                 ' A longitude exactly on a boundary therefore falls in the range east of it: -170
                 ' gives region 39 and code 632. The ranges do not overlap, so case order does not
-                ' decide the result. A longitude below -180 matches no case, and the RSRV comes
-                ' back as New RSRV() left it.
+                ' decide the result. A longitude below -180 matches no case, and the RegionCodes comes
+                ' back as New RegionCodes() left it.
                 Case -180 To -170.00001D
                     rsrv.SeismicRegion = 43
                     rsrv.GeoAreaCode = 690
@@ -307,8 +307,8 @@ Partial Public Class MireZa
     ''' table can be derived from the other. For example, the western basic range gives 689 here and
     ''' 690 there. The same boundary, no-upper-bound and below -180 behaviour applies.
     ''' </summary>
-    Private Function S460To455(Lon As [Decimal], GLRegions As Boolean) As RSRV
-        Dim rsrv As New RSRV()
+    Private Function S460To455(Lon As [Decimal], GLRegions As Boolean) As RegionCodes
+        Dim rsrv As New RegionCodes()
 
         If Not GLRegions Then
             Select Case Lon

@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' used; otherwise the extended ones are. A longitude that matches no band, such as anything
     ''' below -180, returns the object with its defaults.
     ''' </summary>
-    Private Function S470To465(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S470To465(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Fields are only set inside a matching Case, so an unmatched longitude keeps whatever
-        ' defaults RSRV gives.
-        Dim US As New RSRV
+        ' defaults RegionCodes gives.
+        Dim US As New RegionCodes
         ' Bounds are given to five decimals, so round down to that step before matching.
         Lon = Math.Floor(Lon * 100000D) / 100000D
         If Not GLRegions Then

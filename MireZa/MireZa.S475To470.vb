@@ -8,13 +8,13 @@ Partial Public Class MireZa
     ''' latitude band's table. When GLRegions is True, the finer codes are used: a four-digit area code
     ''' and a five-digit sub-area code. Otherwise both codes carry the same three-digit value.
     ''' </summary>
-    Private Function S475To470(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RSRVOut As New RSRV
+    Private Function S475To470(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RSRVOut As New RegionCodes
         If GLRegions = False Then
             ' Cases are tried in order and the first match wins. The ranges do not overlap, so
             ' each longitude has one answer. Each range stops 0.00001 below the next one's start.
             ' A Decimal between those two values, such as -170.000005, matches no case, and every
-            ' field keeps the value a new RSRV has. A longitude below -180 matches no case either.
+            ' field keeps the value a new RegionCodes has. A longitude below -180 matches no case either.
             Select Case Lon
                 Case -180 To -170.00001D
                     RSRVOut.SeismicRegion = 43
@@ -255,7 +255,7 @@ Partial Public Class MireZa
                     RSRVOut.SubAreaCode = 16801
             End Select
         End If
-        ' The result is always a fresh RSRV. When no case matched, its fields are the RSRV
+        ' The result is always a fresh RegionCodes. When no case matched, its fields are the RegionCodes
         ' defaults, not values from either table.
         Return RSRVOut
 

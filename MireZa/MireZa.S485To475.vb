@@ -6,9 +6,9 @@ Partial Public Class MireZa
     ''' False the standard codes are used and SubAreaCode always equals GeoAreaCode. With GLRegions True
     ''' the detailed codes are used.
     ''' </summary>
-    Private Function S485To480(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S485To480(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim rv As New RSRV
+        Dim rv As New RegionCodes
         Lon = Math.Floor(Lon * 100000D) / 100000D
         ' Both branches must cover the same longitudes. A band added to one and not the other
         ' leaves that range unmatched for one value of GLRegions.
@@ -263,8 +263,8 @@ Partial Public Class MireZa
     ''' -72 instead of -73, and the 409/152 split is at -26 instead of -28. The 410/409 split is at
     ''' -4 instead of -2, and the 164/168 split is at 177 instead of 173.
     ''' </summary>
-    Private Function S480To475(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim rv As New RSRV
+    Private Function S480To475(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim rv As New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180 To -170.00001D

@@ -5,12 +5,12 @@ Partial Public Class MireZa
     ''' True selects the extended table. In both tables each longitude span gives the same
     ''' SeismicRegion; only the area codes differ.
     ''' </summary>
-    Private Function S495To490(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim ret As New RSRV
+    Private Function S495To490(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim ret As New RegionCodes
         If Not GLRegions Then
             ' Lower bounds are whole degrees and each upper bound is the next bound less 0.00001.
             ' The cases therefore assume longitudes carry at most five decimal places. A value
-            ' below -180 matches no case, and ret is returned as New RSRV made it.
+            ' below -180 matches no case, and ret is returned as New RegionCodes made it.
             Select Case Lon
                 ' The spans are ascending and do not overlap, so each longitude matches at most
                 ' one case and their order does not matter.
@@ -269,8 +269,8 @@ Partial Public Class MireZa
     ''' -28 and -22 replace several bounds. East of 162, this ordinary table splits differently from
     ''' both its own extended table and S495To490.
     ''' </summary>
-    Private Function S490To485(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim ret As New RSRV
+    Private Function S490To485(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim ret As New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180 To -170.00001D

@@ -1,19 +1,19 @@
 Partial Public Class MireZa
 
     ''' <summary>
-    ''' Looks up one longitude in this latitude band and returns a new RSRV holding the seismic
+    ''' Looks up one longitude in this latitude band and returns a new RegionCodes holding the seismic
     ''' region and the area and sub-area codes. GLRegions selects the extended numbering instead of the
     ''' standard one.
     ''' </summary>
-    Private Function S500To495(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S500To495(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         '-- Returns structure with working record values
-        Dim R As RSRV = New RSRV
+        Dim R As RegionCodes = New RegionCodes
         If (Not GLRegions) Then
             '-- part A3 working record
             Select Case Lon
                 ' Each range ends 0.00001 below the next one's start, so the ranges only meet when
                 ' Lon has at most five decimal places. A value such as -170.000005 matches no
-                ' case, and so does anything below -180. Either way R keeps whatever New RSRV set.
+                ' case, and so does anything below -180. Either way R keeps whatever New RegionCodes set.
                 Case -180 To -170.00001D
                     R.SeismicRegion = 43
                     R.GeoAreaCode = 690

@@ -8,15 +8,15 @@ Partial Public Class MireZa
     '#########################################################################################
     '-----------------------------------------------------------------------------------------
     '
-    ' RSRV Lookup Procedures
+    ' RegionCodes Lookup Procedures
     '
     '#########################################################################################
     '#########################################################################################
     '#########################################################################################
-    Private Function S505To500(Lon As Decimal, GLRegions As Boolean) As RSRV
+    Private Function S505To500(Lon As Decimal, GLRegions As Boolean) As RegionCodes
         ' Returns the codes of the first band in the chosen table that contains Lon. A Lon below
-        ' -180 matches no band, and p is returned with its fields as New RSRV left them.
-        Dim p As New RSRV
+        ' -180 matches no band, and p is returned with its fields as New RegionCodes left them.
+        Dim p As New RegionCodes
         ' When GLRegions is False, sub-area equals geo area. When True, geo area is ten times the False
         ' code and sub-area is geo area times ten plus one (690 becomes 6900 and 69001). Some band
         ' edges also differ between the tables.

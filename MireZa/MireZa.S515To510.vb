@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' area and five-digit sub-area codes are used. A Lon below -180 matches no row in either
     ''' table.
     ''' </summary>
-    Private Function S515To510(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim return_RSRV As New RSRV
+    Private Function S515To510(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim return_RSRV As New RegionCodes
         If Not GLRegions Then
             ' Each Case A To B includes both ends, so each upper bound is written as the next
             ' boundary minus 0.00001 to leave that boundary to the following row. A Lon strictly
@@ -289,7 +289,7 @@ Partial Public Class MireZa
                     return_RSRV.SubAreaCode = 16801
             End Select
         End If
-        ' When no row matched, the RSRV is returned with whatever field values New RSRV gave it.
+        ' When no row matched, the RegionCodes is returned with whatever field values New RegionCodes gave it.
         Return return_RSRV
     End Function
 End Class

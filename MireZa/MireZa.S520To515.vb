@@ -5,13 +5,13 @@ Partial Public Class MireZa
     ''' corresponding to a given longitude.
     ''' </summary>
     ''' <param name="Lon">Longitude</param>
-    ''' <returns cref="RSRV">Returns the region in .SeismicRegion and the area codes in .GeoAreaCode and .SubAreaCode</returns>
-    Private Function S520To515(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    ''' <returns cref="RegionCodes">Returns the region in .SeismicRegion and the area codes in .GeoAreaCode and .SubAreaCode</returns>
+    Private Function S520To515(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' GLRegions picks the table: False gives the short codes, True the extended codes. Region
         ' numbers match between the tables except in some bands. Each extended GeoAreaCode is
         ' the short code times ten, and each SubAreaCode is the short code times one hundred
         ' plus one. For example, short 690 becomes 6900 and 69001.
-        Dim retVal As New RSRV
+        Dim retVal As New RegionCodes
         ' The two Select blocks below use the same band boundaries up to 150. Changing a
         ' boundary in one table without the other gives different answers for the same
         ' longitude depending on GLRegions.
@@ -21,7 +21,7 @@ Partial Public Class MireZa
             ' upper bound sits just below the start of the next band, so a whole-degree value
             ' falls in the band that starts there. For example, -170 maps to 632, not 690.
             Select Case Lon
-                ' A longitude below -180 matches no Case here. It returns retVal as New RSRV
+                ' A longitude below -180 matches no Case here. It returns retVal as New RegionCodes
                 ' made it, with no region or codes assigned by this method.
                 Case -180 To -170.00001D
 
@@ -392,7 +392,7 @@ Partial Public Class MireZa
             End Select
         End If
         ' Fields are only assigned inside a matched Case. A value that matches no Case returns
-        ' a default RSRV, and callers cannot tell it from one that was filled in.
+        ' a default RegionCodes, and callers cannot tell it from one that was filled in.
         Return retVal
     End Function
 

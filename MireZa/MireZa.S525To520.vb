@@ -8,10 +8,10 @@ Partial Public Class MireZa
     ''' numbering is used. Both branches must keep identical longitude boundaries and seismic
     ''' regions, so a change to one band must be made in both.
     ''' </summary>
-    Private Function S525To520(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A new RSRV is built on each call, so the caller gets its own result. When no case
+    Private Function S525To520(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A new RegionCodes is built on each call, so the caller gets its own result. When no case
         ' matches, it comes back without any of its fields assigned here.
-        Dim ret_rsrv As New RSRV
+        Dim ret_rsrv As New RegionCodes
 
         If Not GLRegions Then
             Select Case Lon

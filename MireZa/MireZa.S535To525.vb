@@ -5,8 +5,8 @@ Partial Public Class MireZa
     ''' instead. Lon is Decimal, so band edges such as -170.00001 compare exactly, with no binary
     ''' rounding.
     ''' </summary>
-    Private Function S535To530(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim r As New RSRV
+    Private Function S535To530(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim r As New RegionCodes
 
         ' The False and True branches must keep the same band edges and the same SeismicRegion for
         ' each band. Only the two code fields differ, so an edge moved in one branch has to be
@@ -131,7 +131,7 @@ Partial Public Class MireZa
                     r.GeoAreaCode = 168
                     r.SubAreaCode = 168
                 ' A Lon below -180 matches no case. r is then returned with whatever values New
-                ' RSRV gave it, and no error is raised.
+                ' RegionCodes gave it, and no error is raised.
                 Case Else
             End Select
         Else
@@ -247,7 +247,7 @@ Partial Public Class MireZa
                     r.SeismicRegion = 11
                     r.GeoAreaCode = 1680
                     r.SubAreaCode = 16801
-                ' As in the standard branch, a Lon below -180 leaves r as New RSRV created it.
+                ' As in the standard branch, a Lon below -180 leaves r as New RegionCodes created it.
                 Case Else
             End Select
         End If
@@ -262,8 +262,8 @@ Partial Public Class MireZa
     ''' codes match. A change to a shared band must therefore be made in both functions and in both
     ''' branches of each.
     ''' </summary>
-    Private Function S530To525(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim r As New RSRV
+    Private Function S530To525(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim r As New RegionCodes
         If GLRegions = False Then
             Select Case Math.Floor(Lon * 100000D) / 100000D
                 Case -180 To -170.00001D
@@ -379,7 +379,7 @@ Partial Public Class MireZa
                     r.SeismicRegion = 11
                     r.GeoAreaCode = 168
                     r.SubAreaCode = 168
-                ' A Lon below -180 returns r unchanged from New RSRV.
+                ' A Lon below -180 returns r unchanged from New RegionCodes.
                 Case Else
             End Select
         Else

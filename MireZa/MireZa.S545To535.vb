@@ -7,10 +7,10 @@ Partial Public Class MireZa
     'Date Published: January 06, 1994
     'Table Name: SEISMIC ZONE BY LATITUDE/LONGITUDE
 
-    Private Function S545To540(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' If Lon matches no case (for example below -180), R is returned as New RSRV built it,
+    Private Function S545To540(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' If Lon matches no case (for example below -180), R is returned as New RegionCodes built it,
         ' with none of the three codes set.
-        Dim R As New RSRV
+        Dim R As New RegionCodes
         ' With GLRegions False the short codes are returned: GeoAreaCode and SubAreaCode are the same
         ' three-digit number.
         If Not GLRegions Then
@@ -248,9 +248,9 @@ Partial Public Class MireZa
     'Date Published: January 06, 1994
     'Table Name: SEISMIC ZONE BY LATITUDE/LONGITUDE
 
-    Private Function S540To535(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' If Lon matches no case (for example below -180), R is returned as New RSRV built it.
-        Dim R As New RSRV
+    Private Function S540To535(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' If Lon matches no case (for example below -180), R is returned as New RegionCodes built it.
+        Dim R As New RegionCodes
         ' With GLRegions False, GeoAreaCode and SubAreaCode are the same three-digit short code.
         If Not GLRegions Then
             ' The bands use the same whole-degree start and 0.00001-below-next-degree end as

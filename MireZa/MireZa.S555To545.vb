@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' 10) and a five-digit sub-area code (that times 10 plus 1). For example, 692 becomes 6920 and
     ''' 69201.
     ''' </summary>
-    Private Function S555To550(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S555To550(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' A new result is returned even when no band matches, so callers get an object whose codes
         ' were never assigned rather than Nothing.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
 
         If Not GLRegions Then
             ' Cases are tested top to bottom and the first match wins, but no two bands overlap,
@@ -226,8 +226,8 @@ Partial Public Class MireZa
     ''' example, -110 gives area 692 in S555To550 but 684 here, because the split between 684 and
     ''' 692 is at -105 instead of -113.
     ''' </summary>
-    Private Function S550To545(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV
+    Private Function S550To545(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180 To -170.00001D

@@ -11,12 +11,12 @@ Partial Public Class MireZa
     ''' from an integer western edge to just below the next edge, so the edge value belongs to the
     ''' band on its east. For example, -170 gives seismic region 39, not 43.
     ''' </summary>
-    Private Function S565To560(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S565To560(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' If no Case matches, the result is returned as constructed and gets no codes here. That
         ' happens for a longitude below -180, or one that falls between one upper bound and the
         ' next lower bound.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
 
         ' False selects the basic three-digit area codes and True the extended ones. The seismic
         ' region is the same in both tables for every longitude band, so only the area codes
@@ -317,11 +317,11 @@ Partial Public Class MireZa
     ''' -73. The interval from -83 to -59 is split into 143, 147 and 149, and 156 extends to -8.
     ''' There is no 732 band, and 410 starts at -8.
     ''' </summary>
-    Private Function S560To555(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S560To555(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' As above, the result is returned with no codes assigned when Lon is below -180 or falls
         ' between two bounds.
-        Dim result As New RSRV
+        Dim result As New RegionCodes
 
         If GLRegions = False Then
 

@@ -3,12 +3,12 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Looks up one latitude band, named by the function as 57.5 down to 57.0, and returns the
     ''' region and codes for Lon. Cases are tested top to bottom and the first match wins. A Lon
-    ''' below -180 matches no case, so ds comes back as New RSRV built it, with none of its fields
+    ''' below -180 matches no case, so ds comes back as New RegionCodes built it, with none of its fields
     ''' set here.
     ''' </summary>
-    Private Function S575To570(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S575To570(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim ds As New RSRV
+        Dim ds As New RegionCodes
 
         ' GLRegions False picks the standard codes, where GeoAreaCode and SubAreaCode are equal. GLRegions
         ' True picks the extended table, whose ranges must stay identical to this one.
@@ -217,9 +217,9 @@ Partial Public Class MireZa
     ''' code 150 is split at -40 with 151 taking -40 to -31, and the 436/425 boundary is at 83
     ''' rather than 86. A Lon below -180 again returns ds with no field set here.
     ''' </summary>
-    Private Function S570To565(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S570To565(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim ds As New RSRV
+        Dim ds As New RegionCodes
 
         If GLRegions = False Then
 

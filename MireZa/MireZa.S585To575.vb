@@ -12,8 +12,8 @@ Partial Public Class MireZa
     ''' GLRegions is True it returns extended codes, and when False it returns short codes. Both branches
     ''' use the same band edges and seismic regions, so any change to a band must be made in both.
     ''' </summary>
-    Private Function S585To580(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim retVal As New RSRV
+    Private Function S585To580(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim retVal As New RegionCodes
 
         ' Each extended code is derived from its short code. The area code is the short code times
         ' 10, and the sub-area code is that value times 10 plus 1. For example, 690 gives 6900 and
@@ -26,7 +26,7 @@ Partial Public Class MireZa
                 ' Each band starts at a whole degree and ends 0.00001 below the next band's start,
                 ' so a boundary such as -170 belongs to the band to its east. Select Case stops at
                 ' the first matching case, so overlapping bands would send a longitude to the
-                ' earlier one. A longitude below -180 matches no case, and the RSRV is returned
+                ' earlier one. A longitude below -180 matches no case, and the RegionCodes is returned
                 ' without any code set here.
                 Case -180 To -170.00001D
                     retVal.SeismicRegion = 43
@@ -209,8 +209,8 @@ Partial Public Class MireZa
     ''' east to -157 instead of -160. The range -22 to -18 is split out as area 1560 (short 156)
     ''' ahead of area 7320 (short 732). All other bands and codes match that table.
     ''' </summary>
-    Private Function S580To575(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim retVal As New RSRV
+    Private Function S580To575(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim retVal As New RegionCodes
         If GLRegions Then
             Select Case Lon
                 Case -180 To -170.00001D

@@ -6,10 +6,10 @@ Partial Public Class MireZa
     ''' and the first match wins. Both bounds of each Case are inclusive. When GLRegions is True it
     ''' returns the extended codes with a sub-area; otherwise it returns the plain codes.
     ''' </summary>
-    Private Function S595To590(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A longitude that matches no Case returns this object as New RSRV left it. That happens
+    Private Function S595To590(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A longitude that matches no Case returns this object as New RegionCodes left it. That happens
         ' below -180, or in a gap between ranges.
-        Dim ret As New RSRV
+        Dim ret As New RegionCodes
 
         ' Plain codes: GeoAreaCode and SubAreaCode always hold the same value.
         If Not GLRegions Then
@@ -204,10 +204,10 @@ Partial Public Class MireZa
     ''' and codes are identical to S595To590 in both branches, so a change to one table must be
     ''' mirrored in the other for the two bands to keep agreeing. Matching is first-match and
     ''' inclusive at both ends. A value below -180, or one falling in a gap between ranges, returns
-    ''' New RSRV unchanged.
+    ''' New RegionCodes unchanged.
     ''' </summary>
-    Private Function S590To585(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim ret As New RSRV
+    Private Function S590To585(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim ret As New RegionCodes
 
         ' Plain codes: GeoAreaCode and SubAreaCode are set to the same value.
         If Not GLRegions Then

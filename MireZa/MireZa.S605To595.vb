@@ -7,10 +7,10 @@ Partial Public Class MireZa
     ''' times one hundred plus one. For example, 690 becomes 6900 and 69001. SeismicRegion is the
     ''' same under both schemes.
     ''' </summary>
-    Private Function S605To600(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        ' A Lon below -180 matches no Case, so the fields stay as this freshly created RSRV holds
+    Private Function S605To600(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        ' A Lon below -180 matches no Case, so the fields stay as this freshly created RegionCodes holds
         ' them.
-        Dim RRSRV As New RSRV
+        Dim RRSRV As New RegionCodes
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If GLRegions = False Then
             ' Each Case includes its lower bound and stops 0.00001 short of the next band. A
@@ -175,8 +175,8 @@ Partial Public Class MireZa
     ''' 20 is cut into 410, 412 and 413. The range 20 to 32 gives 430 instead of 425. Codes 154 and
     ''' 156 do not occur here.
     ''' </summary>
-    Private Function S600To595(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        Dim RRSRV As New RSRV
+    Private Function S600To595(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        Dim RRSRV As New RegionCodes
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
         If GLRegions = False Then
             Select Case Lon

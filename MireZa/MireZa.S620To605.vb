@@ -9,9 +9,9 @@ Partial Public Class MireZa
     ''' Returns region and area codes for a longitude in this band. The GLRegions flag picks the plain or
     ''' the extended codes. Both branches must keep the same boundaries, in the same order.
     ''' </summary>
-    Private Function S620To615(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S620To615(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim rsrv As New RSRV
+        Dim rsrv As New RegionCodes
 
         ' In the plain scheme SubAreaCode repeats GeoAreaCode. In the extended scheme GeoAreaCode
         ' is the plain code times ten and SubAreaCode is the plain code times one hundred plus
@@ -22,7 +22,7 @@ Partial Public Class MireZa
             ' where ranges meet. Each upper bound ends just below the next whole degree, so each
             ' boundary falls on a whole degree.
             Select Case Lon
-                ' A longitude below -180 matches no Case. The RSRV is then returned as
+                ' A longitude below -180 matches no Case. The RegionCodes is then returned as
                 ' constructed, with none of its fields assigned here.
                 Case -180 To -148.00001D : rsrv.SeismicRegion = 43 : rsrv.GeoAreaCode = 691 : rsrv.SubAreaCode = 691
                 Case -148 To -73.00001D : rsrv.SeismicRegion = 43 : rsrv.GeoAreaCode = 692 : rsrv.SubAreaCode = 692
@@ -71,7 +71,7 @@ Partial Public Class MireZa
 
         End If
 
-        ' Every caller gets a new RSRV, even when no Case matched.
+        ' Every caller gets a new RegionCodes, even when no Case matched.
         Return rsrv
 
     End Function
@@ -80,9 +80,9 @@ Partial Public Class MireZa
     ''' Returns region and area codes for a longitude in this band. Its boundaries and codes match
     ''' those of S620To615, so a change to either table should be checked against the other.
     ''' </summary>
-    Private Function S615To610(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S615To610(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim rsrv As New RSRV
+        Dim rsrv As New RegionCodes
 
         ' SubAreaCode repeats GeoAreaCode in the plain scheme. The extended branch below uses the
         ' same times ten and times one hundred plus one pattern.
@@ -133,14 +133,14 @@ Partial Public Class MireZa
     ''' above: it adds area 690 west of -170, moves the 149/154 boundary to -59, stops 437 at 135,
     ''' and adds areas 701, 167 and 168 in the east.
     ''' </summary>
-    Private Function S610To605(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S610To605(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim rsrv As New RSRV
+        Dim rsrv As New RegionCodes
 
         If GLRegions = False Then
 
             Select Case Lon
-                ' Below -180 no Case matches, and the RSRV comes back with no field set here.
+                ' Below -180 no Case matches, and the RegionCodes comes back with no field set here.
                 Case -180 To -170.00001D : rsrv.SeismicRegion = 43 : rsrv.GeoAreaCode = 690 : rsrv.SubAreaCode = 690
                 Case -170 To -148.00001D : rsrv.SeismicRegion = 43 : rsrv.GeoAreaCode = 691 : rsrv.SubAreaCode = 691
                 Case -148 To -73.00001D : rsrv.SeismicRegion = 43 : rsrv.GeoAreaCode = 692 : rsrv.SubAreaCode = 692

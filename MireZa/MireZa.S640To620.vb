@@ -16,18 +16,18 @@ Partial Public Class MireZa
     ''' <param name="Lon">Longitude</param>
     ''' <param name="GLRegions">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
     ''' <returns>Reverse Distribution Table Path(s)</returns>
-    Private Function S640To635(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S640To635(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        ' A new RSRV is built on every call, so callers never share one result, and fields no Case
+        ' A new RegionCodes is built on every call, so callers never share one result, and fields no Case
         ' sets stay as constructed.
-        Dim _RSRV As New RSRV
+        Dim _RSRV As New RegionCodes
         ' False gives the short three-digit codes, where GeoAreaCode and SubAreaCode are always
         ' equal. True gives the long codes in the Else branch.
         If GLRegions = False Then
             ' Case ranges include both ends and are tested top to bottom, so the first match wins.
             ' Each upper bound stops 0.00001 below the next lower bound. A longitude inside that
             ' sliver, such as -149.000005, matches no Case, and with no Case Else the returned
-            ' object keeps only what New RSRV gave it. Any value below -180 gets the same result.
+            ' object keeps only what New RegionCodes gave it. Any value below -180 gets the same result.
             Select Case Lon
                 Case -180D To -149.00001D
                     _RSRV.SeismicRegion = 43
@@ -143,11 +143,11 @@ Partial Public Class MireZa
     ''' <param name="Lon">Longitude</param>
     ''' <param name="GLRegions">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
     ''' <returns>Reverse Distribution Table Path(s)</returns>
-    Private Function S635To630(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S635To630(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Every band edge and code here is the same as in S640To635. Check both functions when one
         ' changes.
-        Dim _RSRV As New RSRV
+        Dim _RSRV As New RegionCodes
         If GLRegions = False Then
             Select Case Lon
                 Case -180D To -149.00001D
@@ -256,9 +256,9 @@ Partial Public Class MireZa
     ''' <param name="Lon">Longitude</param>
     ''' <param name="GLRegions">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
     ''' <returns>Reverse Distribution Table Path(s)</returns>
-    Private Function S630To625(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S630To625(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim _RSRV As New RSRV
+        Dim _RSRV As New RegionCodes
         If GLRegions = False Then
             Select Case Lon
                 Case -180D To -149.00001D
@@ -363,11 +363,11 @@ Partial Public Class MireZa
     ''' <param name="Lon">Longitude</param>
     ''' <param name="GLRegions">Lat/Long/Region Addressing Present (True = Yes and decimal lat/lon fields are populated, False = No and only 3-byte, 4-byte, 5-byte, and 7-byte Area Codes are in the Subscriber Address)</param>
     ''' <returns>Reverse Distribution Table Path(s)</returns>
-    Private Function S625To620(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S625To620(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Every band edge and code here is the same as in S630To625, including the merged 154 band
         ' that ends at -56.00001.
-        Dim _RSRV As New RSRV
+        Dim _RSRV As New RegionCodes
         If GLRegions = False Then
             Select Case Lon
                 Case -180D To -149.00001D

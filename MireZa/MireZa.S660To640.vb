@@ -7,12 +7,12 @@ Partial Public Class MireZa
     'Alberta uses a custom geoAreaCode and subAreaCode divided into "ranges"
 
     'Convert Section Starting and/or Legal Sub division number to Range
-    Private Function S660to655(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RSRV
+    Private Function S660to655(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RegionCodes
         ' Maps Lon to a seismic region, geoAreaCode and subAreaCode. The bands are inclusive at
         ' both ends and never overlap, so Case order does not change the result. Only the last
-        ' band is open-ended. A Lon below -180 matches no Case, and the RSRV is returned as New
+        ' band is open-ended. A Lon below -180 matches no Case, and the RegionCodes is returned as New
         ' left it.
-        Dim reserved As New EGL.RSRV
+        Dim reserved As New EGL.RegionCodes
         ' GLRegions False gives the standard three-digit codes. True gives the alternate scheme in the
         ' Else branch, which uses the same seismicRegion values.
         If GLRegions = False Then
@@ -162,13 +162,13 @@ Partial Public Class MireZa
     End Function
 
     'Convert Township Vertical Offset and/or Subtownship Number to Range
-    Private Function S655to650(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RSRV
+    Private Function S655to650(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RegionCodes
         ' Same bands and codes as S660to655, row for row in both schemes. Editing one table leaves
         ' the other unchanged, so the two must be kept in step by hand.
-        Dim reserved As New EGL.RSRV
+        Dim reserved As New EGL.RegionCodes
         If GLRegions = False Then
             ' As in S660to655, the bounds are inclusive and do not overlap, so Case order decides
-            ' nothing. A Lon below -180 leaves the RSRV as New set it.
+            ' nothing. A Lon below -180 leaves the RegionCodes as New set it.
             Select Case Lon
                 Case -180.00000 To -159.00001
                     reserved.seismicRegion = 43
@@ -304,10 +304,10 @@ Partial Public Class MireZa
     End Function
 
     'Convert Legal Townships to Range
-    Private Function S650To645(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RSRV
+    Private Function S650To645(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RegionCodes
         ' This is a coarser table than S660to655. Code 729 never appears, so the strips around
         ' 5.1, 9.5 and 11.1 all resolve to 425. The western breaks sit at -150, -65 and -56.
-        Dim reserved As New EGL.RSRV
+        Dim reserved As New EGL.RegionCodes
         If GLRegions = False Then
             ' Bounds are inclusive and do not overlap. A Lon below -180, or one that falls between
             ' two five-decimal bounds, matches no Case.
@@ -410,10 +410,10 @@ Partial Public Class MireZa
     End Function
 
     'Convert Year to Range
-    Private Function S645To640(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RSRV
+    Private Function S645To640(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RegionCodes
         ' Same bands and codes as S650To645 in both schemes. A change to one table is not
         ' reflected in the other.
-        Dim reserved As New EGL.RSRV
+        Dim reserved As New EGL.RegionCodes
         If GLRegions = False Then
             ' Lon = -60 falls in the -65 to -56.00001 band here and gives 155. In S660to655 the
             ' same value falls between -67 and -59.00001 and also gives 155. Lon = -57, however,

@@ -5,11 +5,11 @@ Partial Public Class MireZa
     ''' Maps a longitude in this latitude band to a seismic region plus area and sub-area codes.
     ''' Cases are tried top to bottom, and the first whose inclusive range holds Lon is used.
     ''' </summary>
-    Private Function S680to675(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S680to675(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
         ' Only the matching Case sets fields, so a longitude below -180 returns r exactly as New
-        ' RSRV left it.
-        Dim r As RSRV = New RSRV
+        ' RegionCodes left it.
+        Dim r As RegionCodes = New RegionCodes
         Lon = Floor(Lon * 100000D) / 100000D
         ' When GLRegions is False the standard codes are returned, with GeoAreaCode and SubAreaCode
         ' always equal.
@@ -134,16 +134,16 @@ Partial Public Class MireZa
 
             End Select
         End If
-        ' Callers get a new RSRV on every call, so changing it does not affect later lookups.
+        ' Callers get a new RegionCodes on every call, so changing it does not affect later lookups.
         Return r
     End Function
     ''' <summary>
     ''' The bands and codes are identical to S680to675 in both branches. A change to either table is
     ''' only mirrored if made in both.
     ''' </summary>
-    Private Function S675to670(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S675to670(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim r As RSRV = New RSRV
+        Dim r As RegionCodes = New RegionCodes
         Lon = Floor(Lon * 100000D) / 100000D
         If GLRegions = False Then
             Select Case Lon
@@ -259,9 +259,9 @@ Partial Public Class MireZa
     ''' Unlike the two tables above, the band edges here shift: -159 instead of -162, -59 instead of
     ''' -60, and 48, 71 and 81 as split points. An extra band at 145 to 147.99999 is also added.
     ''' </summary>
-    Private Function S670to665(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S670to665(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim r As RSRV = New RSRV
+        Dim r As RegionCodes = New RegionCodes
         Lon = Floor(Lon * 100000D) / 100000D
         If GLRegions = False Then
             Select Case Lon
@@ -405,9 +405,9 @@ Partial Public Class MireZa
     ''' The bands and codes are identical to S670to665 in both branches, so edits to one table need
     ''' to be repeated in the other.
     ''' </summary>
-    Private Function S665to660(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S665to660(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim r As RSRV = New RSRV
+        Dim r As RegionCodes = New RegionCodes
         Lon = Floor(Lon * 100000D) / 100000D
         If GLRegions = False Then
             ' The Case order matters only for readability, since the ranges do not overlap. Even
@@ -541,7 +541,7 @@ Partial Public Class MireZa
 
             End Select
         End If
-        ' Fields of r not set by a matching Case keep whatever New RSRV gave them.
+        ' Fields of r not set by a matching Case keep whatever New RegionCodes gave them.
         Return r
     End Function
 #End Region

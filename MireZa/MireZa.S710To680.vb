@@ -4,10 +4,10 @@ Partial Public Class MireZa
     ''' Only Lon and GLRegions are read, so equal inputs always give equal results. The same SeismicRegion
     ''' is returned whether GLRegions is set or not; only the two area codes change.
     ''' </summary>
-    Private Function S710to705(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
+    Private Function S710to705(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RegionCodes
         ' Fields are only assigned when a Case matches. A longitude below -180 matches no case and
-        ' is returned exactly as New RSRV() left it.
-        Dim result As New RSRV()
+        ' is returned exactly as New RegionCodes() left it.
+        Dim result As New RegionCodes()
         ' With GLRegions off, GeoAreaCode and SubAreaCode are always equal three-digit codes.
         If Not GLRegions Then
             Select Case Lon
@@ -107,7 +107,7 @@ Partial Public Class MireZa
                     Exit Select
             End Select
         End If
-        ' The caller always gets a new RSRV, even when no case matched.
+        ' The caller always gets a new RegionCodes, even when no case matched.
         Return result
     End Function
 
@@ -115,8 +115,8 @@ Partial Public Class MireZa
     ''' This table is identical to S710to705, boundary for boundary and code for code. Each band
     ''' keeps its own copy, so a change made to one is not carried to the other.
     ''' </summary>
-    Private Function S705to700(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV()
+    Private Function S705to700(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes()
 
         ' Same basic table as S710to705; geo and sub codes are equal.
         If Not GLRegions Then
@@ -215,8 +215,8 @@ Partial Public Class MireZa
     ''' Compared with the two bands above, the west end splits at -162 into 691 and 692, and
     ''' everything from 162 east merges into 702. There is no separate 727 or 728 area here.
     ''' </summary>
-    Private Function S700to695(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV()
+    Private Function S700to695(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes()
 
         If Not GLRegions Then
             Select Case Lon
@@ -298,8 +298,8 @@ Partial Public Class MireZa
     ''' This table is identical to S700to695. Each band keeps its own copy, so an edit to one does
     ''' not carry over to the other.
     ''' </summary>
-    Private Function S695to690(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV()
+    Private Function S695to690(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes()
 
         ' Same basic table as S700to695.
         If Not GLRegions Then
@@ -377,8 +377,8 @@ Partial Public Class MireZa
     ''' From this band on, the -60 case ends at -5.00001 instead of -11.00001. The span from -5 to
     ''' 39 is split among regions 32, 33 and 50.
     ''' </summary>
-    Private Function S690to685(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV()
+    Private Function S690to685(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes()
         If Not GLRegions Then
             Select Case Lon
                 Case -180D To -162.00001D
@@ -501,8 +501,8 @@ Partial Public Class MireZa
     ''' This table is identical to S690to685. Each band keeps its own copy, so a change to one has
     ''' to be made separately in the other.
     ''' </summary>
-    Private Function S685to680(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RSRV
-        Dim result As New RSRV()
+    Private Function S685to680(ByVal Lon As [Decimal], ByVal GLRegions As Boolean) As RegionCodes
+        Dim result As New RegionCodes()
         ' Same basic table as S690to685, including the split of 425 around the 33–35.99999
         ' region-50 case.
         If Not GLRegions Then

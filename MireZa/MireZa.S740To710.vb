@@ -2,13 +2,13 @@ Option Strict Off
 
 Partial Public Class MireZa
     ''' <summary>
-    ''' Classifies a longitude in degrees for this band and returns a new RSRV. Its tables match
+    ''' Classifies a longitude in degrees for this band and returns a new RegionCodes. Its tables match
     ''' those of S735to730 exactly, so an edit here usually belongs in both.
     ''' </summary>
-    Private Function S740to735(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S740to735(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Created before the Select so that a longitude that matches no case still returns an
-        ' RSRV, with its fields at their defaults.
-        S740to735 = New RSRV
+        ' RegionCodes, with its fields at their defaults.
+        S740to735 = New RegionCodes
         ' Both branches use the same breakpoints and differ only in their codes. A boundary moved
         ' in one branch has to be moved in the other as well.
         If Not GLRegions Then
@@ -56,8 +56,8 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Same breakpoints and codes as S740to735 in both branches.
     ''' </summary>
-    Private Function S735to730(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        S735to730 = New RSRV
+    Private Function S735to730(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        S735to730 = New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180D To -141.00001D : S735to730.SeismicRegion = 50 : S735to730.GeoAreaCode = 728 : S735to730.SubAreaCode = 728
@@ -91,8 +91,8 @@ Partial Public Class MireZa
     ''' In this band, 692 spans -141 to -103 and again -95 to -76, with 729 between. Area 155 now
     ''' starts at -76 instead of -71, and 157 ends at -19.
     ''' </summary>
-    Private Function S730to725(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        S730to725 = New RSRV
+    Private Function S730to725(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        S730to725 = New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180D To -141.00001D : S730to725.SeismicRegion = 50 : S730to725.GeoAreaCode = 728 : S730to725.SubAreaCode = 728
@@ -127,8 +127,8 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Same breakpoints and codes as S730to725 in both branches, so the two tables change together.
     ''' </summary>
-    Private Function S725to720(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        S725to720 = New RSRV
+    Private Function S725to720(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        S725to720 = New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180D To -141.00001D : S725to720.SeismicRegion = 50 : S725to720.GeoAreaCode = 728 : S725to720.SubAreaCode = 728
@@ -160,8 +160,8 @@ Partial Public Class MireZa
     ''' Here 692 is one span from -141 to -76, the 157/729 boundary moves to -14, and 727 starts at
     ''' 162 instead of 159.
     ''' </summary>
-    Private Function S720to715(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        S720to715 = New RSRV
+    Private Function S720to715(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        S720to715 = New RegionCodes
         If Not GLRegions Then
             ' The ranges have the same 0.00001 gaps as the other tables, and a longitude below
             ' -180 matches no case.
@@ -190,8 +190,8 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Same breakpoints and codes as S720to715 in both branches.
     ''' </summary>
-    Private Function S715to710(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
-        S715to710 = New RSRV
+    Private Function S715to710(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
+        S715to710 = New RegionCodes
         If Not GLRegions Then
             Select Case Lon
                 Case -180D To -141.00001D : S715to710.SeismicRegion = 50 : S715to710.GeoAreaCode = 728 : S715to710.SubAreaCode = 728

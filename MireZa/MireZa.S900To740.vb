@@ -7,7 +7,7 @@ Partial Public Class MireZa
     ''' result. With GLRegions False the basic three-digit codes are returned; with GLRegions True the extended
     ''' ones are.
     ''' </summary>
-    Private Function S900to790(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S900to790(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BL1(OPR?)
         '******************************
 
@@ -15,25 +15,25 @@ Partial Public Class MireZa
 
             'TN - BL(R)
 
-            S900to790 = New RSRV(50, 729, 729)
+            S900to790 = New RegionCodes(50, 729, 729)
 
         Else
 
             ' The extended values relate to the basic ones above as in the other functions: 729
             ' becomes 7290 and 72901.
-            S900to790 = New RSRV(50, 7290, 72901)
+            S900to790 = New RegionCodes(50, 7290, 72901)
 
         End If
 
     End Function
 
     ''' <summary>
-    ''' The Select below only fills the RSRV created on the next line. A Lon that matches no Case,
-    ''' such as anything below -180, comes back with whatever a new RSRV holds.
+    ''' The Select below only fills the RegionCodes created on the next line. A Lon that matches no Case,
+    ''' such as anything below -180, comes back with whatever a new RegionCodes holds.
     ''' </summary>
-    Private Function S790to785(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S790to785(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - OPR
-        S790to785 = New RSRV
+        S790to785 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -113,9 +113,9 @@ Partial Public Class MireZa
     ''' This table is identical to S790to785's, band for band and code for code. The two stay
     ''' matched only if they are edited together.
     ''' </summary>
-    Private Function S785to780(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S785to780(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BL3
-        S785to780 = New RSRV
+        S785to780 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -182,9 +182,9 @@ Partial Public Class MireZa
     ''' upward. That area therefore wraps across the ±180 meridian. Move both end cases together, in
     ''' both branches, to keep it one area.
     ''' </summary>
-    Private Function S780to775(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S780to775(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BL4
-        S780to775 = New RSRV
+        S780to775 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -283,9 +283,9 @@ Partial Public Class MireZa
     ''' This table is identical to S780to775's, including the 728 area at both ends. Edit both
     ''' together to keep them matched.
     ''' </summary>
-    Private Function S775to770(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S775to770(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BL5
-        S775to770 = New RSRV
+        S775to770 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -380,9 +380,9 @@ Partial Public Class MireZa
     ''' carries region 10 and every other band carries 50. The 727 band here ends at 163.99999, and
     ''' 728 starts at 164 and runs to the east end, so 728 still wraps across 180.
     ''' </summary>
-    Private Function S770to765(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S770to765(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BL6
-        S770to765 = New RSRV
+        S770to765 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -494,9 +494,9 @@ Partial Public Class MireZa
     ''' This table is identical to S770to765's, including region 10 for 157. Edit both together to
     ''' keep them matched.
     ''' </summary>
-    Private Function S765to760(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S765to760(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BL7
-        S765to760 = New RSRV
+        S765to760 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -604,10 +604,10 @@ Partial Public Class MireZa
     ''' These bounds differ from S770to765's: 728 ends below -147, 157 spans -56 up to -27, and the
     ''' 729 band on each side shrinks or grows to meet them.
     ''' </summary>
-    Private Function S760to755(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S760to755(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BL8
 
-        S760to755 = New RSRV
+        S760to755 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -718,9 +718,9 @@ Partial Public Class MireZa
     ''' <summary>
     ''' This table is identical to S760to755's. Edit both together to keep them matched.
     ''' </summary>
-    Private Function S755to750(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S755to750(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BL9
-        S755to750 = New RSRV
+        S755to750 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -828,9 +828,9 @@ Partial Public Class MireZa
     ''' This table adds 155, from -66 up to -60, directly west of 157, and both carry region 10. 727
     ''' widens to end at 166.99999, and 728 starts at 167. 728 on the west now ends below -141.
     ''' </summary>
-    Private Function S750to745(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S750to745(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BLA
-        S750to745 = New RSRV
+        S750to745 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 
@@ -958,9 +958,9 @@ Partial Public Class MireZa
     ''' This table is identical to S750to745's, including the 155 and 157 bands with region 10. Edit
     ''' both together to keep them matched.
     ''' </summary>
-    Private Function S745to740(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RSRV
+    Private Function S745to740(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         'For grids: BLR - BLB
-        S745to740 = New RSRV
+        S745to740 = New RegionCodes
         '******************************
         Lon = Decimal.Floor(Lon * 100000D) / 100000D
 

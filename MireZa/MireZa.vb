@@ -160,7 +160,7 @@ Partial Public Class MireZa
     End Function
     Public Function LookUpAll(ByVal Latitude As Decimal, ByVal Longitude As Decimal, ByVal GLRegions As Boolean) As GeoDat
         Dim myPlace As New GeoDat
-        Dim myLookup As New RSRV
+        Dim myLookup As New RegionCodes
         myLookup = Lookup(Latitude, Longitude, GLRegions)
 
         ' The region name is taken from the seismic-region table in both modes. Only the area and
@@ -186,7 +186,7 @@ Partial Public Class MireZa
     End Function
     Public Function LookUpSeismicRegion(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
         Dim rString As String = ""
-        Dim myLookup As New RSRV
+        Dim myLookup As New RegionCodes
         myLookup = Lookup(Latitude, Longitude, False)
 
         rString = sr50area(myLookup.SeismicRegion)
@@ -194,7 +194,7 @@ Partial Public Class MireZa
     End Function
     Public Function LookUpSRNumber(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As Integer
         Dim rInt As Integer = 0
-        Dim myLookup As New RSRV
+        Dim myLookup As New RegionCodes
         myLookup = Lookup(Latitude, Longitude, False)
 
         rInt = myLookup.SeismicRegion
@@ -202,7 +202,7 @@ Partial Public Class MireZa
     End Function
     Public Function LookUpFEGeoArea(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
         Dim rString As String = ""
-        Dim myLookup As New RSRV
+        Dim myLookup As New RegionCodes
         myLookup = Lookup(Latitude, Longitude, False)
 
         rString = fe757area(myLookup.GeoAreaCode)
@@ -210,7 +210,7 @@ Partial Public Class MireZa
     End Function
     Public Function LookupGLGeoArea(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
         Dim rString As String = ""
-        Dim myLookup As New RSRV
+        Dim myLookup As New RegionCodes
         myLookup = Lookup(Latitude, Longitude, True)
 
         rString = gl757area(myLookup.GeoAreaCode)
@@ -218,7 +218,7 @@ Partial Public Class MireZa
     End Function
     Public Function LookUpFESubArea(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
         Dim rString As String = ""
-        Dim myLookup As New RSRV
+        Dim myLookup As New RegionCodes
         myLookup = Lookup(Latitude, Longitude, False)
 
         rString = fe757area(myLookup.SubAreaCode)
@@ -226,7 +226,7 @@ Partial Public Class MireZa
     End Function
     Public Function LookupGLSubArea(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
         Dim rString As String = ""
-        Dim myLookup As New RSRV
+        Dim myLookup As New RegionCodes
         myLookup = Lookup(Latitude, Longitude, True)
 
         rString = gl757area.GeoSubName(myLookup.SubAreaCode)

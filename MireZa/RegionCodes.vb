@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Represents a CF region code, a GL geographical area code, and a GL sub area code.
 ''' </summary>
-Public Class RSRV
+Public Class RegionCodes
 
 #Region "Fields"
     ''' <summary>
@@ -15,7 +15,7 @@ Public Class RSRV
 
 #Region "Constructors"
     ''' <summary>
-    ''' Creates a new instance of the RSRV class. The default constructor gives
+    ''' Creates a new instance of the RegionCodes class. The default constructor gives
     ''' all codes the value of zero.
     ''' </summary>
     Public Sub New()
@@ -26,7 +26,7 @@ Public Class RSRV
     End Sub
 
     ''' <summary>
-    ''' Initializes a new instance of the RSRV class with the specified region code.
+    ''' Initializes a new instance of the RegionCodes class with the specified region code.
     ''' </summary>
     ''' <param name="RegionCode">The region code.</param>
     ''' <remarks>The area and sub-area codes are given the value of zero.</remarks>
@@ -38,14 +38,14 @@ Public Class RSRV
     End Sub
 
     ''' <summary>
-    ''' Initializes a new instance of the RSRV class using the specified
+    ''' Initializes a new instance of the RegionCodes class using the specified
     ''' region and geographical area codes.
     ''' </summary>
     ''' <param name="RegionCode">The region code.</param>
     ''' <param name="AreaCode">The geographical area code.</param>
     ''' <remarks>The sub area code is given the value of zero.</remarks>
     Public Sub New(ByVal RegionCode As Integer, ByVal AreaCode As Integer)
-        ' For example, New RSRV(5, 12) gives SeismicRegion 5, GeoAreaCode 12 and SubAreaCode 0.
+        ' For example, New RegionCodes(5, 12) gives SeismicRegion 5, GeoAreaCode 12 and SubAreaCode 0.
         MyBase.New()
         intSeismicRegionCode = RegionCode
         intGeoAreaCode = AreaCode
@@ -53,7 +53,7 @@ Public Class RSRV
     End Sub
 
     ''' <summary>
-    ''' Initializes a new instance of the RSRV class using the specified
+    ''' Initializes a new instance of the RegionCodes class using the specified
     ''' region and geographical area codes.
     ''' </summary>
     ''' <param name="RegionCode">The region code.</param>
