@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Data.SqlClient
-Imports Microsoft.VisualBasic
 Imports System.Math
 Imports Microsoft.VisualBasic.ControlChars
 

@@ -1,6 +1,3 @@
-Imports System
-
-
 Partial Public Class MireZa
 
 #Region "deprecated"

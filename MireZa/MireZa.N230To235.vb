@@ -1,6 +1,3 @@
-Imports Microsoft.VisualBasic
-Imports System
-
 Partial Public Class MireZa
 
     ''' <summary>

@@ -1,7 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports Microsoft.VisualBasic
-Imports System
 
 Partial Public Class MireZa
 

@@ -1,6 +1,4 @@
 Option Strict Off
-Imports System
-Imports Microsoft.VisualBasic
 Partial Public Class MireZa
 
     ''' <summary>

@@ -1,4 +1,3 @@
-Imports System
 Imports System.Resources
 Imports System.Data.SqlClient
 Imports System.Configuration.ConfigurationSettings

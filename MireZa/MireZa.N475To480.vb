@@ -1,8 +1,5 @@
 Option Strict Off
 
-
-Imports System
-
 Partial Public Class MireZa
 
     ''' <summary>

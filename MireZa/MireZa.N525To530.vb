@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude to a seismic region, a geographic area code and a sub-area code. It assigns

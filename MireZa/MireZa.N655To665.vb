@@ -1,5 +1,3 @@
-Imports System
-Imports Microsoft.VisualBasic
 Partial Public Class MireZa
     ''' <summary>
     ''' Maps a longitude to a region and codes for this band. Lon is compared with Decimal

@@ -1,6 +1,4 @@
 Option Strict On
-Imports System
-
 
 Partial Public Class MireZa
 

@@ -1,6 +1,5 @@
 Option Explicit On
 Option Compare Binary
-Imports System
 Partial Public Class MireZa
 
     ''' <summary>

@@ -1,4 +1,3 @@
-Imports Microsoft.VisualBasic
 Partial Public Class MireZa
 
 

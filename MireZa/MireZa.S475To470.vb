@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System, System.Collections.Generic, System.Collections
 
 Partial Public Class MireZa
 

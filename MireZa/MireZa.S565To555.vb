@@ -1,9 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System
-
-
 Partial Public Class MireZa
 
     ''' <summary>
