@@ -58,12 +58,8 @@ Partial Public Class MireZa
     ''' </summary>
     Private Function LocationStyleFactory(ByVal Lat As Decimal, ByVal Lon As Decimal, ByVal PlaceName As String, ByVal style As FEGLPlaceStyles, ByVal Provider As String) As String
         Dim rString As String = PlaceName
-        Dim ThisPlace As New GeoDat
-        Dim ThisPlaceGL As New GeoDat
-        Dim UseGLRegions As Boolean = False
-
-        ThisPlace = LookUpAll(Lat, Lon, False)
-        ThisPlaceGL = LookUpAll(Lat, Lon, True)
+        Dim ThisPlace As GeoDat = LookUpAll(Lat, Lon, False)
+        Dim ThisPlaceGL As GeoDat = LookUpAll(Lat, Lon, True)
 
         Select Case style
             Case FEGLPlaceStyles.psAsIs
@@ -160,8 +156,7 @@ Partial Public Class MireZa
     End Function
     Public Function LookUpAll(ByVal Latitude As Decimal, ByVal Longitude As Decimal, ByVal GLRegions As Boolean) As GeoDat
         Dim myPlace As New GeoDat
-        Dim myLookup As New RegionCodes
-        myLookup = Lookup(Latitude, Longitude, GLRegions)
+        Dim myLookup As RegionCodes = Lookup(Latitude, Longitude, GLRegions)
 
         ' The region name is taken from the seismic-region table in both modes. Only the area and
         ' sub-area names depend on GLRegions.
@@ -185,52 +180,34 @@ Partial Public Class MireZa
         Return myPlace
     End Function
     Public Function LookUpSeismicRegion(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
-        Dim rString As String = ""
-        Dim myLookup As New RegionCodes
-        myLookup = Lookup(Latitude, Longitude, False)
+        Dim myLookup As RegionCodes = Lookup(Latitude, Longitude, False)
 
-        rString = sr50area(myLookup.SeismicRegion)
-        Return rString
+        Return sr50area(myLookup.SeismicRegion)
     End Function
     Public Function LookUpSRNumber(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As Integer
-        Dim rInt As Integer = 0
-        Dim myLookup As New RegionCodes
-        myLookup = Lookup(Latitude, Longitude, False)
+        Dim myLookup As RegionCodes = Lookup(Latitude, Longitude, False)
 
-        rInt = myLookup.SeismicRegion
-        Return rInt
+        Return myLookup.SeismicRegion
     End Function
     Public Function LookUpFEGeoArea(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
-        Dim rString As String = ""
-        Dim myLookup As New RegionCodes
-        myLookup = Lookup(Latitude, Longitude, False)
+        Dim myLookup As RegionCodes = Lookup(Latitude, Longitude, False)
 
-        rString = fe757area(myLookup.GeoAreaCode)
-        Return rString
+        Return fe757area(myLookup.GeoAreaCode)
     End Function
     Public Function LookupGLGeoArea(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
-        Dim rString As String = ""
-        Dim myLookup As New RegionCodes
-        myLookup = Lookup(Latitude, Longitude, True)
+        Dim myLookup As RegionCodes = Lookup(Latitude, Longitude, True)
 
-        rString = gl757area(myLookup.GeoAreaCode)
-        Return rString
+        Return gl757area(myLookup.GeoAreaCode)
     End Function
     Public Function LookUpFESubArea(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
-        Dim rString As String = ""
-        Dim myLookup As New RegionCodes
-        myLookup = Lookup(Latitude, Longitude, False)
+        Dim myLookup As RegionCodes = Lookup(Latitude, Longitude, False)
 
-        rString = fe757area(myLookup.SubAreaCode)
-        Return rString
+        Return fe757area(myLookup.SubAreaCode)
     End Function
     Public Function LookupGLSubArea(ByVal Latitude As Decimal, ByVal Longitude As Decimal) As String
-        Dim rString As String = ""
-        Dim myLookup As New RegionCodes
-        myLookup = Lookup(Latitude, Longitude, True)
+        Dim myLookup As RegionCodes = Lookup(Latitude, Longitude, True)
 
-        rString = gl757area.GeoSubName(myLookup.SubAreaCode)
-        Return rString
+        Return gl757area.GeoSubName(myLookup.SubAreaCode)
     End Function
 #End Region
 #Region "Lists"
