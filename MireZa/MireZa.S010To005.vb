@@ -18,7 +18,6 @@ Partial Public Class MireZa
         ' for the same longitude.
         If Not GLRegions Then
 
-            'WW-1294 changed to switch  
             Select Case Lon
                 ' Each range includes its lower bound and ends 0.00001 short of the next range's
                 ' lower bound, so a whole-degree boundary such as -176 belongs to the range that
@@ -229,7 +228,6 @@ Partial Public Class MireZa
 
         Else
 
-            'WW-1294 changed to switch  
             Select Case Lon
                 ' The ranges and seismic regions here repeat the plain coding above. For example,
                 ' the range that gives 624 there gives 6240 and 62401 here.
