@@ -13,7 +13,7 @@ Partial Public Class MireZa
     Private Function S455To450(Lon As Decimal, GLRegions As [Boolean]) As RegionCodes
         ' A Lon below -180 matches no case in either branch, so the caller gets this RegionCodes exactly
         ' as its constructor left it.
-        Dim boundary As New RegionCodes()
+        Dim result As New RegionCodes()
         ' In the basic set SubAreaCode always repeats GeoAreaCode, so a caller reading only the
         ' sub-area still gets the basic code.
         If GLRegions = False Then
@@ -21,114 +21,114 @@ Partial Public Class MireZa
             ' floating-point rounding.
             Select Case Lon
                 Case -180 To -170.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 689
-                    boundary.SubAreaCode = 689
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 689
+                    result.SubAreaCode = 689
                 Case -170 To -117.00001D
-                    boundary.SeismicRegion = 39
-                    boundary.GeoAreaCode = 632
-                    boundary.SubAreaCode = 632
+                    result.SeismicRegion = 39
+                    result.GeoAreaCode = 632
+                    result.SubAreaCode = 632
                 Case -117 To -105.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 684
-                    boundary.SubAreaCode = 684
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 684
+                    result.SubAreaCode = 684
                 Case -105 To -83.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 692
-                    boundary.SubAreaCode = 692
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 692
+                    result.SubAreaCode = 692
                 Case -83 To -75.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 143
-                    boundary.SubAreaCode = 143
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 143
+                    result.SubAreaCode = 143
                 Case -75 To -72.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 144
-                    boundary.SubAreaCode = 144
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 144
+                    result.SubAreaCode = 144
                 Case -72 To -71.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 145
-                    boundary.SubAreaCode = 145
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 145
+                    result.SubAreaCode = 145
                 Case -71 To -66.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 146
-                    boundary.SubAreaCode = 146
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 146
+                    result.SubAreaCode = 146
                 Case -66 To -22.00001D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 409
-                    boundary.SubAreaCode = 409
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 409
+                    result.SubAreaCode = 409
                 Case -22 To -8.00001D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 410
-                    boundary.SubAreaCode = 410
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 410
+                    result.SubAreaCode = 410
                 ' Area 409 appears twice along this band, here and from -66 to -22.00001, with
                 ' area 410 between them. One code can therefore cover two separate longitude
                 ' spans.
                 Case -8 To 8.99999D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 409
-                    boundary.SubAreaCode = 409
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 409
+                    result.SubAreaCode = 409
                 Case 9 To 19.99999D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 413
-                    boundary.SubAreaCode = 413
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 413
+                    result.SubAreaCode = 413
                 Case 20 To 31.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 430
-                    boundary.SubAreaCode = 430
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 430
+                    result.SubAreaCode = 430
                 Case 32 To 43.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 431
-                    boundary.SubAreaCode = 431
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 431
+                    result.SubAreaCode = 431
                 Case 44 To 56.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 432
-                    boundary.SubAreaCode = 432
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 432
+                    result.SubAreaCode = 432
                 Case 57 To 62.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 425
-                    boundary.SubAreaCode = 425
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 425
+                    result.SubAreaCode = 425
                 Case 63 To 75.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 433
-                    boundary.SubAreaCode = 433
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 433
+                    result.SubAreaCode = 433
                 Case 76 To 83.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 429
-                    boundary.SubAreaCode = 429
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 429
+                    result.SubAreaCode = 429
                 Case 84 To 113.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 435
-                    boundary.SubAreaCode = 435
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 435
+                    result.SubAreaCode = 435
                 Case 114 To 141.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 437
-                    boundary.SubAreaCode = 437
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 437
+                    result.SubAreaCode = 437
                 Case 142 To 149.99999D
-                    boundary.SeismicRegion = 38
-                    boundary.GeoAreaCode = 609
-                    boundary.SubAreaCode = 609
+                    result.SeismicRegion = 38
+                    result.GeoAreaCode = 609
+                    result.SubAreaCode = 609
                 Case 150 To 159.99999D
-                    boundary.SeismicRegion = 38
-                    boundary.GeoAreaCode = 610
-                    boundary.SubAreaCode = 610
+                    result.SeismicRegion = 38
+                    result.GeoAreaCode = 610
+                    result.SubAreaCode = 610
                 Case 160 To 166.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 161
-                    boundary.SubAreaCode = 161
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 161
+                    result.SubAreaCode = 161
                 Case 167 To 170.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 162
-                    boundary.SubAreaCode = 162
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 162
+                    result.SubAreaCode = 162
                 Case 171 To 176.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 164
-                    boundary.SubAreaCode = 164
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 164
+                    result.SubAreaCode = 164
                 ' There is no upper limit, so any value from 177 up, including values past 180,
                 ' lands in area 168.
                 Case Is >= 177
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 168
-                    boundary.SubAreaCode = 168
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 168
+                    result.SubAreaCode = 168
 
             End Select
         Else
@@ -139,150 +139,150 @@ Partial Public Class MireZa
             ' same Lon.
             Select Case Lon
                 Case -180 To -168.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 6890
-                    boundary.SubAreaCode = 68902
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6890
+                    result.SubAreaCode = 68902
 
                 Case -168 To -117.00001D
-                    boundary.SeismicRegion = 39
-                    boundary.GeoAreaCode = 6320
-                    boundary.SubAreaCode = 63201
+                    result.SeismicRegion = 39
+                    result.GeoAreaCode = 6320
+                    result.SubAreaCode = 63201
 
                 Case -117 To -105.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 6840
-                    boundary.SubAreaCode = 68401
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6840
+                    result.SubAreaCode = 68401
 
                 Case -105 To -83.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 6920
-                    boundary.SubAreaCode = 69201
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6920
+                    result.SubAreaCode = 69201
 
                 Case -83 To -75.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 1430
-                    boundary.SubAreaCode = 14301
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 1430
+                    result.SubAreaCode = 14301
 
                 Case -75 To -72.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 1440
-                    boundary.SubAreaCode = 14401
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 1440
+                    result.SubAreaCode = 14401
 
                 Case -72 To -71.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 1450
-                    boundary.SubAreaCode = 14501
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 1450
+                    result.SubAreaCode = 14501
 
                 Case -71 To -66.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 1460
-                    boundary.SubAreaCode = 14601
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 1460
+                    result.SubAreaCode = 14601
 
                 Case -66 To -22.00001D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 4090
-                    boundary.SubAreaCode = 40901
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4090
+                    result.SubAreaCode = 40901
 
                 Case -22 To -8.00001D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 4100
-                    boundary.SubAreaCode = 41001
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4100
+                    result.SubAreaCode = 41001
 
                 Case -8 To 8.99999D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 4090
-                    boundary.SubAreaCode = 40901
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4090
+                    result.SubAreaCode = 40901
 
                 Case 9 To 19.99999D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 4130
-                    boundary.SubAreaCode = 41301
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4130
+                    result.SubAreaCode = 41301
 
                 Case 20 To 31.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4300
-                    boundary.SubAreaCode = 43001
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4300
+                    result.SubAreaCode = 43001
 
                 Case 32 To 43.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4310
-                    boundary.SubAreaCode = 43101
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4310
+                    result.SubAreaCode = 43101
 
                 Case 44 To 56.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4320
-                    boundary.SubAreaCode = 43201
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4320
+                    result.SubAreaCode = 43201
 
                 Case 57 To 62.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4250
-                    boundary.SubAreaCode = 42501
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4250
+                    result.SubAreaCode = 42501
 
                 Case 63 To 75.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4330
-                    boundary.SubAreaCode = 43301
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4330
+                    result.SubAreaCode = 43301
 
                 Case 76 To 83.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4290
-                    boundary.SubAreaCode = 42901
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4290
+                    result.SubAreaCode = 42901
 
                 Case 84 To 113.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4350
-                    boundary.SubAreaCode = 43501
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4350
+                    result.SubAreaCode = 43501
 
                 Case 114 To 141.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4370
-                    boundary.SubAreaCode = 43701
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4370
+                    result.SubAreaCode = 43701
 
                 Case 142 To 149.99999D
-                    boundary.SeismicRegion = 38
-                    boundary.GeoAreaCode = 6090
-                    boundary.SubAreaCode = 60901
+                    result.SeismicRegion = 38
+                    result.GeoAreaCode = 6090
+                    result.SubAreaCode = 60901
 
                 Case 150 To 160.99999D
-                    boundary.SeismicRegion = 38
-                    boundary.GeoAreaCode = 6100
-                    boundary.SubAreaCode = 61001
+                    result.SeismicRegion = 38
+                    result.GeoAreaCode = 6100
+                    result.SubAreaCode = 61001
 
                 Case 161 To 165.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 1610
-                    boundary.SubAreaCode = 16101
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1610
+                    result.SubAreaCode = 16101
 
                 ' The span from 166 to 171.99999 is split into 1623 and 1624, with sub-areas
                 ' ending in 3. S450To445 uses sub-areas ending in 2 for the same two areas, and
                 ' its edges differ.
                 Case 166 To 167.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 1623
-                    boundary.SubAreaCode = 16233
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1623
+                    result.SubAreaCode = 16233
 
                 Case 168 To 171.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 1624
-                    boundary.SubAreaCode = 16243
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1624
+                    result.SubAreaCode = 16243
 
                 Case 172 To 175.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 1640
-                    boundary.SubAreaCode = 16401
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1640
+                    result.SubAreaCode = 16401
 
                 ' The open east end maps to 6890, the same area that holds the west end from -180.
                 ' Sub-area 68901 versus 68902 tells the two ends apart. In the basic branch this
                 ' east end stays in region 11 instead.
                 Case Is >= 176
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 6890
-                    boundary.SubAreaCode = 68901
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6890
+                    result.SubAreaCode = 68901
 
             End Select
         End If
         ' Every path returns a new RegionCodes, so callers never share one instance between calls.
-        Return boundary
+        Return result
     End Function
 
 
@@ -293,117 +293,117 @@ Partial Public Class MireZa
     ''' occurs here.
     ''' </summary>
     Private Function S450To445(Lon As Decimal, GLRegions As [Boolean]) As RegionCodes
-        Dim boundary As New RegionCodes()
+        Dim result As New RegionCodes()
         If GLRegions = False Then
             Select Case Lon
                 Case -180 To -170.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 689
-                    boundary.SubAreaCode = 689
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 689
+                    result.SubAreaCode = 689
                 Case -170 To -117.00001D
-                    boundary.SeismicRegion = 39
-                    boundary.GeoAreaCode = 632
-                    boundary.SubAreaCode = 632
+                    result.SeismicRegion = 39
+                    result.GeoAreaCode = 632
+                    result.SubAreaCode = 632
                 Case -117 To -105.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 684
-                    boundary.SubAreaCode = 684
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 684
+                    result.SubAreaCode = 684
                 Case -105 To -86.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 692
-                    boundary.SubAreaCode = 692
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 692
+                    result.SubAreaCode = 692
                 ' Area 686, sub-area 68601 in the finer set, exists only in this band. It makes
                 ' area 692 end at -86.00001 and area 143 start at -81.
                 Case -86 To -81.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 686
-                    boundary.SubAreaCode = 686
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 686
+                    result.SubAreaCode = 686
                 Case -81 To -75.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 143
-                    boundary.SubAreaCode = 143
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 143
+                    result.SubAreaCode = 143
                 Case -75 To -72.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 144
-                    boundary.SubAreaCode = 144
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 144
+                    result.SubAreaCode = 144
                 Case -72 To -71.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 145
-                    boundary.SubAreaCode = 145
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 145
+                    result.SubAreaCode = 145
                 Case -71 To -64.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 146
-                    boundary.SubAreaCode = 146
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 146
+                    result.SubAreaCode = 146
                 Case -64 To -22.00001D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 409
-                    boundary.SubAreaCode = 409
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 409
+                    result.SubAreaCode = 409
                 Case -22 To -8.00001D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 410
-                    boundary.SubAreaCode = 410
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 410
+                    result.SubAreaCode = 410
                 Case -8 To 8.99999D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 409
-                    boundary.SubAreaCode = 409
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 409
+                    result.SubAreaCode = 409
                 Case 9 To 19.99999D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 413
-                    boundary.SubAreaCode = 413
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 413
+                    result.SubAreaCode = 413
                 Case 20 To 31.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 430
-                    boundary.SubAreaCode = 430
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 430
+                    result.SubAreaCode = 430
                 Case 32 To 43.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 431
-                    boundary.SubAreaCode = 431
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 431
+                    result.SubAreaCode = 431
                 Case 44 To 56.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 432
-                    boundary.SubAreaCode = 432
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 432
+                    result.SubAreaCode = 432
                 Case 57 To 62.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 425
-                    boundary.SubAreaCode = 425
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 425
+                    result.SubAreaCode = 425
                 Case 63 To 75.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 433
-                    boundary.SubAreaCode = 433
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 433
+                    result.SubAreaCode = 433
                 Case 76 To 83.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 429
-                    boundary.SubAreaCode = 429
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 429
+                    result.SubAreaCode = 429
                 Case 84 To 113.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 435
-                    boundary.SubAreaCode = 435
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 435
+                    result.SubAreaCode = 435
                 Case 114 To 141.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 437
-                    boundary.SubAreaCode = 437
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 437
+                    result.SubAreaCode = 437
                 Case 142 To 149.99999D
-                    boundary.SeismicRegion = 38
-                    boundary.GeoAreaCode = 609
-                    boundary.SubAreaCode = 609
+                    result.SeismicRegion = 38
+                    result.GeoAreaCode = 609
+                    result.SubAreaCode = 609
                 Case 150 To 159.99999D
-                    boundary.SeismicRegion = 38
-                    boundary.GeoAreaCode = 610
-                    boundary.SubAreaCode = 610
+                    result.SeismicRegion = 38
+                    result.GeoAreaCode = 610
+                    result.SubAreaCode = 610
                 Case 160 To 166.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 161
-                    boundary.SubAreaCode = 161
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 161
+                    result.SubAreaCode = 161
                 Case 167 To 171.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 162
-                    boundary.SubAreaCode = 162
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 162
+                    result.SubAreaCode = 162
                 ' Open-ended like the east end of S455To450, but it starts at 172 and gives area
                 ' 164.
                 Case Is >= 172
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 164
-                    boundary.SubAreaCode = 164
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 164
+                    result.SubAreaCode = 164
 
             End Select
         Else
@@ -411,153 +411,153 @@ Partial Public Class MireZa
             ' S455To450. Only the split of 162 differs.
             Select Case Lon
                 Case -180 To -168.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 6890
-                    boundary.SubAreaCode = 68902
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6890
+                    result.SubAreaCode = 68902
 
                 Case -168 To -117.00001D
-                    boundary.SeismicRegion = 39
-                    boundary.GeoAreaCode = 6320
-                    boundary.SubAreaCode = 63201
+                    result.SeismicRegion = 39
+                    result.GeoAreaCode = 6320
+                    result.SubAreaCode = 63201
 
                 Case -117 To -105.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 6840
-                    boundary.SubAreaCode = 68401
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6840
+                    result.SubAreaCode = 68401
 
                 Case -105 To -86.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 6920
-                    boundary.SubAreaCode = 69201
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6920
+                    result.SubAreaCode = 69201
 
                 Case -86 To -81.00001D
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 6860
-                    boundary.SubAreaCode = 68601
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6860
+                    result.SubAreaCode = 68601
 
                 Case -81 To -75.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 1430
-                    boundary.SubAreaCode = 14301
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 1430
+                    result.SubAreaCode = 14301
 
                 Case -75 To -72.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 1440
-                    boundary.SubAreaCode = 14401
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 1440
+                    result.SubAreaCode = 14401
 
                 Case -72 To -71.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 1450
-                    boundary.SubAreaCode = 14501
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 1450
+                    result.SubAreaCode = 14501
 
                 Case -71 To -64.00001D
-                    boundary.SeismicRegion = 9
-                    boundary.GeoAreaCode = 1460
-                    boundary.SubAreaCode = 14601
+                    result.SeismicRegion = 9
+                    result.GeoAreaCode = 1460
+                    result.SubAreaCode = 14601
 
                 Case -64 To -22.00001D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 4090
-                    boundary.SubAreaCode = 40901
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4090
+                    result.SubAreaCode = 40901
 
                 Case -22 To -8.00001D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 4100
-                    boundary.SubAreaCode = 41001
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4100
+                    result.SubAreaCode = 41001
 
                 Case -8 To 8.99999D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 4090
-                    boundary.SubAreaCode = 40901
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4090
+                    result.SubAreaCode = 40901
 
                 Case 9 To 19.99999D
-                    boundary.SeismicRegion = 32
-                    boundary.GeoAreaCode = 4130
-                    boundary.SubAreaCode = 41301
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4130
+                    result.SubAreaCode = 41301
 
                 Case 20 To 31.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4300
-                    boundary.SubAreaCode = 43001
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4300
+                    result.SubAreaCode = 43001
 
                 Case 32 To 43.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4310
-                    boundary.SubAreaCode = 43101
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4310
+                    result.SubAreaCode = 43101
 
                 Case 44 To 56.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4320
-                    boundary.SubAreaCode = 43201
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4320
+                    result.SubAreaCode = 43201
 
                 Case 57 To 62.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4250
-                    boundary.SubAreaCode = 42501
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4250
+                    result.SubAreaCode = 42501
 
                 Case 63 To 75.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4330
-                    boundary.SubAreaCode = 43301
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4330
+                    result.SubAreaCode = 43301
 
                 Case 76 To 83.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4290
-                    boundary.SubAreaCode = 42901
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4290
+                    result.SubAreaCode = 42901
 
                 Case 84 To 113.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4350
-                    boundary.SubAreaCode = 43501
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4350
+                    result.SubAreaCode = 43501
 
                 Case 114 To 141.99999D
-                    boundary.SeismicRegion = 33
-                    boundary.GeoAreaCode = 4370
-                    boundary.SubAreaCode = 43701
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4370
+                    result.SubAreaCode = 43701
 
                 Case 142 To 149.99999D
-                    boundary.SeismicRegion = 38
-                    boundary.GeoAreaCode = 6090
-                    boundary.SubAreaCode = 60901
+                    result.SeismicRegion = 38
+                    result.GeoAreaCode = 6090
+                    result.SubAreaCode = 60901
 
                 Case 150 To 160.99999D
-                    boundary.SeismicRegion = 38
-                    boundary.GeoAreaCode = 6100
-                    boundary.SubAreaCode = 61001
+                    result.SeismicRegion = 38
+                    result.GeoAreaCode = 6100
+                    result.SubAreaCode = 61001
 
                 Case 161 To 166.49999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 1610
-                    boundary.SubAreaCode = 16101
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1610
+                    result.SubAreaCode = 16101
 
                 ' The edges here fall on 166.5 and 168.25, not whole degrees. Example: Lon 166.5
                 ' gives 1623 with sub-area 16232 here, while S455To450 gives 1623 with 16233. Lon
                 ' 168.1 gives 1623 here but 1624 in S455To450.
                 Case 166.5D To 168.24999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 1623
-                    boundary.SubAreaCode = 16232
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1623
+                    result.SubAreaCode = 16232
 
                 Case 168.25D To 171.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 1624
-                    boundary.SubAreaCode = 16242
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1624
+                    result.SubAreaCode = 16242
 
                 Case 172 To 175.99999D
-                    boundary.SeismicRegion = 11
-                    boundary.GeoAreaCode = 1640
-                    boundary.SubAreaCode = 16401
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1640
+                    result.SubAreaCode = 16401
 
                 ' As in S455To450, the east end from 176 maps to area 6890 with sub-area 68901.
                 ' The west end keeps 68902.
                 Case Is >= 176
-                    boundary.SeismicRegion = 43
-                    boundary.GeoAreaCode = 6890
-                    boundary.SubAreaCode = 68901
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6890
+                    result.SubAreaCode = 68901
 
             End Select
         End If
-        Return boundary
+        Return result
     End Function
 
 

@@ -3,12 +3,12 @@ Partial Public Class MireZa
     ''' <summary>
     ''' Looks up one latitude band, named by the function as 57.5 down to 57.0, and returns the
     ''' region and codes for Lon. Cases are tested top to bottom and the first match wins. A Lon
-    ''' below -180 matches no case, so ds comes back as New RegionCodes built it, with none of its fields
+    ''' below -180 matches no case, so result comes back as New RegionCodes built it, with none of its fields
     ''' set here.
     ''' </summary>
     Private Function S575To570(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim ds As New RegionCodes
+        Dim result As New RegionCodes
 
         ' GLRegions False picks the standard codes, where GeoAreaCode and SubAreaCode are equal. GLRegions
         ' True picks the extended table, whose ranges must stay identical to this one.
@@ -19,93 +19,93 @@ Partial Public Class MireZa
             ' gives region 39, code 632, and 9 gives 413, not 412.
             Select Case Lon
                 Case -180 To -170.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 690
-                    ds.SubAreaCode = 690
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 690
+                    result.SubAreaCode = 690
                 Case -170 To -157.00001D
-                    ds.SeismicRegion = 39
-                    ds.GeoAreaCode = 632
-                    ds.SubAreaCode = 632
+                    result.SeismicRegion = 39
+                    result.GeoAreaCode = 632
+                    result.SubAreaCode = 632
                 Case -157 To -127.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 691
-                    ds.SubAreaCode = 691
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 691
+                    result.SubAreaCode = 691
                 Case -127 To -117.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 684
-                    ds.SubAreaCode = 684
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 684
+                    result.SubAreaCode = 684
                 Case -117 To -73.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 692
-                    ds.SubAreaCode = 692
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 692
+                    result.SubAreaCode = 692
                 Case -73 To -59.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 149
-                    ds.SubAreaCode = 149
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 149
+                    result.SubAreaCode = 149
                 Case -59 To -31.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 150
-                    ds.SubAreaCode = 150
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 150
+                    result.SubAreaCode = 150
                 Case -31 To -22.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 153
-                    ds.SubAreaCode = 153
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 153
+                    result.SubAreaCode = 153
                 Case -22 To -18.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 156
-                    ds.SubAreaCode = 156
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 156
+                    result.SubAreaCode = 156
                 Case -18 To -7.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 732
-                    ds.SubAreaCode = 732
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 732
+                    result.SubAreaCode = 732
                 Case -7 To -2.00001D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 410
-                    ds.SubAreaCode = 410
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 410
+                    result.SubAreaCode = 410
                 Case -2 To 8.99999D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 412
-                    ds.SubAreaCode = 412
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 412
+                    result.SubAreaCode = 412
                 Case 9 To 19.99999D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 413
-                    ds.SubAreaCode = 413
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 413
+                    result.SubAreaCode = 413
                 Case 20 To 31.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 430
-                    ds.SubAreaCode = 430
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 430
+                    result.SubAreaCode = 430
                 ' Code 425 covers both 32 to 71 and 86 to 114, with 436 lying between them.
                 ' Changing one of these ranges means checking the other two.
                 Case 32 To 70.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 425
-                    ds.SubAreaCode = 425
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 425
+                    result.SubAreaCode = 425
                 Case 71 To 85.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 436
-                    ds.SubAreaCode = 436
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 436
+                    result.SubAreaCode = 436
                 Case 86 To 113.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 425
-                    ds.SubAreaCode = 425
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 425
+                    result.SubAreaCode = 425
                 Case 114 To 134.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 437
-                    ds.SubAreaCode = 437
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 437
+                    result.SubAreaCode = 437
                 Case 135 To 154.99999D
-                    ds.SeismicRegion = 45
-                    ds.GeoAreaCode = 701
-                    ds.SubAreaCode = 701
+                    result.SeismicRegion = 45
+                    result.GeoAreaCode = 701
+                    result.SubAreaCode = 701
                 Case 155 To 163.99999D
-                    ds.SeismicRegion = 11
-                    ds.GeoAreaCode = 167
-                    ds.SubAreaCode = 167
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 167
+                    result.SubAreaCode = 167
                 ' This case has no upper limit, so 180 and any larger Lon also get region 11, code
                 ' 168.
                 Case Is >= 164
-                    ds.SeismicRegion = 11
-                    ds.GeoAreaCode = 168
-                    ds.SubAreaCode = 168
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 168
+                    result.SubAreaCode = 168
             End Select
 
         Else
@@ -116,98 +116,98 @@ Partial Public Class MireZa
             ' match the standard table above.
             Select Case Lon
                 Case -180 To -170.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 6900
-                    ds.SubAreaCode = 69001
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6900
+                    result.SubAreaCode = 69001
                 Case -170 To -157.00001D
-                    ds.SeismicRegion = 39
-                    ds.GeoAreaCode = 6320
-                    ds.SubAreaCode = 63201
+                    result.SeismicRegion = 39
+                    result.GeoAreaCode = 6320
+                    result.SubAreaCode = 63201
                 Case -157 To -127.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 6910
-                    ds.SubAreaCode = 69101
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6910
+                    result.SubAreaCode = 69101
                 Case -127 To -117.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 6840
-                    ds.SubAreaCode = 68401
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6840
+                    result.SubAreaCode = 68401
                 Case -117 To -73.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 6920
-                    ds.SubAreaCode = 69201
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6920
+                    result.SubAreaCode = 69201
                 Case -73 To -59.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 1490
-                    ds.SubAreaCode = 14901
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 1490
+                    result.SubAreaCode = 14901
                 Case -59 To -31.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 1500
-                    ds.SubAreaCode = 15001
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 1500
+                    result.SubAreaCode = 15001
                 Case -31 To -22.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 1530
-                    ds.SubAreaCode = 15301
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 1530
+                    result.SubAreaCode = 15301
                 Case -22 To -18.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 1560
-                    ds.SubAreaCode = 15601
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 1560
+                    result.SubAreaCode = 15601
                 Case -18 To -7.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 7320
-                    ds.SubAreaCode = 73201
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 7320
+                    result.SubAreaCode = 73201
                 Case -7 To -2.00001D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 4100
-                    ds.SubAreaCode = 41001
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4100
+                    result.SubAreaCode = 41001
                 Case -2 To 8.99999D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 4120
-                    ds.SubAreaCode = 41201
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4120
+                    result.SubAreaCode = 41201
                 Case 9 To 19.99999D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 4130
-                    ds.SubAreaCode = 41301
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4130
+                    result.SubAreaCode = 41301
                 Case 20 To 31.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4300
-                    ds.SubAreaCode = 43001
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4300
+                    result.SubAreaCode = 43001
                 ' 4250 and 42501 repeat at 86 to 114, matching the standard table's split of 425
                 ' around 436.
                 Case 32 To 70.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4250
-                    ds.SubAreaCode = 42501
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4250
+                    result.SubAreaCode = 42501
                 Case 71 To 85.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4360
-                    ds.SubAreaCode = 43601
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4360
+                    result.SubAreaCode = 43601
                 Case 86 To 113.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4250
-                    ds.SubAreaCode = 42501
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4250
+                    result.SubAreaCode = 42501
                 Case 114 To 134.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4370
-                    ds.SubAreaCode = 43701
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4370
+                    result.SubAreaCode = 43701
                 Case 135 To 154.99999D
-                    ds.SeismicRegion = 45
-                    ds.GeoAreaCode = 7010
-                    ds.SubAreaCode = 70101
+                    result.SeismicRegion = 45
+                    result.GeoAreaCode = 7010
+                    result.SubAreaCode = 70101
                 Case 155 To 163.99999D
-                    ds.SeismicRegion = 11
-                    ds.GeoAreaCode = 1670
-                    ds.SubAreaCode = 16701
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1670
+                    result.SubAreaCode = 16701
                 Case Is >= 164
-                    ds.SeismicRegion = 11
-                    ds.GeoAreaCode = 1680
-                    ds.SubAreaCode = 16801
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1680
+                    result.SubAreaCode = 16801
             End Select
 
         End If
 
         ' Only one branch sets the fields, and each case sets all three, so the values never mix
         ' between the tables.
-        Return ds
+        Return result
 
     End Function
 
@@ -215,110 +215,110 @@ Partial Public Class MireZa
     ''' This is the next band south, named as 57.0 down to 56.5, and it shares most ranges with
     ''' S575To570. It differs in three places: the 684/692 boundary is at -113 rather than -117,
     ''' code 150 is split at -40 with 151 taking -40 to -31, and the 436/425 boundary is at 83
-    ''' rather than 86. A Lon below -180 again returns ds with no field set here.
+    ''' rather than 86. A Lon below -180 again returns result with no field set here.
     ''' </summary>
     Private Function S570To565(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
 
-        Dim ds As New RegionCodes
+        Dim result As New RegionCodes
 
         If GLRegions = False Then
 
             Select Case Lon
                 Case -180 To -170.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 690
-                    ds.SubAreaCode = 690
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 690
+                    result.SubAreaCode = 690
                 Case -170 To -157.00001D
-                    ds.SeismicRegion = 39
-                    ds.GeoAreaCode = 632
-                    ds.SubAreaCode = 632
+                    result.SeismicRegion = 39
+                    result.GeoAreaCode = 632
+                    result.SubAreaCode = 632
                 Case -157 To -127.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 691
-                    ds.SubAreaCode = 691
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 691
+                    result.SubAreaCode = 691
                 ' The 684 range widens to -113 here, so -115 gives 684 in this band but 692 in
                 ' S575To570.
                 Case -127 To -113.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 684
-                    ds.SubAreaCode = 684
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 684
+                    result.SubAreaCode = 684
                 Case -113 To -73.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 692
-                    ds.SubAreaCode = 692
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 692
+                    result.SubAreaCode = 692
                 Case -73 To -59.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 149
-                    ds.SubAreaCode = 149
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 149
+                    result.SubAreaCode = 149
                 ' Code 150 stops at -40 in this band. -40 itself begins the 151 range below.
                 Case -59 To -40.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 150
-                    ds.SubAreaCode = 150
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 150
+                    result.SubAreaCode = 150
                 ' Code 151 appears only in this band's tables and has no counterpart in S575To570.
                 Case -40 To -31.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 151
-                    ds.SubAreaCode = 151
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 151
+                    result.SubAreaCode = 151
                 Case -31 To -22.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 153
-                    ds.SubAreaCode = 153
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 153
+                    result.SubAreaCode = 153
                 Case -22 To -18.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 156
-                    ds.SubAreaCode = 156
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 156
+                    result.SubAreaCode = 156
                 Case -18 To -7.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 732
-                    ds.SubAreaCode = 732
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 732
+                    result.SubAreaCode = 732
                 Case -7 To -2.00001D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 410
-                    ds.SubAreaCode = 410
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 410
+                    result.SubAreaCode = 410
                 Case -2 To 8.99999D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 412
-                    ds.SubAreaCode = 412
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 412
+                    result.SubAreaCode = 412
                 Case 9 To 19.99999D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 413
-                    ds.SubAreaCode = 413
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 413
+                    result.SubAreaCode = 413
                 Case 20 To 31.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 430
-                    ds.SubAreaCode = 430
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 430
+                    result.SubAreaCode = 430
                 Case 32 To 70.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 425
-                    ds.SubAreaCode = 425
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 425
+                    result.SubAreaCode = 425
                 ' Code 436 ends at 83 here, so a Lon of 84 gives 425 in this band but 436 in
                 ' S575To570.
                 Case 71 To 82.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 436
-                    ds.SubAreaCode = 436
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 436
+                    result.SubAreaCode = 436
                 Case 83 To 113.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 425
-                    ds.SubAreaCode = 425
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 425
+                    result.SubAreaCode = 425
                 Case 114 To 134.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 437
-                    ds.SubAreaCode = 437
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 437
+                    result.SubAreaCode = 437
                 Case 135 To 154.99999D
-                    ds.SeismicRegion = 45
-                    ds.GeoAreaCode = 701
-                    ds.SubAreaCode = 701
+                    result.SeismicRegion = 45
+                    result.GeoAreaCode = 701
+                    result.SubAreaCode = 701
                 Case 155 To 163.99999D
-                    ds.SeismicRegion = 11
-                    ds.GeoAreaCode = 167
-                    ds.SubAreaCode = 167
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 167
+                    result.SubAreaCode = 167
                 ' This case is open-ended, so Lon of 180 or more still maps to region 11.
                 Case Is >= 164
-                    ds.SeismicRegion = 11
-                    ds.GeoAreaCode = 168
-                    ds.SubAreaCode = 168
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 168
+                    result.SubAreaCode = 168
             End Select
 
         Else
@@ -328,101 +328,101 @@ Partial Public Class MireZa
             ' example, 151 becomes 1510 and 15101.
             Select Case Lon
                 Case -180 To -170.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 6900
-                    ds.SubAreaCode = 69001
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6900
+                    result.SubAreaCode = 69001
                 Case -170 To -157.00001D
-                    ds.SeismicRegion = 39
-                    ds.GeoAreaCode = 6320
-                    ds.SubAreaCode = 63201
+                    result.SeismicRegion = 39
+                    result.GeoAreaCode = 6320
+                    result.SubAreaCode = 63201
                 Case -157 To -127.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 6910
-                    ds.SubAreaCode = 69101
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6910
+                    result.SubAreaCode = 69101
                 Case -127 To -113.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 6840
-                    ds.SubAreaCode = 68401
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6840
+                    result.SubAreaCode = 68401
                 Case -113 To -73.00001D
-                    ds.SeismicRegion = 43
-                    ds.GeoAreaCode = 6920
-                    ds.SubAreaCode = 69201
+                    result.SeismicRegion = 43
+                    result.GeoAreaCode = 6920
+                    result.SubAreaCode = 69201
                 Case -73 To -59.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 1490
-                    ds.SubAreaCode = 14901
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 1490
+                    result.SubAreaCode = 14901
                 Case -59 To -40.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 1500
-                    ds.SubAreaCode = 15001
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 1500
+                    result.SubAreaCode = 15001
                 ' This is the extended form of 151, the split that exists only in this band.
                 Case -40 To -31.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 1510
-                    ds.SubAreaCode = 15101
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 1510
+                    result.SubAreaCode = 15101
                 Case -31 To -22.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 1530
-                    ds.SubAreaCode = 15301
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 1530
+                    result.SubAreaCode = 15301
                 Case -22 To -18.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 1560
-                    ds.SubAreaCode = 15601
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 1560
+                    result.SubAreaCode = 15601
                 Case -18 To -7.00001D
-                    ds.SeismicRegion = 10
-                    ds.GeoAreaCode = 7320
-                    ds.SubAreaCode = 73201
+                    result.SeismicRegion = 10
+                    result.GeoAreaCode = 7320
+                    result.SubAreaCode = 73201
                 Case -7 To -2.00001D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 4100
-                    ds.SubAreaCode = 41001
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4100
+                    result.SubAreaCode = 41001
                 Case -2 To 8.99999D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 4120
-                    ds.SubAreaCode = 41201
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4120
+                    result.SubAreaCode = 41201
                 Case 9 To 19.99999D
-                    ds.SeismicRegion = 32
-                    ds.GeoAreaCode = 4130
-                    ds.SubAreaCode = 41301
+                    result.SeismicRegion = 32
+                    result.GeoAreaCode = 4130
+                    result.SubAreaCode = 41301
                 Case 20 To 31.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4300
-                    ds.SubAreaCode = 43001
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4300
+                    result.SubAreaCode = 43001
                 Case 32 To 70.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4250
-                    ds.SubAreaCode = 42501
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4250
+                    result.SubAreaCode = 42501
                 ' This is the extended form of 436, ending at 83 as in the standard table for this
                 ' band.
                 Case 71 To 82.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4360
-                    ds.SubAreaCode = 43601
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4360
+                    result.SubAreaCode = 43601
                 Case 83 To 113.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4250
-                    ds.SubAreaCode = 42501
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4250
+                    result.SubAreaCode = 42501
                 Case 114 To 134.99999D
-                    ds.SeismicRegion = 33
-                    ds.GeoAreaCode = 4370
-                    ds.SubAreaCode = 43701
+                    result.SeismicRegion = 33
+                    result.GeoAreaCode = 4370
+                    result.SubAreaCode = 43701
                 Case 135 To 154.99999D
-                    ds.SeismicRegion = 45
-                    ds.GeoAreaCode = 7010
-                    ds.SubAreaCode = 70101
+                    result.SeismicRegion = 45
+                    result.GeoAreaCode = 7010
+                    result.SubAreaCode = 70101
                 Case 155 To 163.99999D
-                    ds.SeismicRegion = 11
-                    ds.GeoAreaCode = 1670
-                    ds.SubAreaCode = 16701
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1670
+                    result.SubAreaCode = 16701
                 Case Is >= 164
-                    ds.SeismicRegion = 11
-                    ds.GeoAreaCode = 1680
-                    ds.SubAreaCode = 16801
+                    result.SeismicRegion = 11
+                    result.GeoAreaCode = 1680
+                    result.SubAreaCode = 16801
             End Select
 
         End If
 
-        Return ds
+        Return result
 
     End Function
 
