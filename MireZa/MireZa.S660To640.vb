@@ -1,5 +1,3 @@
-Imports EGL = MireZa
-
 Partial Public Class MireZa
 
 #Region "ALBERTA Lookup"
@@ -7,12 +5,12 @@ Partial Public Class MireZa
     'Alberta uses a custom geoAreaCode and subAreaCode divided into "ranges"
 
     'Convert Section Starting and/or Legal Sub division number to Range
-    Private Function S660to655(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RegionCodes
+    Private Function S660to655(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Maps Lon to a seismic region, geoAreaCode and subAreaCode. The bands are inclusive at
         ' both ends and never overlap, so Case order does not change the result. Only the last
         ' band is open-ended. A Lon below -180 matches no Case, and the RegionCodes is returned as New
         ' left it.
-        Dim result As New EGL.RegionCodes
+        Dim result As New RegionCodes
         ' GLRegions False gives the standard three-digit codes. True gives the alternate scheme in the
         ' Else branch, which uses the same seismicRegion values.
         If GLRegions = False Then
@@ -162,10 +160,10 @@ Partial Public Class MireZa
     End Function
 
     'Convert Township Vertical Offset and/or Subtownship Number to Range
-    Private Function S655to650(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RegionCodes
+    Private Function S655to650(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Same bands and codes as S660to655, row for row in both schemes. Editing one table leaves
         ' the other unchanged, so the two must be kept in step by hand.
-        Dim result As New EGL.RegionCodes
+        Dim result As New RegionCodes
         If GLRegions = False Then
             ' As in S660to655, the bounds are inclusive and do not overlap, so Case order decides
             ' nothing. A Lon below -180 leaves the RegionCodes as New set it.
@@ -304,10 +302,10 @@ Partial Public Class MireZa
     End Function
 
     'Convert Legal Townships to Range
-    Private Function S650To645(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RegionCodes
+    Private Function S650To645(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' This is a coarser table than S660to655. Code 729 never appears, so the strips around
         ' 5.1, 9.5 and 11.1 all resolve to 425. The western breaks sit at -150, -65 and -56.
-        Dim result As New EGL.RegionCodes
+        Dim result As New RegionCodes
         If GLRegions = False Then
             ' Bounds are inclusive and do not overlap. A Lon below -180, or one that falls between
             ' two five-decimal bounds, matches no Case.
@@ -410,10 +408,10 @@ Partial Public Class MireZa
     End Function
 
     'Convert Year to Range
-    Private Function S645To640(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As EGL.RegionCodes
+    Private Function S645To640(ByVal Lon As Decimal, ByVal GLRegions As Boolean) As RegionCodes
         ' Same bands and codes as S650To645 in both schemes. A change to one table is not
         ' reflected in the other.
-        Dim result As New EGL.RegionCodes
+        Dim result As New RegionCodes
         If GLRegions = False Then
             ' Lon = -60 falls in the -65 to -56.00001 band here and gives 155. In S660to655 the
             ' same value falls between -67 and -59.00001 and also gives 155. Lon = -57, however,
