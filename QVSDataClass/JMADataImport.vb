@@ -204,11 +204,11 @@ Public Class JMADataImport
                         For Each strRowData In DataList
                             ' A row address with no hyphen makes arrItem(1) fail. The outer
                             ' Catch then drops every event already added.
-                            arrData = CType(strRowData, String).Split("|"c)
+                            arrData = strRowData.Split("|"c)
 
                             'Here we look to see if the data from one row has already
                             'been searched;  if it has, we don't want to search on it again;
-                            arrItem = CType(arrData(0), String).Split("-"c)
+                            arrItem = arrData(0).Split("-"c)
 
                             ' The text between the first and second hyphen of the address is
                             ' the repeat key. A repeated key is processed again only when its
@@ -289,10 +289,10 @@ Public Class JMADataImport
                                             strRowData = sbExtract.ToString
 
                                             'Build arrColumnData from the data file;
-                                            arrDataRows = CType(strRowData, String).Split("|"c)
+                                            arrDataRows = strRowData.Split("|"c)
 
                                             For Each strData As String In arrDataRows
-                                                arrColumnData = CType(strData, String).Split(","c)
+                                                arrColumnData = strData.Split(","c)
 
                                                 'Here we check for additional rows with data;
                                                 If arrColumnData.Length > 1 AndAlso _
@@ -327,7 +327,7 @@ Public Class JMADataImport
                                     sbEntry.Replace("<font face=""Verdana, Arial, Helvetica, sans-serif"">", "")
                                     sbEntry.Replace("</font></td", "")
 
-                                    arrEntry = CType(sbEntry.ToString, String).Split(">"c)
+                                    arrEntry = sbEntry.ToString.Split(">"c)
 
                                     'The first entry of arrEntry contains the date and time;
                                     sbEntry.Length = 0
@@ -338,7 +338,7 @@ Public Class JMADataImport
                                     ' throws, and the outer Catch clears all events.
                                     sbEntry.Replace(" JST ", "|")
 
-                                    arrSearchData = CType(sbEntry.ToString, String).Split("|"c)
+                                    arrSearchData = sbEntry.ToString.Split("|"c)
 
                                     dtParameter = CDate(arrSearchData(1) & " " & arrSearchData(0))
                                     ' JST is UTC+9. For example, 09:30 JST becomes 00:30 UTC
