@@ -63,10 +63,10 @@ Public Class AUSTDataImport
         Dim strSource As String = ""
         Dim strTime As String = ""
         Dim strWork As String = ""
-        Dim flStartLocation As FEGLPlaceStyles = CType(0, FEGLPlaceStyles)
+        Dim flStartLocation As FEGLPlaceStyles = FEGLPlaceStyles.psAsIs
 
         ' These settings are read once per import and apply to every event in the file.
-        flStartLocation = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocStyleAUST, CType(0, FEGLPlaceStyles)))
+        flStartLocation = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocStyleAUST, FEGLPlaceStyles.psAsIs))
         blnNewPlaceCharStyle = CBool(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.FEGLNEWChars, False))
         blnCoverMagRange = CBool(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.EncodeNothingEvents, False))
 

@@ -56,11 +56,10 @@ Public Class BGSUKDataImport
         Dim strXMLName As String = ""
         Dim DescriptionStr As String = ""
         Dim LinkStr As String = ""
-        Dim BGSStyle As MireZa.FEGLPlaceStyles = CType(0, MireZa.FEGLPlaceStyles)
+        Dim BGSStyle As MireZa.FEGLPlaceStyles = MireZa.FEGLPlaceStyles.psAsIs
         Dim objEnergyList As New List(Of Object)
-        ' CType(0, Boolean) is False, so the new place-character style is never requested for this
-        ' feed.
-        Dim BGSNewChar As Boolean = CType(0, Boolean)
+        ' False, so the new place-character style is never requested for this feed.
+        Dim BGSNewChar As Boolean = False
         Dim blnCoverMagRange As Boolean = False
 
         Dim strFileRef() As String
@@ -68,7 +67,7 @@ Public Class BGSUKDataImport
         Dim strLatLon() As String
 
         ' These settings are read once per import and apply to every item.
-        BGSStyle = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, CType(0, MireZa.FEGLPlaceStyles)))
+        BGSStyle = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, MireZa.FEGLPlaceStyles.psAsIs))
         blnCoverMagRange = CBool(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.EncodeNothingEvents, False))
 
 
@@ -351,7 +350,7 @@ Public Class BGSUKDataImport
                                             Catch ex As Exception
                                                 ' An error here is not caught locally and fails the
                                                 ' whole import.
-                                                objEnergyList = FEGL.ApplyStyleReturnAll(.Latitude, .Longitude, "", 2, BGSNewChar, strSiteName)
+                                                objEnergyList = FEGL.ApplyStyleReturnAll(.Latitude, .Longitude, "", MireZa.FEGLPlaceStyles.psFEOnly, BGSNewChar, strSiteName)
                                                 .Location = CStr(objEnergyList(0))
                                                 .SeismicRegion = CInt(objEnergyList(1))
                                                 .SeismicArea = CInt(objEnergyList(2))

@@ -93,7 +93,7 @@ Public Class USGSDataImport
         Dim strPropertyKey As String
         Dim strEventStatus As String = ""
 
-        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocStyleUSGS, CType(0, FEGLPlaceStyles)), FEGLPlaceStyles)
+        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocStyleUSGS, FEGLPlaceStyles.psAsIs), FEGLPlaceStyles)
 
         blnLocationStyle = MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.TAIWDataImportFEGLDisplayOption, False)
 
@@ -409,7 +409,7 @@ Public Class TAIWDataImport
         Dim strSeekLine As String = ""
         Dim strLineWithText As String = ""
 
-        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, CType(4, FEGLPlaceStyles)), FEGLPlaceStyles)
+        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, FEGLPlaceStyles.psGLOnly), FEGLPlaceStyles)
 
         blnLocationStyle = MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.TAIWDataImportFEGLDisplayOption, False)
 
@@ -740,7 +740,7 @@ Public Class NRCANDataImport
         Dim strLocationAddition As String
         Dim blnAllEvents As Boolean = False
 
-        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, CType(0, FEGLPlaceStyles)), FEGLPlaceStyles)
+        fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, FEGLPlaceStyles.psAsIs), FEGLPlaceStyles)
 
         blnLocationStyle = MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.TAIWDataImportFEGLDisplayOption, False)
 

@@ -33,7 +33,7 @@ Public Class GFZPDataImport
         Dim strSourceCode As String = "GFZ"
         Dim bSuccess As Boolean = True
         Dim FirstDateDone As Boolean = False
-        Dim ePlaceStyle As MireZa.FEGLPlaceStyles = CType(qvsConfig().GetParameterForID(PValues.genLocStyleGFZ, CType(0, MireZa.FEGLPlaceStyles)), MireZa.FEGLPlaceStyles)
+        Dim ePlaceStyle As MireZa.FEGLPlaceStyles = CType(qvsConfig().GetParameterForID(PValues.genLocStyleGFZ, MireZa.FEGLPlaceStyles.psAsIs), MireZa.FEGLPlaceStyles)
         Dim tableFinder As New CHTMLTableFinder
 
         If NQuakes.StoreFileName.Trim() > "" AndAlso My.Computer.FileSystem.FileExists(NQuakes.StoreFileName) Then
