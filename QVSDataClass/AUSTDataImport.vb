@@ -48,7 +48,7 @@ Public Class AUSTDataImport
         Dim intPositionStart As Integer = 0
         Dim intPositionEnd As Integer = 0
         Dim NewJSONList As New List(Of String)
-        Dim objNewEnergyList As New List(Of Object)
+        Dim objLocationList As New List(Of Object)
         Dim objRead As StreamReader = Nothing
         Dim strData As StringBuilder = New StringBuilder("")
         Dim strUTCDate As String = ""
@@ -57,16 +57,16 @@ Public Class AUSTDataImport
         Dim strEventID As String = ""
         Dim strRead As String = ""
         Dim strDescription As String = ""
-        Dim strErrorMsg As String = ""
+        Dim strProcessMsg As String = ""
         Dim strLoad As String = ""
         Dim strEvent As String = ""
         Dim strSource As String = ""
         Dim strTime As String = ""
         Dim strWork As String = ""
-        Dim flStartLocation As FEGLPlaceStyles = FEGLPlaceStyles.psAsIs
+        Dim ePlaceStyle As FEGLPlaceStyles = FEGLPlaceStyles.psAsIs
 
         ' These settings are read once per import and apply to every event in the file.
-        flStartLocation = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocStyleAUST, FEGLPlaceStyles.psAsIs))
+        ePlaceStyle = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocStyleAUST, FEGLPlaceStyles.psAsIs))
         blnNewPlaceCharStyle = CBool(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.FEGLNEWChars, False))
         blnCoverMagRange = CBool(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.EncodeNothingEvents, False))
 
@@ -413,28 +413,28 @@ Public Class AUSTDataImport
                                 NQuakes.LatestFileDate = strDate
                             End If
 
-                            objNewEnergyList.Clear()
+                            objLocationList.Clear()
                             ' The returned list holds the location text, seismic region, area and
                             ' sub-area at indexes 0 to 3. The location text replaces whatever
                             ' Location held before.
-                            objNewEnergyList = FEGL.ApplyStyleReturnAll(NQuakes.Quakes.Item(strEventID).Original.Latitude, NQuakes.Quakes.Item(strEventID).Original.Longitude, strDescription, flStartLocation, blnNewPlaceCharStyle, "AUST")
-                            NQuakes.Quakes.Item(strEventID).Original.Location = CStr(objNewEnergyList(0))
+                            objLocationList = FEGL.ApplyStyleReturnAll(NQuakes.Quakes.Item(strEventID).Original.Latitude, NQuakes.Quakes.Item(strEventID).Original.Longitude, strDescription, ePlaceStyle, blnNewPlaceCharStyle, "AUST")
+                            NQuakes.Quakes.Item(strEventID).Original.Location = CStr(objLocationList(0))
                             If blnFelt = True Then
                                 NQuakes.Quakes.Item(strEventID).Original.Location &= "{F}"
                             End If
-                            NQuakes.Quakes.Item(strEventID).Original.SeismicRegion = CInt(objNewEnergyList(1))
-                            NQuakes.Quakes.Item(strEventID).Original.SeismicArea = CInt(objNewEnergyList(2))
-                            NQuakes.Quakes.Item(strEventID).Original.SeismicSubArea = CInt(objNewEnergyList(3))
+                            NQuakes.Quakes.Item(strEventID).Original.SeismicRegion = CInt(objLocationList(1))
+                            NQuakes.Quakes.Item(strEventID).Original.SeismicArea = CInt(objLocationList(2))
+                            NQuakes.Quakes.Item(strEventID).Original.SeismicSubArea = CInt(objLocationList(3))
 
                             blnEventUpdated = False
                         End If
                     Next
 
-                    strErrorMsg = "GeoScience (Aust) Events processed: " & NQuakes.Quakes.Count
+                    strProcessMsg = "GeoScience (Aust) Events processed: " & NQuakes.Quakes.Count
 
                     ' The message is set only in program mode.
                     If OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
-                        m_strProcessMessage = strErrorMsg
+                        m_strProcessMessage = strProcessMsg
                     End If
 
                 Catch ex As Exception
@@ -451,7 +451,7 @@ Public Class AUSTDataImport
         End If
 
         WriteDiagnostic("ImportDataFile has ended. " & NQuakes.Quakes.Count & " records processed.", "55BF6B97FD29A56F61AD")
-        WriteDiagnostic(strErrorMsg, "55BF6B97FD29A56F61AD")
+        WriteDiagnostic(strProcessMsg, "55BF6B97FD29A56F61AD")
         ' Stays True unless an exception was caught, including when no file was read.
         NQuakes.FileParseSuccess = blnOpStatus
     End Sub

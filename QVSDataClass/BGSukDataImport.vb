@@ -57,7 +57,7 @@ Public Class BGSUKDataImport
         Dim DescriptionStr As String = ""
         Dim LinkStr As String = ""
         Dim BGSStyle As MireZa.FEGLPlaceStyles = MireZa.FEGLPlaceStyles.psAsIs
-        Dim objEnergyList As New List(Of Object)
+        Dim objLocationList As New List(Of Object)
         ' False, so the new place-character style is never requested for this feed.
         Dim BGSNewChar As Boolean = False
         Dim blnCoverMagRange As Boolean = False
@@ -337,24 +337,24 @@ Public Class BGSUKDataImport
                                                 strData.Replace(",", ".  ")
                                                 strFEGLWork = strData.ToString
 
-                                                objEnergyList.Clear()
+                                                objLocationList.Clear()
                                                 ' The list holds the location text, seismic region,
                                                 ' area and sub-area at indexes 0 to 3.
-                                                objEnergyList = FEGL.ApplyStyleReturnAll(.Latitude, .Longitude, strFEGLWork, BGSStyle, BGSNewChar, strSiteName)
-                                                .Location = CStr(objEnergyList(0))
-                                                .SeismicRegion = CInt(objEnergyList(1))
-                                                .SeismicArea = CInt(objEnergyList(2))
-                                                .SeismicSubArea = CInt(objEnergyList(3))
+                                                objLocationList = FEGL.ApplyStyleReturnAll(.Latitude, .Longitude, strFEGLWork, BGSStyle, BGSNewChar, strSiteName)
+                                                .Location = CStr(objLocationList(0))
+                                                .SeismicRegion = CInt(objLocationList(1))
+                                                .SeismicArea = CInt(objLocationList(2))
+                                                .SeismicSubArea = CInt(objLocationList(3))
 
 
                                             Catch ex As Exception
                                                 ' An error here is not caught locally and fails the
                                                 ' whole import.
-                                                objEnergyList = FEGL.ApplyStyleReturnAll(.Latitude, .Longitude, "", MireZa.FEGLPlaceStyles.psFEOnly, BGSNewChar, strSiteName)
-                                                .Location = CStr(objEnergyList(0))
-                                                .SeismicRegion = CInt(objEnergyList(1))
-                                                .SeismicArea = CInt(objEnergyList(2))
-                                                .SeismicSubArea = CInt(objEnergyList(3))
+                                                objLocationList = FEGL.ApplyStyleReturnAll(.Latitude, .Longitude, "", MireZa.FEGLPlaceStyles.psFEOnly, BGSNewChar, strSiteName)
+                                                .Location = CStr(objLocationList(0))
+                                                .SeismicRegion = CInt(objLocationList(1))
+                                                .SeismicArea = CInt(objLocationList(2))
+                                                .SeismicSubArea = CInt(objLocationList(3))
                                             End Try
 
                                         End With

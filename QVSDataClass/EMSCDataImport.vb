@@ -55,7 +55,7 @@ Public Class EMSCDataImport
         Dim bSuccess As Boolean = True
         Dim bParamValues As Boolean = False
 
-        Dim NOAEMSCJSON As CJSONReader
+        Dim EMSCJSONReader As CJSONReader
         Dim FileTextLines() As String
         Dim SplitData() As String
         Dim intStations As Integer = 0
@@ -91,7 +91,7 @@ Public Class EMSCDataImport
         Dim dotDelim As Char() = {"."c}
         Dim dBreak As String()
 
-        NOAEMSCJSON = New CJSONReader
+        EMSCJSONReader = New CJSONReader
         Dim awriter As System.IO.StreamWriter
 
 
@@ -119,8 +119,8 @@ Public Class EMSCDataImport
                 Try
                     WriteDiagnostic("EMSC GeoJSON Data import has started.", "5B051A5E921C9F878A5E")
 
-                    NOAEMSCJSON.FileToParse = NQuakes.StoreFileName
-                    colDetails = NOAEMSCJSON.GetEMSCRows()
+                    EMSCJSONReader.FileToParse = NQuakes.StoreFileName
+                    colDetails = EMSCJSONReader.GetEMSCRows()
 
                     For Each strRowDetail As String In colDetails
 

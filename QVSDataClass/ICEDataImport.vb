@@ -96,12 +96,12 @@ Public Class ICEDataImport
                     strAsgn = NQuakes.Quakes.Add(strID & "N" & Format(intCount, "00"), "vedur")
                     NQuakes.Quakes(strAsgn).IsNew = True
 
-                    Dim dtEDT As OriginalData = NQuakes.Quakes(strAsgn).Original
-                    dtEDT.Version = Hex(1)
-                    dtEDT.FeltFlag = False
-                    dtEDT.Status = "A"
-                    dtEDT.DateTimeIn = strEventTime
-                    dtEDT.MagType = "ML"
+                    Dim Params As OriginalData = NQuakes.Quakes(strAsgn).Original
+                    Params.Version = Hex(1)
+                    Params.FeltFlag = False
+                    Params.Status = "A"
+                    Params.DateTimeIn = strEventTime
+                    Params.MagType = "ML"
                     strPlace = ""
 
                     For Each strField As String In strEntry.Substring(strEntry.IndexOf(")", intPos) + 1).Split(","c)
@@ -110,21 +110,21 @@ Public Class ICEDataImport
                         Dim strValue As String = strField.Substring(intPos + 1).Trim.Trim("'"c, """"c)
                         Select Case strField.Substring(0, intPos).Trim.Trim("'"c, """"c)
                             Case "a"
-                                dtEDT.Latitude = CDec(Val(strValue))
+                                Params.Latitude = CDec(Val(strValue))
                             Case "lo"
-                                dtEDT.Longitude = CDec(Val(strValue))
+                                Params.Longitude = CDec(Val(strValue))
                             Case "dep"
-                                dtEDT.Depth = CDec(Val(strValue))
+                                Params.Depth = CDec(Val(strValue))
                             Case "s"
-                                dtEDT.Magnitude = CDec(Val(strValue))
+                                Params.Magnitude = CDec(Val(strValue))
                             Case "dD", "dR", "dL", "dF"
                                 strPlace = (strPlace & " " & strValue).Trim
                         End Select
                     Next
 
-                    dtEDT.EnergyKJ = cCommon.MagnitudeToEnergyKJ(dtEDT.Magnitude)
-                    dtEDT.MagMw = cCommon.ConvertMagnitude(dtEDT.Magnitude, dtEDT.MagType)
-                    dtEDT.EnergyMwKJ = cCommon.MagnitudeToEnergyKJ(dtEDT.MagMw)
+                    Params.EnergyKJ = cCommon.MagnitudeToEnergyKJ(Params.Magnitude)
+                    Params.MagMw = cCommon.ConvertMagnitude(Params.Magnitude, Params.MagType)
+                    Params.EnergyMwKJ = cCommon.MagnitudeToEnergyKJ(Params.MagMw)
 
                     'The page lists the newest event first;
                     If blnFirstEvent Then
@@ -133,11 +133,11 @@ Public Class ICEDataImport
                     End If
                     NQuakes.EarliestFileDate = strEventTime
 
-                    MatchedFault = FEGL.ApplyStyleReturnAll(dtEDT.Latitude, dtEDT.Longitude, strPlace.Replace("'", Chr(146)), PlaceStyle, False, strSource)
-                    dtEDT.Location = CStr(MatchedFault(0))
-                    dtEDT.SeismicRegion = CInt(MatchedFault(1))
-                    dtEDT.SeismicArea = CInt(MatchedFault(2))
-                    dtEDT.SeismicSubArea = CInt(MatchedFault(3))
+                    MatchedFault = FEGL.ApplyStyleReturnAll(Params.Latitude, Params.Longitude, strPlace.Replace("'", Chr(146)), PlaceStyle, False, strSource)
+                    Params.Location = CStr(MatchedFault(0))
+                    Params.SeismicRegion = CInt(MatchedFault(1))
+                    Params.SeismicArea = CInt(MatchedFault(2))
+                    Params.SeismicSubArea = CInt(MatchedFault(3))
                 Next
 
             Catch ex As Exception

@@ -382,17 +382,17 @@ Public Class JMADataImport
                                     strAsgn = NQuakes.Quakes.Add(strMultiples, "jma")
                                     NQuakes.Quakes(strAsgn).IsNew = True
 
-                                    Dim dtEDT As OriginalData = NQuakes.Quakes(strAsgn).Original
-                                    dtEDT.Version = Hex(1)
-                                    dtEDT.FeltFlag = False
-                                    dtEDT.Status = "U"
+                                    Dim Params As OriginalData = NQuakes.Quakes(strAsgn).Original
+                                    Params.Version = Hex(1)
+                                    Params.FeltFlag = False
+                                    Params.Status = "U"
 
                                     ' Seconds and fractions are always written as zero, so any
                                     ' seconds in the parsed time are dropped.
                                     strEventTime = Year(dtDate).ToString & "-" & Format(Month(dtDate), "00") & "-" & Format(Day(dtDate), "00") & "T" & _
                                         Format(Hour(dtDate), "00") & ":" & Format(Minute(dtDate), "00") & ":00.000Z"
 
-                                    dtEDT.DateTimeIn = strEventTime
+                                    Params.DateTimeIn = strEventTime
                                     ' The first processed event sets LatestFileDate. Every
                                     ' later event overwrites EarliestFileDate, so it ends as
                                     ' the time of the last row processed.
@@ -413,41 +413,41 @@ Public Class JMADataImport
                                     ' letter. Any value not ending in "N" is made negative, so
                                     ' "12.5S" gives -12.5.
                                     If strMultiples.EndsWith("N") Then
-                                        dtEDT.Latitude = Val(strMultiples)
+                                        Params.Latitude = Val(strMultiples)
                                     Else
-                                        dtEDT.Latitude = -CDec(Val(strMultiples))
+                                        Params.Latitude = -CDec(Val(strMultiples))
                                     End If
 
                                     'Extract longitude value;
                                     strMultiples = arrEntry(2)
 
                                     If strMultiples.EndsWith("E") Then
-                                        dtEDT.Longitude = Val(strMultiples)
+                                        Params.Longitude = Val(strMultiples)
                                     Else
-                                        dtEDT.Longitude = -CDec(Val(strMultiples))
+                                        Params.Longitude = -CDec(Val(strMultiples))
                                     End If
 
                                     'Extract magnitude value;
                                     strMultiples = arrEntry(4)
                                     ' Magnitude type is always ML for this source. Both energy
                                     ' values and Mw are derived from it.
-                                    dtEDT.Magnitude = Val(strMultiples)
-                                    dtEDT.MagType = "ML"
-                                    dtEDT.EnergyKJ = cCommon.MagnitudeToEnergyKJ(dtEDT.Magnitude)
-                                    dtEDT.MagMw = cCommon.ConvertMagnitude(dtEDT.Magnitude, dtEDT.MagType)
-                                    dtEDT.EnergyMwKJ = cCommon.MagnitudeToEnergyKJ(dtEDT.MagMw)
+                                    Params.Magnitude = Val(strMultiples)
+                                    Params.MagType = "ML"
+                                    Params.EnergyKJ = cCommon.MagnitudeToEnergyKJ(Params.Magnitude)
+                                    Params.MagMw = cCommon.ConvertMagnitude(Params.Magnitude, Params.MagType)
+                                    Params.EnergyMwKJ = cCommon.MagnitudeToEnergyKJ(Params.MagMw)
 
                                     ' The flag is read after the conversions above. When
                                     ' legacy item codes are on, the Mw values are kept
                                     ' regardless of the flag.
                                     If Not blnLegacyItemCodes _
                                         AndAlso cCommon.MagOutOfRange Then
-                                        dtEDT.MagMw = 0
-                                        dtEDT.EnergyMwKJ = 0
+                                        Params.MagMw = 0
+                                        Params.EnergyMwKJ = 0
                                     End If
 
                                     'Set number of stations here;
-                                    dtEDT.NumberOfStations = intNumberOfStations
+                                    Params.NumberOfStations = intNumberOfStations
 
                                     'Extract depth value;
                                     strMultiples = arrEntry(3)
@@ -456,9 +456,9 @@ Public Class JMADataImport
                                     ' read by Val up to its first non-numeric character, so
                                     ' "10 km" gives 10.
                                     If strMultiples = "very shallow" Then
-                                        dtEDT.Depth = 0.5
+                                        Params.Depth = 0.5
                                     Else
-                                        dtEDT.Depth = Val(strMultiples)
+                                        Params.Depth = Val(strMultiples)
                                     End If
 
                                     'Replace apostrophes in the location name;
@@ -472,7 +472,7 @@ Public Class JMADataImport
                                         strLocation = strMultiples
                                     Loop
 
-                                    dtEDT.Location = strLocation.Trim
+                                    Params.Location = strLocation.Trim
 
                                     'Set seismic region, area, & sub-area for each event processed;
                                     MatchedFault.Clear()
@@ -481,12 +481,12 @@ Public Class JMADataImport
                                     ' present.
                                     MatchedFault = FEGL.ApplyStyleReturnAll(NQuakes.Quakes(strAsgn).Original.Latitude, NQuakes.Quakes(strAsgn).Original.Longitude, NQuakes.Quakes(strAsgn).Original.Location, PlaceStyle, blnIsInternetData, _
                                         strSource)
-                                    dtEDT.SeismicRegion = CType(MatchedFault(1), Integer)
-                                    dtEDT.SeismicArea = CType(MatchedFault(2), Integer)
-                                    dtEDT.SeismicSubArea = CType(MatchedFault(3), Integer)
+                                    Params.SeismicRegion = CType(MatchedFault(1), Integer)
+                                    Params.SeismicArea = CType(MatchedFault(2), Integer)
+                                    Params.SeismicSubArea = CType(MatchedFault(3), Integer)
 
                                     'Clean house;
-                                    dtEDT = Nothing
+                                    Params = Nothing
                                 Else
                                     'We failed to locate a match in the data file;
                                     Call WriteDiagnostic("[368] Error in Import Data File.", "4A4EED565D20C3F8CD64")
