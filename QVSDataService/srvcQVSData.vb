@@ -107,9 +107,9 @@ Public Class srvcQVSData
         'Store the time just before the downloads are launched and the time just after they have completed.
         Dim istartProcess As Integer = 0
         Dim iEndProcess As Integer = 0
-        Dim iCompApp As Integer = 0
-        Dim iVerboseHolder As Boolean = False
-        Dim iTicks As Integer = 0
+        Dim iProcessTime As Integer = 0
+        Dim bImmediateLaunch As Boolean = False
+        Dim iMinuteOfDay As Integer = 0
         Dim iNowTicks As Integer = 0
         Dim bVerboseDiagnostics As Boolean = False
         Dim dLastSlot As Date = Date.MinValue
@@ -117,7 +117,7 @@ Public Class srvcQVSData
         Try
             ' The ImmediateDataLaunch parameter; when False the worker waits one full lapse before its
             ' first run.
-            iVerboseHolder = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.zservImmediateDataLaunch, False)
+            bImmediateLaunch = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.zservImmediateDataLaunch, False)
             WriteLogEntry("Checking verbose diagnostics flag.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1028)
             bVerboseDiagnostics = oConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.diagsService, False)
             If bVerboseDiagnostics Then
@@ -145,7 +145,7 @@ Public Class srvcQVSData
             iMinutes = 5
             iMilliseconds = 300000
             iInterlapse = iMilliseconds \ 10
-            iVerboseHolder = False
+            bImmediateLaunch = False
         Finally
             ' Configuration is read only here, so changed values need a service restart.
             oConfig = Nothing
@@ -159,7 +159,7 @@ Public Class srvcQVSData
             oDataFilesImporter.InitialiseComponent()
             oDataFilesImporter.ServiceLapseTime = iMinutes
 
-            If iVerboseHolder = False Then
+            If bImmediateLaunch = False Then
                 WriteLogEntry("Sleeping for " & (iMilliseconds \ 1000 \ 60) & " minutes", QVSEventsHandler.QVSLogEntryType.qetInformation, 1024)
                 Thread.Sleep(iMilliseconds)
                 WriteLogEntry("Waking", QVSEventsHandler.QVSLogEntryType.qetInformation, 1025)
@@ -172,8 +172,8 @@ Public Class srvcQVSData
                 ' Minutes since UTC midnight, e.g. 14:35 gives 875, and 875 Mod 5 = 0 starts the
                 ' run. A lapse of zero makes Mod throw, which ends the worker through the outer
                 ' catch.
-                iTicks = (Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)
-                If iTicks Mod iMinutes > 0 Then
+                iMinuteOfDay = (Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)
+                If iMinuteOfDay Mod iMinutes > 0 Then
                     ' Polls every 10 seconds until the minute of day is a multiple of the lapse.
                     ' With a lapse that does not divide 1440, such as 7, the last gap before
                     ' midnight is shorter (1435 then 0).
@@ -187,12 +187,12 @@ Public Class srvcQVSData
                 Do
                     Try
                         pause.WaitOne()
-                        iTicks = (Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)
+                        iMinuteOfDay = (Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)
                         If bVerboseDiagnostics Then
-                            WriteLogEntry("Current ticks: " & iTicks.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1101)
+                            WriteLogEntry("Current ticks: " & iMinuteOfDay.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1101)
                         End If
-                        If iTicks Mod iMinutes = 0 AndAlso Now.ToUniversalTime.Date.AddMinutes(iTicks) <> dLastSlot Then
-                            dLastSlot = Now.ToUniversalTime.Date.AddMinutes(iTicks)
+                        If iMinuteOfDay Mod iMinutes = 0 AndAlso Now.ToUniversalTime.Date.AddMinutes(iMinuteOfDay) <> dLastSlot Then
+                            dLastSlot = Now.ToUniversalTime.Date.AddMinutes(iMinuteOfDay)
                             If bVerboseDiagnostics Then
                                 ' Milliseconds since UTC midnight at whole-second precision, e.g.
                                 ' 14:35:07 gives 52507000. The largest value, 86399000, fits in an
@@ -203,23 +203,23 @@ Public Class srvcQVSData
 
                             ' The minute of day is passed so the importer can match its jobs to
                             ' this slot.
-                            oDataFilesImporter.StartDownloads(iTicks)
+                            oDataFilesImporter.StartDownloads(iMinuteOfDay)
 
                             If bVerboseDiagnostics Then
                                 iEndProcess = ((((Hour(Now.ToUniversalTime) * 60) + Minute(Now.ToUniversalTime)) * 60) + Second(Now.ToUniversalTime)) * 1000
                                 WriteLogEntry("Launch end: " & iEndProcess.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1103)
 
                                 If iEndProcess >= istartProcess Then
-                                    iCompApp = iEndProcess - istartProcess
+                                    iProcessTime = iEndProcess - istartProcess
                                 Else
                                     ' A run that crosses UTC midnight ends with a smaller value,
                                     ' so one day in milliseconds is added. For example, a start of
                                     ' 86395000 and an end of 2000 gives 7000.
-                                    iCompApp = (iEndProcess + 86400000) - istartProcess
+                                    iProcessTime = (iEndProcess + 86400000) - istartProcess
                                 End If
-                                WriteLogEntry("Process time: " & iCompApp.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1104)
+                                WriteLogEntry("Process time: " & iProcessTime.ToString, QVSEventsHandler.QVSLogEntryType.qetInformation, 1104)
 
-                                If iCompApp < iMilliseconds Then
+                                If iProcessTime < iMilliseconds Then
                                     WriteLogEntry("The job selections took less than the maximum lapse interval.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1105)
                                 Else
                                     WriteLogEntry("The job selections took longer than the lapse time. The lapse time should be increased.", QVSEventsHandler.QVSLogEntryType.qetInformation, 1029)
