@@ -705,13 +705,13 @@ Public Class CJSONReader
    Public Function ConvertFromUnixTimestamp(ByVal timestamp As String) As String
 
       ' example 1473644044
-      Dim sourcestring As DateTime = New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)
+      Dim unixEpoch As DateTime = New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)
       Dim seconds As Double = 0
       Dim returnDate As String = ""
 
       If timestamp.Length = 13 Then
          seconds = Val(timestamp.Substring(0, 10))
-         returnDate = sourcestring.AddSeconds(seconds).ToString("yyyy-MM-ddTHH:mm:ss") & "." & timestamp.Substring(10) & "Z"
+         returnDate = unixEpoch.AddSeconds(seconds).ToString("yyyy-MM-ddTHH:mm:ss") & "." & timestamp.Substring(10) & "Z"
       Else
          returnDate = "2999-12-31T23:59:59.999Z"
       End If
