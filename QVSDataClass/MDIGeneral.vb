@@ -981,18 +981,18 @@ Escape:
 
     'Writes a diagnostic message
     Friend Sub WriteDiagnostic(ByVal DiagMessage As String, ByVal Routine As String)
-        Dim strOPmoded As String = ""
+        Dim strModeLetter As String = ""
         ' Failures are swallowed so that writing a diagnostic can never interrupt the routine
         ' that reports it.
         Try
             ' "S" marks the service's mode (modeQVSServ) and "P" every other mode.
             If OperationMode = QVSOperationalMode.modeQVSServ Then
-                strOPmoded = "S"
+                strModeLetter = "S"
             Else
-                strOPmoded = "P"
+                strModeLetter = "P"
             End If
 
-            m_listDiags.Add("[" & Now.ToString & "] " & DiagMessage & " (" & strOPmoded & ":" & Routine & ")")
+            m_listDiags.Add("[" & Now.ToString & "] " & DiagMessage & " (" & strModeLetter & ":" & Routine & ")")
         Catch ex As Exception
 
         End Try
@@ -1002,7 +1002,7 @@ Escape:
     Friend Function WriteDiagnosticsFile(ByVal ContinueFlag As Boolean, ByVal SuccessFlag As Boolean, ByVal listMatches As List(Of String)) As String
         Dim strErrline As String = ""
         Dim Fout As StreamWriter = Nothing
-        Dim strTab As String
+        Dim strRuleLine As String
         Dim oops As Exception
         Dim strWarning As String = ""
         Dim strDiagLine As String
@@ -1023,13 +1023,13 @@ Escape:
                 Fout = New StreamWriter(My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\Logs\QVSOutput_" & m_strJobClass & ".txt", False)
             End Try
 
-            strTab = "====================================================================================="
+            strRuleLine = "====================================================================================="
 
             Try
 
-            Fout.WriteLine(strTab)
+            Fout.WriteLine(strRuleLine)
             Fout.WriteLine("Diagnostics and / or processing errors for run dated " & Now.ToString)
-            Fout.WriteLine(strTab)
+            Fout.WriteLine(strRuleLine)
             If ReadErrorCount > 0 Then
                 Fout.WriteLine("NO RECORDS NOT PROCESSED DUE TO ERRORS. Count=" & ReadErrorCount.ToString)
             End If
@@ -1037,18 +1037,18 @@ Escape:
                 Fout.WriteLine("SOME WARNINGS WERE ISSUED. Count=" & ReadWarningCount.ToString)
             End If
             If ReadErrorCount > 0 Or ReadWarningCount > 0 Then
-                Fout.WriteLine(strTab)
+                Fout.WriteLine(strRuleLine)
                 Fout.WriteLine("RECORDS IN ERROR LIST")
-                Fout.WriteLine(strTab)
+                Fout.WriteLine(strRuleLine)
                 ' cCommon is only read when an error or warning was counted, so a run with
                 ' only diagnostic lines does not need classCommon.
                 For Each strErrline In cCommon.ErrorLines
                     Fout.WriteLine(strErrline)
                 Next
-                Fout.WriteLine(strTab)
+                Fout.WriteLine(strRuleLine)
                 Fout.WriteLine("POSSIBLE MATCHES")
                 If Not listMatches Is Nothing Then
-                    Fout.WriteLine(strTab)
+                    Fout.WriteLine(strRuleLine)
                     For Each strErrline In listMatches
                         Fout.WriteLine(strErrline)
                     Next
@@ -1056,7 +1056,7 @@ Escape:
                     Fout.WriteLine("MATCHES not collated - Import failure not processing failure.")
                 End If
 
-                Fout.WriteLine(strTab)
+                Fout.WriteLine(strRuleLine)
                 ' The continue state is only reported when errors or warnings exist. The
                 ' success flag below is always written.
                 If Not ContinueFlag Then
@@ -1068,12 +1068,12 @@ Escape:
                 Fout.WriteLine("No warnings were issued and no errors were detected.")
             End If
             If m_listDiags.Count > 0 Then
-                Fout.WriteLine(strTab)
+                Fout.WriteLine(strRuleLine)
                 Fout.WriteLine("DIAGNOSTICS LINES")
                 For Each strDiagLine In m_listDiags
                     Fout.WriteLine(strDiagLine)
                 Next
-                Fout.WriteLine(strTab)
+                Fout.WriteLine(strRuleLine)
             End If
             If Not SuccessFlag Then
                 Fout.WriteLine("State of success flag: FALSE")
