@@ -26,7 +26,7 @@ Public Class AmendedData
     ''' </summary>
     Dim m_strStatus As String = "U"
     Dim m_bRevised As Boolean = False
-    Dim m_bAutoID As Integer = 0
+    Dim m_intAutoID As Integer = 0
 
     Dim m_ndecEnergy As Decimal = 0D
     Dim m_ndecEnergyMw As Decimal = 0D
@@ -55,7 +55,7 @@ Public Class AmendedData
     ''' Backs FeltFlagChanged. It is separate from m_bFeltFlagAdded, so a felt flag can be marked as
     ''' changed, added, both or neither.
     ''' </summary>
-    Private m_bFelfFlagChanged As Boolean = False
+    Private m_bFeltFlagChanged As Boolean = False
     Private m_bStatusChanged As Boolean = False
     Private m_bFeltFlagAdded As Boolean = False
 
@@ -69,10 +69,10 @@ Public Class AmendedData
 
     Public Property AutoID() As Integer
         Get
-            Return Me.m_bAutoID
+            Return Me.m_intAutoID
         End Get
         Set(ByVal value As Integer)
-            Me.m_bAutoID = value
+            Me.m_intAutoID = value
         End Set
     End Property
 
@@ -348,10 +348,10 @@ Public Class AmendedData
 
     Public Property FeltFlagChanged() As Boolean
         Get
-            Return Me.m_bFelfFlagChanged
+            Return Me.m_bFeltFlagChanged
         End Get
         Set(ByVal value As Boolean)
-            Me.m_bFelfFlagChanged = value
+            Me.m_bFeltFlagChanged = value
         End Set
     End Property
 

@@ -101,12 +101,12 @@ Public Class DataImportController
     Private m_ndecLonVariance As Decimal
     Private m_ndecMagVariance As Decimal
     Private m_ndecDepthVariance As Decimal
-    Private m_intTimeVariance As Decimal
+    Private m_ndecTimeVariance As Decimal
     Private m_ndecMaxLatVariance As Decimal
     Private m_ndecMaxLonVariance As Decimal
     Private m_ndecMaxMagVariance As Decimal
     Private m_ndecMaxDepthVariance As Decimal
-    Private m_intMaxTimeVariance As Decimal
+    Private m_ndecMaxTimeVariance As Decimal
 
     ''' <summary>
     ''' Runs every configured job once, in list order. In service mode each job has its own period:
@@ -1355,14 +1355,14 @@ Public Class DataImportController
         m_ndecLonVariance = 0.1
         m_ndecMagVariance = 0.1
         m_ndecDepthVariance = 50
-        m_intTimeVariance = 120
+        m_ndecTimeVariance = 120
         ' The Max values are the wider second-pass windows. An event inside them but outside the
         ' first windows goes to review instead of being matched.
         m_ndecMaxLatVariance = 0.15
         m_ndecMaxLonVariance = 0.15
         m_ndecMaxMagVariance = 0.15
         m_ndecMaxDepthVariance = 150
-        m_intMaxTimeVariance = 300
+        m_ndecMaxTimeVariance = 300
 
         ' APrimes picks parameter set A to E (1 to 5). A configured value that Val can't read
         ' becomes 0, which narrows that window to nothing rather than falling back to the default.
@@ -1372,56 +1372,56 @@ Public Class DataImportController
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeInner)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagnitudeInner)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInner)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInner)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInner)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatitudeOuter)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeOuter)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagnitudeOuter)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuter)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuter)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuter)))
             Case 2
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp2)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp2)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp2)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp2)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp2)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp2)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp2)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp2)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp2)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp2)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp2)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp2)))
             Case 3
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp3)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp3)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp3)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp3)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp3)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp3)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp3)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp3)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp3)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp3)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp3)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp3)))
             Case 4
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp4)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp4)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp4)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp4)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp4)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp4)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp4)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp4)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp4)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp4)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp4)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp4)))
             Case 5
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp5)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp5)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp5)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp5)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp5)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp5)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp5)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp5)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp5)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp5)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp5)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp5)))
         End Select
         m_bProcessLocationOnlyMismatch = Not CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varProcessLocMismatch))) = 0
 
@@ -1834,12 +1834,12 @@ Public Class DataImportController
         m_ndecLonVariance = 0.1
         m_ndecMagVariance = 0.1
         m_ndecDepthVariance = 50
-        m_intTimeVariance = 120
+        m_ndecTimeVariance = 120
         m_ndecMaxLatVariance = 0.15
         m_ndecMaxLonVariance = 0.15
         m_ndecMaxMagVariance = 0.15
         m_ndecMaxDepthVariance = 150
-        m_intMaxTimeVariance = 300
+        m_ndecMaxTimeVariance = 300
 
         Select Case CInt(cPT.GetParameter(MDIGeneral.CurrentJobClass & "APrimes"))
             Case 1
@@ -1847,56 +1847,56 @@ Public Class DataImportController
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeInner)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagnitudeInner)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInner)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInner)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInner)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatitudeOuter)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeOuter)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagnitudeOuter)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuter)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuter)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuter)))
             Case 2
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp2)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp2)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp2)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp2)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp2)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp2)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp2)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp2)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp2)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp2)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp2)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp2)))
             Case 3
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp3)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp3)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp3)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp3)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp3)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp3)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp3)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp3)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp3)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp3)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp3)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp3)))
             Case 4
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp4)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp4)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp4)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp4)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp4)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp4)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp4)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp4)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp4)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp4)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp4)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp4)))
             Case 5
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatInnerGrp5)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonInnerGrp5)))
                 m_ndecMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagInnerGrp5)))
                 m_ndecDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthInnerGrp5)))
-                m_intTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp5)))
+                m_ndecTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeInnerGrp5)))
                 m_ndecMaxLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatOuterGrp5)))
                 m_ndecMaxLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLonOuterGrp5)))
                 m_ndecMaxMagVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varMagOuterGrp5)))
                 m_ndecMaxDepthVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varDepthOuterGrp5)))
-                m_intMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp5)))
+                m_ndecMaxTimeVariance = CInt(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varTimeOuterGrp5)))
         End Select
         m_bProcessLocationOnlyMismatch = Not CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varProcessLocMismatch))) = 0
 
@@ -2816,8 +2816,8 @@ Public Class DataImportController
             searchcriteria.Add(NewQuake.Original.Magnitude + (m_ndecMagVariance / 2))
             searchcriteria.Add(NewQuake.Original.Depth - (m_ndecDepthVariance / 2))
             searchcriteria.Add(NewQuake.Original.Depth + (m_ndecDepthVariance / 2))
-            searchcriteria.Add(NewQuake.Original.EventDate.AddMinutes(-m_intTimeVariance / 2))
-            searchcriteria.Add(NewQuake.Original.EventDate.AddMinutes(m_intTimeVariance / 2))
+            searchcriteria.Add(NewQuake.Original.EventDate.AddMinutes(-m_ndecTimeVariance / 2))
+            searchcriteria.Add(NewQuake.Original.EventDate.AddMinutes(m_ndecTimeVariance / 2))
             duplicateCandidates = EQuakes.Quakes.ContainsLatLon(searchcriteria)
 
             If duplicateCandidates.Count > 0 Then
@@ -2862,8 +2862,8 @@ Public Class DataImportController
                 searchcriteria.Add(NewQuake.Original.Magnitude + (m_ndecMaxMagVariance / 2))
                 searchcriteria.Add(NewQuake.Original.Depth - (m_ndecMaxDepthVariance / 2))
                 searchcriteria.Add(NewQuake.Original.Depth + (m_ndecMaxDepthVariance / 2))
-                searchcriteria.Add(NewQuake.Original.EventDate.AddMinutes(-m_intMaxTimeVariance / 2))
-                searchcriteria.Add(NewQuake.Original.EventDate.AddMinutes(m_intMaxTimeVariance / 2))
+                searchcriteria.Add(NewQuake.Original.EventDate.AddMinutes(-m_ndecMaxTimeVariance / 2))
+                searchcriteria.Add(NewQuake.Original.EventDate.AddMinutes(m_ndecMaxTimeVariance / 2))
                 duplicateCandidates = EQuakes.Quakes.ContainsLatLon(searchcriteria)
 
                 If duplicateCandidates.Count > 0 Then

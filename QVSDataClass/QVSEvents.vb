@@ -595,7 +595,7 @@ Public Class OriginalData
     Private m_bRevised As Boolean = False
     Private m_bFeltFlag As Boolean = False
     Private m_strQuakeStatus As String = ""
-    Private m_bAutoID As Integer = 0
+    Private m_intAutoID As Integer = 0
     Private m_ndecEnergy As Decimal = 0
     Private m_ndecEnergyMw As Decimal = 0
     Private m_intSeismicRegion As Integer = 0
@@ -607,10 +607,10 @@ Public Class OriginalData
 
     Public Property AutoID() As Integer
         Get
-            Return m_bAutoID
+            Return m_intAutoID
         End Get
         Set(Value As Integer)
-            m_bAutoID = Value
+            m_intAutoID = Value
         End Set
     End Property
 
