@@ -155,24 +155,16 @@ Public Class InformationServer
     ''' The overloads default the provider to "US07M1" and the custom-duration flag to False.
     ''' </summary>
     Public Function CreateMagDataProfile() As List(Of QVSConfiguration.CfgLists.TT2Dec)
-        Dim magList As List(Of QVSConfiguration.CfgLists.TT2Dec) = _
-                    CreateMagProfile("US07M1", False)
-        Return magList
+        Return CreateMagProfile("US07M1", False)
     End Function
     Public Function CreateMagDataProfile(ByVal Provider As String) As List(Of QVSConfiguration.CfgLists.TT2Dec)
-        Dim magList As List(Of QVSConfiguration.CfgLists.TT2Dec) = _
-                    CreateMagProfile(Provider, False)
-        Return magList
+        Return CreateMagProfile(Provider, False)
     End Function
     Public Function CreateMagDataProfile(ByVal Custom As Boolean) As List(Of QVSConfiguration.CfgLists.TT2Dec)
-        Dim magList As List(Of QVSConfiguration.CfgLists.TT2Dec) = _
-                    CreateMagProfile("US07M1", Custom)
-        Return magList
+        Return CreateMagProfile("US07M1", Custom)
     End Function
     Public Function CreateMagDataProfile(ByVal Provider As String, ByVal Custom As Boolean) As List(Of QVSConfiguration.CfgLists.TT2Dec)
-        Dim magList As List(Of QVSConfiguration.CfgLists.TT2Dec) = _
-                    CreateMagProfile(Provider, Custom)
-        Return magList
+        Return CreateMagProfile(Provider, Custom)
     End Function
     Private Function CreateAggregatedMagProfile() As List(Of QVSConfiguration.CfgLists.TT2Dec)
         Dim rtnList As New List(Of QVSConfiguration.CfgLists.TT2Dec)
