@@ -13,8 +13,8 @@ Public Class InformationServer
         dsFromMain = 0
         dsFromLocal = 1
     End Enum
-    Private e As New List(Of QVSConfiguration.ClassErrorData)
-    Private eNew As QVSConfiguration.ClassErrorData = Nothing
+    Private errorList As New List(Of QVSConfiguration.ClassErrorData)
+    Private newError As QVSConfiguration.ClassErrorData = Nothing
     Private m_bInitialUSGSFile As Boolean = True
     Private m_bInitialEMSCFile As Boolean = True
     Private m_bOpModeCombined As Boolean = False
@@ -40,14 +40,14 @@ Public Class InformationServer
     Private m_bCollectMinMaxCountVals As Boolean = False
     Private m_bCollectMinMaxMagVals As Boolean = False
     Private m_bConvertListings As Boolean = False
-    Private m_intHighestCountVaue As Integer = 0
+    Private m_intHighestCountValue As Integer = 0
     Private m_intLowestCountValue As Integer = 10000
     Private m_intMainProvider As Integer = 0
     Private m_intNumOfPeriods As Integer = 52
     Private m_listMagBands As New List(Of Decimal)
-    Private m_ndecHighestMagVaue As Decimal = 0D
+    Private m_ndecHighestMagValue As Decimal = 0D
     Private m_ndecLowestMagValue As Decimal = 100D
-    Private m_ndecWorkingMagitude As Decimal = 0D
+    Private m_ndecWorkingMagnitude As Decimal = 0D
     Private m_period As QVSConfiguration.EnumSets.MagProfileReportPeriods = QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek
     Private m_strFinishDateAsString As String = ""
     Private m_strProvider As String = "US07M1"
@@ -61,13 +61,13 @@ Public Class InformationServer
         m_bCollectMinMaxCountVals = False
         m_bCollectMinMaxMagVals = False
         m_bConvertListings = False
-        m_intHighestCountVaue = 0
+        m_intHighestCountValue = 0
         m_intLowestCountValue = 10000
         m_intNumOfPeriods = 52
         m_listMagBands.Clear()
-        m_ndecHighestMagVaue = 0
+        m_ndecHighestMagValue = 0
         m_ndecLowestMagValue = 100
-        m_ndecWorkingMagitude = 0
+        m_ndecWorkingMagnitude = 0
         m_period = QVSConfiguration.EnumSets.MagProfileReportPeriods.prpWeek
         m_strFinishDateAsString = ""
         m_strProvider = "US07M1"
@@ -75,10 +75,10 @@ Public Class InformationServer
     End Sub
     Public Property Magnitude() As Decimal
         Get
-            Return m_ndecWorkingMagitude
+            Return m_ndecWorkingMagnitude
         End Get
         Set(ByVal nMagnitude As Decimal)
-            m_ndecWorkingMagitude = nMagnitude
+            m_ndecWorkingMagnitude = nMagnitude
         End Set
     End Property
     Public Sub AddMagBand(ByVal Magnitude As Decimal)
@@ -133,7 +133,7 @@ Public Class InformationServer
     End Property
     Public ReadOnly Property MaxMagValue() As Decimal
         Get
-            Return m_ndecHighestMagVaue
+            Return m_ndecHighestMagValue
         End Get
     End Property
     Public WriteOnly Property CollectMinAndMaxCountValues() As Boolean
@@ -148,7 +148,7 @@ Public Class InformationServer
     End Property
     Public ReadOnly Property MaxCountValue() As Integer
         Get
-            Return m_intHighestCountVaue
+            Return m_intHighestCountValue
         End Get
     End Property
     ''' <summary>
@@ -187,20 +187,20 @@ Public Class InformationServer
         Dim tmpTable As New DataTable
         Dim tmpBandTable As New DataTable
         Dim tmpRowData As DataRow = Nothing
-        Dim dictRowData As DataRow = Nothing
+        Dim bandRowData As DataRow = Nothing
         Dim useBand As Boolean = False
         Dim totalEnergy As Double = 0
         Dim providerTable As String = ""
-        Dim magValueStart As Decimal = Me.m_ndecWorkingMagitude
+        Dim magValueStart As Decimal = Me.m_ndecWorkingMagnitude
         Dim magValueEnd As Decimal = magValueStart + 1
-        Dim loopCount As Integer = 1
+        Dim errorSection As Integer = 1
         Dim errCode As QVSConfiguration.EnumSets.ErrorCode = QVSConfiguration.EnumSets.ErrorCode.ecGeneralFailure
         Dim dateStart As Date = Nothing
         Dim dateFinish As Date = Nothing
         Dim PeriodStart As Date = Nothing
         Dim PeriodFinish As Date = Nothing
         Dim listIndex As Integer = 0
-        Dim listIndex2 As Integer = 0
+        Dim slotIndex As Integer = 0
 
         ' Does the receiving list contain the standard time period separations?
 
@@ -210,20 +210,20 @@ Public Class InformationServer
             ' carried into the error record.
             If Me.m_strStartDateAsString.Length < 10 Then Throw New Exception("The starting date is out of range being less than 10 characters.")
 
-            ' loopCount is a stage marker, not a loop count. It is stored in the error record
-            ' to show how far the method got before failing.
-            loopCount = 2
+            ' errorSection is stored in the error record to show how far the method got before
+            ' failing.
+            errorSection = 2
 
             If Me.m_strFinishDateAsString.Length < 10 Then Throw New Exception("The finish date is out of range being less than 10 characters.")
 
-            loopCount = 3
+            errorSection = 3
 
             ' This must run before the dates are parsed. It snaps the start date to a
             ' Saturday, rewrites the finish date as start plus one year, and sets
             ' m_intNumOfPeriods. The period setup below depends on all three.
             FillReturnListSlots(rtnList)
 
-            loopCount = 4
+            errorSection = 4
 
             ' Start off the data extraction ...
             dateStart = DateValue(m_strStartDateAsString)
@@ -254,10 +254,10 @@ Public Class InformationServer
             If m_bConvertListings Then magValueStart -= 0.5
 
             ' Reset these values
-            If m_bCollectMinMaxCountVals Then m_intLowestCountValue = 10000 : m_intHighestCountVaue = 0
+            If m_bCollectMinMaxCountVals Then m_intLowestCountValue = 10000 : m_intHighestCountValue = 0
             ' During a run the lowest magnitude starts at 10, not the 100 used by
             ' ResetMagProfile. Slots with magnitude 0 never update either value.
-            If m_bCollectMinMaxMagVals Then m_ndecLowestMagValue = 10 : m_ndecHighestMagVaue = 0D
+            If m_bCollectMinMaxMagVals Then m_ndecLowestMagValue = 10 : m_ndecHighestMagValue = 0D
 
             providerTable = QVSIGeneralModule.Config().DataTableFromClass(DataProvider)
 
@@ -279,7 +279,7 @@ Public Class InformationServer
                     ' DateTimeAsString. This only orders correctly because both sides are
                     ' yyyy-MM-dd. The window excludes PeriodStart and includes the slot date.
                     strSQL.Append(" WHERE (SUBSTRING(DateTimeAsString,1,10) > '" & PeriodStart.ToString("yyyy-MM-dd") & "'")
-                    strSQL.Append(" AND SUBSTRING(DateTimeAsString,1,10) <= '" & DateValue(rtnList(listIndex2).SecondTextEntry).ToString("yyyy-MM-dd") & "')")
+                    strSQL.Append(" AND SUBSTRING(DateTimeAsString,1,10) <= '" & DateValue(rtnList(slotIndex).SecondTextEntry).ToString("yyyy-MM-dd") & "')")
                     strSQL.Append(" AND (Magnitude >= " & magValueStart.ToString() & " AND Magnitude < " & magValueEnd.ToString() & ")")
 
                     tmpTable = QVSIGeneralModule.cCommon().SelectRowsIntoDataTable(strSQL.ToString(), useBand)
@@ -293,7 +293,7 @@ Public Class InformationServer
                             ' so the next line drops them. This window stays one unit wide
                             ' even where the query band was widened for magnitudes of 8 and
                             ' above.
-                            If tmpResult < m_ndecWorkingMagitude Or tmpResult >= (m_ndecWorkingMagitude + 1) Then tmpResult = 0D
+                            If tmpResult < m_ndecWorkingMagnitude Or tmpResult >= (m_ndecWorkingMagnitude + 1) Then tmpResult = 0D
                             ' Energy per event follows log10 E = 4.8 + 1.5 M, divided by 10^9
                             ' to keep the sums small. For M 5.0 that is 10^12.3 / 10^9, about
                             ' 1995.
@@ -307,7 +307,7 @@ Public Class InformationServer
                     strSQL.Clear()
                     strSQL.Append("SELECT COUNT(Magnitude) AS TheCount ")
                     strSQL.Append("FROM " & providerTable & " WHERE (SUBSTRING(DateTimeAsString,1,10) > '" & PeriodStart.ToString("yyyy-MM-dd") & "'")
-                    strSQL.Append(" AND SUBSTRING(DateTimeAsString,1,10) <= '" & DateValue(rtnList(listIndex2).SecondTextEntry).ToString("yyyy-MM-dd") & "')")
+                    strSQL.Append(" AND SUBSTRING(DateTimeAsString,1,10) <= '" & DateValue(rtnList(slotIndex).SecondTextEntry).ToString("yyyy-MM-dd") & "')")
                     strSQL.Append(" AND (Magnitude >= " & magValueStart.ToString() & " AND Magnitude < " & magValueEnd.ToString() & ")")
 
                     tmpTable = QVSIGeneralModule.cCommon().SelectRowsIntoDataTable(strSQL.ToString(), useBand)
@@ -322,7 +322,7 @@ Public Class InformationServer
 
                 If totalCount > 0 And m_bCollectMinMaxCountVals = True Then
                     If totalCount < m_intLowestCountValue Then m_intLowestCountValue = totalCount
-                    If totalCount > m_intHighestCountVaue Then m_intHighestCountVaue = totalCount
+                    If totalCount > m_intHighestCountValue Then m_intHighestCountValue = totalCount
                 End If
 
                 ' Secondly, for the current period time span, work out the energy released for each magnitude band
@@ -332,16 +332,16 @@ Public Class InformationServer
                     magnitudeList.Clear()
                     strSQL.Clear()
                     strSQL.Append("SELECT Magnitude, MagType ")
-                    strSQL.Append("FROM " & providerTable & " WHERE (SUBSTRING(DateTimeAsString,1,10) = '" & DateValue(rtnList(listIndex2).SecondTextEntry).ToString("yyyy-MM-dd") & "')")
+                    strSQL.Append("FROM " & providerTable & " WHERE (SUBSTRING(DateTimeAsString,1,10) = '" & DateValue(rtnList(slotIndex).SecondTextEntry).ToString("yyyy-MM-dd") & "')")
                     strSQL.Append(" AND (Magnitude >= " & magValueStart.ToString() & " AND Magnitude < " & magValueEnd.ToString() & ")")
 
                     tmpBandTable = QVSIGeneralModule.cCommon().SelectRowsIntoDataTable(strSQL.ToString(), useBand)
 
                     If useBand Then
                         tmpEnergy = 0
-                        For Each dictRowData In tmpBandTable.Rows
-                            tmpResult = QVSIGeneralModule.cCommon().ConvertMagnitude(CDec(dictRowData("Magnitude")), dictRowData("MagType").ToString())
-                            If tmpResult < m_ndecWorkingMagitude Or tmpResult >= (m_ndecWorkingMagitude + 1) Then tmpResult = 0D
+                        For Each bandRowData In tmpBandTable.Rows
+                            tmpResult = QVSIGeneralModule.cCommon().ConvertMagnitude(CDec(bandRowData("Magnitude")), bandRowData("MagType").ToString())
+                            If tmpResult < m_ndecWorkingMagnitude Or tmpResult >= (m_ndecWorkingMagnitude + 1) Then tmpResult = 0D
                             If tmpResult > 0 Then tmpEnergy += ((10 ^ (4.8 + CDbl(tmpResult) * 1.5)) / (10 ^ 9))
                         Next
                         If tmpEnergy > 0 Then
@@ -366,7 +366,7 @@ Public Class InformationServer
                     ' rows returns NULL, which is handled below.
                     strSQL.Append("SELECT SUM(POWER(CAST(10 AS float), 4.8 + (Magnitude * CAST(1.5 AS float))) / POWER(CAST(10 AS float),9)) AS Energy ")
                     strSQL.Append("FROM " & providerTable & " ")
-                    strSQL.Append("WHERE (SUBSTRING(DateTimeAsString,1,10) = '" & DateValue(rtnList(listIndex2).SecondTextEntry).ToString("yyyy-MM-dd") & "') ")
+                    strSQL.Append("WHERE (SUBSTRING(DateTimeAsString,1,10) = '" & DateValue(rtnList(slotIndex).SecondTextEntry).ToString("yyyy-MM-dd") & "') ")
                     strSQL.Append("AND (Magnitude >= " & magValueStart.ToString())
                     strSQL.Append(" AND Magnitude < " & magValueEnd.ToString() & ")")
 
@@ -376,10 +376,10 @@ Public Class InformationServer
                         Try
                             ' An empty result table makes Rows(0) throw. The inner Catch turns
                             ' that into magnitude 0 for the slot.
-                            dictRowData = tmpBandTable.Rows(0)
+                            bandRowData = tmpBandTable.Rows(0)
 
-                            If (Not (IsDBNull(dictRowData("Energy")))) Then
-                                tmpMagnitude = CDec((Math.Log10(CDbl(dictRowData("Energy")) * 10 ^ 9) - 4.8) / 1.5)
+                            If (Not (IsDBNull(bandRowData("Energy")))) Then
+                                tmpMagnitude = CDec((Math.Log10(CDbl(bandRowData("Energy")) * 10 ^ 9) - 4.8) / 1.5)
                             Else
                                 tmpMagnitude = 0D
                             End If
@@ -393,19 +393,19 @@ Public Class InformationServer
 
                 If tmpMagnitude > 0D And m_bCollectMinMaxMagVals = True Then ' Only collect the min and max valures if requested. 
                     If (tmpMagnitude < m_ndecLowestMagValue) Then m_ndecLowestMagValue = tmpMagnitude
-                    If (tmpMagnitude > m_ndecHighestMagVaue) Then m_ndecHighestMagVaue = tmpMagnitude
+                    If (tmpMagnitude > m_ndecHighestMagValue) Then m_ndecHighestMagValue = tmpMagnitude
                 End If
 
                 ' Store the energy and count values
-                rtnList(listIndex2).ItemData1 = tmpMagnitude
+                rtnList(slotIndex).ItemData1 = tmpMagnitude
                 ' ItemData1 holds the energy-based magnitude and ItemData2 the event count. A
                 ' 0 in ItemData1 means no energy was found in the band for that slot.
-                rtnList(listIndex2).ItemData2 = totalCount
+                rtnList(slotIndex).ItemData2 = totalCount
 
                 ' The loop stops when the index passes the period count or the last slot, or
                 ' when PeriodStart moves past the start date, whichever comes first. The
                 ' slot-count test keeps rtnList indexing in range.
-                listIndex2 += 1
+                slotIndex += 1
 
                 If CustomDuration = False Then
 
@@ -419,7 +419,7 @@ Public Class InformationServer
 
                 End If
 
-            Loop Until listIndex2 > m_intNumOfPeriods Or DateValue(CStr(PeriodStart)) > DateValue(CStr(dateStart)) Or listIndex2 > (rtnList.Count - 1)
+            Loop Until slotIndex > m_intNumOfPeriods Or DateValue(CStr(PeriodStart)) > DateValue(CStr(dateStart)) Or slotIndex > (rtnList.Count - 1)
 
             ' Finished Looping the periods so call it a day, in fact you can all go
 
@@ -428,8 +428,8 @@ Public Class InformationServer
             ' Any failure records the error in the class error list and returns an empty list
             ' rather than a partly filled one. An empty slot list fails on the first rtnList
             ' access and ends up here too.
-            eNew = New QVSConfiguration.ClassErrorData(errCode, loopCount, ex.Message, "CreateMagProfile", ex.Source, QVSIGeneralModule.GetExceptionInfo(ex))
-            e.Add(eNew)
+            newError = New QVSConfiguration.ClassErrorData(errCode, errorSection, ex.Message, "CreateMagProfile", ex.Source, QVSIGeneralModule.GetExceptionInfo(ex))
+            errorList.Add(newError)
             rtnList.Clear()
 
         End Try
