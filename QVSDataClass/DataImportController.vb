@@ -1432,8 +1432,8 @@ Public Class DataImportController
             m_bSubRoutineCriticalError = False
             bDataRetrieved = LoadEarthquakeSet()
             If Not bDataRetrieved OrElse m_bSubRoutineCriticalError Then bSuccess = False
-            MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"), "0329C5B0E77178468ACF")
-            RaiseEvent ProcessingMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"))
+            MDIGeneral.WriteDiagnostic(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"), "0329C5B0E77178468ACF")
+            RaiseEvent ProcessingMessage(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"))
         End If
 
         If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
@@ -1448,11 +1448,11 @@ Public Class DataImportController
                     MDIGeneral.DLLProcessMessage("Comencing the " & MDIGeneral.CurrentJobClass & " data processing")
                 End If
                 If serviceQuakeDataSet.Quakes.Count > 0 Then
-                    MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "0329C5B0E77178468ACF")
+                    MDIGeneral.WriteDiagnostic(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "0329C5B0E77178468ACF")
                     If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
-                        MDIGeneral.DLLProcessMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords))
+                        MDIGeneral.DLLProcessMessage(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords))
                     Else
-                        MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "0329C5B0E77178468ACF")
+                        MDIGeneral.WriteDiagnostic(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "0329C5B0E77178468ACF")
                     End If
                     MDIGeneral.eCounts.IncomingRecords = serviceQuakeDataSet.IncomingRecords
                     eventEnum = serviceQuakeDataSet.Quakes.GetEnumerator
@@ -1562,8 +1562,8 @@ Public Class DataImportController
                 ' The deletion scan runs only when the incoming file had events. An empty file
                 ' deletes nothing.
                 If serviceQuakeDataSet.Quakes.Count > 0 Then
-                    minimumDate = CStr(serviceQuakeDataSet.EarliestFileDate)
-                    maximumDate = CStr(serviceQuakeDataSet.LatestFileDate)
+                    minimumDate = serviceQuakeDataSet.EarliestFileDate
+                    maximumDate = serviceQuakeDataSet.LatestFileDate
                     eventEnum = EQuakes.Quakes.GetEnumerator
 
                     'Check any quakes which are NOT in this file for a possible deletion
@@ -1906,12 +1906,12 @@ Public Class DataImportController
             ' Unlike BeginWriteLines, a load that finds no stored events does not stop processing.
             ' Only a critical read error does.
             If m_bSubRoutineCriticalError Then bSuccess = False
-            MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"), "E33CF550CB68FE371C8C")
-            RaiseEvent ProcessingMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"))
+            MDIGeneral.WriteDiagnostic(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"), "E33CF550CB68FE371C8C")
+            RaiseEvent ProcessingMessage(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Existing quakes: " & IIf(bDataRetrieved, "Loaded OK", "Not found or Failed"))
 
             ' Discards are loaded from the file's earliest date onward. A failure is logged and
             ' processing continues.
-            If Not InitialiseDiscards(MDIGeneral.CurrentJobClass, CStr(NQuakes.EarliestFileDate)) Then
+            If Not InitialiseDiscards(MDIGeneral.CurrentJobClass, NQuakes.EarliestFileDate) Then
                 MDIGeneral.WriteDiagnostic("[50]Error in begin write lines: Discards were not initialised properly.", "E33CF550CB68FE371C8C")
             End If
 
@@ -1932,11 +1932,11 @@ Public Class DataImportController
                     MDIGeneral.DLLProcessMessage("Comencing the " & MDIGeneral.CurrentJobClass & " data processing")
                 End If
                 If serviceQuakeDataSet.Quakes.Count > 0 Then
-                    MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "E33CF550CB68FE371C8C")
+                    MDIGeneral.WriteDiagnostic(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "E33CF550CB68FE371C8C")
                     If MDIGeneral.OperationMode = QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg Then
-                        MDIGeneral.DLLProcessMessage(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords))
+                        MDIGeneral.DLLProcessMessage(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords))
                     Else
-                        MDIGeneral.WriteDiagnostic(CStr(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName)) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "E33CF550CB68FE371C8C")
+                        MDIGeneral.WriteDiagnostic(MDIGeneral.qvsConfig.DataJobsParameter(MDIGeneral.CurrentJobClass, QVSConfiguration.EnumSets.DataJobParams.djpIncomingFileName) & " - Number of events to process: " & CStr(serviceQuakeDataSet.IncomingRecords), "E33CF550CB68FE371C8C")
                     End If
                     MDIGeneral.eCounts.IncomingRecords = serviceQuakeDataSet.IncomingRecords
                     eventEnum = serviceQuakeDataSet.Quakes.GetEnumerator
@@ -2067,8 +2067,8 @@ Public Class DataImportController
                     MDIGeneral.DLLProcessMessage(MDIGeneral.CurrentJobClass & " - Checking for deletions")
                 End If
                 If serviceQuakeDataSet.Quakes.Count > 0 Then
-                    minimumDate = CStr(serviceQuakeDataSet.EarliestFileDate)
-                    maximumDate = CStr(serviceQuakeDataSet.LatestFileDate)
+                    minimumDate = serviceQuakeDataSet.EarliestFileDate
+                    maximumDate = serviceQuakeDataSet.LatestFileDate
                     eventEnum = EQuakes.Quakes.GetEnumerator
 
                     'Check any quakes which are NOT in this file for a possible deletion
