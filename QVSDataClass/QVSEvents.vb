@@ -244,7 +244,7 @@ Public Class EQEvents
         Dim intCount As Integer
         Dim listAffected As List(Of String)
         Dim dteE As Date
-        Dim decD2, decLon1, decLon2, decMag1, decMag2, decLat1, decLat2 As Decimal
+        Dim decDep2, decLon1, decLon2, decMag1, decMag2, decLat1, decLat2 As Decimal
         Dim dteS As Date
         Dim decDep1 As Decimal
 
@@ -255,7 +255,7 @@ Public Class EQEvents
         decMag1 = CDec(listParams.Item(4))
         decMag2 = CDec(listParams.Item(5))
         decDep1 = CDec(listParams.Item(6))
-        decD2 = CDec(listParams.Item(7))
+        decDep2 = CDec(listParams.Item(7))
         dteS = CDate(listParams.Item(8))
         dteE = CDate(listParams.Item(9))
 
@@ -267,7 +267,7 @@ Public Class EQEvents
                         .Longitude >= decLon1 And .Longitude <= decLon2 AndAlso
                         .EventDate >= dteS And .EventDate <= dteE AndAlso
                         .Magnitude >= decMag1 And .Magnitude <= decMag2 AndAlso
-                        .Depth >= decDep1 And .Depth <= decD2 Then
+                        .Depth >= decDep1 And .Depth <= decDep2 Then
                     listAffected.Add(Me.Item(intCount).ID)
                 End If
             End With
