@@ -15,10 +15,6 @@ Imports QVSConfiguration.EnumSets
 Module MDIGeneral
 'indexes of information to be appended to AL events.txt file
     Friend Const QUAKE_ID As Integer = 0
-    ''' <summary>
-    ''' NUM_STNS also sizes the seek string array in DLVariables, so changing its value changes
-    ''' how many seek strings can be held.
-    ''' </summary>
     Friend Const NET_SOURCE As Integer = 1
     Friend Const FILE_SOURCE As Integer = 2
     Friend Const VERSION_NO As Integer = 3
@@ -28,6 +24,10 @@ Module MDIGeneral
     Friend Const MAGNITUDE As Integer = 7
     Friend Const MAG_TYPE As Integer = 8
     Friend Const ENERGY_KJ As Integer = 9
+    ''' <summary>
+    ''' NUM_STNS also sizes the seek string array in DLVariables, so changing its value changes
+    ''' how many seek strings can be held.
+    ''' </summary>
     Friend Const NUM_STNS As Integer = 10
     Friend Const EQ_DEPTH As Integer = 11
     Friend Const LOCATION As Integer = 12
