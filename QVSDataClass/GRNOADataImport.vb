@@ -62,13 +62,13 @@ Public Class GRNOADataImport
         Dim bIsWorld As Boolean = False
         Dim bSpecialArea As Boolean = False
         Dim bInItem As Boolean = False
-        Dim bParamValues As Boolean = False
+        Dim bLarge As Boolean = False
         Dim bSuccess As Boolean = True
 
-        ' The NOA default place style is psFEOnly. bParamValues holds LargeQuakeMode.
+        ' The NOA default place style is psFEOnly.
         ePlaceStyle = CType(qvsConfig().GetParameterForID(PValues.genLocationStyle, FEGLPlaceStyles.psFEOnly), FEGLPlaceStyles)
         bIsWorld = CType(qvsConfig().GetParameterForID(PValues.WorldWideEventMode, False), Boolean)
-        bParamValues = CType(qvsConfig().GetParameterForID(PValues.LargeQuakeMode, False), Boolean)
+        bLarge = CType(qvsConfig().GetParameterForID(PValues.LargeQuakeMode, False), Boolean)
 
         WriteDiagnostic("NOA XML ImportDataFile has started.", "D06BBEE1C184471B3F62")
 
@@ -199,7 +199,7 @@ Public Class GRNOADataImport
 
                                                 NQuakes.Quakes.Item(strMyQHD).Original.EnergyMwKJ = cCommon().MagnitudeToEnergyKJ(NQuakes.Quakes.Item(strMyQHD).Original.MagMw)
 
-                                                If bParamValues = False Then
+                                                If bLarge = False Then
                                                     If cCommon().MagOutOfRange Then
                                                         NQuakes.Quakes.Item(strMyQHD).Original.MagMw = 0.0D
                                                         NQuakes.Quakes.Item(strMyQHD).Original.EnergyMwKJ = 0.0D
