@@ -1366,7 +1366,7 @@ Public Class DataImportController
 
         ' APrimes picks parameter set A to E (1 to 5). A configured value that Val can't read
         ' becomes 0, which narrows that window to nothing rather than falling back to the default.
-        Select Case CInt(cPT.GetParameter(MDIGeneral.CurrentJobClass & "APrimes"))
+        Select Case cPT.GetParameter(MDIGeneral.CurrentJobClass & "APrimes")
             Case 1
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatitudeInner)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeInner)))
@@ -1841,7 +1841,7 @@ Public Class DataImportController
         m_ndecMaxDepthVariance = 150
         m_ndecMaxTimeVariance = 300
 
-        Select Case CInt(cPT.GetParameter(MDIGeneral.CurrentJobClass & "APrimes"))
+        Select Case cPT.GetParameter(MDIGeneral.CurrentJobClass & "APrimes")
             Case 1
                 m_ndecLatVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLatitudeInner)))
                 m_ndecLonVariance = CDec(Val(MDIGeneral.qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.varLongitudeInner)))
