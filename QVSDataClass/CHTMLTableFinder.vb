@@ -85,13 +85,13 @@ Friend Class CHTMLTableFinder
         Dim sbTempString As System.Text.StringBuilder = New Text.StringBuilder("")
         Dim intRowsArrayFinder As Integer
         Dim intFirstRowHasHeadings As Integer
-        Dim blnLatitudeNegative As Boolean
+        Dim blnCoordNegative As Boolean
 
         intRowsFinder = 0
         intFirstRowHasHeadings = 0
         intRowsArrayFinder = 0
         strElementToRemove = ""
-        blnLatitudeNegative = False
+        blnCoordNegative = False
 
         ' A blank file name returns an empty list without touching the disk.
         If m_strFileName.Trim > "" Then
@@ -192,32 +192,31 @@ Friend Class CHTMLTableFinder
                                             ' A coordinate with N or S becomes lat=, anything else
                                             ' lon=. S, and any longitude without "&deg;E", gets a
                                             ' leading "-": "coord=12.3&deg;S" gives "lat=-12.3".
-                                            ' blnLatitudeNegative holds the longitude sign too.
                                             If strElementToRemove.Contains("&deg;N") Or strElementToRemove.Contains("&deg;S") Then
                                                 If strElementToRemove.Contains("&deg;N") Then
-                                                    blnLatitudeNegative = False
+                                                    blnCoordNegative = False
                                                 Else
-                                                    blnLatitudeNegative = True
+                                                    blnCoordNegative = True
                                                 End If
                                                 sbTempString.Length = 0
                                                 sbTempString.Append(strElementToRemove.Trim)
                                                 sbTempString.Replace("coord=", "")
                                                 sbTempString.Replace("&deg;N", "")
                                                 sbTempString.Replace("&deg;S", "")
-                                                strTempCopy = strTempCopy & "lat=" & CStr(IIf(blnLatitudeNegative, "-", "")) & sbTempString.ToString.Trim & "|"
+                                                strTempCopy = strTempCopy & "lat=" & CStr(IIf(blnCoordNegative, "-", "")) & sbTempString.ToString.Trim & "|"
 
                                             Else
                                                 If strElementToRemove.Contains("&deg;E") Then
-                                                    blnLatitudeNegative = False
+                                                    blnCoordNegative = False
                                                 Else
-                                                    blnLatitudeNegative = True
+                                                    blnCoordNegative = True
                                                 End If
                                                 sbTempString.Length = 0
                                                 sbTempString.Append(strElementToRemove.Trim)
                                                 sbTempString.Replace("coord=", "")
                                                 sbTempString.Replace("&deg;E", "")
                                                 sbTempString.Replace("&deg;W", "")
-                                                strTempCopy = strTempCopy & "lon=" & CStr(IIf(blnLatitudeNegative, "-", "")) & sbTempString.ToString.Trim & "|"
+                                                strTempCopy = strTempCopy & "lon=" & CStr(IIf(blnCoordNegative, "-", "")) & sbTempString.ToString.Trim & "|"
                                             End If
                                         ElseIf strElementToRemove.Contains(">MT<") Then
                                             strTempCopy = strTempCopy & "MT|"
