@@ -44,8 +44,8 @@ Public Class NEWZDataImport
         Dim blnLegacyItemCodes As Boolean = False
         Dim Row() As String = Nothing
         Dim Rows As List(Of String()) 'List of rows with fields in each row
-        Dim IgnoreReports As Integer = 0
-        Dim strLineToWrite As String = ""                       'Build file record in here
+        Dim intDotPos As Integer = 0
+        Dim strEventDate As String = ""
         Dim strEventId As String = ""
         Dim strMessage As String = ""
         Dim strEventTime As String = ""
@@ -107,8 +107,8 @@ Public Class NEWZDataImport
                     ' 19-character time without fraction gets ".000", and a shorter fraction
                     ' such as "…:ss.5" is padded to "…:ss.500".
                     If strEventTime.Length < 23 Then
-                        IgnoreReports = InStrRev(strEventTime, ".")
-                        If IgnoreReports = 0 Then
+                        intDotPos = InStrRev(strEventTime, ".")
+                        If intDotPos = 0 Then
                             If strEventTime.Length = 19 Then 'The exact length of the string when the milliseconds are missing.
                                 strEventTime = strEventTime & ".000"
                             ElseIf strEventTime.Length = 16 Then 'The seconds are missing as well.
@@ -122,18 +122,18 @@ Public Class NEWZDataImport
                     End If
                     If Not strEventTime.EndsWith("Z") Then strEventTime = strEventTime & "Z"
                     Origin.DateTimeIn = strEventTime
-                    strLineToWrite = Origin.EventDateAsString
+                    strEventDate = Origin.EventDateAsString
                     ' The first row sets LatestFileDate. Each later row overwrites
                     ' EarliestFileDate, so it ends as the time of the last row.
                     If Not blnFirstEvent Then
-                        NQuakes.LatestFileDate = CheckDateOfFirstEvent(NQuakes.Quakes(strEventId).EventID, strSource, strLineToWrite)
-                        NQuakes.EarliestFileDate = strLineToWrite
-                        Call WriteDiagnostic("Event date first encountered is: " & strLineToWrite, "D06BBEE1C184471B3F62")
+                        NQuakes.LatestFileDate = CheckDateOfFirstEvent(NQuakes.Quakes(strEventId).EventID, strSource, strEventDate)
+                        NQuakes.EarliestFileDate = strEventDate
+                        Call WriteDiagnostic("Event date first encountered is: " & strEventDate, "D06BBEE1C184471B3F62")
                         blnFirstEvent = True
                         Call WriteDiagnostic("Latest date: " & NQuakes.LatestFileDate, "D06BBEE1C184471B3F62")
                     Else
-                        NQuakes.EarliestFileDate = strLineToWrite
-                        Call WriteDiagnostic("Earliest event date is now: " & strLineToWrite, "D06BBEE1C184471B3F62")
+                        NQuakes.EarliestFileDate = strEventDate
+                        Call WriteDiagnostic("Earliest event date is now: " & strEventDate, "D06BBEE1C184471B3F62")
                     End If
 
                     ' Latitude comes from column 5 and longitude from column 4.
@@ -187,7 +187,7 @@ Public Class NEWZDataImport
                     ' The event is marked revised when column 3 is more than one day after the
                     ' event time. For example, an event at 10:00 with column 3 at 10:30 on the
                     ' next day is revised.
-                    If CDate(Row(3)).ToOADate > CDate(strLineToWrite).AddDays(1).ToOADate Then Origin.Revised = True
+                    If CDate(Row(3)).ToOADate > CDate(strEventDate).AddDays(1).ToOADate Then Origin.Revised = True
 
                     'Clean house
                     Origin = Nothing
