@@ -65,7 +65,7 @@ Public Class USGSDataImport
         Dim strSourceCode As String = "USGS"
         Dim strKey As String = ""
         Dim strLc_KeyNetCode As String = ""
-        Dim strDateOfAxyEvent As String = ""
+        Dim strEventDate As String = ""
 
         Dim strID As String = ""
         Dim strNet As String = ""
@@ -130,7 +130,7 @@ Public Class USGSDataImport
                         strMagType = "M"
                         intNumberOfStations = 5
                         strPlace = ""
-                        strDateOfAxyEvent = ""
+                        strEventDate = ""
                         strEventStatus = "U"
 
                         arPropertiesSplit = strLine.Split("|"c)
@@ -200,7 +200,7 @@ Public Class USGSDataImport
 
                                 Case "time"
 
-                                    strDateOfAxyEvent = ConvertFromUnixTimestamp(strProperties(1).Trim)
+                                    strEventDate = ConvertFromUnixTimestamp(strProperties(1).Trim)
 
                                 Case "tsunami"
 
@@ -226,7 +226,7 @@ Public Class USGSDataImport
                             .Version = Hex(1)
                             .FeltFlag = blnFoundFelt
                             .Status = strEventStatus
-                            .DateTimeIn = strDateOfAxyEvent
+                            .DateTimeIn = strEventDate
                             ' DateTimeIn must be assigned before EventDateAsString is read,
                             ' because strRef is the normalised form of that value.
                             strRef = .EventDateAsString
@@ -406,7 +406,7 @@ Public Class TAIWDataImport
         Dim blnSkipBadLocationCoOrds As Boolean = True
 
         Dim strSeekString As String = ""
-        Dim strSeekLine As String = ""
+        Dim strStoreFileName As String = ""
         Dim strLineWithText As String = ""
 
         fglLongTermFEGLStyle = CType(MDIGeneral.qvsConfig().GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, FEGLPlaceStyles.psGLOnly), FEGLPlaceStyles)
@@ -436,7 +436,7 @@ Public Class TAIWDataImport
         ' only the text after it is parsed. If the seek string never appears, ReadToEnd
         ' returns an empty string and no quake is added.
         strSeekString = NQuakes.GetSeekString(0)
-        strSeekLine = NQuakes.StoreFileName
+        strStoreFileName = NQuakes.StoreFileName
 
         If blnStartOK = True Then
             Try
@@ -472,7 +472,7 @@ Public Class TAIWDataImport
                 Dim arRows As String()
 
 
-                objSr = New StreamReader(strSeekLine)
+                objSr = New StreamReader(strStoreFileName)
 
                 Do Until objSr.EndOfStream
 
