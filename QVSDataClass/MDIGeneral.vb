@@ -46,7 +46,7 @@ Module MDIGeneral
     ''' Callers must read its results before starting the next download.
     ''' </summary>
     Private DDJVars As New DLVariables
-    Private m_eCountsArray As New EventCounts
+    Private m_eCounts As New EventCounts
 
     Private m_config As New QVSConfiguration.QVSConfig
     Private m_appData As New QVSEventsHandler.CommonApplicationData
@@ -185,7 +185,7 @@ Module MDIGeneral
 
     'Function to access the EventCounts.
     Friend Function eCounts() As EventCounts
-        Return m_eCountsArray
+        Return m_eCounts
     End Function
 
     'ReadonlyProperty to return the warning count
