@@ -1,5 +1,5 @@
 ''' <summary>
-''' The earthquake type that 010's FImportMsgProcess declares its two variables as; they are never
+''' The earthquake type that QVSData's FImportMsgProcess declares its two variables as; they are never
 ''' used, so it has no members.
 ''' </summary>
 Public Class CEquake
