@@ -34,9 +34,9 @@ Public Class AUSTDataImport
     Public Sub ImportAustralianHTMLFile(ByRef NQuakes As EQJob)
 
         Dim ControlList As New List(Of QVSConfiguration.CfgLists.TI)
-        Dim strVector() As String
-        Dim strVector2() As String
-        Dim strVector3() As String
+        Dim strTimeParts() As String
+        Dim strFields() As String
+        Dim strParts() As String
         Dim blnNew As Boolean = False
         Dim blnFelt As Boolean = False
         Dim blnFirstRecChk As Boolean = False
@@ -115,9 +115,9 @@ Public Class AUSTDataImport
                             strDate = ""
 
                             ' Each piece is a list of key=value fields separated by "|".
-                            strVector2 = JSONPiece.Split(CChar("|"))
+                            strFields = JSONPiece.Split(CChar("|"))
 
-                            For Each value As String In strVector2
+                            For Each value As String In strFields
 
                                 ' The id field creates the event, and every later field writes to
                                 ' the event it returned. So id must come before the other fields
@@ -125,8 +125,8 @@ Public Class AUSTDataImport
                                 If value.ToLower.StartsWith("id=") Then
                                     ' Every field keeps only the text between its first and second
                                     ' "=", so a value that itself contains "=" is cut short.
-                                    strVector3 = value.Split("=")
-                                    strEventID = NQuakes.Quakes.Add(strVector3(1).Trim, "AUST")
+                                    strParts = value.Split("=")
+                                    strEventID = NQuakes.Quakes.Add(strParts(1).Trim, "AUST")
                                     NQuakes.Quakes.Item(strEventID).IsNew = True
                                     ' Hex(1) is the string "1", the starting version for every
                                     ' imported event.
@@ -135,21 +135,21 @@ Public Class AUSTDataImport
                                 End If
 
                                 If value.ToLower.StartsWith("depth=") Then
-                                    strVector3 = value.Split("=")
+                                    strParts = value.Split("=")
                                     ' Val reads a leading number with a period as the decimal
                                     ' point whatever the culture. It returns 0 when the text does
                                     ' not start with a number.
-                                    NQuakes.Quakes.Item(strEventID).Original.Depth = CDec(Val(strVector3(1).Trim))
+                                    NQuakes.Quakes.Item(strEventID).Original.Depth = CDec(Val(strParts(1).Trim))
                                 End If
 
                                 If value.ToLower.StartsWith("distinctsta=") Then
-                                    strVector3 = value.Split("=")
-                                    NQuakes.Quakes.Item(strEventID).Original.NumberOfStations = CInt(Val(strVector3(1).Trim))
+                                    strParts = value.Split("=")
+                                    NQuakes.Quakes.Item(strEventID).Original.NumberOfStations = CInt(Val(strParts(1).Trim))
                                 End If
 
                                 If value.ToLower.StartsWith("ecomments=") Then
-                                    strVector3 = value.Split("=")
-                                    strWork = strVector3(1)
+                                    strParts = value.Split("=")
+                                    strWork = strParts(1)
                                     strData.Length = 0
                                     strData.Append(strWork)
                                     strData.Replace(",", ".") 'Replace commas with periods: 09,460S,,' 148,646E,,' --> 09.460S". 148.646E;
@@ -163,15 +163,15 @@ Public Class AUSTDataImport
                                     ' edepth only fills a depth that is still zero when it is
                                     ' reached; a nonzero depth seen earlier is kept.
                                     If NQuakes.Quakes.Item(strEventID).Original.Depth = 0 Then 'This is what we want
-                                        strVector3 = value.Split("=")
-                                        NQuakes.Quakes.Item(strEventID).Original.Depth = CDec(Val(strVector3(1).Trim))
+                                        strParts = value.Split("=")
+                                        NQuakes.Quakes.Item(strEventID).Original.Depth = CDec(Val(strParts(1).Trim))
                                     End If
                                 End If
 
                                 ' Only a value that Val reads as 1 marks the event as felt.
                                 If value.ToLower.StartsWith("felt=") Then
-                                    strVector3 = value.Split("=")
-                                    If Val(strVector3(1).Trim) = 1 Then
+                                    strParts = value.Split("=")
+                                    If Val(strParts(1).Trim) = 1 Then
                                         blnFelt = True
                                     Else
                                         blnFelt = False
@@ -180,26 +180,26 @@ Public Class AUSTDataImport
                                 End If
 
                                 If value.ToLower.StartsWith("lat=") Then
-                                    strVector3 = value.Split("=")
-                                    NQuakes.Quakes.Item(strEventID).Original.Latitude = CDec(Val(strVector3(1).Trim))
+                                    strParts = value.Split("=")
+                                    NQuakes.Quakes.Item(strEventID).Original.Latitude = CDec(Val(strParts(1).Trim))
                                 End If
 
                                 If value.ToLower.StartsWith("lon=") Then
-                                    strVector3 = value.Split("=")
-                                    NQuakes.Quakes.Item(strEventID).Original.Longitude = CDec(Val(strVector3(1).Trim))
+                                    strParts = value.Split("=")
+                                    NQuakes.Quakes.Item(strEventID).Original.Longitude = CDec(Val(strParts(1).Trim))
                                 End If
 
                                 If value.ToLower.StartsWith("magtype=") Then
-                                    strVector3 = value.Split("=")
-                                    NQuakes.Quakes.Item(strEventID).Original.MagType = strVector3(1).Trim
+                                    strParts = value.Split("=")
+                                    NQuakes.Quakes.Item(strEventID).Original.MagType = strParts(1).Trim
                                 End If
 
                                 ' The conversion below reads MagType as it stands at this point,
                                 ' so magtype must come before ml in the piece to be used.
                                 If value.ToLower.StartsWith("ml=") Then
 
-                                    strVector3 = value.Split("=")
-                                    NQuakes.Quakes.Item(strEventID).Original.Magnitude = CDec(Val(strVector3(1).Trim))
+                                    strParts = value.Split("=")
+                                    NQuakes.Quakes.Item(strEventID).Original.Magnitude = CDec(Val(strParts(1).Trim))
 
                                     'Set the EnergyKJ value
                                     NQuakes.Quakes.Item(strEventID).Original.EnergyKJ = cCommon.MagnitudeToEnergyKJ(NQuakes.Quakes.Item(strEventID).Original.Magnitude)
@@ -224,13 +224,13 @@ Public Class AUSTDataImport
                                 End If
 
                                 If value.ToLower.StartsWith("quakedatetime=") Then
-                                    strVector3 = value.Split("=")
-                                    strDate = strVector3(1)
+                                    strParts = value.Split("=")
+                                    strDate = strParts(1)
                                 End If
 
                                 If value.ToLower.StartsWith("review=") Then
-                                    strVector3 = value.Split("=")
-                                    strWork = strVector3(1).Trim
+                                    strParts = value.Split("=")
+                                    strWork = strParts(1).Trim
 
                                     ' Only FINL becomes final ("F"); any other review value
                                     ' becomes "A". An event without a review field keeps whatever
@@ -247,15 +247,15 @@ Public Class AUSTDataImport
                                 End If
 
                                 If value.ToLower.StartsWith("source=") Then
-                                    strVector3 = value.Split("=")
+                                    strParts = value.Split("=")
                                     ' Whatever the source (a path or a code such as "GA"), the
                                     ' event is stored under "AUST", the network it is keyed under
                                     ' above, so stored events are matched again on the next run.
-                                    If strVector3(1).Trim.Length > 5 Then
+                                    If strParts(1).Trim.Length > 5 Then
                                         'This contains the file path
-                                        strSource = strVector3(1)
+                                        strSource = strParts(1)
                                         If strSource.Contains("\") Then
-                                            strVector3 = strSource.Split(CChar("\"))
+                                            strParts = strSource.Split(CChar("\"))
                                             NQuakes.Quakes.Item(strEventID).Original.NetworkSource = "AUST"
                                         Else
                                             NQuakes.Quakes.Item(strEventID).Original.NetworkSource = "AUST"
@@ -268,19 +268,19 @@ Public Class AUSTDataImport
 
 
                                 If value.ToLower.StartsWith("utcdate=") Then
-                                    strVector3 = value.Split("=")
-                                    strUTCDate = strVector3(1)
+                                    strParts = value.Split("=")
+                                    strUTCDate = strParts(1)
                                 End If
 
                                 If value.ToLower.StartsWith("utctime=") Then
-                                    strVector3 = value.Split("=")
+                                    strParts = value.Split("=")
                                     ' A doubled decimal point is collapsed, e.g. "12:34:56..78"
                                     ' becomes "12:34:56.78". Eight characters or fewer are treated
                                     ' as unusable.
-                                    If strVector3(1).Contains("..") Then
-                                        If strVector3(1).Length > 8 Then
+                                    If strParts(1).Contains("..") Then
+                                        If strParts(1).Length > 8 Then
                                             strData.Length = 0
-                                            strData.Append(strVector3(1))
+                                            strData.Append(strParts(1))
                                             strData.Replace("..", ".")
                                             'Note that this is inaccurate in Australian work so remove the second decimal
                                             strTime = strData.ToString
@@ -291,14 +291,14 @@ Public Class AUSTDataImport
                                             ' fallback below.
                                             strTime = ""
                                         End If
-                                    ElseIf strVector3(1).Contains(".") Then
-                                        strVector = strVector3(1).Split(CChar("."))
+                                    ElseIf strParts(1).Contains(".") Then
+                                        strTimeParts = strParts(1).Split(CChar("."))
                                         ' Any part after the second dot is dropped, e.g.
                                         ' "12:34:56.7.8" becomes "12:34:56.7".
-                                        If strVector.Length > 2 Then
-                                            strVector3(1) = strVector(0) & "." & strVector(1)
+                                        If strTimeParts.Length > 2 Then
+                                            strParts(1) = strTimeParts(0) & "." & strTimeParts(1)
                                         End If
-                                        strTime = strVector3(1)
+                                        strTime = strParts(1)
                                     Else
                                         'Bad time codes - ignore this event
                                         strUTCDate = ""
@@ -322,10 +322,10 @@ Public Class AUSTDataImport
                                 'Bad date or time
                                 If strDate.Contains(",") Then
                                     'FIX Time 2
-                                    strVector3 = strDate.Split(CChar(","))
+                                    strParts = strDate.Split(CChar(","))
                                 Else
                                     'FIX Time 3
-                                    strVector3 = strDate.Split(CChar("."))
+                                    strParts = strDate.Split(CChar("."))
                                 End If
 
                                 ' The date is read by position: characters 0-1 are the day, 3-4
@@ -333,34 +333,34 @@ Public Class AUSTDataImport
                                 ' them. For example, "05/03/2021" gives "2021-03-05T". A date
                                 ' shorter than ten characters throws and fails the whole import.
                                 strData.Length = 0
-                                strData.Append(strVector3(0).Substring(6, 4)) 'YYYY
-                                strData.Append("-" & strVector3(0).Substring(3, 2)) 'MM
-                                strData.Append("-" & strVector3(0).Substring(0, 2) & "T") 'DD
+                                strData.Append(strParts(0).Substring(6, 4)) 'YYYY
+                                strData.Append("-" & strParts(0).Substring(3, 2)) 'MM
+                                strData.Append("-" & strParts(0).Substring(0, 2) & "T") 'DD
 
                                 ' Times shorter than 12 characters with no dot are completed by
                                 ' length: 8 as HH:MM:SS, 5 as HH:MM, 2 as HH with a warning, and
                                 ' any other length as midnight. For example, "08:15" gives
                                 ' "08:15:00.000".
-                                If strVector3(1).Trim.Length < 12 Then
-                                    If Not strVector3(1).Contains(".") Then
-                                        If strVector3(1).Trim.Length = 8 Then
-                                            strData.Append(strVector3(1).Trim & ".000")
-                                        ElseIf strVector3(1).Trim.Length = 5 Then
-                                            strData.Append(strVector3(1).Trim & ":00.000")
-                                        ElseIf strVector3(1).Trim.Length = 2 Then
-                                            strData.Append(strVector3(1).Trim & ":00:00.000")
+                                If strParts(1).Trim.Length < 12 Then
+                                    If Not strParts(1).Contains(".") Then
+                                        If strParts(1).Trim.Length = 8 Then
+                                            strData.Append(strParts(1).Trim & ".000")
+                                        ElseIf strParts(1).Trim.Length = 5 Then
+                                            strData.Append(strParts(1).Trim & ":00.000")
+                                        ElseIf strParts(1).Trim.Length = 2 Then
+                                            strData.Append(strParts(1).Trim & ":00:00.000")
                                             IncrementWarningCount()
                                             WriteDiagnostic("[5112]Warning in ImportDownloadedFile.", "55BF6B97FD29A56F61AD")
-                                            WriteDiagnostic("[5112] Time element error: " & strVector3(1), "55BF6B97FD29A56F61AD")
+                                            WriteDiagnostic("[5112] Time element error: " & strParts(1), "55BF6B97FD29A56F61AD")
                                         Else
                                             strData.Append("00:00:00.000")
                                         End If
                                     Else
                                         'HH:MM:SS.CCC
-                                        strData.Append(strVector3(1).Trim.PadRight(12, "0"c))
+                                        strData.Append(strParts(1).Trim.PadRight(12, "0"c))
                                     End If
                                 Else
-                                    strData.Append(strVector3(1).Trim)
+                                    strData.Append(strParts(1).Trim)
                                 End If
                                 ' The stored value has the form YYYY-MM-DDTHH:MM:SS.CCCZ.
                                 strData.Append("Z")
@@ -369,16 +369,16 @@ Public Class AUSTDataImport
                                 'Fix Date
                                 If strUTCDate.Contains(",") Then
                                     'FIX Time 2
-                                    strVector3 = strUTCDate.Split(CChar(","))
+                                    strParts = strUTCDate.Split(CChar(","))
                                 Else
                                     'FIX Time 3
-                                    strVector3 = strUTCDate.Split(CChar("."))
+                                    strParts = strUTCDate.Split(CChar("."))
                                 End If
 
                                 strData.Length = 0
-                                strData.Append(strVector3(0).Substring(6, 4)) 'YYYY
-                                strData.Append("-" & strVector3(0).Substring(3, 2)) 'MM
-                                strData.Append("-" & strVector3(0).Substring(0, 2) & "T") 'DD
+                                strData.Append(strParts(0).Substring(6, 4)) 'YYYY
+                                strData.Append("-" & strParts(0).Substring(3, 2)) 'MM
+                                strData.Append("-" & strParts(0).Substring(0, 2) & "T") 'DD
 
                                 'Fix Time
                                 If strTime.Length < 12 Then
