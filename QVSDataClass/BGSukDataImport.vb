@@ -62,9 +62,9 @@ Public Class BGSUKDataImport
         Dim BGSNewChar As Boolean = False
         Dim blnCoverMagRange As Boolean = False
 
-        Dim strFileRef() As String
-        Dim strHour() As String
-        Dim strLatLon() As String
+        Dim strLabelValue() As String
+        Dim strCoords() As String
+        Dim strDescParts() As String
 
         ' These settings are read once per import and apply to every item.
         BGSStyle = CInt(qvsConfig.GetParameterForID(QVSConfiguration.EnumSets.PValues.genLocationStyle, MireZa.FEGLPlaceStyles.psAsIs))
@@ -156,23 +156,23 @@ Public Class BGSUKDataImport
                                             ' longitude, 3 depth, 4 magnitude. A missing date,
                                             ' position, depth or magnitude field throws and clears
                                             ' every event.
-                                            strLatLon = DescriptionStr.Trim.Split(CChar(";"))
-                                            strWork = strLatLon(0).Trim
+                                            strDescParts = DescriptionStr.Trim.Split(CChar(";"))
+                                            strWork = strDescParts(0).Trim
                                             ' Within the date field, space-separated tokens 3 to 6
                                             ' must be the day, month name, year and time. For
                                             ' example, tokens "05 Jun 23 12:34:56" give
                                             ' "2023-06-05T12:34:56.000Z".
-                                            strLatLon = strWork.Split(CChar(" "))
+                                            strDescParts = strWork.Split(CChar(" "))
 
                                             ' A two-digit year is read as 20YY.
-                                            If strLatLon(5).Length = 2 Then
-                                                strData.Append("20" & strLatLon(5))
+                                            If strDescParts(5).Length = 2 Then
+                                                strData.Append("20" & strDescParts(5))
                                             Else
-                                                strData.Append(strLatLon(5))
+                                                strData.Append(strDescParts(5))
                                             End If
 
                                             'The month will determine the string to use
-                                            Select Case strLatLon(4).ToLower
+                                            Select Case strDescParts(4).ToLower
                                                 ' Month names match in full or as three-letter
                                                 ' abbreviations, in any case.
                                                 Case Is = "january"
@@ -237,7 +237,7 @@ Public Class BGSUKDataImport
 
                                             strData.Append(strWork)
                                             ' The day and time tokens are copied as they stand.
-                                            strData.Append(strLatLon(3) & "T" & strLatLon(6) & ".000Z")
+                                            strData.Append(strDescParts(3) & "T" & strDescParts(6) & ".000Z")
 
                                             .DateTimeIn = strData.ToString
                                             PubDateStr = .EventDateAsString
@@ -265,21 +265,21 @@ Public Class BGSUKDataImport
 
                                             'Set location, get the lat and long here as well.
 
-                                            strLatLon = DescriptionStr.Trim.Split(CChar(";"))
+                                            strDescParts = DescriptionStr.Trim.Split(CChar(";"))
 
                                             'HERE WE CALCULATE THE LAT LON COORDINATES
-                                            strFileRef = strLatLon(2).Split(CChar(":"))
+                                            strLabelValue = strDescParts(2).Split(CChar(":"))
                                             ' The text after the colon holds "lat,lon", e.g.
                                             ' "51.50,-0.10" gives 51.50 and -0.10.
-                                            strHour = strFileRef(1).Split(CChar(","))
+                                            strCoords = strLabelValue(1).Split(CChar(","))
 
-                                            .Latitude = CDec(Val(strHour(0)))
-                                            .Longitude = CDec(Val(strHour(1)))
+                                            .Latitude = CDec(Val(strCoords(0)))
+                                            .Longitude = CDec(Val(strCoords(1)))
 
                                             'HERE WE COMPUTE THE DEPTH OF THE EVENT
                                             strData.Length = 0
-                                            strFileRef = strLatLon(3).Split(CChar(":"))
-                                            strData.Append(strFileRef(1).Trim)
+                                            strLabelValue = strDescParts(3).Split(CChar(":"))
+                                            strData.Append(strLabelValue(1).Trim)
 
                                             ' For example, " 7 km" gives a depth of 7.
                                             strData.Replace("km", "")
@@ -287,19 +287,19 @@ Public Class BGSUKDataImport
 
                                             'HERE WE COMPUTE THE MAGNITUDE OF THE EVENT
                                             strData.Length = 0
-                                            strFileRef = strLatLon(4).Split(CChar(":"))
-                                            strData.Append(strFileRef(1).Trim)
+                                            strLabelValue = strDescParts(4).Split(CChar(":"))
+                                            strData.Append(strLabelValue(1).Trim)
 
                                             ' A value with no type, e.g. "2.3", is stored as type
                                             ' "M"; "2.3 ML" gives 2.3 with type "ML".
-                                            strFileRef = strData.ToString.Trim.Split(CChar(" "))
+                                            strLabelValue = strData.ToString.Trim.Split(CChar(" "))
 
-                                            If strFileRef.Length = 1 Then
-                                                .Magnitude = CDec(Val(strFileRef(0)))
+                                            If strLabelValue.Length = 1 Then
+                                                .Magnitude = CDec(Val(strLabelValue(0)))
                                                 .MagType = "M"
                                             Else
-                                                .Magnitude = CDec(Val(strFileRef(0)))
-                                                .MagType = strFileRef(1)
+                                                .Magnitude = CDec(Val(strLabelValue(0)))
+                                                .MagType = strLabelValue(1)
                                             End If
 
 
@@ -332,7 +332,7 @@ Public Class BGSUKDataImport
 
                                                 'We have 2 cases: a) Earthquake is near a big city b) Earthquake is in the middle of nowhere.
                                                 strData.Length = 0
-                                                strData.Append(strLatLon(1).Trim)
+                                                strData.Append(strDescParts(1).Trim)
                                                 strData.Replace("Location: ", "")
                                                 strData.Replace(",", ".  ")
                                                 strFEGLWork = strData.ToString
