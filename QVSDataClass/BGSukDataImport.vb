@@ -58,7 +58,7 @@ Public Class BGSUKDataImport
         Dim LinkStr As String = ""
         Dim BGSStyle As MireZa.FEGLPlaceStyles = MireZa.FEGLPlaceStyles.psAsIs
         Dim objLocationList As New List(Of Object)
-        ' False, so the new place-character style is never requested for this feed.
+        ' Stays False: the new place-character style is never requested for this feed.
         Dim BGSNewChar As Boolean = False
         Dim blnCoverMagRange As Boolean = False
 
