@@ -352,13 +352,9 @@ Partial Module MConfigCreate
     ''' </summary>
     Private Function DatabaseConnection() As String
         'get the connection string
-        Dim strCn As String = ""
-
         ' Data Source is the database file path held in m_strServer, which must be set before any
         ' loader calls this. Max Database Size is in megabytes and 4091 is the Compact maximum.
         ' Max Buffer Size is in kilobytes.
-        strCn = "Data Source=" & m_strServer & ";Encrypt Database=False;Max Database Size=4091;Persist Security Info=False;Max Buffer Size=1024;Password='';"
-
-        Return strCn
+        Return "Data Source=" & m_strServer & ";Encrypt Database=False;Max Database Size=4091;Persist Security Info=False;Max Buffer Size=1024;Password='';"
     End Function
 End Module

@@ -464,11 +464,9 @@ Module MGeneral
     ''' </summary>
     Friend Function InsertBlogInfoRecord(ByVal ParameterInfo As List(Of QVSConfiguration.CfgLists.TI)) As Integer
         Dim funcOK As Boolean
-        Dim intRetVal As Integer
         Dim sbINQuery As New System.Text.StringBuilder("INSERT INTO tbl_blogInfo (eventYear,originalID,newID,originalMag,newMag,earthquakeDate,location,detailsUSGS,myWebPage,packageLink,shakeMapLink,pagerLink,dateRevised,notes) VALUES (")
         Dim ti As New QVSConfiguration.CfgLists.TI
 
-        intRetVal = 0
         funcOK = False
 
         ' Each list item adds exactly one value. Items with any other ItemData are ignored.
@@ -547,9 +545,7 @@ Module MGeneral
 
         Next
 
-        intRetVal = cCommon.ExecuteNonQueryFromText(sbINQuery.ToString, funcOK)
-
-        Return intRetVal
+        Return cCommon.ExecuteNonQueryFromText(sbINQuery.ToString, funcOK)
 
     End Function
 
@@ -943,13 +939,9 @@ Module MGeneral
 
     Friend Function CompactLocation() As String
 
-        Dim Result As String = ""
-
         ' The Compact database file is always QDCData.sdf in the application data folder. No
         ' setting changes this.
-        Result = Config.ApplicationDataFolder & "\QDCData.sdf"
-
-        Return Result
+        Return Config.ApplicationDataFolder & "\QDCData.sdf"
     End Function
 
     Friend Property CSVOutputFolder() As String
@@ -1184,16 +1176,12 @@ Module MGeneral
         ' Takes the drive part of the Documents path. Example: "C:\Users\x\Documents" has ":\" at
         ' position 2 and gives "C:". A path without ":\", such as a UNC share, gives "".
         Dim intStrPos As Integer = 0
-        Dim strDrive As String = ""
 
         ' Find the drive separator
         intStrPos = InStrRev(strUserDir, ":\")
 
         ' Extract out the drive name
-        strDrive = strUserDir.Substring(0, intStrPos)
-
-        ' Return result
-        Return strDrive
+        Return strUserDir.Substring(0, intStrPos)
     End Function
 
     Friend Function CompactDatabaseExists() As Boolean
@@ -1847,10 +1835,8 @@ Module MGeneral
     End Sub
 
     Friend Property UsingCompact() As Boolean
-        ' Sets up return value
         Get
-            Dim UC As Boolean = m_bUsingCompact
-            Return UC
+            Return m_bUsingCompact
         End Get
 
         Set(ByVal value As Boolean)
@@ -2202,8 +2188,7 @@ Module MGeneral
 
     Friend ReadOnly Property AppTitle() As String
         Get
-            Dim s As String = "QVS Data Pro"
-            Return s
+            Return "QVS Data Pro"
         End Get
     End Property
 

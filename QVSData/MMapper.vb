@@ -243,12 +243,10 @@ Module MMapper
     End Sub
 
     Private Function CallMapCreator() As Boolean
-        Dim bRet As Boolean
         ' A new MapperOutput is created for every run, so none of its state carries over between
         ' runs.
         Dim Mo As New MapperOutput
-        bRet = Mo.CreateMapperFile
-        Return bRet
+        Return Mo.CreateMapperFile
     End Function
 
     Private Sub MapCreationComplete(ByVal ar As IAsyncResult)

@@ -146,9 +146,7 @@ Public Class VAACentres
 
     Public Function GetEnumerator() As System.Collections.IEnumerator _
                                        Implements IEnumerable.GetEnumerator
-        Dim oEnumerator As IEnumerator
-        oEnumerator = colRecords.GetEnumerator
-        Return oEnumerator
+        Return colRecords.GetEnumerator
     End Function
 
 

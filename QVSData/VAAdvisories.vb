@@ -103,9 +103,7 @@ Public Class VAAdvisories
 
     Public Function GetEnumerator() As System.Collections.IEnumerator _
                                        Implements IEnumerable.GetEnumerator
-        Dim oEnumerator As IEnumerator
-        oEnumerator = colRecords.GetEnumerator
-        Return oEnumerator
+        Return colRecords.GetEnumerator
     End Function
 
 End Class

@@ -98,9 +98,7 @@ Public Class VAVolcanoes
     End Sub
 
     Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-        Dim ie As IEnumerator
-        ie = colRecords.GetEnumerator()
-        Return ie
+        Return colRecords.GetEnumerator()
 
     End Function
 
