@@ -306,8 +306,8 @@ Partial Public Class IEBUrlBuilder
     Private Sub SpreadTrackBarValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trbarSpread.ValueChanged
         ' Each assignment raises that box's ValueChanged, which recomputes the area box. No event
         ' fires when the value is unchanged.
-        nudLatSpread.Value = CDec(trbarSpread.Value)
-        nudLonSpread.Value = CDec(trbarSpread.Value)
+        nudLatSpread.Value = trbarSpread.Value
+        nudLonSpread.Value = trbarSpread.Value
     End Sub
 
     Private Sub nudLatSpread_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLatSpread.ValueChanged
@@ -568,7 +568,7 @@ Partial Public Class IEBUrlBuilder
                         ' Degrees and minutes: "38 42.502" gives 38 + 0.7084 = 38.7084.
                         iDegVal = CInt(Val(SplitGeo(0)))
                         dMinVal = CDec(Val(SplitGeo(1)) / 60)
-                        dLatLonVal = CDec(iDegVal) + dMinVal
+                        dLatLonVal = iDegVal + dMinVal
                         strParsedValue = Format(dLatLonVal, "0.0000")
                     End If
                 Case 3
@@ -589,7 +589,7 @@ Partial Public Class IEBUrlBuilder
                         SplitGeo(2).ToUpper = "W" Then
                         iDegVal = CInt(Val(SplitGeo(0)))
                         dMinVal = CDec(Val(SplitGeo(1)) / 60)
-                        dLatLonVal = CDec(iDegVal) + dMinVal
+                        dLatLonVal = iDegVal + dMinVal
                         If SplitGeo(2).ToUpper = "S" OrElse SplitGeo(2).ToUpper = "W" Then
                             strParsedValue = "-" & Format(dLatLonVal, "0.0000")
                         Else
@@ -601,7 +601,7 @@ Partial Public Class IEBUrlBuilder
                         iDegVal = CInt(Val(SplitGeo(0)))
                         dMinVal = CDec(Val(SplitGeo(1)) / 60)
                         dSecVal = CDec(Val(SplitGeo(2)) / 3600)
-                        dLatLonVal = CDec(iDegVal) + dMinVal + dSecVal
+                        dLatLonVal = iDegVal + dMinVal + dSecVal
                         strParsedValue = Format(dLatLonVal, "0.0000")
                     End If
                 Case 4
@@ -610,7 +610,7 @@ Partial Public Class IEBUrlBuilder
                     iDegVal = CInt(Val(SplitGeo(0)))
                     dMinVal = CDec(Val(SplitGeo(1)) / 60)
                     dSecVal = CDec(Val(SplitGeo(2)) / 3600)
-                    dLatLonVal = CDec(iDegVal) + dMinVal + dSecVal
+                    dLatLonVal = iDegVal + dMinVal + dSecVal
                     If SplitGeo(3).ToUpper = "S" OrElse SplitGeo(3).ToUpper = "W" Then
                         strParsedValue = "-" & Format(dLatLonVal, "0.0000")
                     Else

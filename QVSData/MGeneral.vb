@@ -853,7 +853,7 @@ Module MGeneral
                 ' GDI+ needs the source stream of an Image.FromStream image for that image's life.
                 ' Copying into a new Bitmap after the stream is closed gives an image that does
                 ' not depend on the file.
-                bmpDefault = New Bitmap(CType(bmpPlotPic, Image))
+                bmpDefault = New Bitmap(bmpPlotPic)
                 m_intPlotPicWidth = bmpDefault.Width
                 m_intPlotPicHeight = bmpDefault.Height
                 m_imgCurrent = bmpDefault
