@@ -1,5 +1,4 @@
 Imports System.Data.SqlServerCe
-Imports System.Windows.Forms
 
 Partial Module MConfigCreate
 

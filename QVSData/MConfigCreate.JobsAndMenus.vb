@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Collections.Generic
 Imports System.Data.SqlServerCe
 Imports QVSCommonRoutines.MainModule
 

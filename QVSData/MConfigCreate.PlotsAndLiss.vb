@@ -4,7 +4,6 @@ Imports QVSConfiguration.CConfiguration
 Imports QVSMapping.CMapping
 Imports System.Security.Cryptography
 Imports System.Drawing.Imaging
-Imports System.Drawing
 Imports System.Reflection
 
 Partial Module MConfigCreate
