@@ -25,7 +25,7 @@ Public Class ServiceStatusDC
     Public Shared Function GetServiceStatus(ByVal ServiceName As String) As ServiceState
         Try
             Using sc As New System.ServiceProcess.ServiceController(ServiceName)
-                Return CType(CInt(sc.Status), ServiceState)
+                Return CType(sc.Status, ServiceState)
             End Using
         Catch ex As NotImplementedException
             Return MonoServiceStatus(ServiceName)
