@@ -499,96 +499,96 @@ Partial Public Class QVSConfig
 #Region "image Downloads and Seismo Downloads"
 
     ''' <summary>
-    ''' Every image and seismo getter reads a fixed slot of the cached list, so these numbers are
+    ''' Every image and seismo getter reads a fixed slot of the cached list, so these slots are
     ''' bound to the order in which ImageJobsParameters fills it. Inserting or moving a field shifts
     ''' every later slot. Only this getter and the folder, prefix and suffix getters trim their
     ''' result.
     ''' </summary>
     Public Function ImageBaseURL(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return m_listImgParams(0).ToString.Trim
+        Return m_listImgParams(EnumSets.ImageJobParams.ijpBaseurl).ToString.Trim
     End Function
 
     Public Function ImageDatedTargetFile(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(31))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpDatedTargetFile))
     End Function
 
     Public Function ImageDatedTargetFolder(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(32))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpDatedTargetFolder))
     End Function
 
     Public Function ImageDatedURLFile(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(28))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpDatedFile))
     End Function
 
     Public Function ImageDatedURLFolder(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(29))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpDatedFolder))
     End Function
 
     Public Function ImageDelayOffset(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(5))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpAdvDelay))
     End Function
 
     Public Function ImageEndHour(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(2))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpEndhour))
     End Function
 
     Public Function ImageSourceOffset(ByVal ImageClass As String) As Decimal
         Call ValidateImageParams(ImageClass)
-        Return CDec(m_listImgParams(6))
+        Return CDec(m_listImgParams(EnumSets.ImageJobParams.ijpSourceOffset))
     End Function
 
 
     Public Function ImageTargetOffset(ByVal ImageClass As String) As Decimal
         Call ValidateImageParams(ImageClass)
-        Return CDec(m_listImgParams(7))
+        Return CDec(m_listImgParams(EnumSets.ImageJobParams.ijpTargetOffset))
     End Function
 
     Public Function ImageInitialised(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(10))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpInitialised))
     End Function
 
     Public Function ImageLapseTime(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(4))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpLapsetime))
     End Function
 
     Public Function ImageNumScrapeImages(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(16))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpScrapeimages))
     End Function
 
     Public Function ImageOutputFolder(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return m_listImgParams(11).ToString.Trim
+        Return m_listImgParams(EnumSets.ImageJobParams.ijpOutputfolder).ToString.Trim
     End Function
 
 
     Public Function ImagePrefix(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return m_listImgParams(13).ToString.Trim
+        Return m_listImgParams(EnumSets.ImageJobParams.ijpPrefix).ToString.Trim
     End Function
 
     Public Function ImagePrefix2(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return m_listImgParams(14).ToString.Trim
+        Return m_listImgParams(EnumSets.ImageJobParams.ijpPrefix2).ToString.Trim
     End Function
 
     Public Function imageSuffix(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return m_listImgParams(15).ToString.Trim
+        Return m_listImgParams(EnumSets.ImageJobParams.ijpSuffix).ToString.Trim
     End Function
 
     Public Function ImageStartHour(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(1))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpStarthour))
     End Function
 
     ''' <summary>
@@ -599,13 +599,13 @@ Partial Public Class QVSConfig
         Call ValidateImageParams(ImageClass)
         Select Case ScrapeIndex
             Case 1
-                cValue = m_listImgParams(18).ToString
+                cValue = m_listImgParams(EnumSets.ImageJobParams.ijpScrapeseek1).ToString
             Case 2
-                cValue = m_listImgParams(19).ToString
+                cValue = m_listImgParams(EnumSets.ImageJobParams.ijpScrapeseek2).ToString
             Case 3
-                cValue = m_listImgParams(20).ToString
+                cValue = m_listImgParams(EnumSets.ImageJobParams.ijpScrapeseek3).ToString
             Case 4
-                cValue = m_listImgParams(21).ToString
+                cValue = m_listImgParams(EnumSets.ImageJobParams.ijpScrapeseek4).ToString
         End Select
         Return cValue
     End Function
@@ -614,37 +614,37 @@ Partial Public Class QVSConfig
     Public Function ImageScrapeType(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
         ' Lowercased so callers compare against lowercase type names.
-        Return m_listImgParams(22).ToString.ToLower
+        Return m_listImgParams(EnumSets.ImageJobParams.ijpScrapetype).ToString.ToLower
     End Function
 
     Public Function ImageSecondaryURL(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return m_listImgParams(17).ToString
+        Return m_listImgParams(EnumSets.ImageJobParams.ijpSecondaryurl).ToString
     End Function
 
     Public Function ImageSourceFile(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return m_listImgParams(3).ToString
+        Return m_listImgParams(EnumSets.ImageJobParams.ijpSourcefile).ToString
     End Function
 
     Public Function ImageSuspended(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(23))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpSuspended))
     End Function
 
     Public Function ImageTempScrapeFile(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return m_listImgParams(24).ToString
+        Return m_listImgParams(EnumSets.ImageJobParams.ijpTempscrapefile).ToString
     End Function
 
     Public Function ImageURLContainsFile(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(25))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpUrlcontainsfile))
     End Function
 
     Public Function ImageURLScrapeRequired(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(26))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpUrlscrapeneeded))
     End Function
 
     ''' <summary>
@@ -662,17 +662,17 @@ Partial Public Class QVSConfig
 
     Public Function ImageUseTargetDates(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(30))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpUseTargetDates))
     End Function
 
     Public Function ImageUseURLDates(ByVal ImageClass As String) As Boolean
         Call ValidateImageParams(ImageClass)
-        Return CBool(m_listImgParams(27))
+        Return CBool(m_listImgParams(EnumSets.ImageJobParams.ijpUsesrcdates))
     End Function
 
     Public Function ImageCopyFolder(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return CStr(m_listImgParams(12))
+        Return CStr(m_listImgParams(EnumSets.ImageJobParams.ijpCopyFolder))
     End Function
 
     Public Function SeismoImage(ByVal ImageClass As String) As Boolean
@@ -684,55 +684,55 @@ Partial Public Class QVSConfig
 
     Public Function SeismoProvider(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(34))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpImageProvider))
     End Function
 
     Public Function SeismoStation(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return CStr(m_listImgParams(35))
+        Return CStr(m_listImgParams(EnumSets.ImageJobParams.ijpSeisStation))
     End Function
 
 
     Public Function SeismoNetwork(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return CStr(m_listImgParams(36))
+        Return CStr(m_listImgParams(EnumSets.ImageJobParams.ijpSeisNetwork))
     End Function
 
 
     Public Function SeismoLocation(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return CStr(m_listImgParams(37))
+        Return CStr(m_listImgParams(EnumSets.ImageJobParams.ijpSeisLocation))
     End Function
 
     Public Function SeismoChannel(ByVal ImageClass As String) As String
         Call ValidateImageParams(ImageClass)
-        Return CStr(m_listImgParams(38))
+        Return CStr(m_listImgParams(EnumSets.ImageJobParams.ijpSeisChannel))
     End Function
 
     Public Function SeismoDaysBehind(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(39))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpSeisDaysBehind))
     End Function
 
     Public Function SeismoIrisHeight(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(40))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpSeisIrisHeight))
     End Function
 
 
     Public Function SeismoIrisWidth(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(41))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpSeisIrisWidth))
     End Function
 
     Public Function DayMode(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(8))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpDayMode))
     End Function
 
     Public Function DayOrInterval(ByVal ImageClass As String) As Integer
         Call ValidateImageParams(ImageClass)
-        Return CInt(m_listImgParams(9))
+        Return CInt(m_listImgParams(EnumSets.ImageJobParams.ijpDayInterval))
     End Function
 
 
@@ -746,7 +746,7 @@ Partial Public Class QVSConfig
     Private Sub ValidateImageParams(ByVal ImageClass As String)
         If m_listImgParams.Count = 0 Then
             m_listImgParams = ImageJobsParameters(ImageClass)
-        ElseIf ImageClass.ToLower <> CStr(m_listImgParams(42)).ToLower Then
+        ElseIf ImageClass.ToLower <> CStr(m_listImgParams(EnumSets.ImageJobParams.ijpClassName)).ToLower Then
             m_listImgParams = ImageJobsParameters(ImageClass)
         End If
     End Sub
