@@ -374,7 +374,7 @@ Partial Public Class QVSConfig
 
                 If cPV.UsesLimits Then
                     Select Case cPV.ParameterDataType
-                        Case 1, 2, 3, 11, 12, 13
+                        Case EnumSets.ParamDataTypes.usrInteger, EnumSets.ParamDataTypes.usrDecimal, EnumSets.ParamDataTypes.usrBoolean, EnumSets.ParamDataTypes.sysInteger, EnumSets.ParamDataTypes.sysDecimal, EnumSets.ParamDataTypes.sysBoolean
                             ' Limits are inclusive and are compared with Val, which reads only the
                             ' leading number, so "12abc" counts as 12 and "abc" counts as 0. With
                             ' LowerLimit "0" and UpperLimit "1", the value "1" passes and "2" is
@@ -384,7 +384,7 @@ Partial Public Class QVSConfig
                                 e.Add(eNew)
                                 retCode = False
                             End If
-                        Case 4, 14
+                        Case EnumSets.ParamDataTypes.usrDateTime, EnumSets.ParamDataTypes.sysDateTime
                             dtLowerDate = CStr(cPV.LowerLimit)
                             dtUpperDate = CStr(cPV.UpperLimit)
                             If DateValue(PValue) < DateValue(dtLowerDate) Or DateValue(PValue) > DateValue(dtUpperDate) Then

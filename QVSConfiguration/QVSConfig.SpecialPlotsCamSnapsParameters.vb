@@ -579,17 +579,17 @@ Partial Public Class QVSConfig
             If cPV.Fill(ParameterID, cnnConfig.ConnectionString) Then
                 Select Case cPV.ParameterDataType
                     ' Types 13 and 14 are handled as 3 and 4, the same as in GPForName.
-                    Case 1, 11
+                    Case EnumSets.ParamDataTypes.usrInteger, EnumSets.ParamDataTypes.sysInteger
                         ObjectToReturn = CInt(Val(cPV.ParameterValue))
-                    Case 2, 12
+                    Case EnumSets.ParamDataTypes.usrDecimal, EnumSets.ParamDataTypes.sysDecimal
                         ObjectToReturn = CDec(Val(cPV.ParameterValue))
-                    Case 3, 13
+                    Case EnumSets.ParamDataTypes.usrBoolean, EnumSets.ParamDataTypes.sysBoolean
                         ObjectToReturn = If(Val(cPV.ParameterValue) = 0, False, True)
-                    Case 4, 14
+                    Case EnumSets.ParamDataTypes.usrDateTime, EnumSets.ParamDataTypes.sysDateTime
                         ' CDate parses with the current culture. An unparseable value throws,
                         ' which is caught below and gives DefaultValue.
                         ObjectToReturn = CDate(cPV.ParameterValue)
-                    Case 5, 15, 25
+                    Case EnumSets.ParamDataTypes.usrString, EnumSets.ParamDataTypes.sysString, 25
                         ObjectToReturn = cPV.ParameterValue
                     Case Else
                         ObjectToReturn = DefaultValue
@@ -659,17 +659,17 @@ Partial Public Class QVSConfig
         Try
             If cPV.FillByName(ParameterName, cnnConfig.ConnectionString) Then
                 Select Case cPV.ParameterDataType
-                    Case 1, 11
+                    Case EnumSets.ParamDataTypes.usrInteger, EnumSets.ParamDataTypes.sysInteger
                         ObjectToReturn = CInt(Val(cPV.ParameterValue))
-                    Case 2, 12
+                    Case EnumSets.ParamDataTypes.usrDecimal, EnumSets.ParamDataTypes.sysDecimal
                         ObjectToReturn = CDec(Val(cPV.ParameterValue))
-                    Case 3, 13
+                    Case EnumSets.ParamDataTypes.usrBoolean, EnumSets.ParamDataTypes.sysBoolean
                         ObjectToReturn = If(Val(cPV.ParameterValue) = 0, False, True)
-                    Case 4, 14
+                    Case EnumSets.ParamDataTypes.usrDateTime, EnumSets.ParamDataTypes.sysDateTime
                         ' A date that does not parse throws. The Catch turns that into
                         ' DefaultValue with the missing flag set.
                         ObjectToReturn = CDate(cPV.ParameterValue)
-                    Case 5, 15, 25
+                    Case EnumSets.ParamDataTypes.usrString, EnumSets.ParamDataTypes.sysString, 25
                         ObjectToReturn = cPV.ParameterValue
                     Case Else
                         ObjectToReturn = DefaultValue
