@@ -324,16 +324,13 @@ Public Class CQVSSendMail
     ''' </summary>
     Public ReadOnly Property MailMessage As String
         Get
-            Dim strMessage As String
             Dim sbMessageBody As New System.Text.StringBuilder(1024)
 
             For Each strLine As String In m_listBodyMessageLines
                 sbMessageBody.Append(strLine)
             Next
 
-            strMessage = m_strSubjectText & vbCrLf & vbCrLf & sbMessageBody.ToString.Trim
-
-            Return strMessage
+            Return m_strSubjectText & vbCrLf & vbCrLf & sbMessageBody.ToString.Trim
         End Get
     End Property
 

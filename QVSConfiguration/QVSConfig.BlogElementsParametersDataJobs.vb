@@ -645,15 +645,12 @@ Partial Public Class QVSConfig
     Public Function DataJobExists(ByVal DataClass As String) As Boolean
         Dim tblDCs As New DataTable
         Dim selQuery As String = ""
-        Dim bnC As Boolean = False   'Default Not Connected
 
         selQuery = "SELECT DataClass FROM DataJobs WHERE DataClass = '" & Replace(DataClass, "'", "''") & "'"
         tblDCs = SelectRowsIntoDataTable(selQuery)
 
         ' The result comes from m_bHasData after the query, not from tblDCs.
-        bnC = m_bHasData
-
-        Return bnC
+        Return m_bHasData
     End Function
 
     ''' <summary>

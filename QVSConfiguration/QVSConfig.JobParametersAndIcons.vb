@@ -137,16 +137,13 @@ Partial Public Class QVSConfig
     End Function
 
     Public Function ImageJobExists(ByVal ImageClass As String) As Boolean
-        Dim exists As Boolean = False
         Dim dtTemp As DataTable
         dtTemp = New DataTable()
         Dim strQuery As String = "SELECT ImageClass FROM ImageJobs WHERE ImageClass = '" & ImageClass & "'"
 
         dtTemp = SelectRowsIntoDataTable(strQuery)
 
-        exists = m_bHasData
-
-        Return exists
+        Return m_bHasData
     End Function
 
     Public Function RemoveImageJob(ByVal ImageClass As String) As Boolean
@@ -559,7 +556,6 @@ Partial Public Class QVSConfig
     End Function
 
     Public Function SwapSchemeIcon(ByVal SchemeName As String, ByVal MagnitudeRange As Integer, ByVal TagCode As String, ByVal ReplacementIcon As String) As Boolean
-        Dim success As Boolean
         Dim strQuery As New StringBuilder("UPDATE MMIconSchemes SET ")
 
         Select Case TagCode
@@ -575,18 +571,11 @@ Partial Public Class QVSConfig
 
         strQuery.Append(" WHERE IconSchemeName = '" & QuoteSqlText(SchemeName) & "'")
 
-        success = ExecuteTextQuery(strQuery.ToString)
-
-        Return success
+        Return ExecuteTextQuery(strQuery.ToString)
     End Function
 
     Public Function DeleteIconFromPool(ByVal IconName As String) As Boolean
-        Dim success As Boolean = False
-
-
-        success = ExecuteTextQuery("DELETE FROM MapMakerIcons WHERE MMIconName = '" & QuoteSqlText(IconName) & "'")
-
-        Return success
+        Return ExecuteTextQuery("DELETE FROM MapMakerIcons WHERE MMIconName = '" & QuoteSqlText(IconName) & "'")
     End Function
 
 

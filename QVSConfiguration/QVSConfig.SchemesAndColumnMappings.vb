@@ -75,20 +75,14 @@ Partial Public Class QVSConfig
     Return bReturnValue
   End Function
   Public Function CloneIconScheme(ByVal NewIconSchemeName As String, ByVal CloneFrom As String) As Boolean
-    Dim bReturnValue As Boolean = False
-
-    Return bReturnValue
+    Return False
   End Function
   ''' <summary>
   ''' Removes the icon scheme by name without checking whether a map scheme still refers to it.
   ''' IconSchemeExistsInMapSchemes answers that.
   ''' </summary>
   Public Function DeleteIconScheme(ByVal IconSchemeName As String) As Boolean
-    Dim bReturnValue As Boolean = True
-
-
-    bReturnValue = ExecuteTextQuery("DELETE FROM MMIconSchemes WHERE IconSchemeName = '" & QuoteSqlText(IconSchemeName) & "'")
-    Return bReturnValue
+    Return ExecuteTextQuery("DELETE FROM MMIconSchemes WHERE IconSchemeName = '" & QuoteSqlText(IconSchemeName) & "'")
   End Function
 
 
@@ -281,7 +275,6 @@ Partial Public Class QVSConfig
   ''' cannot be read, it comes back empty, and the INSERT path is taken.
   ''' </summary>
   Public Function SetMapSchemeData(ByVal SchemeData As MapSchemeData) As Boolean
-    Dim bReturnValue As Boolean = True
     Dim cmdStr As New StringBuilder("")
     If Not MapSchemeExists(SchemeData.SchemeName) Then
       cmdStr.Length = 0
@@ -382,7 +375,6 @@ Partial Public Class QVSConfig
 
     End If
 
-    bReturnValue = ExecuteTextQuery(cmdStr.ToString)
-    Return bReturnValue
+    Return ExecuteTextQuery(cmdStr.ToString)
   End Function
 End Class

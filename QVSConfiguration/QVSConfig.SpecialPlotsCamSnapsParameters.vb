@@ -363,10 +363,8 @@ Partial Public Class QVSConfig
     Public Function TableExistsInConfig(Table_Name As String) As Boolean
         Dim SQLTab As String = "SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = '" & Replace(Table_Name, "'", "''") & "'"
         Dim dt As New DataTable
-        Dim RV As Boolean = False
         dt = SelectRowsIntoDataTable(SQLTab)
-        RV = m_bHasData
-        Return RV
+        Return m_bHasData
     End Function
 
     Public Function SelectRowsIntoDataTable(SQLStatement As String) As DataTable

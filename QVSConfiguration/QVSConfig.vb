@@ -401,8 +401,7 @@ Partial Public Class QVSConfig
     End Function
 
     Public Function SystemRootMenus() As DataTable
-        Dim dt As DataTable = SelectRowsIntoDataTable("SELECT * FROM SystemMenus WHERE IsRoot = 1 ORDER BY Ordinal")
-        Return dt
+        Return SelectRowsIntoDataTable("SELECT * FROM SystemMenus WHERE IsRoot = 1 ORDER BY Ordinal")
     End Function
 
     ''' <summary>
@@ -410,8 +409,7 @@ Partial Public Class QVSConfig
     ''' with Q.
     ''' </summary>
     Public Function SystemSubMenus(ByVal nodeName As String) As DataTable
-        Dim dt As DataTable = SelectRowsIntoDataTable("SELECT * FROM SystemMenus WHERE IsRoot = 0 AND nodeName LIKE '" & Replace(nodeName, "'", "''") & "%' ORDER BY Ordinal")
-        Return dt
+        Return SelectRowsIntoDataTable("SELECT * FROM SystemMenus WHERE IsRoot = 0 AND nodeName LIKE '" & Replace(nodeName, "'", "''") & "%' ORDER BY Ordinal")
     End Function
 
     ''' <summary>
@@ -676,9 +674,7 @@ Partial Public Class QVSConfig
     End Function
 
     Public Function SeismoImage(ByVal ImageClass As String) As Boolean
-        Dim bValue As Boolean = False
-
-        Return bValue
+        Return False
     End Function
 
 
