@@ -112,7 +112,7 @@ Public Class ImageDownloadController
                 Else
 
                     'This is a normal single image download
-                    classEventLog.WriteLogEntry("This is a normal image collection job with given URL", EventLogEntryType.Information, 0)
+                    classEventLog.WriteLogEntry("This is a normal image collection job with given URL", QVSEventsHandler.QVSLogEntryType.qetInformation, 0)
                     ' Nothing is downloaded when the URL or target could not be built;
                     ' GetImageFile has already logged the reason.
                     If GetImageFile(ImageClass) Then
@@ -346,7 +346,7 @@ Public Class ImageDownloadController
 
             Case "vedurmap"
 
-                classEventLog.WriteLogEntry("This is an Icelandic image job", EventLogEntryType.Information, 0)
+                classEventLog.WriteLogEntry("This is an Icelandic image job", QVSEventsHandler.QVSLogEntryType.qetInformation, 0)
                 VedurMap(ImageClass)
 
             Case Else
@@ -503,7 +503,7 @@ Public Class ImageDownloadController
         Else
 
             'Otherwise content collected - announce success
-            classEventLog.WriteLogEntry(rec.imgClass & " - download was successful.", EventLogEntryType.Information, 0)
+            classEventLog.WriteLogEntry(rec.imgClass & " - download was successful.", QVSEventsHandler.QVSLogEntryType.qetInformation, 0)
 
             'Copy the file to additional storage provided it exists
             If rec.copyFolder.Trim > "" Then
