@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Data.SqlServerCe
 Imports System.Text
-Imports System.Globalization
 
 Partial Public Class QVSConfig
 

@@ -1,17 +1,12 @@
 Option Strict Off
 Option Explicit On
 
-Imports System
-Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Data.SqlServerCe
 Imports System.IO
 Imports System.Xml
-Imports System.Collections.Generic
 
 Partial Public Class QVSConfig
-
-    Inherits Object
 
     
 #Region "Routines Relating To MM Maps Configuration"
