@@ -384,8 +384,8 @@ Partial Public Class QVSConfig
                                 retCode = False
                             End If
                         Case EnumSets.ParamDataTypes.usrDateTime, EnumSets.ParamDataTypes.sysDateTime
-                            dtLowerDate = CStr(cPV.LowerLimit)
-                            dtUpperDate = CStr(cPV.UpperLimit)
+                            dtLowerDate = cPV.LowerLimit
+                            dtUpperDate = cPV.UpperLimit
                             If DateValue(PValue) < DateValue(dtLowerDate) Or DateValue(PValue) > DateValue(dtUpperDate) Then
                                 eNew = New ClassErrorData(41, "The data was outside the value limits for the parameter", "5C27DADB6E6DDEE8B264")
                                 e.Add(eNew)
