@@ -409,7 +409,7 @@ Partial Public Class QVSConfig
                     ' For IDs 3000 to 3010 inclusive, the row's name is overwritten with Browser
                     ' as well. The two-argument overload passes an empty Browser, so through that
                     ' overload these IDs get an empty name.
-                    If PID >= 3000 And PID <= 3010 Then
+                    If PID >= EnumSets.PValues.brwsr01 And PID <= EnumSets.PValues.brwsrSession Then
                         SQL.Append(", ParameterName = '" & Replace(Browser, "'", "''") & "'")
                     End If
                     ' PID is an enum, so its number goes into the SQL text unquoted.
