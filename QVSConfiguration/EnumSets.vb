@@ -946,7 +946,7 @@ End Enum
         FEG_ConvertToUpper = 14010
         FormerVersionParameter = 14020
         ModifyMedianUsgsLevel1 = 14030
-        '// 011 import options; no seeded parameter, so the caller's default applies
+        '// QVSDataClass import options; no seeded parameter, so the caller's default applies
         FEGLNEWChars = 11300
         EncodeNothingEvents = 11310
         TAIWDataImportFEGLDisplayOption = 11320

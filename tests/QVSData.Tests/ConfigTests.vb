@@ -3,7 +3,7 @@ Imports System.Data.SqlServerCe
 Imports QVSConfiguration
 
 ''' <summary>
-''' The jobs of 009 QVSConfiguration (parameters, data jobs, SQL texts) and 008 QVSCR
+''' The jobs of QVSConfiguration (parameters, data jobs, SQL texts) and QVSCR
 ''' (CommonRoutines on QDCData.sdf), run on ConfigDB.sdf and QDCData.sdf made where the program
 ''' keeps them (under Mono: /usr/share/Fabrikam Labs/QVSData Logs).
 ''' </summary>
@@ -12,7 +12,7 @@ Public Class ConfigTests
     Implements IClassFixture(Of ConfigTests.Databases)
 
     ''' <summary>
-    ''' Makes both databases afresh with the tables and seed rows 010's MConfigCreate (ParameterValues,
+    ''' Makes both databases afresh with the tables and seed rows QVSData's MConfigCreate (ParameterValues,
     ''' DataJobs) and FCompactCreate (tbl_USGSDataQVS from MGeneral.CreateQVSTable) define.
     ''' </summary>
     Public Class Databases
@@ -42,7 +42,7 @@ Public Class ConfigTests
         ''' <summary>The start of an INSERT of a row of ParameterValues, its values to follow.</summary>
         Friend Const Parameter As String = "INSERT INTO ParameterValues (ParameterID,ParameterDataType,ParameterName,ParameterValue,LowerLimit,UpperLimit,UsesLimits,Description) VALUES ("
 
-        ''' <summary>Tables of QDCData.sdf as 010's FCompactCreate makes them.</summary>
+        ''' <summary>Tables of QDCData.sdf as QVSData's FCompactCreate makes them.</summary>
         Friend Const DiscardPairsTable As String = "CREATE TABLE tbl_DiscardPairs(DateTimeAsString nvarchar(24) NOT NULL,PrimeEvent nvarchar(50) NOT NULL,MatchedEvent nvarchar(50) NOT NULL,AutoID int IDENTITY(1,1) NOT NULL, CONSTRAINT PK_tbl_DiscardPairs PRIMARY KEY(DateTimeAsString,AutoID))"
         Friend Const WaitReviewTable As String = "CREATE TABLE tbl_WaitReview(AutoID int IDENTITY(1,1) NOT NULL,ImportDate datetime NULL,Provider nvarchar(20) NOT NULL CONSTRAINT DF_tbl_WaitReview_provider  DEFAULT (''),ValuesString nvarchar(500) NOT NULL CONSTRAINT DF_tbl_WaitReview_valuesstring  DEFAULT (''),FailureReason nvarchar(100) NOT NULL CONSTRAINT DF_tbl_WaitReview_failurereason  DEFAULT (''), CONSTRAINT PK_tbl_WaitReview PRIMARY KEY (AutoID))"
 

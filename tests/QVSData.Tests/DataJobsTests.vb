@@ -6,9 +6,9 @@ Imports System.Data.SqlServerCe
 Imports QVSData
 
 ''' <summary>
-''' The Data menu's jobs run through 010's own forms: the raw table viewer, the dated downloads,
+''' The Data menu's jobs run through QVSData's own forms: the raw table viewer, the dated downloads,
 ''' the NIED conversion, the de-duplication of a provider table and the 30-day USGS check. The
-''' databases are ConfigTests' with the provider and history tables 010 makes
+''' databases are ConfigTests' with the provider and history tables QVSData makes
 ''' (MGeneral.CreateQVSTable).
 ''' </summary>
 <Collection("QVS databases")>
@@ -177,7 +177,7 @@ Public Class DataJobsTests
     End Sub
 
     ''' <summary>
-    ''' 011's configuration keeps its connection to this ConfigDB.sdf open once a job of 011 ran;
+    ''' QVSDataClass's configuration keeps its connection to this ConfigDB.sdf open once a job of QVSDataClass ran;
     ''' closed, it opens again on the databases of the next class (ImportTests).
     ''' </summary>
     Private Shared Sub CloseDataClassConfig()

@@ -3,8 +3,8 @@ Imports QVSConfiguration
 Imports QVSDataClass
 
 ''' <summary>
-''' The jobs of 011 QVSDataClass (each provider's import, and a whole run of the data jobs) and,
-''' in ServiceTests.vb, of 012 QVSDataService. One class over both files, because 011 keeps one
+''' The jobs of QVSDataClass (each provider's import, and a whole run of the data jobs) and,
+''' in ServiceTests.vb, of QVSDataService. One class over both files, because QVSDataClass keeps one
 ''' open connection to ConfigDB.sdf for the whole process: the databases are made once, by the
 ''' config helper's ConfigTests.Databases plus the data tables and jobs these imports need.
 ''' </summary>

@@ -2,8 +2,8 @@ Imports System.IO
 Imports QVSConfiguration
 
 ''' <summary>
-''' The jobs of 003 ImageDownloadClass (an image job fetched into its output folder), 006 QVSMapping
-''' (map links and HTML) and 013 QVSInformation (the magnitude profile report), on the databases
+''' The jobs of ImageDownloadClass (an image job fetched into its output folder), QVSMapping
+''' (map links and HTML) and QVSInformation (the magnitude profile report), on the databases
 ''' ConfigTests.Databases makes.
 ''' </summary>
 <Collection("QVS databases")>
@@ -37,7 +37,7 @@ Public Class LibrariesTests
     <Fact>
     Public Sub MapLinksAndHtmlAreBuiltForTheEventPosition()
         Dim map As New QVSMapping.MapRoutines
-        ' As 010 MGeneral links a list line to its map.
+        ' As QVSData MGeneral links a list line to its map.
         Assert.Equal("https://maps.googleapis.com/maps/api/staticmap?size=640x640&scale=2&center=-27.5,153.25&zoom=8&maptype=terrain&markers=size:mid%7Ccolor:red%7C-27.5,153.25",
                      map.CreateStaticGMCode(-27.5D, 153.25D, 8, 640, 640, 2, "terrain"))
         map.MapData.CentreLatitude = -27.5D

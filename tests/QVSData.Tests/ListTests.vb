@@ -4,10 +4,10 @@ Imports System.Windows.Forms
 Imports QVSData
 
 ''' <summary>
-''' The quake list (010 FDisplayPro with FDisplayDataView, FProviders and FCriteria) and the jobs
+''' The quake list (QVSData FDisplayPro with FDisplayDataView, FProviders and FCriteria) and the jobs
 ''' that read the data and config databases through MGeneral: a span list of two providers, its
 ''' provider and magnitude filters and its CSV lines, the ANSS import and the stations nearest a
-''' point. The databases are ConfigTests' with the provider tables 010 makes
+''' point. The databases are ConfigTests' with the provider tables QVSData makes
 ''' (MGeneral.CreateQVSTable) and the real-time station tables and ANSS import parameters of
 ''' MConfigCreate.
 ''' </summary>

@@ -2,14 +2,14 @@ Imports QVSData
 
 ''' <summary>
 ''' Job 32, the Earthquake Data Assembler: QuakeAnalysisClass, the engine of the QuakeAnalysis form,
-''' reading provider tables of QDCData.sdf made by the config tests' helper and 010's CreateQVSTable.
+''' reading provider tables of QDCData.sdf made by the config tests' helper and QVSData's CreateQVSTable.
 ''' </summary>
 <Collection("QVS databases")>
 Public Class QuakeAnalysisTests
     Implements IClassFixture(Of QuakeAnalysisTests.QuakeData)
 
     ''' <summary>
-    ''' The config tests' databases, a tbl_EMSCDataQVS from 010's CreateQVSTable, and six quakes of
+    ''' The config tests' databases, a tbl_EMSCDataQVS from QVSData's CreateQVSTable, and six quakes of
     ''' early 2020 in seismic regions 1 and 2.
     ''' </summary>
     Public Class QuakeData
@@ -23,7 +23,7 @@ Public Class QuakeAnalysisTests
                 db.ExecWith("QDCData.sdf", "INSERT INTO " & q.Item1 & " (QuakeID,DateTimeAsString,Magnitude,MagType,SeismicRegion) VALUES (@p0,@p1,@p2,'Mw',@p3)", q.Item1 & q.Item2, q.Item2, q.Item3, q.Item4)
             Next
             ListTests.DataDatabases.NewConfig()
-            ' 013's module keeps its data connection open as well: it is made afresh on these databases.
+            ' QVSInformation's module keeps its data connection open as well: it is made afresh on these databases.
             Type.GetType("QVSInformation.QVSIGeneralModule, QVSInformation").GetField("classCommon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSCR.CommonRoutines(QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg))
         End Sub
     End Class

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Threading
 
 ''' <summary>
-''' The job of 012 QVSDataService: started, its worker runs the active data jobs into the data
+''' The job of QVSDataService: started, its worker runs the active data jobs into the data
 ''' database every lapse and logs each run; stopped, it ends cleanly. Part of ImportTests, whose
 ''' databases it shares.
 ''' </summary>

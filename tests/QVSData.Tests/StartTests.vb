@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports System.Data.SqlServerCe
 
 ''' <summary>
-''' The start of 010 on a machine without databases: the first start creates ConfigDB.sdf
+''' The start of QVSData on a machine without databases: the first start creates ConfigDB.sdf
 ''' (MConfigCreate.CreateConfigDatabase), the next one QDCData.sdf (FCompactCreate, its Create
 ''' button). The program's message boxes are answered as a user would: OK to go on, No to the
 ''' Centennial download.

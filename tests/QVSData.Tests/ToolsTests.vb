@@ -9,7 +9,7 @@ Imports QVSData
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' 010's tools that stand apart from the databases: the date-format detector of DateStrings, the
+''' QVSData's tools that stand apart from the databases: the date-format detector of DateStrings, the
 ''' list printout, and the data service's status, which on this host is that of mono-service running
 ''' QVSDataService.exe (its lock file, /tmp/QVSDataService.exe.lock by default); and the Tools menu's
 ''' IRIS Earthquake Browser URL builder, arrival times (FTauP with the TauP stand-in), event locator

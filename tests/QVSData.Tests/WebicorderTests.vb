@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports QVSData
 
 ''' <summary>
-''' Job 6, the webicorder viewer (010 FWebicorderViewer), driven through its own buttons and menus.
+''' Job 6, the webicorder viewer (QVSData FWebicorderViewer), driven through its own buttons and menus.
 ''' The IRIS webicorder prefix (parameter 4010) points at a local folder through a file:// address.
 ''' </summary>
 <Collection("QVS databases")>
