@@ -272,9 +272,7 @@ Partial Public Class MireZa
                 'Updated Code 4.0
                     return_RSRV.SeismicRegion = 11
                     return_RSRV.GeoAreaCode = 1650
-                    ' This sub-area ends in 0, unlike the trailing 1 of every other sub-area in
-                    ' this table.
-                    return_RSRV.SubAreaCode = 16500
+                    return_RSRV.SubAreaCode = 16501
                 Case 161D To 170.49999D                              '161`
                 'Updated Code 4.0
                     return_RSRV.SeismicRegion = 11

@@ -12,6 +12,7 @@ Public Class MireZaTests
     <InlineData(35.7, 139.7, False, 19, 230, 230, "Japan - Kuril Islands - Kamchatka Peninsula", "Near S. Coast Of Honshu. Japan")> ' N355To360
     <InlineData(35.7, 139.999995, False, 19, 230, 230, "Japan - Kuril Islands - Kamchatka Peninsula", "Near S. Coast Of Honshu. Japan")> ' 6 decimals just below 140's band: the band below
     <InlineData(-50.8, -67.5, True, 9, 1460, 14601, "Extreme South America", "Southern Argentina")>         ' band -51 to -50.5, read through S505To500 (GL rows of its cell)
+    <InlineData(-51.2, 155.0, True, 11, 1650, 16501, "New Zealand Region", "North Of Macquarie Island")>        ' S515To510, GL rows
     <InlineData(-24.2, -175.0, False, 12, 175, 175, "Kermadec - Tonga - Samoa Basin Area", "South Of Tonga Islands")> ' band -24.5 to -24, read through S250To245
     <InlineData(-24.0, -175.0, False, 12, 174, 174, "Kermadec - Tonga - Samoa Basin Area", "Tonga Islands Region")>   ' edge -24 belongs to S240To235
     Public Sub PointsGiveTheRegionsOfTheirBand(lat As Double, lon As Double, gl As Boolean, sr As Integer, area As Integer, subArea As Integer, srName As String, areaName As String)
