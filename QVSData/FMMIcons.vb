@@ -472,6 +472,7 @@ Public Class FMMIcons
 
             currentScheme = Config.GetIconSchemeData(cboMarkerScheme.SelectedItem.ToString)
             LoadDataForMagnitude(1)
+            LoadOverlayDetail()
 
             cboMarkerScheme.Enabled = True
         Else

@@ -79,4 +79,15 @@ Public Class MonoJobsTests
         Directory.Delete(bin, True)
     End Sub
 
+    <Fact>
+    Public Sub SetUpIconsShowsTheSchemesOverlayAndLeavingItsTitleKeepsIt()
+        ConfigTests.Databases.RunWith(Path.Combine(cfg.Folder, "ConfigDB.sdf"), "UPDATE MMIconSchemes SET ScreenOverlayName = @p0 WHERE IconSchemeName = '<System Default>'", "QVS Legend")
+        Using f As New FMMIcons
+            f.Show()
+            ' As tabbing out of the title box does.
+            ToolJobsTests.Run(f, "OverlayValuesChanged", f.txtOverlayTitle, EventArgs.Empty)
+        End Using
+        Assert.Equal("QVS Legend", MGeneral.Config.GetIconSchemeData("<System Default>").OverlayTitle)
+    End Sub
+
 End Class
