@@ -188,6 +188,14 @@ Public Class FMMIcons
                 Else
                     Config.IconData.HotXMode = "r"
                 End If
+                Config.IconData.HotY = CDec(Val(ifmIcon.txtYPos.Text))
+                If ifmIcon.cboYType.SelectedIndex = 0 Then
+                    Config.IconData.HotYMode = "f"
+                ElseIf ifmIcon.cboYType.SelectedIndex = 1 Then
+                    Config.IconData.HotYMode = "p"
+                Else
+                    Config.IconData.HotYMode = "r"
+                End If
 
                 Config.IconData.UseHotSpot = ifmIcon.chkUseHS.Checked
 

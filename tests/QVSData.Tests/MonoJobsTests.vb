@@ -90,4 +90,25 @@ Public Class MonoJobsTests
         Assert.Equal("QVS Legend", MGeneral.Config.GetIconSchemeData("<System Default>").OverlayTitle)
     End Sub
 
+    <Fact>
+    Public Sub AnIconsYPositionAndModeEditedInItsEditorAreStored()
+        Using f As New FMMIcons
+            f.Show()
+            f.lstIcons.SelectedItem = "m1_dot"
+            ListTests.RunAnswering(Sub() ToolJobsTests.Run(f, "EditIconDetails", f.lstIcons, EventArgs.Empty),
+                                   Sub(dlg)
+                                       If TypeOf dlg Is FIconEdit Then
+                                           CType(dlg, FIconEdit).txtYPos.Text = "0.25"
+                                           CType(dlg, FIconEdit).cboYType.SelectedIndex = 1
+                                           CType(dlg, FIconEdit).cmdAccept.PerformClick()
+                                       Else
+                                           dlg.Close()
+                                       End If
+                                   End Sub)
+        End Using
+        MGeneral.Config.PopulateIconData("m1_dot")
+        Assert.Equal(0.25D, CDec(MGeneral.Config.IconData.HotY))
+        Assert.Equal("p", MGeneral.Config.IconData.HotYMode)
+    End Sub
+
 End Class
