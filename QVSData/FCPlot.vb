@@ -627,10 +627,10 @@ Public Class FCPlot
                     sbSQL.Append(Config.DataTableFromClass(stJobDetail.SecondEntry) & " WHERE (DateTimeAsString >= '")
                     sbSQL.Append(dtStartDate.ToString(ZuluDate)(0) & dtStartDate.ToString(ZuluDate)(1) & dtStartDate.ToString(ZuluDate)(2) & dtStartDate.ToString(ZuluDate)(3) & dtStartDate.ToString(ZuluDate)(4) & _
                     dtStartDate.ToString(ZuluDate)(5) & dtStartDate.ToString(ZuluDate)(6) & dtStartDate.ToString(ZuluDate)(7) & dtStartDate.ToString(ZuluDate)(8) & dtStartDate.ToString(ZuluDate)(9) & _
-                    "T00:00:00.000Z' AND DateTimeAsString <= '")
+                    "T00:00:00.000Z' AND DateTimeAsString < '")
                     sbSQL.Append(dtEndDate.ToString(ZuluDate)(0) & dtEndDate.ToString(ZuluDate)(1) & dtEndDate.ToString(ZuluDate)(2) & dtEndDate.ToString(ZuluDate)(3) & dtEndDate.ToString(ZuluDate)(4) & _
                     dtEndDate.ToString(ZuluDate)(5) & dtEndDate.ToString(ZuluDate)(6) & dtEndDate.ToString(ZuluDate)(7) & dtEndDate.ToString(ZuluDate)(8) & dtEndDate.ToString(ZuluDate)(9) & _
-                    "T23:59:59.999Z')")
+                    "T00:00:00.000Z')")
                     If GlobalSpread = False Then
                         If tcCriteria.SelectedIndex < 4 Then
                             Select Case tcCriteria.SelectedIndex

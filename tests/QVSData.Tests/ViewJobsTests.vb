@@ -116,4 +116,16 @@ Public Class ViewJobsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheMagnitudeChartEndsWithTheChosenEndDate()
+        Dim frm As FCPlot = OpenChart("MAGONLY", "US07M1")
+        frm.txtSearch.Text = "CHILE|ALASKA"
+        ' ALASKA two days ago is on the end date; CHILE one day ago is after it.
+        frm.dtpEndDate.Value = Date.Today.AddDays(-2)
+        frm.tsbtnPlot.PerformClick()
+        Dim mags = frm.zgrphPlot.GraphPane.CurveList("Magnitude").Points
+        Assert.Equal({3.1}, Enumerable.Range(0, mags.Count).Select(Function(i) Math.Round(mags(i).Y, 1)).ToArray)
+        frm.Close()
+    End Sub
+
 End Class
