@@ -27,7 +27,7 @@ Public Class FChileNet
         dtpEndDate.Value = dteDateNowUTC
 
         ' If the job is not initialised, the file can simply be saved to disk to be imported from CSV at a later date
-        If Not CBool(Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.djpInitialised)) Then
+        If Not CBool(Val(Config.DataJobsParameter(JOB_CLASS, EnumSets.DataJobParams.djpInitialised))) Then
             ' An uninitialised job cannot import, so the CSV-only option is forced and the
             ' database options are locked.
             optSaveToCSVOnly.Checked = True

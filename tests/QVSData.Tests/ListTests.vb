@@ -489,4 +489,13 @@ Public Class ListTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub TheChileanDownloadOpensForCsvOnlyWithoutItsDataJob()
+        ' The config patches remove the CHILE data job.
+        Using frm As New FChileNet
+            frm.Show()
+            Assert.True(frm.optSaveToCSVOnly.Checked)
+        End Using
+    End Sub
+
 End Class
