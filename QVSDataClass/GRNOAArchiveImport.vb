@@ -65,7 +65,7 @@ Public Class GRNOAArchiveImport
         Dim listItems As List(Of Object) = New List(Of Object)
         Dim bIsWorld As Boolean = False
         Dim bSpecialArea As Boolean = False
-        Dim bDataStarted As Boolean = False
+        Dim bDataStarted As Boolean = m_bFileWasTextOrigin
         Dim bLarge As Boolean = False
         Dim xReader As StreamReader = Nothing
         Dim strFileText As New StringBuilder("")
@@ -92,8 +92,9 @@ Public Class GRNOAArchiveImport
                     FileTextLines = strFileText.ToString().Split("|"c)
 
                     For Each strRowText As String In FileTextLines
-                        ' Lines are parsed only after the start marker line has been seen.
-                        ' Every line after it long enough to hold the columns is read as data;
+                        ' A plain-text file is parsed from its first line, an html file only
+                        ' after the start marker line has been seen. Every line from there on
+                        ' long enough to hold the columns is read as data;
                         ' shorter ones (blank lines, the page's closing tags) are passed over.
                         If bDataStarted = True AndAlso strRowText.Length > 46 Then
 

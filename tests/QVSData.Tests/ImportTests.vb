@@ -382,4 +382,16 @@ Partial Public Class ImportTests
         AssertQuake(j.Quakes("NEWZ2024P012346"), "2024-01-05T04:10:00.500Z", -39.2D, 175.5D, 3.3D, 120D)
     End Sub
 
+    <Fact>
+    Public Sub GreekArchiveTextIsRead()
+        Dim row As Func(Of String, String, String) = Function(Day, Mag) "2024 JAN " & Day & "    03 34 00.0  37.900  23.650   12 " & Mag
+        Dim j As EQJob = Job("noa-archive.txt", String.Join(vbCrLf, "DATE TIME LAT LON DEPTH ML", row(" 5", "3.2"), row("20", "4.1"), ""))
+        Call New DataImportController(EnumSets.QVSOperationalMode.modeQVSServ).GreekArchiveImport(True).ImportArchiveData(j)
+        Assert.True(j.FileParseSuccess)
+        Dim quakes As EQEvent() = j.Quakes.Cast(Of EQEvent).OrderBy(Function(q) q.Original.EventDateAsString).ToArray()
+        Assert.Equal(2, quakes.Length)
+        AssertQuake(quakes(0), "2024-01-05T03:34:00.000Z", 37.9D, 23.65D, 3.2D, 12D)
+        AssertQuake(quakes(1), "2024-01-20T03:34:00.000Z", 37.9D, 23.65D, 4.1D, 12D)
+    End Sub
+
 End Class
