@@ -302,6 +302,8 @@ Public Class InformationServer
                         Next
 
                         totalCount = magnitudeList.Count ' Add total count for overall count.
+                    Else
+                        totalCount = 0
                     End If
                 Else
                     strSQL.Clear()

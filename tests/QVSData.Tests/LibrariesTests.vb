@@ -4,11 +4,20 @@ Imports QVSConfiguration
 ''' <summary>
 ''' The jobs of ImageDownloadClass (an image job fetched into its output folder), QVSMapping
 ''' (map links and HTML) and QVSInformation (the magnitude profile report), on the databases
-''' ConfigTests.Databases makes.
+''' ImageDatabases makes.
 ''' </summary>
 <Collection("QVS databases")>
 Public Class LibrariesTests
-    Implements IClassFixture(Of ConfigTests.Databases)
+    Implements IClassFixture(Of LibrariesTests.ImageDatabases)
+
+    ''' <summary>The class's databases with the ImageJobs table as MConfigCreate.CreateConfigDatabase makes it.</summary>
+    Public Class ImageDatabases
+        Inherits ConfigTests.Databases
+        Public Sub New()
+            MyBase.New()
+            Exec("ConfigDB.sdf", "CREATE TABLE [ImageJobs] ([ImageClass] nvarchar(50) NOT NULL,BaseURL nvarchar(300) NOT NULL,[StartHour] int NOT NULL CONSTRAINT DF_ImageJobs_starthour  DEFAULT ((0)),[EndHour] int NOT NULL CONSTRAINT DF_ImageJobs_endhour  DEFAULT ((0)),[SourceFile] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_sourcefile  DEFAULT (('')),[LapseTime] int NOT NULL CONSTRAINT DF_ImageJobs_lapsetime  DEFAULT ((3600000)),[AdvDelay] int NOT NULL DEFAULT ((0)),[TargTimeOffset] numeric(10,1) NOT NULL DEFAULT ((0)),[Initialised] bit NOT NULL CONSTRAINT DF_ImageJobs_initialised  DEFAULT ((0)),[OutputFolder] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_outputfolder  DEFAULT (('')),[CopyFolder] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_copyfolder  DEFAULT (('')),[Prefix] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_prefix  DEFAULT (('')),[Prefix2] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_prefix2  DEFAULT (('')),[Suffix] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_suffix  DEFAULT (('')),[ScrapeImages] int NOT NULL CONSTRAINT DF_ImageJobs_scrapeimages  DEFAULT ((0)),[SecondaryURL] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_secondaryurl  DEFAULT (('')),[ScrapeSeek1] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_seek1  DEFAULT (('')),[ScrapeSeek2] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_seek2  DEFAULT (('')),[ScrapeSeek3] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_seek3  DEFAULT (('')),[ScrapeSeek4] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_seek4  DEFAULT (('')),[ScrapeType] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_scrapetype  DEFAULT (('')),[Suspended] bit NOT NULL CONSTRAINT DF_ImageJobs_suspended  DEFAULT ((1)),[TempScrapeFile] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_tempscrapefile  DEFAULT (('')),[TimeOffset] numeric(10,1) NOT NULL CONSTRAINT DF_ImageJobs_timeoffset  DEFAULT ((0)),[URLContainsFile] bit NOT NULL CONSTRAINT DF_ImageJobs_urlcontainsfile  DEFAULT ((1)),[URLScrapeNeeded] bit NOT NULL CONSTRAINT DF_ImageJobs_urlscrapeneeded  DEFAULT ((0)),[UseSrcDates] bit NOT NULL CONSTRAINT DF_ImageJobs_usesrcdates  DEFAULT ((0)),[DatedFile] bit NOT NULL CONSTRAINT DF_ImageJobs_datedfile  DEFAULT ((0)),[DatedFolder] bit NOT NULL CONSTRAINT DF_ImageJobs_datedfolder  DEFAULT ((0)),[UseTargetDates] bit NOT NULL CONSTRAINT DF_ImageJobs_usetargetdates  DEFAULT ((0)),[DatedTargetFile] bit NOT NULL CONSTRAINT DF_ImageJobs_datedtargetfile  DEFAULT ((0)),[DatedTargetFolder] bit NOT NULL CONSTRAINT DF_ImageJobs_datedtargetfolder  DEFAULT ((0)),[seismoImage] bit NOT NULL CONSTRAINT DF_ImageJobs_seismoimage  DEFAULT ((0)),[imageProvider] int NOT NULL CONSTRAINT DF_ImageJobs_imageprovider  DEFAULT ((0)),[seisStation] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_seisstation  DEFAULT (('')),[seisNetwork] nvarchar(10) NOT NULL CONSTRAINT DF_ImageJobs_seisnetwork  DEFAULT (('')),[seisLocation] nvarchar(10) NOT NULL CONSTRAINT DF_ImageJobs_seislocation  DEFAULT (('')),[seisChannel] nvarchar(10) NOT NULL CONSTRAINT DF_ImageJobs_seischannel  DEFAULT (('')),[seisDaysBehind] int NOT NULL CONSTRAINT DF_ImageJobs_endhour  DEFAULT ((1)),[seisImgHeight] int NOT NULL CONSTRAINT DF_ImageJobs_imgheight  DEFAULT ((1200)),[seisImgWidth] int NOT NULL CONSTRAINT DF_ImageJobs_imgwidth  DEFAULT ((1800)),[dayMode] int NOT NULL CONSTRAINT DF_ImageJobs_daymode  DEFAULT ((0)),[dayOrInterval] int NOT NULL CONSTRAINT DF_tbl_ImageJobs_dayorinterval  DEFAULT ((0)), CONSTRAINT PK_ImageJobs PRIMARY KEY ([ImageClass]))")
+        End Sub
+    End Class
 
     <Fact>
     Public Sub AnImageJobFetchesItsImageIntoTheOutputFolderUnderADatedName()
@@ -18,9 +27,8 @@ Public Class LibrariesTests
         Dim today As DateTime = Now.ToUniversalTime
         File.WriteAllBytes(Path.Combine(work, "img_" & today.ToString("yyyyMMdd") & ".png"), {1, 2, 3, 4})
 
-        ' The ImageJobs table as MConfigCreate.CreateConfigDatabase makes it, and the job as FImgJobMaint saves it.
+        ' The job as FImgJobMaint saves it.
         Dim cfg As New QVSConfig
-        Assert.True(cfg.ExecuteTextQuery("CREATE TABLE [ImageJobs] ([ImageClass] nvarchar(50) NOT NULL,BaseURL nvarchar(300) NOT NULL,[StartHour] int NOT NULL CONSTRAINT DF_ImageJobs_starthour  DEFAULT ((0)),[EndHour] int NOT NULL CONSTRAINT DF_ImageJobs_endhour  DEFAULT ((0)),[SourceFile] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_sourcefile  DEFAULT (('')),[LapseTime] int NOT NULL CONSTRAINT DF_ImageJobs_lapsetime  DEFAULT ((3600000)),[AdvDelay] int NOT NULL DEFAULT ((0)),[TargTimeOffset] numeric(10,1) NOT NULL DEFAULT ((0)),[Initialised] bit NOT NULL CONSTRAINT DF_ImageJobs_initialised  DEFAULT ((0)),[OutputFolder] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_outputfolder  DEFAULT (('')),[CopyFolder] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_copyfolder  DEFAULT (('')),[Prefix] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_prefix  DEFAULT (('')),[Prefix2] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_prefix2  DEFAULT (('')),[Suffix] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_suffix  DEFAULT (('')),[ScrapeImages] int NOT NULL CONSTRAINT DF_ImageJobs_scrapeimages  DEFAULT ((0)),[SecondaryURL] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_secondaryurl  DEFAULT (('')),[ScrapeSeek1] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_seek1  DEFAULT (('')),[ScrapeSeek2] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_seek2  DEFAULT (('')),[ScrapeSeek3] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_seek3  DEFAULT (('')),[ScrapeSeek4] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_seek4  DEFAULT (('')),[ScrapeType] nvarchar(50) NOT NULL CONSTRAINT DF_ImageJobs_scrapetype  DEFAULT (('')),[Suspended] bit NOT NULL CONSTRAINT DF_ImageJobs_suspended  DEFAULT ((1)),[TempScrapeFile] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_tempscrapefile  DEFAULT (('')),[TimeOffset] numeric(10,1) NOT NULL CONSTRAINT DF_ImageJobs_timeoffset  DEFAULT ((0)),[URLContainsFile] bit NOT NULL CONSTRAINT DF_ImageJobs_urlcontainsfile  DEFAULT ((1)),[URLScrapeNeeded] bit NOT NULL CONSTRAINT DF_ImageJobs_urlscrapeneeded  DEFAULT ((0)),[UseSrcDates] bit NOT NULL CONSTRAINT DF_ImageJobs_usesrcdates  DEFAULT ((0)),[DatedFile] bit NOT NULL CONSTRAINT DF_ImageJobs_datedfile  DEFAULT ((0)),[DatedFolder] bit NOT NULL CONSTRAINT DF_ImageJobs_datedfolder  DEFAULT ((0)),[UseTargetDates] bit NOT NULL CONSTRAINT DF_ImageJobs_usetargetdates  DEFAULT ((0)),[DatedTargetFile] bit NOT NULL CONSTRAINT DF_ImageJobs_datedtargetfile  DEFAULT ((0)),[DatedTargetFolder] bit NOT NULL CONSTRAINT DF_ImageJobs_datedtargetfolder  DEFAULT ((0)),[seismoImage] bit NOT NULL CONSTRAINT DF_ImageJobs_seismoimage  DEFAULT ((0)),[imageProvider] int NOT NULL CONSTRAINT DF_ImageJobs_imageprovider  DEFAULT ((0)),[seisStation] nvarchar(300) NOT NULL CONSTRAINT DF_ImageJobs_seisstation  DEFAULT (('')),[seisNetwork] nvarchar(10) NOT NULL CONSTRAINT DF_ImageJobs_seisnetwork  DEFAULT (('')),[seisLocation] nvarchar(10) NOT NULL CONSTRAINT DF_ImageJobs_seislocation  DEFAULT (('')),[seisChannel] nvarchar(10) NOT NULL CONSTRAINT DF_ImageJobs_seischannel  DEFAULT (('')),[seisDaysBehind] int NOT NULL CONSTRAINT DF_ImageJobs_endhour  DEFAULT ((1)),[seisImgHeight] int NOT NULL CONSTRAINT DF_ImageJobs_imgheight  DEFAULT ((1200)),[seisImgWidth] int NOT NULL CONSTRAINT DF_ImageJobs_imgwidth  DEFAULT ((1800)),[dayMode] int NOT NULL CONSTRAINT DF_ImageJobs_daymode  DEFAULT ((0)),[dayOrInterval] int NOT NULL CONSTRAINT DF_tbl_ImageJobs_dayorinterval  DEFAULT ((0)), CONSTRAINT PK_ImageJobs PRIMARY KEY ([ImageClass]))"))
         Assert.True(cfg.SetImageJobParameter("TESTIMG", New List(Of String) From {
             New Uri(work).AbsoluteUri & "/img_{year}{month}{day}.png", "0", "23", "", "3600000", "1", output, "test_", "", "0", "",
             "", "", "", "", "", "0", Path.Combine(work, "TESTIMG_temp.htm"), "0", "1", "0", "1", "1", "0"}))
@@ -109,6 +117,27 @@ Public Class LibrariesTests
         Assert.Equal(2, qis.MinCountValue)
         Assert.Equal(3, qis.MaxCountValue)
         Assert.InRange(qis.MaxMagValue, 5D, 6D)
+    End Sub
+
+    <Fact>
+    Public Sub AConvertedProfileCountsNothingInTheWeeksWhoseYearHoldsNoEvent()
+        ' One M7.2 (Mw) event on 2018-06-02: of the weeks from 2019-03-09, the first 12 hold it in
+        ' their trailing year, the 40 after them nothing.
+        Dim ok As Boolean = False
+        Dim cr As New QVSCR.CommonRoutines(EnumSets.QVSOperationalMode.modeQVSProg)
+        cr.ExecuteNonQueryFromList(New List(Of String) From {"INSERT INTO tbl_USGSDataQVS (QuakeID,DateTimeAsString,Magnitude,MagType) VALUES ('m7','2018-06-02T03:04:05.000Z',7.2,'Mw')"}, ok)
+        Assert.True(ok)
+        cr.CloseDBConnection()
+
+        Dim qis As New QVSInformation.InformationServer()
+        qis.ConvertMBtoMW = True
+        qis.ReportStartDate = "2019-03-09"
+        qis.ReportFinishDate = "2020-03-07"
+        qis.ReportPeriod = EnumSets.MagProfileReportPeriods.prpWeek
+        qis.Magnitude = 7
+        Dim counts As Integer() = qis.CreateMagDataProfile.Select(Function(s) CInt(s.ItemData2)).ToArray()
+
+        Assert.Equal(Enumerable.Repeat(1, 12).Concat(Enumerable.Repeat(0, 40)), counts)
     End Sub
 
 End Class
