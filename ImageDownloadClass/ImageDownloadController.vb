@@ -357,8 +357,8 @@ Public Class ImageDownloadController
 
     ''' <summary>
     ''' Downloads the page at baseURL to a local scrape file and finds one or two lines by their
-    ''' seek strings. It then downloads the map and graph images those lines name into the Map and
-    ''' Graph subfolders of outputFolder.
+    ''' seek strings. It then downloads the map image, and with two images the graph image, those
+    ''' lines name into the Map and Graph subfolders of outputFolder.
     ''' </summary>
     Private Sub VedurMap(ByVal ImageClass As String)
 
@@ -445,19 +445,21 @@ Public Class ImageDownloadController
                     If Not bResult Then classEventLog.WriteLogEntry("Map Image download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 398)
 
                     'now do the same for the graph files
-                    aryFileSplit = strElementLine2.Split("=")
-                    strFilename = (aryFileSplit(1).Substring(1, aryFileSplit(1).Length - 1))
-                    intPos = InStrRev(strFilename, """")
-                    mapPath = secondaryURL & strFilename.Substring(0, intPos - 1)
+                    If config.ImageNumScrapeImages(ImageClass) > 1 Then
+                        aryFileSplit = strElementLine2.Split("=")
+                        strFilename = (aryFileSplit(1).Substring(1, aryFileSplit(1).Length - 1))
+                        intPos = InStrRev(strFilename, """")
+                        mapPath = secondaryURL & strFilename.Substring(0, intPos - 1)
 
-                    'and create the storage file name for the graph and ensure the output folder exists
-                    If Not My.Computer.FileSystem.DirectoryExists(rec.outputFolder & "\Graph") Then My.Computer.FileSystem.CreateDirectory(rec.outputFolder & "\Graph")
-                    intPos = InStrRev(mapPath, "/")
-                    strOutputPath = rec.outputFolder & "\Graph\" & config.ImagePrefix2(ImageClass) & ImageFileNameFromURL(mapPath.Substring(intPos))
+                        'and create the storage file name for the graph and ensure the output folder exists
+                        If Not My.Computer.FileSystem.DirectoryExists(rec.outputFolder & "\Graph") Then My.Computer.FileSystem.CreateDirectory(rec.outputFolder & "\Graph")
+                        intPos = InStrRev(mapPath, "/")
+                        strOutputPath = rec.outputFolder & "\Graph\" & config.ImagePrefix2(ImageClass) & ImageFileNameFromURL(mapPath.Substring(intPos))
 
-                    'grab the graph image file
-                    bResult = DownloadDataFile(mapPath, strOutputPath)
-                    If Not bResult Then classEventLog.WriteLogEntry("Graph Image download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 412)
+                        'grab the graph image file
+                        bResult = DownloadDataFile(mapPath, strOutputPath)
+                        If Not bResult Then classEventLog.WriteLogEntry("Graph Image download failed:" & LastErrorMessage, QVSEventsHandler.QVSLogEntryType.qetGeneralError, 412)
+                    End If
                 End If
             End If
 

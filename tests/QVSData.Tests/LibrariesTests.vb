@@ -120,6 +120,28 @@ Public Class LibrariesTests
     End Sub
 
     <Fact>
+    Public Sub AOneImageScrapeJobFetchesItsMapAndLogsNoError()
+        Dim work As String = Path.Combine(Path.GetTempPath(), "qvs-scrape-" & Guid.NewGuid().ToString("N"))
+        Dim output As String = Path.Combine(work, "out")
+        Directory.CreateDirectory(Path.Combine(work, "m"))
+        Directory.CreateDirectory(output)
+        File.WriteAllBytes(Path.Combine(work, "m", "a.png"), {1, 2, 3, 4})
+        File.WriteAllText(Path.Combine(work, "page.htm"), "<html>" & vbCrLf & "<img src=""/m/a.png"" alt=""quakemap"" />" & vbCrLf & "</html>" & vbCrLf)
+        ' A vedurmap scrape job of one image (ScrapeImages 1) whose page names its map.
+        Assert.True(New QVSConfig().SetImageJobParameter("SCRAPEIMG", New List(Of String) From {
+            New Uri(Path.Combine(work, "page.htm")).AbsoluteUri, "0", "23", "", "3600000", "1", output, "map_", "", "1", New Uri(work).AbsoluteUri,
+            "quakemap", "", "", "", "vedurmap", "0", Path.Combine(work, "SCRAPEIMG_temp.htm"), "0", "0", "1", "0", "0", "0"}))
+        Dim log As String = Path.Combine(New QVSEventsHandler.CommonApplicationData().ApplicationFolderPath, "Logs", "QVSImageDownloadClassTest_" & Today.ToString("yyyyMMdd") & ".log")
+        Dim before As Integer = If(File.Exists(log), File.ReadAllLines(log).Length, 0)
+
+        Call New ImageDownloadClass.ImageDownloadController().TestDownloadImage("SCRAPEIMG")
+
+        Assert.Equal(New Byte() {1, 2, 3, 4}, File.ReadAllBytes(Path.Combine(output, "Map", "map_a.png")))
+        Assert.DoesNotContain(File.ReadAllLines(log).Skip(before), Function(l) l.Contains(",GenError,"))
+        Directory.Delete(work, True)
+    End Sub
+
+    <Fact>
     Public Sub AConvertedProfileCountsNothingInTheWeeksWhoseYearHoldsNoEvent()
         ' One M7.2 (Mw) event on 2018-06-02: of the weeks from 2019-03-09, the first 12 hold it in
         ' their trailing year, the 40 after them nothing.
