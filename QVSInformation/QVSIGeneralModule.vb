@@ -275,6 +275,7 @@ Module QVSIGeneralModule
             End If
             If m_bVerbose Then WriteLogEntry("Return value = " & DownloadDataFile.ToString, QVSLogEntryType.qetInformation, 7003)
         Catch ex As Exception
+            DownloadDataFile = False
         End Try
 
     End Function
