@@ -165,6 +165,7 @@ Public Class CQVSSendMail
         intRetry = 0
         intRetryServer = 0 'Counts the primary and alternate mail servers.
         bResend = False
+        m_bMailServerNotFound = False
         strServer = ""
         strOneMessage = ""
         sbMessageBody = New System.Text.StringBuilder("")

@@ -180,4 +180,17 @@ Public Class ConfigTests
         Assert.Equal("2023-05-06 07:08:09", cr.QuakeExists("US07M1", "ak9", "usgs", "2023-12-31", autoID))
         cr.CloseDBConnection()
     End Sub
+
+    ''' <summary>A second SendMessage, after one with no server, goes to the server now set.</summary>
+    <Fact>
+    Public Sub ASecondMailGoesToTheServerSetAfterAFirstWithout()
+        Dim mail As New CQVSSendMail With {.MailToAddressString = "a@example.org"}
+        mail.MailFrom("QVS", "qvs@example.org")
+        Dim said As String = ""
+        Assert.False(mail.SendMessage())
+        mail.MailServerPrimary = "127.0.0.1"
+        AddHandler mail.ErrorMessage, Sub(msg, src, routine, logOnly) said &= msg
+        Assert.False(mail.SendMessage())
+        Assert.Contains("SMTP Server 127.0.0.1 failed", said)
+    End Sub
 End Class
