@@ -170,7 +170,7 @@ Public Class CQVSSendMail
         strOneMessage = ""
         sbMessageBody = New System.Text.StringBuilder("")
 
-        If objFromAddress.Address = "" Then
+        If objFromAddress Is Nothing OrElse objFromAddress.Address = "" Then
             strMissing &= "Mail from address "
             bMailOK = False
         End If

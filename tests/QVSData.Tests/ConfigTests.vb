@@ -193,4 +193,14 @@ Public Class ConfigTests
         Assert.False(mail.SendMessage())
         Assert.Contains("SMTP Server 127.0.0.1 failed", said)
     End Sub
+
+    ''' <summary>SendMessage with no sender set says the sender is missing and returns False.</summary>
+    <Fact>
+    Public Sub AMailWithoutSenderIsReportedMissing()
+        Dim mail As New CQVSSendMail With {.MailServerPrimary = "127.0.0.1", .MailToAddressString = "a@example.org"}
+        Dim said As String = ""
+        AddHandler mail.ErrorMessage, Sub(msg, src, routine, logOnly) said &= msg
+        Assert.False(mail.SendMessage())
+        Assert.Contains("Mail from address", said)
+    End Sub
 End Class
