@@ -1764,7 +1764,7 @@ Public Class DateStrings
 	End Function
 	Public Function dsDayOfWeekName(ByVal DateAsString As String,
 									ByVal IncomingDateFormat As DSDateFormatEnum) _
-					  As Integer
+					  As String
 
 		'Returns the name of the weekday given a date
 		Dim ReturnVal As Integer = 0
@@ -1773,8 +1773,9 @@ Public Class DateStrings
 
 		ReturnVal = DOfWk(DateAsString,
 						  IncomingDateFormat)
+		If ReturnVal = 0 Then ReturnVal = 7
 
-		Return CInt(MyWeekDaysName(ReturnVal))
+		Return MyWeekDaysName(ReturnVal)
 
 	End Function
 

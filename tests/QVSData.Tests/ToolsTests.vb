@@ -220,4 +220,12 @@ Public Class ToolsTests
         End Function
     End Class
 
+    ''' <summary>DateStrings gives the weekday name of a date read in the format given.</summary>
+    <Fact>
+    Public Sub DateStringsGivesTheWeekdayNameOfADateInAFormat()
+        Dim ds As New DateStrings
+        Assert.Equal("Tuesday", ds.dsDayOfWeekName("2024-03-05", DSDateFormatEnum.dfDashDateAsian))
+        Assert.Equal("Sunday", ds.dsDayOfWeekName("2024-03-10", DSDateFormatEnum.dfDashDateAsian))
+    End Sub
+
 End Class
