@@ -1557,13 +1557,13 @@ Public Class EventEngine
 
   Public ReadOnly Property USGSAlertEconPNGAddr() As String
     Get
-      Return m_strUsgsAlertEconSmallPNG
+      Return m_strUsgsAlertEconPNG
     End Get
   End Property
 
   Public ReadOnly Property USGSAlertEconSmallPNGAddr() As String
     Get
-      Return m_strUsgsAlertEconPNG
+      Return m_strUsgsAlertEconSmallPNG
     End Get
   End Property
 

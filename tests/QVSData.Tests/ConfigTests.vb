@@ -203,4 +203,18 @@ Public Class ConfigTests
         Assert.False(mail.SendMessage())
         Assert.Contains("Mail from address", said)
     End Sub
+
+    ''' <summary>A USGS event page read from disk: each PAGER alert image address is the one of its own size.</summary>
+    <Fact>
+    Public Sub TheUsgsAlertImagesAreGivenByTheirSize()
+        Dim page As String = Path.Combine(Path.GetTempPath(), "us7000test.html")
+        Dim li As String = "<li><a href=""/realtime/product/losspager/us7000test/us/1/{0}.png"">x</a></li>"
+        File.WriteAllText(page, "<h2>Downloads</h2>" & vbLf & "<dl>" & vbLf & "<dt>PAGER</dt>" & vbLf & "<dd><ul>" &
+                          String.Concat({"alertecon", "alertecon_small", "alertfatal", "alertfatal_small"}.Select(Function(n) String.Format(li, n))) & "</ul></dd>" & vbLf & "</dl>" & vbLf)
+        Dim ee As New EventEngine
+        Assert.True(ee.USGSEvent(page, True, False))
+        Dim addr As String = "http://earthquake.usgs.gov/realtime/product/losspager/us7000test/us/1/"
+        Assert.Equal({addr & "alertecon.png", addr & "alertecon_small.png"}, {ee.USGSAlertEconPNGAddr, ee.USGSAlertEconSmallPNGAddr})
+        File.Delete(page)
+    End Sub
 End Class
