@@ -1575,13 +1575,13 @@ Public Class EventEngine
 
   Public ReadOnly Property USGSAlertFatalPNGAddr() As String
     Get
-      Return m_strUsgsAlertFatalSmallPNG
+      Return m_strUsgsAlertFatalPNG
     End Get
   End Property
 
   Public ReadOnly Property USGSAlertFatalSmallPNGAddr() As String
     Get
-      Return m_strUsgsAlertFatalPNG
+      Return m_strUsgsAlertFatalSmallPNG
     End Get
   End Property
 

@@ -215,6 +215,7 @@ Public Class ConfigTests
         Assert.True(ee.USGSEvent(page, True, False))
         Dim addr As String = "http://earthquake.usgs.gov/realtime/product/losspager/us7000test/us/1/"
         Assert.Equal({addr & "alertecon.png", addr & "alertecon_small.png"}, {ee.USGSAlertEconPNGAddr, ee.USGSAlertEconSmallPNGAddr})
+        Assert.Equal({addr & "alertfatal.png", addr & "alertfatal_small.png"}, {ee.USGSAlertFatalPNGAddr, ee.USGSAlertFatalSmallPNGAddr})
         File.Delete(page)
     End Sub
 End Class
