@@ -2629,6 +2629,14 @@ Public Class DateStrings
 								 Chr(0),
 								 InFmt)
 				DateElement = DatePart.Split(Sep)
+				Select Case InFmt
+					Case DSDateFormatEnum.dfDashDateAmerican, DSDateFormatEnum.dfDashDateAmerican2DY, DSDateFormatEnum.dfDashDateTimeAmerican,
+					DSDateFormatEnum.dfSlashDateAmerican, DSDateFormatEnum.dfSlashDateAmerican2DY, DSDateFormatEnum.dfSlashDateTimeAmerican,
+					DSDateFormatEnum.dfSpaceDateAmerican, DSDateFormatEnum.dfSpaceDateAmerican2DY, DSDateFormatEnum.dfSysSepDateAmerican
+						MonthNo = Int32.Parse(DateElement(0))
+					Case Else
+						MonthNo = Int32.Parse(DateElement(1))
+				End Select
 			End If
 
 

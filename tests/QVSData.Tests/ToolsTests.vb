@@ -228,4 +228,13 @@ Public Class ToolsTests
         Assert.Equal("Sunday", ds.dsDayOfWeekName("2024-03-10", DSDateFormatEnum.dfDashDateAsian))
     End Sub
 
+    ''' <summary>DateStrings gives the month of a date split on the separator given.</summary>
+    <Fact>
+    Public Sub DateStringsGivesTheMonthOfADateSplitOnASeparator()
+        Dim ds As New DateStrings
+        Assert.Equal(3, ds.dsMonth("2024-03-05T10:11:12.000Z", "-"c))
+        ds.dsDateFormatIndicator = DSDateFormatEnum.dfSlashDateAmerican
+        Assert.Equal(3, ds.dsMonth("03/05/2024", "/"c))
+    End Sub
+
 End Class
