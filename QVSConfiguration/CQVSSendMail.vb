@@ -148,8 +148,8 @@ Public Class CQVSSendMail
 
     ''' <summary>
     ''' A False return means the sender, recipients or server were missing, the alternate server was
-    ''' blank when needed, or an error escaped the per-send handler. In each of those cases a copy
-    ''' of the message is written to a file.
+    ''' blank when needed, a second send failed on the server, or an error escaped the per-send
+    ''' handler. In each of those cases a copy of the message is written to a file.
     ''' </summary>
     Public Function SendMessage() As Boolean
         Dim bMailOK As Boolean = True
@@ -255,6 +255,7 @@ Public Class CQVSSendMail
                                 bResend = True
                             Else
                                 bResend = False
+                                bMailOK = False
                             End If
                         Catch ex As Exception
                             RaiseEvent ErrorMessage("Mailing to SMTP Server " & strServer & " failed: " & ex.Message, ex.Source, "DASSendMailClass:SendMessage", True)

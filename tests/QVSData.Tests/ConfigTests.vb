@@ -218,4 +218,12 @@ Public Class ConfigTests
         Assert.Equal({addr & "alertfatal.png", addr & "alertfatal_small.png"}, {ee.USGSAlertFatalPNGAddr, ee.USGSAlertFatalSmallPNGAddr})
         File.Delete(page)
     End Sub
+
+    ''' <summary>A mail that both the primary and the alternate server refuse is reported as not sent.</summary>
+    <Fact>
+    Public Sub AMailBothServersRefuseIsNotSent()
+        Dim mail As New CQVSSendMail With {.MailServerPrimary = "127.0.0.1", .MailServerAlternate = "127.0.0.1", .MailToAddressString = "a@example.org"}
+        mail.MailFrom("QVS", "qvs@example.org")
+        Assert.False(mail.SendMessage())
+    End Sub
 End Class
