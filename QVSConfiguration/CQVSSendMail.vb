@@ -128,6 +128,7 @@ Public Class CQVSSendMail
                     mailAddress = New System.Net.Mail.MailAddress(strTo)
                     objToAddressCollection.Add(mailAddress)
                 Catch ex As Exception
+                    bBadAddress = True
                     listBadAddresses.Add(strTo & "caused an error" & ex.Message)
                 End Try
             Next strTo

@@ -226,4 +226,14 @@ Public Class ConfigTests
         mail.MailFrom("QVS", "qvs@example.org")
         Assert.False(mail.SendMessage())
     End Sub
+
+    ''' <summary>A recipient that is no mail address is reported; the others are kept.</summary>
+    <Fact>
+    Public Sub ARecipientThatIsNoAddressIsReported()
+        Dim mail As New CQVSSendMail
+        Dim said As String = ""
+        AddHandler mail.ErrorMessage, Sub(msg, src, routine, logOnly) said &= msg
+        mail.MailToAddressString = "a@example.org;not an address"
+        Assert.Contains("not an address", said)
+    End Sub
 End Class
