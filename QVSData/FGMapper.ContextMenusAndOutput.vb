@@ -223,10 +223,10 @@ Partial Public Class FGMapper
 
     ''' <summary>
     ''' Copies every form setting into MMData and MMapper, works out the map centre and span, and
-    ''' loads the rows for the map maker. It needs mapped columns and a file that has been read;
-    ''' without both it only shows a warning.
+    ''' loads the rows for the map maker, and returns True. It needs mapped columns and a file that
+    ''' has been read; without both, or when a map folder prompt stops it, it returns False.
     ''' </summary>
-    Private Sub BuildOutput()
+    Private Function BuildOutput() As Boolean
         Dim bHasFormatError As Boolean = False
         Dim intLatCol As Integer
         Dim intLonCol As Integer
@@ -289,7 +289,7 @@ Partial Public Class FGMapper
                     strMapStylePath = InputBox("Paste the private side of the pair into this field. This is the folder on your drive that corresponds to the dropbox or similar folder. Normally you would use the 'Public' folder as the root but any below that is OK if you have a specific folder for KML/KMZ files.", "Private side address", "")
                     If strMapStylePath.Trim = "" Then
                         MessageBox.Show("Cannot continue without this values.", AppTitle, MessageBoxButtons.OK)
-                        Exit Sub
+                        Exit Function
                     End If
                     'Strip any trailing \
                     If strMapStylePath.Trim.EndsWith("\") Then
@@ -306,7 +306,7 @@ Partial Public Class FGMapper
                         strMapStylePath = InputBox("Paste the public side of the pair into this field. This is the http or httpsaddress that corresponds to the private folder on your drive. This MUST be the same folder level as the private side..", "Public side address", "")
                         If strMapStylePath.Trim = "" Then
                             MessageBox.Show("Cannot continue without this values.", AppTitle, MessageBoxButtons.OK)
-                            Exit Sub
+                            Exit Function
                         End If
                         'Strip and trailing / although there should be no need for this for a webaddress.
                         If strMapStylePath.Trim.EndsWith("/") Then
@@ -318,11 +318,11 @@ Partial Public Class FGMapper
                             'Do nothing, the work is complete
                         Else
                             MessageBox.Show("Failed to set the public side value. Please report this to IxneNex.", AppTitle, MessageBoxButtons.OK)
-                            Exit Sub
+                            Exit Function
                         End If
                     Else
                         MessageBox.Show("Failed to set the private side value. Please report this to IxneNex.", AppTitle, MessageBoxButtons.OK)
-                        Exit Sub
+                        Exit Function
                     End If
                 End If
             End If
@@ -622,6 +622,7 @@ Partial Public Class FGMapper
                     MMapper.MMDataList = m_listDisplayData
                 End If
             End If
+            BuildOutput = True
 
         Else
             If Not m_bFileRead Then
@@ -633,7 +634,7 @@ Partial Public Class FGMapper
         End If
 
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Widens MinHolder and MaxHolder from their starting values using the non-blank cells in one
@@ -687,7 +688,7 @@ Partial Public Class FGMapper
         Dim dr As System.Windows.Forms.DialogResult
         ' The output is built before the preview, so the preview shows the values that will be
         ' used. The map is made only when the preview returns OK.
-        BuildOutput()
+        If Not BuildOutput() Then Exit Sub
         dr = DisplayMMData()
         If dr = Windows.Forms.DialogResult.OK Then
             MessageBox.Show("The QVS Map Maker will now create your file on a different thread. You can continue working while this is happening.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -247,7 +247,7 @@ Partial Public Class FGMapper
         Dim schemeName As String = ""
 
         allOK = False
-        BuildOutput()
+        If Not BuildOutput() Then Exit Sub
         ' Index 0 is the entry for a new scheme; any other index overwrites the selected scheme.
         If cboScheme.SelectedIndex = 0 Then
 

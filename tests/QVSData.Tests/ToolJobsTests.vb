@@ -800,4 +800,25 @@ Public Class ToolJobsTests
         End Using
     End Sub
 
+    ''' <summary>Job 41: Create the File before any file is read warns and stops there: no settings preview, no map.</summary>
+    <Fact>
+    Public Sub MapMakerMakesNoMapBeforeAFileIsRead()
+        Dim previewed As Boolean = False
+        Using f As New FGMapper
+            f.Show()
+            Application.DoEvents()
+            Answering("OK", Function()
+                                f.cmdCreateFile.PerformClick()
+                                Return Nothing
+                            End Function,
+                      Sub()
+                          For Each show As FShowMMData In Application.OpenForms.OfType(Of FShowMMData)().ToList()
+                              previewed = True
+                              show.cmdStop.PerformClick()
+                          Next
+                      End Sub)
+        End Using
+        Assert.False(previewed)
+    End Sub
+
 End Class
