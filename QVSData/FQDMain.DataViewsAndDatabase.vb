@@ -65,6 +65,11 @@ Partial Public Class FQDMain
                     IsDataGridError = True
                 End Try
 
+                If IsDataFormError Or IsDataGridError Then
+                    MessageBox.Show("Can't determine the active form. Please click the listing once and try again.", AppTitle, MessageBoxButtons.OK)
+                    Return
+                End If
+
                 ' Auto-refresh is suspended while the selected rows are read and sent. It is
                 ' resumed only after the group has been flown.
                 TurnDataRefreshOFF(childForm)

@@ -821,4 +821,22 @@ Public Class ToolJobsTests
         Assert.False(previewed)
     End Sub
 
+    ''' <summary>
+    ''' Job 68: a data window whose quake list can't be found (here it has no dock panel) flies no
+    ''' group: the user is asked to click the listing and try again.
+    ''' </summary>
+    <Fact>
+    Public Sub FlyingAGroupWithoutTheQuakeListAsksForTheListing()
+        Dim asked As Boolean = False
+        Using main As New FQDMain, child As New Form With {.Tag = "DATA"}
+            main.Show()
+            main.tmrLoad.Enabled = False
+            child.MdiParent = main
+            child.Show()
+            Answering("OK", Function() Run(main, "FlyToQuakeGroup", main, EventArgs.Empty, False),
+                      Sub() asked = asked OrElse Application.OpenForms.Cast(Of Form)().Any(Function(b) b.GetType().Name = "MessageBoxForm"))
+        End Using
+        Assert.True(asked)
+    End Sub
+
 End Class
