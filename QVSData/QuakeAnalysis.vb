@@ -410,7 +410,7 @@ Partial Public Class QuakeAnalysis
     Private Sub DataSourcesChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cboDataSource.SelectionChangeCommitted, cboDataSource2.SelectionChangeCommitted
         Dim c As ComboBox = CType(sender, ComboBox)
         Dim dt As DataTable
-        Dim tt As CfgLists.TT = New CfgLists.TT
+        Dim tt As CfgLists.TT = CType(c.SelectedItem, CfgLists.TT)
         Dim bOK As Boolean
 
         dt = New DataTable
@@ -420,14 +420,14 @@ Partial Public Class QuakeAnalysis
         ' and the second sets the latest allowed end date.
         If c.Name = cboDataSource.Name Then
             dt = MGeneral.cCommon.SelectRowsIntoDataTable("SELECT MIN(DateTimeAsString) AS [EarliestDate] FROM " & tt.SecondEntry, bOK)
-            ' CType from the result text throws if it does not parse as a date. Raising MinDate
-            ' above the current Value moves Value up to it, and MinDate above MaxDate throws.
-            If bOK = True Then dtpStartDate.MinDate = CType(dt.Rows(0).Item(0).ToString, Date)
+            ' An empty table gives no date and leaves the limit alone. Raising MinDate above the
+            ' current Value moves Value up to it, and MinDate above MaxDate throws.
+            If bOK = True AndAlso IsDate(dt.Rows(0).Item(0).ToString) Then dtpStartDate.MinDate = CType(dt.Rows(0).Item(0).ToString, Date)
         Else
             dt = MGeneral.cCommon.SelectRowsIntoDataTable("SELECT MAX(DateTimeAsString) AS [LatestDate] FROM " & tt.SecondEntry, bOK)
             ' Lowering MaxDate below the current Value moves Value down to it, and MaxDate below
             ' MinDate throws.
-            If bOK = True Then dtpEndDate.MaxDate = CType(dt.Rows(0).Item(0).ToString, Date)
+            If bOK = True AndAlso IsDate(dt.Rows(0).Item(0).ToString) Then dtpEndDate.MaxDate = CType(dt.Rows(0).Item(0).ToString, Date)
         End If
 
     End Sub

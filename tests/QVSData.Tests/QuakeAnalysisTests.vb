@@ -175,4 +175,21 @@ Public Class QuakeAnalysisTests
         Assert.StartsWith("The table tbl_TAIWDataQVS could not be read", qa.OutputMessage)
     End Sub
 
+    ''' <summary>
+    ''' Job 32 in its form: the first data source picked sets the earliest start date to its first
+    ''' quake, the second sets the latest end date to its last.
+    ''' </summary>
+    <Fact>
+    Public Sub PickedDataSourcesBoundTheListDates()
+        Using f As New QuakeAnalysis
+            f.Show()
+            For Each c As Windows.Forms.ComboBox In {CType(f.Controls.Find("cboDataSource", True)(0), Windows.Forms.ComboBox), f.cboDataSource2}
+                c.SelectedIndex = c.Items.Cast(Of QVSConfiguration.CfgLists.TT).ToList.FindIndex(Function(t) t.SecondEntry = "tbl_USGSDataQVS")
+                ToolJobsTests.Run(f, "DataSourcesChangeCommitted", c, EventArgs.Empty)
+            Next
+            Assert.Equal(#1/5/2020#, f.dtpStartDate.MinDate.Date)
+            Assert.Equal(#3/10/2020#, f.dtpEndDate.MaxDate.Date)
+        End Using
+    End Sub
+
 End Class
