@@ -2373,13 +2373,13 @@ Public Class DateStrings
 								 Chr(0),
 								 InFmt)
 				DateElement = DatePart.Split(Sep)
-				' With an explicit separator, the DSDayPosition value is used directly as the
-				' array index. Its numeric value must therefore be the element's position.
+				' With an explicit separator, the DSDayPosition value is the element's position,
+				' counted from 1.
 				If DayValuePosition = DSDayPosition.dpNotSpecified Then
 					'~ A European configuration is assumed as the default case
 					DayValuePosition = DSDayPosition.dpFirstValueAsEurope
 				End If
-				MonthNo = Int32.Parse(DateElement(DayValuePosition))
+				MonthNo = Int32.Parse(DateElement(DayValuePosition - 1))
 			End If
 
 		Catch ex As Exception

@@ -237,4 +237,10 @@ Public Class ToolsTests
         Assert.Equal(3, ds.dsMonth("03/05/2024", "/"c))
     End Sub
 
+    ''' <summary>With a separator and no day position given, the day is the first value, as in Europe.</summary>
+    <Fact>
+    Public Sub DateStringsGivesTheDayOfADateSplitOnASeparator()
+        Assert.Equal(5, New DateStrings().dsDay("05/03/2024", "/"c))
+    End Sub
+
 End Class
