@@ -49,11 +49,15 @@ Public Class ToolJobsTests
         Dim answer As New Timer With {.Interval = 100}
         AddHandler answer.Tick,
             Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.GetType().Name = "MessageBoxForm").ToList()
-                    Dim press As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply)
-                    If press Is Nothing Then box.BeginInvoke(New MethodInvoker(AddressOf box.Close)) Else box.BeginInvoke(New MethodInvoker(AddressOf press.PerformClick))
-                Next
-                If Other IsNot Nothing Then Other()
+                Try
+                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(b) b.GetType().Name = "MessageBoxForm").ToList()
+                        Dim press As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply)
+                        If press Is Nothing Then box.BeginInvoke(New MethodInvoker(AddressOf box.Close)) Else box.BeginInvoke(New MethodInvoker(AddressOf press.PerformClick))
+                    Next
+                    If Other IsNot Nothing Then Other()
+                Catch ex As InvalidOperationException
+                    ' A box shown from another thread (the map maker's) changed OpenForms meanwhile: the next tick looks again.
+                End Try
             End Sub
         answer.Start()
         Try
@@ -61,6 +65,16 @@ Public Class ToolJobsTests
         Finally
             answer.Dispose()
         End Try
+    End Function
+
+    ''' <summary>The open forms, read again when another thread opens or closes one meanwhile.</summary>
+    Private Shared Function OpenFormsNow() As List(Of Form)
+        Do
+            Try
+                Return Application.OpenForms.Cast(Of Form)().ToList()
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
     End Function
 
     ''' <summary>Every node of a tree, depth first.</summary>
@@ -704,7 +718,7 @@ Public Class ToolJobsTests
             Answering("OK", Function()
                                 f.cmdCreateFile.PerformClick()
                                 Dim waited As Integer = 0
-                                Do Until (File.Exists(kml) AndAlso Not Application.OpenForms.Cast(Of Form)().Any(Function(b) b.GetType().Name = "MessageBoxForm")) OrElse waited > 20000
+                                Do Until (File.Exists(kml) AndAlso Not OpenFormsNow().Any(Function(b) b.GetType().Name = "MessageBoxForm")) OrElse waited > 20000
                                     Application.DoEvents()
                                     Threading.Thread.Sleep(100)
                                     waited += 100
