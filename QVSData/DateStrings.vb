@@ -2037,13 +2037,14 @@ Public Class DateStrings
 		YearNo = dsYear(BaseDateString)
 		ResidueDays = 0
 
-		If OrdN > 365 AndAlso dsIsLeapYear(YearNo) Then
-			If OrdN > 366 Then
+		If OrdN > dsDaysThisYear(YearNo) Then
+			If dsIsLeapYear(YearNo) Then
 				ResidueDays = OrdN - 366
 			Else
 				ResidueDays = OrdN - 365
 			End If
 			YearNo += 1
+			OrdN = ResidueDays
 		End If
 
 		Return dsUnOrdinalDayFromDatecode(Format(YearNo,

@@ -228,6 +228,17 @@ Public Class ToolsTests
         Assert.Equal("Sunday", ds.dsDayOfWeekName("2024-03-10", DSDateFormatEnum.dfDashDateAsian))
     End Sub
 
+    ''' <summary>
+    ''' DateStrings' ordinals are days of this year: one past the year's end is in the next year.
+    ''' </summary>
+    <Fact>
+    Public Sub DateStringsGivesTheDateOfAnOrdinal()
+        Dim ds As New DateStrings
+        Dim yr As Integer = Date.Today.Year
+        Assert.Equal(yr & "-12-31T00:00:00.000Z", ds.dsUnOrdinalDay(ds.dsDaysThisYear(yr)))
+        Assert.Equal(yr + 1 & "-01-03T00:00:00.000Z", ds.dsUnOrdinalDay(ds.dsDaysThisYear(yr) + 3))
+    End Sub
+
     ''' <summary>DateStrings gives the month of a date split on the separator given.</summary>
     <Fact>
     Public Sub DateStringsGivesTheMonthOfADateSplitOnASeparator()
