@@ -3602,9 +3602,9 @@ Public Class DateStrings
 		DateOrdinal = dsOrdinalDayFromDate(CStr(DatePicked))
 		WeekOrdinal = dsOrdinalDayOfWeek(DateOrdinal)
 
-		' Example: Tuesday 5 March 2024 is ordinal 65 with weekday 2. That gives 65 - 1 + 6 =
-		' 70, which is Sunday 10 March.
-		ReturnInt = DateOrdinal - (WeekOrdinal - 1) + (7 - 1)
+		' Example: Tuesday 5 March 2024 is ordinal 65 with weekday 2. That gives 65 + 5 = 70,
+		' which is Sunday 10 March. A Sunday, weekday 0, is the last day of its own week.
+		ReturnInt = DateOrdinal + (7 - WeekOrdinal) Mod 7
 
 		Return ReturnInt
 

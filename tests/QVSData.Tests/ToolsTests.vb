@@ -229,14 +229,28 @@ Public Class ToolsTests
     End Sub
 
     ''' <summary>
-    ''' DateStrings' ordinals are days of this year: one past the year's end is in the next year.
+    ''' DateStrings' ordinals are days of this year: one past the year's end is in the next year, and
+    ''' a week's last day (Sunday) is the date itself on a Sunday and may fall in the next year.
     ''' </summary>
     <Fact>
-    Public Sub DateStringsGivesTheDateOfAnOrdinal()
+    Public Sub DateStringsGivesTheDateOfAnOrdinalAndTheWeeksLastDay()
         Dim ds As New DateStrings
         Dim yr As Integer = Date.Today.Year
         Assert.Equal(yr & "-12-31T00:00:00.000Z", ds.dsUnOrdinalDay(ds.dsDaysThisYear(yr)))
         Assert.Equal(yr + 1 & "-01-03T00:00:00.000Z", ds.dsUnOrdinalDay(ds.dsDaysThisYear(yr) + 3))
+        ' The week helpers read the date as text in the culture's short date form, here the Zulu one.
+        Dim was As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim ci As Globalization.CultureInfo = CType(Globalization.CultureInfo.InvariantCulture.Clone(), Globalization.CultureInfo)
+        ci.DateTimeFormat.ShortDatePattern = "yyyy-MM-dd"
+        Threading.Thread.CurrentThread.CurrentCulture = ci
+        Try
+            Dim june As New Date(yr, 6, 1)
+            For Each d As Date In {june.AddDays((7 - june.DayOfWeek) Mod 7), New Date(yr, 12, 31)}
+                Assert.Equal(d.AddDays((7 - d.DayOfWeek) Mod 7).ToString("yyyy-MM-dd") & "T00:00:00.000Z", ds.dsLastDayOfThisWeek(d))
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = was
+        End Try
     End Sub
 
     ''' <summary>DateStrings gives the month of a date split on the separator given.</summary>
