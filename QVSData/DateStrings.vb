@@ -2870,9 +2870,9 @@ Public Class DateStrings
 #Region "Measurement and validation section"
 
 	''' <summary>
-	''' Checks run in order: space, slash, dash without T or Z, then T. Input with none of these
-	''' keeps the class default. The length rules below can then override the guess. Example:
-	''' 2024-03-05 takes the dash branch and comes back as dfDashDateAsian.
+	''' Checks run in order: space, slash, dash without T or Z, T without Z, then T with Z. Input
+	''' with none of these keeps the class default. The length rules below can then override the
+	''' guess. Example: 2024-03-05 takes the dash branch and comes back as dfDashDateAsian.
 	''' </summary>
 	Public Function dsGuessFormat(ByVal DateIn As String) As DSDateFormatEnum
 
@@ -2907,7 +2907,7 @@ Public Class DateStrings
 			ReturnEnum = CheckOutDate(ArrayOfParts,
 									  "-")
 
-		ElseIf DateIn.Contains("T") Then
+		ElseIf DateIn.Contains("T") AndAlso Not DateIn.Contains("Z") Then
 			'~ Date-time separator - could be either the dbase format or the full format
 			If DateIn.Length = 19 Then
 				' 19 characters matches yyyy-MM-ddTHH:mm:ss. Any other length containing a T
