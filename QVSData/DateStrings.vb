@@ -3342,15 +3342,15 @@ Public Class DateStrings
 			Case DSDateFormatEnum.dfSlashDateEuropean2DY
 				ReturnString = Format(DayNumber,
 									  "00") & "/" & Format(MonthNumber,
-															 "00") & "/" & Format(YearNumber,
+															 "00") & "/" & Format(YearNumber Mod 100,
 								 "00")
 			Case DSDateFormatEnum.dfSlashDateAmerican2DY
 				ReturnString = Format(MonthNumber,
 									  "00") & "/" & Format(DayNumber,
-															 "00") & "/" & Format(YearNumber,
+															 "00") & "/" & Format(YearNumber Mod 100,
 								 "00")
 			Case DSDateFormatEnum.dfSlashDateAsian2DY
-				ReturnString = Format(YearNumber,
+				ReturnString = Format(YearNumber Mod 100,
 									  "00") & "/" & Format(MonthNumber,
 															 "00") & "/" & Format(DayNumber,
 								 "00")
@@ -3372,16 +3372,16 @@ Public Class DateStrings
 			Case DSDateFormatEnum.dfNoSepDateEuropean2DY
 				ReturnString = Format(DayNumber,
 											  "00") & Format(MonthNumber,
-															 "00") & Format(YearNumber,
-								 "0000")
+															 "00") & Format(YearNumber Mod 100,
+								 "00")
 			Case DSDateFormatEnum.dfNoSepDateAmerican2DY
 				ReturnString = Format(MonthNumber,
 											  "00") & Format(DayNumber,
-															 "00") & Format(YearNumber,
-								 "0000")
+															 "00") & Format(YearNumber Mod 100,
+								 "00")
 			Case DSDateFormatEnum.dfNoSepDateAsian2DY
-				ReturnString = Format(YearNumber,
-											  "0000") & Format(MonthNumber,
+				ReturnString = Format(YearNumber Mod 100,
+											  "00") & Format(MonthNumber,
 															   "00") & Format(DayNumber,
 								 "00")
 			' DateSerial rolls out-of-range values into a valid date before the month name is

@@ -254,6 +254,16 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>The two-digit-year formats write the year with two digits.</summary>
+    <Fact>
+    Public Sub DateStringsWritesTwoDigitYearsInTheTwoDigitYearFormats()
+        Dim ds As New DateStrings
+        Assert.Equal("050324", ds.dsFormattedDateFromElements(2024, 3, 5, DSDateFormatEnum.dfNoSepDateEuropean2DY))
+        Assert.Equal("240305", ds.dsFormatConvert("050324", DSDateFormatEnum.dfNoSepDateEuropean2DY, DSDateFormatEnum.dfNoSepDateAsian2DY))
+        Assert.Equal("030524", ds.dsFormattedDateFromElements(2024, 3, 5, DSDateFormatEnum.dfNoSepDateAmerican2DY))
+        Assert.Equal("05/03/24", ds.dsFormattedDateFromElements(2024, 3, 5, DSDateFormatEnum.dfSlashDateEuropean2DY))
+    End Sub
+
     ''' <summary>DateStrings gives the month of a date split on the separator given.</summary>
     <Fact>
     Public Sub DateStringsGivesTheMonthOfADateSplitOnASeparator()
