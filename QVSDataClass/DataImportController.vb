@@ -125,6 +125,8 @@ Public Class DataImportController
             If m_bInitialised = True Then
                 MDIGeneral.eCounts.ClearCounts()
                 MDIGeneral.NewAlertList.Clear()
+                m_bDatedImport = False
+                m_bOutputToCSV = False
                 For Each singleJob In m_listDataJobs
 
                     Select Case singleJob
@@ -525,6 +527,8 @@ Public Class DataImportController
 
         m_bSuppressDownload = SuppressDownload
         m_strCSVDataStore = CSVDataStore
+        m_bDatedImport = False
+        m_bOutputToCSV = False
 
         Try
             Select Case JOB

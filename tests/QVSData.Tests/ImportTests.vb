@@ -192,6 +192,24 @@ Partial Public Class ImportTests
         Assert.Equal({"IC20240105T033500N01", "IC20240105T041000N01"}, db.Rows("SELECT QuakeID FROM tbl_ICEDataQVS ORDER BY DateTimeAsString").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
     End Sub
 
+    <Fact>
+    Public Sub AJobRunAfterADatedCsvExportOnTheSameControllerWritesTheDatabase()
+        ' A dated NEWZ export to CSV (its feed missing), then the USGS job on the same controller:
+        ' the USGS quake goes to the database, and no CSV file is made.
+        Dim csv As String = Path.Combine(db.Feeds, "nz-export.csv")
+        Dim ms As Long = CLng((DateTime.UtcNow.Date.AddHours(-5) - New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds)
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS")
+        db.Exec("ConfigDB.sdf", "DELETE FROM DataJobs WHERE DataClass = 'NEWZ'",
+                "INSERT INTO DataJobs (DataClass,BaseURL,IncomingFileName,Initialised,Suspended,OutputFolder) VALUES ('NEWZ','" & New Uri(Path.Combine(db.Feeds, "no-nz-")).AbsoluteUri & "','nzquakes.csv',1,1,'" & db.Folder & "\QVS Data Folder\Import')",
+                "UPDATE DataJobs SET BaseURL = '" & db.Feed("usgs-after.json", UsgsFeed(UsgsFeature("3001", 4.4D, ms, 174.75D, -41.3D, 22, "Cook Strait"))) & "' WHERE DataClass = 'US07M1'")
+        Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSServ)
+        controller.InitiateADatedImport("NEWZ", "2024-01-01", "2024-01-05", csv)
+        controller.InitiateAnImport("US07M1")
+
+        Assert.Equal({"3001"}, db.Rows("SELECT QuakeID FROM tbl_USGSDataQVS").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+        Assert.False(File.Exists(csv))
+    End Sub
+
     ''' <summary>
     ''' Runs the data jobs Runs times with only the ICE job, on an Icelandic page of two events:
     ''' 04:10 at 64.657 (listed first) and 03:34 at 63.936, -21.156, M3.6, 5.4 km deep.
