@@ -488,10 +488,10 @@ Public Class InformationServer
                     dayCounter = returnDate.DayOfYear
                     ' 28-day periods are numbered by ceiling(day of year / 28). Day 40 gives
                     ' period 2 and a first slot 56 days after 1 January. Days 365 and 366 give
-                    ' 14, which falls back to 1 January.
+                    ' 14, which moves on to 1 January of the next year.
                     periodCounter = CInt(Math.Ceiling(dayCounter / 28))
                     If periodCounter > 13 Then
-                        returnDate = DateSerial(Year(returnDate), 1, 1)
+                        returnDate = DateSerial(Year(returnDate) + 1, 1, 1)
                     Else
                         returnDate = DateSerial(Year(returnDate), 1, 1).AddDays(28 * periodCounter)
                     End If
@@ -558,7 +558,10 @@ Public Class InformationServer
                         returnDate = returnDate.AddDays(28)
                         dayCounter = returnDate.DayOfYear
                         periodCounter = CInt(Math.Ceiling(dayCounter / 28))
-                        If periodCounter > 13 Then returnDate = DateSerial(Year(returnDate), 1, 1)
+                        If periodCounter > 13 Then
+                            returnDate = DateSerial(Year(returnDate) + 1, 1, 1)
+                            periodCounter = 1
+                        End If
 
                     Case QVSConfiguration.EnumSets.MagProfileReportPeriods.prpMonth
                         dateString = Year(returnDate).ToString() & "-" & Format(periodCounter, "00")

@@ -120,6 +120,21 @@ Public Class LibrariesTests
     End Sub
 
     <Fact>
+    Public Sub TheTwentyEightDayProfileSteppingPastItsYearsLastPeriodGoesOnToTheNextYear()
+        ' From 2024-03-09 the slots start 28 days apart from 25 March; the one due on day 365 (30
+        ' December) begins the next year's first period instead.
+        Dim qis As New QVSInformation.InformationServer()
+        qis.ReportStartDate = "2024-03-09"
+        qis.ReportFinishDate = "2025-03-08"
+        qis.ReportPeriod = EnumSets.MagProfileReportPeriods.prpLunarMonth
+        qis.Magnitude = 5
+        Dim slots As List(Of CfgLists.TT2Dec) = qis.CreateMagDataProfile
+
+        Assert.Equal({"2024-12-02", "2025-01-01", "2025-01-29"}, slots.Skip(9).Take(3).Select(Function(s) s.SecondTextEntry))
+        Assert.Equal("2025-01", slots(10).FirstTextEntry)
+    End Sub
+
+    <Fact>
     Public Sub AOneImageScrapeJobFetchesItsMapAndLogsNoError()
         Dim work As String = Path.Combine(Path.GetTempPath(), "qvs-scrape-" & Guid.NewGuid().ToString("N"))
         Dim output As String = Path.Combine(work, "out")
