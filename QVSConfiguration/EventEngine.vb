@@ -198,16 +198,16 @@ Public Class EventEngine
       m_strUsgsWebURL = remoteURL
     Else        ' already read this event - just reread it from disk. It's easier that way.
 
-      ' In disk mode EventFileOrID is the local file path itself, and success is reported without
-      ' any download.
+      ' In disk mode EventFileOrID is the local file path itself, read without any download. A
+      ' path without ".htm" is not read and reports failure.
       If EventFileOrID.Contains(".htm") = False Then
         eqFromURL = ""
         targetFilePathname = ""
         success = False
       Else
         targetFilePathname = EventFileOrID
+        success = True
       End If
-      success = True
     End If
 
     If success Then

@@ -236,4 +236,10 @@ Public Class ConfigTests
         mail.MailToAddressString = "a@example.org;not an address"
         Assert.Contains("not an address", said)
     End Sub
+
+    ''' <summary>A USGS event read from disk by a name without the html extension is not read: False, no exception.</summary>
+    <Fact>
+    Public Sub AUsgsEventFromDiskWithoutHtmlNameIsNotRead()
+        Assert.False(New EventEngine().USGSEvent(Path.Combine(Path.GetTempPath(), "us7000test.txt"), True, False))
+    End Sub
 End Class
