@@ -149,8 +149,8 @@ Public Class CQVSSendMail
 
     ''' <summary>
     ''' A False return means the sender, recipients or server were missing, the alternate server was
-    ''' blank when needed, a second send failed on the server, or an error escaped the per-send
-    ''' handler. In each of those cases a copy of the message is written to a file.
+    ''' blank when needed, a recipient failed on the alternate server too, or an error escaped the
+    ''' per-send handler. In each of those cases a copy of the message is written to a file.
     ''' </summary>
     Public Function SendMessage() As Boolean
         Dim bMailOK As Boolean = True
@@ -162,10 +162,10 @@ Public Class CQVSSendMail
         Dim strServer As String
         Dim strMissing As String = "The following elements were missing: "
         Dim strAttachFileName As String = ""
+        Dim listSent As New List(Of System.Net.Mail.MailAddress)
 
         intRetry = 0
         intRetryServer = 0 'Counts the primary and alternate mail servers.
-        bResend = False
         m_bMailServerNotFound = False
         strServer = ""
         strOneMessage = ""
@@ -207,10 +207,12 @@ Public Class CQVSSendMail
             Try
                 Do
                     strOneMessage = ""
+                    bResend = False
                     Dim objMailAddress As System.Net.Mail.MailAddress
                     ' Each message has a single To address, so recipients never see each other's
-                    ' addresses.
+                    ' addresses. A resend skips the recipients already served.
                     For Each objMailAddress In objToAddressCollection
+                        If intRetryServer > 0 AndAlso listSent.Contains(objMailAddress) Then Continue For
 
                         Dim objMailMessage As New System.Net.Mail.MailMessage(objFromAddress, objMailAddress)
 
@@ -244,15 +246,13 @@ Public Class CQVSSendMail
                         Dim mailer As New System.Net.Mail.SmtpClient(strServer)
                         Try
                             mailer.Send(objMailMessage)
-                            bResend = False
+                            listSent.Add(objMailAddress)
                             RaiseEvent AuditEvent("Success", "SendMessage", "CSendMailClass")
                         Catch exSMTP As System.Net.Mail.SmtpException
                             RaiseEvent ErrorMessage("Mailing to SMTP Server " & strServer & " failed: " & exSMTP.Message, exSMTP.Source, "DASSendMailClass:SendMessage", True)
-                            ' intRetryServer counts SMTP failures across all passes, so only the
-                            ' first failure asks for a resend. bResend is overwritten for every
-                            ' recipient, so it reflects the last recipient sent in the pass.
-                            intRetryServer = CType(intRetryServer + 1, Short)
-                            If intRetryServer = 1 Then
+                            ' A failure on the first server asks for a resend; one on the alternate
+                            ' fails the mail.
+                            If intRetryServer = 0 Then
                                 bResend = True
                             Else
                                 bResend = False
@@ -268,11 +268,12 @@ Public Class CQVSSendMail
                         mailer = Nothing
 
                     Next objMailAddress
-                    ' A resend goes through the whole recipient list again on the alternate
+                    ' A resend goes through the recipients not yet served on the alternate
                     ' server.
                     If bResend Then
                         If m_strAlternateMailServer.Trim > "" Then
                             strServer = m_strAlternateMailServer
+                            intRetryServer = CType(intRetryServer + 1, Short)
                         Else
                             bResend = False
                             m_bMailServerNotFound = True

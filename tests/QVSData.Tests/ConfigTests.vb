@@ -242,4 +242,59 @@ Public Class ConfigTests
     Public Sub AUsgsEventFromDiskWithoutHtmlNameIsNotRead()
         Assert.False(New EventEngine().USGSEvent(Path.Combine(Path.GetTempPath(), "us7000test.txt"), True, False))
     End Sub
+
+    ''' <summary>
+    ''' Recipients the primary server refuses are sent again on the alternate, all of them and only
+    ''' them, whatever the recipients after them do.
+    ''' </summary>
+    <Fact>
+    Public Sub RecipientsRefusedByThePrimaryAloneAreSentOnTheAlternate()
+        Dim taken As New List(Of String)
+        Dim primary = SmtpListener("127.0.0.1", "<a@example.org><c@example.org>", taken), alternate = SmtpListener("127.0.0.2", "", taken)
+        Dim sent As New List(Of Boolean)
+        For Each recipients As String In {"a@example.org;b@example.org;c@example.org", "b@example.org;c@example.org"}
+            Dim mail As New CQVSSendMail With {.MailServerPrimary = "127.0.0.1", .MailServerAlternate = "127.0.0.2", .MailToAddressString = recipients}
+            mail.MailFrom("QVS", "qvs@example.org")
+            sent.Add(mail.SendMessage())
+        Next
+        primary.Stop() : alternate.Stop()
+        Assert.Equal({True, True}, sent)
+        Assert.Equal({"127.0.0.1 <b@example.org>", "127.0.0.2 <a@example.org>", "127.0.0.2 <c@example.org>", "127.0.0.1 <b@example.org>", "127.0.0.2 <c@example.org>"}, taken)
+    End Sub
+
+    ''' <summary>An SMTP listener on port 25 of ip that refuses the recipients in refused and adds "ip &lt;recipient&gt;" to taken for each message it takes.</summary>
+    Private Shared Function SmtpListener(ip As String, refused As String, taken As List(Of String)) As Net.Sockets.TcpListener
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Parse(ip), 25)
+        listener.Start()
+        Dim serve As New Threading.Thread(
+            Sub()
+                Try
+                    Do
+                        Using client = listener.AcceptTcpClient(), r As New StreamReader(client.GetStream()), w As New StreamWriter(client.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                            Dim rcpt As String = ""
+                            w.WriteLine("220 test")
+                            Dim line As String = r.ReadLine()
+                            Do Until line Is Nothing OrElse line.StartsWith("QUIT")
+                                If line.StartsWith("RCPT") Then rcpt = line.Split(":"c)(1)
+                                If line.StartsWith("RCPT") AndAlso refused.Contains(rcpt) Then
+                                    w.WriteLine("550 refused")
+                                ElseIf line.StartsWith("DATA") Then
+                                    w.WriteLine("354 go on")
+                                    Do : Loop Until r.ReadLine() = "."
+                                    taken.Add(ip & " " & rcpt)
+                                    w.WriteLine("250 taken")
+                                Else
+                                    w.WriteLine("250 ok")
+                                End If
+                                line = r.ReadLine()
+                            Loop
+                            w.WriteLine("221 bye")
+                        End Using
+                    Loop
+                Catch ex As Exception
+                End Try
+            End Sub) With {.IsBackground = True}
+        serve.Start()
+        Return listener
+    End Function
 End Class
