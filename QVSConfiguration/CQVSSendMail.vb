@@ -149,8 +149,9 @@ Public Class CQVSSendMail
 
     ''' <summary>
     ''' A False return means the sender, recipients or server were missing, the alternate server was
-    ''' blank when needed, a recipient failed on the alternate server too, or an error escaped the
-    ''' per-send handler. In each of those cases a copy of the message is written to a file.
+    ''' blank when needed, a recipient failed on the alternate server too, a send failed with an error
+    ''' other than SMTP, or an error escaped the per-send handler. In each of those cases a copy of
+    ''' the message is written to a file.
     ''' </summary>
     Public Function SendMessage() As Boolean
         Dim bMailOK As Boolean = True
@@ -260,7 +261,7 @@ Public Class CQVSSendMail
                             End If
                         Catch ex As Exception
                             RaiseEvent ErrorMessage("Mailing to SMTP Server " & strServer & " failed: " & ex.Message, ex.Source, "DASSendMailClass:SendMessage", True)
-                            bResend = False
+                            bMailOK = False
                         End Try
 
                         ' Disposing the message also releases the attachment files it opened.
