@@ -1661,7 +1661,7 @@ Module MGeneral
             End Try
         End If
 
-        Return bSuccess
+        Return bSuccess And bOK
     End Function
 
     ' ##########################################################################################

@@ -255,6 +255,24 @@ Public Class WebicorderTests
     End Sub
 
     ''' <summary>
+    ''' Refilling the stations from the local files (as Refresh The Stations Data does) fails when the
+    ''' channel file can't be read, and the stations stay as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub ALocalStationsRefillWithoutItsChannelFileFailsAndKeepsTheStations()
+        Dim import As String = Path.Combine(New QVSEventsHandler.CommonApplicationData().ApplicationFolderPath, "QVS Data Folder", "Import")
+        Directory.CreateDirectory(import)
+        File.WriteAllText(Path.Combine(import, "realtimeStations.txt"), "INSERT INTO tbl_realtimeStations (network,station,location,latitude,longitude,elevation) VALUES ('IU','ANMO','Albuquerque',34.9,-106.5,1850)" & vbLf)
+        File.Delete(Path.Combine(import, "realtimeChannels.txt"))
+        Dim filled As Boolean
+        Using cn As New Data.SqlServerCe.SqlCeConnection("Data Source=" & Path.Combine(import, "..", "..", "ConfigDB.sdf") & ";Password='';")
+            ListTests.RunAnswering(Sub() filled = MGeneral.FillRealtimeStations(cn, True, True), Sub(dlg) dlg.Close())
+        End Using
+        Assert.False(filled)
+        Assert.Equal({"PB"}, MGeneral.Config.ReturnRTNetworkList())
+    End Sub
+
+    ''' <summary>
     ''' Start Slide Show steps from the first stored plot to the second when the plots' paths carry
     ''' Windows separators, as the plots folder setting writes them.
     ''' </summary>
