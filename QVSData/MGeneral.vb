@@ -1598,7 +1598,7 @@ Module MGeneral
                     Loop
 
                 Catch ex As Exception
-                    bSuccess = False
+                    bOK = False
                 Finally
                     If reader IsNot Nothing Then
                         reader.Close()
