@@ -334,7 +334,8 @@ Partial Public Class QuakeAnalysis
 
 #Region "User Settings Handlers."
     ''' <summary>
-    ''' Each failure adds a line to sMsg, and a failed setting does not stop the ones after it.
+    ''' Each failure adds a line to sMsg, shown once all have been tried; a failed setting does
+    ''' not stop the ones after it.
     ''' Booleans are stored as "1" or "0". Period is stored by ItemData, while element, scale and
     ''' both data sources are stored by list index, so reordering those lists changes what saved
     ''' values mean.
@@ -367,6 +368,8 @@ Partial Public Class QuakeAnalysis
         If bOK = False Then sMsg += "The stress loading multiplier failed to store." & vbCrLf
 
         bOK = MGeneral.Config.SetParameterByName("ffestressperiod", cboAverageStressPeriod.SelectedIndex.ToString, EnumSets.ParamDataTypes.usrDecimal)
+        If bOK = False Then sMsg += "The stress period selection failed to store." & vbCrLf
+
         bOK = MGeneral.Config.SetParameterByName("ffeminmag", nudMinMag.Value.ToString, EnumSets.ParamDataTypes.usrDecimal)
         If bOK = False Then sMsg += "The min magnitude value failed to store." & vbCrLf
 
@@ -401,6 +404,8 @@ Partial Public Class QuakeAnalysis
 
         bOK = MGeneral.Config.SetParameterByName("ffegroupselected", IIf(chkGrpSelOnly.Checked = True, "1", "0"))
         If bOK = False Then sMsg += "The group by selection flag failed to store." & vbCrLf
+
+        If sMsg <> "" Then MessageBox.Show(sMsg, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
     End Sub
     Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs) Handles tsbtnClose.Click

@@ -192,4 +192,29 @@ Public Class QuakeAnalysisTests
         End Using
     End Sub
 
+    ''' <summary>Job 32's Save These Settings: a setting that fails to store is named in a message to the user.</summary>
+    <Fact>
+    Public Sub ASettingThatFailsToStoreIsReported()
+        Dim cfg As String = IO.Path.Combine(New QVSEventsHandler.CommonApplicationData().ApplicationFolderPath, "ConfigDB.sdf")
+        Dim said As String = ""
+        ConfigTests.Databases.Run(cfg, {"INSERT", "UPDATE"}.Select(Function(op) "CREATE TRIGGER noMinMag" & op & " BEFORE " & op & " ON ParameterValues WHEN NEW.ParameterName = 'ffeminmag' BEGIN SELECT RAISE(ABORT, 'not stored'); END").ToArray)
+        Try
+            Using f As New QuakeAnalysis
+                f.Show()
+                ToolJobsTests.Answering("OK", Function()
+                                                  f.tsbtnSaveSettings.PerformClick()
+                                                  Return Nothing
+                                              End Function,
+                                        Sub()
+                                            For Each box In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(b) b.GetType().Name = "MessageBoxForm")
+                                                said &= CStr(ToolJobsTests.Field(box, "msgbox_text"))
+                                            Next
+                                        End Sub)
+            End Using
+        Finally
+            ConfigTests.Databases.Run(cfg, "DROP TRIGGER noMinMagINSERT", "DROP TRIGGER noMinMagUPDATE")
+        End Try
+        Assert.Contains("The min magnitude value failed to store.", said)
+    End Sub
+
 End Class
