@@ -215,7 +215,7 @@ Public Class FDataJobMaint
                 Case "NEWZ"
                     'Check to see if any other New Zealand jobs are active(enabled)
                     'as a job has been enabled
-                    If Not CBool(MGeneral.Config.DataJobsParameter("NEWZ", DataJobParams.djpSuspended)) Then
+                    If lstJobs.Items.Cast(Of String).Any(Function(j) j <> tmpJobname AndAlso MGeneral.Config.DataTableFromClass(j) = MGeneral.Config.DataTableFromClass(tmpJobname) AndAlso Not CBool(MGeneral.Config.DataJobsParameter(j, DataJobParams.djpSuspended))) Then
                         ActiveUS30PointM2 = True
                     End If
 

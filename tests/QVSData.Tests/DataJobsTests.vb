@@ -332,4 +332,27 @@ Public Class DataJobsTests
         Assert.Equal(35.56D, CDec(db.Rows("SELECT Latitude FROM tbl_QDFormerValues WHERE QuakeID = 'JQ1'").Rows(0)(0)))
         Assert.Equal(0, db.Rows("SELECT AutoID FROM tbl_WaitReview").Rows.Count)
     End Sub
+
+    ''' <summary>Data Service Jobs: the active NEWZ job, the only New Zealand job, is shown active, without the warning of another active one.</summary>
+    <Fact>
+    Public Sub TheActiveNewZealandJobIsShownActive()
+        db.Exec("ConfigDB.sdf", "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('NEWZ','',1,0,'nzquakes.csv','')")
+        Dim warned As Boolean = False
+        Try
+            Using f As New FDataJobMaint
+                f.Show()
+                ToolJobsTests.Run(f, "Timer1_Tick", f, EventArgs.Empty)
+                f.lstJobs.SelectedItem = "US07M2"
+                ToolJobsTests.Answering("OK", Function()
+                                                  f.lstJobs.SelectedItem = "NEWZ"
+                                                  Return Nothing
+                                              End Function,
+                                        Sub() warned = warned OrElse Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Any(Function(b) b.GetType().Name = "MessageBoxForm"))
+                Assert.False(f.chkSuspended.Checked)
+            End Using
+        Finally
+            db.Exec("ConfigDB.sdf", "DELETE FROM DataJobs WHERE DataClass = 'NEWZ'")
+        End Try
+        Assert.False(warned)
+    End Sub
 End Class
