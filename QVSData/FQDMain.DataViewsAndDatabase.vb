@@ -70,55 +70,57 @@ Partial Public Class FQDMain
                     Return
                 End If
 
-                ' Auto-refresh is suspended while the selected rows are read and sent. It is
-                ' resumed only after the group has been flown.
+                ' Auto-refresh is suspended while the selected rows are read and sent. The Finally
+                ' resumes it, also when a row's cell can't be converted.
                 TurnDataRefreshOFF(childForm)
 
-                With FlyToObj
-                    .ClearEventData()
+                Try
+                    With FlyToObj
+                        .ClearEventData()
 
-                    .IsQuakeEvent = True
-                    .IsStationLocation = False
-                    ' Group names carry the time to the second, so two groups built in the same
-                    ' second get the same name.
-                    .GroupFileName = "eqgrp" & Now.ToString("yyyyMMdd_HHmmss")
+                        .IsQuakeEvent = True
+                        .IsStationLocation = False
+                        ' Group names carry the time to the second, so two groups built in the same
+                        ' second get the same name.
+                        .GroupFileName = "eqgrp" & Now.ToString("yyyyMMdd_HHmmss")
 
-                    Dim row As DataGridViewRow
-                    Dim Qdp As QuakeEventData
+                        Dim row As DataGridViewRow
+                        Dim Qdp As QuakeEventData
 
-                    ' Cell indexes are fixed: 0 id, 1 network, 3 version, 4 date, 5 latitude, 6
-                    ' longitude, 7 magnitude, 8 magnitude type, 10 stations, 11 depth, 12
-                    ' location, 20 revised. The grid's column order must keep these positions.
-                    ' CDec, CShort and CBool throw on a DBNull or non-numeric cell.
-                    For Each row In eDataGrid.SelectedRows
-                        Qdp = New QuakeEventData
-                        Qdp.Depth = CDec(row.Cells(11).Value)
-                        Qdp.EventDateAsString = CStr(row.Cells(4).Value)
-                        Qdp.EventID = CStr(row.Cells(0).Value)
-                        Qdp.Location = CStr(row.Cells(12).Value)
-                        Qdp.Latitude = CDec(row.Cells(5).Value)
-                        Qdp.Longitude = CDec(row.Cells(6).Value)
-                        Qdp.Magnitude = CDec(row.Cells(7).Value)
-                        Qdp.MagType = CStr(row.Cells(8).Value)
-                        Qdp.NetworkSource = CStr(row.Cells(1).Value)
-                        Qdp.NumOfStations = CShort(row.Cells(10).Value)
-                        Qdp.Revised = CBool(row.Cells(20).Value)
-                        Qdp.VersionNumber = CStr(row.Cells(3).Value)
+                        ' Cell indexes are fixed: 0 id, 1 network, 3 version, 4 date, 5 latitude, 6
+                        ' longitude, 7 magnitude, 8 magnitude type, 10 stations, 11 depth, 12
+                        ' location, 20 revised. The grid's column order must keep these positions.
+                        ' CDec, CShort and CBool throw on a DBNull or non-numeric cell.
+                        For Each row In eDataGrid.SelectedRows
+                            Qdp = New QuakeEventData
+                            Qdp.Depth = CDec(row.Cells(11).Value)
+                            Qdp.EventDateAsString = CStr(row.Cells(4).Value)
+                            Qdp.EventID = CStr(row.Cells(0).Value)
+                            Qdp.Location = CStr(row.Cells(12).Value)
+                            Qdp.Latitude = CDec(row.Cells(5).Value)
+                            Qdp.Longitude = CDec(row.Cells(6).Value)
+                            Qdp.Magnitude = CDec(row.Cells(7).Value)
+                            Qdp.MagType = CStr(row.Cells(8).Value)
+                            Qdp.NetworkSource = CStr(row.Cells(1).Value)
+                            Qdp.NumOfStations = CShort(row.Cells(10).Value)
+                            Qdp.Revised = CBool(row.Cells(20).Value)
+                            Qdp.VersionNumber = CStr(row.Cells(3).Value)
 
-                        .AddEventDataToGroup(Qdp)
-                    Next
+                            .AddEventDataToGroup(Qdp)
+                        Next
 
-                    If Not MapGroup Then
-                        .FlyAsEarthGroup()
-                    Else
-                        .FlyAsMapGroup()
-                    End If
+                        If Not MapGroup Then
+                            .FlyAsEarthGroup()
+                        Else
+                            .FlyAsMapGroup()
+                        End If
 
-                End With
+                    End With
 
-                FlyToObj = Nothing
-
-                TurnDataRefreshON(childForm)
+                    FlyToObj = Nothing
+                Finally
+                    TurnDataRefreshON(childForm)
+                End Try
 
             Else
 
