@@ -828,7 +828,8 @@ Public Class FCPlot
                     computedate = CDate(drFirst(0))
                     intWorkingDate = 1
                     dtStartDate = computedate
-                    dtEndDate = CDate(drLast(0))
+                    ' One day past the last row's day, as above, so the loop adds that day too.
+                    dtEndDate = CDate(drLast(0)).AddDays(1.0#)
                     Do
                         lstTT2Dec.Add(New CfgLists.TT2Dec(computedate.ToString("yyyy-MM-dd"), WeekDayText$(Weekday(computedate, FirstDayOfWeek.Sunday)), 0.0, 0.0))
                         computedate = dtStartDate.AddDays(CDbl(intWorkingDate))

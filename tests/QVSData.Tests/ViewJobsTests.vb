@@ -53,6 +53,21 @@ Public Class ViewJobsTests
     End Sub
 
     <Fact>
+    Public Sub AHoldingSourcesDaysRunFromItsFirstRowsDayToItsLastRowsDay()
+        Dim frm As FCPlot = OpenChart("CUMCOUNT", "US07M1")
+        ' The chosen source marked as the holding one: its days are taken from the rows returned.
+        GetType(FCPlot).GetField("m_intHoldingNumber", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, frm.tscboDataSource.SelectedIndex)
+        ' ALASKA two days ago, CHILE one day ago; then ALASKA alone, a single day.
+        For Each search In {Tuple.Create("CHILE|ALASKA", {1, 2}), Tuple.Create("ALASKA", {1})}
+            frm.txtSearch.Text = search.Item1
+            frm.tsbtnPlot.PerformClick()
+            Dim totals = frm.zgrphPlot.GraphPane.CurveList("Totals").Points
+            Assert.Equal(search.Item2, Enumerable.Range(0, totals.Count).Select(Function(i) CInt(totals(i).Y)).ToArray)
+        Next
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub TheLocationTabListsThePlacesOfTheChosenSource()
         Dim frm As FCPlot = OpenChart("MAGONLY", "EMSC")
         Dim places = CType(frm.cboLocation.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray
