@@ -72,8 +72,8 @@ Public Class FImportMsgProcess
                     s1 = row.Item("ValuesString").ToString
                     ' ValuesString holds two records split by "|". Element 0 is the stored event
                     ' and element 1 is the new one. Each record is comma-separated, and its
-                    ' position decides the field, so a value containing a comma shifts every later
-                    ' field.
+                    ' position decides the field. A location containing commas is joined back
+                    ' into field 14, so the eight fields after it keep their positions.
                     FailStringList = s1.Split("|"c)
                     ' The collection keys each record as "R" plus the AutoID. Item("R" & I1) and
                     ' the later ID.Substring(1) both rely on that prefix.
@@ -84,6 +84,7 @@ Public Class FImportMsgProcess
                         .Provider = CType(row.Item("Provider"), String)
                         '   ********** Prepare the existing record *********
                         OldEventItems = FailStringList(0).Split(","c)
+                        If OldEventItems.Length > 23 Then OldEventItems = OldEventItems.Take(14).Concat({String.Join(",", OldEventItems, 14, OldEventItems.Length - 22)}).Concat(OldEventItems.Skip(OldEventItems.Length - 8)).ToArray
                         itemsCB = 0
                         For Each ItemData In OldEventItems
                             Select Case itemsCB
@@ -136,6 +137,7 @@ Public Class FImportMsgProcess
                         Next
                         ' ********** Prepare the new record *********
                         NewEventItems = FailStringList(1).Split(","c)
+                        If NewEventItems.Length > 23 Then NewEventItems = NewEventItems.Take(14).Concat({String.Join(",", NewEventItems, 14, NewEventItems.Length - 22)}).Concat(NewEventItems.Skip(NewEventItems.Length - 8)).ToArray
                         itemsCB = 0
                         For Each ItemData In NewEventItems
                             Select Case itemsCB

@@ -23,7 +23,7 @@ Public Class ListTests
             Exec("QDCData.sdf", MGeneral.CreateQVSTable("tbl_EMSCDataQVS", "emsc", "emsc"),
                  MGeneral.CreateQVSTable("tbl_ANSSDataQVS", "anss", "anss"),
                  MGeneral.CreateQVSTable("tbl_CENTDataQVS", "ccat", "ccat"),
-                 MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"))
+                 MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"), WaitReviewTable)
             Quake("tbl_QuakeDataDeleted", "usX", "us", "usgs", 2, 4.4D, 10.0D, 120.0D, "PHILIPPINE ISLANDS REGION")
             Quake("tbl_USGSDataQVS", "us1", "us", "usgs", 1, 5.2D, -36.1D, -72.9D, "NEAR COAST OF CENTRAL CHILE")
             Quake("tbl_USGSDataQVS", "us2", "ak", "usgs", 2, 3.1D, 61.2D, -150.1D, "SOUTHERN ALASKA")
@@ -487,6 +487,20 @@ Public Class ListTests
                      db.Rows("SELECT DateTimeAsString FROM tbl_EMSCDataQVS WHERE QuakeID = 'em9'").Rows(0)(0).ToString)
         Assert.NotEqual(4.1D, CDec(Panel(Of FDisplayDataView)(frm).EventTable.Select("[EQ ID] = 'em3'").Single()("Magnitude")))
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AQueuedPairWhoseLocationsHoldACommaIsLoadedForReview()
+        ' The stored em3 and a new record of it, as an import queues them.
+        db.Exec("QDCData.sdf", "INSERT INTO tbl_WaitReview (ImportDate,Provider,ValuesString,FailureReason) VALUES (getdate(),'EMSC','" &
+               "em3,emsc,emsc,1,2026-01-05T10:00:00.000Z,35.2,25.1,3.3,0,mb,0,0,12,10,CRETE, GREECE,0,0,0,,0,U,0,5|" &
+               "em3,emsc,emsc,2,2026-01-05T10:00:00.000Z,35.2,25.1,3.5,0,mb,0,0,14,10,CRETE, GREECE,0,0,0,,0,U,0,0','Close match')")
+        Using review As New FImportMsgProcess
+            review.Show()
+            ToolJobsTests.Answering("OK", Function() ToolJobsTests.Run(review, "FormLoadComplete", Nothing, EventArgs.Empty))
+            Assert.Equal({"1", "CRETE, GREECE", "CRETE, GREECE", "14"}, {review.sslblRecords.Text, review.lblOldLocation.Text, review.lblNewLocation.Text, review.lblNewStations.Text})
+        End Using
+        db.Exec("QDCData.sdf", "DELETE FROM tbl_WaitReview")
     End Sub
 
     <Fact>
