@@ -330,8 +330,8 @@ Public Class FDeDupeResolver
             Next
         ElseIf optRenumMainOnlyFromLastFV.Checked = True Then
             SB.Append("Only main record to be renumbered from the last former value." & vbNewLine)
-            'Renumber the main record only
-            lngVersion = CInt(Val(dgvFormerValues.Rows(dgvFormerValues.Rows.Count - 1).Cells(3).Value)) + 1
+            'Renumber the main record only; with no former values it stays at version 1.
+            If dgvFormerValues.Rows.Count > 0 Then lngVersion = CInt(Val(dgvFormerValues.Rows(dgvFormerValues.Rows.Count - 1).Cells(3).Value)) + 1
             If optRemoveFirstID.Checked = True Then
                 'Keep the second ID
                 listOfCommands.Add("UPDATE " & MGeneral.Config().DataTableFromClass(lblProvider.Text) _

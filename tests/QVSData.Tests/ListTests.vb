@@ -23,7 +23,9 @@ Public Class ListTests
             Exec("QDCData.sdf", MGeneral.CreateQVSTable("tbl_EMSCDataQVS", "emsc", "emsc"),
                  MGeneral.CreateQVSTable("tbl_ANSSDataQVS", "anss", "anss"),
                  MGeneral.CreateQVSTable("tbl_CENTDataQVS", "ccat", "ccat"),
-                 MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"), WaitReviewTable)
+                 MGeneral.CreateQVSTable("tbl_QuakeDataDeleted", "us", "usgs"), WaitReviewTable,
+                 MGeneral.CreateQVSTable("tbl_JMADataQVS", "jma", "jma"), MGeneral.CreateQVSTable("tbl_QDFormerValues", "us", "usgs"),
+                 "CREATE TABLE tbl_AIDProblemPairs(Provider nvarchar(20) NOT NULL,AID1 int NOT NULL,AID2 int NOT NULL)")
             Quake("tbl_QuakeDataDeleted", "usX", "us", "usgs", 2, 4.4D, 10.0D, 120.0D, "PHILIPPINE ISLANDS REGION")
             Quake("tbl_USGSDataQVS", "us1", "us", "usgs", 1, 5.2D, -36.1D, -72.9D, "NEAR COAST OF CENTRAL CHILE")
             Quake("tbl_USGSDataQVS", "us2", "ak", "usgs", 2, 3.1D, 61.2D, -150.1D, "SOUTHERN ALASKA")
@@ -501,6 +503,21 @@ Public Class ListTests
             Assert.Equal({"1", "CRETE, GREECE", "CRETE, GREECE", "14"}, {review.sslblRecords.Text, review.lblOldLocation.Text, review.lblNewLocation.Text, review.lblNewStations.Text})
         End Using
         db.Exec("QDCData.sdf", "DELETE FROM tbl_WaitReview")
+    End Sub
+
+    <Fact>
+    Public Sub AQuakeWithNoFormerValuesRenumberedFromTheLastOneBecomesVersionOne()
+        ' The same JMA quake stored twice, a pair the de-dupe check found.
+        db.AddQuake("tbl_JMADataQVS", "jq1", "jma", "jma", "2026-01-05T03:00:00.000Z", 4.5D, 35.5D, 139.5D, "Tokyo Bay")
+        db.AddQuake("tbl_JMADataQVS", "jq1", "jma", "jma", "2026-01-05T03:00:00.000Z", 4.5D, 35.5D, 139.5D, "Tokyo Bay")
+        db.Exec("QDCData.sdf", "INSERT INTO tbl_AIDProblemPairs SELECT 'JMA', MIN(AutoID), MAX(AutoID) FROM tbl_JMADataQVS")
+        Using resolver As New FDeDupeResolver
+            resolver.Show()
+            resolver.optRenumMainOnlyFromLastFV.Checked = True
+            ToolJobsTests.Answering("Yes", Function() ToolJobsTests.Run(resolver, "cmdDeDupe_Click", resolver.cmdDeDupe, EventArgs.Empty))
+            ToolJobsTests.Run(resolver, "ProcessSelections")
+        End Using
+        Assert.Equal({"1"}, db.Rows("SELECT Version FROM tbl_JMADataQVS").Rows.Cast(Of DataRow).Select(Function(r) r("Version").ToString()))
     End Sub
 
     <Fact>
