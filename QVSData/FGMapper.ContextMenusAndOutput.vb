@@ -607,7 +607,7 @@ Partial Public Class FGMapper
                     For Each r As DataGridViewRow In dgvInputRows.Rows
                         strRow = ""
                         For Each c As DataGridViewCell In r.Cells
-                            If strRow.Trim > "" Then strRow += ","
+                            If c.ColumnIndex > 0 Then strRow += ","
                             strRow += c.Value.ToString
                         Next
                         m_listDisplayData.Add(strRow)

@@ -738,6 +738,31 @@ Public Class ToolJobsTests
         Assert.Contains("174.8", text)
     End Sub
 
+    ''' <summary>Job 41: a row whose first cells are empty reaches the map with its values in their own columns.</summary>
+    <Fact>
+    Public Sub MapMakerKeepsTheColumnsOfARowWithEmptyFirstCells()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "mapmaker-gaps")
+        Directory.CreateDirectory(folder)
+        Dim csv As String = Path.Combine(folder, "quakes.csv")
+        File.WriteAllLines(csv, {"Ref,Place,Latitude,Longitude,Magnitude", ",,-41.3,174.8,5.1", "r2,Tokyo,35.7,139.7,6.2"})
+        Using f As New FGMapper
+            f.Show()
+            Application.DoEvents()
+            f.lblImportFile.Text = csv
+            f.optCSV.Checked = True
+            f.cmdReadData.PerformClick()
+            For Each map In {Tuple.Create(2, f.cmnuLatitude), Tuple.Create(3, f.cmnuLongitude), Tuple.Create(4, f.cmnuM1Magnitude)}
+                f.dgvInputRows.ClearSelection()
+                f.dgvInputRows.Rows(0).Cells(map.Item1).Selected = True
+                map.Item2.PerformClick()
+            Next
+            f.lblOutputFolder.Text = folder
+            f.txtOutFile.Text = "quakes"
+            Assert.True(CBool(Answering("OK", Function() Run(f, "BuildOutput"), InputBoxAnswer(folder))))
+        End Using
+        Assert.Equal({",,-41.3,174.8,5.1", "r2,Tokyo,35.7,139.7,6.2"}, MMapper.MMDataList)
+    End Sub
+
     ''' <summary>Job 41's date folders: the dates are sorted with dsDateSorter, which keeps a quake of 1600 too.</summary>
     <Fact>
     Public Sub MapMakerDateFoldersKeepAnEarlyDate()
