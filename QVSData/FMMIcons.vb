@@ -475,11 +475,11 @@ Public Class FMMIcons
             Next
 
             ' Setting SelectedIndex in code does not raise SelectionChangeCommitted, so the first
-            ' scheme's data is fetched here directly.
+            ' scheme's data is fetched here directly. The current band, the one checked, is kept.
             cboMarkerScheme.SelectedIndex = 0
 
             currentScheme = Config.GetIconSchemeData(cboMarkerScheme.SelectedItem.ToString)
-            LoadDataForMagnitude(1)
+            LoadDataForMagnitude(currentMagnitude)
             LoadOverlayDetail()
 
             cboMarkerScheme.Enabled = True

@@ -91,6 +91,25 @@ Public Class MonoJobsTests
     End Sub
 
     <Fact>
+    Public Sub AScaleEditedAfterASchemeIsDeletedGoesToTheBandStillChecked()
+        Assert.True(MGeneral.Config.CloneIconScheme("SPARE"))
+        Dim before As QVSConfiguration.IconSchemeData = MGeneral.Config.GetIconSchemeData("<System Default>")
+        Using f As New FMMIcons
+            f.Show()
+            f.optM5.Checked = True
+            f.cboMarkerScheme.SelectedItem = "SPARE"
+            ToolJobsTests.Answering("OK", Function()
+                                              f.cmdDeleteScheme.PerformClick()
+                                              Return Nothing
+                                          End Function)
+            f.nudPUMNorm.Value = If(before.M5NormalScale = 2D, 2.5D, 2D)
+            Dim after As QVSConfiguration.IconSchemeData = MGeneral.Config.GetIconSchemeData("<System Default>")
+            Assert.Equal({before.M1NormalScale, f.nudPUMNorm.Value}, {after.M1NormalScale, after.M5NormalScale})
+            f.nudPUMNorm.Value = before.M5NormalScale
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnIconsYPositionAndModeEditedInItsEditorAreStored()
         Using f As New FMMIcons
             f.Show()
