@@ -269,11 +269,11 @@ Public Class MagnitudesReport
                             'Force the interval
                             intValue = CInt(Math.Ceiling((.AxisY2.Maximum - .AxisY2.Minimum) / 20))
                             If intValue * 20 > .AxisY2.Maximum - .AxisY2.Minimum Then
-                                'If this would extend beyond 0 then move the min up and the max down
+                                'If moving the min down would take it below 0 then the min goes to 0 and the max up
                                 If .AxisY2.Minimum + intValue * 20 - .AxisY2.Maximum > .AxisY2.Minimum Then
                                     intEndValue = CInt(.AxisY2.Maximum)
-                                    .AxisY2.Maximum += .AxisY2.Minimum
-                                    .AxisY2.Minimum -= (intValue * 20 - intEndValue)
+                                    .AxisY2.Maximum += (intValue * 20 - intEndValue)
+                                    .AxisY2.Minimum = 0
                                 Else
                                     .AxisY2.Maximum = .AxisY2.Minimum + intValue * 20
                                 End If

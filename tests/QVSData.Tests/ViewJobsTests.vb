@@ -27,6 +27,12 @@ Public Class ViewJobsTests
         End Sub
     End Class
 
+    Private ReadOnly db As ChartDatabases
+
+    Public Sub New(Fixture As ChartDatabases)
+        db = Fixture
+    End Sub
+
     ''' <summary>
     ''' Opens the chart form as LaunchPlotForm does, with the given source job chosen.
     ''' </summary>
@@ -65,6 +71,22 @@ Public Class ViewJobsTests
             Assert.Equal(search.Item2, Enumerable.Range(0, totals.Count).Select(Function(i) CInt(totals(i).Y)).ToArray)
         Next
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheMag7ChartsCountAxisStartsAtNoneForASingleQuake()
+        db.AddQuake("tbl_CENTDataQVS", "cc7", "ccat", "ccat", Date.UtcNow.Date.AddDays(-20).ToString("yyyy-MM-dd'T'10:00:00.000'Z'"), 7.1D, -20.5D, -70.4D, "NORTHERN CHILE")
+        Using rpt As New MagnitudesReport
+            rpt.Show()
+            rpt.cboProvider.SelectedIndex = rpt.cboProvider.Items.Cast(Of QVSConfiguration.CfgLists.TT).ToList.FindIndex(Function(t) t.SecondEntry = "CENT")
+            rpt.chkCalcM5.Checked = False : rpt.chkCalcM6.Checked = False : rpt.chkCalcM8.Checked = False
+            ToolJobsTests.Answering("Yes", Function()
+                                               rpt.tsbtnCreateCharts.PerformClick()
+                                               Return Nothing
+                                           End Function)
+            Dim counts = rpt.chartM7.ChartAreas(0).AxisY2
+            Assert.Equal({0.0, 20.0}, {counts.Minimum, counts.Maximum})
+        End Using
     End Sub
 
     <Fact>
