@@ -35,8 +35,7 @@ Public Class DataJobsTests
             AddQuake("tbl_GRNOADataQVS", "gr1", "noa", "grnoa", "2026-01-05T10:00:00.000Z", 4.1D, 38.1D, 23.5D, "Somewhere")
             Exec("ConfigDB.sdf",
                 "INSERT INTO DataJobs(DataClass,BaseURL,Initialised,Suspended,IncomingFileName,OutputFolder) VALUES ('US30M4','',1,0,'usgs45M.json','" & Folder & "\QVS Data Folder\Import')",
-                Parameter & "200,11,'LastANSSIDForDate','0','','',0,'')", Parameter & "210,11,'LastANSSImportDate','0','','',0,'')",
-                Parameter & "1000,3,'ShowBackgroundImage','0','0','1',1,'')")
+                Parameter & "200,11,'LastANSSIDForDate','0','','',0,'')", Parameter & "210,11,'LastANSSImportDate','0','','',0,'')")
             ' As in ListTests: MGeneral's configuration object is made afresh on these databases.
             ListTests.DataDatabases.NewConfig()
             MGeneral.InitialiseCommonModule()
@@ -355,31 +354,5 @@ Public Class DataJobsTests
             db.Exec("ConfigDB.sdf", "DELETE FROM DataJobs WHERE DataClass = 'NEWZ'")
         End Try
         Assert.False(warned)
-    End Sub
-
-    ''' <summary>
-    ''' Flying a group from the quake list (FQDMain.FlyToQuakeGroup): a selected row whose depth is
-    ''' empty stops the group, and the list's auto-refresh is on again as before.
-    ''' </summary>
-    <Fact>
-    Public Sub AGroupStoppedByAnEmptyCellLeavesTheListsAutoRefreshOn()
-        Using main As New FQDMain, list As New FDisplayPro
-            main.Show()
-            main.tmrLoad.Enabled = False
-            list.MdiParent = main
-            list.Show()
-            Dim view As FDisplayDataView = list.dockPanel.Contents.OfType(Of FDisplayDataView)().Single()
-            view.AutoRefreshMode = True
-            Dim rows As New DataTable
-            For i As Integer = 0 To 20
-                rows.Columns.Add("c" & i)
-            Next
-            rows.Rows.Add("us1", "us", "usgs", "1", "2026-01-05T10:00:00.000Z", "-36.1", "-72.9", "5.2", "mb", "", "0", "")
-            Dim grid As Windows.Forms.DataGridView = CType(view.Controls("EA8BD8266812D198"), Windows.Forms.DataGridView)
-            grid.DataSource = rows
-            grid.Rows(0).Selected = True
-            Assert.ThrowsAny(Of Exception)(Sub() ToolJobsTests.Run(main, "FlyToQuakeGroup", Nothing, EventArgs.Empty, False))
-            Assert.Equal("Auto-Refresh ON", view.tslblAutoRefCap.Text)
-        End Using
     End Sub
 End Class

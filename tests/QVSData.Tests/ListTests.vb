@@ -58,9 +58,13 @@ Public Class ListTests
             MGeneral.InitialiseCommonModule()
         End Sub
 
-        ''' <summary>Makes MGeneral's configuration object afresh on the present databases (the other classes' fixtures too).</summary>
+        ''' <summary>
+        ''' Makes MGeneral's configuration object, and the data connection QVSInformation's module
+        ''' keeps open as well, afresh on the present databases (the other classes' fixtures too).
+        ''' </summary>
         Friend Shared Sub NewConfig()
             GetType(FDisplayPro).Assembly.GetType("QVSData.MGeneral").GetField("classConfig", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSConfiguration.QVSConfig)
+            Type.GetType("QVSInformation.QVSIGeneralModule, QVSInformation").GetField("classCommon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSCR.CommonRoutines(QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg))
         End Sub
 
         ''' <summary>Adds an event DaysAgo days before today (UTC), at 10:00 less any fraction of a day.</summary>
@@ -418,6 +422,22 @@ Public Class ListTests
         Assert.Contains("Location: NEAR COAST OF CENTRAL CHILE<", kml)
         Assert.Contains("Location: CENTRAL ITALY<", kml)
         Assert.DoesNotContain("GREECE", kml)
+        main.Dispose()
+    End Sub
+
+    ''' <summary>A selected row whose depth is empty stops the group, and the list's auto-refresh is on again as before.</summary>
+    <Fact>
+    Public Sub AGroupStoppedByAnEmptyCellLeavesTheListsAutoRefreshOn()
+        Dim frm As FDisplayPro = Nothing
+        Dim main As FQDMain = MainWindowWithList(frm)
+        Dim view As FDisplayDataView = Panel(Of FDisplayDataView)(frm)
+        view.AutoRefreshMode = True
+        Dim grid As DataGridView = ListTests.Grid(frm)
+        grid.ClearSelection()
+        grid.Rows(0).Cells(11).Value = DBNull.Value
+        grid.Rows(0).Selected = True
+        Assert.ThrowsAny(Of Exception)(Sub() ToolJobsTests.Run(main, "FlyToQuakeGroup", Nothing, EventArgs.Empty, False))
+        Assert.Equal("Auto-Refresh ON", view.tslblAutoRefCap.Text)
         main.Dispose()
     End Sub
 

@@ -23,8 +23,6 @@ Public Class QuakeAnalysisTests
                 db.ExecWith("QDCData.sdf", "INSERT INTO " & q.Item1 & " (QuakeID,DateTimeAsString,Magnitude,MagType,SeismicRegion) VALUES (@p0,@p1,@p2,'Mw',@p3)", q.Item1 & q.Item2, q.Item2, q.Item3, q.Item4)
             Next
             ListTests.DataDatabases.NewConfig()
-            ' QVSInformation's module keeps its data connection open as well: it is made afresh on these databases.
-            Type.GetType("QVSInformation.QVSIGeneralModule, QVSInformation").GetField("classCommon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New QVSCR.CommonRoutines(QVSConfiguration.EnumSets.QVSOperationalMode.modeQVSProg))
         End Sub
     End Class
 
