@@ -422,17 +422,9 @@ Public Class ListTests
         Assert.Contains("Location: NEAR COAST OF CENTRAL CHILE<", kml)
         Assert.Contains("Location: CENTRAL ITALY<", kml)
         Assert.DoesNotContain("GREECE", kml)
-        main.Dispose()
-    End Sub
-
-    ''' <summary>A selected row whose depth is empty stops the group, and the list's auto-refresh is on again as before.</summary>
-    <Fact>
-    Public Sub AGroupStoppedByAnEmptyCellLeavesTheListsAutoRefreshOn()
-        Dim frm As FDisplayPro = Nothing
-        Dim main As FQDMain = MainWindowWithList(frm)
+        ' A selected row whose depth is empty stops the group, and the list's auto-refresh is on again as before.
         Dim view As FDisplayDataView = Panel(Of FDisplayDataView)(frm)
         view.AutoRefreshMode = True
-        Dim grid As DataGridView = ListTests.Grid(frm)
         grid.ClearSelection()
         grid.Rows(0).Cells(11).Value = DBNull.Value
         grid.Rows(0).Selected = True

@@ -676,6 +676,21 @@ Public Class ToolJobsTests
         Next
     End Sub
 
+    ''' <summary>Shows the Map Maker, reads the CSV file and maps each given column of its first row with its context menu item.</summary>
+    Private Shared Sub ReadAndMap(f As FGMapper, Csv As String, ParamArray Maps() As Tuple(Of Integer, ToolStripMenuItem))
+        f.Show()
+        Application.DoEvents()
+        f.lblImportFile.Text = Csv
+        f.optCSV.Checked = True
+        f.cmdReadData.PerformClick()
+        For Each map In Maps
+            f.dgvInputRows.ClearSelection()
+            f.dgvInputRows.Rows(0).Cells(map.Item1).Selected = True
+            map.Item2.PerformClick()
+            Threading.Thread.Sleep(200)
+        Next
+    End Sub
+
     ''' <summary>
     ''' Job 41: a small CSV file of quakes is read by the Map Maker, its columns mapped, and a KML
     ''' document for Google Earth is written with a placemark per quake.
@@ -695,17 +710,7 @@ Public Class ToolJobsTests
                                  "2024-03-02T01:02:03Z,35.7,139.7,6.2,Mw,Tokyo",
                                  "2024-03-03T04:05:06Z,38.3,142.4,0.8,ml,"})
         Using f As New FGMapper
-            f.Show()
-            Application.DoEvents()
-            f.lblImportFile.Text = csv
-            f.optCSV.Checked = True
-            f.cmdReadData.PerformClick()
-            For Each map In {Tuple.Create(0, f.cmnuDateTime), Tuple.Create(1, f.cmnuLatitude), Tuple.Create(2, f.cmnuLongitude), Tuple.Create(3, f.cmnuM1Magnitude), Tuple.Create(4, f.cmnuM1Type), Tuple.Create(5, f.cmnuLocation)}
-                f.dgvInputRows.ClearSelection()
-                f.dgvInputRows.Rows(0).Cells(map.Item1).Selected = True
-                map.Item2.PerformClick()
-                Threading.Thread.Sleep(200)
-            Next
+            ReadAndMap(f, csv, Tuple.Create(0, f.cmnuDateTime), Tuple.Create(1, f.cmnuLatitude), Tuple.Create(2, f.cmnuLongitude), Tuple.Create(3, f.cmnuM1Magnitude), Tuple.Create(4, f.cmnuM1Type), Tuple.Create(5, f.cmnuLocation))
             f.optGEOutput.Checked = True
             f.optKML.Checked = True
             ' Filling missing places keeps the records that already have one.
@@ -746,16 +751,7 @@ Public Class ToolJobsTests
         Dim csv As String = Path.Combine(folder, "quakes.csv")
         File.WriteAllLines(csv, {"Ref,Place,Latitude,Longitude,Magnitude", ",,-41.3,174.8,5.1", "r2,Tokyo,35.7,139.7,6.2"})
         Using f As New FGMapper
-            f.Show()
-            Application.DoEvents()
-            f.lblImportFile.Text = csv
-            f.optCSV.Checked = True
-            f.cmdReadData.PerformClick()
-            For Each map In {Tuple.Create(2, f.cmnuLatitude), Tuple.Create(3, f.cmnuLongitude), Tuple.Create(4, f.cmnuM1Magnitude)}
-                f.dgvInputRows.ClearSelection()
-                f.dgvInputRows.Rows(0).Cells(map.Item1).Selected = True
-                map.Item2.PerformClick()
-            Next
+            ReadAndMap(f, csv, Tuple.Create(2, f.cmnuLatitude), Tuple.Create(3, f.cmnuLongitude), Tuple.Create(4, f.cmnuM1Magnitude))
             f.lblOutputFolder.Text = folder
             f.txtOutFile.Text = "quakes"
             Assert.True(CBool(Answering("OK", Function() Run(f, "BuildOutput"), InputBoxAnswer(folder))))
