@@ -602,7 +602,7 @@ Public Class DateStrings
 
 	''' <summary>
 	''' Steps the month one at a time, wrapping 12 to 1 and 0 to 12 and adjusting the year. The
-	''' day is carried over unchanged, so 31 January plus one month gives month 2 with day 31.
+	''' day is kept within the new month, so 31 January 2024 plus one month gives 29 February.
 	''' </summary>
 	Private Function AMTD(ByVal DAS As String, '~ Date as string
 						  ByVal NOM As Integer,
@@ -657,6 +657,7 @@ Public Class DateStrings
 				Next
 			End If
 
+			DaySegment = Math.Min(DaySegment, Date.DaysInMonth(YearSegment, MonthSegment))
 			DateSerial = dsFormattedDateFromElements(YearSegment,
 													 MonthSegment,
 													 DaySegment,

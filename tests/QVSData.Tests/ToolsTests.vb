@@ -279,4 +279,11 @@ Public Class ToolsTests
         Assert.Equal(5, New DateStrings().dsDay("05/03/2024", "/"c))
     End Sub
 
+    ''' <summary>A month on from 31 January is February's last day.</summary>
+    <Fact>
+    Public Sub DateStringsAddsAMonthWithinTheMonthsDays()
+        Dim ds As New DateStrings
+        Assert.Equal("2024-02-29T00:00:00.000Z", ds.dsAddMonthsToDate("2024-01-31T00:00:00.000Z", 1))
+    End Sub
+
 End Class
