@@ -3069,8 +3069,7 @@ Public Class DateStrings
 	''' <summary>
 	''' True means the day and month readers did not return -1, the year reader did not return
 	''' 99999, and the format is one of those listed. FDFE formats whatever numbers it gets, so
-	''' day and month ranges play no part. Formats outside the list, including the class default
-	''' dfZuluFormatFull, give False.
+	''' day and month ranges play no part. Formats outside the list give False.
 	''' </summary>
 	Private Function DSVAL(ByVal DIn As String,
 						   ByVal DteFormat As DSDateFormatEnum) As Boolean
@@ -3144,7 +3143,7 @@ Public Class DateStrings
 									MonthSegment,
 									DaySegment,
 									DSDateFormatEnum.dfSlashDateAsian2DY)
-				Case DSDateFormatEnum.dfDashDateAsian
+				Case DSDateFormatEnum.dfDashDateAsian, DSDateFormatEnum.dfZuluFormatFull
 					FormattedDate = FDFE(YearSegment,
 									MonthSegment,
 									DaySegment,

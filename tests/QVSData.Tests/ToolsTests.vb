@@ -279,11 +279,12 @@ Public Class ToolsTests
         Assert.Equal(5, New DateStrings().dsDay("05/03/2024", "/"c))
     End Sub
 
-    ''' <summary>A month on from 31 January is February's last day.</summary>
+    ''' <summary>A month on from 31 January is February's last day; the default Zulu format validates.</summary>
     <Fact>
-    Public Sub DateStringsAddsAMonthWithinTheMonthsDays()
+    Public Sub DateStringsAddsAMonthAndValidatesInTheDefaultFormat()
         Dim ds As New DateStrings
         Assert.Equal("2024-02-29T00:00:00.000Z", ds.dsAddMonthsToDate("2024-01-31T00:00:00.000Z", 1))
+        Assert.True(ds.dsValidate("2024-03-05T10:11:12.000Z"))
     End Sub
 
 End Class
