@@ -2765,10 +2765,13 @@ Public Class DateStrings
 								DateElement = DateSegment(0).Split(Sep)
 							Case Else
 								Select Case InFmt
+									Case DSDateFormatEnum.dfSysSepDateAmerican, DSDateFormatEnum.dfSysSepDateAsian,
+											DSDateFormatEnum.dfSysSepDateEuropean
+										Sep = m_charDateSep
+										DateElement = DateStr.Split(Sep)
 									Case DSDateFormatEnum.dfSlashDateAmerican2DY, DSDateFormatEnum.dfSlashDateAmerican,
-											DSDateFormatEnum.dfSysSepDateAmerican,
 											DSDateFormatEnum.dfSlashDateAsian2DY, DSDateFormatEnum.dfSlashDateAsian,
-											DSDateFormatEnum.dfSysSepDateAsian, DSDateFormatEnum.dfSlashDateEuropean2DY
+											DSDateFormatEnum.dfSlashDateEuropean2DY
 										Sep = "/"c
 										DateElement = DateStr.Split(Sep)
 
@@ -2845,7 +2848,7 @@ Public Class DateStrings
 							Else
 								YearNo = Int32.Parse(YearInfo)
 							End If
-						Case DSDateFormatEnum.dfSlashDateAsian
+						Case DSDateFormatEnum.dfSlashDateAsian, DSDateFormatEnum.dfSysSepDateAsian
 							YearInfo = DateElement(0)
 							If TwoDigitYear Then
 								YearNo = Int32.Parse(YearInfo.Substring(2))

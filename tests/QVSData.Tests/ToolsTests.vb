@@ -279,6 +279,19 @@ Public Class ToolsTests
         Assert.Equal(5, New DateStrings().dsDay("05/03/2024", "/"c))
     End Sub
 
+    ''' <summary>
+    ''' DateStrings reads each layout's day, month and year, the SysSep layouts split on the class's
+    ''' date separator, and cuts a date-time at the date-time separator given.
+    ''' </summary>
+    <Fact>
+    Public Sub DateStringsGivesThePartsOfADateInAFormat()
+        Dim ds As New DateStrings
+        Dim d, m, y As Integer
+        ds.dsSerialiseDate("05-03-2024", d, m, y, DSDateFormatEnum.dfSysSepDateEuropean)
+        Assert.Equal({5, 3, 2024}, {d, m, y})
+        Assert.Equal(2024, ds.dsYear("2024-03-05", DSDateFormatEnum.dfSysSepDateAsian))
+    End Sub
+
     ''' <summary>A month on from 31 January is February's last day; the default Zulu format validates.</summary>
     <Fact>
     Public Sub DateStringsAddsAMonthAndValidatesInTheDefaultFormat()
