@@ -2261,15 +2261,17 @@ Public Class DateStrings
 			If Sep = Chr(0) Then
 				'~ None separator case
 				Select Case InFmt
-					Case DSDateFormatEnum.dfNoSepDateAmerican2DY
+					Case DSDateFormatEnum.dfNoSepDateAmerican2DY, DSDateFormatEnum.dfNoSepDateAmerican
 						MonthNo = Int32.Parse(DateStr.Substring(2,
 															 2))
-					Case DSDateFormatEnum.dfNoSepDateEuropean2DY
+					Case DSDateFormatEnum.dfNoSepDateEuropean2DY, DSDateFormatEnum.dfNoSepDateEuropean
 						MonthNo = Int32.Parse(DateStr.Substring(0,
 																	 2))
 					Case DSDateFormatEnum.dfNoSepDateAsian2DY
 						MonthNo = Int32.Parse(DateStr.Substring(4,
 																	 2))
+					Case DSDateFormatEnum.dfNoSepDateAsian
+						MonthNo = Int32.Parse(DateStr.Substring(6, 2))
 					Case Else
 						Select Case InFmt
 							Case DSDateFormatEnum.dfSysSepDateAmerican
@@ -2522,12 +2524,15 @@ Public Class DateStrings
 			If Sep = Chr(0) Then
 				'~ None separator case
 				Select Case InFmt
-					Case DSDateFormatEnum.dfNoSepDateAmerican2DY
+					Case DSDateFormatEnum.dfNoSepDateAmerican2DY, DSDateFormatEnum.dfNoSepDateAmerican
 						MonthNo = Int32.Parse(DateStr.Substring(0,
 																 2))
-					Case DSDateFormatEnum.dfNoSepDateEuropean2DY, DSDateFormatEnum.dfNoSepDateAsian2DY
+					Case DSDateFormatEnum.dfNoSepDateEuropean2DY, DSDateFormatEnum.dfNoSepDateAsian2DY,
+					DSDateFormatEnum.dfNoSepDateEuropean
 						MonthNo = Int32.Parse(DateStr.Substring(2,
 																	2))
+					Case DSDateFormatEnum.dfNoSepDateAsian
+						MonthNo = Int32.Parse(DateStr.Substring(4, 2))
 					Case Else
 						Select Case InFmt
 							Case DSDateFormatEnum.dfSysSepDateAmerican
@@ -2780,9 +2785,10 @@ Public Class DateStrings
 
 											Case DSDateFormatEnum.dfDashDateAmerican,
 											DSDateFormatEnum.dfDashDateAsian, DSDateFormatEnum.dfDashDateEuropean,
-											DSDateFormatEnum.dfZuluFormatFull
+											DSDateFormatEnum.dfZuluFormatFull, DSDateFormatEnum.dfDashDateTimeAmerican,
+											DSDateFormatEnum.dfDashDateTimeAsian, DSDateFormatEnum.dfDashDateTimeEuropean
 												Sep = "-"c
-												DateElement = DateStr.Split(Sep)
+												DateElement = dsDatePart(DateStr).Split(Sep)
 											Case Else
 												'~ European date with forward slashed passed as the argument - assume this is so
 												Sep = "/"c
@@ -2798,7 +2804,12 @@ Public Class DateStrings
 					'~ No date separator cases
 					YearNo = Int32.Parse(DateStr.Substring(4,
 																 2))
-				Case DSDateFormatEnum.dfSlashDateTimeAmerican, DSDateFormatEnum.dfSlashDateTimeEuropean
+				Case DSDateFormatEnum.dfNoSepDateAmerican, DSDateFormatEnum.dfNoSepDateEuropean
+					YearNo = Int32.Parse(DateStr.Substring(4, 4)) Mod CInt(IIf(TwoDigitYear, 100, 10000))
+				Case DSDateFormatEnum.dfNoSepDateAsian
+					YearNo = Int32.Parse(DateStr.Substring(0, 4)) Mod CInt(IIf(TwoDigitYear, 100, 10000))
+				Case DSDateFormatEnum.dfSlashDateTimeAmerican, DSDateFormatEnum.dfSlashDateTimeEuropean,
+				DSDateFormatEnum.dfDashDateTimeAmerican, DSDateFormatEnum.dfDashDateTimeEuropean
 					YearInfo = DateElement(2)
 					If TwoDigitYear Then
 						YearNo = Int32.Parse(YearInfo.Substring(2))
@@ -2808,7 +2819,7 @@ Public Class DateStrings
 				Case DSDateFormatEnum.dfNoSepDateAsian2DY
 					YearNo = Int32.Parse(DateStr.Substring(0,
 																 2))
-				Case DSDateFormatEnum.dfSlashDateTimeAsian, DSDateFormatEnum.dfDashDateAsian
+				Case DSDateFormatEnum.dfSlashDateTimeAsian, DSDateFormatEnum.dfDashDateAsian, DSDateFormatEnum.dfDashDateTimeAsian
 					YearInfo = DateElement(0)
 					If TwoDigitYear Then
 						YearNo = Int32.Parse(YearInfo.Substring(2))

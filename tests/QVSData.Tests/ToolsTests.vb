@@ -290,6 +290,11 @@ Public Class ToolsTests
         ds.dsSerialiseDate("05-03-2024", d, m, y, DSDateFormatEnum.dfSysSepDateEuropean)
         Assert.Equal({5, 3, 2024}, {d, m, y})
         Assert.Equal(2024, ds.dsYear("2024-03-05", DSDateFormatEnum.dfSysSepDateAsian))
+        Assert.Equal(2024, ds.dsYear("05-03-2024 10:11:12", DSDateFormatEnum.dfDashDateTimeEuropean))
+        ds.dsSerialiseDate("20240305", d, m, y, DSDateFormatEnum.dfNoSepDateAsian)
+        Assert.Equal({5, 3, 2024}, {d, m, y})
+        ds.dsSerialiseDate("03052024", d, m, y, DSDateFormatEnum.dfNoSepDateAmerican)
+        Assert.Equal({5, 3, 2024}, {d, m, y})
     End Sub
 
     ''' <summary>A month on from 31 January is February's last day; the default Zulu format validates.</summary>
