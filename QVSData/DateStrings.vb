@@ -2465,9 +2465,9 @@ Public Class DateStrings
 				DatePart = DateStr
 			End If
 
-		ElseIf DateStr.Length > 10 And TimePosition > 0 Then
+		ElseIf DateStr.Length > 10 And DateStr.Contains(DTSep) Then
 			' With an explicit separator, the split happens only when the string is over 10
-			' characters and also contains a space. Otherwise the whole string is returned.
+			' characters and also contains that separator. Otherwise the whole string is returned.
 			DateTimeSplit = DateStr.Split(New [Char]() {CChar(DTSep)})
 			DatePart = DateTimeSplit(0)
 		Else

@@ -295,6 +295,7 @@ Public Class ToolsTests
         Assert.Equal({5, 3, 2024}, {d, m, y})
         ds.dsSerialiseDate("03052024", d, m, y, DSDateFormatEnum.dfNoSepDateAmerican)
         Assert.Equal({5, 3, 2024}, {d, m, y})
+        Assert.Equal("2024-03-05", ds.dsDatePart("2024-03-05T10:11:12", "T"c))
     End Sub
 
     ''' <summary>A month on from 31 January is February's last day; the default Zulu format validates.</summary>
