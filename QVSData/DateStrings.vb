@@ -2125,10 +2125,9 @@ Public Class DateStrings
 			YearNo = 0
 		End If
 
-		' Two-digit years pivot at 50: 51 to 99 become 1951 to 1999, and 10 to 50 become 2010
-		' to 2050. Val drops leading zeros, so a year written 00 to 09 arrives here as one
-		' digit.
-		If YearNo.ToString.Length = 2 Then
+		' Two-digit years pivot at 50: 51 to 99 become 1951 to 1999, and 00 to 50 become 2000
+		' to 2050. Val drops leading zeros, so a five-character code is taken by its length.
+		If YearNo.ToString.Length = 2 Or OrdinalYearDay.Length = 5 Then
 			Select Case YearNo
 				Case Is > 50
 					YearNo += 1900

@@ -231,7 +231,8 @@ Public Class ToolsTests
 
     ''' <summary>
     ''' DateStrings' ordinals are days of this year: one past the year's end is in the next year, and
-    ''' a week's last day (Sunday) is the date itself on a Sunday and may fall in the next year.
+    ''' a week's last day (Sunday) is the date itself on a Sunday and may fall in the next year. A
+    ''' five-figure code's year 05 is 2005.
     ''' </summary>
     <Fact>
     Public Sub DateStringsGivesTheDateOfAnOrdinalAndTheWeeksLastDay()
@@ -239,6 +240,7 @@ Public Class ToolsTests
         Dim yr As Integer = Date.Today.Year
         Assert.Equal(yr & "-12-31T00:00:00.000Z", ds.dsUnOrdinalDay(ds.dsDaysThisYear(yr)))
         Assert.Equal(yr + 1 & "-01-03T00:00:00.000Z", ds.dsUnOrdinalDay(ds.dsDaysThisYear(yr) + 3))
+        Assert.Equal("2005-03-06T00:00:00.000Z", ds.dsUnOrdinalDayFromDatecode("05065"))
         ' The week helpers read the date as text in the culture's short date form, here the Zulu one.
         Dim was As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Dim ci As Globalization.CultureInfo = CType(Globalization.CultureInfo.InvariantCulture.Clone(), Globalization.CultureInfo)
