@@ -1982,7 +1982,7 @@ Public Class DateStrings
 
 		Dim WorkingInt As Integer = LODOTW(CurrentDate)
 
-		Return dsUnOrdinalDay(WorkingInt)
+		Return UOD(WorkingInt, m_dsdenumDateFormat, CurrentDate.Year)
 
 	End Function
 
@@ -1993,8 +1993,9 @@ Public Class DateStrings
 
 		Dim WorkingInt As Integer = LODOTW(CurrentDate)
 
-		Return dsUnOrdinalDay(WorkingInt,
-							  ReturnDateFormat)
+		Return UOD(WorkingInt,
+				   ReturnDateFormat,
+				   CurrentDate.Year)
 
 	End Function
 
@@ -2026,16 +2027,17 @@ Public Class DateStrings
 	End Function
 
 	''' <summary>
-	''' Takes the year from today's date and builds a dotted code, such as 2024.065, for UODFDC.
+	''' Takes the year given, or else the year from today's date, and builds a dotted code, such
+	''' as 2024.065, for UODFDC.
 	''' </summary>
 	Private Function UOD(ByVal OrdN As Integer,
-						 ByVal RDF As DSDateFormatEnum) As String
+						 ByVal RDF As DSDateFormatEnum,
+						 Optional ByVal YearNo As Integer = 0) As String
 
-		Dim YearNo As Integer	'~ Year
 		Dim ResidueDays As Integer = 0
 		Dim BaseDateString As String = dsToday()
 
-		YearNo = dsYear(BaseDateString)
+		If YearNo = 0 Then YearNo = dsYear(BaseDateString)
 		ResidueDays = 0
 
 		If OrdN > dsDaysThisYear(YearNo) Then
@@ -3613,7 +3615,7 @@ Public Class DateStrings
 		Dim WeekOrdinal As Integer = 0
 
 		DateOrdinal = dsOrdinalDayFromDate(CStr(DatePicked))
-		WeekOrdinal = dsOrdinalDayOfWeek(DateOrdinal)
+		WeekOrdinal = DatePicked.DayOfWeek
 
 		' Example: Tuesday 5 March 2024 is ordinal 65 with weekday 2. That gives 65 + 5 = 70,
 		' which is Sunday 10 March. A Sunday, weekday 0, is the last day of its own week.

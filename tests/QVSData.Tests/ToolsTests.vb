@@ -231,8 +231,8 @@ Public Class ToolsTests
 
     ''' <summary>
     ''' DateStrings' ordinals are days of this year: one past the year's end is in the next year, and
-    ''' a week's last day (Sunday) is the date itself on a Sunday and may fall in the next year. A
-    ''' five-figure code's year 05 is 2005.
+    ''' a week's last day (Sunday) is the date itself on a Sunday and may fall in the next year, for a
+    ''' date of any year. A five-figure code's year 05 is 2005.
     ''' </summary>
     <Fact>
     Public Sub DateStringsGivesTheDateOfAnOrdinalAndTheWeeksLastDay()
@@ -248,7 +248,7 @@ Public Class ToolsTests
         Threading.Thread.CurrentThread.CurrentCulture = ci
         Try
             Dim june As New Date(yr, 6, 1)
-            For Each d As Date In {june.AddDays((7 - june.DayOfWeek) Mod 7), New Date(yr, 12, 31)}
+            For Each d As Date In {june.AddDays((7 - june.DayOfWeek) Mod 7), New Date(yr, 12, 31), New Date(2021, 12, 29)}
                 Assert.Equal(d.AddDays((7 - d.DayOfWeek) Mod 7).ToString("yyyy-MM-dd") & "T00:00:00.000Z", ds.dsLastDayOfThisWeek(d))
             Next
         Finally
