@@ -141,13 +141,14 @@ Public Class FMMIcons
         Dim intResult As DialogResult = Windows.Forms.DialogResult.Cancel
 
         ' The label and the list both open this editor. The icon name comes from the label text or
-        ' the selected list item.
+        ' the selected list item; with no item selected the list's double-click does nothing.
         If TypeOf (Sender) Is Label Then
             lblIcon = TryCast(Sender, Label)
             ifmIcon.lblIconName.Text = lblIcon.Text
             Config.PopulateIconData(lblIcon.Text)
         Else
             lstIcon = TryCast(Sender, ListBox)
+            If lstIcon.SelectedIndex < 0 Then Exit Sub
             ifmIcon.lblIconName.Text = lstIcon.SelectedItem.ToString
             Config.PopulateIconData(lstIcon.SelectedItem.ToString)
         End If

@@ -113,6 +113,8 @@ Public Class MonoJobsTests
     Public Sub AnIconsYPositionAndModeEditedInItsEditorAreStored()
         Using f As New FMMIcons
             f.Show()
+            ' A double-click with no icon selected does nothing.
+            ToolJobsTests.Run(f, "EditIconDetails", f.lstIcons, EventArgs.Empty)
             f.lstIcons.SelectedItem = "m1_dot"
             ListTests.RunAnswering(Sub() ToolJobsTests.Run(f, "EditIconDetails", f.lstIcons, EventArgs.Empty),
                                    Sub(dlg)
