@@ -991,7 +991,7 @@ Public Class FCPlot
         decMaxMag = nudMagMax.Value
         ' Both bounds are inclusive. This helper always returns a clause, so the emptiness checks
         ' after it never stop the query.
-        strWhereCap = " AND (Magnitude >= " & decMinMag.ToString & " AND Magnitude <= " & decMaxMag.ToString & ")"
+        strWhereCap = " AND (Magnitude >= " & decMinMag.ToString(Globalization.CultureInfo.InvariantCulture) & " AND Magnitude <= " & decMaxMag.ToString(Globalization.CultureInfo.InvariantCulture) & ")"
 
         Return strWhereCap
 

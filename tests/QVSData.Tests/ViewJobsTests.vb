@@ -165,4 +165,25 @@ Public Class ViewJobsTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub AFractionalLowestMagnitudeKeepsItsPointUnderACommaDecimalLocale()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim frm As FCPlot = OpenChart("MAGONLY", "US07M1")
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            frm.txtSearch.Text = "CHILE|ALASKA"
+            ' ALASKA's 3.1 is below 3.5, CHILE's 5.2 above it.
+            frm.nudMag.Value = 3.5D
+            ToolJobsTests.Answering("OK", Function()
+                                              frm.tsbtnPlot.PerformClick()
+                                              Return Nothing
+                                          End Function)
+            Dim mags = frm.zgrphPlot.GraphPane.CurveList("Magnitude").Points
+            Assert.Equal({5.2}, Enumerable.Range(0, mags.Count).Select(Function(i) Math.Round(mags(i).Y, 1)).ToArray)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            frm.Close()
+        End Try
+    End Sub
+
 End Class
