@@ -434,7 +434,7 @@ Public Class FCPlot
                     strTitle &= "'" & txtSearch.Text & "' "
 
                 Case 1
-                    strTitle &= "'" & cboLocation.SelectedValue.ToString & "' "
+                    strTitle &= "'" & cboLocation.Text & "' "
 
                 ' By the time this runs, GetPlotData has already copied the chosen shape's bounds
                 ' into the lat/lon boxes. That is why the heading can read those boxes here. The
@@ -901,7 +901,7 @@ Public Class FCPlot
         'When this is method is called we know that there is a location selected.
         If Me.cboLocation.SelectedIndex >= 0 Then
             ' This is an exact match on Location, unlike the LIKE search on the text tab.
-            strWhereCap = " AND Location = '" & cboLocation.SelectedValue.ToString.Replace("'", "''") & "'"
+            strWhereCap = " AND Location = '" & cboLocation.Text.Replace("'", "''") & "'"
         Else
             Windows.Forms.MessageBox.Show("No location has been selected.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If

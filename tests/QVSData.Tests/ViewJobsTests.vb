@@ -186,4 +186,20 @@ Public Class ViewJobsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AnFE757LocationIsSearchedAndHeadedByItsName()
+        db.AddQuake("tbl_USGSDataQVS", "fe3", "us", "usgs", Date.UtcNow.Date.AddDays(-1).ToString("yyyy-MM-dd'T'10:00:00.000'Z'"), 4.2D, 55.5D, 175.0D, "Bering Sea")
+        Dim frm As FCPlot = OpenChart("MAGONLY", "US07M1")
+        ' The FE 757 option chosen: the location list is filled again with the FE region names.
+        frm.optFE757.Checked = True
+        ToolJobsTests.Run(frm, "DataSourceSelectionChanged", frm.tscboDataSource, EventArgs.Empty)
+        frm.tcCriteria.SelectedIndex = 1
+        frm.cboLocation.SelectedItem = "Bering Sea"
+        frm.tsbtnPlot.PerformClick()
+        Dim mags = frm.zgrphPlot.GraphPane.CurveList("Magnitude").Points
+        Assert.Equal({4.2}, Enumerable.Range(0, mags.Count).Select(Function(i) Math.Round(mags(i).Y, 1)).ToArray)
+        Assert.Contains("'Bering Sea'", frm.zgrphPlot.GraphPane.Title.Text)
+        frm.Close()
+    End Sub
+
 End Class
