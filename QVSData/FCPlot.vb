@@ -930,10 +930,10 @@ Public Class FCPlot
                 ' into the lat/lon boxes lets one path build the clause. It also leaves the
                 ' shape's values showing on the Lat/Lon tab.
                 woArea = CType(cboStoredShapes.SelectedItem, CfgLists.T4N)
-                txtLatMin.Text = CStr(woArea.Value1)
-                txtLatMax.Text = CStr(woArea.Value2)
-                txtLonMin.Text = CStr(woArea.Value3)
-                txtLonMax.Text = CStr(woArea.Value4)
+                txtLatMin.Text = woArea.Value1.ToString(Globalization.CultureInfo.InvariantCulture)
+                txtLatMax.Text = woArea.Value2.ToString(Globalization.CultureInfo.InvariantCulture)
+                txtLonMin.Text = woArea.Value3.ToString(Globalization.CultureInfo.InvariantCulture)
+                txtLonMax.Text = woArea.Value4.ToString(Globalization.CultureInfo.InvariantCulture)
             Else
                 Windows.Forms.MessageBox.Show("No shape has been selected.", AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 blnError = True
@@ -959,17 +959,17 @@ Public Class FCPlot
             ' and a max of -5 become -5 and 10. The result always has min no greater than max, so
             ' a box across longitude 180 cannot be expressed: 170 and -170 become -170 to 170.
             If Val(txtLatMin.Text.Trim) > Val(txtLatMax.Text.Trim) Then
-                decMinLat = CDec(txtLatMin.Text.Trim)
-                decMaxLat = CDec(txtLatMax.Text.Trim)
-                txtLatMin.Text = decMaxLat.ToString
-                txtLatMax.Text = decMinLat.ToString
+                decMinLat = CDec(Val(txtLatMin.Text.Trim))
+                decMaxLat = CDec(Val(txtLatMax.Text.Trim))
+                txtLatMin.Text = decMaxLat.ToString(Globalization.CultureInfo.InvariantCulture)
+                txtLatMax.Text = decMinLat.ToString(Globalization.CultureInfo.InvariantCulture)
             End If
 
             If Val(txtLonMin.Text.Trim) > Val(txtLonMax.Text.Trim) Then
-                decMinLong = CDec(txtLonMin.Text.Trim)
-                decMaxLong = CDec(txtLonMax.Text.Trim)
-                txtLonMin.Text = decMaxLong.ToString
-                txtLonMax.Text = decMinLong.ToString
+                decMinLong = CDec(Val(txtLonMin.Text.Trim))
+                decMaxLong = CDec(Val(txtLonMax.Text.Trim))
+                txtLonMin.Text = decMaxLong.ToString(Globalization.CultureInfo.InvariantCulture)
+                txtLonMax.Text = decMinLong.ToString(Globalization.CultureInfo.InvariantCulture)
             End If
 
             'use the returned values to create the where clauses to restrict the records.

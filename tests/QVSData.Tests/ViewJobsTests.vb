@@ -187,6 +187,38 @@ Public Class ViewJobsTests
     End Sub
 
     <Fact>
+    Public Sub FractionalShapeAndLatLonBoundsKeepTheirEventUnderACommaDecimalLocale()
+        db.Exec("ConfigDB.sdf", "CREATE TABLE AreaShapes(ShapeName nvarchar(50) NOT NULL,MinLatitude numeric(10, 5) NOT NULL,MaxLatitude numeric(10, 5) NOT NULL,MinLongitude numeric(10, 5) NOT NULL,MaxLongitude numeric(10, 5) NOT NULL)",
+                "INSERT INTO AreaShapes VALUES ('CENTRAL CHILE',-36.5,-35.5,-73.5,-72.5)")
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim frm As FCPlot = OpenChart("MAGONLY", "US07M1")
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            ' CHILE's 5.2 at -36.1, -72.9: in the shape, then in its latitudes typed the wrong way round.
+            For Each setUp As Action In {Sub()
+                                             frm.tcCriteria.SelectedIndex = 2
+                                             frm.cboStoredShapes.SelectedIndex = 0
+                                         End Sub,
+                                         Sub()
+                                             frm.tcCriteria.SelectedIndex = 3
+                                             frm.txtLatMin.Text = "-35.5"
+                                             frm.txtLatMax.Text = "-36.5"
+                                         End Sub}
+                setUp()
+                ToolJobsTests.Answering("OK", Function()
+                                                  frm.tsbtnPlot.PerformClick()
+                                                  Return Nothing
+                                              End Function)
+                Dim mags = frm.zgrphPlot.GraphPane.CurveList("Magnitude").Points
+                Assert.Equal({5.2}, Enumerable.Range(0, mags.Count).Select(Function(i) Math.Round(mags(i).Y, 1)).ToArray)
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnFE757LocationIsSearchedAndHeadedByItsName()
         db.AddQuake("tbl_USGSDataQVS", "fe3", "us", "usgs", Date.UtcNow.Date.AddDays(-1).ToString("yyyy-MM-dd'T'10:00:00.000'Z'"), 4.2D, 55.5D, 175.0D, "Bering Sea")
         Dim frm As FCPlot = OpenChart("MAGONLY", "US07M1")
