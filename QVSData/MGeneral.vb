@@ -1916,6 +1916,7 @@ Module MGeneral
 
         strTemp = retColour.ToString
         l = InStr(strTemp, ",")
+        If l = 0 Then Return retColour
         strTemp = strTemp.Substring(l + 1).Trim
         strTemp = strTemp.Substring(0, strTemp.Length - 1)
 

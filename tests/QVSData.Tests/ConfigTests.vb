@@ -237,6 +237,14 @@ Public Class ConfigTests
         Assert.Contains("not an address", said)
     End Sub
 
+    ''' <summary>The colour dialog cancelled on a named colour gives that colour back.</summary>
+    <Fact>
+    Public Sub TheColourDialogCancelledGivesTheNamedColourBack()
+        Dim chosen As Drawing.Color
+        ListTests.RunAnswering(Sub() chosen = QVSData.MGeneral.SetColourValue("Mag7Colour", Drawing.Color.Red, True), Sub(dlg) dlg.Close())
+        Assert.Equal(Drawing.Color.Red, chosen)
+    End Sub
+
     ''' <summary>A USGS event read from disk by a name without the html extension is not read: False, no exception.</summary>
     <Fact>
     Public Sub AUsgsEventFromDiskWithoutHtmlNameIsNotRead()
