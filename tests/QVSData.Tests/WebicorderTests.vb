@@ -123,6 +123,7 @@ Public Class WebicorderTests
     ''' <summary>
     ''' The form's load fills list 1 from PlotStore (the prompts for the CERI, BGS and BBNet station
     ''' files are closed unanswered); the list's Display Plot menu shows today's plot of the favourite.
+    ''' Double-clicked with nothing selected, list 1 and the free list show nothing.
     ''' </summary>
     <Fact>
     Public Sub AFavouriteOfTheListIsShownByTheListMenu()
@@ -133,6 +134,9 @@ Public Class WebicorderTests
                                        Using bmp As New Drawing.Bitmap(40, 30)
                                            bmp.Save(Path.Combine(site.Site, "plot_f" & plot & ".png"), Drawing.Imaging.ImageFormat.Png)
                                        End Using
+                                       ToolJobsTests.Run(viewer, "FavouritesDoubleClick", viewer.lstFavs01, EventArgs.Empty)
+                                       ToolJobsTests.Run(viewer, "FreeListClick", viewer.lstFreeList, EventArgs.Empty)
+                                       Assert.Null(viewer.picTrace.Tag)
                                        viewer.lstFavs01.SelectedIndex = 0
                                        viewer.cmsmnuDisplayListPlot.PerformClick()
                                        Assert.Equal(plot, viewer.picTrace.Tag)
