@@ -3321,7 +3321,7 @@ Public Class DataImportController
         If destURL.Trim > "" Then
             bDownloadSuccess = MDIGeneral.DownloadFile(destURL, MDIGeneral.CurrentJobClass)
             If MDIGeneral.DLV.FileParseSuccess Then
-                With NQuakes
+                With If(m_bOutputToCSV, qLocal, NQuakes)
                     .FileParseSuccess = True
                     .StoreFileName = MDIGeneral.DLV.StoreFileName
                     For counter = 0 To 9
@@ -3374,7 +3374,7 @@ Public Class DataImportController
         bDownloadSuccess = MDIGeneral.DownloadDatedJob(MDIGeneral.CurrentJobClass, startDate, endDate)
 
         If MDIGeneral.DLV.FileParseSuccess Then
-            With NQuakes
+            With If(m_bOutputToCSV, qLocal, NQuakes)
                 .FileParseSuccess = True    'Sets info from download control
                 .StoreFileName = MDIGeneral.DLV.StoreFileName
                 .SecondStoreFileName = MDIGeneral.DLV.SecondStoreFileName
@@ -3428,8 +3428,8 @@ Public Class DataImportController
         bDownloadSuccess = MDIGeneral.DownloadTaiwanStyleJob(MDIGeneral.CurrentJobClass, m_strTWStart, bResetBackToPreviousMonth)
 
         If MDIGeneral.DLV.FileParseSuccess Then
-            ' In CSV mode this downloader fills qLocal. The other download routines always fill
-            ' NQuakes.
+            ' In CSV mode this downloader fills qLocal, as the EMSC and NEWZ dated downloads do.
+            ' The undated download always fills NQuakes.
             If Not m_bOutputToCSV Then
                 With NQuakes
                     .FileParseSuccess = True    'Sets info from download control

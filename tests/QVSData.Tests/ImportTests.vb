@@ -194,16 +194,20 @@ Partial Public Class ImportTests
 
     <Fact>
     Public Sub AJobRunAfterADatedCsvExportOnTheSameControllerWritesTheDatabase()
-        ' A dated NEWZ export to CSV (its feed missing), then the USGS job on the same controller:
-        ' the USGS quake goes to the database, and no CSV file is made.
+        ' A dated NEWZ export to CSV on a new controller puts the feed's quake in the CSV file; then
+        ' the USGS job on the same controller: the USGS quake goes to the database, and no CSV file is made.
         Dim csv As String = Path.Combine(db.Feeds, "nz-export.csv")
+        Dim nz As String = db.Feed("nz-20240101", "publicid,eventtype,origintime,modificationtime,longitude,latitude,magnitude,depth,magnitudetype,depthtype,evaluationmethod,evaluationstatus,evaluationmode,earthmodel,usedphasecount,usedstationcount" & vbLf &
+            "2024p012345,earthquake,2024-01-03T03:34:00.123Z,2024-01-03T03:40:00.000Z,174.75,-41.3,4.1,22.5,MLv,,LOCSAT,confirmed,manual,iasp91,40,25" & vbLf)
         Dim ms As Long = CLng((DateTime.UtcNow.Date.AddHours(-5) - New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds)
         db.Exec("QDCData.sdf", "DELETE FROM tbl_USGSDataQVS")
         db.Exec("ConfigDB.sdf", "DELETE FROM DataJobs WHERE DataClass = 'NEWZ'",
-                "INSERT INTO DataJobs (DataClass,BaseURL,IncomingFileName,Initialised,Suspended,OutputFolder) VALUES ('NEWZ','" & New Uri(Path.Combine(db.Feeds, "no-nz-")).AbsoluteUri & "','nzquakes.csv',1,1,'" & db.Folder & "\QVS Data Folder\Import')",
+                "INSERT INTO DataJobs (DataClass,BaseURL,DateFormat,IncomingFileName,Initialised,Suspended,OutputFolder) VALUES ('NEWZ','" & nz.Remove(nz.Length - 8) & "','yyyyMMdd','nzquakes.csv',1,1,'" & db.Folder & "\QVS Data Folder\Import')",
                 "UPDATE DataJobs SET BaseURL = '" & db.Feed("usgs-after.json", UsgsFeed(UsgsFeature("3001", 4.4D, ms, 174.75D, -41.3D, 22, "Cook Strait"))) & "' WHERE DataClass = 'US07M1'")
         Dim controller As New DataImportController(EnumSets.QVSOperationalMode.modeQVSServ)
         controller.InitiateADatedImport("NEWZ", "2024-01-01", "2024-01-05", csv)
+        Assert.StartsWith("2024p012345,newz,newz,1,2024-01-03T03:34:00.123Z,-41.3,174.75,4.1,", File.ReadAllLines(csv)(1))
+        File.Delete(csv)
         controller.InitiateAnImport("US07M1")
 
         Assert.Equal({"3001"}, db.Rows("SELECT QuakeID FROM tbl_USGSDataQVS").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
