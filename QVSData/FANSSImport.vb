@@ -120,7 +120,8 @@ Public Class FANSSImport
                                 fUnsupportedFile = True
                                 Exit For
                             Case AnssCsvFileType.CsvCatSearchFormat
-                                'the data lines have started
+                                'the data lines have started; with no header line before them their layout is not known
+                                fUnsupportedFile = (intImportType = 0)
                                 fHeaderOver = True
                                 Exit For
                         End Select

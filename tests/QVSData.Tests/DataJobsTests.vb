@@ -219,6 +219,11 @@ Public Class DataJobsTests
                 anss.lstFileLines.Items.AddRange(IO.File.ReadAllLines(file))
                 ToolJobsTests.Answering("OK", Function() ToolJobsTests.Run(anss, "ProcessTheFile", anss.cmdProcessFile, EventArgs.Empty))
             Next
+            ' A catsearch file that starts with a data line, no header naming its layout: it stays chosen, not cleared as done.
+            anss.lblCSVFile.Text = "catsearch.1"
+            anss.lstFileLines.Items.Add("2010/02/27 06:34:11.53,-36.1220,-72.8980,22.90,8.80,Mw,454,17,,1.09,NEI,201002274012")
+            ToolJobsTests.Answering("OK", Function() ToolJobsTests.Run(anss, "ProcessTheFile", anss.cmdProcessFile, EventArgs.Empty))
+            Assert.Equal("catsearch.1", anss.lblCSVFile.Text)
             anss.cboTempStart.SelectedIndex = 0
             anss.cboTempEnd.SelectedIndex = 0
             ToolJobsTests.Answering("OK", Function() ToolJobsTests.Run(anss, "cmdConvertTemp_Click", anss.cmdConvertTemp, EventArgs.Empty))
