@@ -405,10 +405,14 @@ Public Class FDeDupeResolver
 
     Private Sub ScrollLeft(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGoLeft.Click
         Dim dgvc As DataGridViewCell
-        dgvc = dgvAutoID1.Rows(0).Cells(0)
-        dgvAutoID1.CurrentCell = dgvc
-        dgvc = dgvAutoID2.Rows(0).Cells(0)
-        dgvAutoID2.CurrentCell = dgvc
+        If dgvAutoID1.Rows.Count > 0 Then
+            dgvc = dgvAutoID1.Rows(0).Cells(0)
+            dgvAutoID1.CurrentCell = dgvc
+        End If
+        If dgvAutoID2.Rows.Count > 0 Then
+            dgvc = dgvAutoID2.Rows(0).Cells(0)
+            dgvAutoID2.CurrentCell = dgvc
+        End If
         If dgvFormerValues.Rows.Count > 0 Then
             dgvc = dgvFormerValues.Rows(0).Cells(0)
             dgvFormerValues.CurrentCell = dgvc
@@ -417,10 +421,14 @@ Public Class FDeDupeResolver
 
     Private Sub ScrollRight(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGoRight.Click
         Dim dgvc As DataGridViewCell
-        dgvc = dgvAutoID1.Rows(0).Cells(dgvAutoID1.Rows(0).Cells.Count - 1)
-        dgvAutoID1.CurrentCell = dgvc
-        dgvc = dgvAutoID2.Rows(0).Cells(dgvAutoID2.Rows(0).Cells.Count - 1)
-        dgvAutoID2.CurrentCell = dgvc
+        If dgvAutoID1.Rows.Count > 0 Then
+            dgvc = dgvAutoID1.Rows(0).Cells(dgvAutoID1.Rows(0).Cells.Count - 1)
+            dgvAutoID1.CurrentCell = dgvc
+        End If
+        If dgvAutoID2.Rows.Count > 0 Then
+            dgvc = dgvAutoID2.Rows(0).Cells(dgvAutoID2.Rows(0).Cells.Count - 1)
+            dgvAutoID2.CurrentCell = dgvc
+        End If
         If dgvFormerValues.Rows.Count > 0 Then
             dgvc = dgvFormerValues.Rows(0).Cells(dgvFormerValues.Rows(0).Cells.Count - 1)
             dgvFormerValues.CurrentCell = dgvc

@@ -45,6 +45,15 @@ Public Class TablesTests
         Dim day As String = Format(Today.AddDays(-1), "yyyy-MM-dd'T'10:00:00.000'Z'")
         Dim ins As String = "INSERT INTO tbl_USGSDataQVS (QuakeID,DateTimeAsString,Magnitude) VALUES "
         Assert.Equal(2, MGeneral.cCommon.ExecuteNonQueryFromList(New List(Of String) From {ins & "('us9','" & day & "',5.1)", ins & "('us9','" & day & "',5.3)"}))
+        ' With no pairs yet the resolver's grids stay empty, and a scroll button then does nothing.
+        Using f As New FDeDupeResolver
+            ToolJobsTests.Answering("OK", Function()
+                                              f.Show()
+                                              Return Nothing
+                                          End Function)
+            f.cmdGoLeft.PerformClick()
+            f.cmdGoRight.PerformClick()
+        End Using
 
         Using f As New FDeDuplicate
             f.Show()
