@@ -1338,7 +1338,7 @@ Public Class MapperOutput
             m_swOut.Write("<Folder id=" & Chr(34) & FolderID & Chr(34) & ">")
         End If
 
-        m_swOut.Write("<name>" & FolderTitle & "</name>")
+        m_swOut.Write("<name>" & System.Security.SecurityElement.Escape(FolderTitle) & "</name>")
 
         If MMapper.MMData.FoldersOpen Then
             m_swOut.Write("<open>1</open>")

@@ -741,6 +741,8 @@ Public Class ToolJobsTests
         Dim text As String = File.ReadAllText(kml)
         Assert.Equal(3, System.Text.RegularExpressions.Regex.Matches(text, "<Placemark").Count)
         Assert.Contains("174.8", text)
+        ' The KML reads as XML, the folder of magnitudes below 2 ("Mag < 1.99") too.
+        Xml.Linq.XDocument.Load(kml)
     End Sub
 
     ''' <summary>Job 41: a row whose first cells are empty reaches the map with its values in their own columns.</summary>
