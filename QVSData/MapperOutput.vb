@@ -1373,8 +1373,9 @@ Public Class MapperOutput
         Dim bLineColored As Boolean = False
         Dim strline2 As New StringBuilder("<Placemark>")
 
-        ' Name and description pass through ParseText. The results are inserted unescaped, like
-        ' the document texts.
+        ' Name and description pass through ParseText. The record's fields go into the placemark
+        ' as XML text (name, description, icon link, coordinates), so they are escaped first.
+        Me.CurrentRecord = Array.ConvertAll(Me.CurrentRecord, AddressOf System.Security.SecurityElement.Escape)
         strline2.Append("<name>" & ParseText(MMapper.MMData.WaymarkText) & "</name>")
 
         strline2.Append("<description>" & ParseText(MMapper.MMData.WaymarkDescriptionText) & "</description>")

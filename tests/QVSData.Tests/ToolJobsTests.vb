@@ -707,12 +707,13 @@ Public Class ToolJobsTests
         Dim kml As String = Path.Combine(folder, "quakes.kml")
         File.WriteAllLines(csv, {"DateTime,Latitude,Longitude,Magnitude,MagType,Place",
                                  "2024-03-01T10:11:12Z,-41.3,174.8,5.1,mb,Wellington",
-                                 "2024-03-02T01:02:03Z,35.7,139.7,6.2,Mw,Tokyo",
+                                 "2024-03-02T01:02:03Z,35.7,139.7,6.2,Mw,Tokyo & Yokohama",
                                  "2024-03-03T04:05:06Z,38.3,142.4,0.8,ml,"})
         Using f As New FGMapper
             ReadAndMap(f, csv, Tuple.Create(0, f.cmnuDateTime), Tuple.Create(1, f.cmnuLatitude), Tuple.Create(2, f.cmnuLongitude), Tuple.Create(3, f.cmnuM1Magnitude), Tuple.Create(4, f.cmnuM1Type), Tuple.Create(5, f.cmnuLocation))
             f.optGEOutput.Checked = True
             f.optKML.Checked = True
+            f.txtDescText.Text = "Location: {PLACE}"
             ' Filling missing places keeps the records that already have one.
             f.optFillMissing.Checked = FillMissingPlaces
             ' A magnitude below 1 goes into the M1 folder.
@@ -741,8 +742,8 @@ Public Class ToolJobsTests
         Dim text As String = File.ReadAllText(kml)
         Assert.Equal(3, System.Text.RegularExpressions.Regex.Matches(text, "<Placemark").Count)
         Assert.Contains("174.8", text)
-        ' The KML reads as XML, the folder of magnitudes below 2 ("Mag < 1.99") too.
-        Xml.Linq.XDocument.Load(kml)
+        ' The KML reads as XML, the folder of magnitudes below 2 ("Mag < 1.99") too, and a place keeps its ampersand.
+        Assert.Contains("Location: Tokyo & Yokohama", Xml.Linq.XDocument.Load(kml).Root.Value)
     End Sub
 
     ''' <summary>Job 41: a row whose first cells are empty reaches the map with its values in their own columns.</summary>
