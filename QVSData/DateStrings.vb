@@ -809,8 +809,8 @@ Public Class DateStrings
 	End Function
 	''' <summary>
 	''' There is no Try here: exceptions reach the caller and LastErrorMessage is not touched.
-	''' Day and month are carried over unchanged, so 29 February plus one year keeps day 29 in
-	''' month 2.
+	''' Day and month are carried over, but 29 February landing in a year that is not a leap
+	''' year becomes 28 February.
 	''' </summary>
 	Private Function AYTD(ByVal DAS As String, '~ Date as string
 					   ByVal NOY As Integer,
@@ -839,6 +839,7 @@ Public Class DateStrings
 			YearSegment = YearSegment + NOY
 		End If
 
+		If MonthSegment = 2 AndAlso DaySegment = 29 AndAlso Not Date.IsLeapYear(YearSegment) Then DaySegment = 28
 		DateSerial = dsFormattedDateFromElements(YearSegment,
 													 MonthSegment,
 													 DaySegment,

@@ -300,11 +300,12 @@ Public Class ToolsTests
         Assert.Equal("2024-03-05", ds.dsDatePart("2024-03-05T10:11:12", "T"c))
     End Sub
 
-    ''' <summary>A month on from 31 January is February's last day; the default Zulu format validates.</summary>
+    ''' <summary>A month on from 31 January, or a year on from 29 February, is February's last day; the default Zulu format validates.</summary>
     <Fact>
     Public Sub DateStringsAddsAMonthAndValidatesInTheDefaultFormat()
         Dim ds As New DateStrings
         Assert.Equal("2024-02-29T00:00:00.000Z", ds.dsAddMonthsToDate("2024-01-31T00:00:00.000Z", 1))
+        Assert.Equal("2025-02-28T00:00:00.000Z", ds.dsAddYearsToDate("2024-02-29T00:00:00.000Z", 1))
         Assert.True(ds.dsValidate("2024-03-05T10:11:12.000Z"))
     End Sub
 
