@@ -345,7 +345,7 @@ Public Class CFlyTo
             sbKmlCode.Append("<tr><td>Lat: " & CStr(m_ndecLatitude) & " / Lon: " & CStr(m_ndecLongitude) & "</td></tr>")
             sbKmlCode.Append("<tr><td>Depth: " & CStr(EventData.Depth) & "</td></tr>")
             sbKmlCode.Append("<tr><td>Number of Stns: " & CStr(EventData.NumOfStations) & "</td></tr>")
-            sbKmlCode.Append("<tr><td>Location: " & EventData.Location & "</td></tr>")
+            sbKmlCode.Append("<tr><td>Location: " & System.Security.SecurityElement.Escape(EventData.Location) & "</td></tr>")
 
             ' Revised is shown as Yes or No, with the version text in brackets.
             sbKmlCode.Append("<tr><td>Revised: " & IIf(EventData.Revised, "Yes", "No") & " (Version: " & EventData.VersionNumber & ")</td></tr></table></description>")
@@ -382,7 +382,7 @@ Public Class CFlyTo
                     sbKmlCode.Append("<tr><td>Lat: " & objQED.Latitude.ToString & " / Lon: " & objQED.Longitude.ToString & "</td></tr>")
                     sbKmlCode.Append("<tr><td>Depth: " & objQED.Depth.ToString & "</td></tr>")
                     sbKmlCode.Append("<tr><td>Number of Stns: " & objQED.NumOfStations.ToString & "</td></tr>")
-                    sbKmlCode.Append("<tr><td>Location: " & objQED.Location & "</td></tr>")
+                    sbKmlCode.Append("<tr><td>Location: " & System.Security.SecurityElement.Escape(objQED.Location) & "</td></tr>")
                     sbKmlCode.Append("<tr><td>Revised: " & IIf(objQED.Revised, "Yes", "No") & " (Version: " & objQED.VersionNumber & ")</td></tr></table></description>")
                     sbKmlCode.Append("<Snippet maxLines=""1""></Snippet>")
                     'based upon magnitude, create the point
@@ -432,7 +432,7 @@ Public Class CFlyTo
                     sbKmlCode.Append("<tr><td>Lat: " & CStr(objQED.Latitude) & " / Lon: " & CStr(objQED.Longitude) & "</td></tr>")
                     sbKmlCode.Append("<tr><td>Depth: " & CStr(objQED.Depth) & "</td></tr>")
                     sbKmlCode.Append("<tr><td>Number of Stns: " & CStr(objQED.NumOfStations) & "</td></tr>")
-                    sbKmlCode.Append("<tr><td>Location: " & objQED.Location & "</td></tr>")
+                    sbKmlCode.Append("<tr><td>Location: " & System.Security.SecurityElement.Escape(objQED.Location) & "</td></tr>")
                     sbKmlCode.Append("<tr><td>Revised: " & IIf(objQED.Revised, "Yes", "No") & " (Version: " & objQED.VersionNumber & ")</td></tr></table></description>")
                     sbKmlCode.Append("<Snippet maxLines=""1""></Snippet>")
                     ' forMaps True makes CreateSingleDot leave out the scale element, so map

@@ -416,11 +416,12 @@ Public Class ListTests
         grid.ClearSelection()
         grid.Rows(0).Selected = True
         grid.Rows(3).Selected = True
+        grid.Rows(3).Cells(12).Value = "CENTRAL ITALY & SAN MARINO"
         RunAnswering(Sub() ToolJobsTests.Run(main, "FlyToQuakeGroup", Nothing, EventArgs.Empty, False),
                      Sub(dlg) dlg.Close())
         Dim kml As String = File.ReadAllText(Directory.GetFiles(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "qvskmz"), "eqgrp*.kml").Single)
         Assert.Contains("Location: NEAR COAST OF CENTRAL CHILE<", kml)
-        Assert.Contains("Location: CENTRAL ITALY<", kml)
+        Assert.Contains("Location: CENTRAL ITALY &amp; SAN MARINO<", kml)
         Assert.DoesNotContain("GREECE", kml)
         ' A selected row whose depth is empty stops the group, and the list's auto-refresh is on again as before.
         Dim view As FDisplayDataView = Panel(Of FDisplayDataView)(frm)
