@@ -166,36 +166,18 @@ Public Class ViewJobsTests
     End Sub
 
     <Fact>
-    Public Sub AFractionalLowestMagnitudeKeepsItsPointUnderACommaDecimalLocale()
-        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Dim frm As FCPlot = OpenChart("MAGONLY", "US07M1")
-        Try
-            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-            frm.txtSearch.Text = "CHILE|ALASKA"
-            ' ALASKA's 3.1 is below 3.5, CHILE's 5.2 above it.
-            frm.nudMag.Value = 3.5D
-            ToolJobsTests.Answering("OK", Function()
-                                              frm.tsbtnPlot.PerformClick()
-                                              Return Nothing
-                                          End Function)
-            Dim mags = frm.zgrphPlot.GraphPane.CurveList("Magnitude").Points
-            Assert.Equal({5.2}, Enumerable.Range(0, mags.Count).Select(Function(i) Math.Round(mags(i).Y, 1)).ToArray)
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-            frm.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub FractionalShapeAndLatLonBoundsKeepTheirEventUnderACommaDecimalLocale()
+    Public Sub FractionalBoundsKeepTheirEventUnderACommaDecimalLocale()
         db.Exec("ConfigDB.sdf", "CREATE TABLE AreaShapes(ShapeName nvarchar(50) NOT NULL,MinLatitude numeric(10, 5) NOT NULL,MaxLatitude numeric(10, 5) NOT NULL,MinLongitude numeric(10, 5) NOT NULL,MaxLongitude numeric(10, 5) NOT NULL)",
                 "INSERT INTO AreaShapes VALUES ('CENTRAL CHILE',-36.5,-35.5,-73.5,-72.5)")
         Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Dim frm As FCPlot = OpenChart("MAGONLY", "US07M1")
         Try
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-            ' CHILE's 5.2 at -36.1, -72.9: in the shape, then in its latitudes typed the wrong way round.
-            For Each setUp As Action In {Sub()
+            ' CHILE's 5.2 at -36.1, -72.9 is above the lowest magnitude 3.5 and ALASKA's 3.1 below it:
+            ' by text, then in the shape, then in its latitudes typed the wrong way round.
+            frm.nudMag.Value = 3.5D
+            For Each setUp As Action In {Sub() frm.txtSearch.Text = "CHILE|ALASKA",
+                                         Sub()
                                              frm.tcCriteria.SelectedIndex = 2
                                              frm.cboStoredShapes.SelectedIndex = 0
                                          End Sub,
