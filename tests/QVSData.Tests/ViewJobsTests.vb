@@ -44,6 +44,12 @@ Public Class ViewJobsTests
         Return frm
     End Function
 
+    ''' <summary>The magnitudes of the chart's Magnitude curve, to one decimal.</summary>
+    Private Shared Function Magnitudes(frm As FCPlot) As Double()
+        Dim mags = frm.zgrphPlot.GraphPane.CurveList("Magnitude").Points
+        Return Enumerable.Range(0, mags.Count).Select(Function(i) Math.Round(mags(i).Y, 1)).ToArray
+    End Function
+
     <Fact>
     Public Sub TheCumulativeChartCountsTheEventsOfEachDayAndTheirRunningTotal()
         Dim frm As FCPlot = OpenChart("CUMCOUNT", "US07M1")
@@ -160,8 +166,7 @@ Public Class ViewJobsTests
         ' ALASKA two days ago is on the end date; CHILE one day ago is after it.
         frm.dtpEndDate.Value = Date.Today.AddDays(-2)
         frm.tsbtnPlot.PerformClick()
-        Dim mags = frm.zgrphPlot.GraphPane.CurveList("Magnitude").Points
-        Assert.Equal({3.1}, Enumerable.Range(0, mags.Count).Select(Function(i) Math.Round(mags(i).Y, 1)).ToArray)
+        Assert.Equal({3.1}, Magnitudes(frm))
         frm.Close()
     End Sub
 
@@ -191,8 +196,7 @@ Public Class ViewJobsTests
                                                   frm.tsbtnPlot.PerformClick()
                                                   Return Nothing
                                               End Function)
-                Dim mags = frm.zgrphPlot.GraphPane.CurveList("Magnitude").Points
-                Assert.Equal({5.2}, Enumerable.Range(0, mags.Count).Select(Function(i) Math.Round(mags(i).Y, 1)).ToArray)
+                Assert.Equal({5.2}, Magnitudes(frm))
             Next
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
@@ -210,8 +214,7 @@ Public Class ViewJobsTests
         frm.tcCriteria.SelectedIndex = 1
         frm.cboLocation.SelectedItem = "Bering Sea"
         frm.tsbtnPlot.PerformClick()
-        Dim mags = frm.zgrphPlot.GraphPane.CurveList("Magnitude").Points
-        Assert.Equal({4.2}, Enumerable.Range(0, mags.Count).Select(Function(i) Math.Round(mags(i).Y, 1)).ToArray)
+        Assert.Equal({4.2}, Magnitudes(frm))
         Assert.Contains("'Bering Sea'", frm.zgrphPlot.GraphPane.Title.Text)
         frm.Close()
     End Sub
